@@ -1,0 +1,3 @@
+Partial Class EnrollPntDataSet
+
+End Class

@@ -1,0 +1,399 @@
+Partial Public Class MainMenu
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Lists every user enrolled on the eighth clock in FrmPersInfos, one row per user, with
+    ''' matching employee data from V_PERS. Only users whose card number can be read get a row.
+    ''' </summary>
+    Sub Download_Pers_Infos8()
+        If bIsConnected8 = False Then
+            MsgBox("S'il vous plaît connecter d'abord la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Exit Sub
+        End If
+        Dim idwTmpData = ""
+        Dim idwTmpData2 = ""
+        Dim idwTmpData5 = ""
+        Dim iPrivilege As Integer
+        Dim bEnabled As Boolean = False
+        Dim sCardnumber = ""
+        Dim szTmp_PersInfos1 As String = Nothing
+        Dim szTmp_PersInfos4 As String = Nothing
+        Dim szTmp_PersInfos5 As String = Nothing
+        Dim szTmp_PersInfos6 As String = Nothing
+        Dim szTmp_PersInfos7 As String = Nothing
+        Dim szTmp_PersInfos8 As String = Nothing
+        Dim szTmp_PersInfos9 As String = Nothing
+        Dim szTmp_PersInfos10 As String = Nothing
+        ' The list is cleared first so a second download replaces the rows instead of adding to
+        ' them. BeginUpdate here is paired with EndUpdate after the loop.
+        FrmPersInfos.lvPersInfos.Items.Clear()
+        FrmPersInfos.lvPersInfos.BeginUpdate()
+        Me.Cursor = Cursors.WaitCursor
+        ' The clock stays disabled for the whole read and is enabled again only after the last
+        ' user has been read.
+        axCZKEM8.EnableDevice(iMachineNumber8, False)
+        ' This loads the user list into the SDK so that SSR_GetAllUserInfo can return it one user
+        ' at a time.
+        axCZKEM8.ReadAllUserID(iMachineNumber8)
+        ' Each call returns the next user's enroll number, name, password, privilege and enabled
+        ' flag. The loop stops when it returns False.
+        While (axCZKEM8.SSR_GetAllUserInfo(iMachineNumber8, idwTmpData, idwTmpData2, idwTmpData5, iPrivilege, bEnabled))
+            ' This reads the card of the user just returned. A user for whom it returns False is
+            ' left out of the list.
+            If axCZKEM8.GetStrCardNumber(sCardnumber) Then
+                With ClassCon.mycommand
+                    .Connection = ClassCon.sqlcon
+                    .Parameters.Clear()
+                    ' In single-company mode the company code comes from sub-item 7 of the eighth
+                    ' row of ListDevicesConnection. In multi-company mode only enroll_id is
+                    ' matched, and the company is read back as column 7.
+                    If My.Settings.multi_cmp_mode = False Then
+                        .CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
+                        ' OLE DB binds "?" placeholders by position, not by name, so parameters
+                        ' must be added in the same order as the placeholders.
+                        .Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items(7).SubItems(7).Text)
+                        .Parameters.AddWithValue("@enroll_id", idwTmpData.ToString)
+                    Else
+                        .CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
+                        .Parameters.AddWithValue("@enroll_id", idwTmpData.ToString)
+                    End If
+                End With
+                ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
+                ClassCon.mycommand.Parameters.Clear()
+                ' These are reset for each user so that a user with no matching record does not
+                ' show the previous user's data.
+                szTmp_PersInfos1 = Nothing
+                szTmp_PersInfos4 = Nothing
+                szTmp_PersInfos5 = Nothing
+                szTmp_PersInfos6 = Nothing
+                szTmp_PersInfos7 = Nothing
+                szTmp_PersInfos8 = Nothing
+                szTmp_PersInfos9 = Nothing
+                szTmp_PersInfos10 = Nothing
+                ' If several records share the enroll_id, the last one read wins.
+                While ClassCon.SQLread.Read
+                    szTmp_PersInfos4 = ClassCon.SQLread(0).ToString
+                    szTmp_PersInfos5 = ClassCon.SQLread(1).ToString
+                    szTmp_PersInfos6 = ClassCon.SQLread(2).ToString
+                    szTmp_PersInfos7 = ClassCon.SQLread(3).ToString
+                    szTmp_PersInfos8 = ClassCon.SQLread(4).ToString
+                    szTmp_PersInfos9 = ClassCon.SQLread(5).ToString
+                    szTmp_PersInfos10 = ClassCon.SQLread(6).ToString
+                    If My.Settings.multi_cmp_mode = True Then
+                        szTmp_PersInfos1 = ClassCon.SQLread(7).ToString
+                    End If
+                End While
+                ' The shared command and connection are reused for the next user, so the reader is
+                ' closed before the next ExecuteReader.
+                ClassCon.SQLread.Close()
+                Dim lvItem_PersInfos = New ListViewItem
+                If My.Settings.multi_cmp_mode = False Then
+                    lvItem_PersInfos.Text = ListDevicesConnection.Items(7).SubItems(7).Text.ToString
+                Else
+                    lvItem_PersInfos.Text = szTmp_PersInfos1
+                End If
+                ' The order of these sub-items must match the column layout of lvPersInfos:
+                ' company, matricule, enroll id, name, sex, CIN, card, department, service, shift,
+                ' day off, privilege, password, enabled, then one empty column.
+                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos4)
+                lvItem_PersInfos.SubItems.Add(idwTmpData.ToString)
+                lvItem_PersInfos.SubItems.Add(idwTmpData2)
+                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos5)
+                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos6)
+                lvItem_PersInfos.SubItems.Add(sCardnumber)
+                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos7)
+                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos8)
+                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos9)
+                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos10)
+                lvItem_PersInfos.SubItems.Add(iPrivilege.ToString)
+                lvItem_PersInfos.SubItems.Add(idwTmpData5)
+                If bEnabled = True Then
+                    lvItem_PersInfos.SubItems.Add("Oui")
+                Else
+                    lvItem_PersInfos.SubItems.Add("Non")
+                End If
+                lvItem_PersInfos.SubItems.Add("")
+                FrmPersInfos.lvPersInfos.Items.Add(lvItem_PersInfos)
+            End If
+        End While
+        axCZKEM8.EnableDevice(iMachineNumber8, True)
+        FrmPersInfos.lvPersInfos.EndUpdate()
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' CheckDevice is set to "8" before the modal send dialog opens, and it keeps that value while
+    ''' the dialog runs.
+    ''' </summary>
+    Private Sub LinkUploadPersInfos8_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If bIsConnected8 = False Then
+            MsgBox("S'il vous plaît connecter d'abord la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Exit Sub
+        End If
+        CheckDevice = "8"
+        FrmSendPersInfos.ShowDialog()
+
+    End Sub
+    ''' <summary>
+    ''' Writes each row of FrmSendPersInfos' grid to the eighth clock as a user with a card number,
+    ''' and marks cell 11 True or False with the result.
+    ''' </summary>
+    Sub Send_Pers_Infos8()
+        If bIsConnected8 = False Then
+            MsgBox("S'il vous plaît connecter d'abord la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Exit Sub
+        End If
+        Dim idwErrorCode As Integer
+        Dim iUID As Integer
+        Dim sPassword As String
+        Dim iPrivilege As Integer
+        Dim sEnabled As Boolean
+        Dim Name As String
+        Dim CardNumber As String
+        Dim TotalRows As Integer
+        Dim Row As Integer
+        Me.Cursor = Cursors.WaitCursor
+        Dim Counter As Integer = 0
+
+        TotalRows = FrmSendPersInfos.V_PERSDEPDataGridView.Rows.Count - 1
+        For Row = Counter To TotalRows
+            ' In VB, comparing a String to Nothing with = treats Nothing as "". So this skips rows
+            ' whose enroll id (cell 3) or privilege (cell 7) is empty.
+            If FrmSendPersInfos.V_PERSDEPDataGridView.Rows(Row).Cells(3).Value.ToString = Nothing Or FrmSendPersInfos.V_PERSDEPDataGridView.Rows(Row).Cells(7).Value.ToString = Nothing Then
+                Continue For
+            End If
+
+            ' Implicit conversion to Integer and CStr later mean leading zeros are dropped. For
+            ' example, "007" is sent as "7".
+            iUID = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(Row).Cells(3).Value.ToString
+            Name = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(Row).Cells(4).Value.ToString
+            CardNumber = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(Row).Cells(6).Value.ToString
+            iPrivilege = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(Row).Cells(7).Value.ToString
+            sPassword = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(Row).Cells(9).Value.ToString
+            ' Only the exact text "Oui" enables the user. Any other value disables it.
+            If FrmSendPersInfos.V_PERSDEPDataGridView.Rows(Row).Cells(10).Value.ToString = "Oui" Then
+                sEnabled = True
+            Else
+                sEnabled = False
+            End If
+
+            axCZKEM8.EnableDevice(iMachineNumber8, False)
+            ' The card number has to be set before SSR_SetUserInfo, because that call stores the
+            ' card set here with the user.
+            axCZKEM8.SetStrCardNumber(CardNumber)
+
+            If axCZKEM8.SSR_SetUserInfo(iMachineNumber8, CStr(iUID), Name, sPassword, iPrivilege, sEnabled) = True Then
+                FrmSendPersInfos.V_PERSDEPDataGridView.Rows(Row).Cells(11).Value = True
+            Else
+                ' GetError
+                axCZKEM8.GetLastError(idwErrorCode)
+                FrmSendPersInfos.V_PERSDEPDataGridView.Rows(Row).Cells(11).Value = False
+            End If
+
+            ' Progress is (Row + 1) / row count * 100, rounded when stored as an integer. With 3
+            ' rows, the first row gives 33 and the last gives 100. Skipped rows do not move the
+            ' bar.
+            FrmSendPersInfos.SendPersInfosProgressBar.Value = ((Row + 1) / FrmSendPersInfos.V_PERSDEPDataGridView.Rows.Count) * 100
+
+            ' Each row is committed and the clock enabled again before the next row, so the clock
+            ' is disabled only while one user is written.
+            axCZKEM8.RefreshData(iMachineNumber8)
+            axCZKEM8.EnableDevice(iMachineNumber8, True)
+        Next
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Sets the eighth clock to the PC's current time. It runs only if FrmConnection leaves Checker
+    ''' True.
+    ''' </summary>
+    Private Sub LinkSynchronizeTime8_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' The form is repainted before the modal dialog or message box opens.
+        Me.Refresh()
+        If bIsConnected8 = False Then
+            MsgBox("S'il vous plaît connecter d'abord la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Exit Sub
+        End If
+        FrmConnection.ShowDialog()
+        If Checker = False Then
+            Exit Sub
+        End If
+        Dim idwErrorCode As Integer
+        Me.Cursor = Cursors.WaitCursor
+        If axCZKEM8.SetDeviceTime(iMachineNumber8) Then
+            axCZKEM8.RefreshData(iMachineNumber8)
+            MsgBox("La synchronisation de l'heure entre Le PC et la machine est terminée avec succès", MsgBoxStyle.Information, My.Application.Info.Title)
+        Else
+            ' The SDK error code is fetched only on failure and shown to the user.
+            axCZKEM8.GetLastError(idwErrorCode)
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+        End If
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Each LinkPingN handler pings the address in sub-item 4 of row N-1 of ListDevicesConnection
+    ''' in a maximized console. If that row does not exist, the exception is caught and its message
+    ''' is shown.
+    ''' </summary>
+    Private Sub LinkPing_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(0).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing2_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(1).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing3_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(2).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing4_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(3).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing5_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(4).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing6_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(5).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing7_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(6).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing8_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(7).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing9_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(8).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing10_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(9).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing11_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(10).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing12_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(11).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing13_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(12).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing14_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(13).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing15_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(14).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing16_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(15).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing17_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(16).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing18_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(17).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing19_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(18).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+    Private Sub LinkPing20_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Shell("ping " & ListDevicesConnection.Items(19).SubItems(4).Text, AppWinStyle.MaximizedFocus)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        End Try
+    End Sub
+
+End Class
