@@ -199,39 +199,39 @@ Public Class FrmFilterReportIndivPntShift
         While ClassCon.SQLread.Read
             ' strDepSrv is Shared and only set while empty, so it keeps the department and service
             ' first read since it was last cleared.
-            If strDepSrv = "" Then strDepSrv = ClassCon.SQLread().Item(2) & " , " & ClassCon.SQLread().Item(3)
+            If strDepSrv = "" Then strDepSrv = ClassCon.SQLread.Item(2) & " , " & ClassCon.SQLread.Item(3)
             With ListViewPointages
-                .Items.Add(ClassCon.SQLread().Item(0).ToString)
+                .Items.Add(ClassCon.SQLread.Item(0).ToString)
                 With .Items(.Items.Count - 1).SubItems
-                    .Add(ClassCon.SQLread().Item(1).ToString)
-                    .Add(ClassCon.SQLread().Item(2).ToString)
-                    .Add(ClassCon.SQLread().Item(3).ToString)
-                    .Add(CDate(ClassCon.SQLread().Item(4).ToString).ToShortDateString)
+                    .Add(ClassCon.SQLread.Item(1).ToString)
+                    .Add(ClassCon.SQLread.Item(2).ToString)
+                    .Add(ClassCon.SQLread.Item(3).ToString)
+                    .Add(CDate(ClassCon.SQLread.Item(4).ToString).ToShortDateString)
                     .Add("")
                     .Add("")
                     .Add("")
                     .Add("")
-                    .Add(ClassCon.SQLread().Item(5).ToString)
-                    .Add(ClassCon.SQLread().Item(6).ToString)
-                    .Add(ClassCon.SQLread().Item(7).ToString)
-                    .Add(ClassCon.SQLread().Item(8).ToString)
-                    .Add(ClassCon.SQLread().Item(9).ToString)
-                    .Add(ClassCon.SQLread().Item(10).ToString)
-                    .Add(ClassCon.SQLread().Item(11).ToString)
-                    .Add(ClassCon.SQLread().Item(12).ToString)
-                    .Add(ClassCon.SQLread().Item(13).ToString)
-                    .Add(ClassCon.SQLread().Item(14).ToString)
-                    .Add(ClassCon.SQLread().Item(15).ToString)
-                    .Add(ClassCon.SQLread().Item(16).ToString)
+                    .Add(ClassCon.SQLread.Item(5).ToString)
+                    .Add(ClassCon.SQLread.Item(6).ToString)
+                    .Add(ClassCon.SQLread.Item(7).ToString)
+                    .Add(ClassCon.SQLread.Item(8).ToString)
+                    .Add(ClassCon.SQLread.Item(9).ToString)
+                    .Add(ClassCon.SQLread.Item(10).ToString)
+                    .Add(ClassCon.SQLread.Item(11).ToString)
+                    .Add(ClassCon.SQLread.Item(12).ToString)
+                    .Add(ClassCon.SQLread.Item(13).ToString)
+                    .Add(ClassCon.SQLread.Item(14).ToString)
+                    .Add(ClassCon.SQLread.Item(15).ToString)
+                    .Add(ClassCon.SQLread.Item(16).ToString)
                     .Add("")
                     .Add("")
                     .Add("")
-                    .Add(ClassCon.SQLread().Item(17).ToString)
-                    .Add(ClassCon.SQLread().Item(18).ToString)
-                    .Add(ClassCon.SQLread().Item(19).ToString)
-                    .Add(ClassCon.SQLread().Item(20).ToString)
-                    .Add(ClassCon.SQLread().Item(21).ToString)
-                    .Add(ClassCon.SQLread().Item(22).ToString)
+                    .Add(ClassCon.SQLread.Item(17).ToString)
+                    .Add(ClassCon.SQLread.Item(18).ToString)
+                    .Add(ClassCon.SQLread.Item(19).ToString)
+                    .Add(ClassCon.SQLread.Item(20).ToString)
+                    .Add(ClassCon.SQLread.Item(21).ToString)
+                    .Add(ClassCon.SQLread.Item(22).ToString)
                 End With
             End With
         End While
@@ -255,8 +255,8 @@ Public Class FrmFilterReportIndivPntShift
                     ' other punch fills slot 6 first, then slot 7 if it differs from slot 6, so a
                     ' repeated midday punch is ignored and a third one replaces slot 7. With no
                     ' ORDER BY, which punch is kept depends on the order the view returns.
-                    If ClassCon.SQLread().Item(0).ToString <> "" Then
-                        pt_time = ClassCon.SQLread().Item(0).ToString
+                    If ClassCon.SQLread.Item(0).ToString <> "" Then
+                        pt_time = ClassCon.SQLread.Item(0).ToString
                         ' Times are compared as text, so the order matches time order only while
                         ' both sides use the same zero-padded HH:mm form. Bounds are inclusive and
                         ' the entry window is tested first, so a punch inside both the entry and
@@ -288,8 +288,8 @@ Public Class FrmFilterReportIndivPntShift
                 End With
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
                 While ClassCon.SQLread.Read
-                    If ClassCon.SQLread().Item(0).ToString <> "" Then
-                        pt_time = ClassCon.SQLread().Item(0).ToString
+                    If ClassCon.SQLread.Item(0).ToString <> "" Then
+                        pt_time = ClassCon.SQLread.Item(0).ToString
                         If pt_time.ToShortTimeString >= item.SubItems(9).Text And pt_time.ToShortTimeString <= item.SubItems(10).Text Then
                             item.SubItems(5).Text = pt_time.ToShortTimeString
                         ElseIf pt_time.ToShortTimeString >= item.SubItems(15).Text And pt_time.ToShortTimeString <= item.SubItems(16).Text Then
@@ -322,8 +322,8 @@ Public Class FrmFilterReportIndivPntShift
                 End With
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
                 While ClassCon.SQLread.Read
-                    If ClassCon.SQLread().Item(0).ToString <> "" Then
-                        pt_time = ClassCon.SQLread().Item(0).ToString
+                    If ClassCon.SQLread.Item(0).ToString <> "" Then
+                        pt_time = ClassCon.SQLread.Item(0).ToString
                         If pt_time.ToShortTimeString >= item.SubItems(9).Text And pt_time.ToShortTimeString <= item.SubItems(10).Text Then
                             item.SubItems(5).Text = pt_time.ToShortTimeString
                         ElseIf pt_time.ToShortTimeString >= item.SubItems(15).Text And pt_time.ToShortTimeString <= item.SubItems(16).Text Then
@@ -627,14 +627,14 @@ Public Class FrmFilterReportIndivPntShift
             End With
             ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
             While ClassCon.SQLread.Read
-                If strDepSrv = "" Then strDepSrv = ClassCon.SQLread().Item(2) & " , " & ClassCon.SQLread().Item(3)
+                If strDepSrv = "" Then strDepSrv = ClassCon.SQLread.Item(2) & " , " & ClassCon.SQLread.Item(3)
                 With ListViewPointages
-                    .Items.Add(ClassCon.SQLread().Item(0))
+                    .Items.Add(ClassCon.SQLread.Item(0))
                     With .Items(.Items.Count - 1).SubItems
-                        .Add(ClassCon.SQLread().Item(1))
-                        .Add(ClassCon.SQLread().Item(2))
-                        .Add(ClassCon.SQLread().Item(3))
-                        .Add(ClassCon.SQLread().Item(4))
+                        .Add(ClassCon.SQLread.Item(1))
+                        .Add(ClassCon.SQLread.Item(2))
+                        .Add(ClassCon.SQLread.Item(3))
+                        .Add(ClassCon.SQLread.Item(4))
                         .Add("")
                         .Add("")
                         .Add("")
@@ -665,13 +665,13 @@ Public Class FrmFilterReportIndivPntShift
                 End With
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
                 While ClassCon.SQLread.Read
-                    If strDepSrv = "" Then strDepSrv = ClassCon.SQLread().Item(2) & " , " & ClassCon.SQLread().Item(3)
+                    If strDepSrv = "" Then strDepSrv = ClassCon.SQLread.Item(2) & " , " & ClassCon.SQLread.Item(3)
                     With ListViewPointages
-                        .Items.Add(ClassCon.SQLread().Item(0))
+                        .Items.Add(ClassCon.SQLread.Item(0))
                         With .Items(.Items.Count - 1).SubItems
-                            .Add(ClassCon.SQLread().Item(1))
-                            .Add(ClassCon.SQLread().Item(2))
-                            .Add(ClassCon.SQLread().Item(3))
+                            .Add(ClassCon.SQLread.Item(1))
+                            .Add(ClassCon.SQLread.Item(2))
+                            .Add(ClassCon.SQLread.Item(3))
                             .Add(loopDate.Date)
                             .Add("")
                             .Add("")
@@ -706,22 +706,22 @@ Public Class FrmFilterReportIndivPntShift
             If ListViewPointages.Items.Count = 0 Then
             Else
                 For Each item As ListViewItem In ListViewPointages.Items
-                    Dim pt_time As Date = ClassCon.SQLread().Item(5)
-                    strDebEnt1 = ClassCon.SQLread().Item(6).ToString
-                    strFinEnt1 = ClassCon.SQLread().Item(7).ToString
-                    strDebSrt1 = ClassCon.SQLread().Item(8).ToString
-                    strFinSrt1 = ClassCon.SQLread().Item(9).ToString
-                    strDebEnt2 = ClassCon.SQLread().Item(10).ToString
-                    strFinEnt2 = ClassCon.SQLread().Item(11).ToString
-                    strDebSrt2 = ClassCon.SQLread().Item(12).ToString
-                    strFinSrt2 = ClassCon.SQLread().Item(13).ToString
-                    If item.SubItems(0).Text = ClassCon.SQLread().Item(0) AndAlso item.SubItems(4).Text = ClassCon.SQLread().Item(4) Then
-                        item.SubItems(11).Text = ClassCon.SQLread().Item(16).ToString
-                        item.SubItems(12).Text = ClassCon.SQLread().Item(17).ToString
-                        item.SubItems(13).Text = ClassCon.SQLread().Item(18).ToString
-                        item.SubItems(14).Text = ClassCon.SQLread().Item(19).ToString
-                        item.SubItems(15).Text = ClassCon.SQLread().Item(20).ToString
-                        If ClassCon.SQLread().Item(14).ToString = "True" Then
+                    Dim pt_time As Date = ClassCon.SQLread.Item(5)
+                    strDebEnt1 = ClassCon.SQLread.Item(6).ToString
+                    strFinEnt1 = ClassCon.SQLread.Item(7).ToString
+                    strDebSrt1 = ClassCon.SQLread.Item(8).ToString
+                    strFinSrt1 = ClassCon.SQLread.Item(9).ToString
+                    strDebEnt2 = ClassCon.SQLread.Item(10).ToString
+                    strFinEnt2 = ClassCon.SQLread.Item(11).ToString
+                    strDebSrt2 = ClassCon.SQLread.Item(12).ToString
+                    strFinSrt2 = ClassCon.SQLread.Item(13).ToString
+                    If item.SubItems(0).Text = ClassCon.SQLread.Item(0) AndAlso item.SubItems(4).Text = ClassCon.SQLread.Item(4) Then
+                        item.SubItems(11).Text = ClassCon.SQLread.Item(16).ToString
+                        item.SubItems(12).Text = ClassCon.SQLread.Item(17).ToString
+                        item.SubItems(13).Text = ClassCon.SQLread.Item(18).ToString
+                        item.SubItems(14).Text = ClassCon.SQLread.Item(19).ToString
+                        item.SubItems(15).Text = ClassCon.SQLread.Item(20).ToString
+                        If ClassCon.SQLread.Item(14).ToString = "True" Then
                             If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
                                 item.SubItems(5).Text = pt_time.ToShortTimeString
                             ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
@@ -738,7 +738,7 @@ Public Class FrmFilterReportIndivPntShift
                                 item.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
                         End If
-                        If ClassCon.SQLread().Item(15).ToString = "True" Then
+                        If ClassCon.SQLread.Item(15).ToString = "True" Then
                             If pt_time.ToShortTimeString >= "00:00" AndAlso pt_time.ToShortTimeString <= "07:00" Then
                                 item.SubItems(8).Text = ""
                             End If
@@ -768,18 +768,18 @@ Public Class FrmFilterReportIndivPntShift
             If ListViewPointages.Items.Count = 0 Then
             Else
                 For Each item As ListViewItem In ListViewPointages.Items
-                    Dim pt_time As Date = ClassCon.SQLread().Item(5)
-                    strDebEnt1 = ClassCon.SQLread().Item(6).ToString
-                    strFinEnt1 = ClassCon.SQLread().Item(7).ToString
-                    strDebSrt1 = ClassCon.SQLread().Item(8).ToString
-                    strFinSrt1 = ClassCon.SQLread().Item(9).ToString
-                    strDebEnt2 = ClassCon.SQLread().Item(10).ToString
-                    strFinEnt2 = ClassCon.SQLread().Item(11).ToString
-                    strDebSrt2 = ClassCon.SQLread().Item(12).ToString
-                    strFinSrt2 = ClassCon.SQLread().Item(13).ToString
-                    Dim pt_date As Date = ClassCon.SQLread().Item(4)
-                    If item.SubItems(0).Text = ClassCon.SQLread().Item(0) AndAlso item.SubItems(4).Text = pt_date.AddDays(-1) Then
-                        If ClassCon.SQLread().Item(14).ToString = "True" Then
+                    Dim pt_time As Date = ClassCon.SQLread.Item(5)
+                    strDebEnt1 = ClassCon.SQLread.Item(6).ToString
+                    strFinEnt1 = ClassCon.SQLread.Item(7).ToString
+                    strDebSrt1 = ClassCon.SQLread.Item(8).ToString
+                    strFinSrt1 = ClassCon.SQLread.Item(9).ToString
+                    strDebEnt2 = ClassCon.SQLread.Item(10).ToString
+                    strFinEnt2 = ClassCon.SQLread.Item(11).ToString
+                    strDebSrt2 = ClassCon.SQLread.Item(12).ToString
+                    strFinSrt2 = ClassCon.SQLread.Item(13).ToString
+                    Dim pt_date As Date = ClassCon.SQLread.Item(4)
+                    If item.SubItems(0).Text = ClassCon.SQLread.Item(0) AndAlso item.SubItems(4).Text = pt_date.AddDays(-1) Then
+                        If ClassCon.SQLread.Item(14).ToString = "True" Then
                             If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
                                 item.SubItems(5).Text = pt_time.ToShortTimeString
                             ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then

@@ -49,9 +49,7 @@ Partial Public Class MainMenu
     ''' These are typed As Object, so each holds a boxed value and any test on it is late-bound.
     ''' They are Nothing until the constructor runs.
     ''' </summary>
-    Dim bIsConnected, bIsConnected2, bIsConnected3, bIsConnected4, bIsConnected5, bIsConnected6, bIsConnected7, bIsConnected8, bIsConnected9,
-        bIsConnected10, bIsConnected11, bIsConnected12, bIsConnected13, bIsConnected14, bIsConnected15,
-        bIsConnected16, bIsConnected17, bIsConnected18, bIsConnected19, bIsConnected20 As Object
+    Dim bIsConnected As Object
     Sub New()
         ' Every state is set to False before InitializeComponent, so none is read as Nothing once
         ' the form exists.

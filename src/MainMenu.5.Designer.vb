@@ -21,7 +21,7 @@ Partial Class MainMenu
     Friend WithEvents type As System.Windows.Forms.ColumnHeader
     Friend WithEvents ip As System.Windows.Forms.ColumnHeader
     Friend WithEvents port As System.Windows.Forms.ColumnHeader
-    Friend WithEvents color As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colorHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents id_cmp As System.Windows.Forms.ColumnHeader
     Friend WithEvents num_count As System.Windows.Forms.ColumnHeader
     Friend WithEvents Label13 As System.Windows.Forms.Label

@@ -182,7 +182,7 @@ Partial Class MainMenu
         Me.type = New System.Windows.Forms.ColumnHeader()
         Me.ip = New System.Windows.Forms.ColumnHeader()
         Me.port = New System.Windows.Forms.ColumnHeader()
-        Me.color = New System.Windows.Forms.ColumnHeader()
+        Me.colorHeader = New System.Windows.Forms.ColumnHeader()
         Me.id_cmp = New System.Windows.Forms.ColumnHeader()
         Me.num_count = New System.Windows.Forms.ColumnHeader()
         Me.autocnx = New System.Windows.Forms.ColumnHeader()
@@ -1675,7 +1675,7 @@ Partial Class MainMenu
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.ListDevicesConnection.BackColor = System.Drawing.Color.White
         Me.ListDevicesConnection.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ListDevicesConnection.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.lib_pnt, Me.state, Me.id, Me.type, Me.ip, Me.port, Me.color, Me.id_cmp, Me.num_count, Me.autocnx, Me.autolog})
+        Me.ListDevicesConnection.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.lib_pnt, Me.state, Me.id, Me.type, Me.ip, Me.port, Me.colorHeader, Me.id_cmp, Me.num_count, Me.autocnx, Me.autolog})
         Me.ListDevicesConnection.ContextMenuStrip = Me.CMS
         Me.ListDevicesConnection.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ListDevicesConnection.ForeColor = System.Drawing.Color.Black
@@ -1721,7 +1721,7 @@ Partial Class MainMenu
         '
         'color
         '
-        Me.color.Width = 0
+        Me.colorHeader.Width = 0
         '
         'id_cmp
         '
