@@ -5,7 +5,7 @@ Imports System.Runtime.InteropServices
 Partial Public Class MainMenu
     Inherits Form
 
-    Private Sub MainMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MainMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Control.CheckForIllegalCrossThreadCalls = False
         PnlLoading.Dock = DockStyle.Fill
@@ -94,7 +94,8 @@ Partial Public Class MainMenu
         ' Each row below is handled the same way. Subitem 9 equal to "True" selects the row and
         ' calls its connect handler. Subitem 10 also "True" starts real-time monitoring. The match
         ' is exact and case-sensitive, so "true" is ignored. Row n uses the handlers numbered n+1,
-        ' and only the first 20 rows are handled. Handlers receive Nothing for both sender and e.
+        ' and only the first 20 rows are handled. Connect handlers receive Nothing for both sender and
+        ' e; log handlers get the CMSGeneralLogData item, whose Name picks the whole-log read.
         If ListDevicesConnection.Items.Count >= 1 Then
 
             ' The row is selected before its connect handler runs, and the rows are processed in
@@ -106,7 +107,7 @@ Partial Public Class MainMenu
 
             ' Monitoring starts only for rows that were also auto-connected above.
             If ListDevicesConnection.Items(0).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(0).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -118,7 +119,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(1).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(1).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData2_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData2_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -130,7 +131,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(2).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(2).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData3_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData3_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -142,7 +143,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(3).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(3).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData4_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData4_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -154,7 +155,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(4).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(4).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData5_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData5_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -166,7 +167,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(5).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(5).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData6_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData6_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -178,7 +179,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(6).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(6).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData7_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData7_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -190,7 +191,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(7).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(7).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData8_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData8_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -202,7 +203,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(8).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(8).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData9_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData9_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -214,7 +215,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(9).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(9).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData10_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData10_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -226,7 +227,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(10).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(10).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData11_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData11_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -238,7 +239,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(11).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(11).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData12_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData12_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -250,7 +251,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(12).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(12).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData13_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData13_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -262,7 +263,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(13).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(13).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData14_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData14_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -274,7 +275,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(14).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(14).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData15_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData15_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -286,7 +287,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(15).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(15).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData16_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData16_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -298,7 +299,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(16).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(16).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData17_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData17_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -310,7 +311,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(17).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(17).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData18_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData18_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -322,7 +323,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(18).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(18).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData19_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData19_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -334,7 +335,7 @@ Partial Public Class MainMenu
             End If
 
             If ListDevicesConnection.Items(19).SubItems(9).Text = "True" AndAlso ListDevicesConnection.Items(19).SubItems(10).Text = "True" Then  'RealTimeMonitor
-                LinkGeneralLogData20_LinkClicked(Nothing, Nothing)
+                LinkGeneralLogData20_LinkClicked(CMSGeneralLogData, Nothing)
             End If
         End If
 
@@ -346,7 +347,7 @@ Partial Public Class MainMenu
 
     End Sub
 
-    Private Sub LinkCancelAsync_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkCancelAsync_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkCancelAsync.LinkClicked
         If MsgBox("Êtes-vous sûr que vous voulez annuler l'opération ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.Yes Then
             ' CancelAsync only sets CancellationPending, so the import stops only when the worker
             ' checks that flag.
@@ -358,7 +359,7 @@ Partial Public Class MainMenu
     ''' descending. Clicking the same column again flips the direction, and a new column starts
     ''' ascending. For example "Date" becomes "&gt; Date", then "&lt; Date", then "&gt; Date".
     ''' </summary>
-    Private Sub lvLogs_ColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub lvLogs_ColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lvLogs.ColumnClick
 
         ' Comparing Count with Nothing means Count = 0, so an empty list leaves the headers and
         ' the sorter untouched.
@@ -395,7 +396,7 @@ Partial Public Class MainMenu
         lvLogs.ListViewItemSorter = New ListViewItemComparer(e.Column, newSortOrder)
         lvLogs.Sort()
     End Sub
-    Private Sub MainMenu_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MainMenu_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         ' Only mode 0 uses the calendar. The check looks for rows on day code year & "001", the
         ' first day of the current year.
@@ -426,7 +427,7 @@ Partial Public Class MainMenu
         End If
 
     End Sub
-    Private Sub rtTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rtTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtTimer.Tick
         ' This assumes the timer ticks at least once during second 00. A tick interval that skips
         ' it delays the label by another minute.
         If TimeOfDay.Second.ToString("00") = "00" Then
@@ -434,7 +435,7 @@ Partial Public Class MainMenu
         End If
     End Sub
 
-    Private Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdExit.Click
         ' FrmConnection decides through Checker whether the application may close. Any answer
         ' other than True keeps the window open.
         FrmConnection.ShowDialog()
@@ -447,7 +448,7 @@ Partial Public Class MainMenu
         End If
     End Sub
 
-    Private Sub TmrScreensaver_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TmrScreensaver_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmrScreensaver.Tick
         ' An empty str_screensaver turns the idle screensaver off completely.
         If My.Settings.str_screensaver = Nothing Then
             Exit Sub
@@ -465,15 +466,15 @@ Partial Public Class MainMenu
 
     End Sub
 
-    Private Sub UsersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UsersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UsersToolStripMenuItem.Click
         FrmUsers.ShowDialog()
     End Sub
 
-    Private Sub ExporterPointagesBrutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExporterPointagesBrutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExporterPointagesBrutToolStripMenuItem.Click
         FrmExportPointagesBrut.ShowDialog()
     End Sub
 
-    Private Sub DevicesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DevicesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DevicesToolStripMenuItem.Click
 
         ' The device dialog stays blocked while any row's status subitem reads exactly
         ' "Connectée".
@@ -494,7 +495,7 @@ Partial Public Class MainMenu
     ''' corner. A second screen at (1920,0) puts the form at (2020,100). With only one screen,
     ''' AllScreens(1) throws and the catch shows it modally instead.
     ''' </summary>
-    Private Sub CmdAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CmdAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdScreesaver.Click
         ' To determine which screens exist, use the AllScreens property. This returns a collection of Screen objects that you can access by index and iterate through:
         Try
             ' /* Set the second screen index */
@@ -511,19 +512,19 @@ Partial Public Class MainMenu
 
     End Sub
 
-    Private Sub SociétésToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SociétésToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SociétésToolStripMenuItem.Click
         FrmCompany.ShowDialog()
     End Sub
 
-    Private Sub PersonnelsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PersonnelsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PersonnelsToolStripMenuItem.Click
         FrmPersonnel.ShowDialog()
     End Sub
 
-    Private Sub DépartementsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DépartementsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DépartementsToolStripMenuItem.Click
         FrmDepartement.ShowDialog()
     End Sub
 
-    Private Sub ServicesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ServicesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServicesToolStripMenuItem.Click
         FrmService.ShowDialog()
     End Sub
 

@@ -201,7 +201,7 @@ Partial Public Class MainMenu
         FrmGeneralSettings.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem21.Click
+    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem21.Click, LinkLabel1.LinkClicked
         Me.Cursor = Cursors.WaitCursor
         FrmAlimentationDB.ShowDialog()
         Me.Cursor = Cursors.Default
