@@ -1,0 +1,76 @@
+Imports System.IO
+Imports System.Reflection
+Imports StaffManager.My
+
+<Assembly: Apartment(Threading.ApartmentState.STA)>
+
+''' <summary>Start, login and activation (jobs 1-9) through the real LoginForm.</summary>
+<TestFixture>
+Public Class StartTests
+    Inherits TestBase
+
+    Friend Shared Sub Click(button As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(button, {EventArgs.Empty})
+    End Sub
+
+    Private Function ShowLogin() As LoginForm
+        Dim login = Forms.LoginForm
+        login.Show()
+        WaitFor(Function() login.CmbUsername.Items.Count > 0, 5)
+        Return login
+    End Function
+
+    <Test>
+    Public Sub AdminLogsInOnANewDatabaseAndReachesTheMainWindow()
+        Dim login = ShowLogin()
+        Assert.That(login.CmbUsername.Items.Cast(Of Object).Select(Function(o) o.ToString()), Does.Contain("admin"))
+        login.CmbUsername.Text = "admin"
+        login.PasswordTextBox.Text = "ADMIN"
+        Click(login.CmdOK)
+        Assert.That(WaitFor(Function() Forms.MainMenu.Visible, 10), "main window shown")
+        Assert.That(Forms.MainMenu.LblUsername.Text, [Is].EqualTo("admin"))
+        Assert.That(Forms.MainMenu.LblRole.Text, [Is].EqualTo("Administrateur"))
+        Assert.That(Forms.MainMenu.LblPlatform.Text, [Is].EqualTo(login.CmbPlatform.Text))
+    End Sub
+
+    <Test>
+    Public Sub AWrongPasswordIsRefused()
+        Dim login = ShowLogin()
+        login.CmbUsername.Text = "admin"
+        login.PasswordTextBox.Text = "secret"
+        Click(login.CmdOK)
+        Assert.That(Messages, Does.Contain("Verifier les données de connection"))
+        Assert.That(login.Visible, [Is].True)
+        Assert.That(Forms.MainMenu.Visible, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub WithoutAKeyOnlyTheActivationPanelShowsAndAWrongKeyIsRefused()
+        MySettings.Default.product_key = Nothing
+        Dim login = Forms.LoginForm
+        login.Show()
+        Application.DoEvents()
+        Assert.That(login.PnlConnection.Visible, [Is].True)
+        Assert.That(login.CmbUsername.Items.Count, [Is].EqualTo(0), "no database work before activation")
+        AnswerInputBox("AAAA-BBBB-CCCC-DDDD")
+        Click(login.CmdConnect)
+        Assert.That(Messages, Does.Contain("vérifier la clé de produit !!!"))
+        Assert.That(MySettings.Default.product_key, [Is].Null.Or.Empty)
+        Assert.That(login.PnlConnection.Visible, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub ClosingTheLoginWritesTheSettingsThatTheNextStartReadsBack()
+        Dim login = ShowLogin()
+        MySettings.Default.matricule_length = 7
+        login.Close()
+        Dim saved = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SauveParam.log"))
+        Assert.That(saved.Split("|"c)(1), [Is].EqualTo("7"))
+        MySettings.Default.matricule_length = 3
+        MySettings.Default.repair_DB = "repair_DB"
+        Dim app As New MyApplication()
+        Dim init = GetType(MyApplication).GetMethod("OnInitialize", BindingFlags.Instance Or BindingFlags.NonPublic)
+        init.Invoke(app, {New ObjectModel.ReadOnlyCollection(Of String)({"/nosplash"})})
+        Assert.That(MySettings.Default.matricule_length, [Is].EqualTo(7))
+    End Sub
+End Class

@@ -1,0 +1,162 @@
+Imports System.IO
+Imports System.Reflection
+Imports StaffManager.My
+
+''' <summary>
+''' What every test starts from: its own folder with an Enroll.mdb written from My.Resources.Enroll,
+''' as the program writes it at its first start, the settings pointed at that folder, the key the
+''' program writes at its first start, and the shared connection open. Modal windows the code opens
+''' (message boxes, input boxes, dialogs) are answered by a timer on the UI thread.
+''' </summary>
+Public MustInherit Class TestBase
+
+    Protected Folder As String
+    Protected Shared Messages As New List(Of String)
+    Private Shared Answers As New List(Of Func(Of Form, Boolean))
+    Private Shared WithEvents Watcher As Timer
+
+    <SetUp>
+    Public Sub StartFromNewDatabase()
+        Folder = Path.Combine(Path.GetTempPath(), "sm-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        File.WriteAllBytes(Path.Combine(Folder, "Enroll.mdb"), My.Resources.Enroll)
+        With MySettings.Default
+            .str_db_path = Folder
+            .str_startup_path = Folder
+            .product_key = "XXXX-XXXX-XXXX-XXXX"
+            .plat_form = "0"
+            .enable_platform = Nothing
+            .edit_db_location = Nothing
+            .multi_cmp_mode = False
+            .loading_enroll_read = "loading_enroll_read"
+        End With
+        ClassCon.EstablishConnection()
+        Messages.Clear()
+        Answers.Clear()
+        If Watcher Is Nothing Then
+            Watcher = New Timer With {.Interval = 50}
+            Watcher.Start()
+        End If
+    End Sub
+
+    <TearDown>
+    Public Sub CloseWindows()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Hide()
+        Next
+        Answers.Clear()
+        Try
+            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+            ClassCon.sqlcon.Close()
+        Catch
+        End Try
+    End Sub
+
+    ''' <summary>The next modal window for which the handler answers True is handled by it.</summary>
+    Protected Shared Sub WhenShown(handler As Func(Of Form, Boolean))
+        Answers.Add(handler)
+    End Sub
+
+    ''' <summary>The next window of this type is filled by the action, then closed with OK.</summary>
+    Protected Shared Sub WhenShown(Of T As Form)(fill As Action(Of T))
+        Answers.Add(Function(f)
+                        If TypeOf f IsNot T Then Return False
+                        fill(DirectCast(f, T))
+                        Return True
+                    End Function)
+    End Sub
+
+    ''' <summary>Answers the next input box with the text.</summary>
+    Protected Shared Sub AnswerInputBox(text As String)
+        Answers.Add(Function(f)
+                        If Not f.GetType().FullName.Contains("InputBox") Then Return False
+                        Dim box = AllControls(f).OfType(Of TextBox)().First()
+                        box.Text = text
+                        f.DialogResult = DialogResult.OK
+                        Return True
+                    End Function)
+    End Sub
+
+    Private Shared Sub Watch(sender As Object, e As EventArgs) Handles Watcher.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible OrElse Not f.Modal Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Dim field = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                Messages.Add(If(field IsNot Nothing, CStr(field.GetValue(f)), f.Text))
+                Dim handled = False
+                For Each a In Answers.ToList()
+                    If a(f) Then Answers.Remove(a) : handled = True : Exit For
+                Next
+                If Not handled Then f.Close()
+                Continue For
+            End If
+            For Each a In Answers.ToList()
+                If a(f) Then
+                    Answers.Remove(a)
+                    Exit For
+                End If
+            Next
+        Next
+    End Sub
+
+    ''' <summary>Every control of the form, nested ones included.</summary>
+    Protected Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Dim list As New List(Of Control)
+        For Each c As Control In parent.Controls
+            list.Add(c)
+            list.AddRange(AllControls(c))
+        Next
+        Return list
+    End Function
+
+    ''' <summary>Lets the message loop run until the condition holds or the time is out.</summary>
+    Protected Shared Function WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 20) As Boolean
+        Dim limit = DateTime.Now.AddSeconds(seconds)
+        While Not condition()
+            If DateTime.Now > limit Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Return True
+    End Function
+
+    ''' <summary>Runs SQL on the program's own shared connection and returns the first column of each row.</summary>
+    Protected Shared Function Query(sql As String, ParamArray values() As Object) As List(Of Object)
+        Dim result As New List(Of Object)
+        With ClassCon.mycommand
+            .Connection = ClassCon.sqlcon
+            .CommandText = sql
+            .Parameters.Clear()
+            For Each v In values
+                .Parameters.AddWithValue("?", v)
+            Next
+        End With
+        ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
+        While ClassCon.SQLread.Read
+            result.Add(ClassCon.SQLread(0))
+        End While
+        ClassCon.SQLread.Close()
+        ClassCon.mycommand.Parameters.Clear()
+        Return result
+    End Function
+
+    Protected Shared Sub Execute(sql As String, ParamArray values() As Object)
+        With ClassCon.mycommand
+            .Connection = ClassCon.sqlcon
+            .CommandText = sql
+            .Parameters.Clear()
+            For Each v In values
+                .Parameters.AddWithValue("?", v)
+            Next
+            .ExecuteNonQuery()
+            .Parameters.Clear()
+        End With
+    End Sub
+
+    ''' <summary>The program's own default instance of each form.</summary>
+    Protected Shared ReadOnly Property Forms As MyProject.MyForms
+        Get
+            Return MyProject.Forms
+        End Get
+    End Property
+End Class
