@@ -49,7 +49,11 @@ Namespace EnrollPntDataSetTableAdapters
                 Dim cmd As New OleDbCommand("SELECT cod_soc, Lib_Soc, enroll_id, jour, heure, num_point, mat_pers, nom_pers, sexe, cod_dep, lib_dep, cod_srv, lib_srv, cin, num_carte, pass_prv, activ_prv, DAYOFF, cod_jour, mouchard, id_pnt, COD_SHIFT, LIB_SHIFT, ENT01, SRT01, ENT02, SRT02, TOL_RETARD, TOL_PAUSE, TOL_SORTIE, DEB_ENT, FIN_ENT, DEB_SRT, FIN_SRT, DEB_ENT2, FIN_ENT2, DEB_SRT2, FIN_SRT2, DBL_SEANCE, NIGHT_SHIFT FROM V_POINTAGE WHERE cod_jour BETWEEN ? AND ? AND mat_pers = ? ORDER BY jour, heure", cnx)
                 cmd.Parameters.AddWithValue("cod_jour", cod_jour)
                 cmd.Parameters.AddWithValue("cod_jour1", cod_jour1)
-                cmd.Parameters.AddWithValue("mat_pers", mat_pers)
+                If (mat_pers Is Nothing) Then
+                    cmd.Parameters.AddWithValue("mat_pers", Global.System.DBNull.Value)
+                Else
+                    cmd.Parameters.AddWithValue("mat_pers", mat_pers)
+                End If
                 Return Me.FillTable(cmd, dataTable)
             End Using
         End Function
