@@ -61,7 +61,7 @@ Partial Class FrmUsers
         Me.Panel1.Controls.Add(Me.CmbType)
         Me.Panel1.Location = New System.Drawing.Point(7, 7)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(460, 80)
+        Me.Panel1.Size = New System.Drawing.Size(460, 90)
         Me.Panel1.TabIndex = 0
         '
         'Label1
@@ -152,13 +152,13 @@ Partial Class FrmUsers
         Me.TblUserDataGridView.BackgroundColor = System.Drawing.Color.White
         Me.TblUserDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.TblUserDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.IDUserColumn, Me.UserLoginColumn, Me.TypeColumn})
-        Me.TblUserDataGridView.Location = New System.Drawing.Point(7, 93)
+        Me.TblUserDataGridView.Location = New System.Drawing.Point(7, 103)
         Me.TblUserDataGridView.MultiSelect = False
         Me.TblUserDataGridView.Name = "TblUserDataGridView"
         Me.TblUserDataGridView.ReadOnly = True
         Me.TblUserDataGridView.RowHeadersVisible = False
         Me.TblUserDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.TblUserDataGridView.Size = New System.Drawing.Size(460, 220)
+        Me.TblUserDataGridView.Size = New System.Drawing.Size(460, 210)
         Me.TblUserDataGridView.TabIndex = 1
         '
         'IDUserColumn

@@ -44,8 +44,8 @@ Public Class FrmUsers
             TxtLogin.Clear()
             CmbType.SelectedIndex = -1
         Else
-            TxtLogin.Text = TblUserDataGridView.SelectedRows(0).Cells(1).Value.ToString
-            CmbType.Text = TblUserDataGridView.SelectedRows(0).Cells(2).Value.ToString
+            TxtLogin.Text = Convert.ToString(TblUserDataGridView.SelectedRows(0).Cells(1).Value)
+            CmbType.Text = Convert.ToString(TblUserDataGridView.SelectedRows(0).Cells(2).Value)
         End If
     End Sub
 
