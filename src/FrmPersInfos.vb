@@ -290,7 +290,7 @@ Public Class FrmPersInfos
         Me.CmdDownloadPersInfos.Enabled = False
         Me.BtnEdit.Enabled = False
         Me.BtnSave.Enabled = False
-        ' CheckDevice is compared as a string. A value outside "1" to "12" downloads nothing and
+        ' CheckDevice is compared as a string. A value outside "1" to "20" downloads nothing and
         ' the list keeps its current rows.
         If MainMenu.CheckDevice = "1" Then
             MainMenu.Download_Pers_Infos()
@@ -316,6 +316,22 @@ Public Class FrmPersInfos
             MainMenu.Download_Pers_Infos11()
         ElseIf MainMenu.CheckDevice = "12" Then
             MainMenu.Download_Pers_Infos12()
+        ElseIf MainMenu.CheckDevice = "13" Then
+            MainMenu.Download_Pers_Infos13()
+        ElseIf MainMenu.CheckDevice = "14" Then
+            MainMenu.Download_Pers_Infos14()
+        ElseIf MainMenu.CheckDevice = "15" Then
+            MainMenu.Download_Pers_Infos15()
+        ElseIf MainMenu.CheckDevice = "16" Then
+            MainMenu.Download_Pers_Infos16()
+        ElseIf MainMenu.CheckDevice = "17" Then
+            MainMenu.Download_Pers_Infos17()
+        ElseIf MainMenu.CheckDevice = "18" Then
+            MainMenu.Download_Pers_Infos18()
+        ElseIf MainMenu.CheckDevice = "19" Then
+            MainMenu.Download_Pers_Infos19()
+        ElseIf MainMenu.CheckDevice = "20" Then
+            MainMenu.Download_Pers_Infos20()
         End If
         Me.Cursor = Cursors.WaitCursor
         If Me.lvPersInfos.Items.Count <> 0 Then

@@ -233,7 +233,7 @@ Public Class FrmSendPersInfos
     End Sub
 
     Private Sub CmdSendPersInfos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSendPersInfos.Click
-        ' CheckDevice is compared as text "1" to "12", and "1" maps to the unsuffixed sender. Any
+        ' CheckDevice is compared as text "1" to "20", and "1" maps to the unsuffixed sender. Any
         ' other value sends nothing and shows no message.
         If MainMenu.CheckDevice = "1" Then
             MainMenu.Send_Pers_Infos()
@@ -259,6 +259,22 @@ Public Class FrmSendPersInfos
             MainMenu.Send_Pers_Infos11()
         ElseIf MainMenu.CheckDevice = "12" Then
             MainMenu.Send_Pers_Infos12()
+        ElseIf MainMenu.CheckDevice = "13" Then
+            MainMenu.Send_Pers_Infos13()
+        ElseIf MainMenu.CheckDevice = "14" Then
+            MainMenu.Send_Pers_Infos14()
+        ElseIf MainMenu.CheckDevice = "15" Then
+            MainMenu.Send_Pers_Infos15()
+        ElseIf MainMenu.CheckDevice = "16" Then
+            MainMenu.Send_Pers_Infos16()
+        ElseIf MainMenu.CheckDevice = "17" Then
+            MainMenu.Send_Pers_Infos17()
+        ElseIf MainMenu.CheckDevice = "18" Then
+            MainMenu.Send_Pers_Infos18()
+        ElseIf MainMenu.CheckDevice = "19" Then
+            MainMenu.Send_Pers_Infos19()
+        ElseIf MainMenu.CheckDevice = "20" Then
+            MainMenu.Send_Pers_Infos20()
         End If
     End Sub
 

@@ -10,7 +10,7 @@ Partial Public Class MainMenu
     Private Sub LinkGeneralLogData16_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute, dwSecond, dwWorkCode, dwErrorCode As Integer
-        ' When this setting is Nothing, the read is handed to BackgroundWorker12 behind the
+        ' When this setting is Nothing, the read is handed to BackgroundWorker16 behind the
         ' loading panel. Otherwise the whole read and save run inline on the UI thread.
         If My.Settings.loading_enroll_read = Nothing Then
             Me.Refresh()
@@ -46,7 +46,7 @@ Partial Public Class MainMenu
             Pic2B.Image = Nothing
             LblReadCount.Text = "0 ligne(s)"
             LblWriteCount.Text = "0/0 ligne(s)"
-            BackgroundWorker12.RunWorkerAsync(0)
+            BackgroundWorker16.RunWorkerAsync(0)
             ' The toolbar stays disabled while the worker runs, so a second read cannot start on
             ' top of it.
             ToolStrip2.Enabled = False

@@ -12,7 +12,7 @@ Partial Public Class MainMenu
 #End Region
 #Region " Class ZK_06 Controls "
     Private Sub LinkGeneralLogData17_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' When loading_enroll_read is unset, the read runs on BackgroundWorker12. Otherwise
+        ' When loading_enroll_read is unset, the read runs on BackgroundWorker17. Otherwise
         ' records are read, looked up and saved on the UI thread below.
         If My.Settings.loading_enroll_read = Nothing Then
             Me.Refresh()
@@ -37,7 +37,7 @@ Partial Public Class MainMenu
             Me.LblReadCount.Text = "0 ligne(s)" : Me.LblWriteCount.Text = "0/0 ligne(s)"
             ' RunWorkerAsync throws if the worker is still busy, and disabling the toolbar keeps
             ' the menu from starting it again.
-            BackgroundWorker12.RunWorkerAsync(0) : ToolStrip2.Enabled = False
+            BackgroundWorker17.RunWorkerAsync(0) : ToolStrip2.Enabled = False
             PnlLoading.Show()
         Else
             Me.Refresh()

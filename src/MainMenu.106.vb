@@ -13,7 +13,7 @@ Partial Public Class MainMenu
     Private Sub LinkGeneralLogData18_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim result As Integer
         Dim idwEnrollNumber As Integer, idwEMachineNumber As Integer, idwVerifyMode As Integer, idwInOutMode As Integer, idwYear As Integer, idwMonth As Integer, idwDay As Integer, idwHour As Integer, idwMinute As Integer
-        ' With loading_enroll_read unset, the read is handed to BackgroundWorker12. Otherwise it
+        ' With loading_enroll_read unset, the read is handed to BackgroundWorker18. Otherwise it
         ' runs inline on the UI thread below.
         If My.Settings.loading_enroll_read = Nothing Then
             Me.Refresh()
@@ -52,7 +52,7 @@ Partial Public Class MainMenu
             LblWriteCount.Text = "0/0 ligne(s)"
             ' The loading panel is shown and the toolbar disabled while the worker runs, so no
             ' second read can be started.
-            BackgroundWorker12.RunWorkerAsync(0)
+            BackgroundWorker18.RunWorkerAsync(0)
             ToolStrip2.Enabled = False
             PnlLoading.Show()
         Else

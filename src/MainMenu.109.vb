@@ -11,7 +11,7 @@ Partial Public Class MainMenu
     ''' <summary>
     ''' Handles both read menu items; the sender's Name picks a full read or a date-range read. When
     ''' My.Settings.loading_enroll_read compares equal to Nothing, the work goes to
-    ''' BackgroundWorker12; otherwise the records are processed inline below.
+    ''' BackgroundWorker19; otherwise the records are processed inline below.
     ''' </summary>
     Private Sub LinkGeneralLogData19_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
@@ -48,7 +48,7 @@ Partial Public Class MainMenu
             LblWriteCount.Text = "0/0 ligne(s)"
             ' RunWorkerAsync throws if the worker is still busy. Disabling ToolStrip2 stops a
             ' second read from being started meanwhile.
-            BackgroundWorker12.RunWorkerAsync(0)
+            BackgroundWorker19.RunWorkerAsync(0)
             ToolStrip2.Enabled = False
             PnlLoading.Show()
             Exit Sub

@@ -11,7 +11,7 @@ Partial Public Class MainMenu
     Private Sub LinkGeneralLogData20_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         ' When loading_enroll_read is unset, the listing and saving are handed to
-        ' BackgroundWorker12. Otherwise they run here on the UI thread.
+        ' BackgroundWorker20. Otherwise they run here on the UI thread.
         If My.Settings.loading_enroll_read = Nothing Then
 
             Me.Refresh()
@@ -73,7 +73,7 @@ Partial Public Class MainMenu
 
             ' The toolstrip is disabled right after starting the worker, because RunWorkerAsync
             ' throws if it is called again while the worker is busy.
-            BackgroundWorker12.RunWorkerAsync(0)
+            BackgroundWorker20.RunWorkerAsync(0)
 
             ToolStrip2.Enabled = False
             PnlLoading.Show()

@@ -27,7 +27,7 @@ Partial Public Class MainMenu
     ''' attendance table of that platform. plat_form 0 is the local OleDb database, and 1 and 2 are
     ''' the two Oracle layouts.
     ''' </summary>
-    Private Sub BackgroundWorker10_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorker10_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker10.DoWork
         Dim f As New BackgroundWorker
         BackgroundProcessLogicMethod(f)
 

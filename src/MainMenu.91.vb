@@ -11,7 +11,7 @@ Partial Public Class MainMenu
     Inherits System.Windows.Forms.Form
 
     Private Sub LinkGeneralLogData13_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' With no loading_enroll_read setting, the records are processed by BackgroundWorker12.
+        ' With no loading_enroll_read setting, the records are processed by BackgroundWorker13.
         ' Otherwise they are processed here on the UI thread.
         If My.Settings.loading_enroll_read = vbNullString Then
             Refresh()
@@ -50,7 +50,7 @@ Partial Public Class MainMenu
             LblReadCount.Text = "0 ligne(s)"
             LblWriteCount.Text = "0/0 ligne(s)"
 
-            BackgroundWorker12.RunWorkerAsync(0)
+            BackgroundWorker13.RunWorkerAsync(0)
 
             ' The toolbar stays disabled while the worker runs, so the menu cannot start a second
             ' read.

@@ -13,7 +13,7 @@ Partial Public Class MainMenu
 
     Private Sub LinkGeneralLogData14_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        ' When loading_enroll_read is Nothing, the read is handed to BackgroundWorker12. Otherwise
+        ' When loading_enroll_read is Nothing, the read is handed to BackgroundWorker14. Otherwise
         ' the whole read, lookup and insert run here on the UI thread.
         If My.Settings.loading_enroll_read = Nothing Then
             Refresh()
@@ -49,7 +49,7 @@ Partial Public Class MainMenu
             LblWriteCount.Text = "0/0 " & "ligne(s)"
             ' Argument 0 goes to the worker. The tool strip stays disabled and the loading panel
             ' stays shown until other code restores them.
-            BackgroundWorker12.RunWorkerAsync(0)
+            BackgroundWorker14.RunWorkerAsync(0)
             ToolStrip2.Enabled = False
             PnlLoading.Show()
         Else

@@ -7,7 +7,7 @@ Partial Public Class MainMenu
 
     ' Lire Pointages ZK ************************************************************************************************************************
     Private Sub LinkGeneralLogData15_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' When loading_enroll_read is Nothing, the work is handed to BackgroundWorker12 and this
+        ' When loading_enroll_read is Nothing, the work is handed to BackgroundWorker15 and this
         ' method returns early. Otherwise the read, the lookup and the save all run here on the UI
         ' thread.
         If My.Settings.loading_enroll_read = Nothing Then
@@ -48,7 +48,7 @@ Partial Public Class MainMenu
 
             ' The worker starts only after the loading indicators and counters are reset, and the
             ' toolbar stays disabled while it runs.
-            BackgroundWorker12.RunWorkerAsync(0)
+            BackgroundWorker15.RunWorkerAsync(0)
             ToolStrip2.Enabled = False
             PnlLoading.Show()
             Exit Sub
