@@ -339,7 +339,11 @@ Namespace Global.zkemkeeper
                     templates = ParseTemplates(lines)
                 End If
                 Dim t As String() = Nothing
-                If Not templates.TryGetValue(TemplateKey(enrollNumber, fingerIndex), t) Then lastError = 0 : Return False
+                If Not templates.TryGetValue(TemplateKey(enrollNumber, fingerIndex), t) Then
+                    ' No template for that finger: the outputs are emptied, not left from the last user.
+                    flag = 0 : templateData = "" : templateLength = 0
+                    Return False
+                End If
                 flag = ToInt(t(0)) : templateData = t(1) : templateLength = t(1).Length
                 Return True
             End SyncLock
@@ -455,14 +459,13 @@ Namespace Global.zkemkeeper
             If Not Monitor.TryEnter(gate) Then Return
             Try
                 If Not connected OrElse pollTimer Is Nothing OrElse Not deviceEnabled Then Return
-                Dim lines As List(Of String) = Nothing
                 If Not File.Exists(terminalPath) Then Return
-                lines = New List(Of String)(File.ReadAllLines(terminalPath, Encoding.UTF8))
+                Dim lines As New List(Of String)(File.ReadAllLines(terminalPath, Encoding.UTF8))
                 Dim logs As List(Of ZkLog) = ParseLogs(lines)
                 If logs.Count > knownLogCount Then fresh = logs.GetRange(knownLogCount, logs.Count - knownLogCount)
                 knownLogCount = logs.Count
                 context = eventContext
-            Catch ex As IOException
+            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
                 Return
             Finally
                 Monitor.Exit(gate)
