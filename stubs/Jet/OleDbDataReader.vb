@@ -57,7 +57,15 @@ Namespace Global.System.Data.OleDb
         Public Overrides Function GetValue(ordinal As Integer) As Object
             Dim v As Object
             SyncLock _gate
-                v = Inner.GetValue(ordinal)
+                Try
+                    v = Inner.GetValue(ordinal)
+                Catch ex As FormatException
+                    ' A DATETIME column holding text not in the stored form (written without the
+                    ' schema's triggers): read it as Jet would convert it.
+                    Dim d As Date? = JetSql.ParseDate(Inner.GetString(ordinal))
+                    If Not d.HasValue Then Throw
+                    v = d.Value
+                End Try
             End SyncLock
             If TypeOf v Is Long Then
                 Dim n As Long = CLng(v)
