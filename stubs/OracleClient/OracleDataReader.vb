@@ -37,7 +37,7 @@ Namespace Global.System.Data.OracleClient
                 Dim row(count - 1) As Object
                 For i As Integer = 0 To count - 1
                     row(i) = OracleSql.FromSqlite(reader.GetValue(i), declared(i))
-                    If _types(i) Is Nothing AndAlso Not IsDBNull(row(i)) Then _types(i) = row(i).GetType()
+                    If _types(i) Is Nothing AndAlso Not TypeOf row(i) Is DBNull Then _types(i) = row(i).GetType()
                 Next
                 _rows.Add(row)
             End While
