@@ -5,7 +5,7 @@ Namespace Global.System.Data.OracleClient
 
     ''' <summary>Oracle data types the program names when it adds a parameter.</summary>
     Public Enum OracleType
-        [Char] = 3
+        [Char]
     End Enum
 
     ''' <summary>A value bound by name to a ":name" placeholder.</summary>
