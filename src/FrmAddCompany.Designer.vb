@@ -43,7 +43,6 @@ Partial Class FrmAddCompany
         '
         Me.TblSocieteBindingSource.DataMember = "TblSociete"
         Me.TblSocieteBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblSocieteBindingSource.Sort = "COD_SOC"
         '
         'EnrollPntDataSet
         '
@@ -161,6 +160,7 @@ Partial Class FrmAddCompany
         CType(Me.TblSocieteBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EnrollPntDataSet, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblSocieteDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TblSocieteBindingSource.Sort = "cod_soc"
         Me.ResumeLayout(False)
 
     End Sub

@@ -42,7 +42,6 @@ Partial Class FrmAddService
         '
         Me.TblServicesBindingSource.DataMember = "TblServices"
         Me.TblServicesBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblServicesBindingSource.Sort = "COD_SRV"
         '
         'EnrollPntDataSet
         '
@@ -140,6 +139,7 @@ Partial Class FrmAddService
         CType(Me.TblServicesBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EnrollPntDataSet, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblServicesDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TblServicesBindingSource.Sort = "cod_srv"
         Me.ResumeLayout(False)
 
     End Sub

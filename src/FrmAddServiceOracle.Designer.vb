@@ -96,7 +96,6 @@ Partial Class FrmAddServiceOracle
         '
         Me.SERVICEBindingSource.DataMember = "SERVICE"
         Me.SERVICEBindingSource.DataSource = Me.VelnovoDataSet
-        Me.SERVICEBindingSource.Sort = "COD_SRV"
         '
         'VelnovoDataSet
         '
@@ -140,6 +139,7 @@ Partial Class FrmAddServiceOracle
         CType(Me.TblServicesDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.SERVICEBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.VelnovoDataSet, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SERVICEBindingSource.Sort = "COD_SRV"
         Me.ResumeLayout(False)
 
     End Sub

@@ -108,7 +108,6 @@ Partial Class FrmDepartement
         '
         Me.V_DEPBindingSource.DataMember = "V_DEP"
         Me.V_DEPBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.V_DEPBindingSource.Sort = "cod_dep"
         '
         'EnrollPntDataSet
         '
@@ -581,6 +580,7 @@ Partial Class FrmDepartement
         Me.PnlHead.PerformLayout()
         CType(Me.EtiPendu, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PicBank, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.V_DEPBindingSource.Sort = "cod_dep"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

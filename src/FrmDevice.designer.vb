@@ -143,7 +143,6 @@ Partial Class FrmDevice
         '
         Me.TblDevicesBindingSource.DataMember = "TblDevices"
         Me.TblDevicesBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblDevicesBindingSource.Sort = "ID_DEV"
         '
         'EnrollPntDataSet
         '
@@ -871,6 +870,7 @@ Partial Class FrmDevice
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EtiPendu, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PicBank, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TblDevicesBindingSource.Sort = "ID_DEV"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

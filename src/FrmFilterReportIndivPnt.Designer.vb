@@ -107,7 +107,6 @@ Partial Class FrmFilterReportIndivPnt
         '
         Me.TblPersonnelBindingSource.DataMember = "TblPersonnel"
         Me.TblPersonnelBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         '
         'EnrollPntDataSet
         '
@@ -277,6 +276,7 @@ Partial Class FrmFilterReportIndivPnt
         CType(Me.TblPersonnelBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EnrollPntDataSet, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblSocieteBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

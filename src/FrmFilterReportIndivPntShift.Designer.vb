@@ -119,7 +119,6 @@ Partial Class FrmFilterReportIndivPntShift
         '
         Me.TblPersonnelBindingSource.DataMember = "TblPersonnel"
         Me.TblPersonnelBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         '
         'EnrollPntDataSet
         '
@@ -383,6 +382,7 @@ Partial Class FrmFilterReportIndivPntShift
         CType(Me.TblPersonnelBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EnrollPntDataSet, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblSocieteBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         Me.Pnl2.ResumeLayout(False)
         Me.Pnl2.PerformLayout()
         Me.Pnl1.ResumeLayout(False)

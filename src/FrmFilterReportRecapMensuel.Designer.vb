@@ -269,7 +269,6 @@ Partial Class FrmFilterReportRecapMensuel
         '
         Me.TblPersonnelBindingSource.DataMember = "TblPersonnel"
         Me.TblPersonnelBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         '
         'Label7
         '
@@ -401,6 +400,7 @@ Partial Class FrmFilterReportRecapMensuel
         CType(Me.EnrollPntDataSet, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblSocieteBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblPersonnelBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

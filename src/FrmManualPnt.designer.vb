@@ -277,7 +277,6 @@ Private Sub InitializeComponent()
         '
         Me.TblPersonnelBindingSource.DataMember = "TblPersonnel"
         Me.TblPersonnelBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         '
         'BtnSearch
         '
@@ -629,6 +628,7 @@ Private Sub InitializeComponent()
         Me.Pnl1.PerformLayout()
         CType(Me.TblPersonnelBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblSocieteBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()
         Me.ResumeLayout(False)

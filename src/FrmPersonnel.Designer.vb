@@ -145,7 +145,6 @@ Partial Class FrmPersonnel
         '
         Me.V_PERSBindingSource.DataMember = "V_PERS"
         Me.V_PERSBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.V_PERSBindingSource.Sort = "mat_pers"
         '
         'EnrollPntDataSet
         '
@@ -918,6 +917,7 @@ Partial Class FrmPersonnel
         Me.GrpOptions.ResumeLayout(False)
         Me.GrpOptions.PerformLayout()
         CType(Me.BindingNavigator1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.V_PERSBindingSource.Sort = "mat_pers"
         Me.BindingNavigator1.ResumeLayout(False)
         Me.BindingNavigator1.PerformLayout()
         Me.GroupBox1.ResumeLayout(False)

@@ -525,7 +525,6 @@ Partial Class FrmPointagesBrut
         '
         Me.TblPersonnelBindingSource.DataMember = "TblPersonnel"
         Me.TblPersonnelBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         '
         'Label21
         '
@@ -695,6 +694,7 @@ Partial Class FrmPointagesBrut
         CType(Me.TblDepartementsBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblSocieteBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblPersonnelBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         Me.Pnl1.ResumeLayout(False)
         Me.Pnl1.PerformLayout()
         Me.ResumeLayout(False)

@@ -522,7 +522,6 @@ Partial Class FrmPointagesBrutShift
         '
         Me.TblPersonnelBindingSource.DataMember = "TblPersonnel"
         Me.TblPersonnelBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         '
         'Label21
         '
@@ -722,6 +721,7 @@ Partial Class FrmPointagesBrutShift
         CType(Me.TblDepartementsBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblSocieteBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblPersonnelBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         Me.Pnl1.ResumeLayout(False)
         Me.Pnl1.PerformLayout()
         Me.ResumeLayout(False)

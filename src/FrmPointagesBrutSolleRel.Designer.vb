@@ -328,7 +328,6 @@ Partial Class FrmPointagesBrutSolleRel
         '
         Me.VPERSONNELBindingSource.DataMember = "V_PERSONNEL"
         Me.VPERSONNELBindingSource.DataSource = Me.VelnovoDataSet
-        Me.VPERSONNELBindingSource.Sort = "NOMC_PERS"
         '
         'VelnovoDataSet
         '
@@ -637,6 +636,7 @@ Partial Class FrmPointagesBrutSolleRel
         Me.Pnl1.ResumeLayout(False)
         Me.Pnl1.PerformLayout()
         CType(Me.TblPointBrutDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.VPERSONNELBindingSource.Sort = "NOMC_PERS"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

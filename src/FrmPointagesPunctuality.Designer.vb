@@ -405,7 +405,6 @@ Partial Class FrmPointagesPunctuality
         '
         Me.TblPersonnelBindingSource.DataMember = "TblPersonnel"
         Me.TblPersonnelBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         '
         'Label21
         '
@@ -696,6 +695,7 @@ Partial Class FrmPointagesPunctuality
         CType(Me.TblDepartementsBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblSocieteBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblPersonnelBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         Me.Pnl1.ResumeLayout(False)
         Me.Pnl1.PerformLayout()
         Me.ResumeLayout(False)

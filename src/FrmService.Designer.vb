@@ -111,7 +111,6 @@ Partial Class FrmService
         '
         Me.V_SERVBindingSource.DataMember = "V_SERV"
         Me.V_SERVBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.V_SERVBindingSource.Sort = "cod_srv"
         '
         'EnrollPntDataSet
         '
@@ -604,6 +603,7 @@ Partial Class FrmService
         Me.PnlHead.PerformLayout()
         CType(Me.EtiPendu, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PicBank, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.V_SERVBindingSource.Sort = "cod_srv"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -564,7 +564,6 @@ Partial Class FrmTest
 		'
 		Me.TblPersonnelBindingSource.DataMember = "TblPersonnel"
 		Me.TblPersonnelBindingSource.DataSource = Me.EnrollPntDataSet
-		Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
 		'
 		'Label21
 		'
@@ -973,6 +972,7 @@ Partial Class FrmTest
 		CType(Me.TblDepartementsBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
 		CType(Me.TblSocieteBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
 		CType(Me.TblPersonnelBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+		Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
 		Me.Pnl1.ResumeLayout(False)
 		Me.Pnl1.PerformLayout()
 		Me.Panel1.ResumeLayout(False)

@@ -100,7 +100,6 @@ Partial Class FrmWarning
         '
         Me.TblPersonnelBindingSource.DataMember = "TblPersonnel"
         Me.TblPersonnelBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         '
         'EnrollPntDataSet
         '
@@ -402,6 +401,7 @@ Partial Class FrmWarning
         CType(Me.TblSocieteBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.V_PERSBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.V_PERSDEPDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TblPersonnelBindingSource.Sort = "nom_pers asc"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
