@@ -105,7 +105,13 @@ Namespace Global.CloudToolkitN6
                     End Using
                 End If
             End Using
-            Dim textSize As System.Drawing.SizeF = g.MeasureString(_text, Font)
+            ' The caption is drawn smaller when it is wider than the button.
+            Dim textFont As System.Drawing.Font = Font
+            Dim textSize As System.Drawing.SizeF = g.MeasureString(_text, textFont)
+            While textSize.Width > Width - 4 AndAlso textFont.Size > 6
+                textFont = New System.Drawing.Font(Font.FontFamily, textFont.Size - 1, Font.Style)
+                textSize = g.MeasureString(_text, textFont)
+            End While
             Dim top As Integer = 4
             If _icon IsNot Nothing Then
                 Dim room As Integer = Math.Max(Height - CInt(textSize.Height) - 12, 8)
@@ -126,7 +132,7 @@ Namespace Global.CloudToolkitN6
             Using fmt As New System.Drawing.StringFormat()
                 fmt.Alignment = System.Drawing.StringAlignment.Center
                 Using b As New System.Drawing.SolidBrush(If(Enabled, ForeColor, System.Drawing.SystemColors.GrayText))
-                    g.DrawString(_text, Font, b, textRect, fmt)
+                    g.DrawString(_text, textFont, b, textRect, fmt)
                 End Using
             End Using
         End Sub
