@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Contrôle ▸ Importer/Exporter ▸ Exporter les pointages via base de données. Like FrmExport, it
-''' exports the downloaded clock-ins listed in MainMenu.lvLogs (columns 2 badge, 3 name, 5 date,
-''' 6 time, 7 device), but into an attendance database (.mdb, str_mdb_att) as USERINFO/CHECKINOUT
-''' rows instead of a PNT log file, through the Shared members of FrmExportPointagesBrutToDB.
+''' exports the downloaded clock-ins listed in MainMenu.lvLogs (columns 2 badge, 5 date, 6 time),
+''' but into an existing attendance database (.mdb, str_mdb_att) as USERINFO/CHECKINOUT rows instead
+''' of a PNT log file, through the Shared members of FrmExportPointagesBrutToDB.
 ''' </summary>
 Public Class FrmExportPointagesBrut
 
@@ -26,7 +26,7 @@ Public Class FrmExportPointagesBrut
             MessageBox.Show("Pas de pointages", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
-        If TxtFilename.Text = Nothing Then
+        If TxtFilename.Text = Nothing OrElse Not System.IO.File.Exists(TxtFilename.Text) Then
             MsgBox("Svp sélectionner un fichier base de données.", MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Exit Sub
         End If
@@ -46,7 +46,7 @@ Public Class FrmExportPointagesBrut
                 i += 1
                 Try
                     Dim CheckTime As Date = CDate(Itm.SubItems(5).Text).Date.Add(CDate(Itm.SubItems(6).Text).TimeOfDay)
-                    If FrmExportPointagesBrutToDB.Write_CheckInOut(Itm.SubItems(2).Text, Itm.SubItems(3).Text, CheckTime, Itm.SubItems(7).Text) Then
+                    If FrmExportPointagesBrutToDB.Write_CheckInOut(Itm.SubItems(2).Text, CheckTime) Then
                         Written += 1
                     Else
                         Skipped += 1

@@ -3,10 +3,10 @@ Imports System.IO
 ''' <summary>
 ''' Contrôle ▸ Transfert des pointages vers base de données (Ctrl+T). Copies the raw clock-ins that
 ''' the program holds in TblPointages for a company and a period into an attendance database (the
-''' .mdb named by str_mdb_att, opened with ClassCon.EstablishConnection_Mdb): each badge becomes a
-''' USERINFO row (USERID, Badgenumber, Name) and each clock-in a CHECKINOUT row (USERID, CHECKTIME,
-''' CHECKTYPE, SENSORID), the layout FrmImportFromMdb and MainMenu read back. Clock-ins already in
-''' the database are not written twice. The tables are created when the database has none.
+''' .mdb named by str_mdb_att, opened with ClassCon.EstablishConnection_Mdb; the file must exist):
+''' each badge becomes a USERINFO row (USERID, Badgenumber) and each clock-in a CHECKINOUT row
+''' (USERID, CHECKTIME), the columns MainMenu reads back from such a database. Clock-ins already in
+''' the database are not written twice. The two tables are created when the database has none.
 ''' The Shared members below are also used by FrmExportPointagesBrut.
 ''' </summary>
 Public Class FrmExportPointagesBrutToDB
@@ -24,10 +24,10 @@ Public Class FrmExportPointagesBrutToDB
             If sqlconMdb.State <> ConnectionState.Closed Then sqlconMdb.Close()
             If Not EstablishConnection_Mdb() Then Return False
             If Not Table_Exists("USERINFO") Then
-                Execute_Mdb("CREATE TABLE USERINFO (USERID INTEGER, Badgenumber VARCHAR(24), Name VARCHAR(40))")
+                Execute_Mdb("CREATE TABLE USERINFO (USERID INTEGER, Badgenumber VARCHAR(24))")
             End If
             If Not Table_Exists("CHECKINOUT") Then
-                Execute_Mdb("CREATE TABLE CHECKINOUT (USERID INTEGER, CHECKTIME DATETIME, CHECKTYPE VARCHAR(1), SENSORID VARCHAR(5))")
+                Execute_Mdb("CREATE TABLE CHECKINOUT (USERID INTEGER, CHECKTIME DATETIME)")
             End If
             UserIds.Clear()
             NextUserId = 0
@@ -71,7 +71,7 @@ Public Class FrmExportPointagesBrutToDB
     ''' <summary>
     ''' USERID of a badge in the attendance database; a USERINFO row is added for a new badge.
     ''' </summary>
-    Private Shared Function User_Id(ByVal Badge As String, ByVal Name As String) As Integer
+    Private Shared Function User_Id(ByVal Badge As String) As Integer
         Dim Id As Integer
         If UserIds.TryGetValue(Badge, Id) Then Return Id
         With mycommandMdb
@@ -86,10 +86,9 @@ Public Class FrmExportPointagesBrutToDB
             Else
                 NextUserId += 1
                 Id = NextUserId
-                .CommandText = "Insert into USERINFO(USERID,Badgenumber,Name)values(?,?,?)"
+                .CommandText = "Insert into USERINFO(USERID,Badgenumber)values(?,?)"
                 .Parameters.AddWithValue("@USERID", Id)
                 .Parameters.AddWithValue("@Badgenumber", Badge)
-                .Parameters.AddWithValue("@Name", If(Name, ""))
                 .ExecuteNonQuery()
                 .Parameters.Clear()
             End If
@@ -102,8 +101,8 @@ Public Class FrmExportPointagesBrutToDB
     ''' Writes one clock-in to CHECKINOUT. Returns False when the same badge already has a clock-in
     ''' at that date and time.
     ''' </summary>
-    Friend Shared Function Write_CheckInOut(ByVal Badge As String, ByVal Name As String, ByVal CheckTime As Date, ByVal Sensor As String) As Boolean
-        Dim Id As Integer = User_Id(Badge, Name)
+    Friend Shared Function Write_CheckInOut(ByVal Badge As String, ByVal CheckTime As Date) As Boolean
+        Dim Id As Integer = User_Id(Badge)
         With mycommandMdb
             .Connection = sqlconMdb
             .CommandText = "select count(*) from CHECKINOUT where USERID=? and CHECKTIME=?"
@@ -113,10 +112,9 @@ Public Class FrmExportPointagesBrutToDB
             Dim Nbr As Integer = CInt(.ExecuteScalar())
             .Parameters.Clear()
             If Nbr > 0 Then Return False
-            .CommandText = "Insert into CHECKINOUT(USERID,CHECKTIME,CHECKTYPE,SENSORID)values(?,?,'I',?)"
+            .CommandText = "Insert into CHECKINOUT(USERID,CHECKTIME)values(?,?)"
             .Parameters.AddWithValue("@USERID", Id)
             .Parameters.AddWithValue("@CHECKTIME", CheckTime)
-            .Parameters.AddWithValue("@SENSORID", If(Sensor, ""))
             .ExecuteNonQuery()
             .Parameters.Clear()
         End With
@@ -130,7 +128,6 @@ Public Class FrmExportPointagesBrutToDB
         OpenFileDialog1.Title = "Base de données de pointage"
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = "Fichiers mdb (*.mdb)|*.mdb"
-        OpenFileDialog1.CheckFileExists = False
         OpenFileDialog1.RestoreDirectory = True
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Txt.Text = OpenFileDialog1.FileName
@@ -164,7 +161,7 @@ Public Class FrmExportPointagesBrutToDB
     End Sub
 
     Private Sub BtnValider_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnValider.Click
-        If TxtFilename.Text = Nothing Then
+        If TxtFilename.Text = Nothing OrElse Not File.Exists(TxtFilename.Text) Then
             MsgBox("Svp sélectionner un fichier base de données.", MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Exit Sub
         End If
@@ -178,24 +175,12 @@ Public Class FrmExportPointagesBrutToDB
         Dim Day2 As Integer = DTP2.Value.Year & DTP2.Value.DayOfYear.ToString.PadLeft(3, "0")
 
         Me.Cursor = Cursors.WaitCursor
-        ' Badge, name, date and time, clock of each clock-in of the period.
+        ' Badge and date-time of each clock-in of the period.
         Dim Rows As New List(Of Object())
         Try
-            Dim Names As New Dictionary(Of String, String)
             With mycommand
                 .Connection = sqlcon
-                .CommandText = "select enroll_id,nom_pers from V_PERS where cod_soc=?"
-                .Parameters.Clear()
-                .Parameters.AddWithValue("@cod_soc", CodSoc)
-            End With
-            SQLread = mycommand.ExecuteReader
-            While SQLread.Read
-                Names(SQLread(0).ToString) = SQLread(1).ToString
-            End While
-            SQLread.Close()
-            With mycommand
-                .Connection = sqlcon
-                .CommandText = "select enroll_id,jour,heure,num_point from TblPointages where cod_soc=? and cod_jour>=? and cod_jour<=? order by jour,heure"
+                .CommandText = "select enroll_id,jour,heure from TblPointages where cod_soc=? and cod_jour>=? and cod_jour<=? order by jour,heure"
                 .Parameters.Clear()
                 .Parameters.AddWithValue("@cod_soc", CodSoc)
                 .Parameters.AddWithValue("@cod_jour1", Day1)
@@ -203,11 +188,8 @@ Public Class FrmExportPointagesBrutToDB
             End With
             SQLread = mycommand.ExecuteReader
             While SQLread.Read
-                Dim Badge As String = SQLread(0).ToString
-                Dim Name As String = Nothing
-                Names.TryGetValue(Badge, Name)
                 Dim CheckTime As Date = CDate(SQLread(1)).Date.Add(CDate(SQLread(2)).TimeOfDay)
-                Rows.Add(New Object() {Badge, Name, CheckTime, SQLread(3).ToString})
+                Rows.Add(New Object() {SQLread(0).ToString, CheckTime})
             End While
             SQLread.Close()
             mycommand.Parameters.Clear()
@@ -236,7 +218,7 @@ Public Class FrmExportPointagesBrutToDB
         Dim Skipped As Integer = 0
         Try
             For i As Integer = 0 To Rows.Count - 1
-                If Write_CheckInOut(Rows(i)(0), Rows(i)(1), Rows(i)(2), Rows(i)(3)) Then
+                If Write_CheckInOut(Rows(i)(0), Rows(i)(1)) Then
                     Written += 1
                 Else
                     Skipped += 1

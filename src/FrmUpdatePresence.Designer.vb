@@ -104,14 +104,12 @@ Partial Class FrmUpdatePresence
         '
         Me.TblDepartementsBindingSource.DataMember = "TblDepartements"
         Me.TblDepartementsBindingSource.DataSource = Me.EnrollPntDataSet
-        Me.TblDepartementsBindingSource.Sort = "lib_dep asc"
         '
         'V_CALENDARBindingSource
         '
         Me.V_CALENDARBindingSource.DataMember = "V_CALENDAR"
         Me.V_CALENDARBindingSource.DataSource = Me.EnrollPntDataSet
         Me.V_CALENDARBindingSource.Filter = "mat_pers='-1'"
-        Me.V_CALENDARBindingSource.Sort = "nom_pers asc, JOUR asc"
         '
         'TblSocieteTableAdapter
         '
@@ -309,7 +307,7 @@ Partial Class FrmUpdatePresence
         'nom_pers
         '
         Me.nom_pers.DataPropertyName = "nom_pers"
-        Me.nom_pers.HeaderText = "Nom & Prénom"
+        Me.nom_pers.HeaderText = "Nom et prénom"
         Me.nom_pers.Name = "nom_pers"
         Me.nom_pers.ReadOnly = True
         Me.nom_pers.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable

@@ -21,6 +21,8 @@ Public Class FrmUpdatePresence
             If Pos >= 0 Then TblSocieteBindingSource.Position = Pos
         End If
         TblDepartementsBindingSource.Filter = "cod_soc='" & SqlStr(CodSoc()) & "'"
+        TblDepartementsBindingSource.Sort = "lib_dep asc"
+        V_CALENDARBindingSource.Sort = "nom_pers asc, JOUR asc"
         DTP1.Value = New Date(Today.Year, Today.Month, 1)
         DTP2.Value = Today
         Clear_Grid()

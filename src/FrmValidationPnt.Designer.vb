@@ -207,7 +207,7 @@ Partial Class FrmValidationPnt
         '
         'ColumnHeader2
         '
-        Me.ColumnHeader2.Text = "Nom & Prénom"
+        Me.ColumnHeader2.Text = "Nom et prénom"
         Me.ColumnHeader2.Width = 220
         '
         'ColumnHeader3
