@@ -180,7 +180,7 @@ Namespace Global.Microsoft.Reporting.WinForms
                 ElseIf TypeOf ds.Value Is System.Collections.ICollection Then
                     rows = CType(ds.Value, System.Collections.ICollection).Count
                 End If
-                grid.Height = Math.Min(grid.ColumnHeadersHeight + Math.Max(rows, 1) * grid.RowTemplate.Height + 4, 30000)
+                grid.Height = Math.Min(grid.ColumnHeadersHeight + Math.Max(rows, 1) * grid.RowTemplate.Height + System.Windows.Forms.SystemInformation.HorizontalScrollBarHeight + 6, 30000)
             Next
             ResumeLayout(True)
         End Sub
