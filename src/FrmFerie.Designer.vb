@@ -87,6 +87,7 @@ Partial Class FrmFerie
         Me.TblFeriesBindingNavigator.AddNewItem = Nothing
         Me.TblFeriesBindingNavigator.BindingSource = Me.TblFeriesBindingSource
         Me.TblFeriesBindingNavigator.CountItem = Me.BindingNavigatorCountItem
+        Me.TblFeriesBindingNavigator.CountItemFormat = "de {0}"
         Me.TblFeriesBindingNavigator.DeleteItem = Nothing
         Me.TblFeriesBindingNavigator.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.TblFeriesBindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdAdd, Me.CmdEdit, Me.CmdDelete, Me.ToolStripSeparator1, Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.CmdUppercase, Me.ToolStripSeparator3, Me.CmdRefresh, Me.CmdPrint, Me.ToolStripSeparator2, Me.CmdExit})
