@@ -4,14 +4,14 @@ set -uo pipefail
 cd "$(dirname "$0")/.."
 dll=tests/StaffManager.Tests/bin/Debug/net48/StaffManager.Tests.dll
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
-export LANG=fr_FR.UTF-8 LC_ALL=fr_FR.UTF-8 MONO_IOMAP=all
+export LANG=fr_FR.UTF-8 MONO_IOMAP=all
 display=:$((90 + RANDOM % 100))
 Xvfb "$display" -screen 0 1280x1024x24 >/dev/null 2>&1 &
 xvfb=$!
 trap 'kill $xvfb 2>/dev/null' EXIT
 sleep 1
 out=$(mktemp -d)
-DISPLAY=$display timeout 1500 mono "$runner" "$dll" --noheader --work="$out" "$@"
+DISPLAY=$display timeout 1500 mono "$runner" "$dll" --noheader --inprocess --work="$out" "$@"
 rc=$?
 python3 - "$out/TestResult.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET

@@ -84,15 +84,15 @@ Public MustInherit Class TestBase
                 Dim field = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                 Messages.Add(If(field IsNot Nothing, CStr(field.GetValue(f)), f.Text))
                 Dim handled = False
-                For Each a In Answers.ToList()
-                    If a(f) Then Answers.Remove(a) : handled = True : Exit For
+                For Each answer In Answers.ToList()
+                    If answer(f) Then Answers.Remove(answer) : handled = True : Exit For
                 Next
                 If Not handled Then f.Close()
                 Continue For
             End If
-            For Each a In Answers.ToList()
-                If a(f) Then
-                    Answers.Remove(a)
+            For Each answer In Answers.ToList()
+                If answer(f) Then
+                    Answers.Remove(answer)
                     Exit For
                 End If
             Next
@@ -154,7 +154,7 @@ Public MustInherit Class TestBase
     End Sub
 
     ''' <summary>The program's own default instance of each form.</summary>
-    Protected Shared ReadOnly Property Forms As MyProject.MyForms
+    Friend Shared ReadOnly Property Forms As MyProject.MyForms
         Get
             Return MyProject.Forms
         End Get
