@@ -43,6 +43,7 @@ Public MustInherit Class TestBase
     Public Sub CloseWindows()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Hide()
+            f.Dispose()
         Next
         Answers.Clear()
         Try
@@ -69,7 +70,7 @@ Public MustInherit Class TestBase
     ''' <summary>Answers the next input box with the text.</summary>
     Protected Shared Sub AnswerInputBox(text As String)
         Answers.Add(Function(f)
-                        If Not f.GetType().FullName.Contains("InputBox") Then Return False
+                        If f.GetType() IsNot GetType(Form) OrElse Not AllControls(f).OfType(Of TextBox)().Any() Then Return False
                         Dim box = AllControls(f).OfType(Of TextBox)().First()
                         box.Text = text
                         f.DialogResult = DialogResult.OK
