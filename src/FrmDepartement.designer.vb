@@ -89,6 +89,7 @@ Partial Class FrmDepartement
         Me.V_DEPBindingNavigator.AddNewItem = Nothing
         Me.V_DEPBindingNavigator.BindingSource = Me.V_DEPBindingSource
         Me.V_DEPBindingNavigator.CountItem = Me.BindingNavigatorCountItem
+        Me.V_DEPBindingNavigator.CountItemFormat = "de {0}"
         Me.V_DEPBindingNavigator.DeleteItem = Nothing
         Me.V_DEPBindingNavigator.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.V_DEPBindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdAdd, Me.CmdEdit, Me.CmdDelete, Me.ToolStripSeparator1, Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.CmdUppercase, Me.ToolStripSeparator3, Me.CmdRefresh, Me.CmdPrint, Me.ToolStripSeparator2, Me.CmdExit})

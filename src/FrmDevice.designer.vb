@@ -124,6 +124,7 @@ Partial Class FrmDevice
         Me.TblDevicesBindingNavigator.AddNewItem = Nothing
         Me.TblDevicesBindingNavigator.BindingSource = Me.TblDevicesBindingSource
         Me.TblDevicesBindingNavigator.CountItem = Me.BindingNavigatorCountItem
+        Me.TblDevicesBindingNavigator.CountItemFormat = "de {0}"
         Me.TblDevicesBindingNavigator.DeleteItem = Nothing
         Me.TblDevicesBindingNavigator.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.TblDevicesBindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdAdd, Me.CmdEdit, Me.CmdDelete, Me.ToolStripSeparator1, Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.CmdUppercase, Me.ToolStripSeparator3, Me.CmdRefresh, Me.CmdPrint, Me.ToolStripSeparator2, Me.CmdExit})

@@ -87,6 +87,7 @@ Partial Class FrmMotif
         Me.TblMotifsBindingNavigator.AddNewItem = Nothing
         Me.TblMotifsBindingNavigator.BindingSource = Me.TblMotifsBindingSource
         Me.TblMotifsBindingNavigator.CountItem = Me.BindingNavigatorCountItem
+        Me.TblMotifsBindingNavigator.CountItemFormat = "de {0}"
         Me.TblMotifsBindingNavigator.DeleteItem = Nothing
         Me.TblMotifsBindingNavigator.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.TblMotifsBindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdAdd, Me.CmdEdit, Me.CmdDelete, Me.ToolStripSeparator1, Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.CmdUppercase, Me.ToolStripSeparator3, Me.CmdRefresh, Me.CmdPrint, Me.ToolStripSeparator2, Me.CmdExit})

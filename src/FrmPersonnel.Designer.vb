@@ -126,6 +126,7 @@ Partial Class FrmPersonnel
         Me.V_PERSBindingNavigator.AddNewItem = Nothing
         Me.V_PERSBindingNavigator.BindingSource = Me.V_PERSBindingSource
         Me.V_PERSBindingNavigator.CountItem = Me.BindingNavigatorCountItem
+        Me.V_PERSBindingNavigator.CountItemFormat = "de {0}"
         Me.V_PERSBindingNavigator.DeleteItem = Nothing
         Me.V_PERSBindingNavigator.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.V_PERSBindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdAdd, Me.CmdEdit, Me.CmdDelete, Me.ToolStripSeparator1, Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.CmdUppercase, Me.ToolStripSeparator3, Me.CmdRefresh, Me.CmdPrint, Me.ToolStripSeparator2, Me.CmdExit})

@@ -85,6 +85,7 @@ Partial Class FrmPrivilege
         Me.TblPrivilegesBindingNavigator.AddNewItem = Nothing
         Me.TblPrivilegesBindingNavigator.BindingSource = Me.TblPrivilegesBindingSource
         Me.TblPrivilegesBindingNavigator.CountItem = Me.BindingNavigatorCountItem
+        Me.TblPrivilegesBindingNavigator.CountItemFormat = "de {0}"
         Me.TblPrivilegesBindingNavigator.DeleteItem = Nothing
         Me.TblPrivilegesBindingNavigator.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.TblPrivilegesBindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdAdd, Me.CmdEdit, Me.CmdDelete, Me.ToolStripSeparator1, Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.CmdUppercase, Me.ToolStripSeparator3, Me.CmdRefresh, Me.ToolStripSeparator2, Me.CmdExit})

@@ -92,6 +92,7 @@ Partial Class FrmService
         Me.V_SERVBindingNavigator.AddNewItem = Nothing
         Me.V_SERVBindingNavigator.BindingSource = Me.V_SERVBindingSource
         Me.V_SERVBindingNavigator.CountItem = Me.BindingNavigatorCountItem
+        Me.V_SERVBindingNavigator.CountItemFormat = "de {0}"
         Me.V_SERVBindingNavigator.DeleteItem = Nothing
         Me.V_SERVBindingNavigator.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.V_SERVBindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdAdd, Me.CmdEdit, Me.CmdDelete, Me.ToolStripSeparator1, Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.CmdUppercase, Me.ToolStripSeparator3, Me.CmdRefresh, Me.CmdPrint, Me.ToolStripSeparator2, Me.CmdExit})

@@ -108,6 +108,7 @@ Partial Class FrmShift
         Me.TblShiftBindingNavigator.AddNewItem = Nothing
         Me.TblShiftBindingNavigator.BindingSource = Me.TblShiftBindingSource
         Me.TblShiftBindingNavigator.CountItem = Me.BindingNavigatorCountItem
+        Me.TblShiftBindingNavigator.CountItemFormat = "de {0}"
         Me.TblShiftBindingNavigator.DeleteItem = Nothing
         Me.TblShiftBindingNavigator.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.TblShiftBindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdAdd, Me.CmdEdit, Me.CmdDelete, Me.ToolStripSeparator1, Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.CmdUppercase, Me.ToolStripSeparator3, Me.CmdRefresh, Me.CmdPrint, Me.ToolStripSeparator2, Me.CmdExit})
