@@ -125,4 +125,118 @@ Public Class ReferenceDataTests
         frm.CmdDelete.PerformClick()
         Assert.That(Query("select cod_dep from TblDepartements"), [Is].EqualTo({"D1"}))
     End Sub
+
+    <Test>
+    Public Sub Services()
+        Company("S1", "Société Une")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "Production")
+        Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V1", "montage", "D1")
+        Assert.That(OpenFromMenu(Of FrmService)(Forms.MainMenu.ServicesToolStripMenuItem, Function(f) f.V_SERVDEPDataGridView), [Is].EqualTo(1))
+        Dim frm = Forms.FrmService
+        frm.Show()
+        Dim grid = frm.V_SERVDEPDataGridView
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveService)(Sub(f)
+                                        f.TxtCodeService.Text = "V2"
+                                        f.TxtService.Text = "contrôle final"
+                                        f.CmbDepartement.SelectedIndex = 0
+                                    End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Query("select cod_dep from TblServices where cod_srv=?", "V2"), [Is].EqualTo({"D1"}))
+        Assert.That(Column(grid, 3), [Is].EqualTo({"montage", "contrôle final"}))
+
+        Dim refused = ""
+        SaveWith(Of FrmSaveService)(Sub(f)
+                                        f.TxtCodeService.Text = "V3"
+                                        f.TxtService.Text = "Sans département"
+                                    End Sub, Sub(f) refused = f.ErrorProvider1.GetError(f.CmbDepartement))
+        frm.CmdAdd.PerformClick()
+        Assert.That(refused, [Is].EqualTo("Ajouter le département"))
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveService)(Sub(f)
+                                        f.TxtCodeService.Text = "V1"
+                                        f.TxtService.Text = "Doublon"
+                                        f.CmbDepartement.SelectedIndex = 0
+                                    End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Query("select count(*) from TblServices")(0), [Is].EqualTo(2), "a code already used is refused")
+
+        grid.CurrentCell = grid.Rows(0).Cells(3)
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveService)(Sub(f) f.TxtService.Text = "assemblage")
+        frm.CmdEdit.PerformClick()
+        Assert.That(Query("select lib_srv from TblServices where cod_srv=?", "V1"), [Is].EqualTo({"assemblage"}))
+
+        frm.CmbSearchBy.SelectedIndex = 3
+        frm.TxtSearch.Text = "final"
+        Assert.That(Column(grid, 2), [Is].EqualTo({"V2"}))
+        frm.CmdRefresh.PerformClick()
+
+        frm.LePremierCaractèreToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 3), [Is].EqualTo({"Assemblage", "Contrôle Final"}))
+        frm.TotalitéToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 3), [Is].EqualTo({"ASSEMBLAGE", "CONTRÔLE FINAL"}))
+        Assert.That(Print(Of FrmFilterRptService, FrmReportService)(frm.CmdPrint, Function(r) r.V_SERVBindingSource), [Is].EqualTo(2))
+
+        grid.CurrentCell = grid.Rows(1).Cells(3)
+        AnswerYes("supprimer")
+        frm.CmdDelete.PerformClick()
+        Assert.That(Query("select cod_srv from TblServices"), [Is].EqualTo({"V1"}))
+    End Sub
+
+    <Test>
+    Public Sub Privileges()
+        Assert.That(OpenFromMenu(Of FrmPrivilege)(Forms.MainMenu.ToolStripMenuItem6, Function(f) f.TblPrivilegesDataGridView), [Is].EqualTo(0))
+        Dim frm = Forms.FrmPrivilege
+        frm.Show()
+        Dim grid = frm.TblPrivilegesDataGridView
+        Assert.That({frm.CmdEdit.Enabled, frm.CmdDelete.Enabled, frm.CmdUppercase.Enabled}, [Is].All.False, "nothing to edit in an empty list")
+
+        For Each p In {({"P1", "agent de maîtrise"}), ({"P2", "cadre supérieur"})}
+            AnswerYes("enregistrer")
+            SaveWith(Of FrmSavePrivilege)(Sub(f)
+                                              f.TxtCodePrivilege.Text = p(0)
+                                              f.TxtPrivilege.Text = p(1)
+                                          End Sub)
+            frm.CmdAdd.PerformClick()
+        Next
+        Assert.That(Column(grid, 1), [Is].EqualTo({"agent de maîtrise", "cadre supérieur"}))
+        Assert.That(frm.CmdEdit.Enabled, [Is].True)
+
+        Dim refused = ""
+        SaveWith(Of FrmSavePrivilege)(Sub(f) f.TxtPrivilege.Text = "Sans code", Sub(f) refused = f.ErrorProvider1.GetError(f.TxtCodePrivilege))
+        frm.CmdAdd.PerformClick()
+        Assert.That(refused, [Is].EqualTo("Ajouter le code privilège"))
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSavePrivilege)(Sub(f)
+                                          f.TxtCodePrivilege.Text = "p2"
+                                          f.TxtPrivilege.Text = "Doublon"
+                                      End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Query("select count(*) from TblPrivileges")(0), [Is].EqualTo(2), "a code already used is refused")
+
+        grid.CurrentCell = grid.Rows(0).Cells(1)
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSavePrivilege)(Sub(f) f.TxtPrivilege.Text = "ouvrier qualifié")
+        frm.CmdEdit.PerformClick()
+        Assert.That(Query("select lib_prv from TblPrivileges where cod_prv=?", "P1"), [Is].EqualTo({"ouvrier qualifié"}))
+
+        frm.CmbSearchBy.SelectedIndex = 1
+        frm.TxtSearch.Text = "cadre"
+        Assert.That(Column(grid, 0), [Is].EqualTo({"P2"}))
+        frm.CmdRefresh.PerformClick()
+
+        frm.LePremierCaractèreToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"Ouvrier Qualifié", "Cadre Supérieur"}))
+        frm.TotalitéToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"OUVRIER QUALIFIÉ", "CADRE SUPÉRIEUR"}))
+
+        grid.CurrentCell = grid.Rows(1).Cells(1)
+        AnswerYes("supprimer")
+        frm.CmdDelete.PerformClick()
+        Assert.That(Query("select cod_prv from TblPrivileges"), [Is].EqualTo({"P1"}))
+    End Sub
 End Class
