@@ -4,6 +4,13 @@
 ''' </summary>
 Public Class FrmSaveShift
 
+    Public Sub New()
+        InitializeComponent()
+        ' FrmShift sets the pickers' Text ("00:00", "08:00") before the first Load; Mono parses that Text
+        ' with the picker's own format, so the HH:mm format is set from the start.
+        FrmSaveShift_Load(Me, EventArgs.Empty)
+    End Sub
+
     Private Sub FrmSaveShift_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' 24-hour hours and minutes. ShowUpDown replaces the calendar drop-down with a spinner,
         ' but Value still carries a full date.

@@ -239,4 +239,71 @@ Public Class ReferenceDataTests
         frm.CmdDelete.PerformClick()
         Assert.That(Query("select cod_prv from TblPrivileges"), [Is].EqualTo({"P1"}))
     End Sub
+
+    <Test>
+    Public Sub Shifts()
+        Execute("Insert into TblShift values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", "NUIT", "équipe de nuit", "22:00", "06:00", "00:00", "00:00", "10", "0", "0",
+                "21:00", "23:00", "05:00", "07:00", "00:00", "00:00", "00:00", "00:00", "False", "True")
+        Assert.That(OpenFromMenu(Of FrmShift)(Forms.MainMenu.ShiftsDeTravailToolStripMenuItem, Function(f) f.TblShiftDataGridView), [Is].EqualTo(1))
+        Dim frm = Forms.FrmShift
+        frm.Show()
+        Dim grid = frm.TblShiftDataGridView
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveShift)(Sub(f)
+                                      f.TxtCodeShift.Text = "JOUR"
+                                      f.TxtShift.Text = "journée continue"
+                                      f.TxtEnt1.Value = Today.AddHours(8)
+                                      f.TxtSrt1.Value = Today.AddHours(12.5)
+                                      f.TxtEnt2.Value = Today.AddHours(13.5)
+                                      f.TxtSrt2.Value = Today.AddHours(17)
+                                      f.TxtTolRetard.Text = ""
+                                      f.DoubleSeanceCheckBox.Checked = True
+                                  End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"équipe de nuit", "journée continue"}))
+        Dim row = grid.Rows(1)
+        Assert.That({row.Cells(2).Value, row.Cells(3).Value, row.Cells(4).Value, row.Cells(5).Value, row.Cells(6).Value, row.Cells(17).Value}, [Is].EqualTo({"08:00", "12:30", "13:30", "17:00", "0", "True"}))
+
+        Dim refused = ""
+        SaveWith(Of FrmSaveShift)(Sub(f) f.TxtCodeShift.Text = "SOIR", Sub(f) refused = f.ErrorProvider1.GetError(f.TxtShift))
+        frm.CmdAdd.PerformClick()
+        Assert.That(refused, [Is].EqualTo("Ajouter le shift de travail"))
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveShift)(Sub(f)
+                                      f.TxtCodeShift.Text = "nuit"
+                                      f.TxtShift.Text = "Doublon"
+                                  End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Query("select count(*) from TblShift")(0), [Is].EqualTo(2), "a code already used is refused")
+
+        grid.CurrentCell = grid.Rows(0).Cells(1)
+        AnswerYes("enregistrer")
+        Dim loaded = ""
+        SaveWith(Of FrmSaveShift)(Sub(f)
+                                      loaded = f.TxtEnt1.Text & "-" & f.TxtSrt1.Text & " " & f.TxtTolRetard.Text & " " & f.NightShiftCheckBox.Checked
+                                      f.TxtShift.Text = "nuit longue"
+                                      f.TxtSrt1.Value = Today.AddHours(7)
+                                  End Sub)
+        frm.CmdEdit.PerformClick()
+        Assert.That(loaded, [Is].EqualTo("22:00-06:00 10 True"))
+        Assert.That({Query("select LIB_SHIFT from TblShift")(0), Query("select SRT01 from TblShift")(0), Query("select NIGHT_SHIFT from TblShift")(0)}, [Is].EqualTo({"nuit longue", "07:00", "True"}))
+
+        frm.CmbSearchBy.SelectedIndex = 1
+        frm.TxtSearch.Text = "longue"
+        Assert.That(Column(grid, 0), [Is].EqualTo({"NUIT"}))
+        frm.CmdRefresh.PerformClick()
+
+        frm.LePremierCaractèreToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"Nuit Longue", "Journée Continue"}))
+        frm.TotalitéToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"NUIT LONGUE", "JOURNÉE CONTINUE"}))
+        Assert.That(Print(Of FrmFilterRptShift, FrmReportShift)(frm.CmdPrint, Function(r) r.TblShiftBindingSource), [Is].EqualTo(2))
+
+        grid.CurrentCell = grid.Rows(0).Cells(1)
+        AnswerYes("supprimer")
+        frm.CmdDelete.PerformClick()
+        Assert.That(Query("select COD_SHIFT from TblShift"), [Is].EqualTo({"JOUR"}))
+    End Sub
 End Class
