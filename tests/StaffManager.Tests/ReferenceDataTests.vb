@@ -64,6 +64,17 @@ Public Class ReferenceDataTests
         Return count
     End Function
 
+    ''' <summary>Clicks the print button that opens the report itself; returns the report's rows.</summary>
+    Private Shared Function PrintReport(Of TReport As Form)(button As ToolStripItem, rows As Func(Of TReport, BindingSource)) As Integer
+        Dim count = -1
+        WhenShown(Of TReport)(Sub(r)
+                                  count = rows(r).Count
+                                  r.Close()
+                              End Sub)
+        button.PerformClick()
+        Return count
+    End Function
+
     Private Shared Sub Company(code As String, name As String)
         Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", code, name)
     End Sub
@@ -305,5 +316,65 @@ Public Class ReferenceDataTests
         AnswerYes("supprimer")
         frm.CmdDelete.PerformClick()
         Assert.That(Query("select COD_SHIFT from TblShift"), [Is].EqualTo({"JOUR"}))
+    End Sub
+
+    <Test>
+    Public Sub AbsenceReasons()
+        Execute("Insert into TblMotifs(COD_MOTIF,LIB_MOTIF,DEDUCTIBLE) values(?,?,?)", "CM", "congé maladie", "Non")
+        Assert.That(OpenFromMenu(Of FrmMotif)(Forms.MainMenu.ToolStripMenuItem7, Function(f) f.TblMotifsDataGridView), [Is].EqualTo(1))
+        Dim frm = Forms.FrmMotif
+        frm.Show()
+        Dim grid = frm.TblMotifsDataGridView
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveMotif)(Sub(f)
+                                      f.TxtCodeMotif.Text = "AI"
+                                      f.TxtMotif.Text = "absence injustifiée"
+                                      f.CmbDeductible.Text = "Oui"
+                                  End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"congé maladie", "absence injustifiée"}))
+        Assert.That(Query("select DEDUCTIBLE from TblMotifs where COD_MOTIF=?", "AI"), [Is].EqualTo({"Oui"}))
+
+        Dim refused = ""
+        SaveWith(Of FrmSaveMotif)(Sub(f) f.TxtMotif.Text = "Sans code", Sub(f) refused = f.ErrorProvider1.GetError(f.TxtCodeMotif))
+        frm.CmdAdd.PerformClick()
+        Assert.That(refused, [Is].EqualTo("Ajouter le code motif"))
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveMotif)(Sub(f)
+                                      f.TxtCodeMotif.Text = "cm"
+                                      f.TxtMotif.Text = "Doublon"
+                                  End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Query("select count(*) from TblMotifs")(0), [Is].EqualTo(2), "a code already used is refused")
+
+        grid.CurrentCell = grid.Rows(0).Cells(1)
+        AnswerYes("enregistrer")
+        Dim loaded = ""
+        SaveWith(Of FrmSaveMotif)(Sub(f)
+                                      loaded = f.TxtCodeMotif.Text & " " & f.CmbDeductible.Text
+                                      f.TxtMotif.Text = "congé de maladie"
+                                      f.CmbDeductible.Text = "Oui"
+                                  End Sub)
+        frm.CmdEdit.PerformClick()
+        Assert.That(loaded, [Is].EqualTo("CM Non"))
+        Assert.That(Query("select LIB_MOTIF from TblMotifs where DEDUCTIBLE=? order by COD_MOTIF", "Oui"), [Is].EqualTo({"absence injustifiée", "congé de maladie"}))
+
+        frm.CmbSearchBy.SelectedIndex = 1
+        frm.TxtSearch.Text = "injust"
+        Assert.That(Column(grid, 0), [Is].EqualTo({"AI"}))
+        frm.CmdRefresh.PerformClick()
+
+        frm.LePremierCaractèreToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"Congé De Maladie", "Absence Injustifiée"}))
+        frm.TotalitéToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"CONGÉ DE MALADIE", "ABSENCE INJUSTIFIÉE"}))
+        Assert.That(PrintReport(Of FrmReportMotif)(frm.CmdPrint, Function(r) r.TblMotifsBindingSource), [Is].EqualTo(2))
+
+        grid.CurrentCell = grid.Rows(1).Cells(1)
+        AnswerYes("supprimer")
+        frm.CmdDelete.PerformClick()
+        Assert.That(Query("select COD_MOTIF from TblMotifs"), [Is].EqualTo({"CM"}))
     End Sub
 End Class
