@@ -377,4 +377,71 @@ Public Class ReferenceDataTests
         frm.CmdDelete.PerformClick()
         Assert.That(Query("select COD_MOTIF from TblMotifs"), [Is].EqualTo({"CM"}))
     End Sub
+
+    <Test>
+    Public Sub Holidays()
+        Execute("Insert into TblFeries(COD_FERIE,ANNEE,LIB_FERIE,JOUR,cod_jour) values(?,?,?,?,?)", "NA", "2025", "nouvel an", "01/01/2025", 2025001)
+        Assert.That(OpenFromMenu(Of FrmFerie)(Forms.MainMenu.ToolStripMenuItem9, Function(f) f.TblFeriesDataGridView), [Is].EqualTo(1))
+        Dim frm = Forms.FrmFerie
+        frm.Show()
+        Dim grid = frm.TblFeriesDataGridView
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveFerie)(Sub(f)
+                                      f.TxtCodeFerie.Text = "FT"
+                                      f.TxtYear.Text = "2025"
+                                      f.TxtJour.Text = "fête du travail"
+                                      f.DTP1.Value = New Date(2025, 5, 1)
+                                  End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Column(grid, 2), [Is].EqualTo({"nouvel an", "fête du travail"}))
+        Assert.That(Query("select cod_jour from TblFeries where COD_FERIE=?", "FT"), [Is].EqualTo({2025121}))
+        Assert.That(Query("select JOUR from TblFeries where COD_FERIE=?", "FT"), [Is].EqualTo({New Date(2025, 5, 1)}))
+
+        Dim refused = ""
+        SaveWith(Of FrmSaveFerie)(Sub(f)
+                                      f.TxtCodeFerie.Text = "FR"
+                                      f.TxtYear.Text = ""
+                                      f.TxtJour.Text = "Sans année"
+                                  End Sub, Sub(f) refused = f.ErrorProvider1.GetError(f.TxtYear))
+        frm.CmdAdd.PerformClick()
+        Assert.That(refused, [Is].EqualTo("Ajouter l'année"))
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveFerie)(Sub(f)
+                                      f.TxtCodeFerie.Text = "na"
+                                      f.TxtYear.Text = "2025"
+                                      f.TxtJour.Text = "Doublon"
+                                  End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Query("select count(*) from TblFeries")(0), [Is].EqualTo(2), "a code already used that year is refused")
+
+        grid.CurrentCell = grid.Rows(1).Cells(2)
+        AnswerYes("enregistrer")
+        Dim loaded As Date
+        SaveWith(Of FrmSaveFerie)(Sub(f)
+                                      loaded = f.DTP1.Value.Date
+                                      f.TxtJour.Text = "fête du travail reportée"
+                                      f.DTP1.Value = New Date(2025, 5, 2)
+                                  End Sub)
+        frm.CmdEdit.PerformClick()
+        Assert.That(loaded, [Is].EqualTo(New Date(2025, 5, 1)))
+        Assert.That(Query("select cod_jour from TblFeries where LIB_FERIE=?", "fête du travail reportée"), [Is].EqualTo({2025122}))
+
+        frm.CmbSearchBy.SelectedIndex = 2
+        frm.TxtSearch.Text = "report"
+        Assert.That(Column(grid, 0), [Is].EqualTo({"FT"}))
+        frm.CmdRefresh.PerformClick()
+
+        frm.LePremierCaractèreToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 2), [Is].EqualTo({"Nouvel An", "Fête Du Travail Reportée"}))
+        frm.TotalitéToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 2), [Is].EqualTo({"NOUVEL AN", "FÊTE DU TRAVAIL REPORTÉE"}))
+        Assert.That(Print(Of FrmFilterRptFerie, FrmReportFerie)(frm.CmdPrint, Function(r) r.TblFeriesBindingSource), [Is].EqualTo(2))
+
+        grid.CurrentCell = grid.Rows(0).Cells(2)
+        AnswerYes("supprimer")
+        frm.CmdDelete.PerformClick()
+        Assert.That(Query("select COD_FERIE from TblFeries"), [Is].EqualTo({"FT"}))
+    End Sub
 End Class
