@@ -75,6 +75,16 @@ Public Class ReferenceDataTests
         Return count
     End Function
 
+    ''' <summary>Answers the next file dialog with the file.</summary>
+    Private Shared Sub PickFile(file As String)
+        WhenShown(Function(f)
+                      If f.GetType().Name <> "DialogForm" Then Return False
+                      AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                      AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                      Return True
+                  End Function)
+    End Sub
+
     Private Shared Sub Company(code As String, name As String)
         Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", code, name)
     End Sub
@@ -443,5 +453,92 @@ Public Class ReferenceDataTests
         AnswerYes("supprimer")
         frm.CmdDelete.PerformClick()
         Assert.That(Query("select COD_FERIE from TblFeries"), [Is].EqualTo({"FT"}))
+    End Sub
+
+    <Test>
+    Public Sub Companies()
+        Company("S1", "société une")
+        Assert.That(OpenFromMenu(Of FrmCompany)(Forms.MainMenu.SociétésToolStripMenuItem, Function(f) f.TblSocieteDataGridView), [Is].EqualTo(1))
+        Dim frm = Forms.FrmCompany
+        frm.Show()
+        Dim grid = frm.TblSocieteDataGridView
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveCompany)(Sub(f)
+                                        f.Cod_socTextBox.Text = "S2"
+                                        f.Lib_SocTextBox.Text = "Atelier Deux"
+                                        f.Adr_SocTextBox.Text = "12 rue des Lilas"
+                                        f.Tel_SocTextBox.Text = "0102030405"
+                                        f.Mail_SocTextBox.Text = "contact@atelier.example"
+                                        f.Resp_SocTextBox.Text = "M. Martin"
+                                    End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"société une", "Atelier Deux"}))
+        Assert.That(Query("select Deb_Pnt from TblSociete where cod_soc=?", "S2")(0).ToString(), [Is].EqualTo("26"))
+        Assert.That(Query("select Mail_Soc from TblSociete where cod_soc=?", "S2"), [Is].EqualTo({"contact@atelier.example"}))
+
+        Dim refused = ""
+        SaveWith(Of FrmSaveCompany)(Sub(f)
+                                        f.Cod_socTextBox.Text = "S3"
+                                        f.Lib_SocTextBox.Text = "Mauvaise période"
+                                        f.TxtFinPnt.Text = "32"
+                                    End Sub, Sub(f) refused = f.ErrorProvider1.GetError(f.TxtFinPnt))
+        frm.CmdAdd.PerformClick()
+        Assert.That(refused, [Is].EqualTo("Ajouter le jour de fin de période (1 à 31)"))
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveCompany)(Sub(f)
+                                        f.Cod_socTextBox.Text = "s1"
+                                        f.Lib_SocTextBox.Text = "Doublon"
+                                    End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Query("select count(*) from TblSociete")(0), [Is].EqualTo(2), "a code already used is refused")
+
+        grid.CurrentCell = grid.Rows(0).Cells(1)
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveCompany)(Sub(f)
+                                        f.Lib_SocTextBox.Text = "Société Une SARL"
+                                        f.TxtDebPnt.Text = "1"
+                                        f.TxtFinPnt.Text = "31"
+                                    End Sub)
+        frm.CmdEdit.PerformClick()
+        Assert.That(Query("select Lib_Soc from TblSociete where cod_soc=?", "S1"), [Is].EqualTo({"Société Une SARL"}))
+        Assert.That(Query("select Fin_Pnt from TblSociete where cod_soc=?", "S1")(0).ToString(), [Is].EqualTo("31"))
+
+        frm.CmbSearchBy.SelectedIndex = 7
+        frm.TxtSearch.Text = "martin"
+        Assert.That(Column(grid, 0), [Is].EqualTo({"S2"}))
+        frm.CmdRefresh.PerformClick()
+
+        grid.CurrentCell = grid.Rows(1).Cells(1)
+        AnswerYes("supprimer")
+        frm.CmdDelete.PerformClick()
+        Assert.That(Query("select cod_soc from TblSociete"), [Is].EqualTo({"S1"}))
+        frm.Close()
+        Assert.That(Forms.MainMenu.EnrollPntDataSet.Tables("TblSociete").Rows.Count, [Is].EqualTo(1), "the main window reads the companies again")
+    End Sub
+
+    <Test>
+    Public Sub CompanyLogoReplacesTheStoredOneAndAFileThatIsNoImageKeepsIt()
+        Company("S1", "Société Une")
+        Dim frm = Forms.FrmCompany
+        frm.Show()
+        Dim logo = Path.Combine(Folder, "logo.png")
+        Using b As New Bitmap(8, 4)
+            b.Save(logo, Imaging.ImageFormat.Png)
+        End Using
+        For i = 1 To 2
+            PickFile(logo)
+            frm.CmdLogo.PerformClick()
+        Next
+        Assert.That(Query("select Logo from TblLogo"), [Is].EqualTo({File.ReadAllBytes(logo)}))
+        Assert.That(frm.LOGOPictureBox.Image.Width, [Is].EqualTo(8))
+
+        Dim text = Path.Combine(Folder, "notes.txt")
+        File.WriteAllText(text, "pas une image")
+        PickFile(text)
+        frm.CmdLogo.PerformClick()
+        Assert.That(Messages.Count, [Is].EqualTo(1), "the error is told")
+        Assert.That(Query("select Logo from TblLogo"), [Is].EqualTo({File.ReadAllBytes(logo)}))
     End Sub
 End Class
