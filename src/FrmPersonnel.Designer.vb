@@ -618,7 +618,7 @@ Partial Class FrmPersonnel
         '
         Me.BtnImage.BackColor = System.Drawing.SystemColors.Control
         Me.BtnImage.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
-        Me.BtnImage.DataBindings.Add(New System.Windows.Forms.Binding("BackgroundImage", Me.V_PERSBindingSource, "IMG", True))
+        Me.BtnImage.DataBindings.Add(New System.Windows.Forms.Binding("BackgroundImage", Me.V_PERSBindingSource, "IMG", True, System.Windows.Forms.DataSourceUpdateMode.Never, Global.StaffManager.My.Resources.anonymous96))
         Me.BtnImage.Dock = System.Windows.Forms.DockStyle.Fill
         Me.BtnImage.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.BtnImage.Location = New System.Drawing.Point(3, 18)

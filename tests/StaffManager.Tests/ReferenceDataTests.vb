@@ -20,8 +20,8 @@ Public Class ReferenceDataTests
     ''' check runs after the click; the dialog is closed if the save left it open.</summary>
     Private Shared Sub SaveWith(Of T As Form)(fill As Action(Of T), Optional check As Action(Of T) = Nothing, Optional saveName As String = "CmdSave")
         WhenShown(Of T)(Sub(f)
-                            fill(f)
                             f.BeginInvoke(New MethodInvoker(Sub()
+                                                                fill(f)
                                                                 StartTests.Click(f.Controls.Find(saveName, True)(0))
                                                                 If check IsNot Nothing Then check(f)
                                                                 If f.Visible Then f.Close()
@@ -85,6 +85,10 @@ Public Class ReferenceDataTests
                   End Function)
     End Sub
 
+    Private Shared Sub Raise(target As Control, method As String, args As EventArgs)
+        GetType(Control).GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {args})
+    End Sub
+
     Private Shared Sub Company(code As String, name As String)
         Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", code, name)
     End Sub
@@ -122,6 +126,7 @@ Public Class ReferenceDataTests
                                         End Sub)
         frm.CmdAdd.PerformClick()
         Assert.That(Query("select count(*) from TblDepartements")(0), [Is].EqualTo(2), "a code already used is refused")
+        Assert.That(Messages.Last(), Does.Not.Contain("succès"), "the refusal is told")
 
         frm.V_DEPDataGridView.CurrentCell = frm.V_DEPDataGridView.Rows(0).Cells(3)
         AnswerYes("enregistrer")
@@ -183,6 +188,7 @@ Public Class ReferenceDataTests
                                     End Sub)
         frm.CmdAdd.PerformClick()
         Assert.That(Query("select count(*) from TblServices")(0), [Is].EqualTo(2), "a code already used is refused")
+        Assert.That(Messages.Last(), Does.Not.Contain("succès"), "the refusal is told")
 
         grid.CurrentCell = grid.Rows(0).Cells(3)
         AnswerYes("enregistrer")
@@ -238,6 +244,7 @@ Public Class ReferenceDataTests
                                       End Sub)
         frm.CmdAdd.PerformClick()
         Assert.That(Query("select count(*) from TblPrivileges")(0), [Is].EqualTo(2), "a code already used is refused")
+        Assert.That(Messages.Last(), Does.Not.Contain("succès"), "the refusal is told")
 
         grid.CurrentCell = grid.Rows(0).Cells(1)
         AnswerYes("enregistrer")
@@ -298,6 +305,7 @@ Public Class ReferenceDataTests
                                   End Sub)
         frm.CmdAdd.PerformClick()
         Assert.That(Query("select count(*) from TblShift")(0), [Is].EqualTo(2), "a code already used is refused")
+        Assert.That(Messages.Last(), Does.Not.Contain("succès"), "the refusal is told")
 
         grid.CurrentCell = grid.Rows(0).Cells(1)
         AnswerYes("enregistrer")
@@ -358,6 +366,7 @@ Public Class ReferenceDataTests
                                   End Sub)
         frm.CmdAdd.PerformClick()
         Assert.That(Query("select count(*) from TblMotifs")(0), [Is].EqualTo(2), "a code already used is refused")
+        Assert.That(Messages.Last(), Does.Not.Contain("succès"), "the refusal is told")
 
         grid.CurrentCell = grid.Rows(0).Cells(1)
         AnswerYes("enregistrer")
@@ -425,6 +434,7 @@ Public Class ReferenceDataTests
                                   End Sub)
         frm.CmdAdd.PerformClick()
         Assert.That(Query("select count(*) from TblFeries")(0), [Is].EqualTo(2), "a code already used that year is refused")
+        Assert.That(Messages.Last(), Does.Not.Contain("succès"), "the refusal is told")
 
         grid.CurrentCell = grid.Rows(1).Cells(2)
         AnswerYes("enregistrer")
@@ -493,6 +503,7 @@ Public Class ReferenceDataTests
                                     End Sub)
         frm.CmdAdd.PerformClick()
         Assert.That(Query("select count(*) from TblSociete")(0), [Is].EqualTo(2), "a code already used is refused")
+        Assert.That(Messages.Last(), Does.Not.Contain("succès"), "the refusal is told")
 
         grid.CurrentCell = grid.Rows(0).Cells(1)
         AnswerYes("enregistrer")
@@ -540,5 +551,101 @@ Public Class ReferenceDataTests
         frm.CmdLogo.PerformClick()
         Assert.That(Messages.Count, [Is].EqualTo(1), "the error is told")
         Assert.That(Query("select Logo from TblLogo"), [Is].EqualTo({File.ReadAllBytes(logo)}))
+    End Sub
+
+    Private Shared Sub PersonnelData()
+        Company("S1", "Société Une")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "Production")
+        Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V1", "Montage", "D1")
+        Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V2", "Contrôle", "D1")
+        Execute("Insert into TblShift(COD_SHIFT,LIB_SHIFT,ENT01,SRT01) values(?,?,?,?)", "NORM", "Normal", "08:00", "17:00")
+        Execute("Insert into TblPrivileges(cod_prv,lib_prv) values(?,?)", "P1", "Agent")
+        Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,cin,num_carte,cod_dep,cod_srv,COD_SHIFT,cod_prv,pass_prv,activ_prv,DAYOFF) values(?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
+                "S1", "001", "1", "ali ben salah", "Homme", "", "0", "D1", "V1", "NORM", "P1", "", "Oui", "Dimanche")
+    End Sub
+
+    <Test>
+    Public Sub Personnel()
+        PersonnelData()
+        Execute("Insert into TblFeries(COD_FERIE,ANNEE,LIB_FERIE,JOUR,cod_jour) values(?,?,?,?,?)", "NA", Today.Year, "Nouvel an", "01/01/" & Today.Year, Today.Year * 1000 + 1)
+        Assert.That(OpenFromMenu(Of FrmPersonnel)(Forms.MainMenu.PersonnelsToolStripMenuItem, Function(f) f.V_PERSDEPDataGridView), [Is].EqualTo(1))
+        Dim frm = Forms.FrmPersonnel
+        frm.Show()
+        Dim grid = frm.V_PERSDEPDataGridView
+        Assert.That(grid.Rows.Count, [Is].EqualTo(1))
+
+        WhenShown(Of FrmAddService)(Sub(a)
+                                        a.TblServicesDataGridView.CurrentCell = a.TblServicesDataGridView.Rows(1).Cells(1)
+                                        Raise(a.TblServicesDataGridView, "OnDoubleClick", EventArgs.Empty)
+                                    End Sub)
+        SaveWith(Of FrmSavePersonnel)(Sub(f)
+                                          f.TxtMatPers.Text = "002"
+                                          f.TxtEnrollID.Text = "2"
+                                          f.TxtNomPers.Text = "salma trabelsi"
+                                          f.CmbSex.Text = "Femme"
+                                          f.CmbDepartement.SelectedIndex = 0
+                                          StartTests.Click(f.BtnService)
+                                          f.CmbShift.SelectedIndex = 0
+                                          f.CmbRepos.SelectedIndex = 0
+                                      End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Column(grid, 4), [Is].EqualTo({"ali ben salah", "salma trabelsi"}))
+        Assert.That(Query("select cod_srv from TblPersonnel where mat_pers=?", "002"), [Is].EqualTo({"V2"}), "the service picked in the list")
+        Assert.That(Query("select COD_SHIFT from TblPersonnel where mat_pers=?", "002"), [Is].EqualTo({"NORM"}))
+        Assert.That(Query("select cod_prv from TblPersonnel where mat_pers=?", "002"), [Is].EqualTo({"P1"}))
+        Assert.That(Query("select count(*) from TblCalendar where mat_pers=?", "002")(0), [Is].EqualTo(If(Date.IsLeapYear(Today.Year), 366, 365)), "the year's calendar")
+        Assert.That(Query("select COD_MOTIF from TblCalendar where mat_pers=? and cod_jour=?", "002", Today.Year * 1000 + 1), [Is].EqualTo({"JF"}))
+        Dim sunday = New Date(Today.Year, 1, 2)
+        While sunday.DayOfWeek <> DayOfWeek.Sunday : sunday = sunday.AddDays(1) : End While
+        Assert.That(Query("select COD_MOTIF from TblCalendar where mat_pers=? and cod_jour=?", "002", Today.Year * 1000 + sunday.DayOfYear), [Is].EqualTo({"RH"}))
+
+        Dim refused = ""
+        SaveWith(Of FrmSavePersonnel)(Sub(f)
+                                          f.TxtMatPers.Text = "003"
+                                          f.TxtNomPers.Text = "Sans sexe"
+                                      End Sub, Sub(f) refused = f.ErrorProvider1.GetError(f.CmbSex))
+        frm.CmdAdd.PerformClick()
+        Assert.That(refused, [Is].EqualTo("Ajouter le sexe"))
+
+        SaveWith(Of FrmSavePersonnel)(Sub(f)
+                                          f.TxtMatPers.Text = "001"
+                                          f.TxtNomPers.Text = "Doublon"
+                                          f.CmbSex.Text = "Homme"
+                                          f.CmbDepartement.SelectedIndex = 0
+                                          f.CmbShift.SelectedIndex = 0
+                                      End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Query("select count(*) from TblPersonnel")(0), [Is].EqualTo(2), "a matricule already used is refused")
+        Assert.That(Messages.Last(), Does.Not.Contain("succès"), "the refusal is told")
+
+        grid.CurrentCell = grid.Rows(0).Cells(4)
+        AnswerYes("enregistrer")
+        Dim loaded = ""
+        SaveWith(Of FrmSavePersonnel)(Sub(f)
+                                          loaded = f.CmbDepartement.Text & "/" & f.BtnService.Text & "/" & f.CmbShift.Text & "/" & f.CmbPrivilege.Text & "/" & f.CmbRepos.Text
+                                          f.TxtNomPers.Text = "ali ben salah jr"
+                                          f.CmbRepos.Text = "Vendredi"
+                                      End Sub)
+        frm.CmdEdit.PerformClick()
+        Assert.That(loaded, [Is].EqualTo("Production/Montage/Normal/Agent/Dimanche"))
+        Assert.That(Query("select nom_pers from TblPersonnel where mat_pers=?", "001"), [Is].EqualTo({"ali ben salah jr"}))
+        Assert.That(Query("select DAYOFF from TblPersonnel where mat_pers=?", "001"), [Is].EqualTo({"Vendredi"}))
+        Assert.That(Query("select cod_srv from TblPersonnel where mat_pers=?", "001"), [Is].EqualTo({"V1"}))
+
+        frm.CmbSearchBy.SelectedIndex = 4
+        frm.TxtSearch.Text = "salma"
+        Assert.That(Column(grid, 2), [Is].EqualTo({"002"}))
+        frm.CmdRefresh.PerformClick()
+
+        frm.LePremierCaractèreToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 4), [Is].EqualTo({"Ali Ben Salah Jr", "Salma Trabelsi"}))
+        frm.TotalitéToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 4), [Is].EqualTo({"ALI BEN SALAH JR", "SALMA TRABELSI"}))
+        Assert.That(Print(Of FrmFilterRptPersonnel, FrmReportPersonnel)(frm.CmdPrint, Function(r) r.V_PERSBindingSource), [Is].EqualTo(2))
+
+        grid.CurrentCell = grid.Rows(1).Cells(4)
+        AnswerYes("supprimer")
+        frm.CmdDelete.PerformClick()
+        Assert.That(Query("select mat_pers from TblPersonnel"), [Is].EqualTo({"001"}))
     End Sub
 End Class
