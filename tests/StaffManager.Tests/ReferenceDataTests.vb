@@ -86,7 +86,7 @@ Public Class ReferenceDataTests
     End Sub
 
     Private Shared Sub Raise(target As Control, method As String, args As EventArgs)
-        GetType(Control).GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {args})
+        target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {args})
     End Sub
 
     Private Shared Sub Company(code As String, name As String)
@@ -647,5 +647,90 @@ Public Class ReferenceDataTests
         AnswerYes("supprimer")
         frm.CmdDelete.PerformClick()
         Assert.That(Query("select mat_pers from TblPersonnel"), [Is].EqualTo({"001"}))
+    End Sub
+
+    <Test>
+    Public Sub CheckedPersonnelGetAShiftARestDayADepartmentAndServiceAndTheGridButtonsEditNameSexAndActivation()
+        PersonnelData()
+        Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,cod_dep,cod_srv,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?,?,?,?)", "S1", "002", "2", "salma", "Femme", "D1", "V1", "NORM", "Oui", "Dimanche")
+        Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,cod_dep,cod_srv,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?,?,?,?)", "S1", "003", "3", "karim", "Homme", "D1", "V1", "NORM", "Oui", "Dimanche")
+        Execute("Insert into TblShift(COD_SHIFT,LIB_SHIFT,ENT01,SRT01) values(?,?,?,?)", "NUIT", "Nuit", "22:00", "06:00")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D2", "Qualité")
+        Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V3", "Audit", "D2")
+        Forms.MainMenu.LblCompany.Tag = "S1"
+        Dim frm = Forms.FrmPersonnel
+        frm.Show()
+        Dim grid = frm.V_PERSDEPDataGridView
+        grid.Rows(0).Cells("select_").Value = True
+        grid.Rows(2).Cells("select_").Value = True
+
+        WhenShown(Of FrmSelectShift)(Sub(f)
+                                         f.CmbShift.SelectedValue = "NUIT"
+                                         StartTests.Click(f.BtnValider)
+                                     End Sub)
+        frm.CmdShift.PerformClick()
+        WhenShown(Of FrmSelectRepos)(Sub(f)
+                                         f.CmbRepos.Text = "Vendredi"
+                                         StartTests.Click(f.BtnValider)
+                                     End Sub)
+        frm.CmdRepos.PerformClick()
+        WhenShown(Of FrmSelectDepSrv)(Sub(f)
+                                          f.CmbDep.SelectedValue = "D2"
+                                          f.CmbSrv.SelectedValue = "V3"
+                                          StartTests.Click(f.BtnValider)
+                                      End Sub)
+        frm.CmdDepSrv.PerformClick()
+        For Each field In {"COD_SHIFT", "DAYOFF", "cod_dep", "cod_srv"}
+            Assert.That(Query("select " & field & " from TblPersonnel order by mat_pers"), [Is].EqualTo(If(field = "COD_SHIFT", {"NUIT", "NORM", "NUIT"}, If(field = "DAYOFF", {"Vendredi", "Dimanche", "Vendredi"}, If(field = "cod_dep", {"D2", "D1", "D2"}, {"V3", "V1", "V3"})))), field)
+        Next
+        Assert.That(Column(grid, 13), [Is].EqualTo({"Nuit", "Normal", "Nuit"}))
+
+        SaveWith(Of FrmEditPersName)(Sub(f) f.TxtNomPers.Text = " ", saveName:="BtnValider")
+        grid.CurrentCell = grid.Rows(1).Cells(4)
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(4, 1))
+        Assert.That(Messages, Does.Contain("Ajouter le nom du personnel"))
+        SaveWith(Of FrmEditPersName)(Sub(f) f.TxtNomPers.Text = "Salma Ben Ali", saveName:="BtnValider")
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(4, 1))
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(5, 1))
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(18, 1))
+        Assert.That(Query("select nom_pers from TblPersonnel where mat_pers=?", "002"), [Is].EqualTo({"Salma Ben Ali"}))
+        Assert.That(Query("select sexe from TblPersonnel where mat_pers=?", "002"), [Is].EqualTo({"Homme"}))
+        Assert.That(Query("select activ_prv from TblPersonnel where mat_pers=?", "002"), [Is].EqualTo({"Non"}))
+        Assert.That({grid.Rows(1).Cells(4).Value, grid.Rows(1).Cells(5).Value, grid.Rows(1).Cells(18).Value}, [Is].EqualTo({"Salma Ben Ali", "Homme", "Non"}))
+    End Sub
+
+    <Test>
+    Public Sub APersonsPhotoIsStoredAndShownBesideTheList()
+        PersonnelData()
+        Dim frm = Forms.FrmPersonnel
+        frm.Show()
+        Dim photo = Path.Combine(Folder, "1.png")
+        Using b As New Bitmap(12, 10)
+            b.Save(photo, Imaging.ImageFormat.Png)
+        End Using
+        Assert.That(frm.BtnImage.BackgroundImage, [Is].Not.Null, "a person without photo")
+        PickFile(photo)
+        frm.BtnImage.PerformClick()
+        Assert.That(Query("select IMG from TblPersonnel where mat_pers=?", "001"), [Is].EqualTo({File.ReadAllBytes(photo)}))
+        frm.CmdRefresh.PerformClick()
+        Assert.That(frm.BtnImage.BackgroundImage.Width, [Is].EqualTo(12), "the stored photo is read back")
+    End Sub
+
+    <Test>
+    Public Sub DoubleClickingAClockInOpensThatPerson()
+        PersonnelData()
+        Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,activ_prv) values(?,?,?,?,?,?)", "S1", "002", "2", "salma", "Femme", "Oui")
+        Dim logs = Forms.MainMenu.lvLogs
+        logs.Items.Add(New ListViewItem({"1", "001", "ali ben salah"}))
+        logs.Items.Add(New ListViewItem({"2", "002", "salma"}))
+        Assert.That(logs.Handle, [Is].Not.EqualTo(IntPtr.Zero), "the main window's list exists")
+        logs.Items(1).Selected = True
+        Dim shown As New List(Of String)
+        WhenShown(Of FrmPersonnel)(Sub(f)
+                                       shown = Column(f.V_PERSDEPDataGridView, 4)
+                                       f.Close()
+                                   End Sub)
+        Raise(logs, "OnDoubleClick", EventArgs.Empty)
+        Assert.That(shown, [Is].EqualTo({"salma"}))
     End Sub
 End Class
