@@ -733,4 +733,83 @@ Public Class ReferenceDataTests
         Raise(logs, "OnDoubleClick", EventArgs.Empty)
         Assert.That(shown, [Is].EqualTo({"salma"}))
     End Sub
+
+    <Test>
+    Public Sub TerminalsAreListedAddedEditedAndDeletedButNotWhileOneIsConnected()
+        Company("01", "Société Une")
+        Company("02", "Atelier Deux")
+        Execute("Insert into TblDevices(ID_DEV,LIB_DEV,TYPE_DEV,IP_DEV,PORT_DEV,COLOR_DEV,AUTO_CNX,AUTO_LOGDATA,COD_SOC) values(?,?,?,?,?,?,?,?,?)", 1, "entrée principale", "TFT", "127.0.0.11", "4370", "000128000", "False", "False", "01")
+        Dim menu = Forms.MainMenu
+        menu.ListDevicesConnection.Items.Add(New ListViewItem({"entrée principale", "Connectée"}))
+        menu.DevicesToolStripMenuItem.PerformClick()
+        Assert.That(Messages, [Is].EqualTo({"S'il vous plaît déconnecter d'abord tous les machines"}))
+        menu.ListDevicesConnection.Items(0).SubItems(1).Text = "Déconnectée"
+        Assert.That(OpenFromMenu(Of FrmDevice)(menu.DevicesToolStripMenuItem, Function(f) f.TblDevicesDataGridView), [Is].EqualTo(1))
+        Dim frm = Forms.FrmDevice
+        frm.Show()
+        Dim grid = frm.TblDevicesDataGridView
+
+        AnswerYes("enregistrer")
+        WhenShown(Of FrmAddCompany)(Sub(a)
+                                        a.TblSocieteDataGridView.CurrentCell = a.TblSocieteDataGridView.Rows(1).Cells(1)
+                                        Raise(a.TblSocieteDataGridView, "OnDoubleClick", EventArgs.Empty)
+                                    End Sub)
+        SaveWith(Of FrmSaveDevice)(Sub(f)
+                                       f.TxtNameDev.Text = "atelier nord"
+                                       f.TxtIP.Text = "127.0.0.12"
+                                       f.LblColor.BackColor = Color.FromArgb(255, 0, 16)
+                                       f.AutoConnCheckBox.Checked = True
+                                       Raise(f.LinkSelectSoc, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.LinkSelectSoc.Links(0)))
+                                   End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"entrée principale", "atelier nord"}))
+        Assert.That(Query("select COD_SOC from TblDevices where ID_DEV=?", 2), [Is].EqualTo({"02"}), "the company picked in the list")
+        Assert.That(Query("select COLOR_DEV from TblDevices where ID_DEV=?", 2), [Is].EqualTo({"255000016"}))
+        Assert.That(Query("select AUTO_CNX from TblDevices where ID_DEV=?", 2), [Is].EqualTo({"True"}))
+
+        Dim refused = ""
+        SaveWith(Of FrmSaveDevice)(Sub(f) f.TxtNameDev.Text = "Sans adresse", Sub(f) refused = f.ErrorProvider1.GetError(f.TxtIP))
+        frm.CmdAdd.PerformClick()
+        Assert.That(refused, [Is].EqualTo("Ajouter l'adresse ip"))
+
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveDevice)(Sub(f)
+                                       f.TxtCodDev.Text = "1"
+                                       f.TxtNameDev.Text = "Doublon"
+                                       f.TxtIP.Text = "127.0.0.13"
+                                   End Sub)
+        frm.CmdAdd.PerformClick()
+        Assert.That(Query("select count(*) from TblDevices")(0), [Is].EqualTo(2), "a code already used is refused")
+        Assert.That(Messages.Last(), Does.Not.Contain("succès"), "the refusal is told")
+
+        grid.CurrentCell = grid.Rows(0).Cells(1)
+        AnswerYes("enregistrer")
+        Dim loaded = ""
+        SaveWith(Of FrmSaveDevice)(Sub(f)
+                                       loaded = f.LblLibSoc.Text & " " & f.LblColor.BackColor.G
+                                       f.TxtIP.Text = "127.0.0.21"
+                                       f.AutoLogDataCheckBox.Checked = True
+                                   End Sub)
+        frm.CmdEdit.PerformClick()
+        Assert.That(loaded, [Is].EqualTo("Société Une 128"))
+        Assert.That(Query("select IP_DEV from TblDevices where ID_DEV=?", 1), [Is].EqualTo({"127.0.0.21"}))
+        Assert.That(Query("select AUTO_LOGDATA from TblDevices where ID_DEV=?", 1), [Is].EqualTo({"True"}))
+
+        frm.CmbSearchBy.SelectedIndex = 1
+        frm.TxtSearch.Text = "nord"
+        Assert.That(Column(grid, 0), [Is].EqualTo({"2"}))
+        frm.CmdRefresh.PerformClick()
+
+        frm.LePremierCaractèreToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"Entrée Principale", "Atelier Nord"}))
+        frm.TotalitéToolStripMenuItem.PerformClick()
+        Assert.That(Column(grid, 1), [Is].EqualTo({"ENTRÉE PRINCIPALE", "ATELIER NORD"}))
+
+        grid.CurrentCell = grid.Rows(0).Cells(1)
+        AnswerYes("supprimer")
+        frm.CmdDelete.PerformClick()
+        Assert.That(Query("select LIB_DEV from TblDevices"), [Is].EqualTo({"ATELIER NORD"}))
+        frm.Close()
+        Assert.That(menu.ListDevicesConnection.Items.Cast(Of ListViewItem).Select(Function(it) it.Text), [Is].EqualTo({"ATELIER NORD"}), "the main window lists the terminals again")
+    End Sub
 End Class
