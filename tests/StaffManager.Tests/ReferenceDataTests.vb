@@ -89,6 +89,10 @@ Public Class ReferenceDataTests
         target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {args})
     End Sub
 
+    Private Shared Function Find(f As Form, name As String) As Control
+        Return f.Controls.Find(name, True)(0)
+    End Function
+
     Private Shared Sub Company(code As String, name As String)
         Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", code, name)
     End Sub
@@ -811,5 +815,31 @@ Public Class ReferenceDataTests
         Assert.That(Query("select LIB_DEV from TblDevices"), [Is].EqualTo({"ATELIER NORD"}))
         frm.Close()
         Assert.That(menu.ListDevicesConnection.Items.Cast(Of ListViewItem).Select(Function(it) it.Text), [Is].EqualTo({"ATELIER NORD"}), "the main window lists the terminals again")
+    End Sub
+
+    <Test>
+    Public Sub WarningsAreMarkedAndClearedForActivePersonnelOnly()
+        Company("S1", "Société Une")
+        Forms.MainMenu.AvertissementToolStripMenuItem.Enabled = True ' as the main window's Load does on platform 0
+        Assert.That(OpenFromMenu(Of FrmWarning)(Forms.MainMenu.AvertissementToolStripMenuItem, Function(f) f.V_PERSDEPDataGridView), [Is].EqualTo(0))
+        Assert.That(Find(Forms.FrmWarning, "BtnAdd").Enabled, [Is].False, "nobody to warn")
+        Forms.FrmWarning.Dispose()
+        For Each p In {({"001", "karim", "Oui"}), ({"002", "amel", "Oui"}), ({"003", "sami", "Non"})}
+            Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,activ_prv) values(?,?,?,?,?,?)", "S1", p(0), p(0), p(1), "Homme", p(2))
+        Next
+        Dim frm = Forms.FrmWarning
+        frm.Show()
+        Assert.That(frm.CmbPersonnel.Items.Cast(Of DataRowView).Select(Function(r) r("nom_pers")), [Is].EqualTo({"amel", "karim"}), "active personnel only")
+        Assert.That({Find(frm, "BtnAdd").Enabled, Find(frm, "BtnRemove").Enabled}, [Is].EqualTo({True, False}))
+        For Each index In {0, 1}
+            frm.CmbPersonnel.SelectedIndex = index
+            StartTests.Click(Find(frm, "BtnAdd"))
+        Next
+        Assert.That(Column(frm.V_PERSDEPDataGridView, 4), [Is].EquivalentTo({"amel", "karim"}))
+        Assert.That(Query("select mat_pers from TblPersonnel where swarning=? order by mat_pers", "Yes"), [Is].EqualTo({"001", "002"}))
+        frm.V_PERSDEPDataGridView.CurrentCell = frm.V_PERSDEPDataGridView.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(2).Value) = "001").Cells(4)
+        StartTests.Click(Find(frm, "BtnRemove"))
+        Assert.That(Column(frm.V_PERSDEPDataGridView, 4), [Is].EqualTo({"amel"}))
+        Assert.That(Query("select mat_pers from TblPersonnel where swarning=?", "Yes"), [Is].EqualTo({"002"}))
     End Sub
 End Class
