@@ -842,4 +842,31 @@ Public Class ReferenceDataTests
         Assert.That(Column(frm.V_PERSDEPDataGridView, 4), [Is].EqualTo({"amel"}))
         Assert.That(Query("select mat_pers from TblPersonnel where swarning=?", "Yes"), [Is].EqualTo({"002"}))
     End Sub
+
+    <Test>
+    Public Sub DeletingPersonnelTakesTheCheckedRowsAndCtrlAltDAlsoTheirPunchesAndCalendar()
+        PersonnelData()
+        For Each m In {"002", "003", "004"}
+            Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,activ_prv) values(?,?,?,?,?,?)", "S1", m, CStr(CInt(m)), "p" & m, "Homme", "Oui")
+        Next
+        Execute("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)", "S1", "4", "05/02/2024", "08:05", "1", "2024036", "A")
+        Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)", "S1", "004", "05/02/2024", "PR", "NORM", "2024036")
+        Dim frm = Forms.FrmPersonnel
+        frm.Show()
+        Dim grid = frm.V_PERSDEPDataGridView
+        grid.Rows(0).Cells("select_").Value = True
+        grid.Rows(2).Cells("select_").Value = True
+        AnswerYes("supprimer")
+        frm.CmdDelete.PerformClick()
+        Assert.That(Query("select mat_pers from TblPersonnel order by mat_pers"), [Is].EqualTo({"002", "004"}))
+        Assert.That(Column(grid, 2), [Is].EqualTo({"002", "004"}))
+
+        grid.CurrentCell = grid.Rows(1).Cells(4)
+        AnswerYes("supprimer")
+        Raise(frm, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Alt Or Keys.D))
+        Assert.That(Query("select mat_pers from TblPersonnel"), [Is].EqualTo({"002"}))
+        Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(0))
+        Assert.That(Query("select count(*) from TblCalendar")(0), [Is].EqualTo(0))
+        Assert.That(Column(grid, 2), [Is].EqualTo({"002"}))
+    End Sub
 End Class
