@@ -102,7 +102,7 @@ Public Class ReferenceDataTests
     End Function
 
     <Test>
-    Public Sub Departments()
+    Public Sub DepartmentsAreAddedEditedSearchedCapitalisedPrintedAndDeleted()
         Company("S1", "Société Une")
         Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "production")
         Assert.That(OpenFromMenu(Of FrmDepartement)(Forms.MainMenu.DépartementsToolStripMenuItem, Function(f) f.V_DEPDataGridView), [Is].EqualTo(1))
@@ -157,7 +157,7 @@ Public Class ReferenceDataTests
     End Sub
 
     <Test>
-    Public Sub Services()
+    Public Sub ServicesAreAddedUnderADepartmentEditedSearchedCapitalisedPrintedAndDeleted()
         Company("S1", "Société Une")
         Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "Production")
         Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V1", "montage", "D1")
@@ -218,7 +218,7 @@ Public Class ReferenceDataTests
     End Sub
 
     <Test>
-    Public Sub Privileges()
+    Public Sub PrivilegesAreAddedEditedSearchedCapitalisedAndDeletedAndAnEmptyListOffersNoEdit()
         Assert.That(OpenFromMenu(Of FrmPrivilege)(Forms.MainMenu.ToolStripMenuItem6, Function(f) f.TblPrivilegesDataGridView), [Is].EqualTo(0))
         Dim frm = Forms.FrmPrivilege
         frm.Show()
@@ -273,7 +273,7 @@ Public Class ReferenceDataTests
     End Sub
 
     <Test>
-    Public Sub Shifts()
+    Public Sub ShiftsAreAddedWithTheirTimesEditedSearchedCapitalisedPrintedAndDeleted()
         Execute("Insert into TblShift values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", "NUIT", "équipe de nuit", "22:00", "06:00", "00:00", "00:00", "10", "0", "0",
                 "21:00", "23:00", "05:00", "07:00", "00:00", "00:00", "00:00", "00:00", "False", "True")
         Assert.That(OpenFromMenu(Of FrmShift)(Forms.MainMenu.ShiftsDeTravailToolStripMenuItem, Function(f) f.TblShiftDataGridView), [Is].EqualTo(1))
@@ -341,7 +341,7 @@ Public Class ReferenceDataTests
     End Sub
 
     <Test>
-    Public Sub AbsenceReasons()
+    Public Sub AbsenceReasonsAreAddedEditedSearchedCapitalisedPrintedAndDeleted()
         Execute("Insert into TblMotifs(COD_MOTIF,LIB_MOTIF,DEDUCTIBLE) values(?,?,?)", "CM", "congé maladie", "Non")
         Assert.That(OpenFromMenu(Of FrmMotif)(Forms.MainMenu.ToolStripMenuItem7, Function(f) f.TblMotifsDataGridView), [Is].EqualTo(1))
         Dim frm = Forms.FrmMotif
@@ -402,7 +402,7 @@ Public Class ReferenceDataTests
     End Sub
 
     <Test>
-    Public Sub Holidays()
+    Public Sub HolidaysAreAddedWithTheirDayCodeEditedSearchedCapitalisedPrintedAndDeleted()
         Execute("Insert into TblFeries(COD_FERIE,ANNEE,LIB_FERIE,JOUR,cod_jour) values(?,?,?,?,?)", "NA", "2025", "nouvel an", "01/01/2025", 2025001)
         Assert.That(OpenFromMenu(Of FrmFerie)(Forms.MainMenu.ToolStripMenuItem9, Function(f) f.TblFeriesDataGridView), [Is].EqualTo(1))
         Dim frm = Forms.FrmFerie
@@ -470,7 +470,7 @@ Public Class ReferenceDataTests
     End Sub
 
     <Test>
-    Public Sub Companies()
+    Public Sub CompaniesAreAddedEditedSearchedAndDeletedAndTheMainWindowReadsThemAgain()
         Company("S1", "société une")
         Assert.That(OpenFromMenu(Of FrmCompany)(Forms.MainMenu.SociétésToolStripMenuItem, Function(f) f.TblSocieteDataGridView), [Is].EqualTo(1))
         Dim frm = Forms.FrmCompany
@@ -558,6 +558,8 @@ Public Class ReferenceDataTests
     End Sub
 
     Private Shared Sub PersonnelData()
+        MySettings.Default.matricule_length = 3
+        MySettings.Default.init_calendar = Nothing
         Company("S1", "Société Une")
         Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "Production")
         Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V1", "Montage", "D1")
@@ -569,7 +571,7 @@ Public Class ReferenceDataTests
     End Sub
 
     <Test>
-    Public Sub Personnel()
+    Public Sub PersonnelAreAddedWithTheirYearCalendarEditedSearchedCapitalisedPrintedAndDeleted()
         PersonnelData()
         Execute("Insert into TblFeries(COD_FERIE,ANNEE,LIB_FERIE,JOUR,cod_jour) values(?,?,?,?,?)", "NA", Today.Year, "Nouvel an", "01/01/" & Today.Year, Today.Year * 1000 + 1)
         Assert.That(OpenFromMenu(Of FrmPersonnel)(Forms.MainMenu.PersonnelsToolStripMenuItem, Function(f) f.V_PERSDEPDataGridView), [Is].EqualTo(1))
@@ -583,7 +585,7 @@ Public Class ReferenceDataTests
                                         Raise(a.TblServicesDataGridView, "OnDoubleClick", EventArgs.Empty)
                                     End Sub)
         SaveWith(Of FrmSavePersonnel)(Sub(f)
-                                          f.TxtMatPers.Text = "002"
+                                          f.TxtMatPers.Text = "2"
                                           f.TxtEnrollID.Text = "2"
                                           f.TxtNomPers.Text = "salma trabelsi"
                                           f.CmbSex.Text = "Femme"
@@ -594,6 +596,7 @@ Public Class ReferenceDataTests
                                       End Sub)
         frm.CmdAdd.PerformClick()
         Assert.That(Column(grid, 4), [Is].EqualTo({"ali ben salah", "salma trabelsi"}))
+        Assert.That(Column(grid, 2), [Is].EqualTo({"001", "002"}), "the matricule is padded to its length")
         Assert.That(Query("select cod_srv from TblPersonnel where mat_pers=?", "002"), [Is].EqualTo({"V2"}), "the service picked in the list")
         Assert.That(Query("select COD_SHIFT from TblPersonnel where mat_pers=?", "002"), [Is].EqualTo({"NORM"}))
         Assert.That(Query("select cod_prv from TblPersonnel where mat_pers=?", "002"), [Is].EqualTo({"P1"}))
