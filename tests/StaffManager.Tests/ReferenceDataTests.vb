@@ -707,20 +707,38 @@ Public Class ReferenceDataTests
     End Sub
 
     <Test>
-    Public Sub APersonsPhotoIsStoredAndShownBesideTheList()
+    Public Sub PhotosAreStoredOneByOneOrFromAFolderNamedByEnrolmentIdAndShownBesideTheList()
         PersonnelData()
+        Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,activ_prv) values(?,?,?,?,?,?)", "S1", "002", "2", "salma", "Femme", "Oui")
         Dim frm = Forms.FrmPersonnel
         frm.Show()
-        Dim photo = Path.Combine(Folder, "1.png")
-        Using b As New Bitmap(12, 10)
-            b.Save(photo, Imaging.ImageFormat.Png)
-        End Using
         Assert.That(frm.BtnImage.BackgroundImage, [Is].Not.Null, "a person without photo")
-        PickFile(photo)
+        Dim photos = Path.Combine(Folder, "photos")
+        Directory.CreateDirectory(photos)
+        For Each p In {({"a.png", "12"}), ({"2.png", "14"}), ({"99.png", "16"})}
+            Using b As New Bitmap(CInt(p(1)), 10)
+                b.Save(Path.Combine(photos, p(0)), Imaging.ImageFormat.Png)
+            End Using
+        Next
+        File.WriteAllText(Path.Combine(photos, "1.txt"), "pas une image")
+
+        PickFile(Path.Combine(photos, "a.png"))
         frm.BtnImage.PerformClick()
-        Assert.That(Query("select IMG from TblPersonnel where mat_pers=?", "001"), [Is].EqualTo({File.ReadAllBytes(photo)}))
+        Assert.That(Query("select IMG from TblPersonnel where mat_pers=?", "001"), [Is].EqualTo({File.ReadAllBytes(Path.Combine(photos, "a.png"))}))
+
+        WhenShown(Function(f)
+                      If TypeOf f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)?.GetValue(f) IsNot FolderBrowserDialog Then Return False
+                      DirectCast(f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), FolderBrowserDialog).SelectedPath = photos
+                      AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                      Return True
+                  End Function)
+        Raise(frm, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Alt Or Keys.I))
+        Assert.That(Query("select IMG from TblPersonnel where mat_pers=?", "002"), [Is].EqualTo({File.ReadAllBytes(Path.Combine(photos, "2.png"))}))
+        Assert.That(Query("select IMG from TblPersonnel where mat_pers=?", "001"), [Is].EqualTo({File.ReadAllBytes(Path.Combine(photos, "a.png"))}), "a file that is no image is passed over")
+
         frm.CmdRefresh.PerformClick()
-        Assert.That(frm.BtnImage.BackgroundImage.Width, [Is].EqualTo(12), "the stored photo is read back")
+        frm.V_PERSDEPDataGridView.CurrentCell = frm.V_PERSDEPDataGridView.Rows(1).Cells(4)
+        Assert.That(frm.BtnImage.BackgroundImage.Width, [Is].EqualTo(14), "the stored photo is read back")
     End Sub
 
     <Test>
