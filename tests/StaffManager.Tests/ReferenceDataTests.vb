@@ -8,14 +8,6 @@ Public Class ReferenceDataTests
 
     ''' <summary>The add/edit icons that the list forms load from the start-up folder (here the test runner's)
     ''' are shipped beside the exe.</summary>
-    <OneTimeSetUp>
-    Public Sub IconsBesideTheStartup()
-        For Each name In {"addico.ico", "editico.ico"}
-            Dim target = Path.Combine(System.Windows.Forms.Application.StartupPath, name)
-            If Not File.Exists(target) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), target)
-        Next
-    End Sub
-
     ''' <summary>The next FrmSave dialog of type T is filled, then its Save button is clicked from its own message loop;
     ''' check runs after the click; the dialog is closed if the save left it open.</summary>
     Private Shared Sub SaveWith(Of T As Form)(fill As Action(Of T), Optional check As Action(Of T) = Nothing, Optional saveName As String = "CmdSave")

@@ -29,7 +29,14 @@ Public MustInherit Class TestBase
             .edit_db_location = Nothing
             .multi_cmp_mode = False
             .loading_enroll_read = "loading_enroll_read"
+            .matricule_length = 4
+            .init_calendar = Nothing
         End With
+        ' Under the runner the program's start-up folder is the runner's: the icons the list forms load go there.
+        For Each name In {"addico.ico", "editico.ico"}
+            Dim target = Path.Combine(System.Windows.Forms.Application.StartupPath, name)
+            If Not File.Exists(target) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), target)
+        Next
         ClassCon.EstablishConnection()
         Messages.Clear()
         Answers.Clear()
