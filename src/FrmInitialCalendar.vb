@@ -47,7 +47,9 @@ Public Class FrmInitialCalendar
 
         Read_Personnel()
 
-        For Each item As ListViewItem In LVPers.Items
+        ' A copy of the list is walked, as item.Remove() below changes LVPers.Items (Mono's
+        ' enumerator would skip the item after a removed one).
+        For Each item As ListViewItem In LVPers.Items.Cast(Of ListViewItem).ToArray()
 
             With mycommand
                 .Connection = sqlcon

@@ -1,0 +1,155 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports Mono.Data.Sqlite
+Imports StaffManager.My
+
+''' <summary>
+''' The Contrôle menu's attendance processing (jobs 11, 45-49): yearly calendar, presence updates,
+''' clock-in validation, feeding from an attendance database, manual clock-ins.
+''' </summary>
+<TestFixture>
+Public Class AttendanceTests
+    Inherits TestBase
+
+    Private Shared Failure As Exception
+
+    ' Company S1: ALI (001, badge 1, department D1, rest day Sunday) and BEN (002, badge 2,
+    ' department D2, rest day Saturday), both on shift M; shift N and the reasons PR, AB, RH, JF.
+    Private Sub ArrangeStaff()
+        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S1", "Societe Un")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "Production")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D2", "Qualité")
+        Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V1", "Atelier", "D1")
+        Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V2", "Contrôle", "D2")
+        Execute("Insert into TblShift(COD_SHIFT,LIB_SHIFT,ENT01,SRT01) values(?,?,?,?)", "M", "Matin", "08:00", "17:00")
+        Execute("Insert into TblShift(COD_SHIFT,LIB_SHIFT,ENT01,SRT01) values(?,?,?,?)", "N", "Nuit", "22:00", "06:00")
+        For Each m In {({"PR", "Présent"}), ({"AB", "Absence"}), ({"RH", "Repos hebdomadaire"}), ({"JF", "Jour férié"})}
+            Execute("Insert into TblMotifs(COD_MOTIF,LIB_MOTIF,DEDUCTIBLE) values(?,?,?)", m(0), m(1), "Non")
+        Next
+        Dim pers = "Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,cod_dep,cod_srv,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?,?,?)"
+        Execute(pers, "S1", "001", "1", "ALI", "D1", "V1", "M", "Oui", "Dimanche")
+        Execute(pers, "S1", "002", "2", "BEN", "D2", "V2", "M", "Oui", "Samedi")
+        MySettings.Default.matricule_length = 3
+    End Sub
+
+    ' Calendar days of 5 and 6 February 2024 (day codes 2024036, 2024037).
+    Private Sub ArrangeCalendar(ParamArray days()() As String)
+        For Each d In days
+            Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)", "S1", d(0), d(1), d(2), "M", CInt(d(3)))
+        Next
+    End Sub
+
+    Private Sub Punch(badge As String, day As String, time As String, Optional source As String = "A")
+        Dim d = CDate(day)
+        Execute("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)", "S1", badge, day, time, "1", CInt(d.Year & d.DayOfYear.ToString("000")), source)
+    End Sub
+
+    Private Function Motif(mat As String, codJour As Integer) As String
+        Return CStr(Query("select COD_MOTIF from TblCalendar where cod_soc=? and mat_pers=? and cod_jour=?", "S1", mat, codJour).Single())
+    End Function
+
+    ''' <summary>The next message box whose text starts so is answered with the result.</summary>
+    Private Shared Sub AnswerMessage(start As String, result As DialogResult)
+        WhenShown(Function(f)
+                      If f.GetType().Name <> "MessageBoxForm" Then Return False
+                      Dim field = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                      If Not CStr(field.GetValue(f)).StartsWith(start) Then Return False
+                      f.DialogResult = result
+                      Return True
+                  End Function)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the script on the next modal T once its handler has returned, inside T's own message loop,
+    ''' so that the dialogs the script opens are answered too; closes T at the end.
+    ''' </summary>
+    Private Shared Sub WhenShownRun(Of T As Form)(script As Action(Of T))
+        WhenShown(Of T)(Sub(f) f.BeginInvoke(New Action(Sub()
+                                                             Try
+                                                                 script(f)
+                                                             Catch ex As Exception
+                                                                 If Failure Is Nothing Then Failure = ex
+                                                             Finally
+                                                                 If f.Visible Then f.Close()
+                                                             End Try
+                                                         End Sub)))
+    End Sub
+
+    Friend Shared Sub Trace(t As String)
+        File.AppendAllText("/tmp/i9-trace.log", DateTime.Now.ToString("HH:mm:ss.fff") & " " & t & vbLf)
+    End Sub
+
+    Private Shared Sub ClickLater(f As Form, button As Control)
+        f.BeginInvoke(New Action(Sub() StartTests.Click(button)))
+    End Sub
+
+    Private Shared Sub ThrowScriptFailure()
+        Dim ex = Failure
+        Failure = Nothing
+        If ex IsNot Nothing Then ExceptionDispatchInfo.Capture(ex).Throw()
+    End Sub
+
+    ''' <summary>Logs in as admin, as a user starts; the menus of platform 0 are then enabled (MainMenu_Load).</summary>
+    Private Shared Function OpenMainMenu(Optional calendarPrompt As Boolean = True) As MainMenu
+        Dim login = Forms.LoginForm
+        login.Show()
+        WaitFor(Function() login.CmbUsername.Items.Count > 0, 5)
+        login.CmbUsername.Text = "admin"
+        login.PasswordTextBox.Text = "ADMIN"
+        Trace("login shown")
+        StartTests.Click(login.CmdOK)
+        Trace("ok clicked")
+        Assert.That(WaitFor(Function() Forms.MainMenu.Visible, 10), "main window shown")
+        Trace("mm visible")
+        If calendarPrompt Then WaitFor(Function() Messages.Any(Function(m) m.StartsWith("Calendrier manqué")), 5)
+        Return Forms.MainMenu
+    End Function
+
+    Private Shared Sub SelectRow(combo As ComboBox, column As String, value As String)
+        combo.SelectedIndex = combo.Items.Cast(Of DataRowView).ToList().FindIndex(Function(r) CStr(r(column)) = value)
+    End Sub
+
+    <Test>
+    Public Sub InitialisingTheCalendarGivesEachPersonRestDaysAndHolidaysOnceAndRemovesTheYear()
+        ArrangeStaff()
+        Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?)", "S1", "003", "3", "DAN", "M", "Oui", "Lundi")
+        ArrangeCalendar({"003", "01/01/2024", "PR", "2024001"}, {"003", "01/01/2025", "PR", "2025001"})
+        Execute("Insert into TblFeries(COD_FERIE,ANNEE,LIB_FERIE,JOUR,cod_jour) values(?,?,?,?,?)", "NA", "2024", "Nouvel an", "01/01/2024", 2024001)
+        Execute("Insert into TblFeries(COD_FERIE,ANNEE,LIB_FERIE,JOUR,cod_jour) values(?,?,?,?,?)", "NO", "2024", "Noël", "25/12/2024", 2024360)
+        Dim listed As String() = Nothing, again As String() = Nothing
+        Dim initialAllowed = True
+        AnswerMessage("Êtes-vous sûr que vous voulez initialiser", DialogResult.Yes)
+        AnswerMessage("Êtes-vous sûr que vous voulez supprimer", DialogResult.Yes)
+        WhenShownRun(Of FrmInitialCalendar)(
+            Sub(f)
+                Trace("script start")
+                f.TxtYear.Value = 2024
+                f.CmbMonth.SelectedIndex = 11
+                StartTests.Click(f.BtnCheck)
+                listed = f.LVPers.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " " & i.SubItems(3).Text).ToArray()
+                Trace("checked " & String.Join(",", listed))
+                StartTests.Click(f.BtnInitial)
+                Trace("initial clicked")
+                Assert.That(WaitFor(Function() Not f.BackgroundWorker1.IsBusy AndAlso f.ProgressInsert.Value = 100, 60), "initialisation ends")
+                StartTests.Click(f.BtnCheck)
+                again = f.LVPers.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+                initialAllowed = f.BtnInitial.Enabled
+                ' What was made for 2024 is looked at before the year is removed.
+                Assert.That(Query("select count(*) from TblCalendar where mat_pers=? and COD_SHIFT=?", "001", "M")(0), [Is].EqualTo(32), "1-31 December and 1 January")
+                Assert.That({Motif("001", 2024336), Motif("002", 2024336), Motif("001", 2024342), Motif("002", 2024342)}, [Is].EqualTo({"RH", "PR", "PR", "RH"}), "Sunday 1 and Saturday 7 December")
+                Assert.That({Motif("001", 2024360), Motif("002", 2024360), Motif("001", 2024001), Motif("002", 2024001)}, [Is].EqualTo({"JF", "JF", "JF", "JF"}), "holidays")
+                StartTests.Click(f.BtnDeleteCalender)
+            End Sub)
+        Trace("start")
+        Dim mm = OpenMainMenu()
+        Trace("menu open " & String.Join("|", Messages))
+        mm.ToolStripMenuItem2.PerformClick()
+        ThrowScriptFailure()
+        Assert.That(listed, [Is].EqualTo({"001 Dimanche", "002 Samedi"}), "DAN already has 2024")
+        Assert.That(again, [Is].Empty)
+        Assert.That(initialAllowed, [Is].False, "nothing left to initialise")
+        Assert.That(Messages, Does.Contain("Calendrier supprimé avec succès"))
+        Assert.That(Query("select cod_jour from TblCalendar"), [Is].EqualTo({2025001}))
+    End Sub
+End Class
