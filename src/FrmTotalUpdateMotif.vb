@@ -60,7 +60,8 @@ Public Class FrmTotalUpdateMotif
         Me.TblMotifsTableAdapter.Fill(Me.EnrollPntDataSet.TblMotifs)
     End Sub
 
-    Private Sub CmbMotif_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbMotif.TextChanged
+    ' SelectedIndexChanged too: Mono raises no TextChanged when a DropDownList's selection changes.
+    Private Sub CmbMotif_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbMotif.TextChanged, CmbMotif.SelectedIndexChanged
         ' An empty string equals Nothing here, so Valider stays disabled when no reason is shown.
         If CmbMotif.Text <> Nothing Then
             BtnValider.Enabled = True

@@ -73,7 +73,8 @@ Public Class FrmTotalUpdateShift
 
     End Sub
 
-    Private Sub CmbShift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbShift.TextChanged
+    ' SelectedIndexChanged too: Mono raises no TextChanged when a DropDownList's selection changes.
+    Private Sub CmbShift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbShift.TextChanged, CmbShift.SelectedIndexChanged
         ' VB compares Nothing to a String as empty, so only non-empty text enables the button.
         If CmbShift.Text <> Nothing Then
             BtnValider.Enabled = True

@@ -106,6 +106,16 @@ Public Class AttendanceTests
         Return Forms.MainMenu
     End Function
 
+    Private Shared Function GridText(grid As DataGridView, ParamArray columns() As Integer) As String()
+        Dim rows As New List(Of String)
+        For i = 0 To grid.Rows.Count - 1
+            Trace("row " & i)
+            Dim r = grid.Rows(i)
+            rows.Add(String.Join(" ", columns.Select(Function(c) Convert.ToString(r.Cells(c).Value))))
+        Next
+        Return rows.ToArray()
+    End Function
+
     Private Shared Sub SelectRow(combo As ComboBox, column As String, value As String)
         combo.SelectedIndex = combo.Items.Cast(Of DataRowView).ToList().FindIndex(Function(r) CStr(r(column)) = value)
     End Sub
@@ -151,5 +161,91 @@ Public Class AttendanceTests
         Assert.That(initialAllowed, [Is].False, "nothing left to initialise")
         Assert.That(Messages, Does.Contain("Calendrier supprimé avec succès"))
         Assert.That(Query("select cod_jour from TblCalendar"), [Is].EqualTo({2025001}))
+    End Sub
+    <Test>
+    Public Sub AtStartAYearWithoutCalendarIsOfferedForInitialisationAndAYearWithOneIsNot()
+        ArrangeStaff()
+        Dim year = 0D
+        Dim listed As String() = Nothing
+        AnswerMessage("Calendrier manqué pour l'année actuelle", DialogResult.Yes)
+        WhenShownRun(Of FrmInitialCalendar)(
+            Sub(f)
+                year = f.TxtYear.Value
+                StartTests.Click(f.BtnCheck)
+                listed = f.LVPers.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+            End Sub)
+        Dim mm = OpenMainMenu()
+        Assert.That(WaitFor(Function() listed IsNot Nothing, 10), "initialisation opened")
+        ThrowScriptFailure()
+        Assert.That(year, [Is].EqualTo(Today.Year))
+        Assert.That(listed, [Is].EqualTo({"001", "002"}))
+        ArrangeCalendar({"001", "01/01/" & Today.Year, "PR", Today.Year & "001"})
+        Messages.Clear()
+        GetType(MainMenu).GetMethod("MainMenu_Shown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(mm, {mm, EventArgs.Empty})
+        Application.DoEvents()
+        Assert.That(Messages, [Is].Empty)
+    End Sub
+    <Test>
+    Public Sub PresencesOfADepartmentGetANewReasonAndShiftForEveryListedDay()
+        ArrangeStaff()
+        ArrangeCalendar({"001", "05/02/2024", "PR", "2024036"}, {"001", "06/02/2024", "PR", "2024037"},
+                        {"002", "05/02/2024", "PR", "2024036"}, {"002", "06/02/2024", "PR", "2024037"})
+        Dim listed As String() = Nothing
+        Dim motifReady = False, shiftReady = False
+        WhenShownRun(Of FrmUpdatePresence)(
+            Sub(f)
+                f.CheckBox1.Checked = False
+                Trace("P1")
+                f.CheckBox2.Checked = False
+                Trace("P2")
+                SelectRow(f.CmbDepartement, "cod_dep", "D1")
+                Trace("P3")
+                f.DTP1.Value = New Date(2024, 2, 6)
+                Trace("P4")
+                f.DTP2.Value = New Date(2024, 2, 5)
+                Trace("P5")
+                StartTests.Click(f.BtnSearch)
+                Trace("P6")
+                f.DTP1.Value = New Date(2024, 2, 5)
+                f.DTP2.Value = New Date(2024, 2, 6)
+                Trace("P7")
+                StartTests.Click(f.BtnSearch)
+                Trace("P8")
+                f.CheckBox2.Checked = True
+                Trace("P9")
+                StartTests.Click(f.BtnSearch)
+                Trace("P10")
+                listed = GridText(f.V_CALENDARDataGridView, 0, 4, 5)
+                Trace("P11")
+                WhenShown(Of FrmTotalUpdateMotif)(Sub(m)
+                                                      Trace("before: text=" & m.CmbMotif.Text & " idx=" & m.CmbMotif.SelectedIndex & " en=" & m.BtnValider.Enabled & " items=" & m.CmbMotif.Items.Count)
+                                                      SelectRow(m.CmbMotif, "COD_MOTIF", "AB")
+                                                      Trace("after: text=" & m.CmbMotif.Text & " idx=" & m.CmbMotif.SelectedIndex & " en=" & m.BtnValider.Enabled & " tag=" & Convert.ToString(m.CmbMotif.Tag))
+                                                      motifReady = m.BtnValider.Enabled
+                                                      StartTests.Click(m.BtnValider)
+                                                  End Sub)
+                StartTests.Click(f.BtnMotif)
+                Trace("P12")
+                WhenShown(Of FrmTotalUpdateShift)(Sub(m)
+                                                      SelectRow(m.CmbShift, "COD_SHIFT", "N")
+                                                      shiftReady = m.BtnValider.Enabled
+                                                      StartTests.Click(m.BtnValider)
+                                                  End Sub)
+                StartTests.Click(f.BtnShift)
+                Trace("P13")
+                Assert.That(f.BtnSave.Enabled, "changes to save")
+                Trace("P14")
+                StartTests.Click(f.BtnSave)
+                Trace("P15")
+            End Sub)
+        OpenMainMenu().ToolStripMenuItem22.PerformClick()
+        ThrowScriptFailure()
+        Assert.That(Messages, Does.Contain("Vérifier la date"))
+        Assert.That(Messages, Does.Contain("Svp sélectionner un service"))
+        Assert.That(listed, [Is].EqualTo({"001 2024036 PR", "001 2024037 PR"}), "ALI's days in D1")
+        Assert.That(motifReady And shiftReady, "Valider enabled once a reason / shift is picked")
+        Assert.That(Messages, Does.Contain("Mise à jour effectuée avec succès (4 modification(s))"))
+        Assert.That(Query("select COD_MOTIF from TblCalendar order by mat_pers, cod_jour"), [Is].EqualTo({"AB", "AB", "PR", "PR"}))
+        Assert.That(Query("select COD_SHIFT from TblCalendar order by mat_pers, cod_jour"), [Is].EqualTo({"N", "N", "M", "M"}))
     End Sub
 End Class
