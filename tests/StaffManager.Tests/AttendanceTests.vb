@@ -248,4 +248,96 @@ Public Class AttendanceTests
         Assert.That(Query("select COD_MOTIF from TblCalendar order by mat_pers, cod_jour"), [Is].EqualTo({"AB", "AB", "PR", "PR"}))
         Assert.That(Query("select COD_SHIFT from TblCalendar order by mat_pers, cod_jour"), [Is].EqualTo({"N", "N", "M", "M"}))
     End Sub
+    <Test>
+    Public Sub ValidationMarksPresentDaysWithoutClockInAbsentAndAbsentDaysWithClockInsPresent()
+        ArrangeStaff()
+        ArrangeCalendar({"001", "05/02/2024", "PR", "2024036"}, {"001", "06/02/2024", "PR", "2024037"},
+                        {"002", "05/02/2024", "PR", "2024036"}, {"002", "06/02/2024", "AB", "2024037"})
+        Punch("1", "05/02/2024", "08:00")
+        Punch("1", "05/02/2024", "17:00")
+        Punch("2", "05/02/2024", "08:10")
+        Punch("2", "06/02/2024", "08:05")
+        Dim listed As String() = Nothing
+        AnswerMessage("Valider 2 jour(s)", DialogResult.Yes)
+        WhenShownRun(Of FrmValidationPnt)(
+            Sub(f)
+                f.DTP1.Value = New Date(2024, 2, 5)
+                f.DTP2.Value = New Date(2024, 2, 6)
+                SelectRow(f.CmbMotif, "COD_MOTIF", "PR")
+                StartTests.Click(f.BtnCheck)
+                SelectRow(f.CmbMotif, "COD_MOTIF", "AB")
+                StartTests.Click(f.BtnCheck)
+                listed = f.LvValidation.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " " & i.SubItems(2).Text & " " & i.SubItems(3).Text & " " & i.SubItems(4).Text & ">" & i.SubItems(5).Text).ToArray()
+                StartTests.Click(f.BtnValider)
+            End Sub)
+        OpenMainMenu().ToolStripMenuItem24.PerformClick()
+        ThrowScriptFailure()
+        Assert.That(Messages, Does.Contain("Svp sélectionner un motif d'absence"))
+        Assert.That(listed, [Is].EqualTo({"001 06/02/2024 0 PR>AB", "002 06/02/2024 1 AB>PR"}))
+        Assert.That(Messages, Does.Contain("2 jour(s) validé(s) avec succès"))
+        Assert.That(Query("select COD_MOTIF from TblCalendar order by mat_pers, cod_jour"), [Is].EqualTo({"PR", "AB", "PR", "PR"}))
+    End Sub
+    ''' <summary>
+    ''' An attendance database (src/Database/Attendance.sql) with badges 1, 2 and 99 (unknown here) and
+    ''' their clock-ins, written through the program's OleDb replacement.
+    ''' </summary>
+    Private Function MakeAttendanceDatabase() As String
+        Dim dir = New DirectoryInfo(TestContext.CurrentContext.TestDirectory)
+        While Not File.Exists(Path.Combine(dir.FullName, "src", "Database", "Attendance.sql"))
+            dir = dir.Parent
+        End While
+        Dim mdb = Path.Combine(Folder, "att2000.mdb")
+        Using con As New SqliteConnection("Data Source=" & mdb), schema = con.CreateCommand()
+            con.Open()
+            schema.CommandText = File.ReadAllText(Path.Combine(dir.FullName, "src", "Database", "Attendance.sql"))
+            schema.ExecuteNonQuery()
+        End Using
+        MySettings.Default.str_mdb_att = mdb
+        ClassCon.EstablishConnection_Mdb()
+        Dim cmd = ClassCon.mycommandMdb
+        cmd.Connection = ClassCon.sqlconMdb
+        For Each u In {({"1", "1"}), ({"2", "2"}), ({"3", "99"})}
+            cmd.CommandText = "insert into USERINFO(USERID,Badgenumber) values(?,?)"
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("?", CInt(u(0)))
+            cmd.Parameters.AddWithValue("?", u(1))
+            cmd.ExecuteNonQuery()
+        Next
+        For Each c In {({"1", "05/02/2024 08:00:00"}), ({"1", "05/02/2024 17:00:00"}), ({"2", "05/02/2024 08:10:00"}), ({"2", "06/02/2024 08:05:00"}),
+                       ({"3", "05/02/2024 09:00:00"}), ({"1", "07/02/2024 08:00:00"})}
+            cmd.CommandText = "insert into CHECKINOUT(USERID,CHECKTIME) values(?,?)"
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("?", CInt(c(0)))
+            cmd.Parameters.AddWithValue("?", CDate(c(1)))
+            cmd.ExecuteNonQuery()
+        Next
+        cmd.Parameters.Clear()
+        ClassCon.sqlconMdb.Close()
+        Return mdb
+    End Function
+
+    <Test>
+    Public Sub FeedingTakesTheKnownBadgesClockInsOfThePeriodOnce()
+        ArrangeStaff()
+        Dim mdb = MakeAttendanceDatabase()
+        AnswerMessage("Le nombre des lignes de pointages dans la base de données est 5.", DialogResult.Yes)
+        AnswerMessage("Le nombre des lignes de pointages dans la base de données est 5.", DialogResult.Yes)
+        WhenShownRun(Of FrmAlimentationDB)(
+            Sub(f)
+                f.TxtFilename.Text = Path.Combine(Folder, "absent.mdb")
+                StartTests.Click(f.BtnValider)
+                f.TxtFilename.Text = mdb
+                f.DTP1.Value = New Date(2024, 2, 5)
+                f.DTP2.Value = New Date(2024, 2, 6)
+                StartTests.Click(f.BtnValider)
+                StartTests.Click(f.BtnValider)
+            End Sub)
+        OpenMainMenu().ToolStripMenuItem21.PerformClick()
+        ThrowScriptFailure()
+        Assert.That(Messages, Does.Contain("Svp sélectionner un fichier base de données."))
+        Assert.That(Messages, Does.Contain("Alimentation terminée : 4 pointage(s) ajouté(s), 0 déjà existant(s), 1 badge(s) inconnu(s)."))
+        Assert.That(Messages, Does.Contain("Alimentation terminée : 0 pointage(s) ajouté(s), 4 déjà existant(s), 1 badge(s) inconnu(s)."))
+        Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard=? order by cod_jour, heure", "S1", "I"), [Is].EqualTo({"1", "2", "1", "2"}))
+        Assert.That(Query("select Format(heure, 'hh:mm') from TblPointages where cod_jour=? order by heure", 2024037), [Is].EqualTo({"08:05"}))
+    End Sub
 End Class
