@@ -33,7 +33,7 @@ Public Class AttendanceTests
         MySettings.Default.matricule_length = 3
     End Sub
 
-    ' Calendar days of 5 and 6 February 2024 (day codes 2024036, 2024037).
+    ' Calendar rows of S1 on shift M: matricule, day, reason, day code.
     Private Sub ArrangeCalendar(ParamArray days()() As String)
         For Each d In days
             Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)", "S1", d(0), d(1), d(2), "M", CInt(d(3)))
@@ -76,10 +76,6 @@ Public Class AttendanceTests
                                                          End Sub)))
     End Sub
 
-    Friend Shared Sub Trace(t As String)
-        File.AppendAllText("/tmp/i9-trace.log", DateTime.Now.ToString("HH:mm:ss.fff") & " " & t & vbLf)
-    End Sub
-
     Private Shared Sub ClickLater(f As Form, button As Control)
         f.BeginInvoke(New Action(Sub() StartTests.Click(button)))
     End Sub
@@ -91,25 +87,23 @@ Public Class AttendanceTests
     End Sub
 
     ''' <summary>Logs in as admin, as a user starts; the menus of platform 0 are then enabled (MainMenu_Load).</summary>
-    Private Shared Function OpenMainMenu(Optional calendarPrompt As Boolean = True) As MainMenu
+    Private Shared Function OpenMainMenu() As MainMenu
         Dim login = Forms.LoginForm
         login.Show()
         WaitFor(Function() login.CmbUsername.Items.Count > 0, 5)
         login.CmbUsername.Text = "admin"
         login.PasswordTextBox.Text = "ADMIN"
-        Trace("login shown")
         StartTests.Click(login.CmdOK)
-        Trace("ok clicked")
         Assert.That(WaitFor(Function() Forms.MainMenu.Visible, 10), "main window shown")
-        Trace("mm visible")
-        If calendarPrompt Then WaitFor(Function() Messages.Any(Function(m) m.StartsWith("Calendrier manqué")), 5)
+        ' The data of these tests has no calendar for this year, so MainMenu_Shown asks first.
+        WaitFor(Function() Messages.Any(Function(m) m.StartsWith("Calendrier manqué")), 5)
         Return Forms.MainMenu
     End Function
 
+    ''' <summary>Each grid row as the texts of the columns, space-separated.</summary>
     Private Shared Function GridText(grid As DataGridView, ParamArray columns() As Integer) As String()
         Dim rows As New List(Of String)
         For i = 0 To grid.Rows.Count - 1
-            Trace("row " & i)
             Dim r = grid.Rows(i)
             rows.Add(String.Join(" ", columns.Select(Function(c) Convert.ToString(r.Cells(c).Value))))
         Next
@@ -133,14 +127,11 @@ Public Class AttendanceTests
         AnswerMessage("Êtes-vous sûr que vous voulez supprimer", DialogResult.Yes)
         WhenShownRun(Of FrmInitialCalendar)(
             Sub(f)
-                Trace("script start")
                 f.TxtYear.Value = 2024
                 f.CmbMonth.SelectedIndex = 11
                 StartTests.Click(f.BtnCheck)
                 listed = f.LVPers.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " " & i.SubItems(3).Text).ToArray()
-                Trace("checked " & String.Join(",", listed))
                 StartTests.Click(f.BtnInitial)
-                Trace("initial clicked")
                 Assert.That(WaitFor(Function() Not f.BackgroundWorker1.IsBusy AndAlso f.ProgressInsert.Value = 100, 60), "initialisation ends")
                 StartTests.Click(f.BtnCheck)
                 again = f.LVPers.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
@@ -151,10 +142,7 @@ Public Class AttendanceTests
                 Assert.That({Motif("001", 2024360), Motif("002", 2024360), Motif("001", 2024001), Motif("002", 2024001)}, [Is].EqualTo({"JF", "JF", "JF", "JF"}), "holidays")
                 StartTests.Click(f.BtnDeleteCalender)
             End Sub)
-        Trace("start")
-        Dim mm = OpenMainMenu()
-        Trace("menu open " & String.Join("|", Messages))
-        mm.ToolStripMenuItem2.PerformClick()
+        OpenMainMenu().ToolStripMenuItem2.PerformClick()
         ThrowScriptFailure()
         Assert.That(listed, [Is].EqualTo({"001 Dimanche", "002 Samedi"}), "DAN already has 2024")
         Assert.That(again, [Is].Empty)
@@ -195,48 +183,31 @@ Public Class AttendanceTests
         WhenShownRun(Of FrmUpdatePresence)(
             Sub(f)
                 f.CheckBox1.Checked = False
-                Trace("P1")
                 f.CheckBox2.Checked = False
-                Trace("P2")
                 SelectRow(f.CmbDepartement, "cod_dep", "D1")
-                Trace("P3")
                 f.DTP1.Value = New Date(2024, 2, 6)
-                Trace("P4")
                 f.DTP2.Value = New Date(2024, 2, 5)
-                Trace("P5")
                 StartTests.Click(f.BtnSearch)
-                Trace("P6")
                 f.DTP1.Value = New Date(2024, 2, 5)
                 f.DTP2.Value = New Date(2024, 2, 6)
-                Trace("P7")
                 StartTests.Click(f.BtnSearch)
-                Trace("P8")
                 f.CheckBox2.Checked = True
-                Trace("P9")
                 StartTests.Click(f.BtnSearch)
-                Trace("P10")
                 listed = GridText(f.V_CALENDARDataGridView, 0, 4, 5)
-                Trace("P11")
                 WhenShown(Of FrmTotalUpdateMotif)(Sub(m)
-                                                      Trace("before: text=" & m.CmbMotif.Text & " idx=" & m.CmbMotif.SelectedIndex & " en=" & m.BtnValider.Enabled & " items=" & m.CmbMotif.Items.Count)
                                                       SelectRow(m.CmbMotif, "COD_MOTIF", "AB")
-                                                      Trace("after: text=" & m.CmbMotif.Text & " idx=" & m.CmbMotif.SelectedIndex & " en=" & m.BtnValider.Enabled & " tag=" & Convert.ToString(m.CmbMotif.Tag))
                                                       motifReady = m.BtnValider.Enabled
                                                       StartTests.Click(m.BtnValider)
                                                   End Sub)
                 StartTests.Click(f.BtnMotif)
-                Trace("P12")
                 WhenShown(Of FrmTotalUpdateShift)(Sub(m)
                                                       SelectRow(m.CmbShift, "COD_SHIFT", "N")
                                                       shiftReady = m.BtnValider.Enabled
                                                       StartTests.Click(m.BtnValider)
                                                   End Sub)
                 StartTests.Click(f.BtnShift)
-                Trace("P13")
                 Assert.That(f.BtnSave.Enabled, "changes to save")
-                Trace("P14")
                 StartTests.Click(f.BtnSave)
-                Trace("P15")
             End Sub)
         OpenMainMenu().ToolStripMenuItem22.PerformClick()
         ThrowScriptFailure()
@@ -339,5 +310,60 @@ Public Class AttendanceTests
         Assert.That(Messages, Does.Contain("Alimentation terminée : 0 pointage(s) ajouté(s), 4 déjà existant(s), 1 badge(s) inconnu(s)."))
         Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard=? order by cod_jour, heure", "S1", "I"), [Is].EqualTo({"1", "2", "1", "2"}))
         Assert.That(Query("select Format(heure, 'hh:mm') from TblPointages where cod_jour=? order by heure", 2024037), [Is].EqualTo({"08:05"}))
+    End Sub
+    <Test>
+    Public Sub ManualClockInsAreAddedEditedFoundBySourceAndDeletedAfterThePassword()
+        ArrangeStaff()
+        Punch("1", "05/02/2024", "08:00")
+        Punch("1", "05/02/2024", "17:00")
+        Punch("2", "05/02/2024", "08:10")
+        Dim all As String() = Nothing, manual As String() = Nothing, edited As String() = Nothing
+        Dim left = -1
+        WhenShown(Of FrmConnection)(Sub(c)
+                                        c.TxtPassword.Text = "admin"
+                                        StartTests.Click(c.BtnValider)
+                                    End Sub)
+        WhenShownRun(Of FrmManualPnt)(
+            Sub(f)
+                SelectRow(f.CmbPersonnel, "mat_pers", "001")
+                f.DTP1.Value = New Date(2024, 2, 6)
+                f.DTP2.Value = New Date(2024, 2, 5)
+                StartTests.Click(f.BtnSearch)
+                f.DTP1.Value = New Date(2024, 2, 5)
+                f.DTP2.Value = New Date(2024, 2, 6)
+                AnswerMessage("Êtes-vous sûr que vous voulez enregistrer", DialogResult.Yes)
+                WhenShown(Of FrmSaveManualPnt)(Sub(m)
+                                                   m.DTP1.Value = New Date(2024, 2, 6)
+                                                   m.TxtTime1.Value = New Date(2024, 2, 6, 8, 20, 0)
+                                                   ClickLater(m, m.CmdSave)
+                                               End Sub)
+                StartTests.Click(f.BtnAdd)
+                StartTests.Click(f.BtnSearch)
+                all = GridText(f.V_POINTAGEDataGridView, 1, 5, 6)
+                f.CmbMouchard.SelectedIndex = 2
+                StartTests.Click(f.BtnSearch)
+                manual = GridText(f.V_POINTAGEDataGridView, 1, 5, 6)
+                AnswerMessage("Êtes-vous sûr que vous voulez enregistrer", DialogResult.Yes)
+                WhenShown(Of FrmSaveManualPnt)(Sub(m)
+                                                   m.TxtTime1.Value = New Date(2024, 2, 6, 8, 30, 0)
+                                                   ClickLater(m, m.CmdSave)
+                                               End Sub)
+                StartTests.Click(f.BtnEdit)
+                edited = Query("select Format(heure, 'hh:mm') from TblPointages where mouchard=?", "M").Cast(Of String).ToArray()
+                AnswerMessage("Êtes-vous sûr que vous voulez supprimer le pointage", DialogResult.Yes)
+                StartTests.Click(f.BtnDelete)
+                left = f.V_POINTAGEDataGridView.Rows.Count
+            End Sub)
+        OpenMainMenu().ToolStripMenuItem23.PerformClick()
+        ThrowScriptFailure()
+        Assert.That(Messages, Does.Contain("Vérifier la date"))
+        Assert.That(all, [Is].EqualTo({"1 2024036 A", "1 2024036 A", "1 2024037 M"}), "ALI's clock-ins, BEN's not")
+        Assert.That(manual, [Is].EqualTo({"1 2024037 M"}))
+        Assert.That(Messages, Does.Contain("Pointage ajouté avec succès"))
+        Assert.That(edited, [Is].EqualTo({"08:30"}))
+        Assert.That(Messages, Does.Contain("Pointage modifié avec succès"))
+        Assert.That(left, [Is].EqualTo(0))
+        Assert.That(Query("select count(*) from TblPointages where mouchard=?", "M")(0), [Is].EqualTo(0))
+        Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(3))
     End Sub
 End Class
