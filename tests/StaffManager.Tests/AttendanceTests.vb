@@ -319,10 +319,13 @@ Public Class AttendanceTests
         Punch("2", "05/02/2024", "08:10")
         Dim all As String() = Nothing, manual As String() = Nothing, edited As String() = Nothing
         Dim left = -1
-        WhenShown(Of FrmConnection)(Sub(c)
-                                        c.TxtPassword.Text = "admin"
-                                        StartTests.Click(c.BtnValider)
-                                    End Sub)
+        WhenShownRun(Of FrmConnection)(
+            Sub(c)
+                c.TxtPassword.Text = "secret"
+                StartTests.Click(c.BtnValider)
+                c.TxtPassword.Text = "admin"
+                StartTests.Click(c.BtnValider)
+            End Sub)
         WhenShownRun(Of FrmManualPnt)(
             Sub(f)
                 SelectRow(f.CmbPersonnel, "mat_pers", "001")
@@ -356,6 +359,7 @@ Public Class AttendanceTests
             End Sub)
         OpenMainMenu().ToolStripMenuItem23.PerformClick()
         ThrowScriptFailure()
+        Assert.That(Messages, Does.Contain("Verifier le mot de passe"))
         Assert.That(Messages, Does.Contain("Vérifier la date"))
         Assert.That(all, [Is].EqualTo({"1 2024036 A", "1 2024036 A", "1 2024037 M"}), "ALI's clock-ins, BEN's not")
         Assert.That(manual, [Is].EqualTo({"1 2024037 M"}))
