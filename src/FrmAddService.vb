@@ -10,7 +10,7 @@ Public Class FrmAddService
         ElseIf FrmPointagesBrut.Visible Then
             TblServicesBindingSource.Filter = "cod_dep = " & FrmPointagesBrut.CmbDepartement.Tag & " and cod_soc='" & FrmPointagesBrut.CmbCompany.Tag & "'"
         ElseIf FrmUpdatePresence.Visible Then
-            TblServicesBindingSource.Filter = "cod_dep = " & FrmUpdatePresence.CmbDepartement.Tag & " and cod_soc='" & FrmUpdatePresence.CmbCompany.Tag & "'"
+            TblServicesBindingSource.Filter = "cod_dep = '" & FrmUpdatePresence.CmbDepartement.Tag & "' and cod_soc='" & FrmUpdatePresence.CmbCompany.Tag & "'"
         ElseIf FrmFilterReportBordereauMensuel.Visible Then
             TblServicesBindingSource.Filter = "cod_dep = " & FrmFilterReportBordereauMensuel.CmbDepartement.Tag & " and cod_soc='" & FrmFilterReportBordereauMensuel.CmbCompany.Tag & "'"
         ElseIf FrmFilterReportRecapMensuel.Visible Then

@@ -174,7 +174,7 @@ Public Class AttendanceTests
         Assert.That(Messages, [Is].Empty)
     End Sub
     <Test>
-    Public Sub PresencesOfADepartmentGetANewReasonAndShiftForEveryListedDay()
+    Public Sub PresencesOfAServiceGetANewReasonAndShiftForEveryListedDay()
         ArrangeStaff()
         ArrangeCalendar({"001", "05/02/2024", "PR", "2024036"}, {"001", "06/02/2024", "PR", "2024037"},
                         {"002", "05/02/2024", "PR", "2024036"}, {"002", "06/02/2024", "PR", "2024037"})
@@ -191,7 +191,14 @@ Public Class AttendanceTests
                 f.DTP1.Value = New Date(2024, 2, 5)
                 f.DTP2.Value = New Date(2024, 2, 6)
                 StartTests.Click(f.BtnSearch)
-                f.CheckBox2.Checked = True
+                Dim services As String() = Nothing
+                WhenShown(Of FrmAddService)(Sub(a)
+                                                services = GridText(a.TblServicesDataGridView, 0, 1)
+                                                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(a.TblServicesDataGridView, {EventArgs.Empty})
+                                            End Sub)
+                StartTests.Click(f.BtnService)
+                Assert.That(services, [Is].EqualTo({"V1 Atelier"}), "D1's services")
+                Assert.That(f.BtnService.Text, [Is].EqualTo("Atelier"))
                 StartTests.Click(f.BtnSearch)
                 listed = GridText(f.V_CALENDARDataGridView, 0, 4, 5)
                 WhenShown(Of FrmTotalUpdateMotif)(Sub(m)
@@ -213,7 +220,7 @@ Public Class AttendanceTests
         ThrowScriptFailure()
         Assert.That(Messages, Does.Contain("Vérifier la date"))
         Assert.That(Messages, Does.Contain("Svp sélectionner un service"))
-        Assert.That(listed, [Is].EqualTo({"001 2024036 PR", "001 2024037 PR"}), "ALI's days in D1")
+        Assert.That(listed, [Is].EqualTo({"001 2024036 PR", "001 2024037 PR"}), "ALI's days in service V1")
         Assert.That(motifReady And shiftReady, "Valider enabled once a reason / shift is picked")
         Assert.That(Messages, Does.Contain("Mise à jour effectuée avec succès (4 modification(s))"))
         Assert.That(Query("select COD_MOTIF from TblCalendar order by mat_pers, cod_jour"), [Is].EqualTo({"AB", "AB", "PR", "PR"}))
