@@ -150,6 +150,7 @@ Public Class AttendanceTests
         Assert.That(Messages, Does.Contain("Calendrier supprimé avec succès"))
         Assert.That(Query("select cod_jour from TblCalendar"), [Is].EqualTo({2025001}))
     End Sub
+
     <Test>
     Public Sub AtStartAYearWithoutCalendarIsOfferedForInitialisationAndAYearWithOneIsNot()
         ArrangeStaff()
@@ -173,6 +174,7 @@ Public Class AttendanceTests
         Application.DoEvents()
         Assert.That(Messages, [Is].Empty)
     End Sub
+
     <Test>
     Public Sub PresencesOfAServiceGetANewReasonAndShiftForEveryListedDay()
         ArrangeStaff()
@@ -226,6 +228,7 @@ Public Class AttendanceTests
         Assert.That(Query("select COD_MOTIF from TblCalendar order by mat_pers, cod_jour"), [Is].EqualTo({"AB", "AB", "PR", "PR"}))
         Assert.That(Query("select COD_SHIFT from TblCalendar order by mat_pers, cod_jour"), [Is].EqualTo({"N", "N", "M", "M"}))
     End Sub
+
     <Test>
     Public Sub ValidationMarksPresentDaysWithoutClockInAbsentAndAbsentDaysWithClockInsPresent()
         ArrangeStaff()
@@ -318,6 +321,7 @@ Public Class AttendanceTests
         Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard=? order by cod_jour, heure", "S1", "I"), [Is].EqualTo({"1", "2", "1", "2"}))
         Assert.That(Query("select Format(heure, 'hh:mm') from TblPointages where cod_jour=? order by heure", 2024037), [Is].EqualTo({"08:05"}))
     End Sub
+
     <Test>
     Public Sub ManualClockInsAreAddedEditedFoundBySourceAndDeletedAfterThePassword()
         ArrangeStaff()
