@@ -289,7 +289,9 @@ Partial Public Class MainMenu
             Catch ex As Exception
 
             End Try
-            Application.Exit()
+            ' Mono's Application.Exit raises FormClosing again on this form, without the guard
+            ' against re-entry that Windows has, so the exit is asked only once.
+            If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
         End If
     End Sub
 
