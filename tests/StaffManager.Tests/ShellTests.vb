@@ -92,13 +92,24 @@ Public Class ShellTests
     <Test>
     Public Sub ClosingWithoutThePasswordHidesToTheTrayAndTheIconRestores()
         Dim menu = LogIn("admin", "admin")
-        menu.Close()
-        Application.DoEvents()
-        ' Minimized and Maximized are not observable here: Xvfb runs no window manager.
-        Assert.That(menu.Visible And Not menu.IsDisposed, [Is].True, "the window is not closed")
-        Assert.That(menu.ShowInTaskbar, [Is].False)
-        Raise(menu.NotifyIcon1, "OnClick", EventArgs.Empty)
-        Assert.That(menu.ShowInTaskbar, [Is].True)
+        ' Mono recreates the window when ShowInTaskbar changes and leaves it out of OpenForms,
+        ' so the test disposes it itself.
+        Try
+            menu.Close()
+            Application.DoEvents()
+            ' Minimized and Maximized are not observable here: Xvfb runs no window manager.
+            Assert.That(menu.Visible And Not menu.IsDisposed, [Is].True, "the window is not closed")
+            Assert.That(menu.ShowInTaskbar, [Is].False)
+            Dim key = MySettings.Default.product_key
+            MySettings.Default.product_key = Nothing
+            Raise(menu.NotifyIcon1, "OnClick", EventArgs.Empty)
+            Assert.That(menu.ShowInTaskbar, [Is].False, "no restore without a key")
+            MySettings.Default.product_key = key
+            Raise(menu.NotifyIcon1, "OnClick", EventArgs.Empty)
+            Assert.That(menu.ShowInTaskbar, [Is].True)
+        Finally
+            menu.Dispose()
+        End Try
     End Sub
 
     <Test>
