@@ -38,6 +38,7 @@ Public MustInherit Class TestBase
             If Not File.Exists(target) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), target)
         Next
         ClassCon.EstablishConnection()
+        MainMenu.Checker = False
         Messages.Clear()
         Answers.Clear()
         If Watcher Is Nothing Then
@@ -51,6 +52,11 @@ Public MustInherit Class TestBase
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Hide()
             f.Dispose()
+        Next
+        ' Mono leaves a form out of OpenForms once its window is rebuilt (tray): every default instance goes too.
+        For Each field In GetType(MyProject.MyForms).GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
+            Dim f = TryCast(field.GetValue(MyProject.Forms), Form)
+            If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Dispose()
         Next
         Answers.Clear()
         Try
