@@ -1,0 +1,129 @@
+Imports System.IO
+Imports Mono.Data.Sqlite
+Imports StaffManager.My
+
+''' <summary>
+''' HR platforms 1 (Priteno Soft) and 2 (Cedar Systems): the Oracle HR database is the replacement's SQLite
+''' file made from stubs/OracleClient/platformN.sql, opened by the program's own EstablishORAConnection.
+''' </summary>
+<TestFixture>
+Public Class HrPlatformTests
+    Inherits TestBase
+
+    Private Const Platform1Rows As String =
+        "INSERT INTO SOCIETE(COD_SOC,LIB_SOC) VALUES('S1','Société Un');" &
+        "INSERT INTO DEPARTEMENT(COD_SOC,COD_DEP,LIB_DEP,PRD_DEP) VALUES('S1','D1','Production','O');" &
+        "INSERT INTO SERVICE(COD_SOC,COD_SRV,LIB_SRV,COD_DEP,PRD_SRV) VALUES('S1','SV1','Montage','D1','O');" &
+        "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PRN_PERS,SEX_PERS,COD_NAT,ACTIVE,COD_AFF,RETR_TYPE,COD_SF,CHEF_FAM,COD_PAY,COD_DEP,COD_SRV,COD_FONC,COD_QUAL,TAUX_CONGE,COD_STATUT,COD_GRILLE,COD_GRAD,COD_ECH,REGIME)" &
+        " VALUES('S1','000012','BEN ALI','Sami','M','N','O','A','R','C','N','TN','D1','SV1','F','Q',1,'S','G','G',1,'M');" &
+        "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PRN_PERS,SEX_PERS,COD_NAT,ACTIVE,COD_AFF,RETR_TYPE,COD_SF,CHEF_FAM,COD_PAY,COD_DEP,COD_SRV,COD_FONC,COD_QUAL,TAUX_CONGE,COD_STATUT,COD_GRILLE,COD_GRAD,COD_ECH,REGIME)" &
+        " VALUES('S1','000077','PARTI','Omar','M','N','N','A','R','C','N','TN','D1','SV1','F','Q',1,'S','G','G',1,'M');" &
+        "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S1','000012','000901');" &
+        "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S1','000077','000902');"
+
+    Private Const Platform2Rows As String =
+        "INSERT INTO SOCIETE(COD_SOC,LIB_SOC) VALUES('C2','Cèdre');" &
+        "INSERT INTO DEPARTEMENT(COD_SOC,COD_DEPT,LIB_DEPT) VALUES('C2','D1','Atelier');" &
+        "INSERT INTO SERVICE(COD_SOC,COD_SERV,LIB_SERV,COD_DEPT) VALUES('C2','SV1','Coupe','D1');" &
+        "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PREN_PERS,SEXE,COD_DEPT,COD_SERV,COD_REG,ACTIVE) VALUES('C2','000034','HAMDI','Lina','F','D1','SV1','R1','A');" &
+        "INSERT INTO PERS_CARTE(COD_SOC,MAT_PERS,N_CARTE) VALUES('C2','000034',34);"
+
+    ''' <summary>Makes the HR file from the platform's schema and rows, and opens it as the program does at login.</summary>
+    Private Sub OpenHrDatabase(platform As Integer, rows As String)
+        Dim hr = Path.Combine(Folder, "hr.db")
+        Using connection As New SqliteConnection("Data Source=" & hr)
+            connection.Open()
+            Using command = connection.CreateCommand()
+                command.CommandText = If(platform = 0, "", File.ReadAllText(Schema(platform))) & rows
+                If command.CommandText <> "" Then command.ExecuteNonQuery()
+            End Using
+        End Using
+        MySettings.Default.db_server = hr
+        MySettings.Default.plat_form = CStr(platform)
+        ClassCon.EstablishORAConnection()
+    End Sub
+
+    Private Shared Function Schema(platform As Integer) As String
+        Dim dir = Path.GetDirectoryName(GetType(HrPlatformTests).Assembly.Location)
+        While dir IsNot Nothing AndAlso Not File.Exists(Path.Combine(dir, "stubs", "OracleClient", "platform1.sql"))
+            dir = Path.GetDirectoryName(dir)
+        End While
+        Return Path.Combine(dir, "stubs", "OracleClient", "platform" & platform & ".sql")
+    End Function
+
+    Private Shared Function HrQuery(sql As String) As List(Of Object)
+        Dim result As New List(Of Object)
+        Using command As New System.Data.OracleClient.OracleCommand()
+            command.Connection = ClassCon.sqlORA
+            command.CommandText = sql
+            Dim reader = command.ExecuteReader()
+            While reader.Read()
+                result.Add(reader(0))
+            End While
+            reader.Close()
+        End Using
+        Return result
+    End Function
+
+    <TearDown>
+    Public Sub CloseHr()
+        ClassCon.sqlORA.Close()
+    End Sub
+
+    ''' <summary>A terminal device row as FrmDevice saves it, loaded into MainMenu's device list.</summary>
+    Private Sub AddDevice(company As String)
+        Execute("Insert into TblDevices(ID_DEV,LIB_DEV,TYPE_DEV,IP_DEV,PORT_DEV,COLOR_DEV,AUTO_CNX,AUTO_LOGDATA,COD_SOC) values(?,?,?,?,?,?,?,?,?)",
+                1, "Entrée", "TCP/IP", "127.0.0.1", "4370", "255128000", "False", "False", company)
+        Forms.MainMenu.Show()
+        Forms.MainMenu.Load_Devices()
+    End Sub
+
+    <Test>
+    Public Sub ChoosingPriteno_AtLoginOpensTheHrDatabase()
+        OpenHrDatabase(1, Platform1Rows)
+        ClassCon.sqlORA.Close()
+        MySettings.Default.plat_form = "0"
+        Dim login = Forms.LoginForm
+        login.Show()
+        WaitFor(Function() login.CmbUsername.Items.Count > 0, 5)
+        login.CmbPlatform.SelectedIndex = 1
+        Assert.That(ClassCon.sqlORA.State, [Is].EqualTo(ConnectionState.Open))
+        login.CmbUsername.Text = "admin"
+        login.PasswordTextBox.Text = "ADMIN"
+        StartTests.Click(login.CmdOK)
+        Assert.That(WaitFor(Function() Forms.MainMenu.Visible, 10), "main window shown")
+        Assert.That(Forms.MainMenu.LblPlatform.Text, [Is].EqualTo("Priteno Soft"))
+        Assert.That(MySettings.Default.plat_form, [Is].EqualTo("1"))
+        Assert.That(ClassCon.sqlORA.State, [Is].EqualTo(ConnectionState.Open))
+    End Sub
+
+    <Test>
+    Public Sub FrmImportFindsTheCompanyAndWritesPunchesToPointBrut()
+        OpenHrDatabase(1, Platform1Rows)
+        AddDevice("S1")
+        Dim importDir = Path.Combine(Folder, "importDir")
+        Directory.CreateDirectory(importDir)
+        File.WriteAllLines(Path.Combine(importDir, "PNT20240205.log"), {"S1#000012#12#05/02/2024#08:05#Entrée", "S1#000012#12#05/02/2024#17:40#Entrée"})
+        MySettings.Default.str_path_import = importDir
+        Dim dialog = Forms.FrmImport
+        dialog.Show()
+        dialog.TxtImportEmplacement.Text = importDir
+        dialog.TxtCodCmp.Text = "S1"
+        Assert.That(dialog.LblCompany.Text, [Is].EqualTo("Société Un"))
+        dialog.TxtCodCmp.Text = "S9"
+        Assert.That(dialog.LblCompany.Text, [Is].Empty)
+        dialog.TxtCodCmp.Text = "S1"
+        WhenShown(Function(f)
+                      If f.GetType().Name <> "MessageBoxForm" Then Return False
+                      f.DialogResult = DialogResult.Yes
+                      Return True
+                  End Function)
+        StartTests.Click(dialog.BtnValider)
+        Dim menu = Forms.MainMenu
+        Assert.That(WaitFor(Function() Not menu.ImportFromFileBackgroundWorker.IsBusy AndAlso menu.lvLogs.Items.Count = 2, 20))
+        Assert.That(menu.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("BEN ALI Sami"))
+        Assert.That(menu.lvLogs.Items(0).SubItems(4).Text, [Is].EqualTo("Montage"))
+        Assert.That(HrQuery("select HEURE from POINT_BRUT where COD_SOC='S1' and NUM_CARTE='12' and JOUR between '05/02/2024' and '05/02/2024' order by HEURE"),
+                    [Is].EqualTo({"08:05", "17:40"}))
+    End Sub
+End Class
