@@ -126,4 +126,41 @@ Public Class HrPlatformTests
         Assert.That(HrQuery("select HEURE from POINT_BRUT where COD_SOC='S1' and NUM_CARTE='12' and JOUR between '05/02/2024' and '05/02/2024' order by HEURE"),
                     [Is].EqualTo({"08:05", "17:40"}))
     End Sub
+
+    ''' <summary>Imports a terminal's USB .dat file as a user does: the device's menu, then the file dialog.</summary>
+    Private Sub ImportUsbFile(ParamArray lines() As String)
+        Dim dat = Path.Combine(Folder, "1_attlog.dat")
+        File.WriteAllLines(dat, lines)
+        Dim menu = Forms.MainMenu
+        menu.ListDevicesConnection.Items(0).Selected = True
+        GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(menu.CMS, {New ComponentModel.CancelEventArgs()})
+        WhenShown(Function(f)
+                      If f.GetType().Name <> "DialogForm" Then Return False
+                      Dim name = AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                      name.Text = dat
+                      StartTests.Click(CType(f.AcceptButton, Control))
+                      Return True
+                  End Function)
+        menu.CMSGeneralLogDataFromUSB.PerformClick()
+        Assert.That(WaitFor(Function() Not menu.ImportUSBBackgroundWorker.IsBusy AndAlso menu.ToolStrip2.Enabled, 20), "import finished")
+    End Sub
+
+    ''' <summary>A line of a terminal's USB attendance file: badge on 9 columns, then date and time.</summary>
+    Private Shared Function UsbLine(badge As String, stamp As String) As String
+        Return badge.PadLeft(9) & vbTab & stamp & vbTab & "1" & vbTab & "0" & vbTab & "1" & vbTab & "0"
+    End Function
+
+    <Test>
+    Public Sub UsbImportOnCedarFindsTheCardAndWritesPointerInd()
+        OpenHrDatabase(2, Platform2Rows)
+        MySettings.Default.matricule_length = 6
+        AddDevice("C2")
+        ImportUsbFile(UsbLine("34", "2024-02-05 08:05:00"), UsbLine("34", "2024-02-05 17:40:00"))
+        Dim menu = Forms.MainMenu
+        Assert.That(menu.lvLogs.Items.Count, [Is].EqualTo(2))
+        Assert.That(menu.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("HAMDI Lina"))
+        Assert.That(menu.lvLogs.Items(0).SubItems(4).Text, [Is].EqualTo("Coupe"))
+        Assert.That(HrQuery("select H_POINT||':'||MIN_POINT from POINTER_IND where COD_SOC='C2' and MAT_PERS='000034' and DAYS='05' and MONTHS='02' and YEARS='24' and N_CARTE=34 and NAT_POINT is null and ETAT_IND='I' order by H_POINT"),
+                    [Is].EqualTo({"08:05", "17:40"}))
+    End Sub
 End Class
