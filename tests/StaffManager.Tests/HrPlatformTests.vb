@@ -163,4 +163,70 @@ Public Class HrPlatformTests
         Assert.That(HrQuery("select H_POINT||':'||MIN_POINT from POINTER_IND where COD_SOC='C2' and MAT_PERS='000034' and DAYS='05' and MONTHS='02' and YEARS='24' and N_CARTE=34 and NAT_POINT is null and ETAT_IND='I' order by H_POINT"),
                     [Is].EqualTo({"08:05", "17:40"}))
     End Sub
+
+    Private Const Platform1Punches As String =
+        "INSERT INTO POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT) VALUES('S1','12','2024-02-05','08:05','1');" &
+        "INSERT INTO POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT) VALUES('S1','12','2024-02-05','17:40','1');" &
+        "INSERT INTO POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT) VALUES('S1','12','2024-02-07','07:58','1');" &
+        "INSERT INTO POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT) VALUES('S1','12','2024-03-01','08:00','1');" &
+        "INSERT INTO POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT) VALUES('S1','77','2024-02-05','09:00','1');"
+
+    <Test>
+    Public Sub PritenoRawPunchReportListsThePeriodAndPrints()
+        OpenHrDatabase(1, Platform1Rows & Platform1Punches)
+        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S1", "Société Un")
+        Dim report = Forms.FrmPointagesBrutPriteno
+        report.Show()
+        Assert.That(report.CmbPersonnel.Items.Cast(Of Object).Select(Function(o) o.ToString()), [Is].EqualTo({"BEN ALI Sami"}), "active staff only")
+        Assert.That(report.CmbDepartement.Text, [Is].EqualTo("Production"))
+        report.DTP1.Value = New Date(2024, 2, 1)
+        report.DTP2.Value = New Date(2024, 2, 29)
+        report.PgtsRDB.Checked = True
+        report.CheckBox1.Checked = True
+        report.CheckBox2.Checked = True
+        report.CheckBox3.Checked = True
+        report.CheckBox4.Checked = False
+        StartTests.Click(report.BtnSearch)
+        Dim rows = report.EnrollPntDataSet.Tables("TblPointBrut").Select("cod_soc='S1'", "jour")
+        Assert.That(rows.Select(Function(r) CStr(r("point_brut"))), [Is].EqualTo({"08:05 17:40", "07:58"}))
+        Assert.That(rows.Select(Function(r) CStr(r("lib_srv"))).Distinct(), [Is].EqualTo({"Montage"}))
+        Dim printed As Integer = -1
+        WhenShown(Of FrmReportPointagesBrutPriteno)(Sub(f)
+                                                        printed = f.TblPointBrutBindingSource.Count
+                                                        f.Close()
+                                                    End Sub)
+        StartTests.Click(report.CmdPrint)
+        Assert.That(printed, [Is].EqualTo(2))
+        report.CheckBox4.Checked = True
+        StartTests.Click(report.BtnSearch)
+        Assert.That(report.EnrollPntDataSet.Tables("TblPointBrut").Select("cod_soc='S1'", "jour").Select(Function(r) CStr(r("ent1")) & "-" & CStr(r("srt1"))), [Is].EqualTo({"08:05-17:40", "07:58-"}))
+        printed = -1
+        WhenShown(Of FrmReportPointagesBrutPritenoSingle)(Sub(f)
+                                                              printed = f.TblPointBrutBindingSource.Count
+                                                              f.Close()
+                                                          End Sub)
+        StartTests.Click(report.CmdPrint)
+        Assert.That(printed, [Is].EqualTo(2))
+    End Sub
+
+    <Test>
+    Public Sub PritenoIndividualSheetShowsOnePersonsDays()
+        OpenHrDatabase(1, Platform1Rows & Platform1Punches)
+        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S1", "Société Un")
+        Forms.MainMenu.LblCompany.Tag = "S1"
+        Dim filter = Forms.FrmFilterReportIndivPntPriteno
+        filter.Show()
+        Assert.That(filter.CmbPersonnel.Text, [Is].EqualTo("BEN ALI Sami"))
+        Assert.That(filter.CmbPersonnel.Tag, [Is].EqualTo("000012"))
+        filter.DTP1.Value = New Date(2024, 2, 1)
+        filter.DTP2.Value = New Date(2024, 2, 29)
+        filter.PgtsRDB.Checked = True
+        Dim shown As String() = Nothing
+        WhenShown(Of FrmReportIndivPntPriteno)(Sub(f)
+                                                   shown = f.EnrollPntDataSet.Tables("V_PointBrut").Select("cod_soc='S1'", "JOUR").Select(Function(r) CStr(r("point_brut"))).ToArray()
+                                                   f.Close()
+                                               End Sub)
+        StartTests.Click(filter.BtnValider)
+        Assert.That(shown, [Is].EqualTo({" 08:05 17:40", " 07:58"}))
+    End Sub
 End Class
