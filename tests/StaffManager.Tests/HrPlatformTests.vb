@@ -229,4 +229,73 @@ Public Class HrPlatformTests
         StartTests.Click(filter.BtnValider)
         Assert.That(shown, [Is].EqualTo({" 08:05 17:40", " 07:58"}))
     End Sub
+
+    <Test>
+    Public Sub CedarRawPunchReportListsOnePersonAndPrints()
+        OpenHrDatabase(2, Platform2Rows &
+            "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PREN_PERS,SEXE,COD_DEPT,COD_SERV,ACTIVE) VALUES('C2','000035','AMRI','Nour','F','D1','SV1','A');" &
+            "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','08','05','05','02','24',34);" &
+            "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','17','40','05','02','24',34);" &
+            "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','08','00','01','03','24',34);" &
+            "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000035','09','00','05','02','24',35);")
+        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "C2", "Cèdre")
+        Dim report = Forms.FrmPointagesBrutSolleRel
+        report.Show()
+        Assert.That(report.CmbDepartement.Text, [Is].EqualTo("Atelier"))
+        report.CmbPersonnel.SelectedValue = "000034"
+        report.DTP1.Value = New Date(2024, 2, 1)
+        report.DTP2.Value = New Date(2024, 2, 29)
+        report.PgtsRDB.Checked = True
+        report.CheckBox3.Checked = False
+        report.CheckBox4.Checked = False
+        StartTests.Click(report.BtnSearch)
+        Dim rows = report.EnrollPntDataSet.Tables("TblPointBrut").Select("cod_soc='C2'", "jour")
+        Assert.That(rows.Select(Function(r) CStr(r("mat_pers")) & " " & CStr(r("point_brut"))), [Is].EqualTo({"000034 08:05 17:40"}))
+        Dim printed As Integer = -1
+        WhenShown(Of FrmReportPointagesBrutSolleRel)(Sub(f)
+                                                         printed = f.TblPointBrutBindingSource.Count
+                                                         f.Close()
+                                                     End Sub)
+        StartTests.Click(report.CmdPrint)
+        Assert.That(printed, [Is].EqualTo(1))
+        report.CheckBox4.Checked = True
+        StartTests.Click(report.BtnSearch)
+        printed = -1
+        WhenShown(Of FrmReportPointagesBrutSolleRelSingle)(Sub(f)
+                                                               printed = f.TblPointBrutBindingSource.Count
+                                                               f.Close()
+                                                           End Sub)
+        StartTests.Click(report.CmdPrint)
+        Assert.That(printed, [Is].EqualTo(1))
+        Assert.That(report.EnrollPntDataSet.Tables("TblPointBrut").Select("cod_soc='C2'").Select(Function(r) CStr(r("ent1")) & "-" & CStr(r("srt1"))), [Is].EqualTo({"08:05-17:40"}))
+    End Sub
+
+    <Test>
+    Public Sub PritenoCardLookupKeepsOracleRules()
+        OpenHrDatabase(1, Platform1Rows &
+            "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S1','000012','000903');" &
+            "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S2','000099','000903');")
+        MySettings.Default.matricule_length = 6
+        MySettings.Default.corresp_mat_pers = True
+        MySettings.Default.disabled_pers = True
+        AddDevice("S1")
+        ImportUsbFile(UsbLine("901", "2024-02-05 08:05:00"), UsbLine("902", "2024-02-05 08:06:00"), UsbLine("903", "2024-02-05 08:07:00"),
+                      UsbLine("904", "2024-02-05 08:08:00"), UsbLine("901", "2024-02-05 08:05:00"))
+        Dim menu = Forms.MainMenu
+        Assert.That(menu.lvLogs.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text),
+                    [Is].EqualTo({"BEN ALI Sami", "", "BEN ALI Sami", "", "BEN ALI Sami"}), "inactive card 902 and unknown 904 find no one; rownum=1 keeps the first row of card 903")
+        Assert.That(menu.lvLogs.Items(4).SubItems(8).BackColor, [Is].EqualTo(Color.Salmon), "the same punch again breaks the key")
+        Assert.That(HrQuery("select NUM_CARTE from POINT_BRUT where JOUR between '01/02/2024' and '29/02/2024' and REF='0' and IND=0 order by HEURE"),
+                    [Is].EqualTo({"901", "902", "903", "904"}))
+        Assert.That(HrQuery("select JOUR from POINT_BRUT where NUM_CARTE='901'"), [Is].EqualTo({New Date(2024, 2, 5)}))
+    End Sub
+
+    <Test>
+    Public Sub AMissingHrTableIsExplainedInFrench()
+        OpenHrDatabase(0, "CREATE TABLE OTHER(X TEXT);")
+        MySettings.Default.plat_form = "1"
+        Forms.MainMenu.Show()
+        Forms.MainMenu.CmdPointages.PerformClick()
+        Assert.That(Messages, Does.Contain("Table ou vue inexistante,Il ne faut pas hésiter à demander de l'aide technique,Merci"))
+    End Sub
 End Class
