@@ -274,7 +274,8 @@ Public Class HrPlatformTests
     Public Sub PritenoCardLookupKeepsOracleRules()
         OpenHrDatabase(1, Platform1Rows &
             "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S1','000012','000903');" &
-            "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S2','000099','000903');")
+            "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S2','000099','000903');" &
+            Platform1Rows.Split(";"c)(3).Replace("'S1','000012','BEN ALI','Sami'", "'S2','000099','AUTRE','Ali'") & ";")
         MySettings.Default.matricule_length = 6
         MySettings.Default.corresp_mat_pers = True
         MySettings.Default.disabled_pers = True
