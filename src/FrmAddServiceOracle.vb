@@ -5,13 +5,14 @@ Public Class FrmAddServiceOracle
         If FrmFilterRptPersonnel.Visible = True Then
             ' The caller is found by which form is visible, checked in the same order as in the
             ' double-click handler, with the personnel record form as the fallback. The department
-            ' code goes in unquoted, so the combo's Tag must hold a value or the filter expression
-            ' is invalid. Only the report filter takes the company from its own combo.
+            ' code goes in unquoted (quoted for FrmPointagesBrutPriteno, whose HR codes hold letters),
+            ' so the combo's Tag must hold a value or the filter expression is invalid. Only the
+            ' report filter takes the company from its own combo.
             SERVICEBindingSource.Filter = "cod_dep = " & FrmFilterRptPersonnel.CmbDepartement.Tag & " and cod_soc='" & FrmFilterRptPersonnel.CmbCompany.Tag & "'"
         ElseIf FrmPointagesBrut.Visible = True Then
             SERVICEBindingSource.Filter = "cod_dep = " & FrmPointagesBrut.CmbDepartement.Tag & " and cod_soc='" & MainMenu.LblCompany.Tag & "'"
         ElseIf FrmPointagesBrutPriteno.Visible = True Then
-            SERVICEBindingSource.Filter = "cod_dep = " & FrmPointagesBrutPriteno.CmbDepartement.Tag & " and cod_soc='" & MainMenu.LblCompany.Tag & "'"
+            SERVICEBindingSource.Filter = "cod_dep = '" & FrmPointagesBrutPriteno.CmbDepartement.Tag & "' and cod_soc='" & MainMenu.LblCompany.Tag & "'"
         Else
             SERVICEBindingSource.Filter = "cod_dep = " & FrmSavePersonnel.CmbDepartement.Tag & " and cod_soc='" & MainMenu.LblCompany.Tag & "'"
         End If

@@ -182,10 +182,17 @@ Public Class HrPlatformTests
         report.DTP1.Value = New Date(2024, 2, 1)
         report.DTP2.Value = New Date(2024, 2, 29)
         report.PgtsRDB.Checked = True
-        report.CheckBox1.Checked = True
-        report.CheckBox2.Checked = True
+        report.CheckBox1.Checked = False
+        report.CheckBox2.Checked = False
         report.CheckBox3.Checked = True
         report.CheckBox4.Checked = False
+        Forms.MainMenu.LblCompany.Tag = "S1"
+        WhenShown(Of FrmAddServiceOracle)(Sub(f)
+                                              Assert.That(f.TblServicesDataGridView.RowCount, [Is].EqualTo(1))
+                                              GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.TblServicesDataGridView, {EventArgs.Empty})
+                                          End Sub)
+        StartTests.Click(report.BtnService)
+        Assert.That(report.BtnService.Text, [Is].EqualTo("Montage"))
         StartTests.Click(report.BtnSearch)
         Dim rows = report.EnrollPntDataSet.Tables("TblPointBrut").Select("cod_soc='S1'", "jour")
         Assert.That(rows.Select(Function(r) CStr(r("point_brut"))), [Is].EqualTo({"08:05 17:40", "07:58"}))
