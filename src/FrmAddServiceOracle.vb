@@ -5,7 +5,7 @@ Public Class FrmAddServiceOracle
         If FrmFilterRptPersonnel.Visible = True Then
             ' The caller is found by which form is visible, checked in the same order as in the
             ' double-click handler, with the personnel record form as the fallback. The department
-            ' code goes in unquoted (quoted for FrmPointagesBrutPriteno, whose HR codes hold letters),
+            ' code goes in unquoted (quoted for FrmPointagesBrutPriteno, whose HR codes may hold letters),
             ' so the combo's Tag must hold a value or the filter expression is invalid. Only the
             ' report filter takes the company from its own combo.
             SERVICEBindingSource.Filter = "cod_dep = " & FrmFilterRptPersonnel.CmbDepartement.Tag & " and cod_soc='" & FrmFilterRptPersonnel.CmbCompany.Tag & "'"

@@ -202,7 +202,7 @@ Partial Public Class MainMenu
 
                     ' The write pass reads these columns by index, so their order must stay: 0
                     ' company, 1 matricule, 2 raw badge, 3 name, 4 service, 5 date, 6 time, 7
-                    ' device, 8 status.
+                    ' device, 8 COD_REG (platform 2; also the status cell).
                     With lvLogs
                         If My.Settings.multi_cmp_mode = False Then
                             ' In multi-company mode, column 0 is the company found by the lookup
@@ -239,7 +239,7 @@ Partial Public Class MainMenu
                             .Add(ligne.ToShortDateString)
                             .Add(Replace(LineFromFile.Substring(21 - strExig, 5), " ", ""))
                             .Add(strIdDev)
-                            .Add("")
+                            .Add(strSex)
 
                         End With
                         'listviews scrolltolast line

@@ -132,7 +132,7 @@ Partial Public Class MainMenu
                     If strSplit(0).ToString = "" Then .Items.Add(cod_sc) Else .Items.Add(strSplit(0))
                     ' The sub-item order here is fixed, and the inserts read it by index. 0
                     ' company, 1 matricule, 2 enroll id, 3 name, 4 service, 5 date, 6 time, 7
-                    ' clock point, 8 status cell.
+                    ' clock point, 8 COD_REG (platform 2; also the status cell).
                     With .Items.Item(.Items.Count - 1).SubItems
                         If My.Settings.plat_form = 0 Then
                             With ClassCon.mycommand
@@ -214,7 +214,7 @@ Partial Public Class MainMenu
                         .Add(strSplit(3))
                         .Add(strSplit(4))
                         .Add(strSplit(5))
-                        .Add("")
+                        .Add(cod_reg)
                         Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).EnsureVisible()
 
                         '-------------------------------------------------------------------------------------------------

@@ -160,7 +160,7 @@ Public Class HrPlatformTests
         Assert.That(menu.lvLogs.Items.Count, [Is].EqualTo(2))
         Assert.That(menu.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("HAMDI Lina"))
         Assert.That(menu.lvLogs.Items(0).SubItems(4).Text, [Is].EqualTo("Coupe"))
-        Assert.That(HrQuery("select H_POINT||':'||MIN_POINT from POINTER_IND where COD_SOC='C2' and MAT_PERS='000034' and DAYS='05' and MONTHS='02' and YEARS='24' and N_CARTE=34 and NAT_POINT is null and ETAT_IND='I' order by H_POINT"),
+        Assert.That(HrQuery("select H_POINT||':'||MIN_POINT from POINTER_IND where COD_SOC='C2' and MAT_PERS='000034' and DAYS='05' and MONTHS='02' and YEARS='24' and N_CARTE=34 and NAT_POINT is null and ETAT_IND='I' and COD_REG='R1' order by H_POINT"),
                     [Is].EqualTo({"08:05", "17:40"}))
     End Sub
 
