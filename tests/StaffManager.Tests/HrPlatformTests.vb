@@ -97,22 +97,21 @@ Public Class HrPlatformTests
         Assert.That(ClassCon.sqlORA.State, [Is].EqualTo(ConnectionState.Open))
     End Sub
 
-    <Test>
-    Public Sub FrmImportFindsTheCompanyAndWritesPunchesToPointBrut()
-        OpenHrDatabase(1, Platform1Rows)
-        AddDevice("S1")
+    ''' <summary>Opens FrmImport on a PNT log file in the import folder, with the company code typed in.</summary>
+    Private Function OpenLogImport(company As String, ParamArray lines() As String) As FrmImport
         Dim importDir = Path.Combine(Folder, "importDir")
         Directory.CreateDirectory(importDir)
-        File.WriteAllLines(Path.Combine(importDir, "PNT20240205.log"), {"S1#000012#12#05/02/2024#08:05#Entrée", "S1#000012#12#05/02/2024#17:40#Entrée"})
+        File.WriteAllLines(Path.Combine(importDir, "PNT20240205.log"), lines)
         MySettings.Default.str_path_import = importDir
         Dim dialog = Forms.FrmImport
         dialog.Show()
         dialog.TxtImportEmplacement.Text = importDir
-        dialog.TxtCodCmp.Text = "S1"
-        Assert.That(dialog.LblCompany.Text, [Is].EqualTo("Société Un"))
-        dialog.TxtCodCmp.Text = "S9"
-        Assert.That(dialog.LblCompany.Text, [Is].Empty)
-        dialog.TxtCodCmp.Text = "S1"
+        dialog.TxtCodCmp.Text = company
+        Return dialog
+    End Function
+
+    ''' <summary>Confirms the import and waits for MainMenu's worker to list every line.</summary>
+    Private Sub RunLogImport(dialog As FrmImport, lineCount As Integer)
         WhenShown(Function(f)
                       If f.GetType().Name <> "MessageBoxForm" Then Return False
                       f.DialogResult = DialogResult.Yes
@@ -120,11 +119,39 @@ Public Class HrPlatformTests
                   End Function)
         StartTests.Click(dialog.BtnValider)
         Dim menu = Forms.MainMenu
-        Assert.That(WaitFor(Function() Not menu.ImportFromFileBackgroundWorker.IsBusy AndAlso menu.lvLogs.Items.Count = 2, 20))
+        Assert.That(WaitFor(Function() Not menu.ImportFromFileBackgroundWorker.IsBusy AndAlso menu.lvLogs.Items.Count = lineCount, 20))
+    End Sub
+
+    <Test>
+    Public Sub FrmImportFindsTheCompanyAndWritesPunchesToPointBrut()
+        OpenHrDatabase(1, Platform1Rows)
+        AddDevice("S1")
+        Dim dialog = OpenLogImport("S1", "S1#000012#12#05/02/2024#08:05#Entrée", "S1#000012#12#05/02/2024#17:40#Entrée")
+        Assert.That(dialog.LblCompany.Text, [Is].EqualTo("Société Un"))
+        dialog.TxtCodCmp.Text = "S9"
+        Assert.That(dialog.LblCompany.Text, [Is].Empty)
+        dialog.TxtCodCmp.Text = "S1"
+        RunLogImport(dialog, 2)
+        Dim menu = Forms.MainMenu
         Assert.That(menu.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("BEN ALI Sami"))
         Assert.That(menu.lvLogs.Items(0).SubItems(4).Text, [Is].EqualTo("Montage"))
         Assert.That(HrQuery("select HEURE from POINT_BRUT where COD_SOC='S1' and NUM_CARTE='12' and JOUR between '05/02/2024' and '05/02/2024' order by HEURE"),
                     [Is].EqualTo({"08:05", "17:40"}))
+    End Sub
+
+    <Test>
+    Public Sub FrmImportOnCedarWritesPointerIndAndRefusesALineWithNoCompany()
+        OpenHrDatabase(2, Platform2Rows)
+        MySettings.Default.matricule_length = 6
+        AddDevice("C2")
+        Dim dialog = OpenLogImport("C2", "C2#000034#34#05/02/2024#08:05#Entrée", "##35#05/02/2024#08:06#Entrée")
+        Assert.That(dialog.LblCompany.Text, [Is].EqualTo("Cèdre"))
+        RunLogImport(dialog, 2)
+        Dim menu = Forms.MainMenu
+        Assert.That(menu.lvLogs.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text), [Is].EqualTo({"HAMDI Lina", ""}), "an empty code matches no one")
+        Assert.That(menu.lvLogs.Items(1).SubItems(8).BackColor, [Is].EqualTo(Color.Salmon), "an empty company is NULL, which COD_SOC refuses")
+        Assert.That(HrQuery("select COD_SOC||' '||MAT_PERS||' '||H_POINT||':'||MIN_POINT||' '||DAYS||'/'||MONTHS||'/'||YEARS||' '||COD_REG from POINTER_IND"),
+                    [Is].EqualTo({"C2 000034 08:05 05/02/24 R1"}))
     End Sub
 
     ''' <summary>Imports a terminal's USB .dat file as a user does: the device's menu, then the file dialog.</summary>
