@@ -40,6 +40,10 @@ Public Class HrPlatformTests
         End Using
         MySettings.Default.db_server = hr
         MySettings.Default.plat_form = CStr(platform)
+        ' Saved settings outlive a test: those the HR lookups read start from their defaults.
+        MySettings.Default.corresp_mat_pers = False
+        MySettings.Default.disabled_pers = False
+        MySettings.Default.matricule_length = 6
         ClassCon.EstablishORAConnection()
     End Sub
 
@@ -73,7 +77,7 @@ Public Class HrPlatformTests
     ''' <summary>A terminal device row as FrmDevice saves it, loaded into MainMenu's device list.</summary>
     Private Sub AddDevice(company As String)
         Execute("Insert into TblDevices(ID_DEV,LIB_DEV,TYPE_DEV,IP_DEV,PORT_DEV,COLOR_DEV,AUTO_CNX,AUTO_LOGDATA,COD_SOC) values(?,?,?,?,?,?,?,?,?)",
-                1, "Entrée", "TCP/IP", "127.0.0.1", "4370", "255128000", "False", "False", company)
+                1, "Entrée", "TFT", "127.0.0.1", "4370", "255128000", "False", "False", company)
         Forms.MainMenu.Show()
         Forms.MainMenu.Load_Devices()
     End Sub
@@ -142,7 +146,6 @@ Public Class HrPlatformTests
     <Test>
     Public Sub FrmImportOnCedarWritesPointerIndAndRefusesALineWithNoCompany()
         OpenHrDatabase(2, Platform2Rows)
-        MySettings.Default.matricule_length = 6
         AddDevice("C2")
         Dim dialog = OpenLogImport("C2", "C2#000034#34#05/02/2024#08:05#Entrée", "##35#05/02/2024#08:06#Entrée")
         Assert.That(dialog.LblCompany.Text, [Is].EqualTo("Cèdre"))
@@ -180,7 +183,6 @@ Public Class HrPlatformTests
     <Test>
     Public Sub UsbImportOnCedarFindsTheCardAndWritesPointerInd()
         OpenHrDatabase(2, Platform2Rows)
-        MySettings.Default.matricule_length = 6
         AddDevice("C2")
         ImportUsbFile(UsbLine("34", "2024-02-05 08:05:00"), UsbLine("34", "2024-02-05 17:40:00"))
         Dim menu = Forms.MainMenu
@@ -310,7 +312,6 @@ Public Class HrPlatformTests
             "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S1','000012','000903');" &
             "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S2','000099','000903');" &
             Platform1Rows.Split(";"c)(3).Replace("'S1','000012','BEN ALI','Sami'", "'S2','000099','AUTRE','Ali'") & ";")
-        MySettings.Default.matricule_length = 6
         MySettings.Default.corresp_mat_pers = True
         MySettings.Default.disabled_pers = True
         AddDevice("S1")
@@ -332,5 +333,32 @@ Public Class HrPlatformTests
         Forms.MainMenu.Show()
         Forms.MainMenu.CmdPointages.PerformClick()
         Assert.That(Messages, Does.Contain("Table ou vue inexistante,Il ne faut pas hésiter à demander de l'aide technique,Merci"))
+    End Sub
+
+    <Test>
+    Public Sub TerminalDownloadOnPritenoWritesPointBrut()
+        OpenHrDatabase(1, Platform1Rows)
+        MySettings.Default.str_ctr_ping = "str_ctr_ping"
+        MySettings.Default.loading_enroll_read = Nothing
+        Dim terminals = Path.Combine(Folder, "terminals")
+        Directory.CreateDirectory(terminals)
+        File.WriteAllLines(Path.Combine(terminals, "127.0.0.1.txt"), {"SerialNumber=T1", "LOG|12|1|0|2024-02-05 08:05:00|0", "LOG|12|1|1|2024-02-05 17:40:00|0", "LOG|55|1|0|2024-02-05 08:10:00|0"})
+        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", terminals)
+        Try
+            AddDevice("S1")
+            Dim menu = Forms.MainMenu
+            menu.ListDevicesConnection.Items(0).Selected = True
+            GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(menu.CMS, {New ComponentModel.CancelEventArgs()})
+            menu.SplitCMSConnect.PerformClick()
+            Assert.That(menu.ListDevicesConnection.Items(0).SubItems(1).Text, [Is].EqualTo("Connectée"))
+            menu.CMSGeneralLogData.PerformClick()
+            Assert.That(WaitFor(Function() Not menu.BackgroundWorker1.IsBusy AndAlso menu.lvLogs.Items.Count = 3, 20), "download finished")
+            Assert.That(menu.lvLogs.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text), [Is].EqualTo({"BEN ALI Sami", "BEN ALI Sami", ""}))
+            Assert.That(HrQuery("select NUM_CARTE||' '||HEURE from POINT_BRUT where COD_SOC='S1' and JOUR='05/02/2024' order by HEURE"),
+                        [Is].EqualTo({"12 08:05", "55 08:10", "12 17:40"}))
+            menu.SplitCMSConnect.PerformClick()
+        Finally
+            Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Nothing)
+        End Try
     End Sub
 End Class
