@@ -335,27 +335,52 @@ Public Class HrPlatformTests
         Assert.That(Messages, Does.Contain("Table ou vue inexistante,Il ne faut pas hésiter à demander de l'aide technique,Merci"))
     End Sub
 
+    ''' <summary>Connects the device of the company to its terminal file (the zkemkeeper stand-in) from the device's menu.</summary>
+    Private Function ConnectTerminal(company As String, ParamArray lines() As String) As String
+        MySettings.Default.str_ctr_ping = "str_ctr_ping"
+        Dim terminals = Path.Combine(Folder, "terminals")
+        Directory.CreateDirectory(terminals)
+        Dim terminal = Path.Combine(terminals, "127.0.0.1.txt")
+        File.WriteAllLines(terminal, {"SerialNumber=T1"}.Concat(lines))
+        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", terminals)
+        AddDevice(company)
+        Dim menu = Forms.MainMenu
+        menu.ListDevicesConnection.Items(0).Selected = True
+        GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(menu.CMS, {New ComponentModel.CancelEventArgs()})
+        menu.SplitCMSConnect.PerformClick()
+        Assert.That(menu.ListDevicesConnection.Items(0).SubItems(1).Text, [Is].EqualTo("Connectée"))
+        Return terminal
+    End Function
+
     <Test>
     Public Sub TerminalDownloadOnPritenoWritesPointBrut()
         OpenHrDatabase(1, Platform1Rows)
-        MySettings.Default.str_ctr_ping = "str_ctr_ping"
         MySettings.Default.loading_enroll_read = Nothing
-        Dim terminals = Path.Combine(Folder, "terminals")
-        Directory.CreateDirectory(terminals)
-        File.WriteAllLines(Path.Combine(terminals, "127.0.0.1.txt"), {"SerialNumber=T1", "LOG|12|1|0|2024-02-05 08:05:00|0", "LOG|12|1|1|2024-02-05 17:40:00|0", "LOG|55|1|0|2024-02-05 08:10:00|0"})
-        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", terminals)
         Try
-            AddDevice("S1")
+            ConnectTerminal("S1", "LOG|12|1|0|2024-02-05 08:05:00|0", "LOG|12|1|1|2024-02-05 17:40:00|0", "LOG|55|1|0|2024-02-05 08:10:00|0")
             Dim menu = Forms.MainMenu
-            menu.ListDevicesConnection.Items(0).Selected = True
-            GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(menu.CMS, {New ComponentModel.CancelEventArgs()})
-            menu.SplitCMSConnect.PerformClick()
-            Assert.That(menu.ListDevicesConnection.Items(0).SubItems(1).Text, [Is].EqualTo("Connectée"))
             menu.CMSGeneralLogData.PerformClick()
             Assert.That(WaitFor(Function() Not menu.BackgroundWorker1.IsBusy AndAlso menu.lvLogs.Items.Count = 3, 20), "download finished")
             Assert.That(menu.lvLogs.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text), [Is].EqualTo({"BEN ALI Sami", "BEN ALI Sami", ""}))
             Assert.That(HrQuery("select NUM_CARTE||' '||HEURE from POINT_BRUT where COD_SOC='S1' and JOUR='05/02/2024' order by HEURE"),
                         [Is].EqualTo({"12 08:05", "55 08:10", "12 17:40"}))
+            menu.SplitCMSConnect.PerformClick()
+        Finally
+            Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Nothing)
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub LivePunchOnCedarIsWrittenToPointerInd()
+        OpenHrDatabase(2, Platform2Rows)
+        Try
+            Dim terminal = ConnectTerminal("C2")
+            File.AppendAllLines(terminal, {"LOG|34|1|0|2024-02-05 08:05:00|0"})
+            Dim menu = Forms.MainMenu
+            Assert.That(WaitFor(Function() menu.lvLogs.Items.Count = 1, 10), "punch shown")
+            Assert.That(menu.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("HAMDI Lina"))
+            Assert.That(HrQuery("select MAT_PERS||' '||H_POINT||':'||MIN_POINT||' '||DAYS||'/'||MONTHS||'/'||YEARS||' '||COD_REG from POINTER_IND where COD_SOC='C2'"),
+                        [Is].EqualTo({"000034 08:05 05/02/24 R1"}))
             menu.SplitCMSConnect.PerformClick()
         Finally
             Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Nothing)
