@@ -83,7 +83,7 @@ Public Class HrPlatformTests
     End Sub
 
     <Test>
-    Public Sub ChoosingPriteno_AtLoginOpensTheHrDatabase()
+    Public Sub ChoosingPritenoAtLoginOpensTheHrDatabase()
         OpenHrDatabase(1, Platform1Rows)
         ClassCon.sqlORA.Close()
         MySettings.Default.plat_form = "0"
