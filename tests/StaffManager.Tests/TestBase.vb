@@ -21,6 +21,7 @@ Public MustInherit Class TestBase
         Directory.CreateDirectory(Folder)
         File.WriteAllBytes(Path.Combine(Folder, "Enroll.mdb"), My.Resources.Enroll)
         With MySettings.Default
+            .Reset()
             .str_db_path = Folder
             .str_startup_path = Folder
             .product_key = "XXXX-XXXX-XXXX-XXXX"
@@ -29,8 +30,6 @@ Public MustInherit Class TestBase
             .edit_db_location = Nothing
             .multi_cmp_mode = False
             .loading_enroll_read = "loading_enroll_read"
-            .matricule_length = 4
-            .init_calendar = Nothing
         End With
         ' Under the runner the program's start-up folder is the runner's: the icons the list forms load go there.
         For Each name In {"addico.ico", "editico.ico"}
