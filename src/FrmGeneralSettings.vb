@@ -116,7 +116,7 @@ Public Class FrmGeneralSettings
         Dim HKLM As RegistryKey
         ' Per-user Run key: Windows starts the entry at logon. The value name is the assembly
         ' name, so add and remove must use the same name.
-        HKLM = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+        HKLM = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
         HKLM.SetValue(name, path)
         'Application enregistré dans le registre.
     End Sub
@@ -124,7 +124,7 @@ Public Class FrmGeneralSettings
     Private Sub RemoveCurrentKey(ByVal name As String)
         'Supprimer l'application dans le registre.
         Dim HKLM As RegistryKey
-        HKLM = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+        HKLM = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
         ' False means a missing value raises no error, so unchecking twice is harmless.
         HKLM.DeleteValue(name, False)
         'Application supprimé dans le registre.
