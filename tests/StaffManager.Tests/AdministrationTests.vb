@@ -194,4 +194,236 @@ Public Class AdministrationTests
         Assert.That(MySettings.Default.str_link_check, [Is].EqualTo("http://127.0.0.1:8080/version.txt"))
         Assert.That(MySettings.Default.str_link_update, [Is].EqualTo("http://127.0.0.1:8080/setup.zip"))
     End Sub
+    ' Job 67
+    <Test>
+    Public Sub DatabaseSettingsAreTestedAgainstTheHRFileAndSaved()
+        Dim hr = Path.Combine(Folder, "hr.db")
+        Using con As New SqliteConnection("Data Source=" & hr)
+            con.Open()
+            Using cmd As New SqliteCommand(File.ReadAllText(Path.Combine(TestContext.CurrentContext.TestDirectory, "../../../../../stubs/OracleClient/platform1.sql")), con)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        MySettings.Default.db_server = "old-server"
+        WhenOpen(Of FrmDatabase)(Sub(f)
+                                     f.TxtServer.Text = Path.Combine(Folder, "missing.db")
+                                     f.TxtUser.Text = "GRH"
+                                     f.TxtPass.Text = "x"
+                                     Click(f.BtnTest)
+                                     Assert.That(f.LblResult.Text, [Is].EqualTo("Échec de la connexion"))
+                                     f.TxtServer.Text = hr
+                                     Click(f.BtnTest)
+                                     Assert.That(f.LblResult.Text, [Is].EqualTo("Connexion réussie"))
+                                     Click(f.BtnExit)
+                                 End Sub)
+        Forms.MainMenu.ToolStripMenuItem11.PerformClick()
+        Assert.That(MySettings.Default.db_server, [Is].EqualTo("old-server"), "closing without saving keeps the settings")
+        Assert.That(Messages, Does.Contain("Connexion à la base de données réussie"))
+        WhenOpen(Of FrmDatabase)(Sub(f)
+                                     f.TxtServer.Text = hr
+                                     f.TxtUser.Text = "GRH"
+                                     Click(f.BtnSave)
+                                 End Sub)
+        Forms.MainMenu.ToolStripMenuItem11.PerformClick()
+        Assert.That(MySettings.Default.db_server, [Is].EqualTo(hr))
+        Assert.That(MySettings.Default.db_user, [Is].EqualTo("GRH"))
+    End Sub
+
+    ' Job 68
+    <Test>
+    Public Sub AUserGetsRightsThatApplyAtTheirNextLogin()
+        WhenOpen(Of FrmUsers)(Sub(f)
+                                  f.TxtLogin.Text = "caissier"
+                                  f.TxtPassword.Text = "pw1"
+                                  f.CmbType.Text = "Utilisateur"
+                                  Click(f.BtnAdd)
+                                  f.TxtPassword.Text = "pw2"
+                                  Click(f.BtnAdd)
+                                  WhenOpen(Of FrmUserPrivileges)(Sub(p)
+                                                                     p.CBconfig.Checked = True
+                                                                     Click(p.CmdSave)
+                                                                 End Sub)
+                                  Click(f.BtnPrivileges)
+                                  Click(f.BtnExit)
+                              End Sub)
+        Forms.MainMenu.UsersToolStripMenuItem.PerformClick()
+        Assert.That(Messages, Does.Contain("Ce nom d'utilisateur existe déjà"))
+        Assert.That(Query("select count(*) from TblUser where User_Login=?", "caissier")(0), [Is].EqualTo(1))
+        Assert.That(Query("select config from TblUser where User_Login=?", "caissier")(0), [Is].EqualTo("T"))
+        Forms.MainMenu.Dispose()
+        Dim main = LogIn("caissier", "pw1")
+        Assert.That(main.LblRole.Text, [Is].EqualTo("Utilisateur"))
+        Assert.That(main.CmdConfig.Enabled, [Is].True, "granted")
+        Assert.That(main.CmdSettings.Enabled, [Is].False, "not granted")
+    End Sub
+
+    ' Job 69
+    <Test>
+    Public Sub AUserChangesTheirPasswordOnlyWithTheOldOneAndAMatchingConfirmation()
+        Dim main = LogIn("admin", "admin")
+        WhenOpen(Of FrmChangePass)(Sub(f)
+                                       f.TxtOldPass.Text = "wrong"
+                                       f.TxtNewPass.Text = "neuf"
+                                       f.TxtConfirmPass.Text = "neuf"
+                                       Click(f.BtnValider)
+                                       f.TxtOldPass.Text = "admin"
+                                       f.TxtConfirmPass.Text = "autre"
+                                       Click(f.BtnValider)
+                                       f.TxtConfirmPass.Text = "neuf"
+                                       Click(f.BtnValider)
+                                   End Sub)
+        main.ToolStripMenuItem8.PerformClick()
+        Assert.That(Messages, Does.Contain("Verifier l'ancien mot de passe"))
+        Assert.That(Messages, Does.Contain("Le nouveau mot de passe et sa confirmation ne correspondent pas"))
+        Assert.That(Query("select pass from TblUser where User_Login=?", "admin")(0), [Is].EqualTo("neuf"))
+    End Sub
+
+    ' Job 70
+    <Test>
+    Public Sub AWrongKeyIsRefusedByTheActivationWindow()
+        WhenOpen(Of FrmActivation)(Sub(f)
+                                       Assert.That(f.BtnValider.Enabled, [Is].False, "nothing to check yet")
+                                       f.TxtProductKey.Text = "AAAA-BBBB-CCCC-DDDD"
+                                       Click(f.BtnValider)
+                                       Assert.That(f.Visible, [Is].True)
+                                       Click(f.BtnExit)
+                                   End Sub)
+        ClickLink(Forms.MainMenu.LinkActivate)
+        Assert.That(Messages, Does.Contain("vérifier la clé de produit !!!"))
+        Assert.That(MySettings.Default.product_key, [Is].EqualTo("XXXX-XXXX-XXXX-XXXX"))
+    End Sub
+
+    ' Job 71
+    <Test>
+    Public Sub PrinterMenusReportThatNoPrinterIsThere()
+        Dim shown As New List(Of String)
+        For i = 1 To 2
+            WhenShown(Function(f)
+                          If f.GetType().Name = "MessageBoxForm" Then Return False
+                          shown.Add(f.GetType().Name)
+                          f.BeginInvoke(Sub() Click(AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "OK")))
+                          Return True
+                      End Function)
+            WhenShown(Function(f)
+                          If f.GetType().Name <> "MessageBoxForm" Then Return False
+                          shown.Add(f.Text)
+                          f.Close()
+                          Return True
+                      End Function)
+        Next
+        Forms.MainMenu.ToolStripMenuItem42.PerformClick()
+        Forms.MainMenu.ToolStripMenuItem43.PerformClick()
+        Assert.That(shown, [Is].EqualTo({"DialogForm", My.Application.Info.Title, "DialogForm", My.Application.Info.Title}), "each print dialog, then the code's error box")
+        Assert.That(Messages, Has.Count.EqualTo(2).And.All.Not.Empty)
+    End Sub
+
+    ' Job 72
+    <Test>
+    Public Sub LaunchersReportAMissingProgramAndCpuInformationListsTheMachine()
+        Dim main = Forms.MainMenu
+        main.MicrosoftOfficeWordToolStripMenuItem.PerformClick()
+        main.BlocnoteToolStripMenuItem.PerformClick()
+        main.InviteDeCommandeToolStripMenuItem.PerformClick()
+        Assert.That(Messages, Has.Count.EqualTo(3).And.All.Not.Empty, "each launcher reports the missing program")
+        WhenOpen(Of CPUInfos)(Sub(f)
+                                  Dim items = f.ListInfos.Items.Cast(Of ListViewItem).ToDictionary(Function(i) i.Text, Function(i) i.SubItems(1).Text)
+                                  Assert.That(items("Nombre de processeurs logiques"), [Is].EqualTo(Environment.ProcessorCount.ToString()))
+                                  Assert.That(items.ContainsKey("Processeur"))
+                                  Click(f.BtnExit)
+                              End Sub)
+        main.CPUInformationToolStripMenuItem.PerformClick()
+    End Sub
+
+    ' Job 72 (calculator)
+    <Test>
+    Public Sub TheCalculatorComputesConvertsAndKeepsItsSkin()
+        MySettings.Default.skin = Nothing
+        MySettings.Default.option_bin_oct_dec_hex = Nothing
+        Dim results As New List(Of String)
+        WhenOpen(Of calculatrices)(Sub(c)
+                                       For Each b In {c.cmd1, c.cmd2, c.cmdPLUS, c.cmd3, c.cmdMUL, c.cmd2, c.cmdEGAL}
+                                           Click(b)
+                                       Next
+                                       results.Add(c.txtDISPLAY.Text)
+                                       Click(c.cmdcarre)
+                                       results.Add(c.txtDISPLAY.Text)
+                                       Click(c.cmdCLEAR) : Click(c.cmd2) : Click(c.cmdcube)
+                                       results.Add(c.txtDISPLAY.Text)
+                                       Click(c.cmdCLEAR) : Click(c.cmd1) : Click(c.cmd0) : Click(c.cmd0) : Click(c.cmdlog)
+                                       results.Add(c.txtDISPLAY.Text)
+                                       Click(c.cmdCLEAR) : Click(c.cmd5) : Click(c.cmdMOINS) : Click(c.cmd8) : Click(c.cmdabs)
+                                       results.Add(c.txtDISPLAY.Text)
+                                       Click(c.cmdCLEAR) : Click(c.cmd1) : Click(c.cmdln)
+                                       results.Add(c.txtDISPLAY.Text)
+                                       Click(c.cmdCLEAR) : Click(c.cmd7) : Click(c.cmdDIV) : Click(c.cmd0) : Click(c.cmdEGAL)
+                                       Click(c.cmdCLEAR) : Click(c.cmd2) : Click(c.cmd5) : Click(c.cmd5)
+                                       c.HexToolStripMenuItem.PerformClick()
+                                       results.Add(c.txtDISPLAY.Text)
+                                       c.BinToolStripMenuItem.PerformClick()
+                                       results.Add(c.txtDISPLAY.Text)
+                                       c.SaharaToolStripMenuItem1.PerformClick()
+                                       Click(c.BtnExit)
+                                   End Sub)
+        Forms.MainMenu.ToolStripMenuItem19.PerformClick()
+        Assert.That(results, [Is].EqualTo({"30", "900", "8", "2", "3", "0", "FF", "11111111"}))
+        Assert.That(Messages, Does.Contain("Division par Zéro interdit"))
+        Assert.That(MySettings.Default.skin, [Is].EqualTo("sahara"))
+        Assert.That(MySettings.Default.option_bin_oct_dec_hex, [Is].EqualTo("bin"))
+    End Sub
+
+    ' Jobs 7 and 8
+    <Test>
+    Public Sub AboutShowsTheVersionAndTheUpdateCheckReadsTheVersionFile()
+        Dim frm = Forms.LoginForm
+        frm.Show()
+        Dim version As String = Nothing
+        WhenOpen(Of FrmAbout)(Sub(f)
+                                  version = f.LblVersion.Text
+                                  Click(f.BtnOK)
+                              End Sub)
+        Click(frm.CmdAbout)
+        Assert.That(version, [Is].EqualTo("Version " & GetType(FrmAbout).Assembly.GetName().Version.ToString()))
+
+        Dim check = Path.Combine(Folder, "version.txt")
+        File.WriteAllText(check, "StaffManager")
+        MySettings.Default.str_link_check = New Uri(check).AbsoluteUri
+        Dim result As String = Nothing
+        WhenOpen(Of FrmCheckUpdates)(Sub(f)
+                                         WaitFor(Function() f.BtnCheck.Enabled)
+                                         result = f.LblResult.Text
+                                         File.WriteAllText(check, "Version 99.1")
+                                         Click(f.BtnCheck)
+                                         WaitFor(Function() f.BtnCheck.Enabled)
+                                         result &= "|" & f.LblResult.Text & "|" & f.LblAvailable.Text
+                                         Click(f.BtnExit)
+                                     End Sub)
+        Assert.That(frm.Text, [Is].EqualTo(My.Application.Info.Title))
+        Click(frm.CmdUpdates)
+        Assert.That(result, [Is].EqualTo("Le fichier de vérification ne contient aucun numéro de version|Une nouvelle version est disponible|99.1.0.0"))
+    End Sub
+
+    ' Job 8 (download)
+    <Test>
+    Public Sub TheUpdateIsDownloadedIntoTheStartupFolder()
+        Dim source = Path.Combine(Path.GetTempPath(), "sm-update-" & Guid.NewGuid().ToString("N") & ".zip")
+        File.WriteAllBytes(source, {1, 2, 3, 4})
+        Try
+            MySettings.Default.str_link_update = New Uri(source).AbsoluteUri & "-missing"
+            Dim status As String = Nothing
+            WhenOpen(Of FrmDownloader)(Sub(f)
+                                           WaitFor(Function() f.BtnDownload.Enabled)
+                                           status = f.LblStatus.Text
+                                           MySettings.Default.str_link_update = New Uri(source).AbsoluteUri
+                                           Click(f.BtnDownload)
+                                           WaitFor(Function() f.BtnDownload.Enabled)
+                                           status &= "|" & f.LblStatus.Text
+                                           Click(f.BtnExit)
+                                       End Sub)
+            Forms.MainMenu.ToolStripMenuItem50.PerformClick()
+            Assert.That(status, [Is].EqualTo("Échec du téléchargement|Téléchargement terminé"))
+            Assert.That(File.ReadAllBytes(Path.Combine(Folder, Path.GetFileName(source))), [Is].EqualTo(New Byte() {1, 2, 3, 4}))
+        Finally
+            File.Delete(source)
+        End Try
+    End Sub
 End Class
