@@ -72,10 +72,12 @@ Public Class AdministrationTests
     Public Sub AdministrationOpensOnlyWithTheAdminPasswordAndItsSettingsTakeEffect()
         Dim main = LogIn("admin", "admin")
         Dim desktop = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
+        Dim madeDesktop = Not Directory.Exists(desktop)
         Directory.CreateDirectory(desktop)
         Dim shortcut = Path.Combine(desktop, "StaffManager.lnk")
         File.Delete(shortcut)
         Dim newDb = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Enroll.mdb")
+        Dim oldDb = If(File.Exists(newDb), File.ReadAllBytes(newDb), Nothing)
         File.Delete(newDb)
         WhenOpen(Of FrmConnectionAdmin)(Sub(f)
                                             f.TxtPassword.Text = "admin"
@@ -87,6 +89,7 @@ Public Class AdministrationTests
                                   a.VirtualDeviceCheckBox.Checked = True
                                   a.ActivPlatformCheckBox.Checked = False
                                   a.TxtDevicesCount.Text = "4"
+                                  ClickLink(a.LinkDatabase)
                                   AnswerYes()
                                   ClickLink(a.LinkCreateDB)
                                   AnswerYes()
@@ -97,6 +100,7 @@ Public Class AdministrationTests
         main.AdministrationToolStripMenuItem.PerformClick()
         Try
             Assert.That(Messages, Does.Contain("Vérifier le mot de passe"))
+            Assert.That(MySettings.Default.edit_db_location, [Is].Null.Or.Empty, "moving the database needs a Yes")
             main.PnlLoading.Show()
             Assert.That(main.PnlVirtualDevice.Visible, [Is].True, "virtual terminal panel in the reading area")
             Assert.That(MySettings.Default.enable_platform, [Is].EqualTo("enable_platform"))
@@ -109,13 +113,16 @@ Public Class AdministrationTests
             Assert.That(SavedParams()(7), [Is].EqualTo("4"), "parameters saved on close")
         Finally
             File.Delete(shortcut)
+            If madeDesktop Then Directory.Delete(desktop)
             File.Delete(newDb)
+            If oldDb IsNot Nothing Then File.WriteAllBytes(newDb, oldDb)
         End Try
     End Sub
 
     ' Job 65
     <Test>
     Public Sub TheLicenceCounterPasswordsAddOneOrFiveYears()
+        Dim year = MySettings.Default.str_security
         MySettings.Default.str_security = 2030
         MySettings.Default.str_init_sec = "init"
         WhenOpen(Of FrmConnectionAdmin)(Sub(f)
@@ -133,6 +140,8 @@ Public Class AdministrationTests
                                         End Sub)
         Forms.MainMenu.AdministrationToolStripMenuItem.PerformClick()
         Assert.That(MySettings.Default.str_security, [Is].EqualTo(2036))
+        MySettings.Default.str_security = year
+        MySettings.Default.Save()
     End Sub
 
     ' Job 66
