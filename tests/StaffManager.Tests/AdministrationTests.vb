@@ -266,6 +266,35 @@ Public Class AdministrationTests
         Assert.That(main.CmdSettings.Enabled, [Is].False, "not granted")
     End Sub
 
+    ' Job 68 (edit and delete)
+    <Test>
+    Public Sub UsersAreRenamedAndDeletedButNeverTheOneLoggedIn()
+        Dim main = LogIn("admin", "admin")
+        Execute("Insert into TblUser(User_Login,Pass,Ty_pe) values(?,?,?)", "stagiaire", "pw", "Utilisateur")
+        WhenOpen(Of FrmUsers)(Sub(f)
+                                  Dim pick = Sub(login As String)
+                                                 Dim row = f.TblUserDataGridView.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = login)
+                                                 f.TblUserDataGridView.CurrentCell = row.Cells(1)
+                                             End Sub
+                                  pick("admin")
+                                  Click(f.BtnDelete)
+                                  pick("stagiaire")
+                                  f.TxtLogin.Text = "admin"
+                                  Click(f.BtnEdit)
+                                  f.TxtLogin.Text = "apprenti"
+                                  Click(f.BtnEdit)
+                                  pick("apprenti")
+                                  AnswerYes()
+                                  Click(f.BtnDelete)
+                                  Click(f.BtnExit)
+                              End Sub)
+        main.UsersToolStripMenuItem.PerformClick()
+        Assert.That(Messages, Does.Contain("Impossible de supprimer l'utilisateur connecté"))
+        Assert.That(Messages, Does.Contain("Ce nom d'utilisateur existe déjà"))
+        Assert.That(Messages, Does.Contain("Utilisateur modifié avec succès"))
+        Assert.That(Query("select User_Login from TblUser order by IDUser").Cast(Of String), [Is].EqualTo({"admin"}))
+    End Sub
+
     ' Job 69
     <Test>
     Public Sub AUserChangesTheirPasswordOnlyWithTheOldOneAndAMatchingConfirmation()
