@@ -78,6 +78,7 @@ Public Class AdministrationTests
         File.Delete(shortcut)
         Dim newDb = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Enroll.mdb")
         Dim oldDb = If(File.Exists(newDb), File.ReadAllBytes(newDb), Nothing)
+        Dim pathAfterCreate, sharedPath, sharedLabel As String
         File.Delete(newDb)
         WhenOpen(Of FrmConnectionAdmin)(Sub(f)
                                             f.TxtPassword.Text = "admin"
@@ -95,6 +96,21 @@ Public Class AdministrationTests
                                   AnswerYes()
                                   ClickLink(a.LinkShortCut)
                                   ClickLink(a.LinkShortCut)
+                                  pathAfterCreate = MySettings.Default.str_db_path
+                                  WhenShown(Function(d)
+                                                If d.GetType().Name = "MessageBoxForm" OrElse TypeOf d Is FrmAdmin Then Return False
+                                                d.BeginInvoke(Sub()
+                                                                  Dim tree = AllControls(d).OfType(Of TreeView)().First()
+                                                                  tree.SelectedNode = tree.Nodes(0)
+                                                                  Click(AllControls(d).OfType(Of Button)().First(Function(b) b.Text = "OK"))
+                                                              End Sub)
+                                                Return True
+                                            End Function)
+                                  ClickLink(a.LinkSharedDB)
+                                  sharedPath = MySettings.Default.str_db_path
+                                  sharedLabel = a.LblDBLoacation.Text
+                                  AnswerYes()
+                                  ClickLink(a.LinkReset)
                                   a.Close()
                               End Sub)
         main.AdministrationToolStripMenuItem.PerformClick()
@@ -107,7 +123,10 @@ Public Class AdministrationTests
             Assert.That(Forms.LoginForm.CmbPlatform.Enabled, [Is].False, "platform locked")
             Assert.That(MySettings.Default.str_devices_count, [Is].EqualTo("4"))
             Assert.That(File.ReadAllBytes(newDb), [Is].EqualTo(My.Resources.Enroll), "new empty database")
-            Assert.That(MySettings.Default.str_db_path, [Is].Null.Or.Empty, "the new database is used from the program's folder")
+            Assert.That(pathAfterCreate, [Is].Null.Or.Empty, "the new database is used from the program's folder")
+            Assert.That(sharedPath, [Is].EqualTo(desktop), "the shared folder chosen (the dialog's first folder)")
+            Assert.That(sharedLabel, [Is].EqualTo(desktop))
+            Assert.That(MySettings.Default.str_db_path, [Is].Null.Or.Empty, "location reset")
             Assert.That(File.ReadAllText(shortcut), Does.Contain("TargetPath=" & AppDomain.CurrentDomain.BaseDirectory & "StaffManager.exe"))
             Assert.That(Messages, Does.Contain("Le raccourci StaffManager existe déjà"))
             Assert.That(SavedParams()(7), [Is].EqualTo("4"), "parameters saved on close")
