@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports Microsoft.Win32
 Imports Mono.Data.Sqlite
 Imports StaffManager.My
 
