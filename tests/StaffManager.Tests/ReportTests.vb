@@ -1,0 +1,78 @@
+Imports System.Reflection
+Imports Microsoft.Reporting.WinForms
+Imports StaffManager.My
+
+''' <summary>Reports (jobs 56-63 and the list printouts) through the real query, filter and report forms.</summary>
+<TestFixture>
+Public Class ReportTests
+    Inherits TestBase
+
+    ' Two people of company S1 on shift M (08:00-12:00 / 13:00-17:00, 10 minutes' tolerance), Monday
+    ' 5 and Tuesday 6 February 2024: ALI works both days and comes 25 minutes late on the 6th; BEN
+    ' works the 5th (leaves 17:30) and is absent the 6th with the reason AB.
+    Private Sub ArrangeAttendance()
+        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S1", "Societe Un")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "Production")
+        Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V1", "Atelier", "D1")
+        Execute("Insert into TblShift(COD_SHIFT,LIB_SHIFT,ENT01,SRT01,ENT02,SRT02,TOL_RETARD,TOL_PAUSE,TOL_SORTIE,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT) values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
+                "M", "Matin", "08:00", "12:00", "13:00", "17:00", "00:10", "00:10", "00:10", "06:00", "10:00", "11:00", "12:30", "12:31", "14:00", "15:00", "20:00", "Oui", "Non")
+        Execute("Insert into TblMotifs(COD_MOTIF,LIB_MOTIF,DEDUCTIBLE) values(?,?,?)", "PR", "Présent", "Non")
+        Execute("Insert into TblMotifs(COD_MOTIF,LIB_MOTIF,DEDUCTIBLE) values(?,?,?)", "AB", "Absence", "Oui")
+        Dim pers = "Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,cod_dep,cod_srv,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?,?,?,?)"
+        Execute(pers, "S1", "001", "1", "ALI", "Homme", "D1", "V1", "M", "Oui", "Dimanche")
+        Execute(pers, "S1", "002", "2", "BEN", "Homme", "D1", "V1", "M", "Oui", "Dimanche")
+        Dim punch = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)"
+        For Each p In {({"1", "05/02/2024", "08:00"}), ({"1", "05/02/2024", "12:00"}), ({"1", "05/02/2024", "13:00"}), ({"1", "05/02/2024", "17:00"}),
+                       ({"1", "06/02/2024", "08:25"}), ({"1", "06/02/2024", "12:00"}), ({"1", "06/02/2024", "13:00"}), ({"1", "06/02/2024", "17:00"}),
+                       ({"2", "05/02/2024", "08:00"}), ({"2", "05/02/2024", "12:00"}), ({"2", "05/02/2024", "13:00"}), ({"2", "05/02/2024", "17:30"})}
+            Dim d = Date.ParseExact(p(1), "dd/MM/yyyy", Nothing)
+            Execute(punch, "S1", p(0), p(1), p(2), "1", CInt(d.Year & d.DayOfYear.ToString().PadLeft(3, "0"c)), "A")
+        Next
+        Dim cal = "Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)"
+        Execute(cal, "S1", "001", "05/02/2024", "PR", "M", 2024036)
+        Execute(cal, "S1", "001", "06/02/2024", "PR", "M", 2024037)
+        Execute(cal, "S1", "002", "05/02/2024", "PR", "M", 2024036)
+        Execute(cal, "S1", "002", "06/02/2024", "AB", "M", 2024037)
+    End Sub
+
+    Private Shared Sub ClickItem(item As ToolStripItem)
+        item.PerformClick()
+    End Sub
+
+    ''' <summary>The rows a report viewer was given, data source by data source.</summary>
+    Private Shared Function ReportRows(viewer As ReportViewer, source As String) As List(Of DataRowView)
+        Dim ds = viewer.LocalReport.DataSources.First(Function(x) x.Name.EndsWith(source))
+        Return CType(ds.Value, BindingSource).Cast(Of DataRowView).ToList()
+    End Function
+
+    Private Shared Function Parameter(viewer As ReportViewer, name As String) As String
+        Dim list = CType(GetType(LocalReport).GetProperty("Parameters", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(viewer.LocalReport), List(Of ReportParameter))
+        Return list.First(Function(p) p.Name = name).Values(0)
+    End Function
+
+    <Test>
+    Public Sub RawClockInReportListsEachPersonsDayAndPrintsIt()
+        ArrangeAttendance()
+        MySettings.Default.single_mode = False
+        Dim f = Forms.FrmPointagesBrut
+        f.Show()
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        f.TotalityRDB.Checked = True
+        StartTests.Click(f.BtnSearch)
+        Dim rows = f.V_PointBrutBindingSource.Cast(Of DataRowView).ToList()
+        Assert.That(rows.Select(Function(r) r("mat_pers") & " " & CDate(r("jour")).ToString("dd/MM") & " " & r("point_brut") & " " & r("COD_MOTIF")),
+                    [Is].EqualTo({"001 05/02 08:00 12:00 13:00 17:00 PR", "001 06/02 08:25 12:00 13:00 17:00 PR", "002 05/02 08:00 12:00 13:00 17:30 PR", "002 06/02  AB"}))
+        Assert.That(f.CmdPrint.Enabled, [Is].True)
+        Dim printed As List(Of DataRowView) = Nothing
+        WhenShown(Of FrmReportPointagesBrut)(Sub(r)
+                                                  printed = ReportRows(r.ReportViewer1, "V_PointBrut")
+                                                  r.Close()
+                                              End Sub)
+        StartTests.Click(f.CmdPrint)
+        Assert.That(printed.Count, [Is].EqualTo(4))
+        f.DTP1.Value = New Date(2024, 2, 7)
+        StartTests.Click(f.BtnSearch)
+        Assert.That(Messages, Does.Contain("Vérifier la date"))
+    End Sub
+End Class
