@@ -15,7 +15,7 @@ Public Class ReportTests
         Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "Production")
         Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V1", "Atelier", "D1")
         Execute("Insert into TblShift(COD_SHIFT,LIB_SHIFT,ENT01,SRT01,ENT02,SRT02,TOL_RETARD,TOL_PAUSE,TOL_SORTIE,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT) values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
-                "M", "Matin", "08:00", "12:00", "13:00", "17:00", "00:10", "00:10", "00:10", "06:00", "10:00", "11:00", "12:30", "12:31", "14:00", "15:00", "20:00", "Oui", "Non")
+                "M", "Matin", "08:00", "12:00", "13:00", "17:00", "00:10", "00:10", "00:10", "06:00", "10:00", "11:00", "12:30", "12:31", "14:00", "15:00", "20:00", "True", "False")
         Execute("Insert into TblMotifs(COD_MOTIF,LIB_MOTIF,DEDUCTIBLE) values(?,?,?)", "PR", "Présent", "Non")
         Execute("Insert into TblMotifs(COD_MOTIF,LIB_MOTIF,DEDUCTIBLE) values(?,?,?)", "AB", "Absence", "Oui")
         Dim pers = "Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,cod_dep,cod_srv,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?,?,?,?)"
@@ -74,5 +74,39 @@ Public Class ReportTests
         f.DTP1.Value = New Date(2024, 2, 7)
         StartTests.Click(f.BtnSearch)
         Assert.That(Messages, Does.Contain("Vérifier la date"))
+    End Sub
+
+    Private Shared Function Show(rows As IEnumerable(Of DataRowView), ParamArray columns() As String) As List(Of String)
+        Return rows.Select(Function(r) String.Join("|", columns.Select(Function(c) If(TypeOf r(c) Is Date, CDate(r(c)).ToString("dd/MM"), CStr("" & r(c).ToString()))))).ToList()
+    End Function
+
+    <Test>
+    Public Sub DetailedShiftReportSplitsEachDayIntoInsAndOutsAndFixesAReason()
+        ArrangeAttendance()
+        Dim f = Forms.FrmPointagesBrutShift
+        f.Show()
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        StartTests.Click(f.BtnSearch)
+        Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks), "search ends")
+        Dim rows = f.V_PointBrutBindingSource.Cast(Of DataRowView).ToList()
+        Assert.That(Show(rows, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "COD_MOTIF"),
+                    [Is].EqualTo({"001|05/02|08:00|12:00|13:00|17:00|PR", "001|06/02|08:25|12:00|13:00|17:00|PR", "002|05/02|08:00|12:00|13:00|17:30|PR", "002|06/02|||||AB"}))
+        ' BEN's absence of the 6th is changed to a presence from the grid.
+        f.V_PointBrutDataGridView.ClearSelection()
+        f.V_PointBrutDataGridView.Rows(3).Selected = True
+        WhenShown(Of FrmTotalUpdateMotif)(Sub(m)
+                                               m.CmbMotif.SelectedValue = "Présent"
+                                               StartTests.Click(m.BtnValider)
+                                           End Sub)
+        StartTests.Click(f.BtnTotalUpdateMotif)
+        Assert.That(Query("select COD_MOTIF from TblCalendar where mat_pers=? and cod_jour=?", "002", 2024037), [Is].EqualTo({"PR"}))
+        Dim printed As List(Of DataRowView) = Nothing
+        WhenShown(Of FrmReportPointagesBrutShift)(Sub(r)
+                                                       printed = ReportRows(r.ReportViewer1, "V_PointBrut")
+                                                       r.Close()
+                                                   End Sub)
+        StartTests.Click(f.CmdPrint)
+        Assert.That(printed.Count, [Is].EqualTo(4))
     End Sub
 End Class
