@@ -109,6 +109,7 @@ Public Class FrmReportBordereauMensuel
 
         'type de tri   
 
+        Me.V_CALENDARBindingSource.DataSource = Me.EnrollPntDataSet.V_CALENDAR.DefaultView
         If FrmFilterReportBordereauMensuel.CheckBox3.Checked = True And ((FrmFilterReportBordereauMensuel.CheckBox1.Checked = False) And (FrmFilterReportBordereauMensuel.CheckBox2.Checked = True)) Then
             ' Tag values are placed inside quotes, so codes are compared as text.
             Me.EnrollPntDataSet.V_CALENDAR.DefaultView.RowFilter = "cod_soc='" & FrmFilterReportBordereauMensuel.CmbCompany.Tag & "'" & " and cod_jour >= " & v_CodJourneeD & " and cod_jour <= " & v_CodJourneeF & " and activ_prv='Oui'" & " and cod_dep='" & FrmFilterReportBordereauMensuel.CmbDepartement.Tag & "'"
@@ -146,7 +147,6 @@ Public Class FrmReportBordereauMensuel
         Me.EnrollPntDataSet.V_CALENDAR.DefaultView.Sort = Datefield & " " & SortType
         ' Binding the view instead of the table is what carries the filter and sort into the
         ' report.
-        Me.V_CALENDARBindingSource.DataSource = Me.EnrollPntDataSet.V_CALENDAR.DefaultView
 
         Me.ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent

@@ -16,12 +16,12 @@ Public Class FrmReportDepartement
         Dim Page_Number As String = Nothing
         Dim str_user As String = MainMenu.LblUsername.Text
 
+        V_DEPBindingSource.DataSource = Me.EnrollPntDataSet.V_DEP.DefaultView
         ' Only rows whose cod_soc equals the company code from the filter screen are kept; Sort
         ' reads as "column direction".
         Me.EnrollPntDataSet.V_DEP.DefaultView.RowFilter = "cod_soc= '" & FrmFilterRptDepartement.CmbCompany.Tag & "'"
         Me.EnrollPntDataSet.V_DEP.DefaultView.Sort = FrmFilterRptDepartement.CmbSort.Tag & " " & FrmFilterRptDepartement.CmbSortType.Tag
 
-        V_DEPBindingSource.DataSource = Me.EnrollPntDataSet.V_DEP.DefaultView
 
         ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = ZoomMode.Percent

@@ -26,6 +26,7 @@ Public Class FrmReportFerie
 
         str_user = MainMenu.LblUsername.Text
 
+        TblFeriesBindingSource.DataSource = EnrollPntDataSet.TblFeries.DefaultView
         If FrmFilterRptFerie.CheckBox1.Checked = False Then
             ' Apostrophes are doubled so a year text containing a quote stays inside the string
             ' literal of the RowFilter expression. An unchecked box limits the report to that one
@@ -41,7 +42,6 @@ Public Class FrmReportFerie
 
         ' The report must be bound to the DefaultView, not to the table itself, or the filter and
         ' sort above are ignored.
-        TblFeriesBindingSource.DataSource = EnrollPntDataSet.TblFeries.DefaultView
 
         ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = ZoomMode.Percent

@@ -37,6 +37,7 @@ Public Class FrmReportIndivPnt
                 " à " & TimeOfDay.ToShortTimeString
         page_number = Nothing
         str_user = MainMenu.LblUsername.Text
+        V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         ' Only the company is filtered here, on the already loaded rows rather than in the adapter
         ' query.
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = _
@@ -71,7 +72,6 @@ Public Class FrmReportIndivPnt
 
         ' Binding the DefaultView instead of the table makes the report use the company filter and
         ' the JOUR sort.
-        V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
 
         Me.ReportViewer1.ShowParameterPrompts = True
         Me.ReportViewer1.ZoomMode = ZoomMode.Percent

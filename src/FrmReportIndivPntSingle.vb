@@ -21,6 +21,7 @@ Public Class FrmReportIndivPntSingle
 
         Dim str_user As String = MainMenu.LblUsername.Text
 
+        V_PointBrutBindingSource.DataSource = EnrollPntDataSet.V_PointBrut.DefaultView
         'filter part
         EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmFilterReportIndivPnt.CmbCompany.SelectedValue & "'"
         Dim str_Legend As String = ""
@@ -46,7 +47,6 @@ Public Class FrmReportIndivPntSingle
         EnrollPntDataSet.V_PointBrut.DefaultView.Sort = "JOUR ASC"
         ' Rebinding to the DefaultView makes the row filter and the JOUR sort reach the report,
         ' because the designer binding points at the table itself.
-        V_PointBrutBindingSource.DataSource = EnrollPntDataSet.V_PointBrut.DefaultView
 
         ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent

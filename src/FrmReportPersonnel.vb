@@ -61,6 +61,7 @@ Public Class FrmReportPersonnel
         Dim str_user As String
         str_user = MainMenu.LblUsername.Text
 
+        V_PERSBindingSource.DataSource = Me.EnrollPntDataSet.V_PERS.DefaultView
         ' Company is always filtered. CheckBox1 checked drops both department and service, so
         ' CheckBox2 only matters when CheckBox1 is unchecked; then it drops just the service.
         If FrmFilterRptPersonnel.CheckBox1.Checked = False And FrmFilterRptPersonnel.CheckBox2.Checked = True Then
@@ -75,7 +76,6 @@ Public Class FrmReportPersonnel
 
         ' The two tags are joined by a space, column first, then direction.
         EnrollPntDataSet.V_PERS.DefaultView.Sort = FrmFilterRptPersonnel.CmbSort.Tag & " " & FrmFilterRptPersonnel.CmbSortType.Tag
-        V_PERSBindingSource.DataSource = Me.EnrollPntDataSet.V_PERS.DefaultView
         'affichage de la toolbar qui permet de parametrer le rapport
         ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = ZoomMode.Percent

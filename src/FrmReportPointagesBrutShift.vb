@@ -33,6 +33,7 @@ Public Class FrmReportPointagesBrutShift
         ''
         Dim str_edit_user As String = MainMenu.LblUsername.Text 'RECUPERER LES INFO DE LA SESSION EN COURS
 
+        Me.V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         ' Same company filter as the grid, applied to the view the report reads.
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesBrutShift.CmbCompany.SelectedValue & "'"
         ''
@@ -64,7 +65,6 @@ Public Class FrmReportPointagesBrutShift
 
         ' The report data source is this binding source, so pointing it at DefaultView carries the
         ' filter and sort into the report.
-        Me.V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
 
         ''
         ReportViewer1.ShowParameterPrompts = True

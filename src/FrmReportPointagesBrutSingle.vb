@@ -21,6 +21,7 @@ Public Class FrmReportPointagesBrutSingle
         Dim str_periode As String
         Dim str_com As String
         Dim str_user As String = MainMenu.LblUsername.Text
+        V_PointBrutBindingSource.DataSource = EnrollPntDataSet.V_PointBrut.DefaultView
         EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesBrut.CmbCompany.Tag & "'"
         Dim CMD As OleDb.OleDbCommand
 
@@ -51,7 +52,6 @@ Public Class FrmReportPointagesBrutSingle
 
         EnrollPntDataSet.V_PointBrut.DefaultView.Sort = sort & " " & type_sort
 
-        V_PointBrutBindingSource.DataSource = EnrollPntDataSet.V_PointBrut.DefaultView
 
         ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = ZoomMode.Percent

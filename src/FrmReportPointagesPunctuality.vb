@@ -21,6 +21,7 @@ Public Class FrmReportPointagesPunctuality
         Dim str_com As String = String.Empty
         Dim str_legend As String = String.Empty
         Dim str_user As String = MainMenu.LblUsername.Text
+        V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         ' --------------- Filtrage des données
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesPunctuality.CmbCompany.Tag & "'"
         ' ----------------- Sort
@@ -53,7 +54,6 @@ Public Class FrmReportPointagesPunctuality
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.Sort = Sort & " " & SortType
         ' Binding to the DefaultView rather than the table makes the report receive only the
         ' filtered and sorted rows; the table itself ignores RowFilter and Sort.
-        V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         ' ------------------ Affichage du Report
         Me.ReportViewer1.ShowParameterPrompts = True
         Me.ReportViewer1.ZoomMode = ZoomMode.Percent

@@ -35,6 +35,7 @@ Public Class FrmReportPointagesPunctualityIndiv
         Dim strOrderBy As String
         Dim strSortType As String
         str_user = MainMenu.LblUsername.Text
+        V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesPunctuality.CmbCompany.Tag & "'"
 
 
@@ -63,7 +64,6 @@ Public Class FrmReportPointagesPunctualityIndiv
 
         ' The report binds to the filtered and sorted DefaultView, not the raw table, so the
         ' company filter and order reach it.
-        V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
 
 
         ReportViewer1.ShowParameterPrompts = True

@@ -95,6 +95,7 @@ Public Class FrmReportRecapMensuel
         mycommand.Parameters.Clear()
         ' If no reason was read, the legend is still a single space rather than Nothing.
         Str_legend = Str_legend & " "
+        V_CALENDARBindingSource.DataSource = Me.EnrollPntDataSet.V_CALENDAR.DefaultView
         ' FILTRE DE SELECTION DES DONNEES
         If FrmFilterReportRecapMensuel.CheckBox3.Checked = True Then
             ' The filter values are quoted here because the DataView expression has no parameters.
@@ -139,7 +140,6 @@ Public Class FrmReportRecapMensuel
 
         ' The report is bound to the DefaultView rather than the table, so the RowFilter and Sort
         ' above reach the report.
-        V_CALENDARBindingSource.DataSource = Me.EnrollPntDataSet.V_CALENDAR.DefaultView
 
 
         Me.ReportViewer1.ShowParameterPrompts = True

@@ -109,4 +109,60 @@ Public Class ReportTests
         StartTests.Click(f.CmdPrint)
         Assert.That(printed.Count, [Is].EqualTo(4))
     End Sub
+    ' Clicks the button and returns the named data source's rows of the report form it opens (the
+    ' first six columns of each, and first the value of a header parameter when one is named).
+    Private Function Printed(Of T As Form)(button As Object, source As String, Optional header As String = Nothing) As List(Of String)
+        Dim rows As List(Of String) = Nothing
+        WhenShown(Of T)(Sub(r)
+                            Dim viewer = CType(r.Controls.Find("ReportViewer1", True)(0), ReportViewer)
+                            rows = ReportRows(viewer, source).Select(Function(x) String.Join("|", x.Row.Table.Columns.Cast(Of DataColumn).Where(Function(c) c.DataType IsNot GetType(Byte())).Take(6).Select(Function(c) If(TypeOf x(c.ColumnName) Is Date, CDate(x(c.ColumnName)).ToString("dd/MM/yyyy"), x(c.ColumnName).ToString())))).ToList()
+                            If header IsNot Nothing Then rows.Insert(0, Parameter(viewer, header))
+                            r.Close()
+                        End Sub)
+        If TypeOf button Is ToolStripItem Then CType(button, ToolStripItem).PerformClick() Else StartTests.Click(CType(button, Control))
+        Assert.That(rows, [Is].Not.Null, GetType(T).Name & " shown")
+        Return rows
+    End Function
+
+    <Test>
+    Public Sub ListPrintoutsShowTheCompanysReferenceDataInTheChosenOrder()
+        ArrangeAttendance()
+        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S2", "Societe Deux")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D2", "Achats")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S2", "D9", "Autre")
+        Execute("Update TblPersonnel set activ_prv='Non' where mat_pers='002'")
+        Execute("Insert into TblFeries(COD_FERIE,ANNEE,LIB_FERIE,JOUR,cod_jour) values(?,?,?,?,?)", "F1", "2024", "Fête du travail", "01/05/2024", 2024122)
+        Execute("Insert into TblFeries(COD_FERIE,ANNEE,LIB_FERIE,JOUR,cod_jour) values(?,?,?,?,?)", "F2", "2024", "Nouvel an", "01/01/2024", 2024001)
+        Execute("Insert into TblFeries(COD_FERIE,ANNEE,LIB_FERIE,JOUR,cod_jour) values(?,?,?,?,?)", "F1", "2023", "Fête du travail", "01/05/2023", 2023121)
+
+        Dim dep = Forms.FrmFilterRptDepartement
+        dep.Show()
+        dep.CmbSort.SelectedIndex = 3
+        Assert.That(Printed(Of FrmReportDepartement)(dep.BtnValider, "V_DEP", "str_company"), [Is].EqualTo({"Societe Un", "S1|Societe Un|D2|Achats", "S1|Societe Un|D1|Production"}))
+
+        Dim srv = Forms.FrmFilterRptService
+        srv.Show()
+        Assert.That(Printed(Of FrmReportService)(srv.BtnValider, "V_SERV"), [Is].EqualTo({"S1|Societe Un|V1|Atelier|D1|Production"}))
+
+        Dim pers = Forms.FrmFilterRptPersonnel
+        pers.Show()
+        pers.Rdb2.Checked = True
+        Assert.That(Printed(Of FrmReportPersonnel)(pers.BtnValider, "V_PERS", "str_com"), [Is].EqualTo({"Tous les shifts,Tous les jours,Personnels actifs", "S1|Societe Un|001|1|ALI|Homme"}))
+
+        Dim shift = Forms.FrmFilterRptShift
+        shift.Show()
+        Assert.That(Printed(Of FrmReportShift)(shift.BtnValider, "TblShift"), [Is].EqualTo({"M|Matin|08:00|12:00|13:00|17:00"}))
+
+        Dim motif = Forms.FrmMotif
+        motif.Show()
+        Assert.That(Printed(Of FrmReportMotif)(motif.CmdPrint, "TblMotifs"), [Is].EqualTo({"PR|Présent|Non", "AB|Absence|Oui"}))
+
+        Dim ferie = Forms.FrmFilterRptFerie
+        ferie.Show()
+        ferie.CmbYear.Text = "2024"
+        Assert.That(Printed(Of FrmReportFerie)(ferie.BtnValider, "TblFeries"), [Is].EqualTo({"F2|2024|Nouvel an|01/01/2024|2024001", "F1|2024|Fête du travail|01/05/2024|2024122"}))
+        ferie.CmbYear.SelectedIndex = -1
+        StartTests.Click(ferie.BtnValider)
+        Assert.That(Messages, Does.Contain("Sélectionner l'année"))
+    End Sub
 End Class
