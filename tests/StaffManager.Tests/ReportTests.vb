@@ -165,4 +165,55 @@ Public Class ReportTests
         StartTests.Click(ferie.BtnValider)
         Assert.That(Messages, Does.Contain("Sélectionner l'année"))
     End Sub
+
+    ' The report's rows as "person|day|reason", and its legend, for the calendar reports.
+    Private Function PrintedCalendar(Of T As Form)(button As Control, ByRef legend As String) As List(Of String)
+        Dim rows As List(Of String) = Nothing
+        Dim text As String = Nothing
+        WhenShown(Of T)(Sub(r)
+                            Dim viewer = CType(r.Controls.Find("ReportViewer1", True)(0), ReportViewer)
+                            rows = Show(ReportRows(viewer, "V_CALENDAR"), "mat_pers", "JOUR", "COD_MOTIF")
+                            text = Parameter(viewer, "str_legend")
+                            r.Close()
+                        End Sub)
+        StartTests.Click(button)
+        legend = text
+        Return rows
+    End Function
+
+    <Test>
+    Public Sub MonthlySlipListsEachPersonsDaysWithTheirReasonsAndRefusesABadPeriod()
+        ArrangeAttendance()
+        Dim f = Forms.FrmFilterReportBordereauMensuel
+        f.Show()
+        f.DTP1.Value = New Date(2024, 2, 6)
+        f.DTP2.Value = New Date(2024, 2, 5)
+        StartTests.Click(f.BtnValider)
+        Assert.That(Messages, Does.Contain("Vérifier la date,la date début est supérieure à la date fin"))
+        f.DTP1.Value = New Date(2024, 1, 1)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        StartTests.Click(f.BtnValider)
+        Assert.That(Messages, Does.Contain("Vérifier la date,période maximale 31 jours"))
+        f.DTP1.Value = New Date(2024, 2, 5)
+        Dim legend As String = Nothing
+        Assert.That(PrintedCalendar(Of FrmReportBordereauMensuel)(f.BtnValider, legend), [Is].EqualTo({"001|05/02|PR", "001|06/02|PR", "002|05/02|PR", "002|06/02|AB"}))
+        Assert.That(legend, Does.Contain("AB : Absence"))
+    End Sub
+
+    <Test>
+    Public Sub MonthlySummaryCountsTheDaysOfTheChosenPersonAndRefusesOverAMonth()
+        ArrangeAttendance()
+        Dim f = Forms.FrmFilterReportRecapMensuel
+        f.Show()
+        f.DTP1.Value = New Date(2024, 1, 1)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        StartTests.Click(f.BtnValider)
+        Assert.That(Messages, Does.Contain("Vérifier la date,période maximale 31 jours"))
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.CheckBox3.Checked = False
+        f.CmbPersonnel.SelectedValue = "BEN"
+        Dim legend As String = Nothing
+        Assert.That(PrintedCalendar(Of FrmReportRecapMensuel)(f.BtnValider, legend), [Is].EqualTo({"002|05/02|PR", "002|06/02|AB"}))
+        Assert.That(legend, Does.Contain("AB : Absence"))
+    End Sub
 End Class
