@@ -393,7 +393,7 @@ Public Class FrmFilterReportCollectPntShift
                                 db3.SubItems(22).Text = FormatDateTime(CDate(newsrt1.ToString), DateFormat.ShortTime)
                             End If
                             '------------------------------------------------------------------------------------------------------------------
-                        ElseIf strDateDebStart > TimeSpan.Parse(db3.SubItems(25).Text) AndAlso strDecalage < TimeSpan.Parse(db3.SubItems(27).Text) Then
+                        ElseIf strDateDebStart > TimeSpan.Parse(db3.SubItems(25).Text) AndAlso strDecalage <= TimeSpan.Parse(db3.SubItems(27).Text) Then
                             newent2 = strDateDebStart - TimeSpan.Parse(db3.SubItems(25).Text)
                             newent2 = newent2.Subtract(TimeSpan.FromMinutes(db3.SubItems(24).Text))
                             If newent2.ToString.Contains("-") Or newent2.ToString = "00:00:00" Then
@@ -403,7 +403,7 @@ Public Class FrmFilterReportCollectPntShift
                             End If
                             '-----------------------------------------------------
 
-                        ElseIf strDateDebStart < TimeSpan.Parse(db3.SubItems(25).Text) AndAlso strDecalage > TimeSpan.Parse(db3.SubItems(27).Text) Then
+                        ElseIf strDateDebStart <= TimeSpan.Parse(db3.SubItems(25).Text) AndAlso strDecalage > TimeSpan.Parse(db3.SubItems(27).Text) Then
                             newsrt2 = strDecalage - TimeSpan.Parse(db3.SubItems(27).Text)
                             newsrt2 = newsrt2.Subtract(TimeSpan.FromMinutes(db3.SubItems(24).Text))
 

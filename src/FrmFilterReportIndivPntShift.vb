@@ -425,7 +425,7 @@ Public Class FrmFilterReportIndivPntShift
                             Else
                                 item.SubItems(22).Text = FormatDateTime(CDate(tARTotal.ToString), DateFormat.ShortTime)
                             End If
-                        ElseIf tAEnt1 > TimeSpan.Parse(item.SubItems(25).Text) AndAlso tAHtrst2 < TimeSpan.Parse(item.SubItems(27).Text) Then
+                        ElseIf tAEnt1 > TimeSpan.Parse(item.SubItems(25).Text) AndAlso tAHtrst2 <= TimeSpan.Parse(item.SubItems(27).Text) Then
                             Dim tAR1 As TimeSpan
                             tAR1 = tAEnt1 - TimeSpan.Parse(item.SubItems(25).Text)
                             tAR1 = tAR1.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text))
@@ -434,7 +434,7 @@ Public Class FrmFilterReportIndivPntShift
                             Else
                                 item.SubItems(22).Text = FormatDateTime(CDate(tAR1.ToString), DateFormat.ShortTime)
                             End If
-                        ElseIf tAEnt1 < TimeSpan.Parse(item.SubItems(25).Text) AndAlso tAHtrst2 > TimeSpan.Parse(item.SubItems(27).Text) Then
+                        ElseIf tAEnt1 <= TimeSpan.Parse(item.SubItems(25).Text) AndAlso tAHtrst2 > TimeSpan.Parse(item.SubItems(27).Text) Then
                             Dim tAR2 As TimeSpan
                             tAR2 = tAHtrst2 - TimeSpan.Parse(item.SubItems(27).Text)
                             tAR2 = tAR2.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text))

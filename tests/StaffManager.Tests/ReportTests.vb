@@ -15,7 +15,7 @@ Public Class ReportTests
         Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "Production")
         Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V1", "Atelier", "D1")
         Execute("Insert into TblShift(COD_SHIFT,LIB_SHIFT,ENT01,SRT01,ENT02,SRT02,TOL_RETARD,TOL_PAUSE,TOL_SORTIE,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT) values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
-                "M", "Matin", "08:00", "12:00", "13:00", "17:00", "00:10", "00:10", "00:10", "06:00", "10:00", "11:00", "12:30", "12:31", "14:00", "15:00", "20:00", "True", "False")
+                "M", "Matin", "08:00", "12:00", "13:00", "17:00", "10", "0", "10", "06:00", "10:00", "11:00", "12:30", "12:31", "14:00", "15:00", "20:00", "True", "False")
         Execute("Insert into TblMotifs(COD_MOTIF,LIB_MOTIF,DEDUCTIBLE) values(?,?,?)", "PR", "Présent", "Non")
         Execute("Insert into TblMotifs(COD_MOTIF,LIB_MOTIF,DEDUCTIBLE) values(?,?,?)", "AB", "Absence", "Oui")
         Dim pers = "Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,cod_dep,cod_srv,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?,?,?,?)"
@@ -215,5 +215,72 @@ Public Class ReportTests
         Dim legend As String = Nothing
         Assert.That(PrintedCalendar(Of FrmReportRecapMensuel)(f.BtnValider, legend), [Is].EqualTo({"002|05/02|PR", "002|06/02|AB"}))
         Assert.That(legend, Does.Contain("AB : Absence"))
+    End Sub
+
+    ' The rows of the V_PointBrut report the button opens (after a background search when there is one).
+    Private Function PrintedPointBrut(Of T As Form)(button As Control, ParamArray columns() As String) As List(Of String)
+        Dim rows As List(Of String) = Nothing
+        WhenShown(Of T)(Sub(r)
+                            rows = Show(ReportRows(CType(r.Controls.Find("ReportViewer1", True)(0), ReportViewer), "V_PointBrut"), columns)
+                            r.Close()
+                        End Sub)
+        StartTests.Click(button)
+        WaitFor(Function() rows IsNot Nothing)
+        Return rows
+    End Function
+
+    <Test>
+    Public Sub IndividualSheetShowsTheChosenPersonsDays()
+        ArrangeAttendance()
+        MySettings.Default.single_mode = True
+        Dim f = Forms.FrmFilterReportIndivPnt
+        f.Show()
+        f.CmbPersonnel.SelectedValue = "001"
+        f.DTP1.Value = New Date(2024, 1, 1)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        StartTests.Click(f.BtnValider)
+        Assert.That(Messages, Does.Contain("Vérifier la date,période maximale 31 jours"))
+        f.DTP1.Value = New Date(2024, 2, 5)
+        Assert.That(PrintedPointBrut(Of FrmReportIndivPntSingle)(f.BtnValider, "mat_pers", "jour", "ent1", "srt1", "point_brut", "COD_MOTIF"), [Is].EqualTo({"001|05/02|08:00|17:00||PR", "001|06/02|08:25|17:00||PR"}))
+    End Sub
+
+    <Test>
+    Public Sub IndividualShiftSheetComputesHoursLatenessAndOvertime()
+        ArrangeAttendance()
+        Dim f = Forms.FrmFilterReportIndivPntShift
+        f.Show()
+        f.CmbPersonnel.SelectedValue = "001"
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        f.CalcCheckBox.Checked = True
+        f.HourSuppCheckBox.Checked = True
+        Assert.That(PrintedPointBrut(Of FrmReportIndivPntShift)(f.BtnValider, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "hour_total", "retard", "hour_supp", "COD_MOTIF"),
+                    [Is].EqualTo({"001|05/02|08:00|12:00|13:00|17:00|08:00|||PR", "001|06/02|08:25|12:00|13:00|17:00|07:35|00:15||PR"}))
+    End Sub
+
+    <Test>
+    Public Sub CollectiveSheetComputesEveryonesHours()
+        ArrangeAttendance()
+        Dim f = Forms.FrmFilterReportCollectPntShift
+        f.Show()
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        f.CalcCheckBox.Checked = True
+        f.HourSuppCheckBox.Checked = True
+        Assert.That(PrintedPointBrut(Of FrmReportCollectPntShift)(f.BtnValider, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "hour_total", "retard", "hour_supp", "COD_MOTIF"),
+                    [Is].EqualTo({"001|05/02|08:00|12:00|13:00|17:00|08:00|||PR", "002|05/02|08:00|12:00|13:00|17:30|08:00||00:30|PR", "001|06/02|08:25|12:00|13:00|17:00|07:35|00:15||PR", "002|06/02||||||||AB"}))
+    End Sub
+
+    <Test>
+    Public Sub PunctualityReportShowsLateArrivals()
+        ArrangeAttendance()
+        Dim f = Forms.FrmPointagesPunctuality
+        f.Show()
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        StartTests.Click(f.BtnSearch)
+        WaitFor(Function() f.CmdPrint.Enabled, 10)
+        Assert.That(PrintedPointBrut(Of FrmReportPointagesPunctuality)(f.CmdPrint, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "hour_total", "retard", "point_brut", "COD_MOTIF"),
+                    [Is].EqualTo({"001|05/02|08:00|01:00|||||08:00 12:00 13:00 17:00|PR", "001|06/02|07:35|01:00|||||08:25 12:00 13:00 17:00|PR", "002|05/02|08:30|01:00|||||08:00 12:00 13:00 17:30|PR", "002|06/02||||||||AB"}))
     End Sub
 End Class
