@@ -35,10 +35,6 @@ Public Class ReportTests
         Execute(cal, "S1", "002", "06/02/2024", "AB", "M", 2024037)
     End Sub
 
-    Private Shared Sub ClickItem(item As ToolStripItem)
-        item.PerformClick()
-    End Sub
-
     ''' <summary>The rows a report viewer was given, data source by data source.</summary>
     Private Shared Function ReportRows(viewer As ReportViewer, source As String) As List(Of DataRowView)
         Dim ds = viewer.LocalReport.DataSources.First(Function(x) x.Name.EndsWith(source))
@@ -282,5 +278,57 @@ Public Class ReportTests
         WaitFor(Function() f.CmdPrint.Enabled, 10)
         Assert.That(PrintedPointBrut(Of FrmReportPointagesPunctuality)(f.CmdPrint, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "hour_total", "retard", "point_brut", "COD_MOTIF"),
                     [Is].EqualTo({"001|05/02|08:00|01:00|||||08:00 12:00 13:00 17:00|PR", "001|06/02|07:35|01:00|||||08:25 12:00 13:00 17:00|PR", "002|05/02|08:30|01:00|||||08:00 12:00 13:00 17:30|PR", "002|06/02||||||||AB"}))
+    End Sub
+
+    ' The form the menu item's handler opens (closed at once), by its type name.
+    Private Function Opens(handler As String) As String
+        Dim shown As String = Nothing
+        WhenShown(Function(f)
+                      If f.GetType().Name = "MessageBoxForm" Then Return False
+                      shown = f.GetType().Name
+                      f.Close()
+                      Return True
+                  End Function)
+        GetType(MainMenu).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Forms.MainMenu, {Nothing, EventArgs.Empty})
+        Return shown
+    End Function
+
+    <Test>
+    Public Sub ReportsMenuOpensEachQueryFormAndTheShiftVersionsWhenReportsAreUpgraded()
+        MySettings.Default.upgrade_reports = ""
+        Assert.That(Opens("CmdPointages_Click"), [Is].EqualTo("FrmPointagesBrut"))
+        Assert.That(Opens("CmdPointagesBrut_Click"), [Is].EqualTo("FrmPointagesBrut"))
+        Assert.That(Opens("FicheIndividuelleDePointageToolStripMenuItem_Click"), [Is].EqualTo("FrmFilterReportIndivPnt"))
+        Assert.That(Opens("FichecollectivedepointageToolStripMenuItem_Click"), [Is].EqualTo("FrmFilterReportCollectPntShift"))
+        Assert.That(Opens("BordereauMensuelDePrésenceToolStripMenuItem_Click"), [Is].EqualTo("FrmFilterReportBordereauMensuel"))
+        Assert.That(Opens("RécapitulatifMensuelDePrésenceToolStripMenuItem_Click"), [Is].EqualTo("FrmFilterReportRecapMensuel"))
+        Assert.That(Opens("RapportDétailléDePonctualitéToolStripMenuItem_Click"), [Is].EqualTo("FrmPointagesPunctuality"))
+        MySettings.Default.upgrade_reports = "upgrade_reports"
+        Assert.That(Opens("CmdPointages_Click"), [Is].EqualTo("FrmPointagesBrutShift"))
+        Assert.That(Opens("FicheIndividuelleDePointageToolStripMenuItem_Click"), [Is].EqualTo("FrmFilterReportIndivPntShift"))
+        MySettings.Default.upgrade_reports = ""
+        Forms.MainMenu = Nothing
+    End Sub
+
+    <Test>
+    Public Sub QueryFormsRefuseAMissingCompanyAndDatesOutOfOrder()
+        Dim slip = Forms.FrmFilterReportBordereauMensuel
+        slip.Show()
+        StartTests.Click(slip.BtnValider)
+        Assert.That(Messages, Does.Contain("Sélectionner la société"))
+        ArrangeAttendance()
+        Dim punctual = Forms.FrmPointagesPunctuality
+        punctual.Show()
+        punctual.DTP1.Value = New Date(2024, 2, 6)
+        punctual.DTP2.Value = New Date(2024, 2, 5)
+        StartTests.Click(punctual.BtnSearch)
+        Assert.That(Messages, Does.Contain("Vérifier la date"))
+        Dim shift = Forms.FrmPointagesBrutShift
+        shift.Show()
+        shift.DTP1.Value = New Date(2024, 2, 6)
+        shift.DTP2.Value = New Date(2024, 2, 5)
+        StartTests.Click(shift.BtnSearch)
+        Assert.That(Messages.Where(Function(m) m = "Vérifier la date").Count(), [Is].EqualTo(2))
+        Assert.That(shift.ProgressBar1.Style, [Is].EqualTo(ProgressBarStyle.Blocks), "no search started")
     End Sub
 End Class
