@@ -6,15 +6,15 @@ Public Class FrmAddService
         If FrmFilterRptPersonnel.Visible Then
             ' Tag values are pasted into the filter text, so the department tag must be a bare
             ' value and the company tag must not contain a single quote.
-            TblServicesBindingSource.Filter = "cod_dep = " & FrmFilterRptPersonnel.CmbDepartement.Tag & " and cod_soc='" & FrmFilterRptPersonnel.CmbCompany.Tag & "'"
+            TblServicesBindingSource.Filter = "cod_dep = '" & FrmFilterRptPersonnel.CmbDepartement.Tag & "' and cod_soc='" & FrmFilterRptPersonnel.CmbCompany.Tag & "'"
         ElseIf FrmPointagesBrut.Visible Then
-            TblServicesBindingSource.Filter = "cod_dep = " & FrmPointagesBrut.CmbDepartement.Tag & " and cod_soc='" & FrmPointagesBrut.CmbCompany.Tag & "'"
+            TblServicesBindingSource.Filter = "cod_dep = '" & FrmPointagesBrut.CmbDepartement.Tag & "' and cod_soc='" & FrmPointagesBrut.CmbCompany.Tag & "'"
         ElseIf FrmUpdatePresence.Visible Then
-            TblServicesBindingSource.Filter = "cod_dep = " & FrmUpdatePresence.CmbDepartement.Tag & " and cod_soc='" & FrmUpdatePresence.CmbCompany.Tag & "'"
+            TblServicesBindingSource.Filter = "cod_dep = '" & FrmUpdatePresence.CmbDepartement.Tag & "' and cod_soc='" & FrmUpdatePresence.CmbCompany.Tag & "'"
         ElseIf FrmFilterReportBordereauMensuel.Visible Then
-            TblServicesBindingSource.Filter = "cod_dep = " & FrmFilterReportBordereauMensuel.CmbDepartement.Tag & " and cod_soc='" & FrmFilterReportBordereauMensuel.CmbCompany.Tag & "'"
+            TblServicesBindingSource.Filter = "cod_dep = '" & FrmFilterReportBordereauMensuel.CmbDepartement.Tag & "' and cod_soc='" & FrmFilterReportBordereauMensuel.CmbCompany.Tag & "'"
         ElseIf FrmFilterReportRecapMensuel.Visible Then
-            TblServicesBindingSource.Filter = "cod_dep = " & FrmFilterReportRecapMensuel.CmbDepartement.Tag & " and cod_soc='" & FrmFilterReportRecapMensuel.CmbCompany.Tag & "'"
+            TblServicesBindingSource.Filter = "cod_dep = '" & FrmFilterReportRecapMensuel.CmbDepartement.Tag & "' and cod_soc='" & FrmFilterReportRecapMensuel.CmbCompany.Tag & "'"
         ElseIf FrmPointagesPunctuality.Visible Then
             ' The punctuality screen filters by company only, so services from every department
             ' are listed.

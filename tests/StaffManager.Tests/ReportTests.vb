@@ -331,4 +331,32 @@ Public Class ReportTests
         Assert.That(Messages.Where(Function(m) m = "Vérifier la date").Count(), [Is].EqualTo(2))
         Assert.That(shift.ProgressBar1.Style, [Is].EqualTo(ProgressBarStyle.Blocks), "no search started")
     End Sub
+
+    <Test>
+    Public Sub RawClockInReportOfOneServiceKeepsFirstEntryAndLastExitWhenInSingleMode()
+        ArrangeAttendance()
+        Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V2", "Bureau", "D1")
+        Execute("Update TblPersonnel set cod_srv='V2' where mat_pers='002'")
+        MySettings.Default.single_mode = True
+        Dim f = Forms.FrmPointagesBrut
+        f.Show()
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        f.PgtsRDB.Checked = True
+        f.CheckBox1.Checked = False
+        f.CheckBox2.Checked = False
+        WhenShown(Of FrmAddService)(Sub(s)
+                                         Dim grid = s.TblServicesDataGridView
+                                         Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) "" & c.Value.ToString() = "V1"))
+                                         grid.ClearSelection()
+                                         row.Selected = True
+                                         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {EventArgs.Empty})
+                                     End Sub)
+        StartTests.Click(f.BtnService)
+        Assert.That(f.BtnService.Tag, [Is].EqualTo("V1"))
+        StartTests.Click(f.BtnSearch)
+        Assert.That(Show(f.V_PointBrutBindingSource.Cast(Of DataRowView), "mat_pers", "jour", "ent1", "srt1", "point_brut"),
+                    [Is].EqualTo({"001|05/02|08:00|17:00|", "001|06/02|08:25|17:00|"}))
+        Assert.That(PrintedPointBrut(Of FrmReportPointagesBrutSingle)(f.CmdPrint, "mat_pers", "ent1", "srt1"), [Is].EqualTo({"001|08:00|17:00", "001|08:25|17:00"}))
+    End Sub
 End Class
