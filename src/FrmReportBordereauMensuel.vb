@@ -109,6 +109,8 @@ Public Class FrmReportBordereauMensuel
 
         'type de tri   
 
+        ' Binding the view instead of the table is what carries the filter and sort into the
+        ' report.
         Me.V_CALENDARBindingSource.DataSource = Me.EnrollPntDataSet.V_CALENDAR.DefaultView
         If FrmFilterReportBordereauMensuel.CheckBox3.Checked = True And ((FrmFilterReportBordereauMensuel.CheckBox1.Checked = False) And (FrmFilterReportBordereauMensuel.CheckBox2.Checked = True)) Then
             ' Tag values are placed inside quotes, so codes are compared as text.
@@ -145,8 +147,6 @@ Public Class FrmReportBordereauMensuel
         End If
 
         Me.EnrollPntDataSet.V_CALENDAR.DefaultView.Sort = Datefield & " " & SortType
-        ' Binding the view instead of the table is what carries the filter and sort into the
-        ' report.
 
         Me.ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent

@@ -17,13 +17,13 @@ Public Class FrmReportCollectPntShift
         Dim Date_Time As String = "Edité le : " & Today.ToLongDateString() & " à " & TimeOfDay.ToShortTimeString
         Dim Branche As String = Nothing
         Dim User As String = MainMenu.LblUsername.Text
+        ' The report data source reads this binding source, so pointing it at DefaultView gives
+        ' the report only the filtered rows, in day order.
         Me.V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         ' The company code is read from the filter form at load time.
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmFilterReportCollectPntShift.CmbCompany.SelectedValue & "'"
 
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.Sort = "JOUR ASC"
-        ' The report data source reads this binding source, so pointing it at DefaultView gives
-        ' the report only the filtered rows, in day order.
 
         Me.ReportViewer1.ShowParameterPrompts = True
         Me.ReportViewer1.ZoomMode = ZoomMode.Percent

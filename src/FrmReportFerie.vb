@@ -26,6 +26,8 @@ Public Class FrmReportFerie
 
         str_user = MainMenu.LblUsername.Text
 
+        ' The report must be bound to the DefaultView, not to the table itself, or the filter and
+        ' sort below are ignored.
         TblFeriesBindingSource.DataSource = EnrollPntDataSet.TblFeries.DefaultView
         If FrmFilterRptFerie.CheckBox1.Checked = False Then
             ' Apostrophes are doubled so a year text containing a quote stays inside the string
@@ -40,8 +42,6 @@ Public Class FrmReportFerie
         ' text.
         EnrollPntDataSet.TblFeries.DefaultView.Sort = FrmFilterRptFerie.CmbSort.Tag & " " & FrmFilterRptFerie.CmbSortType.Tag
 
-        ' The report must be bound to the DefaultView, not to the table itself, or the filter and
-        ' sort above are ignored.
 
         ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = ZoomMode.Percent

@@ -37,6 +37,8 @@ Public Class FrmReportIndivPnt
                 " à " & TimeOfDay.ToShortTimeString
         page_number = Nothing
         str_user = MainMenu.LblUsername.Text
+        ' Binding the DefaultView instead of the table makes the report use the company filter and
+        ' the JOUR sort.
         V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         ' Only the company is filtered here, on the already loaded rows rather than in the adapter
         ' query.
@@ -70,8 +72,6 @@ Public Class FrmReportIndivPnt
 
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.Sort = "JOUR ASC"
 
-        ' Binding the DefaultView instead of the table makes the report use the company filter and
-        ' the JOUR sort.
 
         Me.ReportViewer1.ShowParameterPrompts = True
         Me.ReportViewer1.ZoomMode = ZoomMode.Percent

@@ -21,6 +21,7 @@ Public Class FrmReportIndivPntShift
         Dim Date_Time As String = "Edité le : " + Today.ToLongDateString() + " à " + TimeOfDay.ToShortTimeString()
         Dim Page_Number As String = Nothing
         Dim str_user As String = My.Forms.MainMenu.LblUsername.Text
+        ' Binding to the DefaultView passes only the filtered rows, sorted by JOUR, to the report.
         V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         'Apply Filter
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmFilterReportIndivPntShift.CmbCompany.SelectedValue & "'"
@@ -44,7 +45,6 @@ Public Class FrmReportIndivPntShift
         ' single space.
         strlegend &= " "
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.Sort = "JOUR ASC"
-        ' Binding to the DefaultView passes only the filtered rows, sorted by JOUR, to the report.
         Me.ReportViewer1.ShowParameterPrompts = True
         Me.ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent
         'Logo Company

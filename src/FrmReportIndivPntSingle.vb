@@ -21,6 +21,8 @@ Public Class FrmReportIndivPntSingle
 
         Dim str_user As String = MainMenu.LblUsername.Text
 
+        ' Rebinding to the DefaultView makes the row filter and the JOUR sort reach the report,
+        ' because the designer binding points at the table itself.
         V_PointBrutBindingSource.DataSource = EnrollPntDataSet.V_PointBrut.DefaultView
         'filter part
         EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmFilterReportIndivPnt.CmbCompany.SelectedValue & "'"
@@ -45,8 +47,6 @@ Public Class FrmReportIndivPntSingle
         ' example, codes A (3 rows) and M (1 row) give "A : 3", "M : 1", " ".
         str_Legend &= " "
         EnrollPntDataSet.V_PointBrut.DefaultView.Sort = "JOUR ASC"
-        ' Rebinding to the DefaultView makes the row filter and the JOUR sort reach the report,
-        ' because the designer binding points at the table itself.
 
         ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent

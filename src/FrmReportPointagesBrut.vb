@@ -23,6 +23,8 @@ Public Class FrmReportPointagesBrut
         Dim str_user As String = MainMenu.LblUsername.Text
         Dim rp_user As ReportParameter
 
+        ' The report reads rows through this binding source, so it must point at the DefaultView
+        ' that carries the company filter and the sort.
         V_PointBrutBindingSource.DataSource = EnrollPntDataSet.V_PointBrut.DefaultView
         'FILTER COMPANY
         EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesBrut.CmbCompany.Tag & "'"
@@ -50,8 +52,6 @@ Public Class FrmReportPointagesBrut
         End If
         EnrollPntDataSet.V_PointBrut.DefaultView.Sort = str_sort_field + " " + str_sort_type
 
-        ' The report reads rows through this binding source, so it must point at the DefaultView
-        ' that carries the company filter and the sort.
 
         ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = ZoomMode.Percent

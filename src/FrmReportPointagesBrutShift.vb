@@ -33,6 +33,8 @@ Public Class FrmReportPointagesBrutShift
         ''
         Dim str_edit_user As String = MainMenu.LblUsername.Text 'RECUPERER LES INFO DE LA SESSION EN COURS
 
+        ' The report data source is this binding source, so pointing it at DefaultView carries the
+        ' filter and sort into the report.
         Me.V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         ' Same company filter as the grid, applied to the view the report reads.
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesBrutShift.CmbCompany.SelectedValue & "'"
@@ -63,8 +65,6 @@ Public Class FrmReportPointagesBrutShift
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.Sort = str_sort & " " & str_order
 
 
-        ' The report data source is this binding source, so pointing it at DefaultView carries the
-        ' filter and sort into the report.
 
         ''
         ReportViewer1.ShowParameterPrompts = True

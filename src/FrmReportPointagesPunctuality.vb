@@ -21,6 +21,8 @@ Public Class FrmReportPointagesPunctuality
         Dim str_com As String = String.Empty
         Dim str_legend As String = String.Empty
         Dim str_user As String = MainMenu.LblUsername.Text
+        ' Binding to the DefaultView rather than the table makes the report receive only the
+        ' filtered and sorted rows; the table itself ignores RowFilter and Sort.
         V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         ' --------------- Filtrage des données
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesPunctuality.CmbCompany.Tag & "'"
@@ -52,8 +54,6 @@ Public Class FrmReportPointagesPunctuality
             SortType = "DESC"
         End If
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.Sort = Sort & " " & SortType
-        ' Binding to the DefaultView rather than the table makes the report receive only the
-        ' filtered and sorted rows; the table itself ignores RowFilter and Sort.
         ' ------------------ Affichage du Report
         Me.ReportViewer1.ShowParameterPrompts = True
         Me.ReportViewer1.ZoomMode = ZoomMode.Percent

@@ -35,6 +35,8 @@ Public Class FrmReportPointagesPunctualityIndiv
         Dim strOrderBy As String
         Dim strSortType As String
         str_user = MainMenu.LblUsername.Text
+        ' The report binds to the filtered and sorted DefaultView, not the raw table, so the
+        ' company filter and order reach it.
         V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesPunctuality.CmbCompany.Tag & "'"
 
@@ -62,8 +64,6 @@ Public Class FrmReportPointagesPunctualityIndiv
         ' Gives a sort string such as "nom_pers DESC".
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.Sort = strOrderBy + " " + strSortType
 
-        ' The report binds to the filtered and sorted DefaultView, not the raw table, so the
-        ' company filter and order reach it.
 
 
         ReportViewer1.ShowParameterPrompts = True

@@ -95,6 +95,8 @@ Public Class FrmReportRecapMensuel
         mycommand.Parameters.Clear()
         ' If no reason was read, the legend is still a single space rather than Nothing.
         Str_legend = Str_legend & " "
+        ' The report is bound to the DefaultView rather than the table, so the RowFilter and Sort
+        ' below reach the report.
         V_CALENDARBindingSource.DataSource = Me.EnrollPntDataSet.V_CALENDAR.DefaultView
         ' FILTRE DE SELECTION DES DONNEES
         If FrmFilterReportRecapMensuel.CheckBox3.Checked = True Then
@@ -138,8 +140,6 @@ Public Class FrmReportRecapMensuel
         ' ON TRI PAR 
         Me.EnrollPntDataSet.V_CALENDAR.DefaultView.Sort = Sort_Champ & " " & Sort_Type
 
-        ' The report is bound to the DefaultView rather than the table, so the RowFilter and Sort
-        ' above reach the report.
 
 
         Me.ReportViewer1.ShowParameterPrompts = True

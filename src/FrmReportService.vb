@@ -19,6 +19,7 @@ Public Class FrmReportService
         strdate = "Edité le : " & Today.ToLongDateString & " à " & TimeOfDay.ToShortTimeString
         strserv = Nothing
         struser = MainMenu.LblUsername.Text
+        ' Rebinding to the view makes the report see the filter and sort.
         Me.V_SERVBindingSource.DataSource = Me.EnrollPntDataSet.V_SERV.DefaultView
         ' Unchecked restricts to the selected company and department; checked keeps every
         ' department of the company.
@@ -29,7 +30,6 @@ Public Class FrmReportService
         End If
         ' Column name plus direction from the tags, e.g. "cod_dep" and "DESC" give "cod_dep DESC".
         Me.EnrollPntDataSet.V_SERV.DefaultView.Sort = FrmFilterRptService.CmbSort.Tag & " " & FrmFilterRptService.CmbSortType.Tag
-        ' Rebinding to the view makes the report see the filter and sort.
         Me.ReportViewer1.ShowParameterPrompts = True
         Me.ReportViewer1.ZoomMode = ZoomMode.Percent
         ' Five slots, 0 to 4; names must match the report's parameters.
