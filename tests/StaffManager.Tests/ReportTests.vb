@@ -97,6 +97,16 @@ Public Class ReportTests
                                            End Sub)
         StartTests.Click(f.BtnTotalUpdateMotif)
         Assert.That(Query("select COD_MOTIF from TblCalendar where mat_pers=? and cod_jour=?", "002", 2024037), [Is].EqualTo({"PR"}))
+        ' ALI's 6th is moved to the evening shift the same way.
+        Execute("Insert into TblShift(COD_SHIFT,LIB_SHIFT,ENT01,SRT01) values(?,?,?,?)", "S", "Soir", "14:00", "22:00")
+        f.V_PointBrutDataGridView.ClearSelection()
+        f.V_PointBrutDataGridView.Rows(1).Selected = True
+        WhenShown(Of FrmTotalUpdateShift)(Sub(m)
+                                               m.CmbShift.SelectedValue = "Soir"
+                                               StartTests.Click(m.BtnValider)
+                                           End Sub)
+        StartTests.Click(f.BtnTotalUpdateShift)
+        Assert.That(Query("select COD_SHIFT from TblCalendar where mat_pers=? and cod_jour=?", "001", 2024037), [Is].EqualTo({"S"}))
         Dim printed As List(Of DataRowView) = Nothing
         WhenShown(Of FrmReportPointagesBrutShift)(Sub(r)
                                                        printed = ReportRows(r.ReportViewer1, "V_PointBrut")
@@ -268,7 +278,7 @@ Public Class ReportTests
     End Sub
 
     <Test>
-    Public Sub PunctualityReportShowsLateArrivals()
+    Public Sub PunctualityReportShowsEachDaysHoursOnAndOffAndOnePersonsTotals()
         ArrangeAttendance()
         Dim f = Forms.FrmPointagesPunctuality
         f.Show()
@@ -276,8 +286,20 @@ Public Class ReportTests
         f.DTP2.Value = New Date(2024, 2, 6)
         StartTests.Click(f.BtnSearch)
         WaitFor(Function() f.CmdPrint.Enabled, 10)
-        Assert.That(PrintedPointBrut(Of FrmReportPointagesPunctuality)(f.CmdPrint, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "hour_total", "retard", "point_brut", "COD_MOTIF"),
-                    [Is].EqualTo({"001|05/02|08:00|01:00|||||08:00 12:00 13:00 17:00|PR", "001|06/02|07:35|01:00|||||08:25 12:00 13:00 17:00|PR", "002|05/02|08:30|01:00|||||08:00 12:00 13:00 17:30|PR", "002|06/02||||||||AB"}))
+        Assert.That(PrintedPointBrut(Of FrmReportPointagesPunctuality)(f.CmdPrint, "mat_pers", "jour", "ent1", "srt1", "point_brut", "COD_MOTIF"),
+                    [Is].EqualTo({"001|05/02|08:00|01:00|08:00 12:00 13:00 17:00|PR", "001|06/02|07:35|01:00|08:25 12:00 13:00 17:00|PR", "002|05/02|08:30|01:00|08:00 12:00 13:00 17:30|PR", "002|06/02||||AB"}))
+        ' One person's sheet carries the totals of the period.
+        f.CheckBox3.Checked = False
+        f.CmbPersonnel.SelectedValue = "ALI"
+        StartTests.Click(f.BtnSearch)
+        WaitFor(Function() f.CmdPrint.Enabled, 10)
+        Dim totals As String = Nothing
+        WhenShown(Of FrmReportPointagesPunctualityIndiv)(Sub(r)
+                                                              totals = Parameter(r.ReportViewer1, "str_on") & " " & Parameter(r.ReportViewer1, "str_off") & " " & ReportRows(r.ReportViewer1, "V_PointBrut").Count
+                                                              r.Close()
+                                                          End Sub)
+        StartTests.Click(f.CmdPrint)
+        Assert.That(totals, [Is].EqualTo("015:35 002:00 2"), "hours worked, hours off, days")
     End Sub
 
     ' The form the menu item's handler opens (closed at once), by its type name.
