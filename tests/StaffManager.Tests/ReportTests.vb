@@ -262,6 +262,7 @@ Public Class ReportTests
         f.HourSuppCheckBox.Checked = True
         Assert.That(PrintedPointBrut(Of FrmReportIndivPntShift)(f.BtnValider, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "hour_total", "retard", "hour_supp", "COD_MOTIF"),
                     [Is].EqualTo({"001|05/02|08:00|12:00|13:00|17:00|08:00|||PR", "001|06/02|08:25|12:00|13:00|17:00|07:35|00:15||PR"}))
+        Assert.That({FrmFilterReportIndivPntShift.strTotalHourWorked, FrmFilterReportIndivPntShift.strRetard, FrmFilterReportIndivPntShift.strSupp}, [Is].EqualTo({"015:35", "000:15", "000:00"}), "the sheet's totals")
     End Sub
 
     <Test>
