@@ -163,6 +163,15 @@ Public Class ReportTests
         motif.Show()
         Assert.That(Printed(Of FrmReportMotif)(motif.CmdPrint, "TblMotifs"), [Is].EqualTo({"PR|Présent|Non", "AB|Absence|Oui"}))
 
+        Dim holidays = Forms.FrmFerie
+        holidays.Show()
+        Dim asked = False
+        WhenShown(Of FrmFilterRptFerie)(Sub(x)
+                                             asked = True
+                                             x.Close()
+                                         End Sub)
+        holidays.CmdPrint.PerformClick()
+        Assert.That(asked, "the holiday list's print asks for the year")
         Dim ferie = Forms.FrmFilterRptFerie
         ferie.Show()
         ferie.CmbYear.Text = "2024"
