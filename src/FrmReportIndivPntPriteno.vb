@@ -20,6 +20,9 @@ Public Class FrmReportIndivPntPriteno
         Dim str_time As String = Nothing
         Dim Str_User As String = MainMenu.LblUsername.Text
 
+        ' The report is bound to the view, not the table, so it gets only this company's rows,
+        ' sorted by JOUR.
+        Me.V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmFilterReportIndivPntPriteno.CmbCompany.Tag & "'"
         Dim str_Legend As String = ""
 
@@ -45,9 +48,6 @@ Public Class FrmReportIndivPntPriteno
         ' With no rows the legend becomes a single space rather than Nothing.
         str_Legend += " "
         Me.EnrollPntDataSet.V_PointBrut.DefaultView.Sort = "JOUR ASC"
-        ' The report is bound to the view, not the table, so it gets only this company's rows,
-        ' sorted by JOUR.
-        Me.V_PointBrutBindingSource.DataSource = Me.EnrollPntDataSet.V_PointBrut.DefaultView
         ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent
         'PARAMETRES

@@ -22,6 +22,8 @@ Public Class FrmReportPointagesBrutPriteno
 
         Dim str_make_user As String = My.Forms.MainMenu.LblUsername.Text
 
+        'Data Source
+        TblPointBrutBindingSource.DataSource = EnrollPntDataSet.TblPointBrut.DefaultView
         'DataFilter
         EnrollPntDataSet.TblPointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesBrutPriteno.CmbCompany.Tag & "'"
 
@@ -57,8 +59,6 @@ Public Class FrmReportPointagesBrutPriteno
         End If
         EnrollPntDataSet.TblPointBrut.DefaultView.Sort = str_sort & " " & str_sort_type
 
-        'Data Source
-        TblPointBrutBindingSource.DataSource = EnrollPntDataSet.TblPointBrut.DefaultView
 
         ReportViewer1.ShowParameterPrompts = True
 

@@ -18,6 +18,9 @@ Public Class FrmReportPointagesBrutPritenoSingle
         Dim strType As String = Nothing
         Dim strUsername As String = My.Forms.MainMenu.LblUsername.Text
 
+        ' The report is bound to DefaultView so that the company filter and sort apply; binding
+        ' the table itself would ignore both.
+        Me.TblPointBrutBindingSource.DataSource = Me.EnrollPntDataSet.TblPointBrut.DefaultView
         '----------filter by soc-------------
         Me.EnrollPntDataSet.TblPointBrut.DefaultView.RowFilter = "cod_soc='" & My.Forms.FrmPointagesBrutPriteno.CmbCompany.Tag & "'"
         '----------------------------------------
@@ -48,9 +51,6 @@ Public Class FrmReportPointagesBrutPritenoSingle
 
         ' For example, "nom_pers DESC".
         Me.EnrollPntDataSet.TblPointBrut.DefaultView.Sort = sort & " " & sort_type
-        ' The report is bound to DefaultView so that the company filter and sort apply; binding
-        ' the table itself would ignore both.
-        Me.TblPointBrutBindingSource.DataSource = Me.EnrollPntDataSet.TblPointBrut.DefaultView
         Me.ReportViewer1.ShowParameterPrompts = True
         Me.ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent
 

@@ -20,6 +20,8 @@ Public Class FrmReportPointagesBrutSolleRel
         Dim NomAgent As String
         NomAgent = MainMenu.LblUsername.Text
 
+        ' The report then shows only the filtered, sorted view, not the whole table.
+        Me.TblPointBrutBindingSource.DataSource = Me.EnrollPntDataSet.TblPointBrut.DefaultView
         Me.EnrollPntDataSet.TblPointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesBrutSolleRel.CmbCompany.Tag & "'"
 
         Dim ColSort As String
@@ -48,8 +50,6 @@ Public Class FrmReportPointagesBrutSolleRel
 
         ' For example "nom_pers DESC".
         Me.EnrollPntDataSet.TblPointBrut.DefaultView.Sort = ColSort & " " & ColType
-        ' The report then shows only the filtered, sorted view, not the whole table.
-        Me.TblPointBrutBindingSource.DataSource = Me.EnrollPntDataSet.TblPointBrut.DefaultView
 
         Me.ReportViewer1.ShowParameterPrompts = True
         Me.ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent

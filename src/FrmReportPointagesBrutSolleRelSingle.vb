@@ -22,6 +22,9 @@ Public Class FrmReportPointagesBrutSolleRelSingle
 
         list_user = MainMenu.LblUsername.Text
 
+        ' Binding to DefaultView rather than the table is what carries the filter and sort into
+        ' the report.
+        Me.TblPointBrutBindingSource.DataSource = Me.EnrollPntDataSet.TblPointBrut.DefaultView
         ' The company code sits inside a quoted filter literal, so it must not contain a single
         ' quote.
         Me.EnrollPntDataSet.TblPointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesBrutSolleRel.CmbCompany.Tag & "'"
@@ -48,9 +51,6 @@ Public Class FrmReportPointagesBrutSolleRelSingle
         Dim str_colorder As String = str_sort & " " & str_sort_type
 
         Me.EnrollPntDataSet.TblPointBrut.DefaultView.Sort = str_colorder
-        ' Binding to DefaultView rather than the table is what carries the filter and sort into
-        ' the report.
-        Me.TblPointBrutBindingSource.DataSource = Me.EnrollPntDataSet.TblPointBrut.DefaultView
 
         Me.ReportViewer1.ShowParameterPrompts = True
         Me.ReportViewer1.ZoomMode = ZoomMode.PageWidth
