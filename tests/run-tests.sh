@@ -11,6 +11,8 @@ xvfb=$!
 trap 'kill $xvfb 2>/dev/null' EXIT
 sleep 1
 out=$(mktemp -d)
+# Settings (Mono keeps user.config under XDG_DATA_HOME) live in this run's own folder.
+export XDG_DATA_HOME="$out/data" XDG_CONFIG_HOME="$out/config"
 DISPLAY=$display timeout 1500 mono "$runner" "$dll" --noheader --inprocess --work="$out" "$@"
 rc=$?
 python3 - "$out/TestResult.xml" <<'PY'
