@@ -1,0 +1,280 @@
+Imports System.IO
+Imports System.ComponentModel
+Imports System.Reflection
+Imports StaffManager.My
+
+''' <summary>
+''' The fingerprint terminals of the device list (jobs 21-27, 30-34 and the start-up connections of
+''' job 10), through the row menu CMS of MainMenu and the file terminals of stubs/zkemkeeper.
+''' Row n of TblDevices is slot n, at address 127.0.0.n (the ping check is switched off).
+''' </summary>
+<TestFixture>
+Public Class TerminalTests
+    Inherits TestBase
+
+    Private Terminals As String
+
+    <SetUp>
+    Public Sub UseFileTerminals()
+        Terminals = Path.Combine(Folder, "terminals")
+        Directory.CreateDirectory(Terminals)
+        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Terminals)
+        MySettings.Default.str_ctr_ping = "str_ctr_ping"
+        MySettings.Default.back_report = Nothing
+        MySettings.Default.str_auto_logdata = "str_auto_logdata"
+    End Sub
+
+    Private Function Terminal(slot As Integer, ParamArray lines() As String) As String
+        Dim file = Path.Combine(Terminals, "127.0.0." & slot & ".txt")
+        IO.File.WriteAllLines(file, lines)
+        Return file
+    End Function
+
+    ''' <summary>Slots 1..count in TblDevices for company 01, the admin user logged in, MainMenu shown.</summary>
+    Private Function ShowMainMenu(count As Integer, ParamArray autoSlots() As Integer) As MainMenu
+        Execute("insert into TblSociete(cod_soc,Lib_Soc) values('01','SOC')")
+        Execute("insert into TblUser(User_Login,pass) values('admin','admin')")
+        For i = 1 To count
+            Dim auto = If(autoSlots.Contains(i), "True", "False")
+            Execute("insert into TblDevices values(?,?,?,?,?,?,?,?,?)", i, "Pointeuse " & i, "TFT", "127.0.0." & i, "4370", "255128000", auto, auto, "01")
+        Next
+        Dim mm = Forms.MainMenu
+        mm.Load_Devices()
+        mm.LblUsername.Text = "admin"
+        mm.LblUsername.Tag = Query("select IDUser from TblUser where User_Login='admin'")(0)
+        mm.Show()
+        Application.DoEvents()
+        Messages.Clear()
+        Return mm
+    End Function
+
+    ''' <summary>Selects the slot's row, opens the row menu and clicks the item, as a user does.</summary>
+    Private Shared Sub Choose(mm As MainMenu, slot As Integer, item As ToolStripItem)
+        mm.ListDevicesConnection.SelectedItems.Clear()
+        mm.ListDevicesConnection.Items(slot - 1).Selected = True
+        GetType(ToolStripDropDown).GetMethod("OnOpening", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(mm.CMS, {New CancelEventArgs()})
+        item.PerformClick()
+    End Sub
+
+    Private Shared Function State(mm As MainMenu, slot As Integer) As String
+        Return mm.ListDevicesConnection.Items(slot - 1).SubItems(1).Text
+    End Function
+
+    Private Shared Sub AnswerPassword(password As String)
+        WhenShown(Of FrmConnection)(Sub(f)
+                                        f.TxtPassword.Text = password
+                                        StartTests.Click(f.BtnValider)
+                                    End Sub)
+    End Sub
+
+    Private Shared Sub AnswerYes()
+        WhenShown(Function(f)
+                      If f.GetType().Name <> "MessageBoxForm" OrElse Not Messages.Last().Contains("?") Then Return False
+                      f.DialogResult = DialogResult.Yes
+                      Return True
+                  End Function)
+    End Sub
+
+    Private Shared Function Lines(file As String, prefix As String) As String()
+        Return IO.File.ReadAllLines(file).Where(Function(l) l.StartsWith(prefix)).ToArray()
+    End Function
+
+    <Test>
+    Public Sub ConnectAndDisconnectSlot13FromTheRowMenu()
+        Terminal(13, "SerialNumber=S13")
+        Dim mm = ShowMainMenu(13)
+        Choose(mm, 13, mm.SplitCMSConnect)
+        Assert.That(State(mm, 13), [Is].EqualTo("Connectée"))
+        Assert.That(State(mm, 12), [Is].EqualTo("Déconnectée"))
+        Choose(mm, 13, mm.SplitCMSConnect)
+        Assert.That(State(mm, 13), [Is].EqualTo("Déconnectée"))
+        Assert.That(Messages, [Is].Empty)
+    End Sub
+
+    <Test>
+    Public Sub ATerminalThatIsNotThereGivesTheErrorCodeAndActionsAskForAConnection()
+        Dim mm = ShowMainMenu(2)
+        Choose(mm, 2, mm.SplitCMSConnect)
+        Assert.That(State(mm, 2), [Is].EqualTo("Déconnectée"))
+        Assert.That(Messages, Does.Contain("Pas de connexion avec la machine,Code d'erreur = -2"))
+        Messages.Clear()
+        Choose(mm, 2, mm.CMSRecordCount)
+        Assert.That(Messages, Does.Contain("S'il vous plaît connecter d'abord la machine"))
+    End Sub
+
+    <Test>
+    Public Sub DownloadAllClockInsListsThemWritesThemAndARepeatIsRefusedByTheKey()
+        MySettings.Default.loading_enroll_read = Nothing
+        Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe) values('01','0005','5','ALI BEN','Homme')")
+        Terminal(1, "LOG|5|1|0|2026-12-01 08:05:00|0", "LOG|77|1|0|2026-12-01 08:10:00|0")
+        Dim mm = ShowMainMenu(1)
+        Choose(mm, 1, mm.SplitCMSConnect)
+        Choose(mm, 1, mm.CMSGeneralLogData)
+        Assert.That(WaitFor(Function() Not mm.BackgroundWorker1.IsBusy AndAlso mm.ToolStrip2.Enabled), "download finished")
+        Dim rows = mm.lvLogs.Items.Cast(Of ListViewItem).ToList()
+        Assert.That(rows.Select(Function(r) r.SubItems(2).Text & "|" & r.SubItems(3).Text & "|" & r.SubItems(5).Text & "|" & r.SubItems(6).Text),
+                    [Is].EqualTo({"5|ALI BEN|01/12/2026|08:05", "77||01/12/2026|08:10"}))
+        Assert.That(rows.Select(Function(r) r.SubItems(8).BackColor), [Is].All.EqualTo(Color.DarkSeaGreen))
+        Assert.That(Query("select enroll_id from TblPointages where mouchard='A' and num_point='1' order by heure"), [Is].EqualTo({"5", "77"}))
+
+        MySettings.Default.back_report = "back_report"
+        Choose(mm, 1, mm.CMSGeneralLogData)
+        Assert.That(WaitFor(Function() Not mm.BackgroundWorker1.IsBusy AndAlso mm.ToolStrip2.Enabled), "second download finished")
+        Assert.That(mm.lvLogs.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(8).BackColor), [Is].All.EqualTo(Color.Salmon))
+        Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(2))
+        Dim report = Path.Combine(Folder, "RPT-ERRORS-" & mm.LblCompany.Text & ".log")
+        Assert.That(File.Exists(report), report)
+        Assert.That(File.ReadAllLines(report).Length, [Is].EqualTo(2))
+    End Sub
+
+    <Test>
+    Public Sub DownloadByDateTakesOnlyTheChosenDays()
+        Terminal(2, "LOG|5|1|0|2026-11-30 17:00:00|0", "LOG|5|1|0|2026-12-01 08:05:00|0", "LOG|5|1|0|2026-12-02 08:00:00|0", "LOG|5|1|0|2026-12-03 08:00:00|0")
+        Dim mm = ShowMainMenu(2)
+        Choose(mm, 2, mm.SplitCMSConnect)
+        WhenShown(Of FrmReadLogDataDate)(Sub(f)
+                                              f.DTP1.Value = New Date(2026, 12, 1)
+                                              f.DTP2.Value = New Date(2026, 12, 2)
+                                              StartTests.Click(f.BtnValider)
+                                          End Sub)
+        Choose(mm, 2, mm.CMSGeneralLogDataDate)
+        Assert.That(mm.lvLogs.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(5).Text), [Is].EqualTo({"01/12/2026", "02/12/2026"}))
+        Assert.That(Query("select count(*) from TblPointages where num_point='2'")(0), [Is].EqualTo(2))
+    End Sub
+
+    <Test>
+    Public Sub CountRecordsOnSlot13()
+        Terminal(13, "LOG|5|1|0|2026-12-01 08:05:00|0", "LOG|6|1|0|2026-12-01 08:06:00|0", "LOG|7|1|0|2026-12-01 08:07:00|0")
+        Dim mm = ShowMainMenu(13)
+        Choose(mm, 13, mm.SplitCMSConnect)
+        Choose(mm, 13, mm.CMSRecordCount)
+        Assert.That(Messages, Does.Contain("Le nombre de pointages dans la machine est 3"))
+    End Sub
+
+    <Test>
+    Public Sub ClearTheLogAfterThePassword()
+        Dim file = Terminal(3, "LOG|5|1|0|2026-12-01 08:05:00|0", "USER|5|ALI|||1|")
+        Dim mm = ShowMainMenu(3)
+        Choose(mm, 3, mm.SplitCMSConnect)
+        WhenShown(Of FrmConnection)(Sub(f) StartTests.Click(f.BtnExit))
+        Choose(mm, 3, mm.CMSClearGLog)
+        Assert.That(Lines(file, "LOG|").Length, [Is].EqualTo(1), "left without the password")
+        AnswerPassword("admin")
+        AnswerYes()
+        Choose(mm, 3, mm.CMSClearGLog)
+        Assert.That(Messages, Does.Contain("Tous les pointages ont été supprimés de la machine"))
+        Assert.That(Lines(file, "LOG|"), [Is].Empty)
+        Assert.That(Lines(file, "USER|").Length, [Is].EqualTo(1))
+    End Sub
+
+    <Test>
+    Public Sub DownloadTheUsersOfSlot14IntoPersonnel()
+        Terminal(14, "USER|42|KARIM|123|0|1|9001", "USER|5|ALI|||1|")
+        Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe) values('01','0005','5','ALI BEN','Homme')")
+        Dim mm = ShowMainMenu(14)
+        Choose(mm, 14, mm.SplitCMSConnect)
+        Dim listed As List(Of String) = Nothing
+        WhenShown(Of FrmPersInfos)(Sub(f)
+                                        StartTests.Click(f.CmdDownloadPersInfos)
+                                        listed = f.lvPersInfos.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(2).Text & "|" & r.SubItems(1).Text).ToList()
+                                        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.LinkLoadData, {New LinkLabelLinkClickedEventArgs(Nothing)})
+                                        StartTests.Click(f.BtnSave)
+                                        f.Close()
+                                    End Sub)
+        Choose(mm, 14, mm.CMSPersInfos)
+        Assert.That(listed, [Is].EquivalentTo({"42|", "5|0005"}))
+        Assert.That(Query("select nom_pers from TblPersonnel where enroll_id='42' and cod_soc='14'"), [Is].EqualTo({"0042"}))
+        Assert.That(Query("select count(*) from TblPersonnel")(0), [Is].EqualTo(2))
+    End Sub
+
+    <Test>
+    Public Sub SendPersonnelToSlot15()
+        Dim file = Terminal(15)
+        Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,num_carte,cod_prv,pass_prv,activ_prv) values('01','0005','5','ALI BEN','Homme','9005','0','','Oui')")
+        Dim mm = ShowMainMenu(15)
+        Choose(mm, 15, mm.SplitCMSConnect)
+        WhenShown(Of FrmSendPersInfos)(Sub(f)
+                                            f.CmdSendPersInfos.PerformClick()
+                                            f.Close()
+                                        End Sub)
+        Choose(mm, 15, mm.CMSUploadPersInfos)
+        Assert.That(Lines(file, "USER|"), [Is].EqualTo({"USER|5|ALI BEN||0|1|9005"}))
+    End Sub
+
+    <Test>
+    Public Sub SetTheClockOfSlot4()
+        Dim file = Terminal(4)
+        Dim mm = ShowMainMenu(4)
+        Choose(mm, 4, mm.SplitCMSConnect)
+        AnswerPassword("admin")
+        Choose(mm, 4, mm.CMSSynchronizeTime)
+        Assert.That(Messages, Does.Contain("La synchronisation de l'heure entre Le PC et la machine est terminée avec succès"))
+        Assert.That(Lines(file, "DeviceTime=").Single(), Does.StartWith("DeviceTime=" & Today.ToString("yyyy-MM-dd")))
+    End Sub
+
+    <Test>
+    Public Sub RemoveTheAdministratorsOfSlot16()
+        Dim file = Terminal(16, "USER|1|CHEF||14|1|", "USER|2|EMP||0|1|")
+        Dim mm = ShowMainMenu(16)
+        Choose(mm, 16, mm.SplitCMSConnect)
+        AnswerPassword("admin")
+        AnswerYes()
+        Choose(mm, 16, mm.CMSClearAdminsPrivileges)
+        Assert.That(Messages, Does.Contain("Tous les privilèges d'administrateurs ont été supprimés de la machine"))
+        Assert.That(Lines(file, "USER|"), [Is].EqualTo({"USER|1|CHEF||0|1|", "USER|2|EMP||0|1|"}))
+    End Sub
+
+    <Test>
+    Public Sub TerminalInformationOfSlot17()
+        Terminal(17, "SerialNumber=ABC123", "ProductCode=PC1", "Vendor=VND", "Platform=ZEM", "SDKVersion=6.6")
+        Dim mm = ShowMainMenu(17)
+        Choose(mm, 17, mm.SplitCMSConnect)
+        Dim shown As String = Nothing
+        WhenShown(Of FrmDeviceInfos)(Sub(f)
+                                          shown = String.Join(",", f.TxtDevice.Text, f.TxtSerialNumber.Text, f.TxtProductCode.Text, f.TxtVender.Text, f.TxtPlatform.Text, f.TxtSDKVersion.Text)
+                                          StartTests.Click(f.BtnExit)
+                                      End Sub)
+        Choose(mm, 17, mm.CmsDeviceInfos)
+        Assert.That(shown, [Is].EqualTo("17/Pointeuse 17,ABC123,PC1,VND,ZEM,6.6"))
+    End Sub
+
+    <Test>
+    Public Sub PingStartsThePingCommand()
+        If Not Environment.GetEnvironmentVariable("PATH").Split(":"c).Any(Function(d) File.Exists(Path.Combine(d, "ping"))) Then Assert.Ignore("no ping command here")
+        Dim mm = ShowMainMenu(5)
+        Dim before = Process.GetProcessesByName("ping").Select(Function(p) p.Id).ToList()
+        Choose(mm, 5, mm.CMSPing)
+        Assert.That(Messages, [Is].Empty)
+        For Each p In Process.GetProcessesByName("ping").Where(Function(x) Not before.Contains(x.Id))
+            p.Kill()
+        Next
+    End Sub
+
+    <Test>
+    Public Sub LivePunchesOnSlot13AreListedAndWritten()
+        Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe) values('01','0005','5','ALI BEN','Homme')")
+        Dim file = Terminal(13, "LOG|5|1|0|2026-12-01 08:05:00|0")
+        Dim mm = ShowMainMenu(13)
+        Choose(mm, 13, mm.SplitCMSConnect)
+        Dim now = Date.Now
+        IO.File.AppendAllText(file, "LOG|5|1|0|" & now.ToString("yyyy-MM-dd HH:mm:ss") & "|0" & Environment.NewLine)
+        Assert.That(WaitFor(Function() mm.lvLogs.Items.Count > 0, 10), "live punch listed")
+        Dim row = mm.lvLogs.Items(0)
+        Assert.That(row.SubItems(2).Text & "|" & row.SubItems(3).Text & "|" & row.SubItems(6).Text, [Is].EqualTo("5|ALI BEN|" & now.ToString("HH:mm")))
+        Assert.That(WaitFor(Function() CInt(Query("select count(*) from TblPointages where enroll_id='5' and num_point='13'")(0)) = 1, 5), "live punch written")
+    End Sub
+
+    <Test>
+    Public Sub RowsMarkedSoConnectAndDownloadWhenTheMainWindowLoads()
+        MySettings.Default.loading_enroll_read = Nothing
+        Terminal(1, "LOG|5|1|0|2026-12-01 08:05:00|0")
+        Terminal(13, "LOG|6|1|0|2026-12-01 09:00:00|0")
+        Terminal(2, "LOG|7|1|0|2026-12-01 10:00:00|0")
+        Dim mm = ShowMainMenu(13, 1, 13)
+        Assert.That(State(mm, 1), [Is].EqualTo("Connectée"))
+        Assert.That(State(mm, 13), [Is].EqualTo("Connectée"))
+        Assert.That(State(mm, 2), [Is].EqualTo("Déconnectée"))
+        Assert.That(WaitFor(Function() CInt(Query("select count(*) from TblPointages")(0)) = 2 AndAlso mm.ToolStrip2.Enabled), "both logs downloaded")
+        Assert.That(Query("select num_point from TblPointages order by enroll_id"), [Is].EqualTo({"1", "13"}))
+    End Sub
+End Class
