@@ -88,7 +88,7 @@ Partial Public Class MainMenu
     ' When BlCheck is True the punch is neither listed nor saved, though the raw event lines are
     ' already in lbRTShow.
     Product_Activation()
-    If BlCheck = True Then Exit Sub
+    If ClassCon.BlCheck = True Then Exit Sub
 
     Dim nom_prenom As String = Nothing
     Dim sw As String = Nothing

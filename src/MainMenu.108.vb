@@ -71,7 +71,7 @@ Partial Public Class MainMenu
         Call Product_Activation()
         ' The warning voice has already played by this point, even when the activation check stops
         ' the handler.
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
             Exit Sub
         End If
 

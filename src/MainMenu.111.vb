@@ -67,7 +67,7 @@ Partial Public Class MainMenu
         ' When BlCheck is True the punch is neither shown nor stored, though the log lines and any
         ' warning voice have already run.
         Call Product_Activation()
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
             Exit Sub
         End If
 

@@ -92,7 +92,7 @@ Partial Public Class MainMenu
 
         ' The punch is displayed and recorded only when BlCheck is False after Product_Activation.
         Product_Activation()
-        If BlCheck = False Then
+        If ClassCon.BlCheck = False Then
 
             Dim cod_soc_pers As String = Nothing
             Dim sexe_pers As String = Nothing

@@ -88,7 +88,7 @@ Partial Public Class MainMenu
         Product_Activation()
         ' When BlCheck is True, the handler stops here. The punch is neither shown in lvLogs nor
         ' stored.
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
             Return
         End If
         Dim name As String = Nothing

@@ -78,7 +78,7 @@ Partial Public Class MainMenu
 
         Product_Activation()
         ' When BlCheck is True the punch is neither shown nor stored.
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
         Else
             Dim pers_name As String = Nothing
             Dim pers_genre As String = Nothing

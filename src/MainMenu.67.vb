@@ -75,7 +75,7 @@ Partial Public Class MainMenu
         ' This runs after the warning step. When BlCheck is True, the punch is neither shown nor
         ' saved, but any voice has already played and its flag has been cleared.
         Product_Activation()
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
             Exit Sub
         End If
         ' Each field stays Nothing when no row matches. An empty sex value leads to the "unknown"

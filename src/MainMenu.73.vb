@@ -64,7 +64,7 @@ Partial Public Class MainMenu
         End Try
         Product_Activation()
         ' When BlCheck is True after Product_Activation, the punch is neither listed nor saved.
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
             Exit Sub
         End If
 

@@ -64,7 +64,7 @@ Partial Public Class MainMenu
         Call Product_Activation()
 
         ' When BlCheck is True after the activation check, the punch is neither shown nor stored.
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
             Exit Sub
         Else
             Dim nomPerson As String = Nothing

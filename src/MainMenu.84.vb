@@ -85,7 +85,7 @@ Partial Public Class MainMenu
         Product_Activation()
         ' When BlCheck is True, the scan only appears in lbRTShow. Nothing is looked up, displayed
         ' or saved.
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
 
         Else
             Dim PersName As String = Nothing

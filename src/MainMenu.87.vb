@@ -65,7 +65,7 @@ Partial Public Class MainMenu
         '------------------------------------------------------------------------
         Call Product_Activation()
         ' When BlCheck is True after the activation check, the punch is neither listed nor stored.
-        If BlCheck = True Then Exit Sub
+        If ClassCon.BlCheck = True Then Exit Sub
         ' These start as Nothing, so an employee who is not found falls through to the anonymous
         ' picture and "Personnel inconnu".
         Dim Name As String = Nothing : Dim Sex As String = Nothing : Dim Matricule As String = Nothing : Dim Code_Ser As String = Nothing : Dim cod_regrp As String = Nothing : Dim cod_sos As String = Nothing

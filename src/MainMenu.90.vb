@@ -74,7 +74,7 @@ Partial Public Class MainMenu
         ' The warning voice has already played and been cleared before this check. When BlCheck is
         ' set, the punch is neither logged nor stored.
         Product_Activation()
-        If BlCheck Then
+        If ClassCon.BlCheck Then
 
             Exit Sub
         End If

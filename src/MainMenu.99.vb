@@ -83,7 +83,7 @@ Partial Public Class MainMenu
         ' This check runs after the warning step, so the voice can play and the flag can be
         ' cleared even when the handler exits here without listing or saving anything.
         Product_Activation()
-        If BlCheck Then Exit Sub
+        If ClassCon.BlCheck Then Exit Sub
         Dim persname As String = Nothing
         Dim persnameS As String = Nothing
         Dim matpers As String = Nothing

@@ -21,7 +21,14 @@ Public Class TerminalTests
         Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Terminals)
         MySettings.Default.str_ctr_ping = "str_ctr_ping"
         MySettings.Default.back_report = Nothing
+        MySettings.Default.matricule_length = 4
         MySettings.Default.str_auto_logdata = "str_auto_logdata"
+    End Sub
+
+    ''' <summary>The password answers leave Checker set; a set Checker makes closing MainMenu exit the application.</summary>
+    <TearDown>
+    Public Sub ForgetThePassword()
+        MainMenu.Checker = False
     End Sub
 
     Private Function Terminal(slot As Integer, ParamArray lines() As String) As String
@@ -124,7 +131,7 @@ Public Class TerminalTests
         Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(2))
         Dim report = Path.Combine(Folder, "RPT-ERRORS-" & mm.LblCompany.Text & ".log")
         Assert.That(File.Exists(report), report)
-        Assert.That(File.ReadAllLines(report).Length, [Is].EqualTo(2))
+        Assert.That(File.ReadAllText(report), Does.Contain("UNIQUE constraint failed: TblPointages"))
     End Sub
 
     <Test>
@@ -183,8 +190,7 @@ Public Class TerminalTests
                                     End Sub)
         Choose(mm, 14, mm.CMSPersInfos)
         Assert.That(listed, [Is].EquivalentTo({"42|", "5|0005"}))
-        Assert.That(Query("select nom_pers from TblPersonnel where enroll_id='42' and cod_soc='14'"), [Is].EqualTo({"0042"}))
-        Assert.That(Query("select count(*) from TblPersonnel")(0), [Is].EqualTo(2))
+        Assert.That(Query("select cod_soc||'/'||mat_pers||'/'||nom_pers from TblPersonnel order by mat_pers"), [Is].EqualTo({"01/0005/ALI", "01/0042/KARIM"}))
     End Sub
 
     <Test>
