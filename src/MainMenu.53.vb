@@ -77,6 +77,14 @@ Partial Public Class MainMenu
                 End If
                 Exit Sub
             End If
+            If DirectCast(sender, ToolStripMenuItem).Name = "CMSGeneralLogData" Then
+                sReadLogData = axCZKEM1.ReadGeneralLogData(iMachineNumber)
+            ElseIf DirectCast(sender, ToolStripMenuItem).Name = "CMSGeneralLogDataDate" Then
+                blCheck = False
+                FrmReadLogDataDate.ShowDialog()
+                If blCheck = False Then Exit Sub
+                sReadLogData = axCZKEM1.ReadTimeGLogData(iMachineNumber, CStr(CDate(FrmReadLogDataDate.sDateLogData1).Year) & "-" & CDate(FrmReadLogDataDate.sDateLogData1).Month.ToString("00") & "-" & CDate(FrmReadLogDataDate.sDateLogData1).Day.ToString("00") & " 00:00:00", CStr(CDate(FrmReadLogDataDate.sDateLogData2).Year) & "-" & CDate(FrmReadLogDataDate.sDateLogData2).Month.ToString("00") & "-" & CDate(FrmReadLogDataDate.sDateLogData2).Day.ToString("00") & " 23:59:59")
+            End If
 
             ClassCon.Product_Activation()
             If ClassCon.BlCheck = True Then

@@ -136,17 +136,17 @@ Public Class TerminalTests
 
     <Test>
     Public Sub DownloadByDateTakesOnlyTheChosenDays()
-        Terminal(2, "LOG|5|1|0|2026-11-30 17:00:00|0", "LOG|5|1|0|2026-12-01 08:05:00|0", "LOG|5|1|0|2026-12-02 08:00:00|0", "LOG|5|1|0|2026-12-03 08:00:00|0")
-        Dim mm = ShowMainMenu(2)
-        Choose(mm, 2, mm.SplitCMSConnect)
+        Terminal(1, "LOG|5|1|0|2026-11-30 17:00:00|0", "LOG|5|1|0|2026-12-01 08:05:00|0", "LOG|5|1|0|2026-12-02 08:00:00|0", "LOG|5|1|0|2026-12-03 08:00:00|0")
+        Dim mm = ShowMainMenu(1)
+        Choose(mm, 1, mm.SplitCMSConnect)
         WhenShown(Of FrmReadLogDataDate)(Sub(f)
                                               f.DTP1.Value = New Date(2026, 12, 1)
                                               f.DTP2.Value = New Date(2026, 12, 2)
                                               StartTests.Click(f.BtnValider)
                                           End Sub)
-        Choose(mm, 2, mm.CMSGeneralLogDataDate)
+        Choose(mm, 1, mm.CMSGeneralLogDataDate)
         Assert.That(mm.lvLogs.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(5).Text), [Is].EqualTo({"01/12/2026", "02/12/2026"}))
-        Assert.That(Query("select count(*) from TblPointages where num_point='2'")(0), [Is].EqualTo(2))
+        Assert.That(Query("select count(*) from TblPointages where num_point='1'")(0), [Is].EqualTo(2))
     End Sub
 
     <Test>
