@@ -36,7 +36,7 @@ Partial Public Class MainMenu
             ' not list or insert the same clock-ins twice; column 7 of a log row holds the
             ' terminal id from column 2 of the device row.
             If lvLogs.Items.Count <> 0 Then
-                For Each newlvitem As ListViewItem In lvLogs.Items
+                For Each newlvitem As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If newlvitem.SubItems(7).Text = ListDevicesConnection.Items(1).SubItems(2).Text Then
                         newlvitem.Remove()
                     End If
@@ -454,7 +454,7 @@ Partial Public Class MainMenu
             Dim newlvitem2 As New ListViewItem("Items", 0)
 
             If lvLogs.Items.Count <> 0 Then
-                For Each newlvitem As ListViewItem In lvLogs.Items
+                For Each newlvitem As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If newlvitem.SubItems(7).Text = ListDevicesConnection.Items(1).SubItems(2).Text Then
                         newlvitem.Remove()
                     End If

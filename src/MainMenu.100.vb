@@ -82,7 +82,7 @@ Partial Public Class MainMenu
             ' Rows from this clock (column 7 equal to the clock's name cell) are dropped before
             ' re-reading, so a second read does not list the same punches twice.
             If lvLogs.Items.Count <> 0 Then
-                For Each itm As ListViewItem In lvLogs.Items
+                For Each itm As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If itm.SubItems.Item(7).Text = ListDevicesConnection.Items(15).SubItems(2).Text Then itm.Remove()
                 Next
             End If
@@ -316,7 +316,7 @@ Partial Public Class MainMenu
             ' The list rows and real-time display for this clock are cleared before ClearGLog
             ' runs, so they are emptied even if the erase then fails.
             If lvLogs.Items.Count <> 0 Then
-                For Each itm As ListViewItem In lvLogs.Items
+                For Each itm As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If itm.SubItems.Item(7).Text = ListDevicesConnection.Items(15).SubItems(2).Text Then itm.Remove()
                 Next
             End If

@@ -60,7 +60,7 @@ Partial Public Class MainMenu
             ' Rows already listed for this terminal are removed so a second read does not show
             ' them twice; rows from other terminals stay.
             If Not Me.lvLogs.Items.Count = 0 Then
-                For Each objItem As ListViewItem In lvLogs.Items
+                For Each objItem As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If objItem.SubItems(7).Text = ListDevicesConnection.Items(16).SubItems(2).Text Then objItem.Remove()
                 Next
             End If
@@ -239,7 +239,7 @@ Partial Public Class MainMenu
             ' The terminal's listed rows and the real-time panel are cleared along with the
             ' terminal, so none of its old records remain on screen.
             If Not Me.lvLogs.Items.Count = 0 Then
-                For Each objItem As ListViewItem In lvLogs.Items
+                For Each objItem As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If objItem.SubItems(7).Text = ListDevicesConnection.Items(16).SubItems(2).Text Then objItem.Remove()
                 Next
             End If

@@ -83,7 +83,7 @@ Partial Public Class MainMenu
             If lvLogs.Items.Count = Nothing Then
             Else
                 Dim lvi As ListViewItem
-                For Each lvi In lvLogs.Items
+                For Each lvi In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Rows already listed for this device are dropped before re-reading, so its
                     ' punches are not shown twice.
                     If lvi.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
@@ -356,7 +356,7 @@ Partial Public Class MainMenu
 
             Else
                 Dim lvi As ListViewItem
-                For Each lvi In lvLogs.Items
+                For Each lvi In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If lvi.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
                         lvi.Remove()
                     End If

@@ -78,7 +78,7 @@ Partial Public Class MainMenu
         ' Drops this clock's earlier rows (column 7 holds its label) so a re-read does not list
         ' them twice.
         If lvLogs.Items.Count <> 0 Then
-            For Each l As ListViewItem In lvLogs.Items
+            For Each l As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                 If l.SubItems(7).Text = ListDevicesConnection.Items(18).SubItems(2).Text Then l.Remove()
             Next
         End If
@@ -310,7 +310,7 @@ Partial Public Class MainMenu
             ' This clock's rows and the real-time display are cleared before ClearGLog runs, so
             ' they are gone even if the device clear then fails.
             If lvLogs.Items.Count <> 0 Then
-                For Each l As ListViewItem In lvLogs.Items
+                For Each l As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If l.SubItems(7).Text = ListDevicesConnection.Items(18).SubItems(2).Text Then l.Remove()
                 Next
             End If

@@ -140,7 +140,7 @@ Partial Public Class MainMenu
             ' Rows previously read from this device are removed first, so a re-read does not list
             ' the same punches twice.
             If lvLogs.Items.Count Then
-                For Each item As ListViewItem In lvLogs.Items
+                For Each item As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Row 19 of ListDevicesConnection describes this device: SubItems(2) is the
                     ' label stored in column 7, SubItems(7) is the company code and SubItems(6) is
                     ' the colour.
@@ -443,7 +443,7 @@ Partial Public Class MainMenu
             ' This device's rows are removed from the list before ClearGLog runs, so they
             ' disappear even if the clear then fails.
             If lvLogs.Items.Count Then
-                For Each item As ListViewItem In lvLogs.Items
+                For Each item As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If item.SubItems(7).Text = ListDevicesConnection.Items(19).SubItems(2).Text Then
                         item.Remove()
                     End If

@@ -32,7 +32,7 @@ Partial Public Class MainMenu
       Dim lvItem As New ListViewItem("Items", 0)
 
       If Me.lvLogs.Items.Count <> 0 Then
-        For Each item2 As ListViewItem In Me.lvLogs.Items
+        For Each item2 As ListViewItem In Me.lvLogs.Items.Cast(Of ListViewItem).ToArray()
           ' Drops earlier rows from this device before reading again. Column 7 holds the device
           ' number, so rows from other devices stay in the list.
           If item2.SubItems(7).Text = ListDevicesConnection.Items(2).SubItems(2).Text Then item2.Remove()
@@ -403,7 +403,7 @@ Partial Public Class MainMenu
       'Effacement de la liste
       Dim lvItem As New ListViewItem("Items", 0)
       If Me.lvLogs.Items.Count <> 0 Then
-        For Each item2 As ListViewItem In Me.lvLogs.Items
+        For Each item2 As ListViewItem In Me.lvLogs.Items.Cast(Of ListViewItem).ToArray()
           If item2.SubItems(7).Text = ListDevicesConnection.Items(2).SubItems(2).Text Then item2.Remove()
         Next
       End If

@@ -16,7 +16,7 @@ Partial Public Class MainMenu
             'Importation et Affichage des données stockées au niveau de la pointeuse
             DevDwEnrollNumber4 = "" : Dim myItemABas As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
-                For Each myListViewItem As ListViewItem In lvLogs.Items
+                For Each myListViewItem As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If myListViewItem.SubItems(7).Text = ListDevicesConnection.Items.Item(3).SubItems(2).Text Then
                         myListViewItem.Remove()
                     End If
@@ -288,7 +288,7 @@ Partial Public Class MainMenu
         Else
             Dim myItemABas As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
-                For Each myListViewItem As ListViewItem In lvLogs.Items
+                For Each myListViewItem As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If myListViewItem.SubItems(7).Text = ListDevicesConnection.Items.Item(3).SubItems(2).Text Then
                         myListViewItem.Remove()
                     End If

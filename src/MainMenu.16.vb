@@ -40,7 +40,7 @@ Partial Public Class MainMenu
                 ' Rows whose column 7 matches this device's identifier are the ones targeted for
                 ' removal before the device is read again.
                 If Not (lvLogs.Items.Count = 0) Then
-                    For Each lastItem As System.Windows.Forms.ListViewItem In Me.lvLogs.Items
+                    For Each lastItem As System.Windows.Forms.ListViewItem In Me.lvLogs.Items.Cast(Of ListViewItem).ToArray()
                         If lastItem.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
                             lastItem.Remove()
                         End If
@@ -461,7 +461,7 @@ Partial Public Class MainMenu
                 Dim dwMinute As Integer
 
                 If Not (lvLogs.Items.Count = 0) Then
-                    For Each lastItem As System.Windows.Forms.ListViewItem In Me.lvLogs.Items
+                    For Each lastItem As System.Windows.Forms.ListViewItem In Me.lvLogs.Items.Cast(Of ListViewItem).ToArray()
                         If lastItem.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
                             lastItem.Remove()
                         End If

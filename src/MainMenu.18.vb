@@ -30,7 +30,7 @@ Partial Public Class MainMenu
                 sEnrollNumber = ""
                 Dim cItem0 As New ListViewItem("Items", 0)
                 If lvLogs.Items.Count Then
-                    For Each cItem0 In lvLogs.Items
+                    For Each cItem0 In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                         ' Rows already listed for this machine (column 7) are dropped before
                         ' reading, so reading the same device again does not list its records
                         ' twice. Rows from other machines stay.
@@ -373,7 +373,7 @@ Partial Public Class MainMenu
                 '==========================================================================
                 Dim cItem0 As New ListViewItem("Items", 0)
                 If lvLogs.Items.Count Then
-                    For Each cItem0 In lvLogs.Items
+                    For Each cItem0 In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                         If cItem0.SubItems(7).Text = ListDevicesConnection.Items(5).SubItems(2).Text Then
                             cItem0.Remove()
                         End If

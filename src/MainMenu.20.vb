@@ -15,7 +15,7 @@ Partial Public Class MainMenu
             Dim ivVerifyMode, ivInOutMode, ivYear, ivMonth, ivDay, ivHour, ivMinute, ivSecond As Integer
             Dim LastAttendTime As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
-                For Each LastAttendTime In lvLogs.Items
+                For Each LastAttendTime In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If LastAttendTime.SubItems(7).Text = ListDevicesConnection.Items(6).SubItems(2).Text Then
                         LastAttendTime.Remove()
                     End If
@@ -291,7 +291,7 @@ Partial Public Class MainMenu
             Dim idwTMachineNumber1, idwEnrollNumber1, idwEMachineNumber1, idwVerifyMod1, idwInOutMode1, idwYearl, idwMonthl, idwDayl, idwHourl, idwMinutel As Integer
             Dim LastAttendTime As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
-                For Each LastAttendTime In lvLogs.Items
+                For Each LastAttendTime In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If LastAttendTime.SubItems(7).Text = ListDevicesConnection.Items(6).SubItems(2).Text Then
                         LastAttendTime.Remove()
                     End If

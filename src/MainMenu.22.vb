@@ -37,7 +37,7 @@ Partial Public Class MainMenu
                 '   If the value is found then that specific row or item is removed prior to adding the items
                 '    into this gridview again.
                 If lvLogs.Items.Count <> 0 Then
-                    For Each ls In lvLogs.Items
+                    For Each ls In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                         ' Rows are tied to a terminal by column 7. Rows earlier taken from this
                         ' same terminal are dropped so a re-read does not list or write them
                         ' twice.
@@ -450,7 +450,7 @@ Partial Public Class MainMenu
                 '   If the value is found then that specific row or item is removed prior to adding the items
                 '    into this gridview again.
                 If lvLogs.Items.Count <> 0 Then
-                    For Each NUls In lvLogs.Items
+                    For Each NUls In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                         ' Column 7 identifies the source terminal; this terminal's old rows are
                         ' dropped before re-reading.
                         If NUls.SubItems(7).Text = ListDevicesConnection.Items(7).SubItems(2).Text Then

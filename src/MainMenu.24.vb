@@ -47,7 +47,7 @@ Partial Public Class MainMenu
                 Dim strNumCNI As String
 
                 If LvLogs.Items.Count <> 0 Then
-                    For Each Bracelet As ListViewItem In LvLogs.Items
+                    For Each Bracelet As ListViewItem In LvLogs.Items.Cast(Of ListViewItem).ToArray()
                         ' Rows read earlier from this same terminal (column 7 equals its number)
                         ' are dropped so a new read does not list them twice. Rows from other
                         ' terminals stay.
@@ -437,7 +437,7 @@ Partial Public Class MainMenu
                 Dim strNumCNI As String
 
                 If LvLogs.Items.Count <> 0 Then
-                    For Each Bracelet As ListViewItem In LvLogs.Items
+                    For Each Bracelet As ListViewItem In LvLogs.Items.Cast(Of ListViewItem).ToArray()
                         If Bracelet.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then Bracelet.Remove()
                     Next
                 End If

@@ -66,7 +66,7 @@ Partial Public Class MainMenu
             ' Rows this device added earlier are removed first, so reading it again does not list
             ' its punches twice.
             If lvLogs.Items.Count <> 0 Then
-                For Each Lvicc In lvLogs.Items
+                For Each Lvicc In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If Lvicc.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then
                         Lvicc.Remove()
                     End If
@@ -507,7 +507,7 @@ Partial Public Class MainMenu
             ' Earlier rows from this device are removed before a fresh read, which keeps the list
             ' free of duplicates for it.
             If lvLogs.Items.Count <> 0 Then
-                For Each LvicC_10 In lvLogs.Items
+                For Each LvicC_10 In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If LvicC_10.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then
                         LvicC_10.Remove()
                     End If

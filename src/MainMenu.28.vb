@@ -72,7 +72,7 @@ Partial Public Class MainMenu
             Item = New System.Windows.Forms.ListViewItem("Items", 0)
 
             If lvLogs.Items.Count <> 0 Then
-                For Each dItem_row5 As System.Windows.Forms.ListViewItem In lvLogs.Items
+                For Each dItem_row5 As System.Windows.Forms.ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Only this clock's rows are dropped: column 7 holds the value from column 2
                     ' of its device row. Rows already read from other clocks stay in the list, and
                     ' a reread does not list the same records twice.
@@ -531,7 +531,7 @@ Partial Public Class MainMenu
             Dim Itema As System.Windows.Forms.ListViewItem
             Itema = New System.Windows.Forms.ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
-                For Each dItem_row6 As System.Windows.Forms.ListViewItem In lvLogs.Items
+                For Each dItem_row6 As System.Windows.Forms.ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If dItem_row6.SubItems(7).Text = ListDevicesConnection.Items.Item(10).SubItems(2).Text Then
                         dItem_row6.Remove()
                     End If

@@ -33,7 +33,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                 EnrollNum = ""
                 Dim item As New ListViewItem("Items", 0)
                 If lvLogs.Items.Count <> 0 Then
-                    For Each item In lvLogs.Items
+                    For Each item In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                         ' Column 7 of a log row holds the clock's identifier (column 2 of the
                         ' device row). Only this clock's earlier rows are removed, so rows
                         ' downloaded from other clocks stay in the list.
@@ -407,7 +407,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
 
                 Dim item As New ListViewItem("Items", 0)
                 If lvLogs.Items.Count <> 0 Then
-                    For Each item In lvLogs.Items
+                    For Each item In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                         If item.SubItems(7).Text = ListDevicesConnection.Items(11).SubItems(2).Text Then item.Remove()
                     Next
                 End If

@@ -23,7 +23,7 @@ Partial Public Class MainMenu
             ' Drops rows already listed for this device, matched on column 7, so a second read
             ' does not list its punches twice. Rows from other devices are kept.
             If lvLogs.Items.Count <> 0 Then
-                For Each itmL As ListViewItem In lvLogs.Items
+                For Each itmL As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If itmL.SubItems(7).Text = ListDevicesConnection.Items(12).SubItems(2).Text Then itmL.Remove()
                 Next
             End If
@@ -297,7 +297,7 @@ Partial Public Class MainMenu
         Else
             Dim newitm2 As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
-                For Each itmL As ListViewItem In lvLogs.Items
+                For Each itmL As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If itmL.SubItems(7).Text = ListDevicesConnection.Items(12).SubItems(2).Text Then itmL.Remove()
                 Next
             End If

@@ -51,7 +51,7 @@ Partial Public Class MainMenu
             ' list its punches twice. Column 7 of a row holds the device name taken from column 2
             ' of the device row.
             If lvLogs.Items.Count <> 0 Then
-                For Each Lvi In lvLogs.Items
+                For Each Lvi In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If Lvi.SubItems(7).Text = ListDevicesConnection.Items(13).SubItems(2).Text Then
                         Lvi.Remove()
                     End If
@@ -410,7 +410,7 @@ Partial Public Class MainMenu
             Lvi = New ListViewItem("Items", 0)
 
             If lvLogs.Items.Count <> 0 Then
-                For Each Lvi In lvLogs.Items
+                For Each Lvi In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If Lvi.SubItems(7).Text = ListDevicesConnection.Items(13).SubItems(2).Text Then
                         Lvi.Remove()
                     End If

@@ -33,7 +33,7 @@ Partial Public Class MainMenu
             ' only this read's rows.
             If Not lvLogs.Items.Count = 0 Then
                 Dim SearchTblvLogs As ListViewItem
-                For Each SearchTblvLogs In lvLogs.Items
+                For Each SearchTblvLogs In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If SearchTblvLogs.SubItems(7).Text = ListDevicesConnection.Items(14).SubItems(2).Text Then
                         SearchTblvLogs.Remove()
                     End If
@@ -427,7 +427,7 @@ Partial Public Class MainMenu
             iGetNumber = New ListViewItem("Items", 0)
             If Not lvLogs.Items.Count = 0 Then
                 Dim SearchTblvLogs As ListViewItem
-                For Each SearchTblvLogs In lvLogs.Items
+                For Each SearchTblvLogs In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If SearchTblvLogs.SubItems(7).Text = ListDevicesConnection.Items(14).SubItems(2).Text Then
                         SearchTblvLogs.Remove()
                     End If

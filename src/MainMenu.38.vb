@@ -64,7 +64,7 @@ Partial Public Class MainMenu
             ' list its punches twice. Rows from other clocks stay. Column 7 of a log row holds
             ' the clock key copied from column 2 of the device row.
             If Me.lvLogs.Items.Count <> 0 Then
-                For Each ReadItemClear As ListViewItem In Me.lvLogs.Items
+                For Each ReadItemClear As ListViewItem In Me.lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If ReadItemClear.SubItems(7).Text = Me.ListDevicesConnection.Items(15).SubItems(2).Text Then
                         ReadItemClear.Remove()
                     End If
@@ -486,7 +486,7 @@ Partial Public Class MainMenu
             Dim ObjReadItemClear As System.Windows.Forms.ListViewItem = New System.Windows.Forms.ListViewItem("Items", 0)
             ' Same clearing of this clock's earlier rows as in the TFT branch.
             If Me.lvLogs.Items.Count <> 0 Then
-                For Each ReadItemClear As ListViewItem In Me.lvLogs.Items
+                For Each ReadItemClear As ListViewItem In Me.lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If ReadItemClear.SubItems(7).Text = Me.ListDevicesConnection.Items(15).SubItems(2).Text Then
                         ReadItemClear.Remove()
                     End If

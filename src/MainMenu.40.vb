@@ -51,7 +51,7 @@ Partial Public Class MainMenu
             ' column 7, so a re-read does not list its punches twice.
             If lvLogs.Items.Count <> 0 Then
 
-                For Each itmX In lvLogs.Items
+                For Each itmX In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If itmX.SubItems(7).Text = ListDevicesConnection.Items(16).SubItems(2).Text Then
                         itmX.Remove()
                     End If
@@ -413,7 +413,7 @@ Partial Public Class MainMenu
 
             Dim itmB As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
-                For Each itmB In lvLogs.Items
+                For Each itmB In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If itmB.SubItems(7).Text = ListDevicesConnection.Items(16).SubItems(2).Text Then
                         itmB.Remove()
                     End If

@@ -27,7 +27,7 @@ Partial Public Class MainMenu
             If lvLogs.Items.Count <> 0 Then
 
                 Dim objtasklist1 As ListViewItem
-                For Each objtasklist1 In lvLogs.Items
+                For Each objtasklist1 In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Device row 17 is the entry for this worker's terminal. Subitem 2 is its
                     ' number, as written into column 7 of each log row.
                     If objtasklist1.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
@@ -548,7 +548,7 @@ Partial Public Class MainMenu
             If lvLogs.Items.Count <> 0 Then
 
                 Dim objtasklist1 As ListViewItem
-                For Each objtasklist1 In lvLogs.Items
+                For Each objtasklist1 In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Same rule as above: earlier rows of this device are dropped before
                     ' re-reading.
                     If objtasklist1.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then

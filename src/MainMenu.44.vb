@@ -31,7 +31,7 @@ Partial Public Class MainMenu
             Dim TItem As New ListViewItem("Items", 0)
 
             If lvLogs.Items.Count <> 0 Then
-                For Each litem As ListViewItem In lvLogs.Items
+                For Each litem As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If litem.SubItems.Item(7).Text = ListDevicesConnection.Items(18).SubItems(2).Text Then
                         litem.Remove()
                     End If
@@ -256,7 +256,7 @@ Partial Public Class MainMenu
             Dim TItem As New ListViewItem("Items", 0)
 
             If lvLogs.Items.Count <> 0 Then
-                For Each litem As ListViewItem In lvLogs.Items
+                For Each litem As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If litem.SubItems.Item(7).Text = ListDevicesConnection.Items(18).SubItems(2).Text Then
                         litem.Remove()
                     End If

@@ -39,7 +39,7 @@ Partial Public Class MainMenu
                 ' Drops rows left from an earlier read of this same device, matched by column 7
                 ' against the device's column 2, so a re-read does not list them twice. Rows from
                 ' other devices stay.
-                For Each NewItem As ListViewItem In lvLogs.Items
+                For Each NewItem As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If NewItem.SubItems(7).Text = ListDevicesConnection.Items.Item(19).SubItems(2).Text Then NewItem.Remove()
                 Next
             End If
@@ -393,7 +393,7 @@ Partial Public Class MainMenu
 
 
             If lvLogs.Items.Count <> 0 Then
-                For Each NewItem As ListViewItem In lvLogs.Items
+                For Each NewItem As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If NewItem.SubItems(7).Text = ListDevicesConnection.Items.Item(19).SubItems(2).Text Then NewItem.Remove()
                 Next
             End If

@@ -106,7 +106,7 @@ Partial Public Class MainMenu
             ' Rows already listed from the connected device (column 7 matches its identifier) are
             ' removed first, so reading it again does not list them twice.
             If lvLogs.Items.Count <> 0 Then
-                For Each DUPdevice As ListViewItem In lvLogs.Items
+                For Each DUPdevice As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If DUPdevice.SubItems(7).Text = ListDevicesConnection.Items.Item(0).SubItems(2).Text Then
                         DUPdevice.Remove()
                     End If
@@ -357,7 +357,7 @@ Partial Public Class MainMenu
             ' Listed rows from this device are dropped, since the records behind them are about to
             ' be cleared from the terminal.
             If lvLogs.Items.Count <> 0 Then
-                For Each DUPdevice As ListViewItem In lvLogs.Items
+                For Each DUPdevice As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If DUPdevice.SubItems(7).Text = ListDevicesConnection.Items.Item(0).SubItems(2).Text Then
                         DUPdevice.Remove()
                     End If

@@ -107,7 +107,7 @@ Partial Public Class MainMenu
 
             Me.Cursor = Cursors.WaitCursor
             If Not lvLogs.Items.Count = 0 Then
-                For Each items As ListViewItem In lvLogs.Items
+                For Each items As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Column 7 holds the device text, so rows earlier read from this device are
                     ' dropped first and a re-read does not list them twice.
                     If items.SubItems(7).Text = ListDevicesConnection.Items(1).SubItems(2).Text Then

@@ -45,7 +45,7 @@ Partial Public Class MainMenu
             Dim lv As ListViewItem
 
             If lvLogs.Items.Count <> 0 Then
-                For Each lv In lvLogs.Items
+                For Each lv In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Only log rows whose column 7 matches column 2 of the second device row
                     ' (index 1) are removed, so logs from other clocks stay listed.
                     If lv.SubItems(7).Text = ListDevicesConnection.Items(1).SubItems(2).Text Then

@@ -97,7 +97,7 @@ Partial Public Class MainMenu
             ' Rows read earlier from this clock are matched on column 7 and dropped, so a new read
             ' replaces them instead of adding them a second time.
             If lvLogs.Items.Count <> 0 Then
-                For Each Item As ListViewItem In lvLogs.Items
+                For Each Item As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If Item.SubItems(7).Text = ListDevicesConnection.Items(2).SubItems(2).Text Then
                         Item.Remove()
                     End If
@@ -369,7 +369,7 @@ Partial Public Class MainMenu
             ' This clock's rows are removed from the list and the real-time panel is reset before
             ' the erase begins.
             If lvLogs.Items.Count <> 0 Then
-                For Each Item As ListViewItem In lvLogs.Items
+                For Each Item As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If Item.SubItems(7).Text = ListDevicesConnection.Items(2).SubItems(2).Text Then
                         Item.Remove()
                     End If

@@ -71,7 +71,7 @@ Partial Public Class MainMenu
 
         Cursor = System.Windows.Forms.Cursors.WaitCursor
         If lvLogs.Items.Count <> 0 Then
-            For Each Items As ListViewItem In lvLogs.Items
+            For Each Items As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                 ' Row 3 of ListDevicesConnection is the connected device: SubItem 2 is its name,
                 ' SubItem 6 its colour and SubItem 7 its company code. Rows whose column 7 matches
                 ' that name are dropped before rereading, while rows from other devices remain.
@@ -330,7 +330,7 @@ Partial Public Class MainMenu
         ' The list rows and real-time display for this device are reset before ClearGLog runs,
         ' whatever its result.
         If lvLogs.Items.Count <> 0 Then
-            For Each Items As ListViewItem In lvLogs.Items
+            For Each Items As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                 If Items.SubItems(7).Text = ListDevicesConnection.Items(3).SubItems(2).Text Then
                     Items.Remove()
                 End If

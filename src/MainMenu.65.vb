@@ -80,7 +80,7 @@ Partial Public Class MainMenu
             ' Rows already listed for this device are dropped before re-reading, so the new read
             ' replaces them instead of adding to them.
             If lvLogs.Items.Count <> 0 Then
-                For Each x As ListViewItem In lvLogs.Items
+                For Each x As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If x.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
                         x.Remove()
                     End If
@@ -361,7 +361,7 @@ Partial Public Class MainMenu
 
         If MsgBox("Êtes-vous sûr que vous voulez supprimer les pointages ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.Yes Then
             If lvLogs.Items.Count <> 0 Then
-                For Each x As ListViewItem In lvLogs.Items
+                For Each x As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If x.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
                         x.Remove()
                     End If

@@ -75,7 +75,7 @@ Partial Public Class MainMenu
             sPIN2 = ""
             Cursor = Cursors.WaitCursor
             If lvLogs.Items.Count <> 0 Then
-                For Each MyItems As ListViewItem In lvLogs.Items
+                For Each MyItems As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If MyItems.SubItems(7).Text = ListDevicesConnection.Items(5).SubItems(2).Text Then
                         MyItems.Remove()
                     End If

@@ -22,7 +22,7 @@ Partial Public Class MainMenu
         End If
         If MsgBox("Êtes-vous sûr que vous voulez supprimer les pointages ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.Yes Then
             If lvLogs.Items.Count <> 0 Then
-                For Each ItemList As ListViewItem In lvLogs.Items
+                For Each ItemList As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Only list entries whose column 7 matches this device's identifier (row 5,
                     ' column 2 of the device list) are removed, so logs shown for other devices
                     ' stay.

@@ -110,7 +110,7 @@ Partial Public Class MainMenu
             ' Rows already listed for this device, matched on column 7, are dropped so a
             ' reread replaces them. Rows from other devices stay.
             If lvLogs.Items.Count <> 0 Then
-                For Each lvlist In lvLogs.Items
+                For Each lvlist In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Row 6 of ListDevicesConnection supplies everything device-specific here:
                     ' column 2 is the label put on each punch, column 7 the company code, and
                     ' column 6 the colour.

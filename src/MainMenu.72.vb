@@ -21,7 +21,7 @@ Partial Public Class MainMenu
         If MsgBox("Êtes-vous sûr que vous voulez supprimer les pointages ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.Yes Then
             Dim lg As ListViewItem
             If lvLogs.Items.Count <> 0 Then
-                For Each lg In lvLogs.Items
+                For Each lg In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Only the on-screen log rows whose column 7 matches the selected terminal's
                     ' value (row 6, column 2 of the device list) are removed. Rows from other
                     ' terminals stay.

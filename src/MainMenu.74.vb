@@ -100,7 +100,7 @@ Partial Public Class MainMenu
                 ' listed with its SubItems(2) value in column 7 are dropped first, so reading the
                 ' same terminal again does not list its records twice.
                 If lvLogs.Items.Count <> 0 Then
-                    For Each Item111 In lvLogs.Items
+                    For Each Item111 In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                         If Item111.SubItems(7).Text = ListDevicesConnection.Items(7).SubItems(2).Text Then Item111.Remove()
                     Next
                 End If
@@ -354,7 +354,7 @@ Partial Public Class MainMenu
             ' The list rows for this terminal are removed before the device is cleared, whether or
             ' not ClearGLog then succeeds.
             If lvLogs.Items.Count <> 0 Then
-                For Each Item1 As System.Windows.Forms.ListViewItem In lvLogs.Items
+                For Each Item1 As System.Windows.Forms.ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If Item1.SubItems(7).Text = ListDevicesConnection.Items(7).SubItems(2).Text Then Item1.Remove()
                 Next
             End If

@@ -82,7 +82,7 @@ Partial Public Class MainMenu
             ' Rows already listed for this terminal are removed first, so a new read does not show
             ' its punches twice.
             If lvLogs.Items.Count Then
-                For Each itmz As ListViewItem In lvLogs.Items
+                For Each itmz As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Item 8 of ListDevicesConnection supplies this terminal's values: sub-item 2
                     ' is its label, 6 its colour and 7 its company code.
                     If itmz.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
@@ -320,7 +320,7 @@ Partial Public Class MainMenu
             ' This terminal's rows and the real-time display are cleared before the device is
             ' erased.
             If lvLogs.Items.Count Then
-                For Each itm As ListViewItem In lvLogs.Items
+                For Each itm As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If itm.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
                         itm.Remove()
                     End If

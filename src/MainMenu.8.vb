@@ -56,7 +56,7 @@ Partial Public Class MainMenu
             ' Drops rows already listed for this device, so a new download does not add them
             ' twice. Column 7 holds the device label copied from SubItems(2).
             If (lvLogs.Items.Count = 0) = False Then
-                For Each itm As ListViewItem In lvLogs.Items
+                For Each itm As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If itm.SubItems(7).Text = ListDevicesConnection.Items(0).SubItems(2).Text Then
                         itm.Remove()
                     End If
@@ -419,7 +419,7 @@ Partial Public Class MainMenu
         Else
 
             If (lvLogs.Items.Count = 0) = False Then
-                For Each itm As ListViewItem In lvLogs.Items
+                For Each itm As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If itm.SubItems(7).Text = ListDevicesConnection.Items(0).SubItems(2).Text Then
                         itm.Remove()
                     End If

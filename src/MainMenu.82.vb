@@ -85,7 +85,7 @@ Partial Public Class MainMenu
             ' Drops this device's earlier rows, matched on device name in column 7, so a
             ' re-read does not list its punches twice.
             If lvLogs.Items.Count <> 0 Then
-                For Each it As ListViewItem In lvLogs.Items
+                For Each it As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If it.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then it.Remove()
                 Next
             End If
@@ -333,7 +333,7 @@ Partial Public Class MainMenu
             ' Removes this device's listed rows before wiping its log, so the list does not
             ' show punches that no longer exist on the device.
             If lvLogs.Items.Count <> 0 Then
-                For Each it As ListViewItem In lvLogs.Items
+                For Each it As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If it.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then it.Remove()
                 Next
             End If

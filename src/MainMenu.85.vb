@@ -90,7 +90,7 @@ Partial Public Class MainMenu
             ' twice. Row 10 of ListDevicesConnection describes the terminal: column 2 is its
             ' number, 6 its colour, 7 its company code.
             If lvLogs.Items.Count <> 0 Then
-                For Each item1 As ListViewItem In lvLogs.Items
+                For Each item1 As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If item1.SubItems(7).Text = ListDevicesConnection.Items(10).SubItems(2).Text Then item1.Remove()
                 Next
             End If
@@ -336,7 +336,7 @@ Partial Public Class MainMenu
 
         If MsgBox("Êtes-vous sûr que vous voulez supprimer les pointages ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, My.Application.Info.Title) = MsgBoxResult.Yes Then
             If lvLogs.Items.Count <> 0 Then
-                For Each item1 As ListViewItem In lvLogs.Items
+                For Each item1 As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If item1.SubItems(7).Text = ListDevicesConnection.Items(10).SubItems(2).Text Then item1.Remove()
                 Next
             End If

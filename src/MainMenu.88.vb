@@ -81,7 +81,7 @@ Partial Public Class MainMenu
             ' Rows from this terminal (column 7 holds its name) are removed first, so reading
             ' again replaces its rows instead of adding them twice.
             If lvLogs.Items.Count <> 0 Then
-                For Each item1 As ListViewItem In lvLogs.Items
+                For Each item1 As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If item1.SubItems(7).Text = ListDevicesConnection.Items(11).SubItems(2).Text Then
                         item1.Remove()
                     End If
@@ -340,7 +340,7 @@ Partial Public Class MainMenu
             ' This terminal's rows and the real-time display are cleared before ClearGLog, so they
             ' are gone even if clearing the terminal fails.
             If lvLogs.Items.Count <> 0 Then
-                For Each item1 As ListViewItem In lvLogs.Items
+                For Each item1 As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If item1.SubItems(7).Text = ListDevicesConnection.Items(11).SubItems(2).Text Then
                         item1.Remove()
                     End If

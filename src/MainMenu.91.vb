@@ -104,7 +104,7 @@ Partial Public Class MainMenu
             ' Rows already listed for this terminal are removed before re-reading so they are not
             ' shown twice. Rows from other terminals stay.
             If (lvLogs.Items.Count <> 0) Then
-                For Each lvlSelect As ListViewItem In lvLogs.Items
+                For Each lvlSelect As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If lvlSelect.SubItems.Item(7).Text = ListDevicesConnection.Items.Item(12).SubItems.Item(2).Text Then lvlSelect.Remove()
                 Next
             End If
@@ -345,7 +345,7 @@ Partial Public Class MainMenu
         If Checker = False Then Exit Sub
         If MsgBox("Êtes-vous sûr que vous voulez supprimer les pointages ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.Yes Then
             If (lvLogs.Items.Count <> 0) Then
-                For Each lvlSelect As ListViewItem In lvLogs.Items
+                For Each lvlSelect As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If lvlSelect.SubItems.Item(7).Text = ListDevicesConnection.Items.Item(12).SubItems.Item(2).Text Then lvlSelect.Remove()
                 Next
             End If

@@ -87,7 +87,7 @@ Partial Public Class MainMenu
             ' Rows whose column 7 matches this device (row 13, column 2 of ListDevicesConnection)
             ' are dropped before the re-read. Rows from other devices stay.
             If lvLogs.Items.Count <> 0 Then
-                For Each lv As ListViewItem In lvLogs.Items
+                For Each lv As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If lv.SubItems(7).Text = ListDevicesConnection.Items(13).SubItems(2).Text Then lv.Remove()
                 Next
             End If
@@ -361,7 +361,7 @@ Partial Public Class MainMenu
                 ' The rows and the real-time panel are cleared before the device call, so they
                 ' stay cleared even when ClearGLog fails.
                 If lvLogs.Items.Count <> 0 Then
-                    For Each lv As ListViewItem In lvLogs.Items
+                    For Each lv As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                         If lv.SubItems(7).Text = ListDevicesConnection.Items(13).SubItems(2).Text Then lv.Remove()
                     Next
                 End If

@@ -95,7 +95,7 @@ Partial Public Class MainMenu
             ' Rows already listed from this device are dropped before the reload, so a second read
             ' does not show them twice. Rows from other devices stay.
             If (lvLogs.Items.Count <> 0) Then
-                For Each item As ListViewItem In lvLogs.Items
+                For Each item As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Row 14 of ListDevicesConnection supplies this device's values: sub-item 2 is
                     ' written to column 7 of each log row, sub-item 6 holds the color and sub-item
                     ' 7 the company code.
@@ -342,7 +342,7 @@ Partial Public Class MainMenu
         If MsgBox("Êtes-vous sûr que vous voulez supprimer les pointages ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.Yes Then
             ' This device's rows are removed from the list before the device itself is erased.
             If (lvLogs.Items.Count <> 0) Then
-                For Each item As ListViewItem In lvLogs.Items
+                For Each item As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If item.SubItems(7).Text = ListDevicesConnection.Items(14).SubItems(2).Text Then
                         item.Remove()
                     End If

@@ -127,6 +127,7 @@ Public Class TerminalTests
         MySettings.Default.back_report = "back_report"
         Choose(mm, 1, mm.CMSGeneralLogData)
         Assert.That(WaitFor(Function() Not mm.BackgroundWorker1.IsBusy AndAlso mm.ToolStrip2.Enabled), "second download finished")
+        Assert.That(mm.lvLogs.Items.Count, [Is].EqualTo(2), "the terminal's rows are replaced, not listed twice")
         Assert.That(mm.lvLogs.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(8).BackColor), [Is].All.EqualTo(Color.Salmon))
         Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(2))
         Dim report = Path.Combine(Folder, "RPT-ERRORS-" & mm.LblCompany.Text & ".log")
