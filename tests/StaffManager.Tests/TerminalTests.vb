@@ -51,7 +51,7 @@ Public Class TerminalTests
         mm.LblUsername.Tag = Query("select IDUser from TblUser where User_Login='admin'")(0)
         mm.Show()
         Application.DoEvents()
-        Messages.Clear()
+        Messages.RemoveAll(Function(m) m.StartsWith("Calendrier"))
         Return mm
     End Function
 
@@ -107,6 +107,13 @@ Public Class TerminalTests
         Messages.Clear()
         Choose(mm, 2, mm.CMSRecordCount)
         Assert.That(Messages, Does.Contain("S'il vous plaît connecter d'abord la machine"))
+        Messages.Clear()
+        Execute("update TblDevices set PORT_DEV='' where ID_DEV=1")
+        mm.Load_Devices()
+        Terminal(1)
+        Choose(mm, 1, mm.SplitCMSConnect)
+        Assert.That(State(mm, 1), [Is].EqualTo("Déconnectée"))
+        Assert.That(Messages, Does.Contain("Adresse IP et le port ne peut pas être nulle"))
     End Sub
 
     <Test>
@@ -246,15 +253,23 @@ Public Class TerminalTests
     End Sub
 
     <Test>
-    Public Sub PingStartsThePingCommand()
-        If Not Environment.GetEnvironmentVariable("PATH").Split(":"c).Any(Function(d) File.Exists(Path.Combine(d, "ping"))) Then Assert.Ignore("no ping command here")
-        Dim mm = ShowMainMenu(5)
-        Dim before = Process.GetProcessesByName("ping").Select(Function(p) p.Id).ToList()
-        Choose(mm, 5, mm.CMSPing)
-        Assert.That(Messages, [Is].Empty)
-        For Each p In Process.GetProcessesByName("ping").Where(Function(x) Not before.Contains(x.Id))
-            p.Kill()
-        Next
+    Public Sub PingStartsThePingCommandWithTheRowsAddress()
+        ' A ping of our own on the PATH records its arguments (a real ping would run until stopped).
+        Dim bin = Path.Combine(Folder, "bin")
+        Directory.CreateDirectory(bin)
+        Dim args = Path.Combine(Folder, "ping-args.txt")
+        File.WriteAllText(Path.Combine(bin, "ping"), "#!/bin/sh" & vbLf & "echo ""$@"" > '" & args & "'" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(bin, "ping")).WaitForExit()
+        Dim oldPath = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
+        Try
+            Dim mm = ShowMainMenu(5)
+            Choose(mm, 5, mm.CMSPing)
+            Assert.That(Messages, [Is].Empty)
+            Assert.That(WaitFor(Function() File.Exists(args) AndAlso File.ReadAllText(args).Trim() = "127.0.0.5", 5), "ping started for the row's address")
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+        End Try
     End Sub
 
     <Test>
@@ -276,11 +291,11 @@ Public Class TerminalTests
         MySettings.Default.loading_enroll_read = Nothing
         Terminal(1, "LOG|5|1|0|2026-12-01 08:05:00|0")
         Terminal(13, "LOG|6|1|0|2026-12-01 09:00:00|0")
-        Terminal(2, "LOG|7|1|0|2026-12-01 10:00:00|0")
-        Dim mm = ShowMainMenu(13, 1, 13)
+        Dim mm = ShowMainMenu(13, 1, 2, 13)
         Assert.That(State(mm, 1), [Is].EqualTo("Connectée"))
         Assert.That(State(mm, 13), [Is].EqualTo("Connectée"))
-        Assert.That(State(mm, 2), [Is].EqualTo("Déconnectée"))
+        Assert.That(State(mm, 2), [Is].EqualTo("Déconnectée"), "slot 2 has no terminal")
+        Assert.That(Messages, [Is].Empty, "the start-up connections are silent")
         Assert.That(WaitFor(Function() CInt(Query("select count(*) from TblPointages")(0)) = 2 AndAlso mm.ToolStrip2.Enabled), "both logs downloaded")
         Assert.That(Query("select num_point from TblPointages order by enroll_id"), [Is].EqualTo({"1", "13"}))
     End Sub
