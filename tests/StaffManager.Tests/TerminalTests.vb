@@ -29,6 +29,15 @@ Public Class TerminalTests
     <TearDown>
     Public Sub ForgetThePassword()
         MainMenu.Checker = False
+        ' Each form on its own, so one that fails to close cannot leave this test's MainMenu (with its
+        ' list and connections) to the next test.
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            Try
+                f.Hide()
+                f.Dispose()
+            Catch
+            End Try
+        Next
     End Sub
 
     Private Function Terminal(slot As Integer, ParamArray lines() As String) As String
@@ -147,6 +156,9 @@ Public Class TerminalTests
         Terminal(1, "LOG|5|1|0|2026-11-30 17:00:00|0", "LOG|5|1|0|2026-12-01 08:05:00|0", "LOG|5|1|0|2026-12-02 08:00:00|0", "LOG|5|1|0|2026-12-03 08:00:00|0")
         Dim mm = ShowMainMenu(1)
         Choose(mm, 1, mm.SplitCMSConnect)
+        WhenShown(Of FrmReadLogDataDate)(Sub(f) StartTests.Click(f.BtnExit))
+        Choose(mm, 1, mm.CMSGeneralLogDataDate)
+        Assert.That(mm.lvLogs.Items.Count, [Is].EqualTo(0), "nothing read when the dates are not confirmed")
         WhenShown(Of FrmReadLogDataDate)(Sub(f)
                                               f.DTP1.Value = New Date(2026, 12, 1)
                                               f.DTP2.Value = New Date(2026, 12, 2)
