@@ -46,13 +46,14 @@ Public Class TerminalTests
         Return file
     End Function
 
-    ''' <summary>Slots 1..count in TblDevices for company 01, the admin user logged in, MainMenu shown.</summary>
-    Private Function ShowMainMenu(count As Integer, ParamArray autoSlots() As Integer) As MainMenu
+    ''' <summary>Slots 1..count in TblDevices for company 01 (some marked to connect, some also to download, at start), the admin user logged in, MainMenu shown.</summary>
+    Private Function ShowMainMenu(count As Integer, Optional connectSlots() As Integer = Nothing, Optional downloadSlots() As Integer = Nothing) As MainMenu
         Execute("insert into TblSociete(cod_soc,Lib_Soc) values('01','SOC')")
         Execute("insert into TblUser(User_Login,pass) values('admin','admin')")
         For i = 1 To count
-            Dim auto = If(autoSlots.Contains(i), "True", "False")
-            Execute("insert into TblDevices values(?,?,?,?,?,?,?,?,?)", i, "Pointeuse " & i, "TFT", "127.0.0." & i, "4370", "255128000", auto, auto, "01")
+            Dim connect = If(connectSlots IsNot Nothing AndAlso connectSlots.Contains(i), "True", "False")
+            Dim download = If(downloadSlots IsNot Nothing AndAlso downloadSlots.Contains(i), "True", "False")
+            Execute("insert into TblDevices values(?,?,?,?,?,?,?,?,?)", i, "Pointeuse " & i, "TFT", "127.0.0." & i, "4370", "255128000", connect, download, "01")
         Next
         Dim mm = Forms.MainMenu
         mm.Load_Devices()
@@ -303,12 +304,12 @@ Public Class TerminalTests
         MySettings.Default.loading_enroll_read = Nothing
         Terminal(1, "LOG|5|1|0|2026-12-01 08:05:00|0")
         Terminal(13, "LOG|6|1|0|2026-12-01 09:00:00|0")
-        Dim mm = ShowMainMenu(13, 1, 2, 13)
+        Dim mm = ShowMainMenu(13, {1, 2, 13}, {2, 13})
         Assert.That(State(mm, 1), [Is].EqualTo("Connectée"))
         Assert.That(State(mm, 13), [Is].EqualTo("Connectée"))
         Assert.That(State(mm, 2), [Is].EqualTo("Déconnectée"), "slot 2 has no terminal")
         Assert.That(Messages, [Is].Empty, "the start-up connections are silent")
-        Assert.That(WaitFor(Function() CInt(Query("select count(*) from TblPointages")(0)) = 2 AndAlso mm.ToolStrip2.Enabled), "both logs downloaded")
-        Assert.That(Query("select num_point from TblPointages order by enroll_id"), [Is].EqualTo({"1", "13"}))
+        Assert.That(WaitFor(Function() CInt(Query("select count(*) from TblPointages")(0)) = 1 AndAlso Not mm.BackgroundWorker13.IsBusy AndAlso mm.ToolStrip2.Enabled), "slot 13's log downloaded")
+        Assert.That(Query("select enroll_id||'/'||num_point from TblPointages"), [Is].EqualTo({"6/13"}))
     End Sub
 End Class
