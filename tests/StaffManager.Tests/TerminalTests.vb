@@ -168,6 +168,15 @@ Public Class TerminalTests
         Choose(mm, 1, mm.CMSGeneralLogDataDate)
         Assert.That(mm.lvLogs.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(5).Text), [Is].EqualTo({"01/12/2026", "02/12/2026"}))
         Assert.That(Query("select count(*) from TblPointages where num_point='1'")(0), [Is].EqualTo(2))
+
+        Dim dates = Forms.FrmReadLogDataDate
+        dates.Show()
+        dates.DTP1.Value = New Date(2026, 12, 3)
+        dates.DTP2.Value = New Date(2026, 12, 1)
+        MainMenu.blCheck = False
+        StartTests.Click(dates.BtnValider)
+        Assert.That(Messages, Does.Contain("Vérifier la date"))
+        Assert.That(MainMenu.blCheck, [Is].False, "a period that ends before it starts is refused")
     End Sub
 
     <Test>
