@@ -77,6 +77,14 @@ Partial Public Class MainMenu
                 End If
                 Exit Sub
             End If
+            If DirectCast(sender, ToolStripMenuItem).Name = "CMSGeneralLogData" Then
+                sReadLogData = axCZKEM1.ReadGeneralLogData(iMachineNumber)
+            ElseIf DirectCast(sender, ToolStripMenuItem).Name = "CMSGeneralLogDataDate" Then
+                blCheck = False
+                FrmReadLogDataDate.ShowDialog()
+                If blCheck = False Then Exit Sub
+                sReadLogData = axCZKEM1.ReadTimeGLogData(iMachineNumber, CStr(CDate(FrmReadLogDataDate.sDateLogData1).Year) & "-" & CDate(FrmReadLogDataDate.sDateLogData1).Month.ToString("00") & "-" & CDate(FrmReadLogDataDate.sDateLogData1).Day.ToString("00") & " 00:00:00", CStr(CDate(FrmReadLogDataDate.sDateLogData2).Year) & "-" & CDate(FrmReadLogDataDate.sDateLogData2).Month.ToString("00") & "-" & CDate(FrmReadLogDataDate.sDateLogData2).Day.ToString("00") & " 23:59:59")
+            End If
 
             ClassCon.Product_Activation()
             If ClassCon.BlCheck = True Then
@@ -98,7 +106,7 @@ Partial Public Class MainMenu
             ' Rows already listed from the connected device (column 7 matches its identifier) are
             ' removed first, so reading it again does not list them twice.
             If lvLogs.Items.Count <> 0 Then
-                For Each DUPdevice As ListViewItem In lvLogs.Items
+                For Each DUPdevice As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If DUPdevice.SubItems(7).Text = ListDevicesConnection.Items.Item(0).SubItems(2).Text Then
                         DUPdevice.Remove()
                     End If
@@ -349,7 +357,7 @@ Partial Public Class MainMenu
             ' Listed rows from this device are dropped, since the records behind them are about to
             ' be cleared from the terminal.
             If lvLogs.Items.Count <> 0 Then
-                For Each DUPdevice As ListViewItem In lvLogs.Items
+                For Each DUPdevice As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     If DUPdevice.SubItems(7).Text = ListDevicesConnection.Items.Item(0).SubItems(2).Text Then
                         DUPdevice.Remove()
                     End If
