@@ -49,13 +49,19 @@ Public MustInherit Class TestBase
     <TearDown>
     Public Sub CloseWindows()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Hide()
-            f.Dispose()
+            Try
+                f.Hide()
+                f.Dispose()
+            Catch
+            End Try
         Next
         ' Mono leaves a form out of OpenForms once its window is rebuilt (tray): every default instance goes too.
         For Each field In GetType(MyProject.MyForms).GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
             Dim f = TryCast(field.GetValue(MyProject.Forms), Form)
-            If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Dispose()
+            Try
+                If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Dispose()
+            Catch
+            End Try
         Next
         Answers.Clear()
         Try
