@@ -399,7 +399,7 @@ Partial Public Class MainMenu
     Protected Overrides Sub OnShown(ByVal e As System.EventArgs)
         ' Shown is raised once the code that showed the form has returned (as Windows does; Mono
         ' raises it inside Show), so the login's open reader is closed before MainMenu_Shown.
-        BeginInvoke(New Action(Of EventArgs)(AddressOf MyBase.OnShown), e)
+        BeginInvoke(New Action(Sub() MyBase.OnShown(e)))
     End Sub
 
     Private Sub MainMenu_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
