@@ -33,7 +33,7 @@ Partial Public Class MainMenu
         Me.Refresh()
         Call Product_Activation()
         ' When BlCheck is set, the handler stops before the file dialog.
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
             Exit Sub
         End If
 
@@ -73,7 +73,7 @@ Partial Public Class MainMenu
         strCountDev = ListDevicesConnection.Items(1).SubItems(8).Text
         Me.Refresh()
         Call Product_Activation()
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
             Exit Sub
         End If
 
@@ -109,7 +109,7 @@ Partial Public Class MainMenu
 
         Me.Refresh()
         Call Product_Activation()
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
             Exit Sub
         End If
 
@@ -143,7 +143,7 @@ Partial Public Class MainMenu
         strCountDev = ListDevicesConnection.Items(3).SubItems(8).Text
         Me.Refresh()
         Call Product_Activation()
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
             Exit Sub
         End If
 
@@ -179,7 +179,7 @@ Partial Public Class MainMenu
         strCountDev = ListDevicesConnection.Items(4).SubItems(8).Text
         Me.Refresh()
         Call Product_Activation()
-        If BlCheck = True Then
+        If ClassCon.BlCheck = True Then
             Exit Sub
         End If
 
@@ -228,7 +228,7 @@ Partial Public Class MainMenu
                 Me.Refresh()
                 Me.Cursor = Cursors.WaitCursor
                 Call Product_Activation()
-                If BlCheck = True Then
+                If ClassCon.BlCheck = True Then
                     Exit Sub
                 End If
                 Dim countLine, count As Integer

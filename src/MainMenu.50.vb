@@ -20,7 +20,7 @@ Partial Public Class MainMenu
             myImportFile = strUSBFile
             Product_Activation()
             ' Leaving here still raises RunWorkerCompleted, so the toolbar comes back.
-            If BlCheck = True Then Exit Sub
+            If ClassCon.BlCheck = True Then Exit Sub
 
             Dim i As Integer
             Dim strMatricule As String = ""

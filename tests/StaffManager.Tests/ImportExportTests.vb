@@ -6,6 +6,65 @@ Imports StaffManager.My
 Public Class ImportExportTests
     Inherits TestBase
 
+    ''' <summary>Answers the next message box with Yes.</summary>
+    Private Shared Sub AnswerYes()
+        WhenShown(Function(f)
+                      If f.GetType().Name <> "MessageBoxForm" Then Return False
+                      f.DialogResult = DialogResult.Yes
+                      Return True
+                  End Function)
+    End Sub
+
+    Private Shared Sub ClickLink(link As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+    End Sub
+
+    ''' <summary>An attendance .mdb as the terminals' software writes it (schema src/Database/Attendance.sql), named by str_mdb_att.</summary>
+    Private Sub MakeAttendanceMdb(file As String, ParamArray punches() As Date)
+        Dim dir = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not IO.File.Exists(Path.Combine(dir.FullName, "src", "Database", "Attendance.sql"))
+            dir = dir.Parent
+        End While
+        IO.File.WriteAllBytes(file, {})
+        MySettings.Default.str_mdb_att = file
+        ClassCon.EstablishConnection_Mdb()
+        With ClassCon.mycommandMdb
+            .Connection = ClassCon.sqlconMdb
+            .CommandText = IO.File.ReadAllText(Path.Combine(dir.FullName, "src", "Database", "Attendance.sql"))
+            .ExecuteNonQuery()
+            .CommandText = "Insert into USERINFO(USERID,Badgenumber) values(?,?)"
+            .Parameters.AddWithValue("?", 1)
+            .Parameters.AddWithValue("?", "7")
+            .ExecuteNonQuery()
+            .CommandText = "Insert into CHECKINOUT(USERID,CHECKTIME) values(?,?)"
+            For Each punch In punches
+                .Parameters.Clear()
+                .Parameters.AddWithValue("?", 1)
+                .Parameters.AddWithValue("?", punch)
+                .ExecuteNonQuery()
+            Next
+            .Parameters.Clear()
+        End With
+        ClassCon.sqlconMdb.Close()
+    End Sub
+
+    Private Shared Function CountCheckInOut() As Integer
+        ClassCon.EstablishConnection_Mdb()
+        ClassCon.mycommandMdb.Connection = ClassCon.sqlconMdb
+        ClassCon.mycommandMdb.CommandText = "select count(*) from CHECKINOUT"
+        Dim n = CInt(ClassCon.mycommandMdb.ExecuteScalar())
+        ClassCon.sqlconMdb.Close()
+        Return n
+    End Function
+
+    Private Function WritePntLog(lines As IEnumerable(Of String)) As String
+        MySettings.Default.str_path_import = Path.Combine(Folder, "import")
+        Directory.CreateDirectory(MySettings.Default.str_path_import)
+        Dim file = Path.Combine(MySettings.Default.str_path_import, "PNT-S1-05022024-1-2-0810.log")
+        IO.File.WriteAllLines(file, lines)
+        Return file
+    End Function
+
     ''' <summary>Answers the next file dialog with the path, as a user typing it and pressing Open.</summary>
     Private Shared Sub ChooseFile(path As String)
         WhenShown(Function(f)
@@ -31,6 +90,14 @@ Public Class ImportExportTests
         Return main
     End Function
 
+    ''' <summary>Mono's balloon tip window hangs when hidden (as the base TearDown does): it is disposed first.</summary>
+    <TearDown>
+    Public Sub CloseBalloonTips()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(w) w.GetType().Name = "BalloonWindow").ToList()
+            f.Dispose()
+        Next
+    End Sub
+
     <Test>
     Public Sub AUsbDatFileIsListedAndWrittenToThePunches()
         Dim dat = Path.Combine(Folder, "1_attlog.dat")
@@ -44,5 +111,88 @@ Public Class ImportExportTests
         Assert.That(main.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("ALI BEN SALAH"))
         Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard='I' order by enroll_id", "S1"), [Is].EqualTo({"7", "99"}))
         Assert.That(Messages, [Is].Empty)
+    End Sub
+
+    <Test>
+    Public Sub TheTrialStopsAUsbImportBeforeTheFileIsRead()
+        MySettings.Default.product_key = "TR-TEST"
+        For d = 1 To 50
+            Execute("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)", "S1", "1", New Date(2023, 1, 1).AddDays(d).ToString("dd/MM/yyyy"), "08:00", "1", 2023000 + d, "A")
+        Next
+        Dim dat = Path.Combine(Folder, "1_attlog.dat")
+        File.WriteAllLines(dat, {"        7" & vbTab & "2024-02-05 08:05:00" & vbTab & "1" & vbTab & "0" & vbTab & "1" & vbTab & "0"})
+        Dim main = MainWithTerminal()
+        main.CMS.Show(main.ListDevicesConnection, New Point(5, 5))
+        ChooseFile(dat)
+        main.CMSGeneralLogDataFromUSB.PerformClick()
+        WaitFor(Function() Not main.ImportUSBBackgroundWorker.IsBusy, 3)
+        Assert.That(main.lvLogs.Items.Count, [Is].EqualTo(0))
+        Assert.That(Query("select count(*) from TblPointages where mouchard='I'")(0), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub PunchesOfTheChosenDaysAreImportedFromAnAttendanceMdbAndDeletedThere()
+        Dim mdb = Path.Combine(Folder, "att2000.mdb")
+        MakeAttendanceMdb(mdb, New Date(2024, 2, 5, 8, 5, 0), New Date(2024, 2, 6, 17, 30, 0), New Date(2024, 2, 8, 8, 0, 0))
+        Dim main = MainWithTerminal()
+        WhenShown(Of FrmImportFromMdb)(Sub(f)
+                                           f.DTP1.Value = New Date(2024, 2, 5)
+                                           f.DTP2.Value = New Date(2024, 2, 6)
+                                           f.DeletePntCheckBox.Checked = True
+                                           StartTests.Click(f.BtnValider)
+                                       End Sub)
+        main.CMSGeneralLogDataFromMdb.PerformClick()
+        Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.BackgroundWorkerImportMdb.IsBusy), "import done")
+        Assert.That(Messages, [Is].Empty)
+        Assert.That(main.lvLogs.Items.Count, [Is].EqualTo(2))
+        Assert.That(main.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("ALI BEN SALAH"))
+        Assert.That(Query("select heure from TblPointages where cod_soc=? and enroll_id=? and mouchard='A' order by jour", "S1", "7"), [Is].EqualTo({Date.FromOADate(0).Add(New TimeSpan(8, 5, 0)), Date.FromOADate(0).Add(New TimeSpan(17, 30, 0))}))
+        Assert.That(CountCheckInOut(), [Is].EqualTo(1), "the imported days are deleted from the attendance database")
+    End Sub
+
+    <Test>
+    Public Sub AnMdbImportNeedsAnExistingFile()
+        Dim main = MainWithTerminal()
+        MySettings.Default.str_mdb_att = ""
+        WhenShown(Of FrmImportFromMdb)(Sub(f) StartTests.Click(f.BtnValider))
+        main.CMSGeneralLogDataFromMdb.PerformClick()
+        Assert.That(Messages, [Is].EqualTo({"Svp sélectionner un fichier base de données."}))
+        WhenShown(Of FrmImportFromMdb)(Sub(f)
+                                           f.TxtFilename.Text = Path.Combine(Folder, "absent.mdb")
+                                           StartTests.Click(f.BtnValider)
+                                       End Sub)
+        main.CMSGeneralLogDataFromMdb.PerformClick()
+        Assert.That(Messages.Last(), [Is].EqualTo("Fichier base de données introuvable."))
+        Assert.That(main.BackgroundWorkerImportMdb.IsBusy, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub APntLogFileIsImportedFromTheImportWindow()
+        WritePntLog({"S1#0007#7#05/02/2024#08:05#1", "S1##99#05/02/2024#08:07#1"})
+        Dim main = MainWithTerminal()
+        WhenShown(Of FrmImport)(Sub(f) f.BeginInvoke(New Action(Sub() StartTests.Click(f.BtnValider))))
+        AnswerYes()
+        main.ImporterToolStripMenuItem.PerformClick()
+        Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.ImportFromFileBackgroundWorker.IsBusy), "import done")
+        Assert.That(Messages, [Is].EqualTo({"Le nombre des lignes de pointages dans le fichier est 2." & vbCrLf & "Voulez vous continuer l'importation ?"}))
+        Assert.That(main.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("ALI BEN SALAH"))
+        Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard='I' order by enroll_id", "S1"), [Is].EqualTo({"7", "99"}))
+    End Sub
+
+    <Test>
+    Public Sub AFileImportCanBeCancelled()
+        WritePntLog(Enumerable.Range(0, 3000).Select(Function(i) "S1##7#" & New Date(2024, 1, 1).AddDays(i \ 600).ToString("dd/MM/yyyy") & "#" & TimeSpan.FromMinutes(i Mod 600).ToString("hh\:mm") & "#1"))
+        Dim main = MainWithTerminal()
+        main.lvLogs.Scrollable = False ' the worker scrolls the list from its own thread, which under Mono can lock up with the UI thread's message box
+        WhenShown(Of FrmImport)(Sub(f) f.BeginInvoke(New Action(Sub() StartTests.Click(f.BtnValider))))
+        AnswerYes()
+        main.ImporterToolStripMenuItem.PerformClick()
+        Assert.That(main.ImportFromFileBackgroundWorker.IsBusy, "import running")
+        AnswerYes()
+        ClickLink(main.LinkCancelAsync)
+        Assert.That(WaitFor(Function() Not main.ImportFromFileBackgroundWorker.IsBusy), "import stopped")
+        Assert.That(Messages.Last(), [Is].EqualTo("Êtes-vous sûr que vous voulez annuler l'opération ?"))
+        Assert.That(CInt(Query("select count(*) from TblPointages")(0)), [Is].LessThan(3000))
+        Assert.That(main.LinkCancelAsync.Enabled, [Is].False)
     End Sub
 End Class
