@@ -195,4 +195,53 @@ Public Class ImportExportTests
         Assert.That(CInt(Query("select count(*) from TblPointages")(0)), [Is].LessThan(3000))
         Assert.That(main.LinkCancelAsync.Enabled, [Is].False)
     End Sub
+
+    ''' <summary>Two punches in the main window's list, as a download leaves them.</summary>
+    Private Shared Sub ListPunches(main As MainMenu)
+        main.lvLogs.Items.Add("S1").SubItems.AddRange({"0007", "7", "ALI BEN SALAH", "", "05/02/2024", "08:05", "1", ""})
+        main.lvLogs.Items.Add("S1").SubItems.AddRange({"0007", "7", "ALI BEN SALAH", "", "05/02/2024", "17:30", "1", ""})
+    End Sub
+
+    <Test>
+    Public Sub DownloadedPunchesAreExportedToAPntLogFile()
+        MySettings.Default.str_path_export = Path.Combine(Folder, "export")
+        Directory.CreateDirectory(MySettings.Default.str_path_export)
+        Dim main = MainWithTerminal()
+        ListPunches(main)
+        WhenShown(Of FrmExport)(Sub(f) f.BeginInvoke(New Action(Sub()
+                                                                    StartTests.Click(f.BtnValider)
+                                                                    f.Close()
+                                                                End Sub)))
+        main.ExporterToolStripMenuItem.PerformClick()
+        Assert.That(Messages, [Is].EqualTo({"Pointages exportés avec succès"}))
+        Dim files = Directory.GetFiles(MySettings.Default.str_path_export)
+        Assert.That(files.Length, [Is].EqualTo(1))
+        Assert.That(Path.GetFileName(files(0)), Does.StartWith("PNT-").And.Contain("-00002-"))
+        Assert.That(File.ReadAllLines(files(0)), [Is].EqualTo({"S1#0007#7#05/02/2024#08:05#1", "S1#0007#7#05/02/2024#17:30#1"}))
+    End Sub
+
+    <Test>
+    Public Sub DownloadedPunchesAreExportedToExcel()
+        Dim main = MainWithTerminal()
+        ListPunches(main)
+        Dim xls = Path.Combine(Folder, "pointages.xls")
+        Dim form = Forms.FrmExport
+        form.Show()
+        ChooseFile(xls)
+        ClickLink(form.LinkExportToExcel)
+        Assert.That(File.ReadAllLines(xls), [Is].EqualTo({"S1" & vbTab & "0007" & vbTab & "7" & vbTab & "05/02/2024" & vbTab & "08:05" & vbTab & "1", "S1" & vbTab & "0007" & vbTab & "7" & vbTab & "05/02/2024" & vbTab & "17:30" & vbTab & "1"}))
+        Assert.That(form.LblPercentProgress.Text, [Is].EqualTo("100%"))
+    End Sub
+
+    <Test>
+    Public Sub NothingIsExportedWithoutPunches()
+        Dim main = MainWithTerminal()
+        MySettings.Default.str_path_export = Folder
+        Dim form = Forms.FrmExport
+        form.Show()
+        StartTests.Click(form.BtnValider)
+        ClickLink(form.LinkExportToExcel)
+        Assert.That(Messages, [Is].EqualTo({"Pas de pointages", "Pas de pointages"}))
+        Assert.That(Directory.GetFiles(Folder, "PNT*"), [Is].Empty)
+    End Sub
 End Class
