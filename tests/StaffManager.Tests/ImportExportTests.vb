@@ -244,4 +244,64 @@ Public Class ImportExportTests
         Assert.That(Messages, [Is].EqualTo({"Pas de pointages", "Pas de pointages"}))
         Assert.That(Directory.GetFiles(Folder, "PNT*"), [Is].Empty)
     End Sub
+
+    <Test>
+    Public Sub DownloadedPunchesAreExportedToAnAttendanceDatabaseOnce()
+        Dim mdb = Path.Combine(Folder, "att2000.mdb")
+        MakeAttendanceMdb(mdb)
+        Dim main = MainWithTerminal()
+        ListPunches(main)
+        WhenShown(Of FrmExportPointagesBrut)(Sub(f) f.BeginInvoke(New Action(Sub()
+                                                                                  StartTests.Click(f.BtnValider)
+                                                                                  StartTests.Click(f.BtnValider)
+                                                                                  f.Close()
+                                                                              End Sub)))
+        main.ExporterPointagesBrutToolStripMenuItem.PerformClick()
+        Assert.That(Messages, [Is].EqualTo({"Exportation terminée : 2 pointage(s) exporté(s), 0 déjà existant(s), 0 illisible(s).", "Exportation terminée : 0 pointage(s) exporté(s), 2 déjà existant(s), 0 illisible(s)."}))
+        Assert.That(CountCheckInOut(), [Is].EqualTo(2))
+    End Sub
+
+    <Test>
+    Public Sub StoredPunchesOfAPeriodAreTransferredToAnAttendanceDatabase()
+        Dim mdb = Path.Combine(Folder, "att2000.mdb")
+        MakeAttendanceMdb(mdb)
+        Execute("Insert into TblSociete(cod_soc,lib_soc) values(?,?)", "S1", "Société 1")
+        Dim insert = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)"
+        Execute(insert, "S1", "7", "05/02/2024", "08:05", "1", "2024036", "A")
+        Execute(insert, "S1", "8", "06/02/2024", "08:10", "1", "2024037", "A")
+        Execute(insert, "S1", "7", "09/02/2024", "08:00", "1", "2024040", "A")
+        Dim main = MainWithTerminal()
+        WhenShown(Of FrmExportPointagesBrutToDB)(Sub(f)
+                                                     f.DTP1.Value = New Date(2024, 2, 5)
+                                                     f.DTP2.Value = New Date(2024, 2, 6)
+                                                     f.BeginInvoke(New Action(Sub()
+                                                                                  StartTests.Click(f.BtnValider)
+                                                                                  f.Close()
+                                                                              End Sub))
+                                                 End Sub)
+        AnswerYes()
+        main.CmdTransferToDB.PerformClick()
+        Assert.That(Messages.Last(), [Is].EqualTo("Transfert terminé : 2 pointage(s) transféré(s), 0 déjà existant(s)."))
+        Assert.That(CountCheckInOut(), [Is].EqualTo(2))
+    End Sub
+
+    <Test>
+    Public Sub DatabaseExportsCheckTheirFileAndPeriod()
+        Dim main = MainWithTerminal()
+        ListPunches(main)
+        MySettings.Default.str_mdb_att = Path.Combine(Folder, "absent.mdb")
+        Dim brut = Forms.FrmExportPointagesBrut
+        brut.Show()
+        StartTests.Click(brut.BtnValider)
+        Dim toDb = Forms.FrmExportPointagesBrutToDB
+        toDb.Show()
+        StartTests.Click(toDb.BtnValider)
+        MakeAttendanceMdb(MySettings.Default.str_mdb_att)
+        toDb.DTP1.Value = New Date(2024, 2, 6)
+        toDb.DTP2.Value = New Date(2024, 2, 5)
+        StartTests.Click(toDb.BtnValider)
+        toDb.DTP1.Value = New Date(2024, 2, 5)
+        StartTests.Click(toDb.BtnValider)
+        Assert.That(Messages, [Is].EqualTo({"Svp sélectionner un fichier base de données.", "Svp sélectionner un fichier base de données.", "Vérifier la date", "Pas de pointages pour cette période"}))
+    End Sub
 End Class
