@@ -37,7 +37,7 @@ Partial Public Class MainMenu
             Product_Activation()
             ' When BlCheck is set after Product_Activation, the punch stops before any lookup or
             ' log row.
-            If BlCheck Then
+            If ClassCon.BlCheck Then
                 Return
             End If
             Dim N_Pers As String = Nothing

@@ -79,6 +79,7 @@ Public Class ImportExportTests
 
     ''' <summary>One terminal in the list of the main window, company S1, and an employee with enroll number 7.</summary>
     Private Function MainWithTerminal() As MainMenu
+        Execute("Insert into TblSociete(cod_soc,lib_soc) values(?,?)", "S1", "Société 1")
         Execute("Insert into TblDevices(ID_DEV,LIB_DEV,TYPE_DEV,IP_DEV,PORT_DEV,COLOR_DEV,AUTO_CNX,AUTO_LOGDATA,COD_SOC) values(?,?,?,?,?,?,?,?,?)", 1, "Entrée", "BW", "127.0.0.1", "4370", "000128000", "False", "False", "S1")
         Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,activ_prv) values(?,?,?,?,?,?)", "S1", "0007", "7", "ALI BEN SALAH", "Homme", "Oui")
         Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_SHIFT,cod_jour) values(?,?,?,?,?)", "S1", "0007", New Date(Today.Year, 1, 1), "GLB", Today.Year & "001")
@@ -265,7 +266,6 @@ Public Class ImportExportTests
     Public Sub StoredPunchesOfAPeriodAreTransferredToAnAttendanceDatabase()
         Dim mdb = Path.Combine(Folder, "att2000.mdb")
         MakeAttendanceMdb(mdb)
-        Execute("Insert into TblSociete(cod_soc,lib_soc) values(?,?)", "S1", "Société 1")
         Dim insert = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)"
         Execute(insert, "S1", "7", "05/02/2024", "08:05", "1", "2024036", "A")
         Execute(insert, "S1", "8", "06/02/2024", "08:10", "1", "2024037", "A")
@@ -303,5 +303,32 @@ Public Class ImportExportTests
         toDb.DTP1.Value = New Date(2024, 2, 5)
         StartTests.Click(toDb.BtnValider)
         Assert.That(Messages, [Is].EqualTo({"Svp sélectionner un fichier base de données.", "Svp sélectionner un fichier base de données.", "Vérifier la date", "Pas de pointages pour cette période"}))
+    End Sub
+
+    <Test>
+    Public Sub TheVirtualTerminalPunchesForAKnownEnrollNumberOnly()
+        Dim main = MainWithTerminal()
+        main.TxtID.Text = "99"
+        Assert.That(main.BtnTest.Enabled, [Is].False, "unknown enroll number")
+        main.TxtID.Text = "7"
+        Assert.That(main.BtnTest.Enabled, [Is].True)
+        StartTests.Click(main.BtnTest)
+        Assert.That(main.TxtLbl.Text, [Is].EqualTo("ALI BEN SALAH"))
+        Assert.That(Query("select jour from TblPointages where cod_soc=? and enroll_id=? and mouchard='V'", "S1", "7"), [Is].EqualTo({Today}))
+    End Sub
+
+    <Test>
+    Public Sub TheVirtualFeedLinkFillsThePunchesFromAnAttendanceDatabase()
+        Dim mdb = Path.Combine(Folder, "att2000.mdb")
+        MakeAttendanceMdb(mdb, Today.AddHours(8), Today.AddHours(17))
+        Dim main = MainWithTerminal()
+        WhenShown(Of FrmAlimentationDB)(Sub(f) f.BeginInvoke(New Action(Sub()
+                                                                            StartTests.Click(f.BtnValider)
+                                                                            f.Close()
+                                                                        End Sub)))
+        AnswerYes()
+        ClickLink(main.LinkLabel1)
+        Assert.That(Messages.Last(), [Is].EqualTo("Alimentation terminée : 2 pointage(s) ajouté(s), 0 déjà existant(s), 0 badge(s) inconnu(s)."))
+        Assert.That(Query("select count(*) from TblPointages where cod_soc=? and enroll_id=? and jour=?", "S1", "7", Today)(0), [Is].EqualTo(2))
     End Sub
 End Class
