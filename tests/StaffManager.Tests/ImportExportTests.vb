@@ -331,4 +331,67 @@ Public Class ImportExportTests
         Assert.That(Messages.Last(), [Is].EqualTo("Alimentation terminée : 2 pointage(s) ajouté(s), 0 déjà existant(s), 0 badge(s) inconnu(s)."))
         Assert.That(Query("select count(*) from TblPointages where cod_soc=? and enroll_id=? and jour=?", "S1", "7", Today)(0), [Is].EqualTo(2))
     End Sub
+
+    ''' <summary>Answers the next folder dialog with the folder.</summary>
+    Private Shared Sub ChooseFolder(folder As String)
+        WhenShown(Function(f)
+                      Dim owner = f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)?.GetValue(f)
+                      If TypeOf owner IsNot FolderBrowserDialog Then Return False
+                      DirectCast(owner, FolderBrowserDialog).SelectedPath = folder
+                      f.DialogResult = DialogResult.OK
+                      Return True
+                  End Function)
+    End Sub
+
+    <Test>
+    Public Sub FingerprintsAreCopiedFromOneTerminalToAnotherAndThroughAFile()
+        Dim terminals = Path.Combine(Folder, "terminals")
+        Directory.CreateDirectory(terminals)
+        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", terminals)
+        File.WriteAllLines(Path.Combine(terminals, "127.0.0.1.txt"), {"USER|7|ALI|123|0|1|555", "TEMPLATE|7|0|1|TPL7A"})
+        File.WriteAllLines(Path.Combine(terminals, "127.0.0.2.txt"), {"SerialNumber=B"})
+        Dim main = MainWithTerminal()
+        Dim f = Forms.FrmTransferFingerPrint
+        f.Show()
+        f.TxtIP.Text = "127.0.0.1"
+        f.TxtPort.Text = "4370"
+        StartTests.Click(f.SplitBtnConnect)
+        Assert.That(f.SplitBtnConnect.Text, [Is].EqualTo("Connectée"), String.Join("|", Messages))
+        StartTests.Click(f.BtnDownload)
+        Assert.That(f.lvDownload.Items.Count, [Is].EqualTo(1))
+        Assert.That(f.lvDownload.Items(0).SubItems(3).Text, [Is].EqualTo("TPL7A"))
+        StartTests.Click(f.SplitBtnConnect)
+        f.TxtIP.Text = "127.0.0.2"
+        StartTests.Click(f.SplitBtnConnect)
+        StartTests.Click(f.BtnUpload)
+        Assert.That(Messages.Last(), [Is].EqualTo("Empreintes envoyées avec succès, Total : 1"))
+        Dim target = File.ReadAllText(Path.Combine(terminals, "127.0.0.2.txt"))
+        Assert.That(target, Does.Contain("USER|7|ALI|123|0|1|555").And.Contain("TEMPLATE|7|0|1|TPL7A"))
+        ChooseFolder(Folder)
+        StartTests.Click(f.BtnExport)
+        Dim fp = Directory.GetFiles(Folder, "FP-*.log")
+        Assert.That(fp.Length, [Is].EqualTo(1), String.Join("|", Messages))
+        Assert.That(File.ReadAllLines(fp(0)), [Is].EqualTo({"7#ALI#0#TPL7A#0#123#Oui#1#555"}))
+        f.lvDownload.Items.Clear()
+        ChooseFile(fp(0))
+        StartTests.Click(f.BtnImport)
+        Assert.That(f.lvDownload.Items.Count, [Is].EqualTo(1))
+        Assert.That(f.lvDownload.Items(0).Checked, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub FingerprintTransferNeedsAnAddressAndAConnectedTerminal()
+        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Folder)
+        Dim main = MainWithTerminal()
+        Dim f = Forms.FrmTransferFingerPrint
+        f.Show()
+        f.TxtIP.Text = ""
+        StartTests.Click(f.SplitBtnConnect)
+        StartTests.Click(f.BtnDownload)
+        f.TxtIP.Text = "127.0.0.1"
+        f.TxtPort.Text = "4370"
+        StartTests.Click(f.SplitBtnConnect)
+        StartTests.Click(f.BtnExport)
+        Assert.That(Messages, [Is].EqualTo({"Adresse IP et le port ne peut pas être nulle", "S'il vous plaît connecter d'abord la machine", "Pas de connexion avec la machine,Code d'erreur = -2", "Pas de données"}))
+    End Sub
 End Class
