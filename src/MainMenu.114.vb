@@ -226,7 +226,7 @@ Partial Public Class MainMenu
                 With lvLogs
                     If My.Settings.multi_cmp_mode = False Then
                         If FrmImportFromMdb.CorrespondenceCheckBox.Checked = False Then
-                            .Items.Add(If(NewCodSoc, strIdCmp)) ' on platforms 0 and 1 the lookup sets no company: the terminal's
+                            .Items.Add(If(NewCodSoc, strIdCmp)) ' platforms 0 and 1 look up no company: the terminal's is kept
                         Else
                             .Items.Add(strIdCmp) 'ENTREPRISE
                         End If

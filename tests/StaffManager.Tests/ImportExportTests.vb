@@ -91,6 +91,12 @@ Public Class ImportExportTests
         Return main
     End Function
 
+    ''' <summary>A new process starts with the trial gate open; Product_Activation leaves it as it was for a full key.</summary>
+    <SetUp>
+    Public Sub TrialGateOpen()
+        ClassCon.BlCheck = False
+    End Sub
+
     ''' <summary>Mono's balloon tip window hangs when hidden (as the base TearDown does): it is disposed first.</summary>
     <TearDown>
     Public Sub CloseBalloonTips()
@@ -184,7 +190,7 @@ Public Class ImportExportTests
     Public Sub AFileImportCanBeCancelled()
         WritePntLog(Enumerable.Range(0, 3000).Select(Function(i) "S1##7#" & New Date(2024, 1, 1).AddDays(i \ 600).ToString("dd/MM/yyyy") & "#" & TimeSpan.FromMinutes(i Mod 600).ToString("hh\:mm") & "#1"))
         Dim main = MainWithTerminal()
-        main.lvLogs.Scrollable = False ' the worker scrolls the list from its own thread, which under Mono can lock up with the UI thread's message box
+        main.lvLogs.Scrollable = False : main.Hide() ' the worker changes the window from its own thread, which under Mono races the UI thread's message box
         WhenShown(Of FrmImport)(Sub(f) f.BeginInvoke(New Action(Sub() StartTests.Click(f.BtnValider))))
         AnswerYes()
         main.ImporterToolStripMenuItem.PerformClick()
