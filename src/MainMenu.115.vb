@@ -202,7 +202,7 @@ Partial Public Class MainMenu
             lbRTShow.Items.Add("...Date:")
             lbRTShow.Items.Add("...Time:")
             Product_Activation()
-            If BlCheck Then
+            If ClassCon.BlCheck Then
                 Return
             End If
             Dim NOM_Pers As String = Nothing

@@ -1,5 +1,6 @@
 #!/usr/bin/env bash
-# Runs the built NUnit tests under Xvfb with the French culture; prints "N passed, N failed" last.
+# Runs the built NUnit tests under Xvfb with the French culture, one process per fixture (the program keeps
+# its state in shared fields and default form instances); prints "N passed, N failed" last.
 set -uo pipefail
 cd "$(dirname "$0")/.."
 dll=tests/StaffManager.Tests/bin/Debug/net48/StaffManager.Tests.dll
@@ -10,17 +11,24 @@ Xvfb "$display" -screen 0 1280x1024x24 >/dev/null 2>&1 &
 xvfb=$!
 trap 'kill $xvfb 2>/dev/null' EXIT
 sleep 1
-out=$(mktemp -d)
-# Settings (Mono keeps user.config under XDG_DATA_HOME) live in this run's own folder.
-export XDG_DATA_HOME="$out/data" XDG_CONFIG_HOME="$out/config"
-DISPLAY=$display timeout 1500 mono "$runner" "$dll" --noheader --inprocess --work="$out" "$@"
-rc=$?
-python3 - "$out/TestResult.xml" <<'PY'
+fixtures=$(grep -ho "^Public Class [A-Za-z]*Tests" tests/StaffManager.Tests/*.vb | awk '{print $3}' | sort)
+passed=0; failed=0; rc=0
+for fixture in $fixtures; do
+  out=$(mktemp -d)
+  # Settings (Mono keeps user.config under XDG_DATA_HOME) live in this run's own folder.
+  XDG_DATA_HOME="$out/data" XDG_CONFIG_HOME="$out/config" DISPLAY=$display timeout 900 \
+    mono "$runner" "$dll" --noheader --inprocess --work="$out" --where "class == StaffManager.$fixture" "$@" || rc=1
+  read p f < <(python3 - "$out/TestResult.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:
     r = ET.parse(sys.argv[1]).getroot()
-    print(f"{r.get('passed', 0)} passed, {r.get('failed', 0)} failed")
-except Exception as e:
-    print("0 passed, 1 failed"); sys.exit(1)
+    print(r.get('passed', 0), r.get('failed', 0))
+except Exception:
+    print(0, 1)
 PY
+)
+  [ "$f" = 0 ] || rc=1
+  passed=$((passed + p)); failed=$((failed + f))
+done
+echo "$passed passed, $failed failed"
 exit $rc

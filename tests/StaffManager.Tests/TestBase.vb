@@ -38,6 +38,7 @@ Public MustInherit Class TestBase
         Next
         ClassCon.EstablishConnection()
         MainMenu.Checker = False
+        ClassCon.BlCheck = False
         Messages.Clear()
         Answers.Clear()
         If Watcher Is Nothing Then
@@ -48,9 +49,21 @@ Public MustInherit Class TestBase
 
     <TearDown>
     Public Sub CloseWindows()
+        ' The terminals' stand-ins keep polling their files while connected: they are disconnected first.
+        Dim menuField = GetType(MyProject.MyForms).GetField("m_MainMenu", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim menu = If(menuField Is Nothing, Nothing, TryCast(menuField.GetValue(MyProject.Forms), MainMenu))
+        If menu IsNot Nothing Then
+            For n = 1 To 20
+                Try
+                    menu.GetType().GetField("axCZKEM" & n).GetValue(menu).Disconnect()
+                Catch
+                End Try
+            Next
+        End If
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             Try
-                f.Hide()
+                ' Mono's balloon tip window hangs when hidden: it is only disposed.
+                If f.GetType().Name <> "BalloonWindow" Then f.Hide()
                 f.Dispose()
             Catch
             End Try
