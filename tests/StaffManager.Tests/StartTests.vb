@@ -73,4 +73,11 @@ Public Class StartTests
         init.Invoke(app, {New ObjectModel.ReadOnlyCollection(Of String)({"/nosplash"})})
         Assert.That(MySettings.Default.matricule_length, [Is].EqualTo(7))
     End Sub
+    <Test>
+    Public Sub TheMailLinkAddressesTheVendorOrSaysWhyItCannot()
+        Dim login = ShowLogin()
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(login.LinkMail, {New LinkLabelLinkClickedEventArgs(New LinkLabel.Link())})
+        Assert.That(ClassCon.p.StartInfo.FileName, [Is].EqualTo("mailto:" & login.LinkMail.Text))
+        Assert.That(login.LinkMail.LinkVisited OrElse Messages.Count = 1, "opened, or the error shown")
+    End Sub
 End Class
