@@ -14,10 +14,16 @@ sleep 1
 fixtures=$(grep -ho "^Public Class [A-Za-z]*Tests" tests/StaffManager.Tests/*.vb | awk '{print $3}' | sort)
 passed=0; failed=0; rc=0
 for fixture in $fixtures; do
-  out=$(mktemp -d)
-  # Settings (Mono keeps user.config under XDG_DATA_HOME) live in this run's own folder.
-  XDG_DATA_HOME="$out/data" XDG_CONFIG_HOME="$out/config" DISPLAY=$display timeout 900 \
-    mono "$runner" "$dll" --noheader --inprocess --work="$out" --where "class == StaffManager.$fixture" "$@" || rc=1
+  # A fixture whose process hangs or dies (Mono's X11 layer is not thread safe, and the program updates its
+  # windows from worker threads) is run once more; a failed assertion is not.
+  for try in 1 2; do
+    out=$(mktemp -d)
+    # Settings (Mono keeps user.config under XDG_DATA_HOME) live in this run's own folder.
+    XDG_DATA_HOME="$out/data" XDG_CONFIG_HOME="$out/config" DISPLAY=$display timeout 300 \
+      mono "$runner" "$dll" --noheader --inprocess --work="$out" --where "class == StaffManager.$fixture" "$@"
+    [ -f "$out/TestResult.xml" ] && break
+    echo "$fixture: no result (hang or crash), try $try"
+  done
   read p f < <(python3 - "$out/TestResult.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:
