@@ -80,4 +80,22 @@ Public Class StartTests
         Assert.That(ClassCon.p.StartInfo.FileName, [Is].EqualTo("mailto:" & login.LinkMail.Text))
         Assert.That(login.LinkMail.LinkVisited OrElse Messages.Count = 1, "opened, or the error shown")
     End Sub
+    <Test>
+    Public Sub TheDatabaseMovesToTheFolderChosenAtTheNextLogin()
+        Dim target = Path.Combine(Folder, "moved")
+        Directory.CreateDirectory(target)
+        MySettings.Default.edit_db_location = "edit_db_location"
+        WhenShown(Function(f)
+                      If f.GetType().Name <> "DialogForm" Then Return False
+                      Dim dialog = DirectCast(f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), FolderBrowserDialog)
+                      dialog.SelectedPath = target
+                      Click(AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "OK"))
+                      Return True
+                  End Function)
+        Dim login = ShowLogin()
+        Assert.That(File.Exists(Path.Combine(target, "Enroll.mdb")) And Not File.Exists(Path.Combine(Folder, "Enroll.mdb")), "file moved")
+        Assert.That(MySettings.Default.str_db_path, [Is].EqualTo(target))
+        Assert.That(MySettings.Default.edit_db_location, [Is].Null.Or.Empty, "asked once")
+        Assert.That(login.CmbUsername.Items.Cast(Of Object).Select(Function(o) o.ToString()), Does.Contain("admin"), "the moved database is used")
+    End Sub
 End Class
