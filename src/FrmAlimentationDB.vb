@@ -26,14 +26,7 @@ Public Class FrmAlimentationDB
     End Sub
 
     Private Sub BtnFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFile.Click
-        Dim OpenFileDialog1 As New System.Windows.Forms.OpenFileDialog
-        OpenFileDialog1.Title = "Ajouter un fichier mdb"
-        OpenFileDialog1.FileName = ""
-        OpenFileDialog1.Filter = "Fichiers mdb (*.mdb)|*.mdb"
-        OpenFileDialog1.RestoreDirectory = True
-        If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            TxtFilename.Text = OpenFileDialog1.FileName
-        End If
+        FrmExportPointagesBrutToDB.Choose_Mdb(TxtFilename)
     End Sub
 
     Private Sub TxtFilename_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFilename.TextChanged
