@@ -11,7 +11,7 @@ Xvfb "$display" -screen 0 1280x1024x24 >/dev/null 2>&1 &
 xvfb=$!
 trap 'kill $xvfb 2>/dev/null' EXIT
 sleep 1
-fixtures=$(grep -ho "^Public Class [A-Za-z]*Tests" tests/StaffManager.Tests/*.vb | awk '{print $3}' | sort)
+fixtures=${FIXTURES:-$(grep -ho "^Public Class [A-Za-z]*Tests" tests/StaffManager.Tests/*.vb | awk '{print $3}' | sort)}
 passed=0; failed=0; rc=0
 for fixture in $fixtures; do
   # A fixture whose process hangs or dies (Mono's X11 layer is not thread safe, and the program updates its
@@ -21,14 +21,15 @@ for fixture in $fixtures; do
     # Settings (Mono keeps user.config under XDG_DATA_HOME) live in this run's own folder.
     XDG_DATA_HOME="$out/data" XDG_CONFIG_HOME="$out/config" DISPLAY=$display timeout 300 \
       mono "$runner" "$dll" --noheader --inprocess --work="$out" --where "class == StaffManager.$fixture" "$@"
-    [ -f "$out/TestResult.xml" ] && break
+    # The runner writes TestResult.xml as it starts: only one with the counts is a result.
+    grep -q ' passed=' "$out/TestResult.xml" 2>/dev/null && break
     echo "$fixture: no result (hang or crash), try $try"
   done
   read p f < <(python3 - "$out/TestResult.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:
     r = ET.parse(sys.argv[1]).getroot()
-    print(r.get('passed', 0), r.get('failed', 0))
+    print(r.attrib['passed'], r.attrib['failed'])
 except Exception:
     print(0, 1)
 PY

@@ -180,6 +180,9 @@ CREATE TABLE TblLogo (
   Logo BLOB
 );
 
+-- The single company of single-company mode (code 01, which new terminals and placeholder departments take).
+INSERT INTO TblSociete (cod_soc, Lib_Soc, Deb_Pnt, Fin_Pnt) VALUES ('01', 'Société', '26', '25');
+
 -- Date/Time store form (see the head of this file).
 CREATE TRIGGER TblCalendar_JourIns AFTER INSERT ON TblCalendar BEGIN
   UPDATE TblCalendar SET JOUR = JETDATE(JOUR) WHERE rowid = NEW.rowid;

@@ -17,7 +17,7 @@ Public Class AttendanceTests
     ' Company S1: ALI (001, badge 1, department D1, rest day Sunday) and BEN (002, badge 2,
     ' department D2, rest day Saturday), both on shift M; shift N and the reasons PR, AB, RH, JF.
     Private Sub ArrangeStaff()
-        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S1", "Societe Un")
+        Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "S1", "Societe Un")
         Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "Production")
         Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D2", "Qualité")
         Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V1", "Atelier", "D1")

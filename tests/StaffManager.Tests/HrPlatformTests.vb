@@ -203,7 +203,7 @@ Public Class HrPlatformTests
     <Test>
     Public Sub PritenoRawPunchReportListsThePeriodAndPrints()
         OpenHrDatabase(1, Platform1Rows & Platform1Punches)
-        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S1", "Société Un")
+        Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "S1", "Société Un")
         Dim report = Forms.FrmPointagesBrutPriteno
         report.Show()
         Assert.That(report.CmbPersonnel.Items.Cast(Of Object).Select(Function(o) o.ToString()), [Is].EqualTo({"BEN ALI Sami"}), "active staff only")
@@ -248,7 +248,7 @@ Public Class HrPlatformTests
     <Test>
     Public Sub PritenoIndividualSheetShowsOnePersonsDays()
         OpenHrDatabase(1, Platform1Rows & Platform1Punches)
-        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S1", "Société Un")
+        Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "S1", "Société Un")
         Forms.MainMenu.LblCompany.Tag = "S1"
         Dim filter = Forms.FrmFilterReportIndivPntPriteno
         filter.Show()
@@ -274,7 +274,7 @@ Public Class HrPlatformTests
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','17','40','05','02','24',34);" &
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','08','00','01','03','24',34);" &
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000035','09','00','05','02','24',35);")
-        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "C2", "Cèdre")
+        Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "C2", "Cèdre")
         Dim report = Forms.FrmPointagesBrutSolleRel
         report.Show()
         Assert.That(report.CmbDepartement.Text, [Is].EqualTo("Atelier"))

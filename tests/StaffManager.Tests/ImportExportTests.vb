@@ -79,7 +79,7 @@ Public Class ImportExportTests
 
     ''' <summary>One terminal in the list of the main window, company S1, and an employee with enroll number 7.</summary>
     Private Function MainWithTerminal() As MainMenu
-        Execute("Insert into TblSociete(cod_soc,lib_soc) values(?,?)", "S1", "Société 1")
+        Execute("Update TblSociete set cod_soc=?,lib_soc=?", "S1", "Société 1")
         Execute("Insert into TblDevices(ID_DEV,LIB_DEV,TYPE_DEV,IP_DEV,PORT_DEV,COLOR_DEV,AUTO_CNX,AUTO_LOGDATA,COD_SOC) values(?,?,?,?,?,?,?,?,?)", 1, "Entrée", "BW", "127.0.0.1", "4370", "000128000", "False", "False", "S1")
         Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,activ_prv) values(?,?,?,?,?,?)", "S1", "0007", "7", "ALI BEN SALAH", "Homme", "Oui")
         Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_SHIFT,cod_jour) values(?,?,?,?,?)", "S1", "0007", New Date(Today.Year, 1, 1), "GLB", Today.Year & "001")

@@ -85,7 +85,9 @@ Public Class ReferenceDataTests
         Return f.Controls.Find(name, True)(0)
     End Function
 
+    ''' <summary>A company; the first one takes the place of the new install's company 01.</summary>
     Private Shared Sub Company(code As String, name As String)
+        Execute("Delete from TblSociete where Lib_Soc='Société'")
         Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", code, name)
     End Sub
 
@@ -523,6 +525,42 @@ Public Class ReferenceDataTests
         Assert.That(Query("select cod_soc from TblSociete"), [Is].EqualTo({"S1"}))
         frm.Close()
         Assert.That(Forms.MainMenu.EnrollPntDataSet.Tables("TblSociete").Rows.Count, [Is].EqualTo(1), "the main window reads the companies again")
+    End Sub
+
+    <Test>
+    Public Sub ANewInstallHasItsSingleCompanyWhichIsEditedAndTakesADepartmentAndATerminal()
+        Assert.That(OpenFromMenu(Of FrmCompany)(Forms.MainMenu.SociétésToolStripMenuItem, Function(f) f.TblSocieteDataGridView), [Is].EqualTo(1))
+        Dim frm = Forms.FrmCompany
+        frm.Show()
+        Assert.That(Column(frm.TblSocieteDataGridView, 0), [Is].EqualTo({"01"}))
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveCompany)(Sub(f)
+                                        f.Lib_SocTextBox.Text = "Atelier Central"
+                                        f.Adr_SocTextBox.Text = "3 rue du Port"
+                                    End Sub)
+        frm.CmdEdit.PerformClick()
+        Assert.That(Query("select Adr_Soc from TblSociete where cod_soc='01' and Lib_Soc='Atelier Central'"), [Is].EqualTo({"3 rue du Port"}))
+        frm.Close()
+
+        Forms.FrmDepartement.Show()
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveDepartement)(Sub(f)
+                                            f.TxtCodeDepartement.Text = "D1"
+                                            f.TxtDepartement.Text = "Production"
+                                        End Sub)
+        Forms.FrmDepartement.CmdAdd.PerformClick()
+        Assert.That(Query("select cod_soc from TblDepartements where cod_dep='D1'"), [Is].EqualTo({"01"}))
+
+        Forms.FrmDevice.Show()
+        AnswerYes("enregistrer")
+        SaveWith(Of FrmSaveDevice)(Sub(f)
+                                       f.TxtNameDev.Text = "Entrée"
+                                       f.TxtIP.Text = "127.0.0.12"
+                                   End Sub)
+        Forms.FrmDevice.CmdAdd.PerformClick()
+        Assert.That(Query("select COD_SOC from TblDevices where LIB_DEV='Entrée'"), [Is].EqualTo({"01"}))
+
+        Assert.That(Forms.MainMenu.EnrollPntDataSet.Tables("TblSociete").Rows(0)("Lib_Soc"), [Is].EqualTo("Atelier Central"), "the main window's company")
     End Sub
 
     <Test>

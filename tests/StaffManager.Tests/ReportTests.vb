@@ -11,7 +11,7 @@ Public Class ReportTests
     ' 5 and Tuesday 6 February 2024: ALI works both days and comes 25 minutes late on the 6th; BEN
     ' works the 5th (leaves 17:30) and is absent the 6th with the reason AB.
     Private Sub ArrangeAttendance()
-        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S1", "Societe Un")
+        Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "S1", "Societe Un")
         Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "Production")
         Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V1", "Atelier", "D1")
         Execute("Insert into TblShift(COD_SHIFT,LIB_SHIFT,ENT01,SRT01,ENT02,SRT02,TOL_RETARD,TOL_PAUSE,TOL_SORTIE,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT) values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
@@ -344,10 +344,12 @@ Public Class ReportTests
 
     <Test>
     Public Sub QueryFormsRefuseAMissingCompanyAndDatesOutOfOrder()
+        Execute("Delete from TblSociete")
         Dim slip = Forms.FrmFilterReportBordereauMensuel
         slip.Show()
         StartTests.Click(slip.BtnValider)
         Assert.That(Messages, Does.Contain("Sélectionner la société"))
+        Execute("Insert into TblSociete(cod_soc) values('01')")
         ArrangeAttendance()
         Dim punctual = Forms.FrmPointagesPunctuality
         punctual.Show()

@@ -32,7 +32,7 @@ Public Class ShellTests
 
     <Test>
     Public Sub AUserSeesTheCompanyAndOnlyTheCommandsOfHisRights()
-        Execute("INSERT INTO TblSociete (cod_soc, Lib_Soc) VALUES (?, ?)", "S1", "Société Test")
+        Execute("UPDATE TblSociete SET cod_soc=?, Lib_Soc=?", "S1", "Société Test")
         Execute("INSERT INTO TblUser (User_Login, Pass, Ty_pe, config, ctrl, rpt, sett, opt, tools_, cnx, enroll_, del_, download_, upload_, usb_, time_, param, prvadmins, manualpnt, mdb_) " &
                 "VALUES ('agent', 'pw', 'Utilisateur', 'T', 'F', 'T', 'F', 'F', 'F', 'F', 'F', 'F', 'F', 'F', 'F', 'F', 'F', 'F', 'F', 'F')")
         Dim menu = LogIn("agent", "pw")
@@ -123,7 +123,7 @@ Public Class ShellTests
 
     <Test>
     Public Sub TheScreensaverShowsTheCompanyDateTimeAndLastPunch()
-        Execute("INSERT INTO TblSociete (cod_soc, Lib_Soc) VALUES (?, ?)", "S1", "Société Test")
+        Execute("UPDATE TblSociete SET cod_soc=?, Lib_Soc=?", "S1", "Société Test")
         Dim menu = LogIn("admin", "admin")
         AddPunch(menu, "S1", "0001", "1", "DUPONT Jean", "ADM", "14/12/2026", "08:01", "1", "")
         Dim company = "", day = "", last = ""

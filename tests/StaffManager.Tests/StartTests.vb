@@ -31,6 +31,7 @@ Public Class StartTests
         Assert.That(Forms.MainMenu.LblUsername.Text, [Is].EqualTo("admin"))
         Assert.That(Forms.MainMenu.LblRole.Text, [Is].EqualTo("Administrateur"))
         Assert.That(Forms.MainMenu.LblPlatform.Text, [Is].EqualTo(login.CmbPlatform.Text))
+        Assert.That(Forms.MainMenu.LblCompany.Text, [Is].EqualTo("Société"), "the new install's company")
     End Sub
 
     <Test>

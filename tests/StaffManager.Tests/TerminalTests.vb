@@ -48,7 +48,7 @@ Public Class TerminalTests
 
     ''' <summary>Slots 1..count in TblDevices for company 01 (some marked to connect, some also to download, at start), the admin user logged in, MainMenu shown.</summary>
     Private Function ShowMainMenu(count As Integer, Optional connectSlots() As Integer = Nothing, Optional downloadSlots() As Integer = Nothing) As MainMenu
-        Execute("insert into TblSociete(cod_soc,Lib_Soc) values('01','SOC')")
+        Execute("update TblSociete set Lib_Soc='SOC'")
         Execute("insert into TblUser(User_Login,pass) values('admin','admin')")
         For i = 1 To count
             Dim connect = If(connectSlots IsNot Nothing AndAlso connectSlots.Contains(i), "True", "False")
