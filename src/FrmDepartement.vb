@@ -69,7 +69,7 @@ Public Class FrmDepartement
                         ' Parameters are again bound by position: lib_dep, then cod_dep, then
                         ' cod_soc, matching the three ? in this statement. Only lib_dep changes.
                         ' The code and company from the dialog pick the row, so they must still
-                        ' hold the values CmdEdit_Click loaded.
+                        ' hold the edited row's values.
                         .CommandText = "Update TblDepartements set lib_dep=? where cod_dep=? and cod_soc=?"
                         .Parameters.Clear()
                         .Parameters.AddWithValue("@lib_dep", departe)
@@ -235,8 +235,7 @@ Public Class FrmDepartement
         With V_DEPDataGridView
 
             ' The indexes follow the grid column order: 0 cod_soc, 1 Lib_Soc, 2 cod_dep, 3
-            ' lib_dep. The company code goes into CmbCompany.Tag, which Action_Save reads back.
-            FrmSaveDepartement.CmbCompany.Tag = .SelectedCells(0).Value
+            ' lib_dep. FrmSaveDepartement_Load selects the company of cell 0.
             FrmSaveDepartement.TxtCodeDepartement.Text = .SelectedCells(2).Value
             FrmSaveDepartement.TxtDepartement.Text = .SelectedCells(3).Value
 

@@ -2,8 +2,9 @@ Public Class FrmManualPnt
 
     Private Sub FrmManualPnt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
-        ' Only active employees of the selected company are listed. Companies are filled first so
-        ' that SelectedValue is set.
+        Me.CmbCompany.SelectedIndex = Me.TblSocieteBindingSource.Position
+        ' Only active employees of the selected company are listed. Companies are filled and the
+        ' combo put on the binding's company first, so that SelectedValue is set.
         Me.TblPersonnelBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'" & " and activ_prv='Oui'"
         Me.TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
         ' The default is "Totalité", meaning all sources.

@@ -10,6 +10,9 @@ Public Class FrmSaveDepartement
         ' The caller sets CmdSave.Tag before showing the form. Any value other than "EDIT",
         ' Nothing included, leaves company and code editable.
         If CmdSave.Tag = "EDIT" Then
+            ' The edited row's company (cell 0 of FrmDepartement's grid) is selected, which puts
+            ' its code in the Tag that Action_Save reads.
+            CmbCompany.SelectedIndex = TblSocieteBindingSource.Find("cod_soc", FrmDepartement.V_DEPDataGridView.SelectedCells(0).Value)
             CmbCompany.Enabled = False
             TxtCodeDepartement.Enabled = False
         Else

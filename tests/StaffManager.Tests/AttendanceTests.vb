@@ -325,10 +325,11 @@ Public Class AttendanceTests
     <Test>
     Public Sub ManualClockInsAreAddedEditedFoundBySourceAndDeletedAfterThePassword()
         ArrangeStaff()
+        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S2", "Societe Deux")
         Punch("1", "05/02/2024", "08:00")
         Punch("1", "05/02/2024", "17:00")
         Punch("2", "05/02/2024", "08:10")
-        Dim all As String() = Nothing, manual As String() = Nothing, edited As String() = Nothing
+        Dim company = "", all As New List(Of String), manual As String() = Nothing, edited As String() = Nothing
         Dim left = -1
         WhenShownRun(Of FrmConnection)(
             Sub(c)
@@ -339,21 +340,25 @@ Public Class AttendanceTests
             End Sub)
         WhenShownRun(Of FrmManualPnt)(
             Sub(f)
+                company = f.CmbCompany.Text
                 SelectRow(f.CmbPersonnel, "mat_pers", "001")
                 f.DTP1.Value = New Date(2024, 2, 6)
                 f.DTP2.Value = New Date(2024, 2, 5)
                 StartTests.Click(f.BtnSearch)
                 f.DTP1.Value = New Date(2024, 2, 5)
                 f.DTP2.Value = New Date(2024, 2, 6)
-                AnswerMessage("Êtes-vous sûr que vous voulez enregistrer", DialogResult.Yes)
-                WhenShown(Of FrmSaveManualPnt)(Sub(m)
-                                                   m.DTP1.Value = New Date(2024, 2, 6)
-                                                   m.TxtTime1.Value = New Date(2024, 2, 6, 8, 20, 0)
-                                                   ClickLater(m, m.CmdSave)
-                                               End Sub)
-                StartTests.Click(f.BtnAdd)
-                StartTests.Click(f.BtnSearch)
-                all = GridText(f.V_POINTAGEDataGridView, 1, 5, 6)
+                For Each mat In {"002", "001"}
+                    SelectRow(f.CmbPersonnel, "mat_pers", mat)
+                    AnswerMessage("Êtes-vous sûr que vous voulez enregistrer", DialogResult.Yes)
+                    WhenShown(Of FrmSaveManualPnt)(Sub(m)
+                                                       m.DTP1.Value = New Date(2024, 2, 6)
+                                                       m.TxtTime1.Value = New Date(2024, 2, 6, 8, 20, 0)
+                                                       ClickLater(m, m.CmdSave)
+                                                   End Sub)
+                    f.BtnAdd.PerformClick()
+                    StartTests.Click(f.BtnSearch)
+                    all.AddRange(GridText(f.V_POINTAGEDataGridView, 1, 5, 6))
+                Next
                 f.CmbMouchard.SelectedIndex = 2
                 StartTests.Click(f.BtnSearch)
                 manual = GridText(f.V_POINTAGEDataGridView, 1, 5, 6)
@@ -363,7 +368,7 @@ Public Class AttendanceTests
                                                    ClickLater(m, m.CmdSave)
                                                End Sub)
                 StartTests.Click(f.BtnEdit)
-                edited = Query("select Format(heure, 'hh:mm') from TblPointages where mouchard=?", "M").Cast(Of String).ToArray()
+                edited = Query("select Format(heure, 'hh:mm') from TblPointages where mouchard=? order by enroll_id", "M").Cast(Of String).ToArray()
                 AnswerMessage("Êtes-vous sûr que vous voulez supprimer le pointage", DialogResult.Yes)
                 StartTests.Click(f.BtnDelete)
                 left = f.V_POINTAGEDataGridView.Rows.Count
@@ -372,13 +377,14 @@ Public Class AttendanceTests
         ThrowScriptFailure()
         Assert.That(Messages, Does.Contain("Verifier le mot de passe"))
         Assert.That(Messages, Does.Contain("Vérifier la date"))
-        Assert.That(all, [Is].EqualTo({"1 2024036 A", "1 2024036 A", "1 2024037 M"}), "ALI's clock-ins, BEN's not")
+        Assert.That(company, [Is].EqualTo("Societe Un"))
+        Assert.That(all, [Is].EqualTo({"2 2024036 A", "2 2024037 M", "1 2024036 A", "1 2024036 A", "1 2024037 M"}), "BEN's clock-ins, then ALI's")
         Assert.That(manual, [Is].EqualTo({"1 2024037 M"}))
         Assert.That(Messages, Does.Contain("Pointage ajouté avec succès"))
-        Assert.That(edited, [Is].EqualTo({"08:30"}))
+        Assert.That(edited, [Is].EqualTo({"08:30", "08:20"}))
         Assert.That(Messages, Does.Contain("Pointage modifié avec succès"))
         Assert.That(left, [Is].EqualTo(0))
-        Assert.That(Query("select count(*) from TblPointages where mouchard=?", "M")(0), [Is].EqualTo(0))
-        Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(3))
+        Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard=?", "S1", "M"), [Is].EqualTo({"2"}))
+        Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(4))
     End Sub
 End Class

@@ -126,11 +126,16 @@ Public Class ReferenceDataTests
         Assert.That(Query("select count(*) from TblDepartements")(0), [Is].EqualTo(2), "a code already used is refused")
         Assert.That(Messages.Last(), Does.Not.Contain("succès"), "the refusal is told")
 
-        frm.V_DEPDataGridView.CurrentCell = frm.V_DEPDataGridView.Rows(0).Cells(3)
-        AnswerYes("enregistrer")
-        SaveWith(Of FrmSaveDepartement)(Sub(f) f.TxtDepartement.Text = "fabrication")
-        frm.CmdEdit.PerformClick()
-        Assert.That(Query("select lib_dep from TblDepartements where cod_dep=?", "D1"), [Is].EqualTo({"fabrication"}))
+        Company("S2", "Société Deux")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S2", "D4", "achats")
+        frm.CmdRefresh.PerformClick()
+        For Each row In {0, 2}
+            frm.V_DEPDataGridView.CurrentCell = frm.V_DEPDataGridView.Rows(row).Cells(3)
+            AnswerYes("enregistrer")
+            SaveWith(Of FrmSaveDepartement)(Sub(f) f.TxtDepartement.Text = If(row = 0, "fabrication", "ventes"))
+            frm.CmdEdit.PerformClick()
+        Next
+        Assert.That(Query("select lib_dep from TblDepartements where cod_dep<>? order by cod_soc", "D2"), [Is].EqualTo({"fabrication", "ventes"}), "each under its own company")
 
         frm.CmbSearchBy.SelectedIndex = 3
         frm.TxtSearch.Text = "qual"
@@ -138,16 +143,16 @@ Public Class ReferenceDataTests
         frm.CmdRefresh.PerformClick()
 
         frm.LePremierCaractèreToolStripMenuItem.PerformClick()
-        Assert.That(Column(frm.V_DEPDataGridView, 3), [Is].EqualTo({"Fabrication", "Qualité Interne"}))
+        Assert.That(Column(frm.V_DEPDataGridView, 3), [Is].EqualTo({"Fabrication", "Qualité Interne", "Ventes"}))
         frm.TotalitéToolStripMenuItem.PerformClick()
-        Assert.That(Column(frm.V_DEPDataGridView, 3), [Is].EqualTo({"FABRICATION", "QUALITÉ INTERNE"}))
+        Assert.That(Column(frm.V_DEPDataGridView, 3), [Is].EqualTo({"FABRICATION", "QUALITÉ INTERNE", "VENTES"}))
 
         Assert.That(Print(Of FrmFilterRptDepartement, FrmReportDepartement)(frm.CmdPrint, Function(r) r.V_DEPBindingSource), [Is].EqualTo(2))
 
         frm.V_DEPDataGridView.CurrentCell = frm.V_DEPDataGridView.Rows(1).Cells(3)
         AnswerYes("supprimer")
         frm.CmdDelete.PerformClick()
-        Assert.That(Query("select cod_dep from TblDepartements"), [Is].EqualTo({"D1"}))
+        Assert.That(Query("select cod_dep from TblDepartements"), [Is].EqualTo({"D1", "D4"}))
     End Sub
 
     <Test>
