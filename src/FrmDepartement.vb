@@ -235,7 +235,8 @@ Public Class FrmDepartement
         With V_DEPDataGridView
 
             ' The indexes follow the grid column order: 0 cod_soc, 1 Lib_Soc, 2 cod_dep, 3
-            ' lib_dep. FrmSaveDepartement_Load selects the company of cell 0.
+            ' lib_dep. The company code goes into CmbCompany.Tag, which Action_Save reads back.
+            FrmSaveDepartement.CmbCompany.Tag = .SelectedCells(0).Value
             FrmSaveDepartement.TxtCodeDepartement.Text = .SelectedCells(2).Value
             FrmSaveDepartement.TxtDepartement.Text = .SelectedCells(3).Value
 
