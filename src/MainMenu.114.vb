@@ -54,14 +54,17 @@ Partial Public Class MainMenu
         End If
 
         ' Rows from an earlier import of this device (column 7 equals strIdDev) are dropped first,
-        ' so a re-import does not list them twice.
+        ' so a re-import does not list them twice. A copy is walked, as removing shifts the list.
+        ' The list and the labels belong to the UI thread: they are changed there.
+        Invoke(New Action(Sub()
         If lvLogs.Items.Count <> 0 Then
-            For Each item As ListViewItem In lvLogs.Items
+            For Each item As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                 If item.SubItems(7).Text = strIdDev Then
                     item.Remove()
                 End If
             Next
         End If
+        End Sub))
 
         Dim iRow As Integer = 0
         If myLvwAdd.Items.Count <> 0 Then
@@ -223,6 +226,7 @@ Partial Public Class MainMenu
                 End If
 
 
+                Invoke(New Action(Sub()
                 With lvLogs
                     If My.Settings.multi_cmp_mode = False Then
                         If FrmImportFromMdb.CorrespondenceCheckBox.Checked = False Then
@@ -284,11 +288,13 @@ Partial Public Class MainMenu
                         End If
                     End With
                 End With
+                End Sub))
             Next
         Else
             Exit Sub
         End If
 
+        Invoke(New Action(Sub()
         If lvLogs.Items.Count <> 0 Then
             For Each oItm As ListViewItem In lvLogs.Items
                 If oItm.SubItems(7).Text = strIdDev Then
@@ -334,6 +340,7 @@ Partial Public Class MainMenu
         Pic1Loading.Image = Nothing
         Pic2Loading.Image = My.Resources.Resources.arrowright24
         Pic2B.Image = My.Resources.Resources.waitgif24
+        End Sub))
 
         ' Rows left in the list from other devices are skipped, so only this device's rows are
         ' inserted.
@@ -346,7 +353,7 @@ Partial Public Class MainMenu
                 ' one pass of the For Each to the next. It therefore counts 1, 2, 3 … written rows
                 ' instead of starting over at 1.
                 intRow2 += 1
-                LblWriteCount.Text = intRow2 & "/" & iRow & " ligne(s)"
+                Invoke(New Action(Sub() LblWriteCount.Text = intRow2 & "/" & iRow & " ligne(s)"))
                 Try
 
                     If My.Settings.plat_form = 0 Then 'NON CTP2
@@ -407,10 +414,12 @@ Partial Public Class MainMenu
 
                     ' Once written, column 8 no longer feeds any insert. It is emptied and reused
                     ' as a status cell: green for written, Salmon for failed.
+                    Invoke(New Action(Sub()
                     item0.SubItems(8).BackColor = Color.DarkSeaGreen
                     If item0.SubItems(8).Text <> "" Then
                         item0.SubItems(8).Text = ""
                     End If
+                    End Sub))
                 Catch ex As Exception
                     If My.Settings.back_report = "back_report" Then
                         ' Failures are appended to <str_startup_path>\<strPath>.log, but only when
@@ -422,15 +431,17 @@ Partial Public Class MainMenu
                         sw.Close()
                     End If
 
+                    Invoke(New Action(Sub()
                     item0.SubItems(8).BackColor = Color.Salmon
                     If item0.SubItems(8).Text <> "" Then
                         item0.SubItems(8).Text = ""
                     End If
+                    End Sub))
                 End Try
             End If
             'Function TimeStamp *****************************************************************
         Next
-        Pic2B.Image = My.Resources.Resources.ok24
+        Invoke(New Action(Sub() Pic2B.Image = My.Resources.Resources.ok24))
     End Sub
 
     Private Sub BackgroundWorkerImportMdb_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerImportMdb.RunWorkerCompleted

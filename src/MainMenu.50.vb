@@ -35,7 +35,7 @@ Partial Public Class MainMenu
             mS = TimeOfDay.Second
             iy = 0 : im = 0
             Dim lvwitem As New ListViewItem("Items", 0)
-            lvLogs.Items.Clear()
+            Invoke(New Action(Sub() lvLogs.Items.Clear()))
             Dim strExig As String = ""
             ' When the file is missing, no rows are added, and the step after the loop that reads
             ' the last row throws into the outer Catch.
@@ -202,7 +202,9 @@ Partial Public Class MainMenu
 
                     ' The write pass reads these columns by index, so their order must stay: 0
                     ' company, 1 matricule, 2 raw badge, 3 name, 4 service, 5 date, 6 time, 7
-                    ' device, 8 COD_REG (platform 2; also the status cell).
+                    ' device, 8 COD_REG (platform 2; also the status cell). The list and the labels
+                    ' belong to the UI thread: they are changed there.
+                    Invoke(New Action(Sub()
                     With lvLogs
                         If My.Settings.multi_cmp_mode = False Then
                             ' In multi-company mode, column 0 is the company found by the lookup
@@ -255,9 +257,11 @@ Partial Public Class MainMenu
                         End If
 
                     End With
+                    End Sub))
                 Next
             End If
 
+            Invoke(New Action(Sub()
             ' Nothing for an Integer is 0, so this test means the list has rows.
             If Not lvLogs.Items.Count = Nothing Then
                 For Each itemColor As Windows.Forms.ListViewItem In lvLogs.Items
@@ -296,11 +300,12 @@ Partial Public Class MainMenu
             'Next step
             Pic2Loading.Image = My.Resources.arrowright24
             Pic2B.Image = My.Resources.waitgif24
+            End Sub))
 
             ' Each row has its own Try, so a failed insert only turns that row salmon and the loop
             ' goes on. Rows already inserted stay written.
             For Each ligneItem As ListViewItem In lvLogs.Items
-                LblWriteCount.Text = ligneItem.Index + 1 & "/" & i & " ligne(s)"
+                Invoke(New Action(Sub() LblWriteCount.Text = ligneItem.Index + 1 & "/" & i & " ligne(s)"))
                 Try
                     If My.Settings.plat_form = 0 Then
                         Dim adt As Date = CDate(ligneItem.SubItems(5).Text)
@@ -363,7 +368,7 @@ Partial Public Class MainMenu
                             End If
                         End If
                     End If
-                    ligneItem.SubItems(8).BackColor = Color.DarkSeaGreen
+                    Invoke(New Action(Sub() ligneItem.SubItems(8).BackColor = Color.DarkSeaGreen))
                 Catch ex As Exception
                     ' A failed insert can leave its parameters on the command. Clearing both
                     ' commands keeps the next row from binding them again.
@@ -377,14 +382,14 @@ Partial Public Class MainMenu
                         sr.WriteLine(Today.ToLongDateString & " " & TimeOfDay.ToShortTimeString & " " & ex.Message)
                         sr.Close()
                     End If
-                    ligneItem.SubItems(8).BackColor = Color.Salmon
+                    Invoke(New Action(Sub() ligneItem.SubItems(8).BackColor = Color.Salmon))
                 End Try
             Next
-            Pic2B.Image = My.Resources.ok24
+            Invoke(New Action(Sub() Pic2B.Image = My.Resources.ok24))
         Catch ex As Exception
             ' An error outside the per-row Try stops everything, and Pic2B keeps its waiting
-            ' image.
-            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            ' image. An error raised on the UI thread comes back wrapped: its own message is shown.
+            MsgBox(ex.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
         End Try
     End Sub
 

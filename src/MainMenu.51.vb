@@ -61,7 +61,7 @@ Partial Public Class MainMenu
         Dim RTItems As New ListViewItem("Items", 0)
         ' Cleared first so that Count - 1 always points at the item added for the current line,
         ' and the counts start from zero.
-        lvLogs.Items.Clear()
+        Invoke(New Action(Sub() lvLogs.Items.Clear()))
 
         '-----------------------------------------------------------------------------------------
         If IO.File.Exists(ClassCon.myImportFile) Then
@@ -71,8 +71,10 @@ Partial Public Class MainMenu
                 ' Cancellation is checked once per line, before that line is read, so a line
                 ' already started is always finished.
                 If ImportFromFileBackgroundWorker.CancellationPending Then
+                    Invoke(New Action(Sub()
                     Me.LinkCancelAsync.Enabled = False
                     Me.PnlStat.Hide()
+                    End Sub))
                     e.Cancel = True
                     Exit For
                 End If
@@ -126,6 +128,9 @@ Partial Public Class MainMenu
                     End If
                 End If
 
+                ' The list and the labels belong to the UI thread: the line is listed and written
+                ' there, and the cancel link is answered between two lines.
+                Invoke(New Action(Sub()
                 With lvLogs
                     ' Company column takes the code from the file, or the one found by card number
                     ' when the file leaves it empty.
@@ -286,9 +291,11 @@ Partial Public Class MainMenu
                     ErrCount = ErrCount + 1
                     Me.LblOffPnt.Text = (ErrCount).ToString + " ligne(s)"
                 End Try
+                End Sub))
             Next
         End If
 
+        Invoke(New Action(Sub()
         If Not (Me.lvLogs.Items.Count = 0) Then
             For Each StrLine In Me.lvLogs.Items
                 ' Reads the first row of ListDevicesConnection, so that list must hold at least
@@ -334,6 +341,7 @@ Partial Public Class MainMenu
         Pic1Loading.Image = Nothing
         Pic2Loading.Image = My.Resources.arrowright24
         Pic2B.Image = My.Resources.waitgif24
+        End Sub))
     End Sub
 
     Private Sub ImportFromFileBackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ImportFromFileBackgroundWorker.RunWorkerCompleted

@@ -108,15 +108,17 @@ Public Class ImportExportTests
     <Test>
     Public Sub AUsbDatFileIsListedAndWrittenToThePunches()
         Dim dat = Path.Combine(Folder, "1_attlog.dat")
-        File.WriteAllLines(dat, {"        7" & vbTab & "2024-02-05 08:05:00" & vbTab & "1" & vbTab & "0" & vbTab & "1" & vbTab & "0", "       99" & vbTab & "2024-02-05 08:07:00" & vbTab & "1" & vbTab & "0" & vbTab & "1" & vbTab & "0"})
+        File.WriteAllLines(dat, Enumerable.Range(0, 50).Select(Function(i) If(i = 1, "       99", "        7") & vbTab & "2024-02-05 " & TimeSpan.FromMinutes(480 + i).ToString("hh\:mm") & ":00" & vbTab & "1" & vbTab & "0" & vbTab & "1" & vbTab & "0"))
         Dim main = MainWithTerminal()
         main.CMS.Show(main.ListDevicesConnection, New Point(5, 5))
         ChooseFile(dat)
         main.CMSGeneralLogDataFromUSB.PerformClick()
         Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.ImportUSBBackgroundWorker.IsBusy), "import done")
-        Assert.That(main.lvLogs.Items.Count, [Is].EqualTo(2), String.Join("|", Messages))
+        Assert.That(main.lvLogs.Items.Count, [Is].EqualTo(50), String.Join("|", Messages))
         Assert.That(main.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("ALI BEN SALAH"))
-        Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard='I' order by enroll_id", "S1"), [Is].EqualTo({"7", "99"}))
+        Assert.That(main.LblWriteCount.Text, [Is].EqualTo("50/50 ligne(s)"))
+        Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard='I' order by enroll_id", "S1").Distinct(), [Is].EqualTo({"7", "99"}))
+        Assert.That(Query("select count(*) from TblPointages where mouchard='I'")(0), [Is].EqualTo(50))
         Assert.That(Messages, [Is].Empty)
     End Sub
 
@@ -140,8 +142,9 @@ Public Class ImportExportTests
     <Test>
     Public Sub PunchesOfTheChosenDaysAreImportedFromAnAttendanceMdbAndDeletedThere()
         Dim mdb = Path.Combine(Folder, "att2000.mdb")
-        MakeAttendanceMdb(mdb, New Date(2024, 2, 5, 8, 5, 0), New Date(2024, 2, 6, 17, 30, 0), New Date(2024, 2, 8, 8, 0, 0))
+        MakeAttendanceMdb(mdb, Enumerable.Range(0, 50).Select(Function(i) New Date(2024, 2, 5 + i \ 25, 8, i Mod 25, 0)).Append(New Date(2024, 2, 8, 8, 0, 0)).ToArray())
         Dim main = MainWithTerminal()
+        ListPunches(main) ' an earlier import of this terminal, dropped from the list first
         WhenShown(Of FrmImportFromMdb)(Sub(f)
                                            f.DTP1.Value = New Date(2024, 2, 5)
                                            f.DTP2.Value = New Date(2024, 2, 6)
@@ -151,9 +154,11 @@ Public Class ImportExportTests
         main.CMSGeneralLogDataFromMdb.PerformClick()
         Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.BackgroundWorkerImportMdb.IsBusy), "import done")
         Assert.That(Messages, [Is].Empty)
-        Assert.That(main.lvLogs.Items.Count, [Is].EqualTo(2))
+        Assert.That(main.lvLogs.Items.Count, [Is].EqualTo(50))
         Assert.That(main.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("ALI BEN SALAH"))
-        Assert.That(Query("select heure from TblPointages where cod_soc=? and enroll_id=? and mouchard='A' order by jour", "S1", "7"), [Is].EqualTo({Date.FromOADate(0).Add(New TimeSpan(8, 5, 0)), Date.FromOADate(0).Add(New TimeSpan(17, 30, 0))}))
+        Assert.That(main.lvLogs.Items.Cast(Of ListViewItem).Count(Function(r) r.SubItems(8).BackColor = Color.DarkSeaGreen), [Is].EqualTo(50))
+        Assert.That(Query("select heure from TblPointages where cod_soc=? and enroll_id=? and mouchard='A' order by jour, heure", "S1", "7").Last(), [Is].EqualTo(Date.FromOADate(0).Add(New TimeSpan(8, 24, 0))))
+        Assert.That(Query("select count(*) from TblPointages where mouchard='A'")(0), [Is].EqualTo(50))
         Assert.That(CountCheckInOut(), [Is].EqualTo(1), "the imported days are deleted from the attendance database")
     End Sub
 
@@ -175,31 +180,35 @@ Public Class ImportExportTests
 
     <Test>
     Public Sub APntLogFileIsImportedFromTheImportWindow()
-        WritePntLog({"S1#0007#7#05/02/2024#08:05#1", "S1##99#05/02/2024#08:07#1"})
+        WritePntLog(Enumerable.Range(0, 50).Select(Function(i) If(i = 0, "S1#0007#7#", "S1##99#") & "05/02/2024#" & TimeSpan.FromMinutes(480 + i).ToString("hh\:mm") & "#1"))
         Dim main = MainWithTerminal()
         WhenShown(Of FrmImport)(Sub(f) f.BeginInvoke(New Action(Sub() StartTests.Click(f.BtnValider))))
         AnswerYes()
         main.ImporterToolStripMenuItem.PerformClick()
         Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.ImportFromFileBackgroundWorker.IsBusy), "import done")
-        Assert.That(Messages, [Is].EqualTo({"Le nombre des lignes de pointages dans le fichier est 2." & vbCrLf & "Voulez vous continuer l'importation ?"}))
+        Assert.That(Messages, [Is].EqualTo({"Le nombre des lignes de pointages dans le fichier est 50." & vbCrLf & "Voulez vous continuer l'importation ?"}))
+        Assert.That(main.lvLogs.Items.Count, [Is].EqualTo(50))
         Assert.That(main.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("ALI BEN SALAH"))
-        Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard='I' order by enroll_id", "S1"), [Is].EqualTo({"7", "99"}))
+        Assert.That(main.LblOnPnt.Text, [Is].EqualTo("50 ligne(s)"))
+        Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard='I' order by enroll_id", "S1").Distinct(), [Is].EqualTo({"7", "99"}))
+        Assert.That(Query("select count(*) from TblPointages where mouchard='I'")(0), [Is].EqualTo(50))
     End Sub
 
     <Test>
     Public Sub AFileImportCanBeCancelled()
         WritePntLog(Enumerable.Range(0, 3000).Select(Function(i) "S1##7#" & New Date(2024, 1, 1).AddDays(i \ 600).ToString("dd/MM/yyyy") & "#" & TimeSpan.FromMinutes(i Mod 600).ToString("hh\:mm") & "#1"))
         Dim main = MainWithTerminal()
-        main.lvLogs.Scrollable = False : main.Hide() ' the worker changes the window from its own thread, which under Mono races the UI thread's message box
+        ' The user clicks the link once the list has scrolled (the 21st line is read).
+        AddHandler main.LblReadCount.TextChanged, Sub() If main.LblReadCount.Text = "21 ligne(s)" Then main.BeginInvoke(New Action(Sub() ClickLink(main.LinkCancelAsync)))
         WhenShown(Of FrmImport)(Sub(f) f.BeginInvoke(New Action(Sub() StartTests.Click(f.BtnValider))))
         AnswerYes()
-        main.ImporterToolStripMenuItem.PerformClick()
-        Assert.That(main.ImportFromFileBackgroundWorker.IsBusy, "import running")
         AnswerYes()
-        ClickLink(main.LinkCancelAsync)
+        main.ImporterToolStripMenuItem.PerformClick()
         Assert.That(WaitFor(Function() Not main.ImportFromFileBackgroundWorker.IsBusy), "import stopped")
         Assert.That(Messages.Last(), [Is].EqualTo("Êtes-vous sûr que vous voulez annuler l'opération ?"))
-        Assert.That(CInt(Query("select count(*) from TblPointages")(0)), [Is].LessThan(3000))
+        Dim written = CInt(Query("select count(*) from TblPointages")(0))
+        Assert.That(written, [Is].InRange(21, 2999), "stopped, keeping the rows written")
+        Assert.That(main.lvLogs.Items.Count, [Is].EqualTo(written))
         Assert.That(main.LinkCancelAsync.Enabled, [Is].False)
     End Sub
 
