@@ -178,8 +178,9 @@ Public Class FrmAdmin
                 My.Settings.edit_db_location = "edit_db_location"
                 My.Settings.Save()
                 MsgBox("Pour changer l'emplacement de la base données il faut redémarrer l'application", MsgBoxStyle.Information, "Base de données")
-                ' The new instance is started first, then End stops this process at once.
-                ' FormClosing handlers, including this form's parameter save, do not run.
+                ' End stops this process at once, before FormClosing: SauveParam.log is written here,
+                ' as the next start reads it back over the settings.
+                FrmAdmin_FormClosing(Me, Nothing)
                 Process.Start(AppDomain.CurrentDomain.BaseDirectory & My.Application.Info.AssemblyName & ".exe")
                 End
             Else

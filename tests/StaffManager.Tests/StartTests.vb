@@ -20,6 +20,12 @@ Public Class StartTests
         Return login
     End Function
 
+    ''' <summary>The program's next start: OnInitialize reads SauveParam.log back over the settings.</summary>
+    Private Shared Sub StartAgain()
+        GetType(MyApplication).GetMethod("OnInitialize", BindingFlags.Instance Or BindingFlags.NonPublic) _
+            .Invoke(New MyApplication(), {New ObjectModel.ReadOnlyCollection(Of String)({"/nosplash"})})
+    End Sub
+
     <Test>
     Public Sub AdminLogsInOnANewDatabaseAndReachesTheMainWindow()
         Dim login = ShowLogin()
@@ -69,9 +75,7 @@ Public Class StartTests
         Assert.That(saved.Split("|"c)(1), [Is].EqualTo("7"))
         MySettings.Default.matricule_length = 3
         MySettings.Default.repair_DB = "repair_DB"
-        Dim app As New MyApplication()
-        Dim init = GetType(MyApplication).GetMethod("OnInitialize", BindingFlags.Instance Or BindingFlags.NonPublic)
-        init.Invoke(app, {New ObjectModel.ReadOnlyCollection(Of String)({"/nosplash"})})
+        StartAgain()
         Assert.That(MySettings.Default.matricule_length, [Is].EqualTo(7))
     End Sub
     <Test>
@@ -82,10 +86,17 @@ Public Class StartTests
         Assert.That(login.LinkMail.LinkVisited OrElse Messages.Count = 1, "opened, or the error shown")
     End Sub
     <Test>
-    Public Sub TheDatabaseMovesToTheFolderChosenAtTheNextLogin()
-        Dim target = Path.Combine(Folder, "moved")
+    Public Sub TheAdministrationLinkMovesTheDatabaseAtTheNextLogin()
+        ' The link restarts the program and ends its process: it is clicked by a runner of its own (same settings,
+        ' same SauveParam.log), and the restarted program only prints Mono's version (MONO_ENV_OPTIONS set below).
+        Dim runner = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" --noresult --inprocess --where ""test == StaffManager.StartTests.TheDatabaseLinkIsClicked""",
+            Environment.GetCommandLineArgs()(0), GetType(StartTests).Assembly.Location)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        If Not runner.WaitForExit(120000) Then runner.Kill()
+        Assert.That(runner.StandardOutput.ReadToEnd(), Does.Contain("Mono JIT compiler"), "the program started again")
+        MySettings.Default.Reload()
+        StartAgain()
+        Dim used = MySettings.Default.str_db_path, target = Path.Combine(Folder, "moved")
         Directory.CreateDirectory(target)
-        MySettings.Default.edit_db_location = "edit_db_location"
         WhenShown(Function(f)
                       If f.GetType().Name <> "DialogForm" Then Return False
                       Dim dialog = DirectCast(f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), FolderBrowserDialog)
@@ -94,9 +105,23 @@ Public Class StartTests
                       Return True
                   End Function)
         Dim login = ShowLogin()
-        Assert.That(File.Exists(Path.Combine(target, "Enroll.mdb")) And Not File.Exists(Path.Combine(Folder, "Enroll.mdb")), "file moved")
+        Assert.That(File.Exists(Path.Combine(target, "Enroll.mdb")) And Not File.Exists(Path.Combine(used, "Enroll.mdb")), "file moved")
         Assert.That(MySettings.Default.str_db_path, [Is].EqualTo(target))
         Assert.That(MySettings.Default.edit_db_location, [Is].Null.Or.Empty, "asked once")
         Assert.That(login.CmbUsername.Items.Cast(Of Object).Select(Function(o) o.ToString()), Does.Contain("admin"), "the moved database is used")
+    End Sub
+    <Test, Explicit("run by the test above in a process of its own")>
+    Public Sub TheDatabaseLinkIsClicked()
+        Environment.SetEnvironmentVariable("MONO_ENV_OPTIONS", "--version")
+        ' The login writes SauveParam.log, without the flag, as it closes; the next start repairs no database.
+        MySettings.Default.repair_DB = "repair_DB"
+        ShowLogin().Close()
+        WhenShown(Function(f)
+                      If f.GetType().Name <> "MessageBoxForm" Then Return False
+                      f.DialogResult = DialogResult.Yes
+                      Return True
+                  End Function)
+        Forms.FrmAdmin.Show()
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Forms.FrmAdmin.LinkDatabase, {New LinkLabelLinkClickedEventArgs(New LinkLabel.Link())})
     End Sub
 End Class
