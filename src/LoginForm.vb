@@ -263,11 +263,11 @@ Public Class LoginForm
                     UPmdb = SQLread.GetValue(18).ToString
                 End If
                 MainMenu.LblUsername.Tag = SQLread.GetValue(0)
-                MainMenu.Show()
             End If
         End While
         If Me.Visible = True Then MsgBox("Verifier les données de connection", MsgBoxStyle.Critical, "Erreur")
         SQLread.Close()
+        If Me.Visible = False Then MainMenu.Show()
     End Sub
 
     Private Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdExit.Click

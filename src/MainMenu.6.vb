@@ -398,7 +398,7 @@ Partial Public Class MainMenu
     End Sub
     Protected Overrides Sub OnShown(ByVal e As System.EventArgs)
         ' Shown is raised once the code that showed the form has returned (as Windows does; Mono
-        ' raises it inside Show), so the login's open reader is closed before MainMenu_Shown.
+        ' raises it inside Show).
         BeginInvoke(New Action(Sub() MyBase.OnShown(e)))
     End Sub
 

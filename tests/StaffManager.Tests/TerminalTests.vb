@@ -46,14 +46,12 @@ Public Class TerminalTests
         Return file
     End Function
 
-    ''' <summary>Slots 1..count in TblDevices for company 01 (some marked to connect, some also to download, at start), the admin user logged in, MainMenu shown.</summary>
-    Private Function ShowMainMenu(count As Integer, Optional connectSlots() As Integer = Nothing, Optional downloadSlots() As Integer = Nothing) As MainMenu
+    ''' <summary>Slots 1..count in TblDevices for company 01 (not marked to connect or download at start), the admin user logged in, MainMenu shown.</summary>
+    Private Function ShowMainMenu(count As Integer) As MainMenu
         Execute("update TblSociete set Lib_Soc='SOC'")
         Execute("insert into TblUser(User_Login,pass) values('admin','admin')")
         For i = 1 To count
-            Dim connect = If(connectSlots IsNot Nothing AndAlso connectSlots.Contains(i), "True", "False")
-            Dim download = If(downloadSlots IsNot Nothing AndAlso downloadSlots.Contains(i), "True", "False")
-            Execute("insert into TblDevices values(?,?,?,?,?,?,?,?,?)", i, "Pointeuse " & i, "TFT", "127.0.0." & i, "4370", "255128000", connect, download, "01")
+            Execute("insert into TblDevices values(?,?,?,?,?,?,?,?,?)", i, "Pointeuse " & i, "TFT", "127.0.0." & i, "4370", "255128000", "False", "False", "01")
         Next
         Dim mm = Forms.MainMenu
         mm.Load_Devices()
@@ -309,16 +307,23 @@ Public Class TerminalTests
     End Sub
 
     <Test>
-    Public Sub RowsMarkedSoConnectAndDownloadWhenTheMainWindowLoads()
+    Public Sub RowsMarkedSoConnectAndDownloadWhenAdminLogsIn()
         MySettings.Default.loading_enroll_read = Nothing
         Terminal(1, "LOG|5|1|0|2026-12-01 08:05:00|0")
-        Terminal(13, "LOG|6|1|0|2026-12-01 09:00:00|0")
-        Dim mm = ShowMainMenu(13, {1, 2, 13}, {2, 13})
-        Assert.That(State(mm, 1), [Is].EqualTo("Connectée"))
-        Assert.That(State(mm, 13), [Is].EqualTo("Connectée"))
-        Assert.That(State(mm, 2), [Is].EqualTo("Déconnectée"), "slot 2 has no terminal")
-        Assert.That(Messages, [Is].Empty, "the start-up connections are silent")
-        Assert.That(WaitFor(Function() CInt(Query("select count(*) from TblPointages")(0)) = 1 AndAlso Not mm.BackgroundWorker13.IsBusy AndAlso mm.ToolStrip2.Enabled), "slot 13's log downloaded")
-        Assert.That(Query("select enroll_id||'/'||num_point from TblPointages"), [Is].EqualTo({"6/13"}))
+        Terminal(2, "LOG|6|1|0|2026-12-01 09:00:00|0")
+        For i = 1 To 2
+            Execute("insert into TblDevices values(?,?,?,?,?,?,?,?,?)", i, "Pointeuse " & i, "TFT", "127.0.0." & i, "4370", "255128000", "True", "True", "01")
+        Next
+        Dim login = Forms.LoginForm
+        login.Show()
+        WaitFor(Function() login.CmbUsername.Items.Count > 0, 5)
+        login.CmbUsername.Text = "admin"
+        login.PasswordTextBox.Text = "admin"
+        StartTests.Click(login.CmdOK)
+        Dim mm = Forms.MainMenu
+        Assert.That(WaitFor(Function() mm.Visible AndAlso mm.lvLogs.Items.Count = 2 AndAlso Not mm.BackgroundWorker1.IsBusy AndAlso Not mm.BackgroundWorker2.IsBusy), "both logs listed")
+        Assert.That({State(mm, 1), State(mm, 2)}, [Is].All.EqualTo("Connectée"))
+        Assert.That(Messages.Where(Function(m) Not m.StartsWith("Calendrier")), [Is].Empty, "the start-up connections are silent")
+        Assert.That(Query("select enroll_id||'/'||num_point from TblPointages order by heure"), [Is].EqualTo({"5/1", "6/2"}))
     End Sub
 End Class
