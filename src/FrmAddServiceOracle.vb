@@ -5,12 +5,14 @@ Public Class FrmAddServiceOracle
         If FrmFilterRptPersonnel.Visible = True Then
             ' The caller is found by which form is visible, checked in the same order as in the
             ' double-click handler, with the personnel record form as the fallback. The department
-            ' code goes in unquoted (quoted for FrmPointagesBrutPriteno, whose HR codes may hold letters),
+            ' code goes in unquoted (quoted for the HR report forms, whose codes may hold letters),
             ' so the combo's Tag must hold a value or the filter expression is invalid. Only the
             ' report filter takes the company from its own combo.
             SERVICEBindingSource.Filter = "cod_dep = " & FrmFilterRptPersonnel.CmbDepartement.Tag & " and cod_soc='" & FrmFilterRptPersonnel.CmbCompany.Tag & "'"
         ElseIf FrmPointagesBrut.Visible = True Then
             SERVICEBindingSource.Filter = "cod_dep = " & FrmPointagesBrut.CmbDepartement.Tag & " and cod_soc='" & MainMenu.LblCompany.Tag & "'"
+        ElseIf My.Settings.plat_form = 2 AndAlso FrmPointagesBrutSolleRel.Visible = True Then
+            SERVICEBindingSource.Filter = "cod_dep = '" & FrmPointagesBrutSolleRel.CmbDepartement.Tag & "' and cod_soc='" & FrmPointagesBrutSolleRel.CmbCompany.Tag & "'"
         ElseIf FrmPointagesBrutPriteno.Visible = True Then
             SERVICEBindingSource.Filter = "cod_dep = '" & FrmPointagesBrutPriteno.CmbDepartement.Tag & "' and cod_soc='" & MainMenu.LblCompany.Tag & "'"
         Else
@@ -19,6 +21,8 @@ Public Class FrmAddServiceOracle
 
         ' The filter is set before filling so only the chosen department's services are ever
         ' shown; ClearBeforeFill replaces any earlier rows.
+        ' Platform 2's SERVICE has no PRD_SRV.
+        If My.Settings.plat_form = 2 Then Me.VelnovoDataSet.SERVICE.PRD_SRVColumn.AllowDBNull = True
         SERVICETableAdapter.Fill(Me.VelnovoDataSet.SERVICE)
 
     End Sub
@@ -43,6 +47,11 @@ Public Class FrmAddServiceOracle
                     ' until records for the new service are loaded.
                     FrmPointagesBrut.V_PointBrutBindingSource.Filter = "mat_pers='-1'"
                     FrmPointagesBrut.CmdPrint.Enabled = False
+                ElseIf My.Settings.plat_form = 2 AndAlso FrmPointagesBrutSolleRel.Visible = True Then
+                    FrmPointagesBrutSolleRel.BtnService.Tag = .SelectedCells(0).Value.ToString
+                    FrmPointagesBrutSolleRel.BtnService.Text = .SelectedCells(1).Value.ToString
+                    FrmPointagesBrutSolleRel.TblPointBrutBindingSource.Filter = "mat_pers='-1'"
+                    FrmPointagesBrutSolleRel.CmdPrint.Enabled = False
                 ElseIf FrmPointagesBrutPriteno.Visible = True Then
                     FrmPointagesBrutPriteno.BtnService.Tag = Nothing
                     FrmPointagesBrutPriteno.BtnService.Text = Nothing

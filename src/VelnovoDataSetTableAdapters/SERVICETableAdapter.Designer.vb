@@ -126,6 +126,7 @@ Namespace VelnovoDataSetTableAdapters
             Me._commandCollection(0).Connection = Me.Connection
             Me._commandCollection(0).CommandText = "SELECT COD_SOC, COD_SRV, LIB_SRV, ABR_SRV, COD_DEP, PRD_SRV, EFF_SRV, ANAL_DEP F"& _ 
                 "ROM SERVICE"
+            If Global.StaffManager.My.MySettings.Default.plat_form = 2 Then Me._commandCollection(0).CommandText = "SELECT COD_SOC, COD_SERV AS COD_SRV, LIB_SERV AS LIB_SRV, COD_DEPT AS COD_DEP FROM SERVICE"
             Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
         End Sub
         

@@ -307,6 +307,40 @@ Public Class HrPlatformTests
     End Sub
 
     <Test>
+    Public Sub CedarReportPicksAServiceOfTheChosenDepartment()
+        OpenHrDatabase(2, Platform2Rows &
+            "INSERT INTO DEPARTEMENT(COD_SOC,COD_DEPT,LIB_DEPT) VALUES('C2','D2','Magasin');" &
+            "INSERT INTO SERVICE(COD_SOC,COD_SERV,LIB_SERV,COD_DEPT) VALUES('C2','SV2','Stock','D2');" &
+            "INSERT INTO SERVICE(COD_SOC,COD_SERV,LIB_SERV,COD_DEPT) VALUES('C2','SV3','Quai','D2');" &
+            "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PREN_PERS,SEXE,COD_DEPT,COD_SERV,ACTIVE) VALUES('C2','000035','AMRI','Nour','F','D2','SV2','A');" &
+            "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PREN_PERS,SEXE,COD_DEPT,COD_SERV,ACTIVE) VALUES('C2','000036','SAIDI','Anis','M','D2','SV3','A');" &
+            "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','08','05','05','02','24',34);" &
+            "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000035','09','00','05','02','24',35);" &
+            "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000036','09','10','05','02','24',36);")
+        Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "C2", "Cèdre")
+        Dim report = Forms.FrmPointagesBrutSolleRel
+        report.Show()
+        report.CmbDepartement.SelectedIndex = report.CmbDepartement.Items.IndexOf("Magasin")
+        report.DTP1.Value = New Date(2024, 2, 1)
+        report.DTP2.Value = New Date(2024, 2, 29)
+        report.PgtsRDB.Checked = True
+        report.CheckBox1.Checked = False
+        report.CheckBox2.Checked = False
+        report.CheckBox3.Checked = True
+        report.CheckBox4.Checked = False
+        Dim listed As String() = Nothing
+        WhenShown(Of FrmAddServiceOracle)(Sub(f)
+                                              listed = f.TblServicesDataGridView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
+                                              GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.TblServicesDataGridView, {EventArgs.Empty})
+                                          End Sub)
+        StartTests.Click(report.BtnService)
+        Assert.That(listed, [Is].EqualTo({"Stock", "Quai"}))
+        Assert.That(report.BtnService.Text, [Is].EqualTo("Stock"))
+        StartTests.Click(report.BtnSearch)
+        Assert.That(report.EnrollPntDataSet.Tables("TblPointBrut").Select("cod_soc='C2'").Select(Function(r) CStr(r("mat_pers"))), [Is].EqualTo({"000035"}))
+    End Sub
+
+    <Test>
     Public Sub PritenoCardLookupKeepsOracleRules()
         OpenHrDatabase(1, Platform1Rows &
             "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S1','000012','000903');" &

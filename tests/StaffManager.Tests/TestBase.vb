@@ -50,7 +50,7 @@ Public MustInherit Class TestBase
     <TearDown>
     Public Sub CloseWindows()
         ' The terminals' stand-ins keep polling their files while connected: they are disconnected first.
-        Dim menuField = GetType(MyProject.MyForms).GetField("m_MainMenu", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim menuField = GetType(MyProject.MyForms).GetField("m_MainMenu", BindingFlags.Instance Or BindingFlags.Public)
         Dim menu = If(menuField Is Nothing, Nothing, TryCast(menuField.GetValue(MyProject.Forms), MainMenu))
         If menu IsNot Nothing Then
             For n = 1 To 20
@@ -69,7 +69,7 @@ Public MustInherit Class TestBase
             End Try
         Next
         ' Mono leaves a form out of OpenForms once its window is rebuilt (tray): every default instance goes too.
-        For Each field In GetType(MyProject.MyForms).GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
+        For Each field In GetType(MyProject.MyForms).GetFields(BindingFlags.Instance Or BindingFlags.Public)
             Dim f = TryCast(field.GetValue(MyProject.Forms), Form)
             Try
                 If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Dispose()
