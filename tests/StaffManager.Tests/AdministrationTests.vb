@@ -51,17 +51,6 @@ Public Class AdministrationTests
         If Failure IsNot Nothing Then Assert.Fail(Failure.ToString())
     End Sub
 
-    Private Function LogIn(user As String, pass As String) As MainMenu
-        Dim frm = Forms.LoginForm
-        frm.Show()
-        WaitFor(Function() frm.CmbUsername.Items.Count > 0, 5)
-        frm.CmbUsername.Text = user
-        frm.PasswordTextBox.Text = pass
-        Click(frm.CmdOK)
-        Assert.That(WaitFor(Function() Forms.MainMenu.Visible, 10), "main window shown")
-        Return Forms.MainMenu
-    End Function
-
     Private Shared Function SavedParams() As String()
         Return File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SauveParam.log")).Split("|"c)
     End Function

@@ -88,13 +88,7 @@ Public Class AttendanceTests
 
     ''' <summary>Logs in as admin, as a user starts; the menus of platform 0 are then enabled (MainMenu_Load).</summary>
     Private Shared Function OpenMainMenu() As MainMenu
-        Dim login = Forms.LoginForm
-        login.Show()
-        WaitFor(Function() login.CmbUsername.Items.Count > 0, 5)
-        login.CmbUsername.Text = "admin"
-        login.PasswordTextBox.Text = "ADMIN"
-        StartTests.Click(login.CmdOK)
-        Assert.That(WaitFor(Function() Forms.MainMenu.Visible, 10), "main window shown")
+        LogIn("admin", "ADMIN")
         ' The data of these tests has no calendar for this year, so MainMenu_Shown asks first.
         WaitFor(Function() Messages.Any(Function(m) m.StartsWith("Calendrier manqué")), 5)
         Return Forms.MainMenu

@@ -7,19 +7,6 @@ Imports StaffManager.My
 Public Class ShellTests
     Inherits TestBase
 
-    ''' <summary>Logs in through the real LoginForm and waits for MainMenu.</summary>
-    Private Function LogIn(user As String, password As String) As MainMenu
-        Dim form = Forms.LoginForm
-        form.Show()
-        WaitFor(Function() form.CmbUsername.Items.Count > 0, 5)
-        form.CmbUsername.Text = user
-        form.PasswordTextBox.Text = password
-        StartTests.Click(form.CmdOK)
-        Assert.That(WaitFor(Function() Forms.MainMenu.Visible, 10), "main window shown")
-        Application.DoEvents()
-        Return Forms.MainMenu
-    End Function
-
     Private Shared Sub Raise(target As Object, method As String, e As EventArgs)
         Dim m = target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public,
                                            Nothing, {e.GetType()}, Nothing)

@@ -314,13 +314,7 @@ Public Class TerminalTests
         For i = 1 To 2
             Execute("insert into TblDevices values(?,?,?,?,?,?,?,?,?)", i, "Pointeuse " & i, "TFT", "127.0.0." & i, "4370", "255128000", "True", "True", "01")
         Next
-        Dim login = Forms.LoginForm
-        login.Show()
-        WaitFor(Function() login.CmbUsername.Items.Count > 0, 5)
-        login.CmbUsername.Text = "admin"
-        login.PasswordTextBox.Text = "admin"
-        StartTests.Click(login.CmdOK)
-        Dim mm = Forms.MainMenu
+        Dim mm = LogIn("admin", "admin")
         Assert.That(WaitFor(Function() mm.Visible AndAlso mm.lvLogs.Items.Count = 2 AndAlso Not mm.BackgroundWorker1.IsBusy AndAlso Not mm.BackgroundWorker2.IsBusy), "both logs listed")
         Assert.That({State(mm, 1), State(mm, 2)}, [Is].All.EqualTo("Connectée"))
         Assert.That(Messages.Where(Function(m) Not m.StartsWith("Calendrier")), [Is].Empty, "the start-up connections are silent")

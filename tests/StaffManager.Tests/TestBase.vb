@@ -47,6 +47,19 @@ Public MustInherit Class TestBase
         End If
     End Sub
 
+    ''' <summary>Logs in through the real LoginForm and waits for MainMenu.</summary>
+    Protected Shared Function LogIn(user As String, password As String) As MainMenu
+        Dim form = Forms.LoginForm
+        form.Show()
+        WaitFor(Function() form.CmbUsername.Items.Count > 0, 5)
+        form.CmbUsername.Text = user
+        form.PasswordTextBox.Text = password
+        StartTests.Click(form.CmdOK)
+        Assert.That(WaitFor(Function() Forms.MainMenu.Visible, 10), "main window shown")
+        Application.DoEvents()
+        Return Forms.MainMenu
+    End Function
+
     <TearDown>
     Public Sub CloseWindows()
         ' The terminals' stand-ins keep polling their files while connected: they are disconnected first.
