@@ -390,6 +390,8 @@ Public Class FrmSaveDevice
 #Region "AUTO CONNEXION"
 
     Private Sub AutoConnCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoConnCheckBox.CheckedChanged
+        AutoLogDataCheckBox.Enabled = AutoConnCheckBox.Checked
+        If AutoConnCheckBox.Checked = False Then AutoLogDataCheckBox.Checked = False
     End Sub
 
 #End Region

@@ -306,18 +306,62 @@ Public Class TerminalTests
         Assert.That(WaitFor(Function() CInt(Query("select count(*) from TblPointages where enroll_id='5' and num_point='13'")(0)) = 1, 5), "live punch written")
     End Sub
 
+    ''' <summary>Clicks the box as a user does: a greyed box stays as it is.</summary>
+    Private Shared Sub ClickBox(box As CheckBox)
+        If box.Enabled Then StartTests.Click(box)
+    End Sub
+
+    ''' <summary>The next FrmSaveDevice is filled by the action and saved (its question answered Yes).</summary>
+    Private Shared Sub SaveDevice(fill As Action(Of FrmSaveDevice))
+        AnswerYes()
+        WhenShown(Of FrmSaveDevice)(Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
+                                                                               fill(f)
+                                                                               StartTests.Click(f.CmdSave)
+                                                                           End Sub)))
+    End Sub
+
     <Test>
     Public Sub RowsMarkedSoConnectAndDownloadWhenAdminLogsIn()
         MySettings.Default.loading_enroll_read = Nothing
         Terminal(1, "LOG|5|1|0|2026-12-01 08:05:00|0")
         Terminal(2, "LOG|6|1|0|2026-12-01 09:00:00|0")
+        Dim devices = Forms.FrmDevice
+        devices.Show()
         For i = 1 To 2
-            Execute("insert into TblDevices values(?,?,?,?,?,?,?,?,?)", i, "Pointeuse " & i, "TFT", "127.0.0." & i, "4370", "255128000", "True", "True", "01")
+            Dim slot = i
+            SaveDevice(Sub(f)
+                           f.TxtNameDev.Text = "Pointeuse " & slot
+                           f.TxtIP.Text = "127.0.0." & slot
+                           ClickBox(f.AutoConnCheckBox)
+                           ClickBox(f.AutoLogDataCheckBox)
+                       End Sub)
+            devices.CmdAdd.PerformClick()
         Next
+        Assert.That(Query("select AUTO_CNX||'/'||AUTO_LOGDATA from TblDevices"), [Is].EqualTo({"True/True", "True/True"}))
+        devices.Close()
+        Messages.Clear()
         Dim mm = LogIn("admin", "admin")
         Assert.That(WaitFor(Function() mm.Visible AndAlso mm.lvLogs.Items.Count = 2 AndAlso Not mm.BackgroundWorker1.IsBusy AndAlso Not mm.BackgroundWorker2.IsBusy), "both logs listed")
         Assert.That({State(mm, 1), State(mm, 2)}, [Is].All.EqualTo("Connectée"))
         Assert.That(Messages.Where(Function(m) Not m.StartsWith("Calendrier")), [Is].Empty, "the start-up connections are silent")
         Assert.That(Query("select enroll_id||'/'||num_point from TblPointages order by heure"), [Is].EqualTo({"5/1", "6/2"}))
+    End Sub
+
+    <Test>
+    Public Sub UntickingTheConnectionGreysAndUnticksTheDownload()
+        Execute("insert into TblDevices values(?,?,?,?,?,?,?,?,?)", 1, "Pointeuse 1", "TFT", "127.0.0.1", "4370", "255128000", "True", "True", "01")
+        Dim devices = Forms.FrmDevice
+        devices.Show()
+        devices.TblDevicesDataGridView.CurrentCell = devices.TblDevicesDataGridView.Rows(0).Cells(1)
+        Dim shown = "", unticked = ""
+        SaveDevice(Sub(f)
+                       shown = f.AutoConnCheckBox.Checked & "/" & f.AutoLogDataCheckBox.Checked & "/" & f.AutoLogDataCheckBox.Enabled
+                       ClickBox(f.AutoConnCheckBox)
+                       unticked = f.AutoLogDataCheckBox.Checked & "/" & f.AutoLogDataCheckBox.Enabled
+                   End Sub)
+        devices.CmdEdit.PerformClick()
+        Assert.That(shown, [Is].EqualTo("True/True/True"), "Modifier shows both ticked")
+        Assert.That(unticked, [Is].EqualTo("False/False"))
+        Assert.That(Query("select AUTO_CNX||'/'||AUTO_LOGDATA from TblDevices"), [Is].EqualTo({"False/False"}))
     End Sub
 End Class
