@@ -1746,7 +1746,7 @@ Partial Class MainMenu
         'CMS
         '
         Me.CMS.BackColor = System.Drawing.SystemColors.Control
-        Me.CMS.BackgroundImage = My.Resources.Resources.cmsbackgrounwhite
+        ' No BackgroundImage (it was the plain white cmsbackgrounwhite): under Mono a ContextMenuStrip with one draws its items black.
         Me.CMS.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.CMS.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CMS.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SplitCMSConnect, Me.ToolStripSeparator5, Me.CMSGeneralLogData, Me.CMSGeneralLogDataDate, Me.CMSRecordCount, Me.CMSClearGLog, Me.ToolStripSeparator10, Me.CMSPersInfos, Me.CMSUploadPersInfos, Me.CMSGeneralLogDataFromUSB, Me.CMSGeneralLogDataFromMdb, Me.ToolStripSeparator12, Me.CMSClearAdminsPrivileges, Me.CMSSynchronizeTime, Me.ToolStripMenuItem13, Me.CmsDeviceInfos, Me.CMSPing})

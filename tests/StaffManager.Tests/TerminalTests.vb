@@ -125,6 +125,18 @@ Public Class TerminalTests
     End Sub
 
     <Test>
+    Public Sub EachTerminalsLinesAreDrawnInsideTheTileThatIsClickedForIt()
+        System.Windows.Forms.Application.EnableVisualStyles() ' as the program's start does; Mono lays a Tile view out as LargeIcon without it
+        Dim list = ShowMainMenu(2).ListDevicesConnection
+        For i = 0 To 1
+            Dim tile = list.GetItemRect(i)
+            Assert.That(tile.Contains(list.GetItemRect(i, ItemBoundsPortion.Label)), "lines of row " & i & " inside " & tile.ToString)
+            Assert.That(list.ClientRectangle.Contains(tile), "row " & i & " inside the list")
+        Next
+        Assert.That(list.GetItemRect(0).IntersectsWith(list.GetItemRect(1)), [Is].False)
+    End Sub
+
+    <Test>
     Public Sub DownloadAllClockInsListsThemWritesThemAndARepeatIsRefusedByTheKey()
         MySettings.Default.loading_enroll_read = Nothing
         Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe) values('01','0005','5','ALI BEN','Homme')")
