@@ -7,6 +7,9 @@ Public Class FrmManualPnt
         ' combo put on the binding's company first, so that SelectedValue is set.
         Me.TblPersonnelBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'" & " and activ_prv='Oui'"
         Me.TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
+        ' Under Mono a bound combo has no SelectedValue after a Fill though a person is shown, so it
+        ' is put on the binding's person, which Recherche and Ajouter read.
+        Me.CmbPersonnel.SelectedIndex = Me.TblPersonnelBindingSource.Position
         ' The default is "Totalité", meaning all sources.
         Me.CmbMouchard.SelectedIndex = 3
     End Sub

@@ -443,8 +443,10 @@ Public Class FrmPointagesBrutPriteno
         With ClassCon.ORACommand
             .Connection = ClassCon.SqlORA
             ' The code is looked up by department label. If several rows match, the last one wins.
-            ' If none match, Tag keeps its previous value.
-            .CommandText = "select COD_DEP from departement where COD_SOC='" & SqlText(CmbCompany.Tag) & "'" & _
+            ' If none match, Tag keeps its previous value. The company comes from LblCodSoc, as in
+            ' Read_Departement: under Mono CmbCompany.Tag still holds the earlier company when
+            ' LblCodSoc_TextChanged selects the first department of a newly chosen company.
+            .CommandText = "select COD_DEP from departement where COD_SOC='" & SqlText(LblCodSoc.Text) & "'" & _
                                 " and lib_dep ='" & Replace(CmbDepartement.Text, "'", "''") & "'"
         End With
         ClassCon.SQLReadORA = ClassCon.ORACommand.ExecuteReader

@@ -472,7 +472,10 @@ Public Class FrmPointagesBrutSolleRel
 
         With ORAcommand
             .Connection = sqlORA
-            .CommandText = "select COD_DEPT from departement where COD_SOC='" & Quote(CmbCompany.Tag) & "'" & " and lib_dept ='" & Replace(CmbDepartement.Text, "'", "''") & "'"
+            ' The company comes from LblCodSoc, as in Read_Departement: under Mono CmbCompany.Tag
+            ' still holds the earlier company (none while the form loads) when LblCodSoc_TextChanged
+            ' selects the first department.
+            .CommandText = "select COD_DEPT from departement where COD_SOC='" & Quote(LblCodSoc.Text) & "'" & " and lib_dept ='" & Replace(CmbDepartement.Text, "'", "''") & "'"
         End With
         SQLReadORA = ORAcommand.ExecuteReader
 

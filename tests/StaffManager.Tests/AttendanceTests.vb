@@ -324,7 +324,7 @@ Public Class AttendanceTests
         Punch("1", "05/02/2024", "17:00")
         Punch("2", "05/02/2024", "08:10")
         Dim company = "", all As New List(Of String), manual As String() = Nothing, edited As String() = Nothing
-        Dim left = -1
+        Dim left = -1, matricules As New List(Of String)
         WhenShownRun(Of FrmConnection)(
             Sub(c)
                 c.TxtPassword.Text = "secret"
@@ -335,16 +335,17 @@ Public Class AttendanceTests
         WhenShownRun(Of FrmManualPnt)(
             Sub(f)
                 company = f.CmbCompany.Text
-                SelectRow(f.CmbPersonnel, "mat_pers", "001")
                 f.DTP1.Value = New Date(2024, 2, 6)
                 f.DTP2.Value = New Date(2024, 2, 5)
                 StartTests.Click(f.BtnSearch)
                 f.DTP1.Value = New Date(2024, 2, 5)
                 f.DTP2.Value = New Date(2024, 2, 6)
-                For Each mat In {"002", "001"}
-                    SelectRow(f.CmbPersonnel, "mat_pers", mat)
+                For Each mat In {Nothing, "002"}
+                    ' ALI, shown as opened, then BEN picked from the list.
+                    If mat IsNot Nothing Then SelectRow(f.CmbPersonnel, "mat_pers", mat)
                     AnswerMessage("Êtes-vous sûr que vous voulez enregistrer", DialogResult.Yes)
                     WhenShown(Of FrmSaveManualPnt)(Sub(m)
+                                                       matricules.Add(m.LblMatPers.Text)
                                                        m.DTP1.Value = New Date(2024, 2, 6)
                                                        m.TxtTime1.Value = New Date(2024, 2, 6, 8, 20, 0)
                                                        ClickLater(m, m.CmdSave)
@@ -372,13 +373,14 @@ Public Class AttendanceTests
         Assert.That(Messages, Does.Contain("Verifier le mot de passe"))
         Assert.That(Messages, Does.Contain("Vérifier la date"))
         Assert.That(company, [Is].EqualTo("Societe Un"))
-        Assert.That(all, [Is].EqualTo({"2 2024036 A", "2 2024037 M", "1 2024036 A", "1 2024036 A", "1 2024037 M"}), "BEN's clock-ins, then ALI's")
-        Assert.That(manual, [Is].EqualTo({"1 2024037 M"}))
+        Assert.That(all, [Is].EqualTo({"1 2024036 A", "1 2024036 A", "1 2024037 M", "2 2024036 A", "2 2024037 M"}), "ALI's clock-ins, then BEN's")
+        Assert.That(matricules, [Is].EqualTo({"001", "002"}))
+        Assert.That(manual, [Is].EqualTo({"2 2024037 M"}))
         Assert.That(Messages, Does.Contain("Pointage ajouté avec succès"))
-        Assert.That(edited, [Is].EqualTo({"08:30", "08:20"}))
+        Assert.That(edited, [Is].EqualTo({"08:20", "08:30"}))
         Assert.That(Messages, Does.Contain("Pointage modifié avec succès"))
         Assert.That(left, [Is].EqualTo(0))
-        Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard=?", "S1", "M"), [Is].EqualTo({"2"}))
+        Assert.That(Query("select enroll_id from TblPointages where cod_soc=? and mouchard=?", "S1", "M"), [Is].EqualTo({"1"}))
         Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(4))
     End Sub
 End Class

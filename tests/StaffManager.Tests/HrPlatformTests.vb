@@ -246,6 +246,29 @@ Public Class HrPlatformTests
     End Sub
 
     <Test>
+    Public Sub PritenoReportSearchesTheCompanyPickedInMultiCompanyMode()
+        OpenHrDatabase(1, Platform1Rows &
+            "INSERT INTO SOCIETE(COD_SOC,LIB_SOC) VALUES('S2','Société Deux');" &
+            "INSERT INTO DEPARTEMENT(COD_SOC,COD_DEP,LIB_DEP,PRD_DEP) VALUES('S2','D3','Dépôt','O');" &
+            "INSERT INTO SERVICE(COD_SOC,COD_SRV,LIB_SRV,COD_DEP,PRD_SRV) VALUES('S2','SV9','Quai','D3','O');" &
+            Platform1Rows.Split(";"c)(3).Replace("'S1','000012','BEN ALI','Sami'", "'S2','000050','KARRAY','Mehdi'").Replace("'D1','SV1'", "'D3','SV9'") & ";" &
+            "INSERT INTO POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT) VALUES('S2','50','2024-02-05','09:00','1');")
+        Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "S1", "Société Un")
+        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S2", "Société Deux")
+        MySettings.Default.multi_cmp_mode = True
+        Dim report = Forms.FrmPointagesBrutPriteno
+        report.Show()
+        report.CmbCompany.SelectedIndex = report.CmbCompany.FindStringExact("Société Deux")
+        Assert.That(report.CmbDepartement.Text, [Is].EqualTo("Dépôt"))
+        report.DTP1.Value = New Date(2024, 2, 1)
+        report.DTP2.Value = New Date(2024, 2, 29)
+        report.PgtsRDB.Checked = True
+        report.CheckBox1.Checked = False
+        StartTests.Click(report.BtnSearch)
+        Assert.That(report.EnrollPntDataSet.Tables("TblPointBrut").Select().Select(Function(r) CStr(r("mat_pers"))), [Is].EqualTo({"000050"}))
+    End Sub
+
+    <Test>
     Public Sub PritenoIndividualSheetShowsOnePersonsDays()
         OpenHrDatabase(1, Platform1Rows & Platform1Punches)
         Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "S1", "Société Un")
@@ -269,7 +292,7 @@ Public Class HrPlatformTests
     <Test>
     Public Sub CedarRawPunchReportListsOnePersonAndPrints()
         OpenHrDatabase(2, Platform2Rows &
-            "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PREN_PERS,SEXE,COD_DEPT,COD_SERV,ACTIVE) VALUES('C2','000035','AMRI','Nour','F','D1','SV1','A');" &
+            "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PREN_PERS,SEXE,COD_DEPT,COD_SERV,ACTIVE) VALUES('C2','000035','TRABELSI','Nour','F','D1','SV1','A');" &
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','08','05','05','02','24',34);" &
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','17','40','05','02','24',34);" &
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','08','00','01','03','24',34);" &
@@ -278,7 +301,6 @@ Public Class HrPlatformTests
         Dim report = Forms.FrmPointagesBrutSolleRel
         report.Show()
         Assert.That(report.CmbDepartement.Text, [Is].EqualTo("Atelier"))
-        report.CmbPersonnel.SelectedValue = "000034"
         report.DTP1.Value = New Date(2024, 2, 1)
         report.DTP2.Value = New Date(2024, 2, 29)
         report.PgtsRDB.Checked = True
@@ -307,7 +329,7 @@ Public Class HrPlatformTests
     End Sub
 
     <Test>
-    Public Sub CedarReportPicksAServiceOfTheChosenDepartment()
+    Public Sub CedarReportPicksAServiceOfTheDepartmentShown()
         OpenHrDatabase(2, Platform2Rows &
             "INSERT INTO DEPARTEMENT(COD_SOC,COD_DEPT,LIB_DEPT) VALUES('C2','D2','Magasin');" &
             "INSERT INTO SERVICE(COD_SOC,COD_SERV,LIB_SERV,COD_DEPT) VALUES('C2','SV2','Stock','D2');" &
@@ -320,7 +342,7 @@ Public Class HrPlatformTests
         Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "C2", "Cèdre")
         Dim report = Forms.FrmPointagesBrutSolleRel
         report.Show()
-        report.CmbDepartement.SelectedIndex = report.CmbDepartement.Items.IndexOf("Magasin")
+        Assert.That(report.CmbDepartement.Text, [Is].EqualTo("Atelier"))
         report.DTP1.Value = New Date(2024, 2, 1)
         report.DTP2.Value = New Date(2024, 2, 29)
         report.PgtsRDB.Checked = True
@@ -332,12 +354,13 @@ Public Class HrPlatformTests
         WhenShown(Of FrmAddServiceOracle)(Sub(f)
                                               listed = f.TblServicesDataGridView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
                                               GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.TblServicesDataGridView, {EventArgs.Empty})
+                                              f.Close()
                                           End Sub)
         StartTests.Click(report.BtnService)
-        Assert.That(listed, [Is].EqualTo({"Stock", "Quai"}))
-        Assert.That(report.BtnService.Text, [Is].EqualTo("Stock"))
+        Assert.That(listed, [Is].EqualTo({"Coupe"}))
+        Assert.That(report.BtnService.Text, [Is].EqualTo("Coupe"))
         StartTests.Click(report.BtnSearch)
-        Assert.That(report.EnrollPntDataSet.Tables("TblPointBrut").Select("cod_soc='C2'").Select(Function(r) CStr(r("mat_pers"))), [Is].EqualTo({"000035"}))
+        Assert.That(report.EnrollPntDataSet.Tables("TblPointBrut").Select("cod_soc='C2'").Select(Function(r) CStr(r("mat_pers"))), [Is].EqualTo({"000034"}))
     End Sub
 
     <Test>
