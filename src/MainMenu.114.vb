@@ -14,7 +14,8 @@ Partial Public Class MainMenu
         Dim myLvwAdd As New ListView
         Try
             'Check the DB Connection ==> OK
-            If sqlconMdb.State = ConnectionState.Closed Then EstablishConnection_Mdb()
+            If sqlconMdb.State <> ConnectionState.Closed Then sqlconMdb.Close()
+            EstablishConnection_Mdb()
             Dim sDater1 As Date = FrmImportFromMdb.sDate1
             Dim sDater2 As Date = FrmImportFromMdb.sDate2
             Dim sDay As Date = sDater1
@@ -68,7 +69,9 @@ Partial Public Class MainMenu
 
         Dim iRow As Integer = 0
         If myLvwAdd.Items.Count <> 0 Then
-            NotifyIcon1.ShowBalloonTip(100, "Information", "Le nombre des lignes de pointages dans la base de données est " & myLvwAdd.Items.Count, ToolTipIcon.Info)
+            ' On the UI thread: under Mono a balloon shown from the worker is never painted nor closed,
+            ' and the next import can crash the program.
+            Invoke(New Action(Sub() NotifyIcon1.ShowBalloonTip(100, "Information", "Le nombre des lignes de pointages dans la base de données est " & myLvwAdd.Items.Count, ToolTipIcon.Info)))
 
 
             ' The lookups in this loop are outside any Try. A failing query ends DoWork, so the

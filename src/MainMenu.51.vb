@@ -128,17 +128,6 @@ Partial Public Class MainMenu
                     End If
                 End If
 
-                ' The list and the labels belong to the UI thread: the line is listed and written
-                ' there, and the cancel link is answered between two lines.
-                Invoke(New Action(Sub()
-                With lvLogs
-                    ' Company column takes the code from the file, or the one found by card number
-                    ' when the file leaves it empty.
-                    If strSplit(0).ToString = "" Then .Items.Add(cod_sc) Else .Items.Add(strSplit(0))
-                    ' The sub-item order here is fixed, and the inserts read it by index. 0
-                    ' company, 1 matricule, 2 enroll id, 3 name, 4 service, 5 date, 6 time, 7
-                    ' clock point, 8 COD_REG (platform 2; also the status cell).
-                    With .Items.Item(.Items.Count - 1).SubItems
                         If My.Settings.plat_form = 0 Then
                             With ClassCon.mycommand
                                 .Connection = ClassCon.sqlcon
@@ -189,6 +178,18 @@ Partial Public Class MainMenu
                             ClassCon.SQLReadORA.Close()
                         End If
 
+                ' The list and the labels belong to the UI thread: only their changes go there; the
+                ' lookups above and the insert below stay on the worker (Mono's UI thread, given each
+                ' line's whole work, painted nothing, the cancel's question included).
+                Invoke(New Action(Sub()
+                With lvLogs
+                    ' Company column takes the code from the file, or the one found by card number
+                    ' when the file leaves it empty.
+                    If strSplit(0).ToString = "" Then .Items.Add(cod_sc) Else .Items.Add(strSplit(0))
+                    ' The sub-item order here is fixed, and the inserts read it by index. 0
+                    ' company, 1 matricule, 2 enroll id, 3 name, 4 service, 5 date, 6 time, 7
+                    ' clock point, 8 COD_REG (platform 2; also the status cell).
+                    With .Items.Item(.Items.Count - 1).SubItems
                         '----------------------------------------------------------------------------------
                         If My.Settings.plat_form = 0 Then
                             .Add(mat_sc)
@@ -232,10 +233,11 @@ Partial Public Class MainMenu
                         End If
                     End With
                 End With
+                Me.LblWriteCount.Text = (Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).Index + 1).ToString + "/" + x.ToString + " ligne(s)"
+                End Sub))
 
                 '----------------------------------------------------------
                 Try
-                    Me.LblWriteCount.Text = (Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).Index + 1).ToString + "/" + x.ToString + " ligne(s)"
                     If My.Settings.plat_form = 0 Then
                         ' The date text is parsed with the current culture. A value it cannot
                         ' parse throws here and the line is counted as failed.
@@ -248,18 +250,22 @@ Partial Public Class MainMenu
                             .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" + "values('" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(0).Text) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(2).Text) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(5).Text) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(6).Text) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(7).Text) + "','" + CStr(Cod_Journee) + "','I')"
                             .ExecuteNonQuery()
                         End With
+                        Invoke(New Action(Sub()
                         Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(8).BackColor = Color.DarkSeaGreen
                         StrWrite = StrWrite + 1
                         Me.LblOnPnt.Text = (StrWrite).ToString + " ligne(s)"
+                        End Sub))
                     ElseIf My.Settings.plat_form = 1 Then
                         With ClassCon.ORAcommand
                             .Connection = ClassCon.sqlORA
                             .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)" + "values('" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(0).Text) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(2).Text) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(5).Text) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(6).Text) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(7).Text) + "','0','0')"
                             .ExecuteNonQuery()
                         End With
+                        Invoke(New Action(Sub()
                         Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(8).BackColor = Color.DarkSeaGreen
                         StrWrite = StrWrite + 1
                         Me.LblOnPnt.Text = (StrWrite).ToString + " ligne(s)"
+                        End Sub))
 
                     ElseIf My.Settings.plat_form = 2 Then
                         With ClassCon.ORAcommand
@@ -271,9 +277,11 @@ Partial Public Class MainMenu
                             .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)" + "values('" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(0).Text) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(1).Text) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(6).Text.ToString.Substring(0, 2)) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(6).Text.ToString.Substring(3, 2)) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(5).Text.ToString.Substring(0, 2)) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(5).Text.ToString.Substring(3, 2)) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(5).Text.ToString.Substring(8, 2)) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(2).Text) + "','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(7).Text) + "','','" + SqlQuote(Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(8).Text) + "','I','','M')"
                             .ExecuteNonQuery()
                         End With
+                        Invoke(New Action(Sub()
                         Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(8).BackColor = Color.DarkSeaGreen
                         StrWrite = StrWrite + 1
                         Me.LblOnPnt.Text = (StrWrite).ToString + " ligne(s)"
+                        End Sub))
                     End If
 
                 Catch ex As Exception
@@ -287,11 +295,15 @@ Partial Public Class MainMenu
                         StrWriteFile.Close()
                     End If
                     ' Status cell colours: green for a written line, salmon for a failed one.
+                    Invoke(New Action(Sub()
                     Me.lvLogs.Items.Item(Me.lvLogs.Items.Count - 1).SubItems(8).BackColor = Color.Salmon
                     ErrCount = ErrCount + 1
                     Me.LblOffPnt.Text = (ErrCount).ToString + " ligne(s)"
+                    End Sub))
                 End Try
-                End Sub))
+                ' Mono paints only when the UI thread finds no message waiting: the worker leaves it
+                ' a moment between two lines, so the counters and the cancel's question are drawn.
+                Threading.Thread.Sleep(1)
             Next
         End If
 

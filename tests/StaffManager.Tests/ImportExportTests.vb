@@ -163,6 +163,26 @@ Public Class ImportExportTests
     End Sub
 
     <Test>
+    Public Sub ASecondMdbChosenInTheSameSessionIsRead()
+        Dim first = Path.Combine(Folder, "first.mdb"), second = Path.Combine(Folder, "second.mdb")
+        MakeAttendanceMdb(first, New Date(2024, 2, 5, 8, 0, 0))
+        MakeAttendanceMdb(second, New Date(2024, 2, 5, 12, 0, 0), New Date(2024, 2, 5, 17, 0, 0))
+        Dim main = MainWithTerminal()
+        For Each mdb In {first, second}
+            WhenShown(Of FrmImportFromMdb)(Sub(f)
+                                               f.TxtFilename.Text = mdb
+                                               f.DTP1.Value = New Date(2024, 2, 5)
+                                               f.DTP2.Value = New Date(2024, 2, 5)
+                                               StartTests.Click(f.BtnValider)
+                                           End Sub)
+            main.CMSGeneralLogDataFromMdb.PerformClick()
+            Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.BackgroundWorkerImportMdb.IsBusy), "import done")
+        Next
+        Assert.That(Query("select count(*) from TblPointages where mouchard='A'")(0), [Is].EqualTo(3), "the second file's two rows arrive")
+        Assert.That(Messages, [Is].Empty)
+    End Sub
+
+    <Test>
     Public Sub AnMdbImportNeedsAnExistingFile()
         Dim main = MainWithTerminal()
         MySettings.Default.str_mdb_att = ""
@@ -202,7 +222,13 @@ Public Class ImportExportTests
         AddHandler main.LblReadCount.TextChanged, Sub() If main.LblReadCount.Text = "21 ligne(s)" Then main.BeginInvoke(New Action(Sub() ClickLink(main.LinkCancelAsync)))
         WhenShown(Of FrmImport)(Sub(f) f.BeginInvoke(New Action(Sub() StartTests.Click(f.BtnValider))))
         AnswerYes()
-        AnswerYes()
+        ' The question is answered once it is drawn, as the user reads it: it must be drawn while the import runs.
+        WhenShown(Function(f)
+                      If f.GetType().Name <> "MessageBoxForm" Then Return False
+                      AddHandler f.Paint, Sub() f.DialogResult = DialogResult.Yes
+                      f.Invalidate()
+                      Return True
+                  End Function)
         main.ImporterToolStripMenuItem.PerformClick()
         Assert.That(WaitFor(Function() Not main.ImportFromFileBackgroundWorker.IsBusy), "import stopped")
         Assert.That(Messages.Last(), [Is].EqualTo("Êtes-vous sûr que vous voulez annuler l'opération ?"))
