@@ -18,8 +18,10 @@ for fixture in $fixtures; do
   # windows from worker threads) is run once more; a failed assertion is not.
   for try in 1 2; do
     out=$(mktemp -d)
-    # Settings (Mono keeps user.config under XDG_DATA_HOME) live in this run's own folder.
-    XDG_DATA_HOME="$out/data" XDG_CONFIG_HOME="$out/config" DISPLAY=$display timeout 300 \
+    # Settings (Mono keeps user.config under XDG_DATA_HOME) live in this run's own folder, and so does the
+    # home whose Desktop Mono's file dialogs open first (they stop on a message when it is missing).
+    mkdir -p "$out/home/Desktop"
+    HOME="$out/home" XDG_DATA_HOME="$out/data" XDG_CONFIG_HOME="$out/config" DISPLAY=$display timeout 300 \
       mono "$runner" "$dll" --noheader --inprocess --work="$out" --where "class == StaffManager.$fixture" "$@"
     # The runner writes TestResult.xml as it starts: only one with the counts is a result.
     grep -q ' passed=' "$out/TestResult.xml" 2>/dev/null && break
