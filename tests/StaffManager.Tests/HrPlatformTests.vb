@@ -289,6 +289,18 @@ Public Class HrPlatformTests
         Assert.That(shown, [Is].EqualTo({" 08:05 17:40", " 07:58"}))
     End Sub
 
+    ''' <summary>Platform 2's detailed report opened for company C2 on February 2024's clock-ins, its department as shown.</summary>
+    Private Shared Function OpenCedarReport() As FrmPointagesBrutSolleRel
+        Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "C2", "Cèdre")
+        Dim report = Forms.FrmPointagesBrutSolleRel
+        report.Show()
+        Assert.That(report.CmbDepartement.Text, [Is].EqualTo("Atelier"))
+        report.DTP1.Value = New Date(2024, 2, 1)
+        report.DTP2.Value = New Date(2024, 2, 29)
+        report.PgtsRDB.Checked = True
+        Return report
+    End Function
+
     <Test>
     Public Sub CedarRawPunchReportListsOnePersonAndPrints()
         OpenHrDatabase(2, Platform2Rows &
@@ -297,13 +309,7 @@ Public Class HrPlatformTests
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','17','40','05','02','24',34);" &
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','08','00','01','03','24',34);" &
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000035','09','00','05','02','24',35);")
-        Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "C2", "Cèdre")
-        Dim report = Forms.FrmPointagesBrutSolleRel
-        report.Show()
-        Assert.That(report.CmbDepartement.Text, [Is].EqualTo("Atelier"))
-        report.DTP1.Value = New Date(2024, 2, 1)
-        report.DTP2.Value = New Date(2024, 2, 29)
-        report.PgtsRDB.Checked = True
+        Dim report = OpenCedarReport()
         report.CheckBox3.Checked = False
         report.CheckBox4.Checked = False
         StartTests.Click(report.BtnSearch)
@@ -339,13 +345,7 @@ Public Class HrPlatformTests
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000034','08','05','05','02','24',34);" &
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000035','09','00','05','02','24',35);" &
             "INSERT INTO POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE) VALUES('C2','000036','09','10','05','02','24',36);")
-        Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "C2", "Cèdre")
-        Dim report = Forms.FrmPointagesBrutSolleRel
-        report.Show()
-        Assert.That(report.CmbDepartement.Text, [Is].EqualTo("Atelier"))
-        report.DTP1.Value = New Date(2024, 2, 1)
-        report.DTP2.Value = New Date(2024, 2, 29)
-        report.PgtsRDB.Checked = True
+        Dim report = OpenCedarReport()
         report.CheckBox1.Checked = False
         report.CheckBox2.Checked = False
         report.CheckBox3.Checked = True
