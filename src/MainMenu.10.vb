@@ -15,6 +15,9 @@ Partial Public Class MainMenu
     ''' writes every listed row of that terminal to the attendance table.
     ''' </summary>
     Private Sub BackgroundWorker2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker2_DoWork), sender, e) : Exit Sub
 
         Dim bgWorker As New System.ComponentModel.BackgroundWorker
         Call BackgroundProcessLogicMethod(bgWorker)

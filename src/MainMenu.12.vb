@@ -5,6 +5,9 @@ Partial Public Class MainMenu
   Inherits Form
 
   Private Sub BackgroundWorker3_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
+    ' The whole download on the window's thread: under Mono the list, labels and images touched
+    ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+    If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker3_DoWork), sender, e) : Exit Sub
     '-----------------------------------------------
     Dim Idwepwd As Integer
     ' Counts rows of this device sent to insert. It is incremented before the attempt, so failed

@@ -2,6 +2,9 @@ Partial Public Class MainMenu
     Inherits System.Windows.Forms.Form
 
     Private Sub BackgroundWorker4_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker4_DoWork), sender, e) : Exit Sub
         Dim rBackgroundWorker = New System.ComponentModel.BackgroundWorker()
         BackgroundProcessLogicMethod(rBackgroundWorker)
 

@@ -11,6 +11,9 @@ Partial Public Class MainMenu
     ''' then this machine's rows are written to the attendance table and coloured by result.
     ''' </summary>
     Private Sub BackgroundWorker6_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker6.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker6_DoWork), sender, e) : Exit Sub
         Dim sEnrollNumber As String
         Dim idwErrorCode, idwTMachineNumber, idwEnrollNumber, idwEMachineNumber As Integer
         Dim idwVerifyMode, idwInOutMode As Integer

@@ -6,6 +6,9 @@ Partial Public Class MainMenu
 
 
     Private Sub BackgroundWorker7_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker7.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker7_DoWork), sender, e) : Exit Sub
         Dim idwErrorCode, ivWorkCod, CountWrite As Integer
         Dim worker As BackgroundWorker = New BackgroundWorker
         BackgroundProcessLogicMethod(worker)

@@ -7,6 +7,9 @@ Partial Public Class MainMenu
 #Region " Traitement Des Données En Arrière-plan "
 
     Private Sub BackgroundWorker8_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker8.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker8_DoWork), sender, e) : Exit Sub
 
         Dim bwr As BackgroundWorker = New BackgroundWorker
         BackgroundProcessLogicMethod(bwr)

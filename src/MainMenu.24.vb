@@ -14,6 +14,9 @@ Partial Public Class MainMenu
     ''' this terminal's rows and colours each row by outcome.
     ''' </summary>
     Private Sub BackgroundWorker9_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker9.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker9_DoWork), sender, e) : Exit Sub
         Dim bgw As New BackgroundWorker
         BackgroundProcessLogicMethod(bgw)
 

@@ -28,6 +28,9 @@ Partial Public Class MainMenu
     ''' the two Oracle layouts.
     ''' </summary>
     Private Sub BackgroundWorker10_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker10.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker10_DoWork), sender, e) : Exit Sub
         Dim f As New BackgroundWorker
         BackgroundProcessLogicMethod(f)
 

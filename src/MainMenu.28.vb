@@ -19,6 +19,9 @@ Partial Public Class MainMenu
     Inherits System.Windows.Forms.Form
 
     Private Sub BackgroundWorker11_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker11.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker11_DoWork), sender, e) : Exit Sub
         Dim WC As New System.ComponentModel.BackgroundWorker
         Call BackgroundProcessLogicMethod(WC)
 

@@ -12,6 +12,9 @@ Partial Public Class MainMenu
 Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                               ByVal e As System.ComponentModel.DoWorkEventArgs) _
  Handles BackgroundWorker12.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker12_DoWork), sender, e) : Exit Sub
         Dim BackgroundWorker3 As New BackgroundWorker
         Call BackgroundProcessLogicMethod(BackgroundWorker3)
 

@@ -10,6 +10,9 @@ Partial Public Class MainMenu
     ''' the layout chosen by plat_form (0, 1 or 2).
     ''' </summary>
     Private Sub BackgroundWorker13_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker13.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker13_DoWork), sender, e) : Exit Sub
         Dim BackgroundWorker As New BackgroundWorker
         'Démarrage de backgroundworker asynchone
         BackgroundProcessLogicMethod(BackgroundWorker)

@@ -21,6 +21,9 @@ Partial Public Class MainMenu
     ''' device's rows to the database chosen by plat_form.
     ''' </summary>
     Private Sub BackgroundWorker14_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker14.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker14_DoWork), sender, e) : Exit Sub
         Dim worker As BackgroundWorker = New BackgroundWorker()
         BackgroundProcessLogicMethod(worker)
         Dim recordcount As Integer = 0

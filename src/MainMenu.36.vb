@@ -5,6 +5,9 @@ Partial Public Class MainMenu
 
 
     Private Sub BackgroundWorker15_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker15.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker15_DoWork), sender, e) : Exit Sub
         Dim BackgroundWorker15 As New System.ComponentModel.BackgroundWorker
         BackgroundProcessLogicMethod(BackgroundWorker15)
         Dim iLastError, iYear As Integer

@@ -10,6 +10,9 @@ Partial Public Class MainMenu
     ''' worker's DoWork handler.
     ''' </summary>
     Private Sub BackgroundWorker16_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker16.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker16_DoWork), sender, e) : Exit Sub
         Dim BW3 As New BackgroundWorker
 
         BackgroundProcessLogicMethod(BW3)

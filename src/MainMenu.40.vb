@@ -21,6 +21,9 @@ Partial Public Class MainMenu
 #Region " Lecture Buffer Mode Off Pointeuse "
 
     Private Sub BackgroundWorker17_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker17.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker17_DoWork), sender, e) : Exit Sub
         ' bgw is a fresh worker, not the sender that raised this event.
         Dim bgw As New System.ComponentModel.BackgroundWorker
 

@@ -5,6 +5,9 @@ Partial Public Class MainMenu
 
     Private Sub BackgroundWorker18_DoWork(ByVal sender As Object, _
         ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker18.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker18_DoWork), sender, e) : Exit Sub
         '~~~~~~~~~~~~~~~~
         Dim bkgCheckDevices As New BackgroundWorker
         Call BackgroundProcessLogicMethod(bkgCheckDevices)

@@ -13,6 +13,9 @@ Partial Public Class MainMenu
     Inherits Form
 
     Private Sub BackgroundWorker19_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker19.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker19_DoWork), sender, e) : Exit Sub
         Dim backGrounder As New System.ComponentModel.BackgroundWorker
         BackgroundProcessLogicMethod(backGrounder)
 

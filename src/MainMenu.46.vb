@@ -20,6 +20,9 @@ Partial Public Class MainMenu
     ''' inserts that device's rows and colours each status cell.
     ''' </summary>
     Private Sub BackgroundWorker20_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker20.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker20_DoWork), sender, e) : Exit Sub
 
         Dim BackGw As New BackgroundWorker : BackgroundProcessLogicMethod(BackGw)
         Dim n_Count As Integer = 0

@@ -12,6 +12,9 @@ Partial Public Class MainMenu
     ''' table chosen by plat_form and coloured by outcome.
     ''' </summary>
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+        ' The whole download on the window's thread: under Mono the list, labels and images touched
+        ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker1_DoWork), sender, e) : Exit Sub
         Dim bwAsync As New BackgroundWorker()
         BackgroundProcessLogicMethod(bwAsync)
         Dim sPassword As String

@@ -335,8 +335,14 @@ Public Class TerminalTests
     <Test>
     Public Sub RowsMarkedSoConnectAndDownloadWhenAdminLogsIn()
         MySettings.Default.loading_enroll_read = Nothing
-        Terminal(1, "LOG|5|1|0|2026-12-01 08:05:00|0")
-        Terminal(2, "LOG|6|1|0|2026-12-01 09:00:00|0")
+        ' A few hundred records each, of ten known people, one a minute: Mono's faults show only then.
+        For i = 1 To 10
+            Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe) values(?,?,?,?,?)", "01", i.ToString("0000"), i.ToString(), "PERS " & i, "Homme")
+        Next
+        For t = 1 To 2
+            Dim day = New Date(2026, 12, t)
+            Terminal(t, Enumerable.Range(0, 300).Select(Function(i) "LOG|" & (1 + i Mod 10) & "|1|0|" & day.AddMinutes(i).ToString("yyyy-MM-dd HH:mm:ss") & "|0").ToArray())
+        Next
         Dim devices = Forms.FrmDevice
         devices.Show()
         For i = 1 To 2
@@ -353,10 +359,13 @@ Public Class TerminalTests
         devices.Close()
         Messages.Clear()
         Dim mm = LogIn("admin", "admin")
-        Assert.That(WaitFor(Function() mm.Visible AndAlso mm.lvLogs.Items.Count = 2 AndAlso Not mm.BackgroundWorker1.IsBusy AndAlso Not mm.BackgroundWorker2.IsBusy), "both logs listed")
+        Assert.That(WaitFor(Function() mm.Visible AndAlso mm.lvLogs.Items.Count = 600 AndAlso Not mm.BackgroundWorker1.IsBusy AndAlso Not mm.BackgroundWorker2.IsBusy, 60), "both logs listed")
         Assert.That({State(mm, 1), State(mm, 2)}, [Is].All.EqualTo("Connectée"))
         Assert.That(Messages.Where(Function(m) Not m.StartsWith("Calendrier")), [Is].Empty, "the start-up connections are silent")
-        Assert.That(Query("select enroll_id||'/'||num_point from TblPointages order by heure"), [Is].EqualTo({"5/1", "6/2"}))
+        Assert.That(Query("select num_point||'/'||count(*) from TblPointages group by num_point order by num_point"), [Is].EqualTo({"1/300", "2/300"}))
+        Dim rows = mm.lvLogs.Items.Cast(Of ListViewItem).ToList()
+        Assert.That(rows.Select(Function(r) r.SubItems(3).Text), [Is].All.StartsWith("PERS "))
+        Assert.That(rows.Select(Function(r) r.SubItems(8).BackColor), [Is].All.EqualTo(Color.DarkSeaGreen))
     End Sub
 
     <Test>
