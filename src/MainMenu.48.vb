@@ -17,7 +17,9 @@ Partial Public Class MainMenu
         If osVer.Major >= 6 And osVer.Minor >= 1 Then
             ListDevicesConnection.View = View.Tile
             ' Mono draws a line for every column in a tile, centred on it: the tile holds them all (line height + 2 apart), else they spill above it and the tiles overlap.
-            ListDevicesConnection.TileSize = New Size(ListDevicesConnection.ClientSize.Width, ListDevicesConnection.Columns.Count * (TextRenderer.MeasureText("A", ListDevicesConnection.Font).Height + 2))
+            ' Only about three such tiles fit: the list scrolls, and the tile leaves room for its vertical bar (else Mono shows a horizontal one too).
+            ListDevicesConnection.Scrollable = True
+            ListDevicesConnection.TileSize = New Size(ListDevicesConnection.ClientSize.Width - SystemInformation.VerticalScrollBarWidth, ListDevicesConnection.Columns.Count * (TextRenderer.MeasureText("A", ListDevicesConnection.Font).Height + 2))
         Else
             ListDevicesConnection.View = View.LargeIcon
         End If

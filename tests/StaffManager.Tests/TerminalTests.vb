@@ -127,13 +127,15 @@ Public Class TerminalTests
     <Test>
     Public Sub EachTerminalsLinesAreDrawnInsideTheTileThatIsClickedForIt()
         System.Windows.Forms.Application.EnableVisualStyles() ' as the program's start does; Mono lays a Tile view out as LargeIcon without it
-        Dim list = ShowMainMenu(2).ListDevicesConnection
-        For i = 0 To 1
+        Dim list = ShowMainMenu(5).ListDevicesConnection
+        For i = 0 To 4 ' only about three tiles fit: the list scrolls to each
+            list.EnsureVisible(i)
             Dim tile = list.GetItemRect(i)
             Assert.That(tile.Contains(list.GetItemRect(i, ItemBoundsPortion.Label)), "lines of row " & i & " inside " & tile.ToString)
             Assert.That(list.ClientRectangle.Contains(tile), "row " & i & " inside the list")
         Next
         Assert.That(list.GetItemRect(0).IntersectsWith(list.GetItemRect(1)), [Is].False)
+        Assert.That(CType(GetType(ListView).GetField("h_scroll", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(list), ScrollBar).Visible, [Is].False, "no horizontal scroll bar")
     End Sub
 
     <Test>
