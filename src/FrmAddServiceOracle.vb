@@ -6,15 +6,15 @@ Public Class FrmAddServiceOracle
             ' The caller is found by which form is visible, checked in the same order as in the
             ' double-click handler, with the personnel record form as the fallback. The department
             ' code goes in unquoted (quoted for the HR report forms, whose codes may hold letters),
-            ' so the combo's Tag must hold a value or the filter expression is invalid. Only the
-            ' report filter takes the company from its own combo.
+            ' so the combo's Tag must hold a value or the filter expression is invalid. The report
+            ' filter and the HR report forms take the company from their own combo.
             SERVICEBindingSource.Filter = "cod_dep = " & FrmFilterRptPersonnel.CmbDepartement.Tag & " and cod_soc='" & FrmFilterRptPersonnel.CmbCompany.Tag & "'"
         ElseIf FrmPointagesBrut.Visible = True Then
             SERVICEBindingSource.Filter = "cod_dep = " & FrmPointagesBrut.CmbDepartement.Tag & " and cod_soc='" & MainMenu.LblCompany.Tag & "'"
         ElseIf My.Settings.plat_form = 2 AndAlso FrmPointagesBrutSolleRel.Visible = True Then
             SERVICEBindingSource.Filter = "cod_dep = '" & FrmPointagesBrutSolleRel.CmbDepartement.Tag & "' and cod_soc='" & FrmPointagesBrutSolleRel.CmbCompany.Tag & "'"
         ElseIf FrmPointagesBrutPriteno.Visible = True Then
-            SERVICEBindingSource.Filter = "cod_dep = '" & FrmPointagesBrutPriteno.CmbDepartement.Tag & "' and cod_soc='" & MainMenu.LblCompany.Tag & "'"
+            SERVICEBindingSource.Filter = "cod_dep = '" & FrmPointagesBrutPriteno.CmbDepartement.Tag & "' and cod_soc='" & FrmPointagesBrutPriteno.CmbCompany.Tag & "'"
         Else
             SERVICEBindingSource.Filter = "cod_dep = " & FrmSavePersonnel.CmbDepartement.Tag & " and cod_soc='" & MainMenu.LblCompany.Tag & "'"
         End If

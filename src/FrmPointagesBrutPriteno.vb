@@ -512,8 +512,9 @@ Public Class FrmPointagesBrutPriteno
         With ClassCon.ORACommand
             .Connection = ClassCon.SqlORA
             ' The name must be built exactly as in Read_Personnel to match. With homonyms the last
-            ' matricule read wins, and with no match Tag keeps the previous employee.
-            .CommandText = "select mat_pers from personnel where COD_SOC='" & SqlText(CmbCompany.Tag) & "'" & _
+            ' matricule read wins, and with no match Tag keeps the previous employee. The company comes
+            ' from LblCodSoc, as in Read_Personnel: under Mono CmbCompany.Tag still holds the earlier one.
+            .CommandText = "select mat_pers from personnel where COD_SOC='" & SqlText(LblCodSoc.Text) & "'" & _
                                 " and NOM_PERS||' '||PRN_PERS ='" & Replace(CmbPersonnel.Text, "'", "''") & "'" & _
                                 " and ACTIVE='O'"
         End With
@@ -548,6 +549,8 @@ Public Class FrmPointagesBrutPriteno
         ' Fills the company list first because the department and staff readers take the company
         ' code from LblCodSoc.
         Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
+        ' Under Mono a bound DropDownList stays blank after a Fill, so it is put on the binding's company.
+        Me.CmbCompany.SelectedIndex = Me.TblSocieteBindingSource.Position
         Read_Departement()
         Read_Personnel()
         ' Selecting the first item raises SelectedIndexChanged, which loads the department code

@@ -572,6 +572,8 @@ Public Class FrmPointagesBrutSolleRel
         ' Filling the companies sets LblCodSoc through its binding, and that loads the department
         ' and personnel lists.
         Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
+        ' Under Mono a bound DropDownList stays blank after a Fill, so it is put on the binding's company.
+        Me.CmbCompany.SelectedIndex = Me.TblSocieteBindingSource.Position
 
         If CmbDepartement.Items.Count <> 0 Then
             CmbDepartement.SelectedIndex = 0

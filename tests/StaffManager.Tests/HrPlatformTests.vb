@@ -251,21 +251,34 @@ Public Class HrPlatformTests
             "INSERT INTO SOCIETE(COD_SOC,LIB_SOC) VALUES('S2','Société Deux');" &
             "INSERT INTO DEPARTEMENT(COD_SOC,COD_DEP,LIB_DEP,PRD_DEP) VALUES('S2','D3','Dépôt','O');" &
             "INSERT INTO SERVICE(COD_SOC,COD_SRV,LIB_SRV,COD_DEP,PRD_SRV) VALUES('S2','SV9','Quai','D3','O');" &
+            "INSERT INTO SERVICE(COD_SOC,COD_SRV,LIB_SRV,COD_DEP,PRD_SRV) VALUES('S2','SV8','Tri','D3','O');" &
             Platform1Rows.Split(";"c)(3).Replace("'S1','000012','BEN ALI','Sami'", "'S2','000050','KARRAY','Mehdi'").Replace("'D1','SV1'", "'D3','SV9'") & ";" &
-            "INSERT INTO POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT) VALUES('S2','50','2024-02-05','09:00','1');")
+            Platform1Rows.Split(";"c)(3).Replace("'S1','000012','BEN ALI','Sami'", "'S2','000051','MASMOUDI','Rim'").Replace("'D1','SV1'", "'D3','SV9'") & ";" &
+            "INSERT INTO POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT) VALUES('S2','50','2024-02-05','09:00','1');" &
+            "INSERT INTO POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT) VALUES('S2','51','2024-02-05','09:05','1');")
         Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "S1", "Société Un")
         Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S2", "Société Deux")
         MySettings.Default.multi_cmp_mode = True
         Dim report = Forms.FrmPointagesBrutPriteno
         report.Show()
+        Assert.That(report.CmbCompany.Text, [Is].EqualTo("Société Un"), "the company shown as opened")
         report.CmbCompany.SelectedIndex = report.CmbCompany.FindStringExact("Société Deux")
         Assert.That(report.CmbDepartement.Text, [Is].EqualTo("Dépôt"))
+        Assert.That(report.CmbPersonnel.Text, [Is].EqualTo("KARRAY Mehdi"))
         report.DTP1.Value = New Date(2024, 2, 1)
         report.DTP2.Value = New Date(2024, 2, 29)
         report.PgtsRDB.Checked = True
         report.CheckBox1.Checked = False
+        report.CheckBox3.Checked = False
         StartTests.Click(report.BtnSearch)
         Assert.That(report.EnrollPntDataSet.Tables("TblPointBrut").Select().Select(Function(r) CStr(r("mat_pers"))), [Is].EqualTo({"000050"}))
+        Dim listed As String() = Nothing
+        WhenShown(Of FrmAddServiceOracle)(Sub(f)
+                                              listed = f.TblServicesDataGridView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
+                                              f.Close()
+                                          End Sub)
+        StartTests.Click(report.BtnService)
+        Assert.That(listed, [Is].EquivalentTo({"Quai", "Tri"}))
     End Sub
 
     <Test>
@@ -289,11 +302,14 @@ Public Class HrPlatformTests
         Assert.That(shown, [Is].EqualTo({" 08:05 17:40", " 07:58"}))
     End Sub
 
-    ''' <summary>Platform 2's detailed report opened for company C2 on February 2024's clock-ins, its department as shown.</summary>
+    ''' <summary>Platform 2's detailed report opened for company C2 (the first of two, multi-company mode) on February 2024's clock-ins, its department as shown.</summary>
     Private Shared Function OpenCedarReport() As FrmPointagesBrutSolleRel
         Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "C2", "Cèdre")
+        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "C3", "Érable")
+        MySettings.Default.multi_cmp_mode = True
         Dim report = Forms.FrmPointagesBrutSolleRel
         report.Show()
+        Assert.That(report.CmbCompany.Text, [Is].EqualTo("Cèdre"))
         Assert.That(report.CmbDepartement.Text, [Is].EqualTo("Atelier"))
         report.DTP1.Value = New Date(2024, 2, 1)
         report.DTP2.Value = New Date(2024, 2, 29)
