@@ -132,8 +132,15 @@ Public Class FrmInitialCalendar
 
         ' LVTemp holds every row to insert, and nothing is written until all employees have been
         ' expanded. The insert count is therefore known before the first insert.
-        Dim LVTemp As New ListView
+        ' A plain list (named .Items as the code below reads it), not a ListView: Mono's ListView
+        ' laid itself out again at each Add, measuring every row's text through GDI+ on this thread,
+        ' slower with each row.
+        Dim LVTemp = New With {.Items = New List(Of ListViewItem)}
 
+        ' The form's controls belong to the UI thread (Mono's GDI+ and X are not thread safe: set
+        ' from here while that thread painted them, they corrupted the heap): the worker hands only
+        ' their changes over with Invoke; its own queries between two leave that thread time to paint.
+        Invoke(New Action(Sub()
         BtnDeleteCalender.Hide()
         BtnCheck.Hide()
         BtnInitial.Hide()
@@ -149,6 +156,7 @@ Public Class FrmInitialCalendar
         LblPercentInsert.Text = "0%"
 
         PicLoading.Image = My.Resources.animate_alimentation
+        End Sub))
 
         LVTemp.Items.Clear()
 
@@ -167,7 +175,7 @@ Public Class FrmInitialCalendar
                     With LVTemp
                         ' Every row is stamped with strCompany, which follows LblCodSoc through
                         ' Shown and TextChanged.
-                        .Items.Add(strCompany)
+                        .Items.Add(New ListViewItem(strCompany))
                         With .Items(.Items.Count - 1).SubItems
                             ' The employee number is left-padded with zeros to the configured
                             ' length. With a length of 6, "123" becomes "000123".
@@ -216,18 +224,22 @@ Public Class FrmInitialCalendar
                         End With
                     End With
 
+                    Invoke(New Action(Sub()
                     LblProgressInsert.Text = "0/" & LVTemp.Items.Count & " Ligne(s)"
                     LblProgressPers.Text = "Calendrier " & TxtYear.Text & " : " & Start.Date & " " & Item.SubItems(1).Text.ToString
+                    End Sub))
 
                     Start = Start.AddDays(1)
                 End While
                 cntCount1 += 1
+                Invoke(New Action(Sub()
                 LblProgressCalendar.Text = cntCount1 & "/" & LVPers.Items.Count & " Personnel(s)"
 
                 ' The percentage is rounded by CInt, so 1 of 3 employees shows 33. It reaches 100
                 ' only after the last employee.
                 ProgressCalendar.Value = CInt((cntCount1 / (LVPers.Items.Count)) * 100)
                 LblPercentCalendar.Text = ProgressCalendar.Value & "%"
+                End Sub))
 
                 If osVer.Major >= 6 And osVer.Minor >= 1 Then
                     ' The taskbar bar shows the calendar build as its first half (0–50) and the
@@ -258,7 +270,7 @@ Public Class FrmInitialCalendar
                     While Start <= Last
 
                         With LVTemp
-                            .Items.Add(strCompany)
+                            .Items.Add(New ListViewItem(strCompany))
                             With .Items(.Items.Count - 1).SubItems
                                 .Add(Item.SubItems(0).Text.ToString.PadLeft(My.Settings.matricule_length, "0"))
                                 .Add(Start.Date)
@@ -295,8 +307,10 @@ Public Class FrmInitialCalendar
                             End With
                         End With
 
+                        Invoke(New Action(Sub()
                         LblProgressInsert.Text = "0/" & LVTemp.Items.Count & " Ligne(s)"
                         LblProgressPers.Text = "Calendrier " & TxtYear.Text & " : " & Start.Date & " " & Item.SubItems(1).Text.ToString
+                        End Sub))
 
                         Start = Start.AddDays(1)
                     End While
@@ -307,7 +321,7 @@ Public Class FrmInitialCalendar
 
         End If
 
-        LblProgressPers.Text = Nothing
+        Invoke(New Action(Sub() LblProgressPers.Text = Nothing))
 
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
@@ -336,9 +350,11 @@ Public Class FrmInitialCalendar
                 End With
 
                 cntCount2 += 1
+                Invoke(New Action(Sub()
                 LblProgressInsert.Text = cntCount2 & "/" & LVTemp.Items.Count & " Ligne(s)"
                 ProgressInsert.Value = CInt((cntCount2 / (LVTemp.Items.Count)) * 100)
                 LblPercentInsert.Text = ProgressInsert.Value & "%"
+                End Sub))
 
                 If osVer.Major >= 6 And osVer.Minor >= 1 Then
                     TaskbarManager.Instance.SetProgressValue(50 + (ProgressInsert.Value / 2), 100)
@@ -346,9 +362,11 @@ Public Class FrmInitialCalendar
 
             Catch ex As Exception
                 cntCount2 += 1
+                Invoke(New Action(Sub()
                 LblProgressInsert.Text = cntCount2 & "/" & LVTemp.Items.Count & " Ligne(s)"
                 ProgressInsert.Value = CInt((cntCount2 / (LVTemp.Items.Count)) * 100)
                 LblPercentInsert.Text = ProgressInsert.Value & "%"
+                End Sub))
 
                 If osVer.Major >= 6 And osVer.Minor >= 1 Then
                     TaskbarManager.Instance.SetProgressValue(50 + (ProgressInsert.Value / 2), 100)

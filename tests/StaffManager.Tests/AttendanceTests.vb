@@ -112,6 +112,10 @@ Public Class AttendanceTests
     Public Sub InitialisingTheCalendarGivesEachPersonRestDaysAndHolidaysOnceAndRemovesTheYear()
         ArrangeStaff()
         Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?)", "S1", "003", "3", "DAN", "M", "Oui", "Lundi")
+        ' Eight more on shift N, resting on Tuesday: ten people from February, a realistic size.
+        For i = 4 To 11
+            Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?)", "S1", i.ToString("000"), i, "P" & i, "N", "Oui", "Mardi")
+        Next
         ArrangeCalendar({"003", "01/01/2024", "PR", "2024001"}, {"003", "01/01/2025", "PR", "2025001"})
         Execute("Insert into TblFeries(COD_FERIE,ANNEE,LIB_FERIE,JOUR,cod_jour) values(?,?,?,?,?)", "NA", "2024", "Nouvel an", "01/01/2024", 2024001)
         Execute("Insert into TblFeries(COD_FERIE,ANNEE,LIB_FERIE,JOUR,cod_jour) values(?,?,?,?,?)", "NO", "2024", "Noël", "25/12/2024", 2024360)
@@ -122,23 +126,33 @@ Public Class AttendanceTests
         WhenShownRun(Of FrmInitialCalendar)(
             Sub(f)
                 f.TxtYear.Value = 2024
-                f.CmbMonth.SelectedIndex = 11
+                f.CmbMonth.SelectedIndex = 1
                 StartTests.Click(f.BtnCheck)
                 listed = f.LVPers.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " " & i.SubItems(3).Text).ToArray()
+                Dim offThread = 0
+                AddHandler f.LblProgressInsert.TextChanged, Sub() If f.InvokeRequired Then offThread += 1
                 StartTests.Click(f.BtnInitial)
-                Assert.That(WaitFor(Function() Not f.BackgroundWorker1.IsBusy AndAlso f.ProgressInsert.Value = 100, 60), "initialisation ends")
+                ' Served at once, not at WaitFor's pace: the worker waits on this thread for each change of the labels.
+                Dim limit = Now.AddSeconds(20)
+                While (f.BackgroundWorker1.IsBusy OrElse f.ProgressInsert.Value < 100) AndAlso Now < limit
+                    Application.DoEvents()
+                End While
+                Assert.That(Not f.BackgroundWorker1.IsBusy AndAlso f.ProgressInsert.Value = 100, "initialisation ends")
+                Assert.That(offThread, [Is].EqualTo(0), "the labels change on the form's thread")
                 StartTests.Click(f.BtnCheck)
                 again = f.LVPers.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
                 initialAllowed = f.BtnInitial.Enabled
                 ' What was made for 2024 is looked at before the year is removed.
-                Assert.That(Query("select count(*) from TblCalendar where mat_pers=? and COD_SHIFT=?", "001", "M")(0), [Is].EqualTo(32), "1-31 December and 1 January")
+                Assert.That(Query("select count(*) from TblCalendar where mat_pers=? and COD_SHIFT=?", "001", "M")(0), [Is].EqualTo(336), "1 February-31 December and 1 January")
+                Assert.That(Query("select count(*) from TblCalendar where COD_SHIFT=? and COD_MOTIF=?", "N", "RH")(0), [Is].EqualTo(8 * 48), "Tuesdays from February")
+                Assert.That(Query("select count(*) from TblCalendar where cod_jour<2025000")(0), [Is].EqualTo(10 * 336 + 1), "and DAN's day")
                 Assert.That({Motif("001", 2024336), Motif("002", 2024336), Motif("001", 2024342), Motif("002", 2024342)}, [Is].EqualTo({"RH", "PR", "PR", "RH"}), "Sunday 1 and Saturday 7 December")
                 Assert.That({Motif("001", 2024360), Motif("002", 2024360), Motif("001", 2024001), Motif("002", 2024001)}, [Is].EqualTo({"JF", "JF", "JF", "JF"}), "holidays")
                 StartTests.Click(f.BtnDeleteCalender)
             End Sub)
         OpenMainMenu().ToolStripMenuItem2.PerformClick()
         ThrowScriptFailure()
-        Assert.That(listed, [Is].EqualTo({"001 Dimanche", "002 Samedi"}), "DAN already has 2024")
+        Assert.That(listed, [Is].EqualTo({"001 Dimanche", "002 Samedi"}.Concat(Enumerable.Range(4, 8).Select(Function(i) i.ToString("000") & " Mardi"))), "DAN already has 2024")
         Assert.That(again, [Is].Empty)
         Assert.That(initialAllowed, [Is].False, "nothing left to initialise")
         Assert.That(Messages, Does.Contain("Calendrier supprimé avec succès"))
