@@ -193,6 +193,7 @@ Public Class FrmFilterReportCollectPntShift
 
         For Each db3 As ListViewItem In ListViewPointages.Items
             '    ^^^^^^^^^^^ --POINTAGES--^^^^^^^^^^^^^^
+            strExit = Nothing
             If db3.SubItems(18).Text = "False" Then
                 With mycommand
                     .Connection = sqlcon
@@ -291,8 +292,8 @@ Public Class FrmFilterReportCollectPntShift
             ' Column 17 is DBL_SEANCE. For split shifts, the value now in strExit (the most recent
             ' punch assigned above) goes into column 6 if it falls in the midday exit window
             ' [DEB_SRT, FIN_SRT], or into column 7 if it falls in the afternoon entry window
-            ' [DEB_ENT2, FIN_ENT2].
-            If db3.SubItems(17).Text = "True" Then
+            ' [DEB_ENT2, FIN_ENT2]. A day with no punch has none to place.
+            If db3.SubItems(17).Text = "True" AndAlso strExit <> Nothing Then
                 If strExit.ToShortTimeString >= db3.SubItems(11).Text AndAlso strExit.ToShortTimeString <= db3.SubItems(12).Text Then
                     db3.SubItems(6).Text = strExit.ToShortTimeString
                 ElseIf strExit.ToShortTimeString >= db3.SubItems(13).Text AndAlso strExit.ToShortTimeString <= db3.SubItems(14).Text Then

@@ -237,6 +237,7 @@ Public Class FrmFilterReportIndivPntShift
         End While
         ClassCon.SQLread.Close()
         For Each item As ListViewItem In ListViewPointages.Items
+            pt_time = Nothing
             ' The text comes from NIGHT_SHIFT.ToString, so only "False" takes the single-day
             ' query. A null NIGHT_SHIFT gives empty text and takes the two-day path.
             If item.SubItems(18).Text = "False" Then
@@ -337,11 +338,10 @@ Public Class FrmFilterReportIndivPntShift
                 End While
                 ClassCon.SQLread.Close()
             End If
-            ' pt_time is declared outside the loop, so here it holds the last punch read so far.
-            ' On a day with no punch that value comes from an earlier day. For double-session days
-            ' only that punch is re-placed: into slot 6 by the window in columns 11-12, or into
-            ' slot 7 by columns 13-14.
-            If item.SubItems(17).Text = "True" Then
+            ' pt_time holds the last punch read for this day (none on a day with no punch). For
+            ' double-session days only that punch is re-placed: into slot 6 by the window in
+            ' columns 11-12, or into slot 7 by columns 13-14.
+            If item.SubItems(17).Text = "True" AndAlso pt_time <> Nothing Then
                 If pt_time.ToShortTimeString >= item.SubItems(11).Text AndAlso pt_time.ToShortTimeString <= item.SubItems(12).Text Then
                     item.SubItems(6).Text = pt_time.ToShortTimeString
                 ElseIf pt_time.ToShortTimeString >= item.SubItems(13).Text AndAlso pt_time.ToShortTimeString <= item.SubItems(14).Text Then

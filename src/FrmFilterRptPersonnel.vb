@@ -6,6 +6,8 @@ Public Class FrmFilterRptPersonnel
         ' the code is quoted into the filter text.
         Me.TblDepartementsBindingSource.Filter = "cod_soc='" & Me.CmbCompany.Tag & "'"
         Me.TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
+        ' Under Mono a bound DropDownList shows no row after a Fill: it is put on the binding's department.
+        Me.CmbDepartement.SelectedIndex = Me.TblDepartementsBindingSource.Position
         Me.TblShiftTableAdapter.Fill(Me.EnrollPntDataSet.TblShift)
         ' Setting SelectedIndex raises SelectedIndexChanged, which fills CmbSort.Tag; index 2
         ' sorts by mat_pers. Without it the Tag stays Nothing.

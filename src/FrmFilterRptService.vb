@@ -8,6 +8,8 @@ Public Class FrmFilterRptService
 
 
         Me.TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
+        ' Under Mono a bound DropDownList shows no row after a Fill: it is put on the binding's department.
+        Me.CmbDepartement.SelectedIndex = Me.TblDepartementsBindingSource.Position
         ' The Tags are set only in the SelectedIndexChanged handlers, so these defaults give
         ' "cod_srv" and "ASC".
         CmbSort.SelectedIndex = 2

@@ -272,6 +272,8 @@ Public Class FrmPointagesBrut
         Me.TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
         TblDepartementsBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'"
         Me.TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
+        ' Under Mono a bound DropDownList shows no row after a Fill: it is put on the binding's department.
+        Me.CmbDepartement.SelectedIndex = Me.TblDepartementsBindingSource.Position
         CmbSort.SelectedIndex = 0
         CmbSortType.SelectedIndex = 0
         ' Setting Checked raises CheckBox4_CheckedChanged only when the value changes. The column

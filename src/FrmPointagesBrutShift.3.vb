@@ -92,6 +92,7 @@ Partial Public Class FrmPointagesBrutShift
         ClassCon.SQLread.Close()
 
         For Each myitem In ListViewPointages.Items
+            TmpDate = Nothing
             ' NIGHT_SHIFT is compared as the text a Boolean gives, so anything other than "False"
             ' is handled as a night shift.
             If myitem.SubItems(18).Text = "False" Then
@@ -186,8 +187,8 @@ Partial Public Class FrmPointagesBrutShift
             End If
             ' For double sessions, only the last punch read (TmpDate) is checked against the
             ' first-exit and second-entry windows. It replaces srt1 or ent2 when it falls inside
-            ' one.
-            If myitem.SubItems(17).Text = "True" Then
+            ' one. A day with no punch has none to place.
+            If myitem.SubItems(17).Text = "True" And TmpDate <> Nothing Then
                 If TmpDate.ToShortTimeString >= myitem.SubItems(11).Text And TmpDate.ToShortTimeString <= myitem.SubItems(12).Text Then
                     myitem.SubItems(6).Text = TmpDate.ToShortTimeString
                 ElseIf TmpDate.ToShortTimeString >= myitem.SubItems(13).Text And TmpDate.ToShortTimeString <= myitem.SubItems(14).Text Then

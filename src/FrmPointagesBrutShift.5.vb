@@ -72,6 +72,8 @@ Partial Public Class FrmPointagesBrutShift
 
         TblDepartementsBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'"
         Me.TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
+        ' Under Mono a bound DropDownList shows no row after a Fill: it is put on the binding's department.
+        Me.CmbDepartement.SelectedIndex = Me.TblDepartementsBindingSource.Position
 
         CmbSort.SelectedIndex = 0
         CmbSortType.SelectedIndex = 0

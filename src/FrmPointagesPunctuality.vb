@@ -514,6 +514,8 @@ Public Class FrmPointagesPunctuality
         TblPersonnelTableAdapter.Fill(EnrollPntDataSet.TblPersonnel)
         TblDepartementsBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'"
         TblDepartementsTableAdapter.Fill(EnrollPntDataSet.TblDepartements)
+        ' Under Mono a bound DropDownList shows no row after a Fill: it is put on the binding's department.
+        CmbDepartement.SelectedIndex = TblDepartementsBindingSource.Position
         CmbSort.SelectedIndex = 0
         CmbSortType.SelectedIndex = 0
 

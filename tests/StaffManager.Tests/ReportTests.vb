@@ -35,6 +35,19 @@ Public Class ReportTests
         Execute(cal, "S1", "002", "06/02/2024", "AB", "M", 2024037)
     End Sub
 
+    ' CHA, of a second department (Achats), on shift M too: a half day on the 5th (08:00-12:00),
+    ' absent the 6th.
+    Private Sub ArrangeHalfDayThenAbsence()
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D2", "Achats")
+        Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V2", "Bureau", "D2")
+        Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,cod_dep,cod_srv,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?,?,?,?)", "S1", "003", "3", "CHA", "Femme", "D2", "V2", "M", "Oui", "Dimanche")
+        For Each t In {"08:00", "12:00"}
+            Execute("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)", "S1", "3", "05/02/2024", t, "1", 2024036, "A")
+        Next
+        Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)", "S1", "003", "05/02/2024", "PR", "M", 2024036)
+        Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)", "S1", "003", "06/02/2024", "AB", "M", 2024037)
+    End Sub
+
     ''' <summary>The rows a report viewer was given, data source by data source.</summary>
     Private Shared Function ReportRows(viewer As ReportViewer, source As String) As List(Of DataRowView)
         Dim ds = viewer.LocalReport.DataSources.First(Function(x) x.Name.EndsWith(source))
@@ -79,15 +92,25 @@ Public Class ReportTests
     <Test>
     Public Sub DetailedShiftReportSplitsEachDayIntoInsAndOutsAndFixesAReason()
         ArrangeAttendance()
+        ArrangeHalfDayThenAbsence()
         Dim f = Forms.FrmPointagesBrutShift
         f.Show()
         f.DTP1.Value = New Date(2024, 2, 5)
         f.DTP2.Value = New Date(2024, 2, 6)
+        ' The department shown as opened is searched alone once its "Totalité" is unticked.
+        Assert.That(f.CmbDepartement.Text, [Is].EqualTo("Production"))
+        Assert.That(f.CheckBox1.Enabled, "the departments' Totalité can be unticked")
+        f.CheckBox1.Checked = False
+        StartTests.Click(f.BtnSearch)
+        Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks), "search ends")
+        Assert.That(Show(f.V_PointBrutBindingSource.Cast(Of DataRowView), "mat_pers", "lib_dep").Distinct(), [Is].EqualTo({"001|Production", "002|Production"}))
+        f.CheckBox1.Checked = True
         StartTests.Click(f.BtnSearch)
         Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks), "search ends")
         Dim rows = f.V_PointBrutBindingSource.Cast(Of DataRowView).ToList()
+        ' CHA's absence after her half day stays empty.
         Assert.That(Show(rows, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "COD_MOTIF"),
-                    [Is].EqualTo({"001|05/02|08:00|12:00|13:00|17:00|PR", "001|06/02|08:25|12:00|13:00|17:00|PR", "002|05/02|08:00|12:00|13:00|17:30|PR", "002|06/02|||||AB"}))
+                    [Is].EqualTo({"001|05/02|08:00|12:00|13:00|17:00|PR", "001|06/02|08:25|12:00|13:00|17:00|PR", "002|05/02|08:00|12:00|13:00|17:30|PR", "002|06/02|||||AB", "003|05/02|08:00|12:00|||PR", "003|06/02|||||AB"}))
         ' BEN's absence of the 6th is changed to a presence from the grid.
         f.V_PointBrutDataGridView.ClearSelection()
         f.V_PointBrutDataGridView.Rows(3).Selected = True
@@ -113,7 +136,7 @@ Public Class ReportTests
                                                        r.Close()
                                                    End Sub)
         StartTests.Click(f.CmdPrint)
-        Assert.That(printed.Count, [Is].EqualTo(4))
+        Assert.That(printed.Count, [Is].EqualTo(6))
     End Sub
     ' Clicks the button and returns the named data source's rows of the report form it opens (the
     ' first six columns of each, and first the value of a header parameter when one is named).
@@ -262,6 +285,7 @@ Public Class ReportTests
     <Test>
     Public Sub IndividualShiftSheetComputesHoursLatenessAndOvertime()
         ArrangeAttendance()
+        ArrangeHalfDayThenAbsence()
         Dim f = Forms.FrmFilterReportIndivPntShift
         f.Show()
         f.CmbPersonnel.SelectedValue = "001"
@@ -272,11 +296,15 @@ Public Class ReportTests
         Assert.That(PrintedPointBrut(Of FrmReportIndivPntShift)(f.BtnValider, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "hour_total", "retard", "hour_supp", "COD_MOTIF"),
                     [Is].EqualTo({"001|05/02|08:00|12:00|13:00|17:00|08:00|||PR", "001|06/02|08:25|12:00|13:00|17:00|07:35|00:15||PR"}))
         Assert.That({FrmFilterReportIndivPntShift.strTotalHourWorked, FrmFilterReportIndivPntShift.strRetard, FrmFilterReportIndivPntShift.strSupp}, [Is].EqualTo({"015:35", "000:15", "000:00"}), "the sheet's totals")
+        f.CmbPersonnel.SelectedValue = "003"
+        Assert.That(PrintedPointBrut(Of FrmReportIndivPntShift)(f.BtnValider, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "COD_MOTIF"),
+                    [Is].EqualTo({"003|05/02|08:00|12:00|||PR", "003|06/02|||||AB"}), "an absence after a half day stays empty")
     End Sub
 
     <Test>
     Public Sub CollectiveSheetComputesEveryonesHours()
         ArrangeAttendance()
+        ArrangeHalfDayThenAbsence()
         Dim f = Forms.FrmFilterReportCollectPntShift
         f.Show()
         f.DTP1.Value = New Date(2024, 2, 5)
@@ -284,7 +312,8 @@ Public Class ReportTests
         f.CalcCheckBox.Checked = True
         f.HourSuppCheckBox.Checked = True
         Assert.That(PrintedPointBrut(Of FrmReportCollectPntShift)(f.BtnValider, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "hour_total", "retard", "hour_supp", "COD_MOTIF"),
-                    [Is].EqualTo({"001|05/02|08:00|12:00|13:00|17:00|08:00|||PR", "002|05/02|08:00|12:00|13:00|17:30|08:00||00:30|PR", "001|06/02|08:25|12:00|13:00|17:00|07:35|00:15||PR", "002|06/02||||||||AB"}))
+                    [Is].EqualTo({"001|05/02|08:00|12:00|13:00|17:00|08:00|||PR", "002|05/02|08:00|12:00|13:00|17:30|08:00||00:30|PR", "003|05/02|08:00|12:00||||||PR",
+                                  "001|06/02|08:25|12:00|13:00|17:00|07:35|00:15||PR", "002|06/02||||||||AB", "003|06/02||||||||AB"}))
     End Sub
 
     <Test>
