@@ -64,11 +64,13 @@ Partial Public Class FrmPointagesBrutShift
         Control.CheckForIllegalCrossThreadCalls = False
 
         Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
+        Me.CmbCompany.SelectedIndex = Me.TblSocieteBindingSource.Position
 
         ' The filter limits the combo to active staff of the company selected at that moment. It
         ' is rebuilt whenever the company changes.
         TblPersonnelBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'" & " and activ_prv='Oui'"
         Me.TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
+        Me.CmbPersonnel.SelectedIndex = Me.TblPersonnelBindingSource.Position
 
         TblDepartementsBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'"
         Me.TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
@@ -260,9 +262,11 @@ Partial Public Class FrmPointagesBrutShift
         ' means the combos never show other companies' rows.
         TblPersonnelBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'" & " and activ_prv='Oui'"
         TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
+        CmbPersonnel.SelectedIndex = TblPersonnelBindingSource.Position
 
         TblDepartementsBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'"
         TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
+        CmbDepartement.SelectedIndex = TblDepartementsBindingSource.Position
 
     End Sub
 

@@ -93,11 +93,26 @@ Public Class ReportTests
     Public Sub DetailedShiftReportSplitsEachDayIntoInsAndOutsAndFixesAReason()
         ArrangeAttendance()
         ArrangeHalfDayThenAbsence()
+        ' A second company, S2, with two departments of its own, DAN, who works the 5th, and ERIC.
+        Execute("Insert into TblSociete(cod_soc,Lib_Soc) values(?,?)", "S2", "Societe Deux")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S2", "E1", "Montage")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S2", "E2", "Qualité")
+        Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S2", "W1", "Ligne", "E1")
+        For Each p In {({"201", "21", "DAN"}), ({"202", "22", "ERIC"})}
+            Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,cod_dep,cod_srv,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?,?,?,?)", "S2", p(0), p(1), p(2), "Homme", "E1", "W1", "M", "Oui", "Dimanche")
+        Next
+        Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)", "S2", "201", "05/02/2024", "PR", "M", 2024036)
+        For Each t In {"08:00", "17:00"}
+            Execute("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)", "S2", "21", "05/02/2024", t, "1", 2024036, "A")
+        Next
+        MySettings.Default.multi_cmp_mode = True
         Dim f = Forms.FrmPointagesBrutShift
         f.Show()
         f.DTP1.Value = New Date(2024, 2, 5)
         f.DTP2.Value = New Date(2024, 2, 6)
-        ' The department shown as opened is searched alone once its "Totalité" is unticked.
+        ' The first company, its department and person are shown as opened; the department is
+        ' searched alone once its "Totalité" is unticked, then the person the same way.
+        Assert.That(f.CmbCompany.Text, [Is].EqualTo("Societe Un"))
         Assert.That(f.CmbDepartement.Text, [Is].EqualTo("Production"))
         Assert.That(f.CheckBox1.Enabled, "the departments' Totalité can be unticked")
         f.CheckBox1.Checked = False
@@ -105,6 +120,11 @@ Public Class ReportTests
         Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks), "search ends")
         Assert.That(Show(f.V_PointBrutBindingSource.Cast(Of DataRowView), "mat_pers", "lib_dep").Distinct(), [Is].EqualTo({"001|Production", "002|Production"}))
         f.CheckBox1.Checked = True
+        f.CheckBox3.Checked = False
+        StartTests.Click(f.BtnSearch)
+        Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks), "search ends")
+        Assert.That(Show(f.V_PointBrutBindingSource.Cast(Of DataRowView), "mat_pers", "jour"), [Is].EqualTo({"001|05/02", "001|06/02"}))
+        f.CheckBox3.Checked = True
         StartTests.Click(f.BtnSearch)
         Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks), "search ends")
         Dim rows = f.V_PointBrutBindingSource.Cast(Of DataRowView).ToList()
@@ -137,6 +157,13 @@ Public Class ReportTests
                                                    End Sub)
         StartTests.Click(f.CmdPrint)
         Assert.That(printed.Count, [Is].EqualTo(6))
+        ' Once S2 is picked, its department is shown and its person shown is searched.
+        f.CmbCompany.SelectedIndex = 1
+        Assert.That(f.CmbDepartement.Text, [Is].EqualTo("Montage"))
+        f.CheckBox3.Checked = False
+        StartTests.Click(f.BtnSearch)
+        Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks), "search ends")
+        Assert.That(Show(f.V_PointBrutBindingSource.Cast(Of DataRowView), "cod_soc", "mat_pers", "jour", "ent1", "srt2"), [Is].EqualTo({"S2|201|05/02|08:00|17:00"}))
     End Sub
     ' Clicks the button and returns the named data source's rows of the report form it opens (the
     ' first six columns of each, and first the value of a header parameter when one is named).
