@@ -27,6 +27,7 @@ Public Class FrmFilterReportCollectPntShift
     End Sub
     Private Sub FrmFilterReportCollectPntShift_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
+        Me.CmbCompany.SelectedIndex = Me.TblSocieteBindingSource.Position
         ' These settings hold on/off flags as empty versus non-empty text.
         If My.Settings.str_calc_activ = "" Then
             CalcCheckBox.Checked = False

@@ -46,10 +46,12 @@ Public Class FrmFilterReportIndivPntShift
     ''' </summary>
     Private Sub FrmFilterReportIndivPntShift_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
-        ' The company combo holds its first row once filled, so the staff list starts filtered to
-        ' active staff of that company.
+        Me.CmbCompany.SelectedIndex = Me.TblSocieteBindingSource.Position
+        ' The company combo is put on its binding's first row once filled, so the staff list starts
+        ' filtered to active staff of that company.
         TblPersonnelBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'" & " and activ_prv='Oui'"
         TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
+        CmbPersonnel.SelectedIndex = TblPersonnelBindingSource.Position
         If My.Settings.str_calc_activ = "" Then
             CalcCheckBox.Checked = False
         Else
@@ -1049,6 +1051,7 @@ Public Class FrmFilterReportIndivPntShift
         ' table because ClearBeforeFill is set.
         TblPersonnelBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'" & " and activ_prv='Oui'"
         TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
+        CmbPersonnel.SelectedIndex = TblPersonnelBindingSource.Position
     End Sub
 
     Private Sub CmbPersonnel_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbPersonnel.SelectedIndexChanged
