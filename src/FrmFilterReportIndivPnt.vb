@@ -6,10 +6,12 @@ Public Class FrmFilterReportIndivPnt
     
     Private Sub FrmFilterReportIndivPnt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
+        CmbCompany.SelectedIndex = TblSocieteBindingSource.Position
         ' The filter limits the list to active staff of the selected company, and it is applied
         ' again whenever the company changes.
         TblPersonnelBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'" & " and activ_prv='" + "Oui" + "'"
         Me.TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
+        CmbPersonnel.SelectedIndex = TblPersonnelBindingSource.Position
         ' Setting Checked raises CheckedChanged, which saves the same value again.
         CheckBox4.Checked = My.Settings.single_mode
         Try
@@ -304,6 +306,7 @@ Public Class FrmFilterReportIndivPnt
     Private Sub CmbCompany_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbCompany.SelectedIndexChanged
         TblPersonnelBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'" & " and activ_prv='" + "Oui" + "'"
         Me.TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
+        CmbPersonnel.SelectedIndex = TblPersonnelBindingSource.Position
     End Sub
 
     Private Sub CmbPersonnel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbPersonnel.SelectedIndexChanged

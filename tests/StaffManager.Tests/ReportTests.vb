@@ -273,6 +273,12 @@ Public Class ReportTests
         MySettings.Default.single_mode = True
         Dim f = Forms.FrmFilterReportIndivPnt
         f.Show()
+        ' As opened, the sheet is the person shown, headed with the matricule.
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        Assert.That(Printed(Of FrmReportIndivPntSingle)(f.BtnValider, "V_PointBrut", "str_com"),
+                    [Is].EqualTo({"[001]-ALI , Production , Atelier", "S1|001|ALI|Production|Atelier|05/02/2024", "S1|001|ALI|Production|Atelier|06/02/2024"}))
+        Assert.That(f.TxtMatPers.Text, [Is].EqualTo("001"))
         f.CmbPersonnel.SelectedValue = "001"
         f.DTP1.Value = New Date(2024, 1, 1)
         f.DTP2.Value = New Date(2024, 2, 6)
