@@ -4,8 +4,10 @@ Public Class FrmFilterReportRecapMensuel
         ' Fill the company table first so CmbCompany.Tag holds the current cod_soc before the
         ' filters below use it.
         Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
+        Me.CmbCompany.SelectedIndex = Me.TblSocieteBindingSource.Position
         Me.TblPersonnelBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'" & " and activ_prv='Oui'"
         Me.TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
+        Me.CmbPersonnel.SelectedIndex = Me.TblPersonnelBindingSource.Position
         Me.TblDepartementsBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'"
         Me.TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
         ' Under Mono a bound DropDownList shows no row after a Fill: it is put on the binding's department.
@@ -83,8 +85,10 @@ Public Class FrmFilterReportRecapMensuel
     Private Sub LblCodSoc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblCodSoc.TextChanged
         Me.TblPersonnelBindingSource.Filter = "cod_soc='" & LblCodSoc.Text & "'" & " and activ_prv='Oui'"
         Me.TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
+        Me.CmbPersonnel.SelectedIndex = Me.TblPersonnelBindingSource.Position
         Me.TblDepartementsBindingSource.Filter = "cod_soc='" & LblCodSoc.Text & "'"
         Me.TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
+        Me.CmbDepartement.SelectedIndex = Me.TblDepartementsBindingSource.Position
     End Sub
 
     Private Sub FrmFilterReportRecapMensuel_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown

@@ -4,6 +4,7 @@ Public Class FrmFilterRptDepartement
 
       'Lister(Société)
       Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
+      Me.CmbCompany.SelectedIndex = Me.TblSocieteBindingSource.Position
 
       ' Setting these indexes fires the SelectedIndexChanged handlers, so the Tags start as
       ' "cod_dep" and "ASC" instead of staying empty.

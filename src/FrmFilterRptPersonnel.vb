@@ -2,6 +2,7 @@ Public Class FrmFilterRptPersonnel
     Private Sub FrmFilterRptPersonnel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
+        Me.CmbCompany.SelectedIndex = Me.TblSocieteBindingSource.Position
         ' Companies are filled first so the bound CmbCompany.Tag holds the current row's cod_soc;
         ' the code is quoted into the filter text.
         Me.TblDepartementsBindingSource.Filter = "cod_soc='" & Me.CmbCompany.Tag & "'"
@@ -9,6 +10,7 @@ Public Class FrmFilterRptPersonnel
         ' Under Mono a bound DropDownList shows no row after a Fill: it is put on the binding's department.
         Me.CmbDepartement.SelectedIndex = Me.TblDepartementsBindingSource.Position
         Me.TblShiftTableAdapter.Fill(Me.EnrollPntDataSet.TblShift)
+        Me.CmbShift.SelectedIndex = Me.TblShiftBindingSource.Position
         ' Setting SelectedIndex raises SelectedIndexChanged, which fills CmbSort.Tag; index 2
         ' sorts by mat_pers. Without it the Tag stays Nothing.
         Me.CmbSort.SelectedIndex = 2
@@ -127,6 +129,7 @@ Public Class FrmFilterRptPersonnel
     Private Sub LblCosSoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblCosSoc.TextChanged
         Me.TblDepartementsBindingSource.Filter = "cod_soc='" & Me.LblCosSoc.Text & "'"
         Me.TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
+        Me.CmbDepartement.SelectedIndex = Me.TblDepartementsBindingSource.Position
 
     End Sub
 

@@ -2,6 +2,7 @@ Public Class FrmFilterRptService
 
     Private Sub FrmFilterRptService_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
+        Me.CmbCompany.SelectedIndex = Me.TblSocieteBindingSource.Position
         ' CmbCompany.Tag is bound to cod_soc of the current company row, so this limits the
         ' department list to the company shown after the fill above.
         Me.TblDepartementsBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'"
@@ -81,6 +82,7 @@ Public Class FrmFilterRptService
         ' changes whenever the company row changes, which re-filters departments.
         Me.TblDepartementsBindingSource.Filter = "cod_soc='" & LblCodSoc.Text & "'"
         Me.TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
+        Me.CmbDepartement.SelectedIndex = Me.TblDepartementsBindingSource.Position
 
     End Sub
 

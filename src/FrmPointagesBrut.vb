@@ -268,8 +268,10 @@ Public Class FrmPointagesBrut
     End Sub
     Private Sub FrmPointagesBrut_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
+        Me.CmbCompany.SelectedIndex = Me.TblSocieteBindingSource.Position
         TblPersonnelBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'" & " and activ_prv='Oui'"
         Me.TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
+        Me.CmbPersonnel.SelectedIndex = Me.TblPersonnelBindingSource.Position
         TblDepartementsBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'"
         Me.TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
         ' Under Mono a bound DropDownList shows no row after a Fill: it is put on the binding's department.
@@ -480,8 +482,10 @@ Public Class FrmPointagesBrut
     Private Sub LblCodSoc_TextChanged(sender As Object, e As EventArgs) Handles LblCodSoc.TextChanged
         TblPersonnelBindingSource.Filter = "cod_soc='" & LblCodSoc.Text & "'" & " and activ_prv='Oui'"
         Me.TblPersonnelTableAdapter.Fill(Me.EnrollPntDataSet.TblPersonnel)
+        Me.CmbPersonnel.SelectedIndex = Me.TblPersonnelBindingSource.Position
         TblDepartementsBindingSource.Filter = "cod_soc='" & LblCodSoc.Text & "'"
         Me.TblDepartementsTableAdapter.Fill(Me.EnrollPntDataSet.TblDepartements)
+        Me.CmbDepartement.SelectedIndex = Me.TblDepartementsBindingSource.Position
     End Sub
     Private Sub V_PointBrutDataGridView_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles V_PointBrutDataGridView.CellFormatting
         Try

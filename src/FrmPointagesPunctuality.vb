@@ -508,10 +508,12 @@ Public Class FrmPointagesPunctuality
     Private Sub FrmPointagesPunctuality_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         TblSocieteTableAdapter.Fill(EnrollPntDataSet.TblSociete)
+        CmbCompany.SelectedIndex = TblSocieteBindingSource.Position
         ' CmbCompany.Tag is bound to cod_soc, so it holds the selected company once TblSociete has
         ' been filled.
         TblPersonnelBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'" & " and activ_prv='Oui'"
         TblPersonnelTableAdapter.Fill(EnrollPntDataSet.TblPersonnel)
+        CmbPersonnel.SelectedIndex = TblPersonnelBindingSource.Position
         TblDepartementsBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'"
         TblDepartementsTableAdapter.Fill(EnrollPntDataSet.TblDepartements)
         ' Under Mono a bound DropDownList shows no row after a Fill: it is put on the binding's department.
@@ -741,8 +743,10 @@ Public Class FrmPointagesPunctuality
 
         TblPersonnelBindingSource.Filter = "cod_soc='" & LblCodSoc.Text & "' and activ_prv='Oui'"
         TblPersonnelTableAdapter.Fill(EnrollPntDataSet.TblPersonnel)
+        CmbPersonnel.SelectedIndex = TblPersonnelBindingSource.Position
         TblDepartementsBindingSource.Filter = "cod_soc='" & LblCodSoc.Text & "'"
         TblDepartementsTableAdapter.Fill(EnrollPntDataSet.TblDepartements)
+        CmbDepartement.SelectedIndex = TblDepartementsBindingSource.Position
 
     End Sub
 
