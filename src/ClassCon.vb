@@ -143,14 +143,14 @@ Public Class ClassCon
 
     'Compact Database Enroll
     Public Shared Sub Repair_DB()
+        Dim st1 As IO.FileStream = Nothing
+        Dim st2 As IO.FileStream = Nothing
         Try
             Dim Base1 As String
             Dim Base2 As String
             Dim Fic1 As Object
             Dim Fic2 As IO.FileStream
             Dim ir As Long
-            Dim st1 As IO.FileStream
-            Dim st2 As IO.FileStream
             Dim T As Long
             Dim DBENROLL As String = Nothing
             ' DBENROLL must end with a backslash because file names are appended to it directly.
@@ -194,6 +194,10 @@ Public Class ClassCon
             st1.Close()
             st2.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        Finally
+            If st1 IsNot Nothing Then st1.Close()
+            If st2 IsNot Nothing Then st2.Close()
         End Try
     End Sub
 
