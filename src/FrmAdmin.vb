@@ -436,10 +436,10 @@ Public Class FrmAdmin
     Private Sub LinkSelectFromDb_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkSelectFromDb.LinkClicked
         Try
             ' The day code is the year followed by a three-digit day number, e.g. 2012 gives
-            ' 2012001 to 2012365. With the 1987–2399 range of TxtYear, the largest code is
-            ' 2399365, which fits in an Integer.
+            ' 2012001 to 2012366. With the 1987–2399 range of TxtYear, the largest code is
+            ' 2399366, which fits in an Integer.
             Dim cod_jour_deb As Integer = CStr(TxtYear.Value) & "001"
-            Dim cod_jour_fin As Integer = CStr(TxtYear.Value) & "365"
+            Dim cod_jour_fin As Integer = CStr(TxtYear.Value) & "366"
             ' ClassCon.mycommand and its connection are shared. Each reader is closed before the
             ' command is reused for the next count.
             With ClassCon.mycommand
@@ -477,7 +477,7 @@ Public Class FrmAdmin
             If MsgBox("Êtes-vous sûr que vous voulez supprimer les données de l'année " & CStr(TxtYear.Value) & " ?", _
                  MsgBoxStyle.YesNo + MsgBoxStyle.Question, My.Application.Info.Title) = MsgBoxResult.Yes Then
                 Dim cod_jour_deb As Integer = CStr(TxtYear.Value) & "001"
-                Dim cod_jour_fin As Integer = CStr(TxtYear.Value) & "365"
+                Dim cod_jour_fin As Integer = CStr(TxtYear.Value) & "366"
                 With ClassCon.mycommand
                     .Connection = ClassCon.sqlcon
                     ' The calendar rows are deleted first. If the second delete fails, they stay
