@@ -359,9 +359,10 @@ Public Class FrmCompany
     Private Sub Rafraichisement(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
 
         Dim R As New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
-        Dim Brush As New LinearGradientBrush(R, Color.White, Color.Red, LinearGradientMode.Vertical)
-        Brush.RotateTransform(a)
-        e.Graphics.DrawString("Société", New Font("Calibri", 38, FontStyle.Bold), Brush, 0, 0)
+        Using Brush As New LinearGradientBrush(R, Color.White, Color.Red, LinearGradientMode.Vertical), Police As New Font("Calibri", 38, FontStyle.Bold)
+            Brush.RotateTransform(a)
+            e.Graphics.DrawString("Société", Police, Brush, 0, 0)
+        End Using
 
         e.Graphics.RotateTransform(-90)
 
