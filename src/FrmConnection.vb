@@ -41,6 +41,8 @@ Public Class FrmConnection
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+        Finally
+            If ClassCon.SQLread IsNot Nothing Then ClassCon.SQLread.Close()
         End Try
     End Sub
 
