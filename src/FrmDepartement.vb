@@ -236,9 +236,9 @@ Public Class FrmDepartement
 
             ' The indexes follow the grid column order: 0 cod_soc, 1 Lib_Soc, 2 cod_dep, 3
             ' lib_dep. The company code goes into CmbCompany.Tag, which Action_Save reads back.
-            FrmSaveDepartement.CmbCompany.Tag = .SelectedCells(0).Value
-            FrmSaveDepartement.TxtCodeDepartement.Text = .SelectedCells(2).Value
-            FrmSaveDepartement.TxtDepartement.Text = .SelectedCells(3).Value
+            FrmSaveDepartement.CmbCompany.Tag = .CurrentRow.Cells(0).Value
+            FrmSaveDepartement.TxtCodeDepartement.Text = .CurrentRow.Cells(2).Value
+            FrmSaveDepartement.TxtDepartement.Text = .CurrentRow.Cells(3).Value
 
         End With
 
@@ -261,9 +261,10 @@ Public Class FrmDepartement
                 With mycommand
 
                     .Connection = sqlcon
-                    .CommandText = "Delete from TblDepartements where cod_dep=?"
+                    .CommandText = "Delete from TblDepartements where cod_dep=? and cod_soc=?"
                     .Parameters.Clear()
-                    .Parameters.AddWithValue("@cod_dep", CStr(V_DEPDataGridView.SelectedCells(2).Value & ""))
+                    .Parameters.AddWithValue("@cod_dep", CStr(V_DEPDataGridView.CurrentRow.Cells(2).Value & ""))
+                    .Parameters.AddWithValue("@cod_soc", CStr(V_DEPDataGridView.CurrentRow.Cells(0).Value & ""))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
 
@@ -344,7 +345,10 @@ Public Class FrmDepartement
         Dim brushA As New System.Drawing.Drawing2D.LinearGradientBrush(rectA, Color.White, Color.Red, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         brushA.RotateTransform(a)
 
-        e.Graphics.DrawString("Départements", New System.Drawing.Font("Calibri", 34, FontStyle.Bold), brushA, 0, 0)
+        Dim fontA As New System.Drawing.Font("Calibri", 34, FontStyle.Bold)
+        e.Graphics.DrawString("Départements", fontA, brushA, 0, 0)
+        fontA.Dispose()
+        brushA.Dispose()
         e.Graphics.RotateTransform(-90.0F)
     End Sub
 #End Region
@@ -453,12 +457,13 @@ Public Class FrmDepartement
                 With mycommand
 
                     .Connection = sqlcon
-                    .CommandText = "Update TblDepartements set lib_dep=? where cod_dep=?"
+                    .CommandText = "Update TblDepartements set lib_dep=? where cod_dep=? and cod_soc=?"
                     .Parameters.Clear()
                     ' ProperCase capitalises the first letter of each word and lowers the rest,
                     ' e.g. "service COMPTABLE" becomes "Service Comptable".
                     .Parameters.AddWithValue("@lib_dep", StrConv(str, VbStrConv.ProperCase) & "")
                     .Parameters.AddWithValue("@cod_dep", CStr(V_DEPDataGridView.Rows(i).Cells(2).Value))
+                    .Parameters.AddWithValue("@cod_soc", CStr(V_DEPDataGridView.Rows(i).Cells(0).Value & ""))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
 
@@ -498,12 +503,13 @@ Public Class FrmDepartement
                 With mycommand
 
                     .Connection = sqlcon
-                    .CommandText = "Update TblDepartements set lib_dep=? where cod_dep=?"
+                    .CommandText = "Update TblDepartements set lib_dep=? where cod_dep=? and cod_soc=?"
                     .Parameters.Clear()
                     ' ToUpper uses the current culture, e.g. "Ressources humaines" becomes
                     ' "RESSOURCES HUMAINES".
                     .Parameters.AddWithValue("@lib_dep", str.ToUpper)
                     .Parameters.AddWithValue("@cod_dep", CStr(V_DEPDataGridView.Rows(i).Cells(2).Value))
+                    .Parameters.AddWithValue("@cod_soc", CStr(V_DEPDataGridView.Rows(i).Cells(0).Value & ""))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
 
