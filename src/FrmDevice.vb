@@ -125,6 +125,7 @@ Public Class FrmDevice
                         ' CmbSearchBy_SelectedIndexChanged disables the other match modes for it.
                         TblDevicesBindingSource.Filter = CmbSearchBy.Tag & " = '" & SearchText & "'"
                     Else
+                        SearchText = Regex.Replace(SearchText, "[\[\]*%]", "[$0]")
                         If StartWithRadioButton.Checked = True Then
                             TblDevicesBindingSource.Filter = CmbSearchBy.Tag & " like '" & SearchText & "%'"
                         ElseIf ContainsRadioButton.Checked = True Then
@@ -180,8 +181,9 @@ Public Class FrmDevice
     Private Sub CmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdAdd.Click
         FrmSaveDevice.CmdSave.Tag = "ADD"
         FrmSaveDevice.Icon = New Icon(Application.StartupPath & "\addico.ico")
-        ' Proposes the next code from the grid's row count. With 5 rows shown, the new code is 6.
-        FrmSaveDevice.TxtCodDev.Text = CInt(TblDevicesDataGridView.Rows.Count) + 1
+        ' Proposes the next code from the highest ID_DEV in the table. With 6 as the highest, the new code is 7.
+        Dim MaxCod As Object = Me.EnrollPntDataSet.TblDevices.Compute("Max(ID_DEV)", "")
+        FrmSaveDevice.TxtCodDev.Text = If(IsDBNull(MaxCod), 0, CInt(MaxCod)) + 1
         FrmSaveDevice.TxtNameDev.Text = Nothing
         FrmSaveDevice.CmbDeviceType.Text = "TFT"
         FrmSaveDevice.TxtIP.Text = Nothing
@@ -268,8 +270,11 @@ Public Class FrmDevice
         ' ClassCon.a grows by 1 on every 35 ms timer tick, about 28 per second. The gradient on
         ' the title therefore turns by that many degrees each second.
         mygradientbrush.RotateTransform(ClassCon.a)
-        e.Graphics.DrawString("Machines", New Font("Calibri", 38, FontStyle.Bold), mygradientbrush, 0, 0)
+        Using myfont As New Font("Calibri", 38, FontStyle.Bold)
+            e.Graphics.DrawString("Machines", myfont, mygradientbrush, 0, 0)
+        End Using
         e.Graphics.RotateTransform(-90)
+        mygradientbrush.Dispose()
     End Sub
 
     Private Sub BindingNavigatorCountItem_TextChanged(sender As System.Object, e As System.EventArgs) Handles BindingNavigatorCountItem.TextChanged
@@ -376,7 +381,11 @@ Public Class FrmDevice
             For i = 0 To TblDevicesDataGridView.Rows.Count - 1
                 ' Column 6 is unbound and only shows a swatch. Its back colour is derived from the
                 ' hidden COLOR_DEV text in column 5, using the same nine-digit layout.
-                TblDevicesDataGridView.Rows(i).Cells(6).Style.BackColor = System.Drawing.Color.FromArgb(TblDevicesDataGridView.Rows(i).Cells(5).Value.Substring(0, 3), TblDevicesDataGridView.Rows(i).Cells(5).Value.Substring(3, 3), TblDevicesDataGridView.Rows(i).Cells(5).Value.Substring(6, 3))
+                Try
+                    TblDevicesDataGridView.Rows(i).Cells(6).Style.BackColor = System.Drawing.Color.FromArgb(TblDevicesDataGridView.Rows(i).Cells(5).Value.Substring(0, 3), TblDevicesDataGridView.Rows(i).Cells(5).Value.Substring(3, 3), TblDevicesDataGridView.Rows(i).Cells(5).Value.Substring(6, 3))
+                Catch rowEx As Exception
+
+                End Try
             Next
         Catch ex As Exception
 
