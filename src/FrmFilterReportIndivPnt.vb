@@ -158,6 +158,7 @@ Public Class FrmFilterReportIndivPnt
 
         '---
         SQLread = mycommand.ExecuteReader
+        Try
         While SQLread.Read
             If ListViewPointages.Items.Count <> 0 Then
                 For Each lstv As ListViewItem In ListViewPointages.Items
@@ -172,13 +173,16 @@ Public Class FrmFilterReportIndivPnt
                 Next
             End If
         End While
-        SQLread.Close()
+        Finally
+            SQLread.Close()
+        End Try
         mycommand.Parameters.Clear()
 
         '*********************
         Dim StrEntree As String
         Dim StrSortie As String
         Dim StrPntBrut As String
+        Dim NbErr As Integer = 0
 
         For Each lstv As ListViewItem In ListViewPointages.Items
             ' If one day's insert fails, only that day is skipped and the rest continue.
@@ -244,10 +248,13 @@ Public Class FrmFilterReportIndivPnt
                     .ExecuteNonQuery()
                 End With
             Catch ex As Exception
-
+                NbErr += 1
             End Try
         Next
         mycommand.Parameters.Clear()
+        If NbErr > 0 Then
+            MsgBox("Certains jours n'ont pas pu être enregistrés (" & NbErr & "), le rapport est incomplet.", MsgBoxStyle.Exclamation, My.Application.Info.Title)
+        End If
         '*****************************************
     End Sub
     Private Sub CheckBox4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
