@@ -6,13 +6,14 @@ Public Class FrmFilterReportIndivPntPriteno
     ''' department, service, day, and the clock-in times.
     ''' </summary>
     Dim ListViewPointages As New ListView
+    Private MatriculesPersonnel As New List(Of String)
 
     Private Sub FrmFilterReportIndivPntPriteno_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.TblSocieteTableAdapter.Fill(Me.EnrollPntDataSet.TblSociete)
         Read_Personnel()
         ' Selecting index 0 raises SelectedIndexChanged, which loads the matricule into
-        ' CmbPersonnel.Tag. With no active staff, setting index 0 on the empty list throws.
-        CmbPersonnel.SelectedIndex = 0
+        ' CmbPersonnel.Tag. With no active staff, the list is empty and nothing is selected.
+        If CmbPersonnel.Items.Count > 0 Then CmbPersonnel.SelectedIndex = 0
     End Sub
 
     Private Sub Read_Personnel()
@@ -20,7 +21,7 @@ Public Class FrmFilterReportIndivPntPriteno
             .Connection = sqlORA
             ' Name and first name are joined into one string so that
             ' CmbPersonnel_SelectedIndexChanged can match the displayed text back to a matricule.
-            .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS from personnel where COD_SOC=:cod_soc" & _
+            .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS, MAT_PERS from personnel where COD_SOC=:cod_soc" & _
                 " and ACTIVE='O' order by NOM_PERS"
             .Parameters.Clear()
             .Parameters.AddWithValue("cod_soc", MainMenu.LblCompany.Tag & "")
@@ -28,7 +29,9 @@ Public Class FrmFilterReportIndivPntPriteno
         SQLReadORA = ORAcommand.ExecuteReader
         ORAcommand.Parameters.Clear()
         CmbPersonnel.Items.Clear()
+        MatriculesPersonnel.Clear()
         While SQLReadORA.Read
+            MatriculesPersonnel.Add(SQLReadORA.Item(1).ToString)
             CmbPersonnel.Items.Add(SQLReadORA.Item(0).ToString)
         End While
         SQLReadORA.Close()
@@ -215,11 +218,14 @@ Public Class FrmFilterReportIndivPntPriteno
         SQLReadORA = ORAcommand.ExecuteReader
         ORAcommand.Parameters.Clear()
         While SQLReadORA.Read
-            ' If several people share the same full name, the last matricule read wins. If no row
+            ' The matricule loaded with the selected entry then takes precedence. If no row
             ' matches, Tag keeps its previous value.
             CmbPersonnel.Tag = SQLReadORA(0).ToString
         End While
         SQLReadORA.Close()
+        If CmbPersonnel.SelectedIndex >= 0 AndAlso CmbPersonnel.SelectedIndex < MatriculesPersonnel.Count Then
+            CmbPersonnel.Tag = MatriculesPersonnel(CmbPersonnel.SelectedIndex)
+        End If
     End Sub
 
     Private Sub FrmFilterReportIndivPntPriteno_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
