@@ -97,12 +97,12 @@ Public Class FrmFilterReportRecapMensuel
             ' day 1 stays in last month. Otherwise it spans two months: for start 26 and end 25,
             ' opened in March, the range is 26/02 to 25/03.
             If DTP1.Tag <> "" And DTP2.Tag <> "" Then
-                Dim MyDate1 As Date = DTP1.Tag & "/" & Date.Today.AddMonths(-1).Month & "/" & Date.Today.AddMonths(-1).Year
+                Dim MyDate1 As Date = PeriodDate(DTP1.Tag, Date.Today.AddMonths(-1))
                 Dim MyDate2 As Date
                 If DTP1.Tag = "1" Then
-                    MyDate2 = CType(DTP2.Tag & "/", String) & Date.Today.AddMonths(-1).Month & "/" & Date.Today.AddMonths(-1).Year
+                    MyDate2 = PeriodDate(DTP2.Tag, Date.Today.AddMonths(-1))
                 Else
-                    MyDate2 = CType(DTP2.Tag & "/", String) & Date.Today.Date.Month & "/" & Date.Today.Date.Year
+                    MyDate2 = PeriodDate(DTP2.Tag, Date.Today)
                 End If
 
                 DTP1.Value = MyDate1
@@ -112,5 +112,13 @@ Public Class FrmFilterReportRecapMensuel
         End Try
         If My.Settings.multi_cmp_mode = False Then CmbCompany.Enabled = False Else CmbCompany.Enabled = True
     End Sub
+
+    ''' <summary>
+    ''' Builds the date for a period day in the month of the given date; a day past the month's
+    ''' end is taken as the month's last day.
+    ''' </summary>
+    Private Function PeriodDate(ByVal day As Object, ByVal month As Date) As Date
+        Return New Date(month.Year, month.Month, Math.Min(CInt(day), Date.DaysInMonth(month.Year, month.Month)))
+    End Function
 
 End Class
