@@ -91,6 +91,7 @@ Public Class FrmFilterRptPersonnel
         If Me.CheckBox1.Checked = True Then
             Me.CmbDepartement.Enabled = False
             Me.CheckBox2.Enabled = False
+            Me.BtnService.Enabled = False
             If Me.CheckBox2.Checked = True Then
                 Me.BtnService.Enabled = False
             End If
