@@ -41,7 +41,7 @@ Public Class FrmImportFromMdb
 
     Private Sub BtnFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFile.Click
         Dim OpenFileDialog1 As New System.Windows.Forms.OpenFileDialog
-        If Not TxtFilename.Text = Nothing Then OpenFileDialog1.InitialDirectory = TxtFilename.Text
+        If Not TxtFilename.Text = Nothing Then OpenFileDialog1.InitialDirectory = Path.GetDirectoryName(TxtFilename.Text)
         OpenFileDialog1.Title = "Ajouter un fichier mdb"
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = "Fichiers mdb (*.mdb)|*.mdb"
