@@ -392,9 +392,9 @@ Public Class FrmInitialCalendar
 
     Private Sub FrmInitialCalendar_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Closing is refused while either bar is strictly between 0 and 100. Before the run starts
-        ' (0) and after it ends (100), the form can close.
-        If (ProgressCalendar.Value > 0 And ProgressCalendar.Value < 100) Or (ProgressInsert.Value > 0 And ProgressInsert.Value < 100) Then
+        ' Closing is refused while the worker is running. Before the run starts and after it ends,
+        ' the form can close.
+        If BackgroundWorker1.IsBusy Then
             MainMenu.NotifyIcon1.ShowBalloonTip( _
                            100, _
                            "Attention", _
