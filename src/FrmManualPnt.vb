@@ -65,7 +65,7 @@ Public Class FrmManualPnt
                         .CommandText = "Update TblPointages set jour=?,heure=?,cod_jour=?,mouchard='M' where id_pnt=?"
                         .Parameters.Clear()
                         .Parameters.AddWithValue("@jour", D1.ToShortDateString)
-                        .Parameters.AddWithValue("@heure", CStr(D2))
+                        .Parameters.AddWithValue("@heure", D2.ToShortTimeString)
                         .Parameters.AddWithValue("@cod_jour", CStr(I))
                         .Parameters.AddWithValue("@id_pnt", CInt(V_POINTAGEDataGridView.SelectedCells(7).Value))
                         .ExecuteNonQuery()
