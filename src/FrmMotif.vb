@@ -153,9 +153,9 @@ Public Class FrmMotif
         With TblMotifsDataGridView
             ' The grid uses full-row selection with MultiSelect off. Positions 0, 1 and 2 are read
             ' as code, label and deductible.
-            FrmSaveMotif.TxtCodeMotif.Text = CStr(.SelectedCells.Item(0).Value)
-            FrmSaveMotif.TxtMotif.Text = CStr(.SelectedCells.Item(1).Value)
-            FrmSaveMotif.CmbDeductible.Text = CStr(.SelectedCells.Item(2).Value)
+            FrmSaveMotif.TxtCodeMotif.Text = CStr(.SelectedCells.Item(0).OwningRow.Cells(0).Value)
+            FrmSaveMotif.TxtMotif.Text = CStr(.SelectedCells.Item(0).OwningRow.Cells(1).Value)
+            FrmSaveMotif.CmbDeductible.Text = CStr(.SelectedCells.Item(0).OwningRow.Cells(2).Value)
         End With
         'edit
         FrmSaveMotif.CmdSave.Tag = "EDIT"
@@ -172,7 +172,7 @@ Public Class FrmMotif
                     .CommandText = "Delete from TblMotifs where COD_MOTIF=?"
                     .Parameters.Clear()
                     ' The code in the selected row's first cell is the key of the row to delete.
-                    .Parameters.AddWithValue("@COD_MOTIF", Me.TblMotifsDataGridView.SelectedCells.Item(0).Value)
+                    .Parameters.AddWithValue("@COD_MOTIF", Me.TblMotifsDataGridView.SelectedCells.Item(0).OwningRow.Cells(0).Value)
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
@@ -218,9 +218,10 @@ Public Class FrmMotif
     End Sub
     Private Sub Rafraichisement(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         ' The gradient spans the whole picture box, from white at the top to red at the bottom.
-        Dim LePinceau As New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height), Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical)
-        LePinceau.RotateTransform(a)
-        e.Graphics.DrawString("Motifs", New Font("Calibri", 36, FontStyle.Bold), LePinceau, 0, 0)
+        Using LePinceau As New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height), Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical), LaPolice As New Font("Calibri", 36, FontStyle.Bold)
+            LePinceau.RotateTransform(a)
+            e.Graphics.DrawString("Motifs", LaPolice, LePinceau, 0, 0)
+        End Using
 
         e.Graphics.RotateTransform(-90)
     End Sub
