@@ -127,7 +127,9 @@ Public Class FrmPersInfos
                                              lvpers.SubItems(10).Text, _
                                              lvpers.SubItems(1).Text, _
                                              lvpers.SubItems(0).Text)
-                        .ExecuteNonQuery()
+                        If .ExecuteNonQuery() = 0 Then
+                            MsgBox(pname & " : " & ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+                        End If
                     End With
                 Finally
                     mycommand.Parameters.Clear()
@@ -379,8 +381,8 @@ Public Class FrmPersInfos
         TxtSearch.Enabled = True
         Me.LinkSearch.Enabled = True
         Me.CmdDownloadPersInfos.Enabled = True
-        Me.BtnEdit.Enabled = True
-        Me.BtnSave.Enabled = True
+        Me.BtnEdit.Enabled = Me.lvPersInfos.Items.Count <> 0
+        Me.BtnSave.Enabled = Me.lvPersInfos.Items.Count <> 0
     End Sub
     ''' <summary>
     ''' Any exception from SaveMemory is swallowed, so activation changes never surface an error.
