@@ -349,13 +349,15 @@ Public Class FrmPersonnel
                         Try
                             With mycommand
                                 .Connection = sqlcon
-                                .CommandText = "Delete from TblPersonnel where mat_pers=?"
+                                .CommandText = "Delete from TblPersonnel where mat_pers=? and cod_soc=?"
                                 .Parameters.Clear()
                                 .Parameters.AddWithValue("?", Convert.ToString(row.Cells("mat_pers").Value))
+                                .Parameters.AddWithValue("?", Convert.ToString(row.Cells(0).Value))
                                 .ExecuteNonQuery()
                                 .Parameters.Clear()
                             End With
                         Catch ex As Exception
+                            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
                         End Try
                     End If
                 Next
@@ -366,9 +368,10 @@ Public Class FrmPersonnel
                 Else
                     With mycommand
                         .Connection = sqlcon
-                        .CommandText = "Delete from TblPersonnel where mat_pers=?"
+                        .CommandText = "Delete from TblPersonnel where mat_pers=? and cod_soc=?"
                         .Parameters.Clear()
                         .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.SelectedCells(2).Value))
+                        .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.SelectedCells(0).Value))
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With
@@ -430,8 +433,11 @@ Public Class FrmPersonnel
         Dim Pinceau As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(rect, Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical)
 
         Pinceau.RotateTransform(a)
-        e.Graphics.DrawString("Personnels", New Font("Calibri", 38, FontStyle.Bold), Pinceau, 0, 0)
+        Using Police As New Font("Calibri", 38, FontStyle.Bold)
+            e.Graphics.DrawString("Personnels", Police, Pinceau, 0, 0)
+        End Using
         e.Graphics.RotateTransform(-90.0F)
+        Pinceau.Dispose()
     End Sub
 #End Region
 
@@ -495,27 +501,30 @@ Public Class FrmPersonnel
 
                         With mycommand
                             .Connection = sqlcon
-                            .CommandText = "Delete from TblPointages where enroll_id=?"
+                            .CommandText = "Delete from TblPointages where enroll_id=? and cod_soc=?"
                             .Parameters.Clear()
                             .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.SelectedCells(3).Value))
+                            .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.SelectedCells(0).Value))
                             .ExecuteNonQuery()
                             .Parameters.Clear()
                         End With
 
                         With mycommand
                             .Connection = sqlcon
-                            .CommandText = "Delete from TblCalendar where mat_pers=?"
+                            .CommandText = "Delete from TblCalendar where mat_pers=? and cod_soc=?"
                             .Parameters.Clear()
                             .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.SelectedCells(2).Value))
+                            .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.SelectedCells(0).Value))
                             .ExecuteNonQuery()
                             .Parameters.Clear()
                         End With
 
                         With mycommand
                             .Connection = sqlcon
-                            .CommandText = "Delete from TblPersonnel where mat_pers=?"
+                            .CommandText = "Delete from TblPersonnel where mat_pers=? and cod_soc=?"
                             .Parameters.Clear()
                             .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.SelectedCells(2).Value))
+                            .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.SelectedCells(0).Value))
                             .ExecuteNonQuery()
                             .Parameters.Clear()
                         End With
@@ -560,11 +569,17 @@ Public Class FrmPersonnel
                     Dim arrChemin() As String = Directory.GetFiles(strChemin)
 
                     Dim objFoto As String
+                    Dim precedente As Image = Nothing
                     For Each objFoto In arrChemin
                         Try
                             'Affichage de la photo 
-                            Dim image As Image = New Bitmap(objFoto)
+                            Dim image As Image
+                            Using fichier As New Bitmap(objFoto)
+                                image = New Bitmap(fichier)
+                            End Using
                             BtnImage.BackgroundImage = image
+                            If precedente IsNot Nothing Then precedente.Dispose()
+                            precedente = image
 
                             'Insertion dans DB 
                             Dim tblPhoto As DataTable = New DataTable()
@@ -623,10 +638,11 @@ Public Class FrmPersonnel
             Dim STR_Object As String = CStr(Me.V_PERSDEPDataGridView.Rows(i).Cells(4).Value)
             With mycommand
                 .Connection = sqlcon
-                .CommandText = "Update TblPersonnel set nom_pers=? where mat_pers=?"
+                .CommandText = "Update TblPersonnel set nom_pers=? where mat_pers=? and cod_soc=?"
                 .Parameters.Clear()
                 .Parameters.AddWithValue("?", StrConv(STR_Object, VbStrConv.ProperCase))
                 .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(2).Value))
+                .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(0).Value))
                 .ExecuteNonQuery()
                 .Parameters.Clear()
             End With
@@ -647,10 +663,11 @@ Public Class FrmPersonnel
             Dim STR_Object As String = CStr(Me.V_PERSDEPDataGridView.Rows(i).Cells(4).Value)
             With mycommand
                 .Connection = sqlcon
-                .CommandText = "Update TblPersonnel set nom_pers=? where mat_pers=?"
+                .CommandText = "Update TblPersonnel set nom_pers=? where mat_pers=? and cod_soc=?"
                 .Parameters.Clear()
                 .Parameters.AddWithValue("?", STR_Object.ToUpper)
                 .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(2).Value))
+                .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(0).Value))
                 .ExecuteNonQuery()
                 .Parameters.Clear()
             End With
@@ -690,10 +707,11 @@ Public Class FrmPersonnel
 
                     With mycommand
                         .Connection = sqlcon
-                        .CommandText = "Update TblPersonnel set sexe=? where mat_pers=?"
+                        .CommandText = "Update TblPersonnel set sexe=? where mat_pers=? and cod_soc=?"
                         .Parameters.Clear()
                         .Parameters.AddWithValue("?", StrSex)
                         .Parameters.AddWithValue("?", V_PERSDEPDataGridView.Item(2, e.RowIndex).Value.ToString)
+                        .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Item(0, e.RowIndex).Value))
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With
@@ -705,6 +723,7 @@ Public Class FrmPersonnel
                     End If
                 End If
             Catch ex As Exception
+                If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
             End Try
 
             If e.ColumnIndex = 19 Then
@@ -730,10 +749,11 @@ Public Class FrmPersonnel
 
                 With mycommand
                     .Connection = sqlcon
-                    .CommandText = "Update TblPersonnel set activ_prv=? where mat_pers=?"
+                    .CommandText = "Update TblPersonnel set activ_prv=? where mat_pers=? and cod_soc=?"
                     .Parameters.Clear()
                     .Parameters.AddWithValue("?", StrActiv)
                     .Parameters.AddWithValue("?", V_PERSDEPDataGridView.Item(2, e.RowIndex).Value.ToString)
+                    .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Item(0, e.RowIndex).Value))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
