@@ -229,6 +229,7 @@ Partial Public Class FrmPointagesBrutShift
         ' Punches arrive in heure order. A later punch in the same window overwrites the earlier
         ' one, so each slot ends up with the last punch in its window.
         SQLread = mycommand.ExecuteReader
+        Try
         While SQLread.Read
             ' If no rows were built, there is nothing to match, and the punches are read without
             ' effect.
@@ -285,12 +286,14 @@ Partial Public Class FrmPointagesBrutShift
                 Next
             End If
         End While
-        SQLread.Close()
+        Finally
+            SQLread.Close()
+        End Try
 
         ' A plain jd2 + 1 past 31 December gives a day that does not exist. For example,
-        ' 31/12/2024 is 2024366, and adding 1 gives 2024367 instead of 2025001. This test depends
-        ' on DbEndDate.ToString putting the day and month first.
-        If DbEndDate.ToString.StartsWith("31/12/") Then
+        ' 31/12/2024 is 2024366, and adding 1 gives 2024367 instead of 2025001. The test reads
+        ' the month and day directly, so it does not depend on the current culture.
+        If DbEndDate.Month = 12 AndAlso DbEndDate.Day = 31 Then
             Jd3 = (DbEndDate.Year + 1) & "001"
         Else
             ' Jd3 reaches one day past the end of the range, so exits after midnight from a night
@@ -308,34 +311,34 @@ Partial Public Class FrmPointagesBrutShift
                                    " cod_soc=?" & _
                                    " and cod_jour between " & jd1 & " and " & Jd3 & _
                                    " and activ_prv='Oui'" & _
-                                   " and cod_dep=?" & " and NIGHT_SHIFT='True'" & " and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc"
+                                   " and cod_dep=?" & " and NIGHT_SHIFT='True'" & " and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc"
                     .Parameters.AddWithValue("@cod_dep", AsText(CmbDepartement.Tag))
                 ElseIf CheckBox1.Checked = True AndAlso CheckBox2.Checked = True Then
                     .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & StrHEADERS & " from V_POINTAGE where " & _
                                    " cod_soc=?" & _
                                    " and cod_jour between " & jd1 & " and " & Jd3 & _
-                                   " and activ_prv='Oui'" & " and NIGHT_SHIFT='True'" & " and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc"
+                                   " and activ_prv='Oui'" & " and NIGHT_SHIFT='True'" & " and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc"
                 ElseIf CheckBox1.Checked = False AndAlso CheckBox2.Checked = False Then
                     .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & StrHEADERS & " from V_POINTAGE where " & _
                                    " cod_soc=?" & _
                                    " and cod_jour between " & jd1 & " and " & Jd3 & _
                                    " and activ_prv='Oui'" & _
                                    " and cod_dep=?" & _
-                                   " and cod_srv=?" & " and NIGHT_SHIFT='True'" & " and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc"
+                                   " and cod_srv=?" & " and NIGHT_SHIFT='True'" & " and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc"
                     .Parameters.AddWithValue("@cod_dep", AsText(CmbDepartement.Tag))
                     .Parameters.AddWithValue("@cod_srv", AsText(BtnService.Tag))
                 ElseIf CheckBox1.Checked = True AndAlso CheckBox2.Checked = False Then
                     .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & StrHEADERS & " from V_POINTAGE where " & _
                                    " cod_soc=?" & _
                                    " and cod_jour between " & jd1 & " and " & Jd3 & _
-                                   " and activ_prv='Oui'" & " and NIGHT_SHIFT='True'" & " and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc"
+                                   " and activ_prv='Oui'" & " and NIGHT_SHIFT='True'" & " and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc"
                 End If
             Else
                 .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & StrHEADERS & " from V_POINTAGE where " & _
                                " cod_soc=?" & _
                                " and cod_jour between " & jd1 & " and " & Jd3 & _
                                " and activ_prv='Oui'" & _
-                               " and mat_pers=?" & " and NIGHT_SHIFT='True'" & " and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc"
+                               " and mat_pers=?" & " and NIGHT_SHIFT='True'" & " and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc"
                 .Parameters.AddWithValue("@mat_pers", AsText(CmbPersonnel.SelectedValue))
             End If
         End With
@@ -396,10 +399,11 @@ Partial Public Class FrmPointagesBrutShift
 
         ' Under PgtsRDB, a row is written only if at least one slot is filled. In the other mode,
         ' every row is written, even when all four slots are empty.
+        Dim insertError As Exception = Nothing
         For Each itm As ListViewItem In ListViewPointages.Items
 
-            ' If one row's insert throws, the exception is discarded and the loop goes on to the
-            ' next row, with nothing reported.
+            ' If one row's insert throws, the loop goes on to the next row, and the first error
+            ' is raised once all rows have been tried.
             Try
                 With mycommand
                     .Connection = sqlcon
@@ -440,8 +444,12 @@ Partial Public Class FrmPointagesBrutShift
                     End If
                 End With
             Catch ex As Exception
+                If insertError Is Nothing Then insertError = ex
             End Try
         Next
+        If insertError IsNot Nothing Then
+            Throw New InvalidOperationException("One or more rows could not be saved to TblPointBrut.", insertError)
+        End If
     End Sub
 
     ''' <summary>
