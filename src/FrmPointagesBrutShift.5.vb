@@ -357,7 +357,7 @@ Partial Public Class FrmPointagesBrutShift
         Get_Pointages_BETA()
         Sleep(1000)
         ' "jour" is a secondary key, so each person's days stay in date order. The direction
-        ' applies only to the last column: "mat_pers,jour DESC" sorts mat_pers ascending and jour
+        ' applies to every column: "mat_pers DESC,jour DESC" sorts mat_pers descending and jour
         ' descending.
         If CmbSort.SelectedIndex = 0 Then
             C_cod_f = "mat_pers,jour"
@@ -378,7 +378,7 @@ Partial Public Class FrmPointagesBrutShift
             C_cod_f_T = "DESC"
         End If
 
-        V_PointBrutBindingSource.Sort = C_cod_f & " " & C_cod_f_T
+        V_PointBrutBindingSource.Sort = C_cod_f.Replace(",", " " & C_cod_f_T & ",") & " " & C_cod_f_T
         ' This company filter replaces the mat_pers='-1' filter that hides stale rows, which makes
         ' the new results visible.
         V_PointBrutBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'"
