@@ -131,6 +131,7 @@ Partial Public Class FrmPointagesBrutShift
             End If
         End With
         SQLread = mycommand.ExecuteReader
+        Try
         Do While SQLread.Read = True
             ' When there are no rows, the punches are read and discarded.
             If Me.ListViewPointages.Items.Count = 0 Then
@@ -184,12 +185,14 @@ Partial Public Class FrmPointagesBrutShift
                 Next
             End If
         Loop
-        SQLread.Close()
+        Finally
+            SQLread.Close()
+        End Try
         ' Extends the range by one day so the second pass also reads the morning after the last
         ' chosen day. Adding 1 to a 31 December code such as 2024366 would give 2024367, which
-        ' names no day, so the code rolls over to 2025001 instead. The test only matches when the
-        ' current culture writes dates as day/month/year.
-        If dt13.ToString.StartsWith("31/12/") = True Then
+        ' names no day, so the code rolls over to 2025001 instead. The test reads the month and
+        ' day directly, so it does not depend on the current culture.
+        If dt13.Month = 12 AndAlso dt13.Day = 31 Then
             dte2 = CInt((dt13.Year + 1) & "001")
         Else
             dte2 = dte2 + 1
@@ -198,18 +201,18 @@ Partial Public Class FrmPointagesBrutShift
             .Connection = sqlcon
             If CheckBox3.Checked = True Then
                 If CheckBox1.Checked = False AndAlso CheckBox2.Checked = True Then
-                    ' Only night-shift punches from 00:00 to 06:59 are read here, across the
+                    ' Only night-shift punches from 00:00 to 07:00 are read here, across the
                     ' widened range.
-                    PrepareCommand("select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & Col & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & dte1 & " and " & dte2 & " and activ_prv='Oui'" & " and cod_dep=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc", CmbCompany.SelectedValue, CmbDepartement.Tag)
+                    PrepareCommand("select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & Col & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & dte1 & " and " & dte2 & " and activ_prv='Oui'" & " and cod_dep=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc", CmbCompany.SelectedValue, CmbDepartement.Tag)
                 ElseIf CheckBox1.Checked = True AndAlso CheckBox2.Checked = True Then
-                    PrepareCommand("select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & Col & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & dte1 & " and " & dte2 & " and activ_prv='Oui'" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc", CmbCompany.SelectedValue)
+                    PrepareCommand("select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & Col & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & dte1 & " and " & dte2 & " and activ_prv='Oui'" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc", CmbCompany.SelectedValue)
                 ElseIf CheckBox1.Checked = False AndAlso CheckBox2.Checked = False Then
-                    PrepareCommand("select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & Col & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & dte1 & " and " & dte2 & " and activ_prv='Oui'" & " and cod_dep=?" & " and cod_srv=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc", CmbCompany.SelectedValue, CmbDepartement.Tag, BtnService.Tag)
+                    PrepareCommand("select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & Col & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & dte1 & " and " & dte2 & " and activ_prv='Oui'" & " and cod_dep=?" & " and cod_srv=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc", CmbCompany.SelectedValue, CmbDepartement.Tag, BtnService.Tag)
                 ElseIf CheckBox1.Checked = True AndAlso CheckBox2.Checked = False Then
-                    PrepareCommand("select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & Col & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & dte1 & " and " & dte2 & " and activ_prv='Oui'" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc", CmbCompany.SelectedValue)
+                    PrepareCommand("select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & Col & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & dte1 & " and " & dte2 & " and activ_prv='Oui'" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc", CmbCompany.SelectedValue)
                 End If
             Else
-                PrepareCommand("select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & Col & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & dte1 & " and " & dte2 & " and activ_prv='Oui'" & " and mat_pers=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc", CmbCompany.SelectedValue, CmbPersonnel.SelectedValue)
+                PrepareCommand("select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & Col & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & dte1 & " and " & dte2 & " and activ_prv='Oui'" & " and mat_pers=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc", CmbCompany.SelectedValue, CmbPersonnel.SelectedValue)
             End If
         End With
         SQLread = mycommand.ExecuteReader
@@ -252,6 +255,7 @@ Partial Public Class FrmPointagesBrutShift
             End If
         Loop
         SQLread.Close()
+        Dim insertError As String = Nothing
         For Each item11 As ListViewItem In Me.ListViewPointages.Items
             Try
                 With mycommand
@@ -271,9 +275,13 @@ Partial Public Class FrmPointagesBrutShift
                     .ExecuteNonQuery()
                 End With
             Catch ex As Exception
+                insertError = ex.Message
             End Try
         Next
         mycommand.Parameters.Clear()
+        If insertError IsNot Nothing Then
+            MessageBox.Show(insertError)
+        End If
     End Sub
 
     Private Sub PrepareCommand(ByVal sql As String, ByVal ParamArray values() As Object)
