@@ -45,14 +45,19 @@ Partial Public Class FrmPointagesBrutShift
             str_order = "DESC"
         End If
 
-        ' Example: index 1 with descending gives "nom_pers,jour DESC"; the direction word applies
-        ' only to jour, and the first column sorts ascending.
-        V_PointBrutBindingSource.Sort = str_sort & " " & str_order
+        ' Example: index 1 with descending gives "nom_pers DESC,jour DESC"; the direction word
+        ' applies to every sort column.
+        V_PointBrutBindingSource.Sort = str_sort.Replace(",", " " & str_order & ",") & " " & str_order
         ' Only rows of the selected company are shown; Sort and Filter stay on the binding source
         ' and apply to the rows loaded by the Fill below.
         V_PointBrutBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'"
 
-        Me.V_PointBrutTableAdapter.Fill(Me.EnrollPntDataSet.V_PointBrut)      'remplir tableau
+        If e.Error IsNot Nothing Then
+            Me.EnrollPntDataSet.V_PointBrut.Clear()
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, My.Application.Info.Title)
+        Else
+            Me.V_PointBrutTableAdapter.Fill(Me.EnrollPntDataSet.V_PointBrut)      'remplir tableau
+        End If
 
 
         ' Print stays disabled while the filtered grid is empty.
