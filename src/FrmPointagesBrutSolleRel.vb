@@ -171,6 +171,8 @@ Public Class FrmPointagesBrutSolleRel
         Dim TargetPnt As String = Nothing
         Dim TargetEnt As String = Nothing
         Dim TargetSrt As String = Nothing
+        Dim NbErr As Integer = 0
+        Dim LastErr As String = ""
 
         For Each MyItem As ListViewItem In ListViewPointages.Items
             Try
@@ -229,10 +231,14 @@ Public Class FrmPointagesBrutSolleRel
                 End With
 
             Catch ex As Exception
-
+                NbErr += 1
+                LastErr = ex.Message
             End Try
 
         Next
+        If NbErr > 0 Then
+            MsgBox(NbErr & " journée(s) non enregistrée(s) : " & LastErr, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+        End If
 
     End Sub
 
@@ -434,7 +440,7 @@ Public Class FrmPointagesBrutSolleRel
         If CheckBox1.Checked = True Then
             CmbDepartement.Enabled = False
             CheckBox2.Enabled = False
-            If CheckBox2.Checked = True Then
+            If CheckBox2.Checked = False Then
                 BtnService.Enabled = False
             End If
 
