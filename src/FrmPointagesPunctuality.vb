@@ -217,6 +217,8 @@ Public Class FrmPointagesPunctuality
         Dim time_On As TimeSpan
         Dim time_Off As TimeSpan
         Dim time_changeday As TimeSpan
+        Dim rowErrors As Integer = 0
+        Dim lastRowError As String = ""
         For Each LVI As ListViewItem In ListViewPointages.Items
             ' Any failure while parsing or inserting skips only this person-day. The remaining
             ' items are still processed.
@@ -390,9 +392,14 @@ Public Class FrmPointagesPunctuality
                     .ExecuteNonQuery()
                 End With
             Catch ex As Exception
+                rowErrors += 1
+                lastRowError = ex.Message
             End Try
         Next
         mycommand.Parameters.Clear()
+        If rowErrors > 0 Then
+            MsgBox(rowErrors & " journée(s) non enregistrée(s) : " & lastRowError, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+        End If
     End Sub
     Private Sub BtnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
 
@@ -498,6 +505,9 @@ Public Class FrmPointagesPunctuality
                 strTotalHourOff = price_off
 
             Catch ex As Exception
+                strTotalHourOn = ""
+                strTotalHourOff = ""
+                MsgBox("Impossible de calculer les totaux : " & ex.Message, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             End Try
         End If
         Pnl1.Enabled = True
