@@ -116,9 +116,18 @@ Public Class FrmPrivilege
         End Select
     End Sub
 
+    Private IconeDialogue As System.Drawing.Icon
+
+    Private Sub Changer_Icone(ByVal Fichier As String)
+        Dim Ancienne As System.Drawing.Icon = IconeDialogue
+        IconeDialogue = New System.Drawing.Icon(Application.StartupPath & Fichier)
+        FrmSavePrivilege.Icon = IconeDialogue
+        If Ancienne IsNot Nothing Then Ancienne.Dispose()
+    End Sub
+
     Private Sub CmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdAdd.Click
         FrmSavePrivilege.CmdSave.Tag = "ADD"
-        FrmSavePrivilege.Icon = New System.Drawing.Icon(Application.StartupPath & "\addico.ico")
+        Call Changer_Icone("\addico.ico")
         FrmSavePrivilege.TxtCodePrivilege.Text = Nothing
         FrmSavePrivilege.TxtPrivilege.Text = Nothing
         FrmSavePrivilege.Text = "Ajouter"
@@ -126,11 +135,11 @@ Public Class FrmPrivilege
     End Sub
 
     Private Sub CmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdEdit.Click
-        FrmSavePrivilege.Icon = New System.Drawing.Icon(Application.StartupPath & "\editico.ico")
+        Call Changer_Icone("\editico.ico")
         With TblPrivilegesDataGridView
             ' FullRowSelect with MultiSelect off keeps the selection to one row.
-            FrmSavePrivilege.TxtCodePrivilege.Text = .SelectedCells(0).Value
-            FrmSavePrivilege.TxtPrivilege.Text = .SelectedCells(1).Value
+            FrmSavePrivilege.TxtCodePrivilege.Text = .SelectedCells(0).OwningRow.Cells(0).Value
+            FrmSavePrivilege.TxtPrivilege.Text = .SelectedCells(0).OwningRow.Cells(1).Value
         End With
         ' Action_Save branches on this tag, so it must be set before the dialog opens.
         FrmSavePrivilege.CmdSave.Tag = "EDIT"
@@ -146,7 +155,7 @@ Public Class FrmPrivilege
                     .Connection = ClassCon.sqlcon
                     .CommandText = "Delete from TblPrivileges where cod_prv=?"
                     .Parameters.Clear()
-                    .Parameters.AddWithValue("?", TblPrivilegesDataGridView.SelectedCells(0).Value)
+                    .Parameters.AddWithValue("?", TblPrivilegesDataGridView.SelectedCells(0).OwningRow.Cells(0).Value)
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
@@ -183,11 +192,14 @@ Public Class FrmPrivilege
     Private Sub Rafraichisement(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         'rectangle de dessin dans lequel agit GDI+
         Dim RectRotation As New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
-        Dim PinceauDage As New Drawing2D.LinearGradientBrush(RectRotation, Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical)
-        PinceauDage.RotateTransform(ClassCon.a) 'faire tourner le pinceau d'angle 'a' avant de dessiner
-        'avec pour départ de dessin 0,0 c'est à dire le coin du
-        'rectangle transformé.
-        e.Graphics.DrawString("Privilèges", New Font("Calibri", 36, FontStyle.Bold), PinceauDage, 0, 0)
+        Using PinceauDage As New Drawing2D.LinearGradientBrush(RectRotation, Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical)
+            PinceauDage.RotateTransform(ClassCon.a) 'faire tourner le pinceau d'angle 'a' avant de dessiner
+            'avec pour départ de dessin 0,0 c'est à dire le coin du
+            'rectangle transformé.
+            Using Police As New Font("Calibri", 36, FontStyle.Bold)
+                e.Graphics.DrawString("Privilèges", Police, PinceauDage, 0, 0)
+            End Using
+        End Using
         e.Graphics.RotateTransform(-90) 'faire tourner le chemin graphique de -90
     End Sub
 
