@@ -8,7 +8,14 @@ Public Class FrmReportBordereauMensuel
 
             ' Rebuilds the viewer, dataset, binding sources and adapters, and everything below
             ' uses these new instances. An error here is ignored and loading goes on.
+            Do While Me.Controls.Count > 0
+                Me.Controls(0).Dispose()
+            Loop
             Me.Controls.Clear()
+            If components IsNot Nothing Then components.Dispose()
+            Me.TblLogoTableAdapter.Dispose()
+            Me.V_CALENDARTableAdapter.Dispose()
+            Me.EnrollPntDataSet.Dispose()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
         Catch ex As Exception
@@ -192,16 +199,8 @@ Public Class FrmReportBordereauMensuel
 
         ElseIf FrmFilterReportBordereauMensuel.CheckBox3.Checked = True And ((FrmFilterReportBordereauMensuel.CheckBox1.Checked = True) And (FrmFilterReportBordereauMensuel.CheckBox2.Checked = False)) Then
 
-            If Not FrmFilterReportBordereauMensuel.BtnService.Text = Nothing Then
-
-                DeptStr = "Tous les départements," & FrmFilterReportBordereauMensuel.BtnService.Text
-
-
-            Else
-
-                DeptStr = "Tous les départements"
-
-            End If
+            ' With every department the service is not a criterion (the rows above ignore it).
+            DeptStr = "Tous les départements"
 
 
         Else
