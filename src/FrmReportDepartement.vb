@@ -4,8 +4,15 @@ Public Class FrmReportDepartement
         Try
             ' The controls are rebuilt here, so the fills below must run after this step to fill
             ' the new dataset.
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
+            Dim oldComponents As System.ComponentModel.IContainer = Me.components
             Me.Controls.Clear()
             InitializeComponent()
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            If oldComponents IsNot Nothing Then oldComponents.Dispose()
             Me.WindowState = FormWindowState.Maximized
         Catch ex As Exception
         End Try
