@@ -9,7 +9,13 @@ Public Class FrmReportFerie
         Dim str_user As String
 
         Try
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
             Me.Controls.Clear() 'remove all old controls
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            If components IsNot Nothing Then components.Dispose()
             InitializeComponent() 'reload controls
             Me.WindowState = FormWindowState.Maximized
 
