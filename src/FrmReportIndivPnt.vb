@@ -22,7 +22,15 @@ Public Class FrmReportIndivPnt
 
         Try
 
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
             Me.Controls.Clear()
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            Me.V_PointBrutBindingSource.Dispose()
+            Me.EnrollPntDataSet.Dispose()
+            If components IsNot Nothing Then components.Dispose()
             Me.InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
 
