@@ -6,7 +6,13 @@ Public Class FrmReportIndivPntPriteno
             ' Throws away the controls the constructor built and builds them again, so the fields
             ' below refer to the new viewer, dataset and adapter. Any error here is ignored and
             ' loading goes on.
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
             Me.Controls.Clear()
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            If components IsNot Nothing Then components.Dispose()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
 
