@@ -7,6 +7,9 @@ Public Class FrmReportIndivPntShift
             ' Clearing the controls and running InitializeComponent again replaces the viewer,
             ' dataset and adapters with new instances before they are filled; any error here is
             ' ignored.
+            If components IsNot Nothing Then components.Dispose()
+            Me.ReportViewer1.Dispose()
+            Me.EnrollPntDataSet.Dispose()
             Me.Controls.Clear()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
