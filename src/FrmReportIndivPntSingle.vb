@@ -6,7 +6,16 @@ Public Class FrmReportIndivPntSingle
 
     Private Sub FrmReportIndivPntSingle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
             Me.Controls.Clear()
+            For Each oldCtl As Control In oldControls
+                oldCtl.Dispose()
+            Next
+            If components IsNot Nothing Then components.Dispose()
+            Me.V_PointBrutTableAdapter.Dispose()
+            Me.TblLogoTableAdapter.Dispose()
+            Me.EnrollPntDataSet.Dispose()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
         Catch ex As Exception
