@@ -6,8 +6,15 @@ Public Class FrmReportPointagesBrut
             ' Re-running InitializeComponent replaces every designer field with a new instance, so
             ' all code below works on the rebuilt viewer, dataset and adapters. Any error here is
             ' swallowed and loading goes on.
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
+            Dim oldComponents As System.ComponentModel.IContainer = components
             Me.Controls.Clear()
             InitializeComponent()
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            If oldComponents IsNot Nothing Then oldComponents.Dispose()
             WindowState = FormWindowState.Maximized
         Catch ex As Exception
 
