@@ -6,8 +6,15 @@ Public Class FrmReportPointagesBrutPriteno
             ' Clearing the controls first keeps the viewer added by the constructor from staying
             ' next to the new one that InitializeComponent adds. Any error here is ignored and
             ' loading goes on.
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
+            Dim oldComponents As System.ComponentModel.IContainer = Me.components
             Me.Controls.Clear()
             Me.InitializeComponent()
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            If oldComponents IsNot Nothing Then oldComponents.Dispose()
             Me.WindowState = FormWindowState.Maximized
         Catch ex As Exception
         End Try
