@@ -4,7 +4,16 @@ Public Class FrmReportPointagesBrutPritenoSingle
         Try
             ' Rebuilds every control and component, so the fields used below point to the new
             ' instances. Any exception here is ignored and loading carries on.
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
+            Dim oldComponents As System.ComponentModel.IContainer = Me.components
+            Dim oldDataSet As System.Data.DataSet = Me.EnrollPntDataSet
             Me.Controls.Clear()
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            If oldComponents IsNot Nothing Then oldComponents.Dispose()
+            If oldDataSet IsNot Nothing Then oldDataSet.Dispose()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized 'Ecran Total 
         Catch ex As Exception
