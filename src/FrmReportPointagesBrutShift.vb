@@ -11,7 +11,13 @@ Public Class FrmReportPointagesBrutShift
         Try
             ' Clearing controls and rerunning InitializeComponent gives each opening a new viewer
             ' and dataset, so WindowState is set after it.
+            Dim old_controls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(old_controls, 0)
             Me.Controls.Clear()     'SUPPRIMER TOUT OBJET CONTENANT DANS CE FORMULAIRE
+            For Each old_ctl As Control In old_controls
+                old_ctl.Dispose()
+            Next
+            If Me.components IsNot Nothing Then Me.components.Dispose()
             Call InitializeComponent()
             'POUR LA REINITIALISATION APRES LA FERMETURE
             'LA RE-INITIALISATION NE PERMET PAS D'AFFICHER LES VARIABLES D'ENVIRONNEMENT COMME: WindowState, Position, Top, ......
