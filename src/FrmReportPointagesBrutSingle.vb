@@ -5,9 +5,16 @@ Public Class FrmReportPointagesBrutSingle
     Private Sub FrmReportPointagesBrutSingle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
-            ' Clears the controls and builds them again. The viewer, dataset and adapters used
+            ' Clears and releases the controls and builds them again. The viewer, dataset and adapters used
             ' below are the new instances, and any error here is ignored.
+            Dim oldControls(Controls.Count - 1) As Control
+            Controls.CopyTo(oldControls, 0)
             Controls.Clear()
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            If components IsNot Nothing Then components.Dispose()
+            If EnrollPntDataSet IsNot Nothing Then EnrollPntDataSet.Dispose()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
         Catch ex As Exception
