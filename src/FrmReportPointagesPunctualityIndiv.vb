@@ -4,7 +4,13 @@ Public Class FrmReportPointagesPunctualityIndiv
 
     Private Sub FrmReportPointagesPunctualityIndiv_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
             Me.Controls.Clear()
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            If components IsNot Nothing Then components.Dispose()
             InitializeComponent()
             WindowState = FormWindowState.Maximized
         Catch ex As Exception
