@@ -12,7 +12,13 @@ Public Class FrmReportRecapMensuel
         Try
             ' Clears the controls and runs InitializeComponent again, so each load starts with a
             ' new viewer, dataset and adapters. Errors here are ignored and loading continues.
+            Dim OldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(OldControls, 0)
             Me.Controls.Clear()
+            For Each OldControl As Control In OldControls
+                OldControl.Dispose()
+            Next
+            If Me.components IsNot Nothing Then Me.components.Dispose()
             Me.InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
         Catch ex As Exception
