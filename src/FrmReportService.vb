@@ -9,7 +9,14 @@ Public Class FrmReportService
         Try
             ' Rebuilds the form's controls and report data sources; any error here is ignored and
             ' loading continues.
-            Me.Controls.Clear() : InitializeComponent()
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
+            Me.Controls.Clear()
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            If components IsNot Nothing Then components.Dispose()
+            InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
         Catch ex As Exception
         End Try
