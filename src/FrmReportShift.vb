@@ -9,7 +9,13 @@ Public Class FrmReportShift
         Dim str_pagenumber As ReportParameter
         Dim str_user_name As String
         Try
+            Dim old_controls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(old_controls, 0)
             Me.Controls.Clear()
+            For Each old_ctl As Control In old_controls
+                old_ctl.Dispose()
+            Next
+            If components IsNot Nothing Then components.Dispose()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
         Catch ex As Exception
