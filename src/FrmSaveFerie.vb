@@ -130,8 +130,8 @@ Public Class FrmSaveFerie
 
     Private Sub TxtCodeFerie_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtCodeFerie.TextChanged
         If TxtCodeFerie.Text <> vbNullString Then
-            ' Clear removes the error marks on every field, not just this one.
-            ErrorProvider1.Clear()
+            ' Only this field's error mark is removed. Other flagged fields keep theirs.
+            ErrorProvider1.SetError(TxtCodeFerie, "")
             PicMandatoryField1.Show()
         End If
     End Sub
@@ -139,7 +139,7 @@ Public Class FrmSaveFerie
 
     Private Sub TxtYear_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtYear.TextChanged
         If TxtYear.Text <> vbNullString Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtYear, "")
             PicMandatoryField2.Show()
         End If
     End Sub
@@ -200,7 +200,7 @@ Public Class FrmSaveFerie
 
     Private Sub TxtJour_TextChanged(sender As Object, e As EventArgs) Handles TxtJour.TextChanged
         If TxtJour.Text <> vbNullString Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtJour, "")
             PicMandatoryField3.Show()
         End If
     End Sub
