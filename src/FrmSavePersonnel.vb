@@ -111,6 +111,7 @@ Public Class FrmSavePersonnel
                     mycommand.Parameters.Clear()
                     Do While SQLread.Read
                         BtnService.Text = SQLread.Item(0).ToString
+                        BtnService.Tag = FrmPersInfos.lvPersInfos.Items(FrmPersInfos.lvPersInfos.SelectedIndices(0)).SubItems(8).Text
                     Loop
                     SQLread.Close()
                 End If
@@ -235,6 +236,7 @@ Public Class FrmSavePersonnel
             Me.PicMandatoryField8.Hide()
             ErrorProvider1.SetError(Me.CmbRepos, "Ajouter le jour de repos")
             CmbRepos.Focus()
+            Exit Sub
         End If
         If yy = String.Empty Then
             Me.PicMandatoryField9.Hide()
@@ -766,9 +768,9 @@ Public Class FrmSavePersonnel
         LD.Items.Clear()
         Dim DA As DateTime
         Dim DD As DateTime
-        ' Both strings are read day first, then month, by CDate under the current culture.
-        DD = CDate("01/01/" & Today.Year)
-        DA = CDate("31/12/" & Today.Year)
+        ' The first and last days of the current year.
+        DD = New DateTime(Today.Year, 1, 1)
+        DA = New DateTime(Today.Year, 12, 31)
         Dim it As System.Windows.Forms.ListViewItem
         Dim codjour As Integer
         Dim motif As String
