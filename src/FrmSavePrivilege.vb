@@ -100,12 +100,14 @@ Public Class FrmSavePrivilege
         If TxtCodePrivilege.Text <> Nothing Then
             Me.ErrorProvider1.Clear()
             Me.PicMandatoryField1.Show()
+            Me.PicMandatoryField2.Show()
         End If
     End Sub
 
     Private Sub TxtPrivilege_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPrivilege.TextChanged
         If TxtPrivilege.Text <> Nothing Then
             Me.ErrorProvider1.Clear()
+            Me.PicMandatoryField1.Show()
             Me.PicMandatoryField2.Show()
         End If
     End Sub
