@@ -42,6 +42,7 @@ Public Class FrmSaveService
             mycommand.Parameters.Clear()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Services")
         End Try
 
         ' This must come after the list fill. CmbDepartement is a DropDownList, so setting Text
@@ -225,11 +226,12 @@ Public Class FrmSaveService
         Try
             With mycommand
                 .Connection = sqlcon
-                ' The lookup is by department name only, so Tag ends up with the code of the last
+                ' The lookup is by department name and company, so Tag ends up with the code of the last
                 ' row returned.
-                .CommandText = "select cod_dep from TblDepartements where lib_dep=?"
+                .CommandText = "select cod_dep from TblDepartements where lib_dep=? and cod_soc=?"
                 .Parameters.Clear()
                 .Parameters.AddWithValue("@lib_dep", "" & CmbDepartement.SelectedItem)
+                .Parameters.AddWithValue("@cod_soc", LblCodSoc.Text)
             End With
             SQLread = mycommand.ExecuteReader
             Do While SQLread.Read
@@ -253,9 +255,10 @@ Public Class FrmSaveService
         Try
             With mycommand
                 .Connection = sqlcon
-                .CommandText = "select cod_dep from TblDepartements where lib_dep=?"
+                .CommandText = "select cod_dep from TblDepartements where lib_dep=? and cod_soc=?"
                 .Parameters.Clear()
                 .Parameters.AddWithValue("@lib_dep", "" & CmbDepartement.SelectedItem)
+                .Parameters.AddWithValue("@cod_soc", LblCodSoc.Text)
             End With
 
             SQLread = mycommand.ExecuteReader
@@ -265,6 +268,8 @@ Public Class FrmSaveService
             SQLread.Close()
             mycommand.Parameters.Clear()
         Catch ex As Exception
+            Me.CmbDepartement.Tag = Nothing
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Services")
         End Try
     End Sub
 
