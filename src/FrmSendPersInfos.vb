@@ -23,7 +23,7 @@ Public Class FrmSendPersInfos
                 Dim chaine As String = TxtSearch.Text
                 ' Doubling single quotes keeps the input inside the filter's string literal, e.g.
                 ' O'Brien becomes O''Brien.
-                Dim Resultat As String = Regex.Replace(chaine, "'", "''")
+                Dim Resultat As String = Regex.Replace(Regex.Replace(chaine, "[\[\]\*%]", "[$0]"), "'", "''")
                 ' The check is on the combo text, while the filter uses Tag, so both must be set
                 ' together.
                 If CmbSearchBy.Text <> Nothing Then
@@ -194,9 +194,12 @@ Public Class FrmSendPersInfos
 
     Private Sub Rafraichisement(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         Dim RectDeg As New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
-        Dim degrade As New LinearGradientBrush(RectDeg, Color.White, Color.Red, LinearGradientMode.Vertical)
-        degrade.RotateTransform(ClassCon.a)
-        e.Graphics.DrawString("Personnels", New Font("Calibri", 38, FontStyle.Bold), degrade, 0, 0)
+        Using degrade As New LinearGradientBrush(RectDeg, Color.White, Color.Red, LinearGradientMode.Vertical)
+            degrade.RotateTransform(ClassCon.a)
+            Using PoliceTitre As New Font("Calibri", 38, FontStyle.Bold)
+                e.Graphics.DrawString("Personnels", PoliceTitre, degrade, 0, 0)
+            End Using
+        End Using
         e.Graphics.RotateTransform(-90)
     End Sub
 
