@@ -269,9 +269,10 @@ Public Class FrmService
 
                 With mycommand
                     .Connection = sqlcon
-                    .CommandText = "Delete from TblServices where cod_srv=?"
+                    .CommandText = "Delete from TblServices where cod_srv=? and cod_soc=?"
                     .Parameters.Clear()
                     .Parameters.AddWithValue("@cod_srv", Convert.ToString(V_SERVDEPDataGridView.SelectedCells(2).Value))
+                    .Parameters.AddWithValue("@cod_soc", Convert.ToString(V_SERVDEPDataGridView.SelectedCells(0).Value))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
@@ -333,7 +334,10 @@ Public Class FrmService
         ' gradient turns about 28.6 degrees per second.
         coulor.RotateTransform(a)
 
-        e.Graphics.DrawString("Services", New Font("Calibri", 38, System.Drawing.FontStyle.Bold), coulor, 0, 0)
+        Using police As New Font("Calibri", 38, System.Drawing.FontStyle.Bold)
+            e.Graphics.DrawString("Services", police, coulor, 0, 0)
+        End Using
+        coulor.Dispose()
 
 
         e.Graphics.RotateTransform(-90)
@@ -386,12 +390,13 @@ Public Class FrmService
 
             With mycommand
                 .Connection = sqlcon
-                .CommandText = "Update TblServices set lib_srv=? where cod_srv=?"
+                .CommandText = "Update TblServices set lib_srv=? where cod_srv=? and cod_soc=?"
                 .Parameters.Clear()
                 ' ProperCase capitalises the first letter of each word, so "SERVICE PAIE" becomes
                 ' "Service Paie".
                 .Parameters.AddWithValue("@lib_srv", StrConv(FirstCarachter, VbStrConv.ProperCase))
                 .Parameters.AddWithValue("@cod_srv", Convert.ToString(V_SERVDEPDataGridView.Rows(i).Cells(2).Value))
+                .Parameters.AddWithValue("@cod_soc", Convert.ToString(V_SERVDEPDataGridView.Rows(i).Cells(0).Value))
                 .ExecuteNonQuery()
                 .Parameters.Clear()
             End With
@@ -425,11 +430,12 @@ Public Class FrmService
 
             With mycommand
                 .Connection = sqlcon
-                .CommandText = "Update TblServices set lib_srv=? where cod_srv=?"
+                .CommandText = "Update TblServices set lib_srv=? where cod_srv=? and cod_soc=?"
                 .Parameters.Clear()
                 ' The whole name is upper-cased, so "service paie" becomes "SERVICE PAIE".
                 .Parameters.AddWithValue("@lib_srv", FirstCarachter.ToUpper())
                 .Parameters.AddWithValue("@cod_srv", Convert.ToString(V_SERVDEPDataGridView.Rows(i).Cells(2).Value))
+                .Parameters.AddWithValue("@cod_soc", Convert.ToString(V_SERVDEPDataGridView.Rows(i).Cells(0).Value))
                 .ExecuteNonQuery()
                 .Parameters.Clear()
             End With
