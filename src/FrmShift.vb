@@ -257,9 +257,10 @@ Public Class FrmShift
     End Sub
     Private Sub Rafraichisement(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         Dim r As Rectangle = New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
-        Dim lgb As LinearGradientBrush = New LinearGradientBrush(r, Color.White, Color.Red, LinearGradientMode.Vertical)
-        lgb.RotateTransform(ClassCon.a)
-        e.Graphics.DrawString("Shifts de Travail", New Font("Calibri", 34, FontStyle.Bold), lgb, 0.0, 0.0)
+        Using lgb As LinearGradientBrush = New LinearGradientBrush(r, Color.White, Color.Red, LinearGradientMode.Vertical), fnt As Font = New Font("Calibri", 34, FontStyle.Bold)
+            lgb.RotateTransform(ClassCon.a)
+            e.Graphics.DrawString("Shifts de Travail", fnt, lgb, 0.0, 0.0)
+        End Using
         e.Graphics.RotateTransform(-90)
     End Sub
     Private Sub BindingNavigatorCountItem_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BindingNavigatorCountItem.TextChanged
