@@ -112,6 +112,7 @@ Partial Public Class FrmTest
         End While
         SQLread.Close()
         For Each litem As ListViewItem In ListViewPointages.Items
+            HeureEntree = Nothing
             ' Column 18 holds the Boolean's text, so only "False" counts as a day shift. A day
             ' shift takes every punch with the same day code.
             If litem.SubItems(18).Text = "False" Then
@@ -183,9 +184,10 @@ Partial Public Class FrmTest
                 With mycommand
                     .Connection = sqlcon
                     .Parameters.Clear()
-                    ' Under loose typing, + turns the text into a number, so this is the next
-                    ' day's code, e.g. 2024036 becomes 2024037.
-                    .CommandText = "select heure from V_POINTAGE where cod_soc=?" & " and cod_jour=" & litem.SubItems(19).Text + 1 & " and mat_pers=?" & " and heure between #" & "00:00" & "# and #" & litem.SubItems(16).Text & "#"
+                    ' This is the next day's code in the same encoding, e.g. 2024036 becomes
+                    ' 2024037 and 2024366 becomes 2025001.
+                    Dim JourSuivant As DateTime = New DateTime(CInt(litem.SubItems(19).Text) \ 1000, 1, 1).AddDays(CInt(litem.SubItems(19).Text) Mod 1000)
+                    .CommandText = "select heure from V_POINTAGE where cod_soc=?" & " and cod_jour=" & JourSuivant.Year & (JourSuivant.DayOfYear).ToString.PadLeft(3, "0"c) & " and mat_pers=?" & " and heure between #" & "00:00" & "# and #" & litem.SubItems(16).Text & "#"
                     .Parameters.AddWithValue("@cod_soc", CStr(CmbCompany.SelectedValue) & "")
                     .Parameters.AddWithValue("@mat_pers", litem.SubItems(0).Text)
                 End With
@@ -213,7 +215,7 @@ Partial Public Class FrmTest
 
             ' HeureEntree still holds the last punch read for this row, so only that punch is
             ' checked against the double-session windows.
-            If litem.SubItems(17).Text = "True" Then
+            If litem.SubItems(17).Text = "True" AndAlso HeureEntree <> Nothing Then
                 If HeureEntree.ToShortTimeString >= litem.SubItems(11).Text AndAlso HeureEntree.ToShortTimeString <= litem.SubItems(12).Text Then
                     litem.SubItems(6).Text = HeureEntree.ToShortTimeString
                 ElseIf HeureEntree.ToShortTimeString >= litem.SubItems(13).Text AndAlso HeureEntree.ToShortTimeString <= litem.SubItems(14).Text Then
@@ -296,7 +298,7 @@ Partial Public Class FrmTest
                             Else
                                 litem.SubItems(22).Text = FormatDateTime(CDate(HeureSupp1.ToString), DateFormat.ShortTime)
                             End If
-                        ElseIf Heure1 < TimeSpan.Parse(litem.SubItems(25).Text) AndAlso HeureSP2 > TimeSpan.Parse(litem.SubItems(27).Text) Then
+                        ElseIf Heure1 <= TimeSpan.Parse(litem.SubItems(25).Text) AndAlso HeureSP2 > TimeSpan.Parse(litem.SubItems(27).Text) Then
                             HeureSupp2 = HeureSP2 - TimeSpan.Parse(litem.SubItems(27).Text)
                             HeureSupp2 = HeureSupp2.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
                             If HeureSupp2.ToString.Contains("-") Or HeureSupp2.ToString = "00:00:00" Then
@@ -409,9 +411,9 @@ Partial Public Class FrmTest
                             .Parameters.AddWithValue("@srt1", litem.SubItems(6).Text)
                             .Parameters.AddWithValue("@ent2", litem.SubItems(7).Text)
                             .Parameters.AddWithValue("@srt2", litem.SubItems(8).Text)
-                            .Parameters.AddWithValue("@hour_total", litem.SubItems(22).Text)
-                            .Parameters.AddWithValue("@retard", litem.SubItems(23).Text)
-                            .Parameters.AddWithValue("@hour_supp", litem.SubItems(24).Text)
+                            .Parameters.AddWithValue("@hour_total", litem.SubItems(21).Text)
+                            .Parameters.AddWithValue("@retard", litem.SubItems(22).Text)
+                            .Parameters.AddWithValue("@hour_supp", litem.SubItems(23).Text)
                         End If
                     Else
                         .CommandText = "Insert into TblPointBrut(cod_soc,mat_pers,nom_pers,lib_dep,lib_srv,jour,ent1,srt1,ent2,srt2,hour_total,retard,hour_supp)" & "values(?,?,?,?,?,?,?,?,?,?,?,?,?)"
@@ -425,9 +427,9 @@ Partial Public Class FrmTest
                         .Parameters.AddWithValue("@srt1", litem.SubItems(6).Text)
                         .Parameters.AddWithValue("@ent2", litem.SubItems(7).Text)
                         .Parameters.AddWithValue("@srt2", litem.SubItems(8).Text)
-                        .Parameters.AddWithValue("@hour_total", litem.SubItems(22).Text)
-                        .Parameters.AddWithValue("@retard", litem.SubItems(23).Text)
-                        .Parameters.AddWithValue("@hour_supp", litem.SubItems(24).Text)
+                        .Parameters.AddWithValue("@hour_total", litem.SubItems(21).Text)
+                        .Parameters.AddWithValue("@retard", litem.SubItems(22).Text)
+                        .Parameters.AddWithValue("@hour_supp", litem.SubItems(23).Text)
                     End If
 
                     .ExecuteNonQuery()
