@@ -289,8 +289,7 @@ Partial Public Class FrmTest
 
                         ' On a night-shift day, a clock between 00:00 and 07:00 is the exit of the
                         ' previous night, so srt2 is blanked here. The second pass writes it to
-                        ' the previous day's row. A clock at exactly 07:00 is blanked here, but
-                        ' the second pass stops at 06:59.
+                        ' the previous day's row.
                         If SQLread(15).ToString = "True" Then
                             If strdeb.ToShortTimeString >= "00:00" AndAlso strdeb.ToShortTimeString <= "07:00" Then
                                 itm.SubItems(8).Text = ""
@@ -310,9 +309,9 @@ Partial Public Class FrmTest
 
         ' The end day is moved forward one day so the after-midnight exits of the last night shift
         ' are read. On 31 December the next code is day 001 of the next year, because adding 1
-        ' would give a day number past the year's end. The test reads the date's text, so it only
-        ' matches day-first dd/MM/yyyy output.
-        If d2.ToString.StartsWith("31/12/") = True Then
+        ' would give a day number past the year's end. The test reads the month and day directly,
+        ' so it does not depend on the current culture.
+        If d2.Month = 12 AndAlso d2.Day = 31 Then
             j = CInt(CStr(d2.Year + 1) & "001")
         Else
             j = j + 1
@@ -326,27 +325,27 @@ Partial Public Class FrmTest
             If CheckBox3.Checked = True Then
 
                 If CheckBox1.Checked = False AndAlso CheckBox2.Checked = True Then
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & st & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & i & " and " & j & " and activ_prv='Oui'" & " and cod_dep=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & st & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & i & " and " & j & " and activ_prv='Oui'" & " and cod_dep=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc"
                     .Parameters.AddWithValue("@dep", dep)
 
                 ElseIf CheckBox1.Checked = True AndAlso CheckBox2.Checked = True Then
 
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & st & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & i & " and " & j & " and activ_prv='Oui'" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & st & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & i & " and " & j & " and activ_prv='Oui'" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc"
 
                 ElseIf CheckBox1.Checked = False AndAlso CheckBox2.Checked = False Then
 
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & st & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & i & " and " & j & " and activ_prv='Oui'" & " and cod_dep=?" & " and cod_srv=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & st & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & i & " and " & j & " and activ_prv='Oui'" & " and cod_dep=?" & " and cod_srv=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc"
                     .Parameters.AddWithValue("@dep", dep)
                     .Parameters.AddWithValue("@srv", srv)
 
                 ElseIf CheckBox1.Checked = True AndAlso CheckBox2.Checked = False Then
 
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & st & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & i & " and " & j & " and activ_prv='Oui'" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & st & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & i & " and " & j & " and activ_prv='Oui'" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc"
 
                 End If
 
             Else
-                .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & st & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & i & " and " & j & " and activ_prv='Oui'" & " and mat_pers=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc"
+                .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & st & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & i & " and " & j & " and activ_prv='Oui'" & " and mat_pers=?" & " and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc"
                 .Parameters.AddWithValue("@pers", pers)
             End If
 
@@ -418,7 +417,7 @@ Partial Public Class FrmTest
         For Each itm As ListViewItem In ListViewPointages.Items
 
 
-            ' A row whose insert throws is dropped without notice, and the remaining rows are
+            ' A row whose insert throws is reported to the user, and the remaining rows are
             ' still saved.
             Try
                 With mycommand
@@ -449,6 +448,7 @@ Partial Public Class FrmTest
                 End With
 
             Catch ex As Exception
+                MessageBox.Show(itm.SubItems(0).Text & " " & itm.SubItems(4).Text & " : " & ex.Message)
             End Try
 
         Next
