@@ -469,8 +469,8 @@ Partial Public Class FrmTest
 
         If CmbSort.SelectedIndex = 0 Then
 
-            ' In a DataView sort each column takes its own direction, and the default is ASC. With
-            ' DESC only jour descends and the first key stays ascending.
+            ' In a DataView sort each column takes its own direction, and the default is ASC, so
+            ' the chosen direction is applied to every key.
             SortColumn = "mat_pers,jour"
 
         ElseIf CmbSort.SelectedIndex = 1 Then
@@ -501,7 +501,7 @@ Partial Public Class FrmTest
 
         End If
 
-        V_PointBrutBindingSource.Sort = SortColumn & " " & SortWay
+        V_PointBrutBindingSource.Sort = SortColumn.Replace(",", " " & SortWay & ",") & " " & SortWay
 
         ' Setting the filter replaces the empty-result filter, so only the selected company's rows
         ' appear once the Fill completes.
@@ -643,7 +643,11 @@ Partial Public Class FrmTest
                     ' The tolerance in subitem 24 is taken off each part separately. With a
                     ' tolerance of 10, arriving 20 minutes late and returning 15 minutes late
                     ' gives 10 + 5 = 15 minutes.
-                    tot_retard = Diff.Subtract(TimeSpan.FromMinutes(CDbl(lvi.SubItems(24).Text))) + DiffMns.Subtract(TimeSpan.FromMinutes(CDbl(lvi.SubItems(24).Text)))
+                    Diff = Diff.Subtract(TimeSpan.FromMinutes(CDbl(lvi.SubItems(24).Text)))
+                    DiffMns = DiffMns.Subtract(TimeSpan.FromMinutes(CDbl(lvi.SubItems(24).Text)))
+                    If Diff < TimeSpan.Zero Then Diff = TimeSpan.Zero
+                    If DiffMns < TimeSpan.Zero Then DiffMns = TimeSpan.Zero
+                    tot_retard = Diff + DiffMns
 
                     ' A negative or zero result means the lateness stayed within tolerance, so the
                     ' lateness column is left blank.
