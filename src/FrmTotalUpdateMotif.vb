@@ -5,7 +5,6 @@ Public Class FrmTotalUpdateMotif
         If My.Forms.FrmPointagesBrutShift.Visible Then
             ' Tag is bound to COD_MOTIF; ValueMember is LIB_MOTIF, so SelectedValue would give the
             ' label, not the code.
-            My.Forms.FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(9).Value = CmbMotif.Tag
             Dim CodJour As Date = My.Forms.FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(4).Value
             ' Year followed by the zero-padded day of year, e.g. 5 Feb 2024 gives "2024036",
             ' stored as 2024036.
@@ -22,6 +21,7 @@ Public Class FrmTotalUpdateMotif
                     .Parameters.AddWithValue("@MAT_PERS", Convert.ToString(My.Forms.FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(0).Value))
                     .Parameters.AddWithValue("@COD_SOC", Convert.ToString(My.Forms.FrmPointagesBrutShift.CmbCompany.SelectedValue))
                     .ExecuteNonQuery()
+                    My.Forms.FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(9).Value = CmbMotif.Tag
                 End With
             Catch Ex As Exception
                 MsgBox(Ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
