@@ -46,7 +46,7 @@ Public Class FrmWarning
                 .Parameters.Clear()
                 ' The mat_pers value is read by position from the selected row's cells, so the
                 ' grid's column layout must keep mat_pers at that index.
-                .Parameters.AddWithValue("@mat_pers", CStr(V_PERSDEPDataGridView.SelectedCells(2).Value) & "")
+                .Parameters.AddWithValue("@mat_pers", CStr(V_PERSDEPDataGridView.CurrentRow.Cells(2).Value) & "")
                 .Parameters.AddWithValue("@cod_soc", "" & CmbCompany.Tag)
                 .ExecuteNonQuery()
                 .Parameters.Clear()
