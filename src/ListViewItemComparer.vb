@@ -39,7 +39,7 @@ Public Class ListViewItemComparer
             ' Both cells must parse the same way: "10" against "9" compares as numbers, but "10"
             ' against "abc" falls back to text.
             If IsNumeric(string_x) And IsNumeric(string_y) Then
-                Return Val(string_x).CompareTo(Val(string_y))
+                Return CDbl(string_x).CompareTo(CDbl(string_y))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 Return DateTime.Parse(string_x).CompareTo( _
                     DateTime.Parse(string_y))
@@ -50,7 +50,7 @@ Public Class ListViewItemComparer
             ' Any order other than Ascending, None included, sorts descending by swapping the
             ' operands.
             If IsNumeric(string_x) And IsNumeric(string_y) Then
-                Return Val(string_y).CompareTo(Val(string_x))
+                Return CDbl(string_y).CompareTo(CDbl(string_x))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 Return DateTime.Parse(string_y).CompareTo( _
                     DateTime.Parse(string_x))
