@@ -49,6 +49,7 @@ Partial Public Class MainMenu
             ' The terminal is disabled while its log is read and enabled again after both the read
             ' and the write pass, whichever branch ran.
             axCZKEM2.EnableDevice(iMachineNumber2, 0)
+            Try
 
             If sReadLogData Then
 
@@ -246,6 +247,7 @@ Partial Public Class MainMenu
                             ' Column 8 starts empty. Its background becomes the write status:
                             ' green when the insert succeeds, salmon when it fails.
                             .Add("")
+                            .Item(.Count - 1).Tag = vOrgaEntity
                         End With
 
                         ' Image 0 is used for Homme or M, 1 for Femme or F, and 2 for anything
@@ -396,7 +398,7 @@ Partial Public Class MainMenu
                                     SqlText(newlvitem.SubItems(2).Text) & "','" & _
                                     SqlText(newlvitem.SubItems(7).Text) & "','" & _
                                     "" & "','" & _
-                                    SqlText(newlvitem.SubItems(8).Text) & "','" & _
+                                    SqlText(CStr(newlvitem.SubItems(8).Tag)) & "','" & _
                                     "I" & "','" & _
                                     "" & "','" & _
                                     "M" & "')"
@@ -448,7 +450,11 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
 
-            axCZKEM2.EnableDevice(iMachineNumber2, 1)
+            Finally
+                If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+                If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+                axCZKEM2.EnableDevice(iMachineNumber2, 1)
+            End Try
 
         Else
 
@@ -465,6 +471,7 @@ Partial Public Class MainMenu
             End If
 
             axCZKEM2.EnableDevice(iMachineNumber2, 0)
+            Try
 
             If sReadLogData Then
 
@@ -628,6 +635,7 @@ Partial Public Class MainMenu
                             .Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(1).SubItems(2).Text)
                             .Add("")
+                            .Item(.Count - 1).Tag = vOrgaEntity
                         End With
 
                         If vSEX = "Homme" Or vSEX = "M" Then
@@ -752,7 +760,7 @@ Partial Public Class MainMenu
                                     SqlText(newlvitem.SubItems(2).Text) & "','" & _
                                     SqlText(newlvitem.SubItems(7).Text) & "','" & _
                                     "" & "','" & _
-                                    SqlText(newlvitem.SubItems(8).Text) & "','" & _
+                                    SqlText(CStr(newlvitem.SubItems(8).Tag)) & "','" & _
                                     "I" & "','" & _
                                     "" & "','" & _
                                     "M" & "')"
@@ -799,7 +807,11 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
 
-            axCZKEM2.EnableDevice(iMachineNumber2, 1)
+            Finally
+                If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+                If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+                axCZKEM2.EnableDevice(iMachineNumber2, 1)
+            End Try
 
         End If
 
