@@ -213,9 +213,10 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' Every row in the list is written, including rows kept from other clocks, not
-                ' only the ones just read.
+                ' Only rows from this clock, the ones just read, are written. Rows kept from
+                ' other clocks are skipped.
                 For Each liste As ListViewItem In lvLogs.Items
+                    If liste.SubItems(7).Text <> ListDevicesConnection.Items(15).SubItems(2).Text Then Continue For
                     Try
                         If My.Settings.plat_form = 0 Then
 
