@@ -212,6 +212,7 @@ Partial Public Class MainMenu
                         .Add(sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"c))
                     ElseIf My.Settings.plat_form = 2 Then
 
+                        .Add(mat_pers)
                     End If
 
                     .Add(sEnrollNumber.ToString())
