@@ -67,6 +67,7 @@ Partial Public Class MainMenu
             ' The terminal stays disabled while its buffer is read and is re-enabled after both
             ' the success and the failure branches.
             axCZKEM17.EnableDevice(iMachineNumber17, False)
+            Try
             If sReadLogData Then
                 ' Each call returns the next record from the buffer filled by the read above and
                 ' returns False when none remain.
@@ -170,9 +171,11 @@ Partial Public Class MainMenu
                         objItem.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
-                ' Every listed row is inserted and each insert has its own Try, so one failure
-                ' does not stop the rest. Column 8 turns green on success and salmon on failure.
+                ' Every listed row of this terminal is inserted and each insert has its own Try,
+                ' so one failure does not stop the rest. Column 8 turns green on success and
+                ' salmon on failure.
                 For Each lvlItem As ListViewItem In lvLogs.Items
+                    If Not lvlItem.SubItems(7).Text = ListDevicesConnection.Items(16).SubItems(2).Text Then Continue For
                     Try
                         If My.Settings.plat_form = 0 Then
                             ' cod_jour is the year followed by the day of year padded to three
@@ -211,8 +214,12 @@ Partial Public Class MainMenu
                     If GetMessageBox Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
                 End If
             End If
-            axCZKEM17.EnableDevice(iMachineNumber17, True)
-            Me.Cursor = Cursors.Default
+            Finally
+                If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+                If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+                axCZKEM17.EnableDevice(iMachineNumber17, True)
+                Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
     Private Sub LinkRecordCount17_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
