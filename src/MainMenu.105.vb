@@ -58,12 +58,13 @@ Partial Public Class MainMenu
           Dim md As Integer = Convert.ToInt32("13")
 
           ' The flag is cleared only after the clock reports the voice as played, so a failed play
-          ' warns again on the next punch. The update filters on enroll_id alone, so it clears the
-          ' flag in every company.
+          ' warns again on the next punch. The update filters on the clock's company and enroll_id,
+          ' so it clears the flag in that company only.
           If axCZKEM18.PlayVoiceByIndex(md) Then
             mycommand.Connection = sqlcon
-            mycommand.CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+            mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
             mycommand.Parameters.Clear()
+            mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(17).SubItems(7).Text)
             mycommand.Parameters.AddWithValue("@enroll_id", If(sEnrollNumber, ""))
             mycommand.ExecuteNonQuery()
             mycommand.Parameters.Clear()
@@ -126,6 +127,7 @@ Partial Public Class MainMenu
       mycommand.Parameters.Clear()
       '-----
     ElseIf My.MySettings.Default.plat_form = 1 Then
+      cod_soc = ListDevicesConnection.Items(17).SubItems(7).Text
       ORAcommand.Connection = sqlORA
       ORAcommand.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:p_soc and MAT_PERS =:p_mat"
       ORAcommand.Parameters.Clear()
@@ -183,7 +185,7 @@ Partial Public Class MainMenu
     '-------
     With lvLogs
 
-      ' In multi-company mode cod_soc is filled only by platform 0 and platform 2.
+      ' In multi-company mode cod_soc is filled by platform 0, 1 and 2.
       If My.MySettings.Default.multi_cmp_mode = False Then
         .Items.Add(ListDevicesConnection.Items(17).SubItems(7).Text)
       Else
