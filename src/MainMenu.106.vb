@@ -94,6 +94,7 @@ Partial Public Class MainMenu
             ' The terminal is disabled while records are pulled and is enabled again only after
             ' the whole read and save loop.
             axCZKEM18.EnableDevice(iMachineNumber18, False)
+            Try
             If sReadLogData Then
                 ' Each call yields one punch and returns False when the buffer loaded by the Read
                 ' call is exhausted.
@@ -176,7 +177,7 @@ Partial Public Class MainMenu
                                 If My.Settings.plat_form = 1 Then
                                     .Add(sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                                 ElseIf My.Settings.plat_form = 2 Then
-
+                                    .Add("")
                                 End If
                             End If
                             .Add(sdwEnrollNumber.ToString)
@@ -221,11 +222,13 @@ Partial Public Class MainMenu
 
                 ' The newest row is scrolled into view and highlighted, and the row before it
                 ' loses its highlight.
+                If lvLogs.Items.Count > 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
                 If lvLogs.Items.Count >= 2 Then
                     lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
                 End If
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
                 If lvLogs.Items.Count = Nothing Then
 
                 Else
@@ -241,6 +244,9 @@ Partial Public Class MainMenu
 
                 Dim lvi As ListViewItem
                 For Each lvi In lvLogs.Items
+                    If lvi.SubItems(7).Text <> ListDevicesConnection.Items(17).SubItems(2).Text Then
+                        Continue For
+                    End If
                     ' Each row is inserted on its own, so one failing insert only turns its status
                     ' cell salmon and the rest still go through.
                     Try
@@ -301,9 +307,13 @@ Partial Public Class MainMenu
                     End If
                 End If
             End If
+            Finally
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
             axCZKEM18.EnableDevice(iMachineNumber18, True)
 
             Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
 
