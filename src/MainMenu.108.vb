@@ -50,8 +50,9 @@ Partial Public Class MainMenu
                     If axCZKEM19.PlayVoiceByIndex(VId) Then
                         With mycommand
                             .Connection = sqlcon
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            .CommandText = "Update TblPersonnel set swarning='' where COD_SOC=? and enroll_id=?"
                             .Parameters.Clear()
+                            .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(18).SubItems(7).Text)
                             .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
                             .ExecuteNonQuery()
                             .Parameters.Clear()
@@ -129,6 +130,7 @@ Partial Public Class MainMenu
                 PersService = SQLReadORA(2).ToString
             Loop
             SQLReadORA.Close()
+            PersCodSoc = ListDevicesConnection.Items(18).SubItems(7).Text
         ElseIf My.Settings.plat_form = 2 Then
             With ORAcommand
                 .Connection = sqlORA
