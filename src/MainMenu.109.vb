@@ -85,6 +85,7 @@ Partial Public Class MainMenu
         ' The clock stays disabled while records are fetched. Both branches reach the
         ' EnableDevice(True) call at the end.
         axCZKEM19.EnableDevice(iMachineNumber19, False)
+        Try
         ' sReadLogData holds the result of the read call. When it is false, GetLastError tells a
         ' failure (nonzero code) apart from an empty clock (code 0).
         If sReadLogData Then
@@ -155,7 +156,7 @@ Partial Public Class MainMenu
                 ' date dd/MM/yyyy, 6 HH:mm, 7 clock label, 8 save status. With plat_form 2 nothing
                 ' is added at column 1.
                 Dim lv As ListView = lvLogs
-                If My.Settings.multi_cmp_mode = False Then
+                If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                     lv.Items.Add(ListDevicesConnection.Items(18).SubItems(7).Text)
                 Else
                     lv.Items.Add(Device_IP)
@@ -215,9 +216,10 @@ Partial Public Class MainMenu
                 Next
             End If
             Dim FinCount As Integer
-            ' Every row in the list is written. Column 8 turns green on success or salmon on any
-            ' exception, and a failed row does not stop the rest.
+            ' Every row of this clock in the list is written. Column 8 turns green on success or
+            ' salmon on any exception, and a failed row does not stop the rest.
             For Each lv As ListViewItem In lvLogs.Items
+                If lv.SubItems(7).Text <> ListDevicesConnection.Items(18).SubItems(2).Text Then Continue For
                 Try
                     If My.Settings.plat_form = 0 Then
                         Dim dtpoint = CDate(lv.SubItems(5).Text)
@@ -273,8 +275,10 @@ Partial Public Class MainMenu
                 If GetMessageBox Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
             End If
         End If
+        Finally
         axCZKEM19.EnableDevice(iMachineNumber19, True)
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub LinkRecordCount19_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
