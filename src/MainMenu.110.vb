@@ -37,7 +37,13 @@ Partial Public Class MainMenu
         axCZKEM19.EnableDevice(iMachineNumber19, False)                                                         'disable the device
 
         If axCZKEM19.ReadAllUserID(iMachineNumber19) = False Then                                                       'read all the users' information to the memory
-
+            Dim idwErrorCode As Integer
+            axCZKEM19.GetLastError(idwErrorCode)
+            axCZKEM19.EnableDevice(iMachineNumber19, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
         End If
 
 
