@@ -46,8 +46,9 @@ Partial Public Class MainMenu
                         With mycommand
                             .Connection = sqlcon
                             .Parameters.Clear()
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=? and cod_soc=?"
                             .Parameters.AddWithValue("?", sEnrollNumber.ToString())
+                            .Parameters.AddWithValue("?", ListDevicesConnection.Items(19).SubItems(7).Text)
                             .ExecuteNonQuery()
                         End With
 
@@ -107,6 +108,7 @@ Partial Public Class MainMenu
             End While
             SQLread.Close()
         ElseIf My.Settings.plat_form = 1 Then
+            cod_soc = ListDevicesConnection.Items(19).SubItems(7).Text
             With ORAcommand
                 .Connection = sqlORA
                 .Parameters.Clear()
