@@ -153,6 +153,7 @@ Partial Public Class MainMenu
             ' The device is disabled while its records are read and is re-enabled after both the
             ' success and the failure paths.
             axCZKEM20.EnableDevice(iMachineNumber20, False)
+            Try
 
             ' sReadLogData is the result of ReadGeneralLogData or ReadTimeGLogData. When it is
             ' false, GetLastError distinguishes a real error (nonzero code) from an empty device
@@ -256,7 +257,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 .Add(sPers1.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             ElseIf My.Settings.plat_form = 2 Then
-
+                                .Add("")
                             End If
 
                             .Add(sPers1.ToString)
@@ -393,8 +394,10 @@ Partial Public Class MainMenu
             End If
         End If
 
+            Finally
             axCZKEM20.EnableDevice(iMachineNumber20, True)
             Me.Cursor = Cursors.Default
+            End Try
         End If
 
     End Sub
