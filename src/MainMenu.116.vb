@@ -23,6 +23,6 @@ Partial Public Class MainMenu
         BackgroundWorker1.RunWorkerAsync(0)
         ToolStrip2.Enabled = False
 
-        If LblReadCount.Text = "1 ligne(s)" Then PnlLoading.Show()
+        If LblReadCount.Text = "0 ligne(s)" Then PnlLoading.Show()
     End Sub
 End Class
