@@ -45,6 +45,7 @@ Partial Public Class MainMenu
       ' The device stays disabled while its log is read. It is enabled again after both the read
       ' path and the no-data path.
       axCZKEM3.EnableDevice(iMachineNumber3, False)
+      Try
 
       '------------------------------------lecture----------------------------------------------   
       If sReadLogData Then
@@ -241,6 +242,7 @@ Partial Public Class MainMenu
               ' Status column: empty at first, then coloured by the write pass.
               .Add("") 'statut
             End With
+            .Items(.Items.Count - 1).Tag = Flag
 
             ' "Homme" or "M" uses image 0, and "Femme" or "F" uses image 1. Anything else,
             ' including a person not found, uses image 2.
@@ -354,9 +356,9 @@ Partial Public Class MainMenu
                   .Parameters.AddWithValue("annee", item2.SubItems(5).Text.ToString.Substring(8, 2))
                   .Parameters.AddWithValue("n_carte", item2.SubItems(2).Text)
                   .Parameters.AddWithValue("num_pointeuse", item2.SubItems(7).Text)
-                  ' Column 8 is the status column, added as an empty string when the row was
+                  ' The regime code read from PERSONNEL is kept in the row's Tag when the row was
                   ' listed.
-                  .Parameters.AddWithValue("cod_reg", item2.SubItems(8).Text)
+                  .Parameters.AddWithValue("cod_reg", CStr(item2.Tag) & "")
                   ORAcommand.ExecuteNonQuery()
                   .Parameters.Clear()
                 End With
@@ -395,7 +397,11 @@ Partial Public Class MainMenu
       End If
 
       ' Runs after both the read path and the no-data path.
-      axCZKEM3.EnableDevice(iMachineNumber3, True)
+      Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+        If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+        axCZKEM3.EnableDevice(iMachineNumber3, True)
+      End Try
     Else
       Dim NomPers, SexePers, MatPers, SrvPers, WorkCodeTemp, Flag As String
       ' GetGeneralLogData gives an integer card number and no seconds. The lookups below pass it
@@ -412,6 +418,7 @@ Partial Public Class MainMenu
       End If
 
       axCZKEM3.EnableDevice(iMachineNumber3, False)
+      Try
 
       '------------------------------------lecture----------------------------------------------   
       If sReadLogData Then
@@ -580,6 +587,7 @@ Partial Public Class MainMenu
               .Add(ListDevicesConnection.Items(2).SubItems(2).Text) 'num_point
               .Add("") 'statut
             End With
+            .Items(.Items.Count - 1).Tag = Flag
 
 
             If SexePers = "Homme" Or SexePers = "M" Then
@@ -681,7 +689,7 @@ Partial Public Class MainMenu
                   .Parameters.AddWithValue("annee", item2.SubItems(5).Text.ToString.Substring(8, 2))
                   .Parameters.AddWithValue("n_carte", item2.SubItems(2).Text)
                   .Parameters.AddWithValue("num_pointeuse", item2.SubItems(7).Text)
-                  .Parameters.AddWithValue("cod_reg", item2.SubItems(8).Text)
+                  .Parameters.AddWithValue("cod_reg", CStr(item2.Tag) & "")
                   ORAcommand.ExecuteNonQuery()
                   .Parameters.Clear()
                 End With
@@ -714,7 +722,11 @@ Partial Public Class MainMenu
         Me.PnlLoading.Hide()
       End If
 
-      axCZKEM3.EnableDevice(iMachineNumber3, True)
+      Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+        If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+        axCZKEM3.EnableDevice(iMachineNumber3, True)
+      End Try
     End If
     '--------------------------------------------
   End Sub
