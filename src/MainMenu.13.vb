@@ -24,7 +24,7 @@ Partial Public Class MainMenu
         If My.Settings.back_report = "back_report" Then
             ' Skips opening when no export file exists.
             If System.IO.File.Exists(myExportFile) Then
-                System.Diagnostics.Process.Start(myExportFile, 3)
+                System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(myExportFile) With {.UseShellExecute = True, .WindowStyle = System.Diagnostics.ProcessWindowStyle.Maximized})
             End If
         End If
     End Sub
