@@ -26,7 +26,7 @@ Partial Public Class MainMenu
                 Next
             End If
             axCZKEM4.EnableDevice(iMachineNumber4, False)
-
+            Try
             If sReadLogData Then
 
                 While axCZKEM4.SSR_GetGeneralLogData(iMachineNumber4, DevDwEnrollNumber4, idwVerifyMode, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode)
@@ -287,7 +287,11 @@ Partial Public Class MainMenu
                 End If
                 ToolStrip2.Enabled = True : PnlLoading.Hide()
             End If
-            axCZKEM4.EnableDevice(iMachineNumber4, 1)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM4.EnableDevice(iMachineNumber4, 1)
+            End Try
         Else
             Dim myItemABas As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
@@ -477,7 +481,13 @@ Partial Public Class MainMenu
                                 Dim CodeJour As Integer = cDateTimeddd.Year & cDateTimeddd.DayOfYear.ToString.PadLeft(3, "0")
 
                                 ClassCon.mycommand.Connection = ClassCon.sqlcon
-                                ClassCon.mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & myListViewItem.SubItems(0).Text & "','" & myListViewItem.SubItems(2).Text & "','" & myListViewItem.SubItems(5).Text & "','" & myListViewItem.SubItems(6).Text & "','" & myListViewItem.SubItems(7).Text & "','" & CodeJour & "','A')"
+                                ClassCon.mycommand.Parameters.Clear()
+                                ClassCon.mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,'" & CodeJour & "','A')"
+                                ClassCon.mycommand.Parameters.AddWithValue("cod_soc", myListViewItem.SubItems(0).Text)
+                                ClassCon.mycommand.Parameters.AddWithValue("enroll_id", myListViewItem.SubItems(2).Text)
+                                ClassCon.mycommand.Parameters.AddWithValue("jour", myListViewItem.SubItems(5).Text)
+                                ClassCon.mycommand.Parameters.AddWithValue("heure", myListViewItem.SubItems(6).Text)
+                                ClassCon.mycommand.Parameters.AddWithValue("num_point", myListViewItem.SubItems(7).Text)
                                 ClassCon.mycommand.ExecuteNonQuery()
 
                             ElseIf My.Settings.plat_form = 1 Then
@@ -502,6 +512,8 @@ Partial Public Class MainMenu
                                 FilWrit2.Close()
                             End If
                             myListViewItem.SubItems(8).BackColor = Color.Salmon
+                        Finally
+                            ClearCommandParameters()
                         End Try
                     End If
                 Next
