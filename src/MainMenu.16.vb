@@ -52,8 +52,9 @@ Partial Public Class MainMenu
 
                 ' The device stays disabled through the whole read and write and is re-enabled at
                 ' the end of this case. Any new early exit must re-enable it. An exception outside
-                ' the insert Try, such as a failed lookup query, leaves the device disabled.
+                ' the insert Try, such as a failed lookup query, still re-enables it in the Finally.
                 axCZKEM5.EnableDevice(iMachineNumber5, False)
+                Try
 
                 If sReadLogData Then
 
@@ -266,6 +267,7 @@ Partial Public Class MainMenu
                                 ' takes the write status colour.
                                 .Add(ListDevicesConnection.Items(4).SubItems(2).Text)
                                 .Add("")
+                                lvLogs.Items(lvLogs.Items.Count - 1).Tag = cod_reg
                                 ' "Homme" or "M" selects icon 0, and "Femme" or "F" selects icon
                                 ' 1. Anything else, including an unmatched card, gets icon 2.
                                 If gender = "Homme" Or gender = "M" Then
@@ -402,7 +404,7 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("p_years", i1.SubItems(5).Text.ToString.Substring(8, 2))
                                         .Parameters.AddWithValue("p_n_carte", i1.SubItems(2).Text)
                                         .Parameters.AddWithValue("p_num_pointeuse", i1.SubItems(7).Text)
-                                        .Parameters.AddWithValue("p_cod_reg", i1.SubItems(8).Text)
+                                        .Parameters.AddWithValue("p_cod_reg", If(CStr(i1.Tag), ""))
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
                                     End With
@@ -446,9 +448,13 @@ Partial Public Class MainMenu
                     PnlLoading.Hide()
                 End If
 
+                Finally
                 ' The device is re-enabled here on both the success and the error branch of the
                 ' read.
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
                 axCZKEM5.EnableDevice(iMachineNumber5, True)
+                End Try
 
             Case Else
                 Dim dwTMachineNumber As Integer
@@ -472,6 +478,7 @@ Partial Public Class MainMenu
                 End If
 
                 axCZKEM5.EnableDevice(iMachineNumber5, False)
+                Try
 
                 If sReadLogData Then
 
@@ -633,6 +640,7 @@ Partial Public Class MainMenu
                                 .Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
                                 .Add(ListDevicesConnection.Items(4).SubItems(2).Text)
                                 .Add("")
+                                lvLogs.Items(lvLogs.Items.Count - 1).Tag = cod_reg
                                 If gender = "Homme" Or gender = "M" Then
                                     lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
                                 ElseIf gender = "Femme" Or gender = "F" Then
@@ -738,7 +746,7 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("p_years", i1.SubItems(5).Text.ToString.Substring(8, 2))
                                         .Parameters.AddWithValue("p_n_carte", i1.SubItems(2).Text)
                                         .Parameters.AddWithValue("p_num_pointeuse", i1.SubItems(7).Text)
-                                        .Parameters.AddWithValue("p_cod_reg", i1.SubItems(8).Text)
+                                        .Parameters.AddWithValue("p_cod_reg", If(CStr(i1.Tag), ""))
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
                                     End With
@@ -774,9 +782,13 @@ Partial Public Class MainMenu
                     PnlLoading.Hide()
                 End If
 
+                Finally
                 ' The device is re-enabled here after both the success and the error branch of
                 ' this read.
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
                 axCZKEM5.EnableDevice(iMachineNumber5, True)
+                End Try
 
         End Select
     End Sub
