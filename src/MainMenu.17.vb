@@ -470,6 +470,7 @@ Partial Public Class MainMenu
                 Next
                 Me.Cursor = Cursors.Default
             Catch ex As Exception
+                Me.Cursor = Cursors.Default
                 MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
             End Try
         End If
