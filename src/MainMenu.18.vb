@@ -44,6 +44,7 @@ Partial Public Class MainMenu
                 End If
                 '==========================================================================
                 axCZKEM6.EnableDevice(iMachineNumber6, False)
+                Try
                 If sReadLogData Then
                     ' Returns one record per call and False once the stored records are exhausted.
                     ' Seconds are read but not kept.
@@ -224,7 +225,7 @@ Partial Public Class MainMenu
                                 .Add((idwDay.ToString("00") & "/" & idwMonth.ToString("00") & "/" & idwYear.ToString)) 'Date
                                 .Add((idwHour.ToString("00") & ":" & idwMinute.ToString("00"))) 'Heure
                                 .Add(ListDevicesConnection.Items(5).SubItems(2).Text) ' numéro de machine
-                                .Add("") ' code client
+                                .Add(sCod_reg) ' code client
 
                                 ' "Homme" or "M" gives icon 0, "Femme" or "F" gives icon 1, and
                                 ' anything else, including no match, gives icon 2.
@@ -325,8 +326,8 @@ Partial Public Class MainMenu
                                                 ' 3–4, and Substring(8, 2) keeps only the last two
                                                 ' digits of the year. For "05/03/yyyy" and "08:07"
                                                 ' that is DAYS 05, MONTHS 03, H_POINT 08, MIN_POINT
-                                                ' 07. COD_REG takes column 8, which this method
-                                                ' fills with an empty string.
+                                                ' 07. COD_REG takes column 8, which holds the
+                                                ' region code read by the lookup.
                                                 .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values('" & Replace(item0.SubItems(0).Text, "'", "''") & "','" & Replace(item0.SubItems(1).Text, "'", "''") & "','" & item0.SubItems(6).Text.ToString.Substring(0, 2) & "','" & item0.SubItems(6).Text.ToString.Substring(3, 2) & "','" & item0.SubItems(5).Text.ToString.Substring(0, 2) & "','" & item0.SubItems(5).Text.ToString.Substring(3, 2) & "','" & item0.SubItems(5).Text.ToString.Substring(8, 2) & "','" & Replace(item0.SubItems(2).Text, "'", "''") & "','" & Replace(item0.SubItems(7).Text, "'", "''") & "','','" & Replace(item0.SubItems(8).Text, "'", "''") & "','I','','M')"
                                                 .ExecuteNonQuery()
                                             End With
@@ -369,9 +370,13 @@ Partial Public Class MainMenu
                     ToolStrip2.Enabled = True
                     PnlLoading.Hide()
                 End If
+                Finally
+                    If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                    If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
                 ' Re-enables the terminal that was disabled before the read, on both the data and
                 ' no-data paths.
                 axCZKEM6.EnableDevice(iMachineNumber6, True)
+                End Try
             Case Else
                 '==========================================================================
                 Dim cItem0 As New ListViewItem("Items", 0)
@@ -384,6 +389,7 @@ Partial Public Class MainMenu
                 End If
                 '==========================================================================
                 axCZKEM6.EnableDevice(iMachineNumber6, False)
+                Try
                 If sReadLogData Then
                     ' This call returns integer enroll numbers and no seconds. The T and E machine
                     ' numbers it returns are not used.
@@ -531,7 +537,7 @@ Partial Public Class MainMenu
                                 .Add((idwDay.ToString("00") & "/" & idwMonth.ToString("00") & "/" & idwYear.ToString)) 'Date
                                 .Add((idwHour.ToString("00") & ":" & idwMinute.ToString("00"))) 'Heure
                                 .Add(ListDevicesConnection.Items(5).SubItems(2).Text) ' numéro de machine
-                                .Add("") ' code client
+                                .Add(sCod_reg) ' code client
                                 If Sexe = "Homme" Or Sexe = "M" Then
                                     lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
                                 ElseIf Sexe = "Femme" Or Sexe = "F" Then
@@ -632,7 +638,11 @@ Partial Public Class MainMenu
                     ToolStrip2.Enabled = True
                     PnlLoading.Hide()
                 End If
+                Finally
+                    If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                    If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
                 axCZKEM6.EnableDevice(iMachineNumber6, True)
+                End Try
         End Select
     End Sub
 #End Region
