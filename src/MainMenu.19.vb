@@ -32,7 +32,7 @@ Partial Public Class MainMenu
             ' File.Exists returns False for a missing file or an empty path, so nothing is opened
             ' then.
             If File.Exists(myExportFile) Then
-                System.Diagnostics.Process.Start(myExportFile, 3)
+                System.Diagnostics.Process.Start(myExportFile)
             End If
 
         End If
