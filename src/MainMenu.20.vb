@@ -25,6 +25,7 @@ Partial Public Class MainMenu
                 Next
             End If
             axCZKEM7.EnableDevice(iMachineNumber7, False)
+            Try
             If (sReadLogData) Then
                 While (axCZKEM7.SSR_GetGeneralLogData(iMachineNumber7, ivTanNo, ivVerifyMode, ivInOutMode, ivYear, ivMonth, ivDay, ivHour, ivMinute, ivSecond, ivWorkCod))
                     Dim nom_pers As String = Nothing
@@ -48,14 +49,17 @@ Partial Public Class MainMenu
                             End If
                         End With
                         SQLread = mycommand.ExecuteReader
-                        While SQLread.Read
-                            nom_pers = SQLread(0).ToString
-                            sexe_pers = SQLread(1).ToString
-                            mat_pers = SQLread(2).ToString
-                            lib_srv = SQLread(3).ToString
-                            If (My.Settings.multi_cmp_mode) Then cod_soc = SQLread(4).ToString
-                        End While
-                        SQLread.Close()
+                        Try
+                            While SQLread.Read
+                                nom_pers = SQLread(0).ToString
+                                sexe_pers = SQLread(1).ToString
+                                mat_pers = SQLread(2).ToString
+                                lib_srv = SQLread(3).ToString
+                                If (My.Settings.multi_cmp_mode) Then cod_soc = SQLread(4).ToString
+                            End While
+                        Finally
+                            SQLread.Close()
+                        End Try
                         mycommand.Parameters.Clear()
                     ElseIf My.Settings.plat_form = 1 Then
                         If Not My.Settings.corresp_mat_pers Then
@@ -171,7 +175,7 @@ Partial Public Class MainMenu
                             .Add(ivDay.ToString("00") & "/" & ivMonth.ToString("00") & "/" & ivYear.ToString)
                             .Add(ivHour.ToString("00") & ":" & ivMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(6).SubItems(2).Text)
-                            .Add("")
+                            .Add(If(cod_reg, ""))
                             Select Case sexe_pers
                                 Case "Homme", "M"
                                     lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
@@ -289,7 +293,9 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
+            Finally
             axCZKEM7.EnableDevice(iMachineNumber7, True)
+            End Try
         Else
             Dim idwTMachineNumber1, idwEnrollNumber1, idwEMachineNumber1, idwVerifyMod1, idwInOutMode1, idwYearl, idwMonthl, idwDayl, idwHourl, idwMinutel As Integer
             Dim LastAttendTime As New ListViewItem("Items", 0)
@@ -301,6 +307,7 @@ Partial Public Class MainMenu
                 Next
             End If
             axCZKEM7.EnableDevice(iMachineNumber7, False)
+            Try
             If (sReadLogData) Then
                 While (axCZKEM7.GetGeneralLogData(iMachineNumber7, idwTMachineNumber1, idwEnrollNumber1, idwEMachineNumber1, idwVerifyMod1, idwInOutMode1, idwYearl, idwMonthl, idwDayl, idwHourl, idwMinutel))
                     Dim nom_pers As String = Nothing
@@ -473,24 +480,56 @@ Partial Public Class MainMenu
                                 Dim OneDate As Integer = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
                                 With mycommand
                                     .Connection = sqlcon
-                                    .CommandText = ("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & MyWriteValues.SubItems(0).Text & "','" & MyWriteValues.SubItems(2).Text & "','" & MyWriteValues.SubItems(5).Text & "','" & MyWriteValues.SubItems(6).Text & "','" & MyWriteValues.SubItems(7).Text & "','" & OneDate & "','A'" & ")")
+                                    .CommandText = ("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A'" & ")")
+                                    .Parameters.Clear()
+                                    .Parameters.AddWithValue("p_cod_soc", MyWriteValues.SubItems(0).Text)
+                                    .Parameters.AddWithValue("p_enroll_id", MyWriteValues.SubItems(2).Text)
+                                    .Parameters.AddWithValue("p_jour", MyWriteValues.SubItems(5).Text)
+                                    .Parameters.AddWithValue("p_heure", MyWriteValues.SubItems(6).Text)
+                                    .Parameters.AddWithValue("p_num_point", MyWriteValues.SubItems(7).Text)
+                                    .Parameters.AddWithValue("p_cod_jour", OneDate.ToString())
                                     .ExecuteNonQuery()
+                                    .Parameters.Clear()
                                 End With
                             ElseIf My.Settings.plat_form = 1 Then
                                 With ORAcommand
                                     .Connection = sqlORA
-                                    .CommandText = ("Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values('" & MyWriteValues.SubItems(0).Text & "','" & MyWriteValues.SubItems(2).Text & "','" & MyWriteValues.SubItems(5).Text & "','" & MyWriteValues.SubItems(6).Text & "','" & MyWriteValues.SubItems(7).Text & "','0','0'" & ")")
+                                    .CommandText = ("Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:p_cod_soc,:p_num_carte,:p_jour,:p_heure,:p_num_point,'0','0'" & ")")
+                                    .Parameters.Clear()
+                                    .Parameters.AddWithValue("p_cod_soc", MyWriteValues.SubItems(0).Text)
+                                    .Parameters.AddWithValue("p_num_carte", MyWriteValues.SubItems(2).Text)
+                                    .Parameters.AddWithValue("p_jour", MyWriteValues.SubItems(5).Text)
+                                    .Parameters.AddWithValue("p_heure", MyWriteValues.SubItems(6).Text)
+                                    .Parameters.AddWithValue("p_num_point", MyWriteValues.SubItems(7).Text)
                                     .ExecuteNonQuery()
+                                    .Parameters.Clear()
                                 End With
                             ElseIf My.Settings.plat_form = 2 Then
                                 With ORAcommand
                                     .Connection = sqlORA
-                                    .CommandText = ("Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values('" & MyWriteValues.SubItems(0).Text & "','" & MyWriteValues.SubItems(1).Text & "','" & MyWriteValues.SubItems(6).Text.ToString.Substring(0, 2) & "','" & MyWriteValues.SubItems(6).Text.ToString.Substring(3, 2) & "','" & MyWriteValues.SubItems(5).Text.ToString.Substring(0, 2) & "','" & MyWriteValues.SubItems(5).Text.ToString.Substring(3, 2) & "','" & MyWriteValues.SubItems(5).Text.ToString.Substring(8, 2) & "','" & MyWriteValues.SubItems(2).Text & "','" & MyWriteValues.SubItems(7).Text & "','','" & MyWriteValues.SubItems(8).Text & "','I','','M'" & ")")
+                                    .CommandText = ("Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p_cod_soc,:p_mat_pers,:p_h_point,:p_min_point,:p_days,:p_months,:p_years,:p_n_carte,:p_num_pointeuse,'',:p_cod_reg,'I','','M'" & ")")
+                                    .Parameters.Clear()
+                                    .Parameters.AddWithValue("p_cod_soc", MyWriteValues.SubItems(0).Text)
+                                    .Parameters.AddWithValue("p_mat_pers", MyWriteValues.SubItems(1).Text)
+                                    .Parameters.AddWithValue("p_h_point", MyWriteValues.SubItems(6).Text.ToString.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_min_point", MyWriteValues.SubItems(6).Text.ToString.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_days", MyWriteValues.SubItems(5).Text.ToString.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_months", MyWriteValues.SubItems(5).Text.ToString.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_years", MyWriteValues.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("p_n_carte", MyWriteValues.SubItems(2).Text)
+                                    .Parameters.AddWithValue("p_num_pointeuse", MyWriteValues.SubItems(7).Text)
+                                    .Parameters.AddWithValue("p_cod_reg", MyWriteValues.SubItems(8).Text)
                                     .ExecuteNonQuery()
+                                    .Parameters.Clear()
                                 End With
                             End If
                             MyWriteValues.SubItems(8).BackColor = Color.DarkSeaGreen
                         Catch ex As Exception
+                            If My.Settings.plat_form = 0 Then
+                                mycommand.Parameters.Clear()
+                            ElseIf My.Settings.plat_form = 1 OrElse My.Settings.plat_form = 2 Then
+                                ORAcommand.Parameters.Clear()
+                            End If
                             If My.Settings.back_report = "back_report" Then
                                 myExportFile = My.Settings.str_startup_path & "\" & strPath & ".log"
                                 Dim SW As New StreamWriter(myExportFile, True)
@@ -512,7 +551,9 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
+            Finally
             axCZKEM7.EnableDevice(iMachineNumber7, True)
+            End Try
         End If
     End Sub
 
