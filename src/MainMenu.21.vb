@@ -26,7 +26,7 @@ Partial Public Class MainMenu
         If My.Settings.back_report = "back_report" Then
             ' Skips opening when no export file exists.
             If File.Exists(ClassCon.myExportFile) Then
-                Process.Start(ClassCon.myExportFile, 3)
+                Process.Start(New ProcessStartInfo(ClassCon.myExportFile) With {.UseShellExecute = True, .WindowStyle = ProcessWindowStyle.Maximized})
             End If
         End If
     End Sub
