@@ -51,6 +51,7 @@ Partial Public Class MainMenu
                 End If
                 '   Disables the device to prevent the admission confirmation during the process.
                 axCZKEM8.EnableDevice(iMachineNumber8, False)
+                Try
                 If sReadLogData = True Then
                     ' Each call returns the next punch from the terminal's read buffer and returns
                     ' False once the buffer is exhausted, which ends the loop.
@@ -262,6 +263,7 @@ Partial Public Class MainMenu
                                 .Add(ListDevicesConnection.Items(7).SubItems(2).Text)
                                 .Add("")
                             End With
+                            .Items(.Items.Count - 1).Tag = sdwcode
                             ' Image 0 for male, 1 for female, and 2 for anything else, including
                             ' punches that matched no employee.
                             If Sexe = "Homme" Or Sexe = "M" Then
@@ -396,7 +398,7 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("p_years", ls.SubItems(5).Text.ToString.Substring(8, 2))
                                         .Parameters.AddWithValue("p_n_carte", ls.SubItems(2).Text)
                                         .Parameters.AddWithValue("p_num_pointeuse", ls.SubItems(7).Text)
-                                        .Parameters.AddWithValue("p_cod_reg", ls.SubItems(8).Text)
+                                        .Parameters.AddWithValue("p_cod_reg", If(CStr(ls.Tag), ""))
                                     End With
                                     ClassCon.ORAcommand.ExecuteNonQuery()
                                     ClassCon.ORAcommand.Parameters.Clear()
@@ -441,9 +443,13 @@ Partial Public Class MainMenu
                     PnlLoading.Hide()
 
                 End If
+                Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
                 ' Re-enables the terminal once both passes are done, in the data path and the
                 ' no-data path alike.
                 axCZKEM8.EnableDevice(iMachineNumber8, True)
+                End Try
             Case Else
                 '================================================================================================================================================
                 '======================================================== BLOCK SI AUTRES DEVICES ===============================================================
@@ -464,6 +470,7 @@ Partial Public Class MainMenu
 
                 '   Disables the device to prevent the admission confirmation during the process.
                 axCZKEM8.EnableDevice(iMachineNumber8, False)
+                Try
                 If sReadLogData = True Then
                     ' The older call gives the enroll number as an Integer and returns no seconds
                     ' or work code; the loop ends when it returns False.
@@ -649,6 +656,7 @@ Partial Public Class MainMenu
                                 .Add(ListDevicesConnection.Items(7).SubItems(2).Text)
                                 .Add("")
                             End With
+                            .Items(.Items.Count - 1).Tag = NUsdwcode
                             If Sexe = "Homme" Or Sexe = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
                             ElseIf Sexe = "Femme" Or Sexe = "F" Then
@@ -759,7 +767,7 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("p_years", NUls.SubItems(5).Text.ToString.Substring(8, 2))
                                         .Parameters.AddWithValue("p_n_carte", NUls.SubItems(2).Text)
                                         .Parameters.AddWithValue("p_num_pointeuse", NUls.SubItems(7).Text)
-                                        .Parameters.AddWithValue("p_cod_reg", NUls.SubItems(8).Text)
+                                        .Parameters.AddWithValue("p_cod_reg", If(CStr(NUls.Tag), ""))
                                     End With
                                     ClassCon.ORAcommand.ExecuteNonQuery()
                                     ClassCon.ORAcommand.Parameters.Clear()
@@ -795,7 +803,11 @@ Partial Public Class MainMenu
                     ToolStrip2.Enabled = True
                     PnlLoading.Hide()
                 End If
+                Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
                 axCZKEM8.EnableDevice(iMachineNumber8, True)
+                End Try
         End Select
     End Sub
 
