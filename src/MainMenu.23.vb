@@ -35,7 +35,7 @@ Partial Public Class MainMenu
         If My.Settings.back_report = "back_report" Then
             ' Skips opening when no export file was written.
             If File.Exists(ClassCon.myExportFile) Then
-                System.Diagnostics.Process.Start(ClassCon.myExportFile, 3)
+                System.Diagnostics.Process.Start(ClassCon.myExportFile)
             End If
         End If
 
