@@ -60,6 +60,7 @@ Partial Public Class MainMenu
                 ' The terminal is disabled while its log is read. It is re-enabled at the end of
                 ' this case on both the data path and the error path.
                 axCZKEM9.EnableDevice(Me.iMachineNumber9, False)
+                Try
                 If CBool(sReadLogData) Then
                     ' Each call returns the next log record. The loop ends when the call returns
                     ' False.
@@ -248,7 +249,7 @@ Partial Public Class MainMenu
                                 ' terminal are not kept.
                                 .Add(idwHour.ToString("00") & ":" & idwMinute.ToString("00"))
                                 .Add(ListDevicesConnection.Items(8).SubItems(2).Text)
-                                .Add("")
+                                .Add(If(strNumCNI, ""))
 
                                 ' "Homme"/"M" selects image 0 and "Femme"/"F" image 1. Any other
                                 ' value, including an unmatched badge, selects image 2.
@@ -373,8 +374,8 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("p_years", Bracelet.SubItems(5).Text.ToString.Substring(8, 2))
                                         .Parameters.AddWithValue("p_n_carte", Bracelet.SubItems(2).Text)
                                         .Parameters.AddWithValue("p_num_pointeuse", Bracelet.SubItems(7).Text)
-                                        ' Column 8 is the status column added empty when the row
-                                        ' was built, so its text is what goes into COD_REG here.
+                                        ' Column 8 is the status column, built with the COD_REG
+                                        ' read during lookup, so its text is what goes into COD_REG here.
                                         .Parameters.AddWithValue("p_cod_reg", Bracelet.SubItems(8).Text)
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
@@ -415,6 +416,12 @@ Partial Public Class MainMenu
                     ToolStrip2.Enabled = True
                     PnlLoading.Hide()
                 End If
+                Catch
+                    If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+                    If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+                    axCZKEM9.EnableDevice(Me.iMachineNumber9, True)
+                    Throw
+                End Try
                 axCZKEM9.EnableDevice(Me.iMachineNumber9, True)
             ' Older terminals: same lookup, listing and insert steps, but with an integer
             ' enrollment number and no seconds.
@@ -445,6 +452,7 @@ Partial Public Class MainMenu
                     Next
                 End If
                 axCZKEM9.EnableDevice(Me.iMachineNumber9, False)
+                Try
                 If CBool(sReadLogData) Then
                     ' The machine and verify values returned alongside each record are not used
                     ' when building the row.
@@ -597,7 +605,7 @@ Partial Public Class MainMenu
                                 .Add(idwDay.ToString("00") & "/" & idwMonth.ToString("00") & "/" & idwYear.ToString)
                                 .Add(idwHour.ToString("00") & ":" & idwMinute.ToString("00"))
                                 .Add(ListDevicesConnection.Items(8).SubItems(2).Text)
-                                .Add("")
+                                .Add(If(strNumCNI, ""))
 
                                 If strSexe = "Homme" Or strSexe = "M" Then
                                     LvLogs.Items(LvLogs.Items.Count - 1).ImageIndex = 0
@@ -715,6 +723,12 @@ Partial Public Class MainMenu
                     ToolStrip2.Enabled = True
                     PnlLoading.Hide()
                 End If
+                Catch
+                    If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+                    If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+                    axCZKEM9.EnableDevice(Me.iMachineNumber9, True)
+                    Throw
+                End Try
                 axCZKEM9.EnableDevice(Me.iMachineNumber9, True)
         End Select
 
