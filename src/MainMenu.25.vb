@@ -17,7 +17,9 @@ Partial Public Class MainMenu
         If My.Settings.back_report = "back_report" Then
             ' Checked first because Process.Start throws when the file is missing.
             If System.IO.File.Exists(ClassCon.myExportFile) Then
-                Process.Start(ClassCon.myExportFile, 3)
+                Dim psi As New ProcessStartInfo(ClassCon.myExportFile)
+                psi.WindowStyle = ProcessWindowStyle.Maximized
+                Process.Start(psi)
             End If
         End If
     End Sub
