@@ -21,6 +21,8 @@ Imports Microsoft.Office.Interop
 Partial Public Class MainMenu
     Inherits System.Windows.Forms.Form
 
+    Private Shared ReadOnly fntNameBold As New Font("Tahoma", 8, FontStyle.Bold)
+
     ''' <summary>
     ''' This reads every punch from the terminal in device row 9, looks up each employee on the
     ''' platform chosen by plat_form, lists the punches, then inserts this device's rows into the
@@ -79,6 +81,7 @@ Partial Public Class MainMenu
             ' The terminal is disabled during the read. The matching EnableDevice(True) at the end
             ' of this branch must run on both the data and no-data outcomes.
             axCZKEM10.EnableDevice(iMachineNumber10, False)
+            Try
 
             If sReadLogData Then
                 ' Each call returns one stored punch, and the loop ends when the device returns
@@ -307,6 +310,7 @@ Partial Public Class MainMenu
                             .Add(ListDevicesConnection.Items(9).SubItems(2).Text)
                             .Add("")
                         End With
+                        .Items(.Items.Count - 1).Tag = sExec10_1
 
                         ' The icon index is 0 for "Homme" or "M", 1 for "Femme" or "F", and 2 for
                         ' anything else, including a failed lookup.
@@ -335,7 +339,7 @@ Partial Public Class MainMenu
                         ' VB treats Nothing as an empty string here, so only rows with a found
                         ' name get the bold font.
                         If ItemKindWord.SubItems(3).Text <> Nothing Then
-                            ItemKindWord.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
+                            ItemKindWord.SubItems(3).Font = fntNameBold
                         End If
                     Next
                 End If
@@ -440,7 +444,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("p_years", Itm.SubItems(5).Text.ToString.Substring(8, 2))
                                     .Parameters.AddWithValue("p_n_carte", Itm.SubItems(2).Text)
                                     .Parameters.AddWithValue("p_num_pointeuse", Itm.SubItems(7).Text)
-                                    .Parameters.AddWithValue("p_cod_reg", Itm.SubItems(8).Text)
+                                    .Parameters.AddWithValue("p_cod_reg", If(CStr(Itm.Tag), ""))
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With
@@ -499,7 +503,9 @@ Partial Public Class MainMenu
             End If
 
             ' The terminal is re-enabled whether or not punches were read.
-            axCZKEM10.EnableDevice(iMachineNumber10, True)
+            Finally
+                axCZKEM10.EnableDevice(iMachineNumber10, True)
+            End Try
 
         Else
 
@@ -734,6 +740,7 @@ Partial Public Class MainMenu
                             .Add("")
 
                         End With
+                        .Items(.Items.Count - 1).Tag = sExec10_2_1
 
                         If sGender10 = "Homme" Or sGender10 = "M" Then
                             .Items(.Items.Count - 1).ImageIndex = 0
@@ -842,7 +849,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("p_years", Itm10.SubItems(5).Text.ToString.Substring(8, 2))
                                     .Parameters.AddWithValue("p_n_carte", Itm10.SubItems(2).Text)
                                     .Parameters.AddWithValue("p_num_pointeuse", Itm10.SubItems(7).Text)
-                                    .Parameters.AddWithValue("p_cod_reg", Itm10.SubItems(8).Text)
+                                    .Parameters.AddWithValue("p_cod_reg", If(CStr(Itm10.Tag), ""))
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With
