@@ -12,6 +12,11 @@ Partial Public Class MainMenu
         ToolStrip2.Enabled = True
 
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        If e.Cancelled Then Exit Sub
         Auto_Log_Data()
         If My.Settings.back_report = "back_report" Then
             ' Process.Start throws on a missing file, so open only an existing export.
