@@ -239,11 +239,12 @@ Partial Public Class MainMenu
                             .Connection = ClassCon.sqlORA
 
                             .Parameters.Clear()
-                            ' Here the card number is compared as a number. Decimal.Parse with the
-                            ' invariant culture accepts only a numeric enroll number and throws
-                            ' FormatException otherwise, outside any handler in this loop.
+                            ' Here the card number is compared as a number, read with the
+                            ' invariant culture. An enroll number that is not numeric is sent as
+                            ' NULL and matches no card.
+                            Dim dcmCarte As Decimal
                             .CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE " & _
-                            "Where N_CARTE=" & OraParam("p1", Decimal.Parse(sdwEnrollNumber, System.Globalization.CultureInfo.InvariantCulture))
+                            "Where N_CARTE=" & OraParam("p1", If(Decimal.TryParse(sdwEnrollNumber, System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture, dcmCarte), CObj(dcmCarte), Nothing))
 
                         End With
 
@@ -331,6 +332,8 @@ Partial Public Class MainMenu
                             .Add("")
 
                         End With
+
+                        .Items.Item(.Items.Count - 1).Tag = mouchard
 
                         ' Icon 0 is male, 1 is female and 2 is anything else, including a record
                         ' with no matching person.
@@ -483,7 +486,7 @@ Partial Public Class MainMenu
                              OraParam("p7", fItem.SubItems(5).Text.ToString.Substring(8, 2)) & "," & _
                              OraParam("p8", fItem.SubItems(2).Text) & "," & _
                              OraParam("p9", fItem.SubItems(7).Text) & ",''," & _
-                             OraParam("p10", fItem.SubItems(8).Text) & "," & _
+                             OraParam("p10", fItem.Tag) & "," & _
                              "'I','','M')"
                                 End With
 
@@ -742,6 +745,8 @@ Partial Public Class MainMenu
 
                         End With
 
+                        lvLogs.Items.Item(lvLogs.Items.Count - 1).Tag = mouchard
+
                         If sexe = "Homme" Or sexe = "M" Then
                             lvLogs.Items.Item(lvLogs.Items.Count - 1).ImageIndex = 0
                         ElseIf sexe = "Femme" Or sexe = "F" Then
@@ -862,7 +867,7 @@ Partial Public Class MainMenu
                              OraParam("p7", fItem.SubItems(5).Text.ToString.Substring(8, 2)) & "," & _
                              OraParam("p8", fItem.SubItems(2).Text) & "," & _
                              OraParam("p9", fItem.SubItems(7).Text) & ",''," & _
-                             OraParam("p10", fItem.SubItems(8).Text) & "," & _
+                             OraParam("p10", fItem.Tag) & "," & _
                              "'I','','M')"
                                 End With
 
