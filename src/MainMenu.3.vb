@@ -80,13 +80,13 @@ Partial Public Class MainMenu
 
 
                     ' Without the append flag, an existing file with the same name is overwritten.
-                    Dim file As System.IO.StreamWriter = New System.IO.StreamWriter((System.AppDomain.CurrentDomain.BaseDirectory & "LOGDATA\" & logfileFullPath & ".log"))
+                    Using file As System.IO.StreamWriter = New System.IO.StreamWriter((System.AppDomain.CurrentDomain.BaseDirectory & "LOGDATA\" & logfileFullPath & ".log"))
                     For Each item As ListViewItem In lvLogs.Items
                         ' Each row must have at least eight columns; only columns 0, 1, 2, 5, 6
                         ' and 7 are saved, joined by "#".
                         file.WriteLine(item.Text & "#" & item.SubItems.Item(1).Text & "#" & item.SubItems.Item(2).Text & "#" & item.SubItems.Item(5).Text & "#" & item.SubItems.Item(6).Text & "#" & item.SubItems.Item(7).Text)
                     Next
-                    file.Close()
+                    End Using
 
                 Catch ex As Exception
 
