@@ -46,6 +46,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                 ' The clock stays disabled while its log is read. It is re-enabled after both the
                 ' success and the error branch.
                 axCZKEM12.EnableDevice(iMachineNumber12, False)
+                Try
                 If sReadLogData = True Then
                     While axCZKEM12.SSR_GetGeneralLogData(iMachineNumber12, EnrollNum, dwVerifyMode, dwInOutMode, sAnnée, sMois, sJour, sheure, sMinute, sSeconde, dwLog)
                         ' Reset for every record, so a badge with no HR match is listed with empty
@@ -236,7 +237,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                 .Add(sJour.ToString("00") & "/" & sMois.ToString("00") & "/" & sAnnée.ToString)
                                 .Add(sheure.ToString("00") & ":" & sMinute.ToString("00"))
                                 .Add(ListDevicesConnection.Items(11).SubItems(2).Text)
-                                .Add("")
+                                .Add(If(COD_REG, ""))
                                 ' Image 0 is male and image 1 is female. Image 2 covers any other
                                 ' value, including an unmatched badge.
                                 If TYPESEXE = "Homme" Or TYPESEXE = "M" Then
@@ -405,7 +406,9 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                     ToolStrip2.Enabled = True
                     PnlLoading.Hide()
                 End If
+                Finally
                 axCZKEM12.EnableDevice(iMachineNumber12, True)
+                End Try
             Case Else
 
                 Dim item As New ListViewItem("Items", 0)
