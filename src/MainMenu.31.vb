@@ -24,12 +24,16 @@ Partial Public Class MainMenu
     Private Sub BackgroundWorker12_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker12.RunWorkerCompleted
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.GetBaseException.Message)
+            Exit Sub
+        End If
 
         Call Auto_Log_Data()
         If My.Settings.back_report = "back_report" Then
             ' Skip opening when the export left no file at that path.
             If System.IO.File.Exists(myExportFile) = True Then
-                Process.Start(myExportFile, 3)
+                Process.Start(myExportFile)
             End If
         End If
 
