@@ -33,6 +33,7 @@ Partial Public Class MainMenu
             ' Disables the terminal during the read. It is enabled again after the parameters are
             ' cleared, on both the data and no-data paths.
             axCZKEM13.EnableDevice(iMachineNumber13, False)
+            Try
             If sReadLogData Then
                 Dim idwVerifyMode, idwInOutMode As Integer
                 Dim iYear, iMonth, iDay, iHour, iMinute, iSecond, iWorkCode As Integer
@@ -155,6 +156,7 @@ Partial Public Class MainMenu
                             .Add(iHour.ToString("00") & ":" & iMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(12).SubItems(2).Text)
                             .Add("")
+                            .Add(strSRV)
                             ' Image 0 is male, 1 is female, and 2 covers any other value,
                             ' including unresolved employees.
                             If strSex_Pers = "Homme" Or strSex_Pers = "M" Then
@@ -259,7 +261,7 @@ Partial Public Class MainMenu
                                             itmGTP.SubItems(5).Text.ToString.Substring(8, 2), _
                                             itmGTP.SubItems(2).Text, _
                                             itmGTP.SubItems(7).Text, _
-                                            itmGTP.SubItems(8).Text)
+                                            itmGTP.SubItems(9).Text)
                                 ORAcommand.ExecuteNonQuery()
                             End If
                             ' Column 8 is the write-status cell: green after the insert, salmon
@@ -293,10 +295,14 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
+            Finally
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
             ' Leaves both shared commands without leftover parameters for later queries.
             myCommand.Parameters.Clear()
             ORAcommand.Parameters.Clear()
             axCZKEM13.EnableDevice(iMachineNumber13, True)
+            End Try
         Else
             Dim newitm2 As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
@@ -305,6 +311,7 @@ Partial Public Class MainMenu
                 Next
             End If
             axCZKEM13.EnableDevice(iMachineNumber13, False)
+            Try
             If sReadLogData Then
                 Dim iTMachineNumber, iEnrollNumber, iEMachineNumber, iVerifyMode, iInOutMode As Integer
                 Dim iYear, iMonth, iDay, iHour, iMinute As Integer
@@ -406,6 +413,7 @@ Partial Public Class MainMenu
                             .Add(iHour.ToString("00") & ":" & iMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(12).SubItems(2).Text)
                             .Add("")
+                            .Add(strSRV)
                             If strSex_Pers = "Homme" Or strSex_Pers = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
                             ElseIf strSex_Pers = "Femme" Or strSex_Pers = "F" Then
@@ -491,7 +499,7 @@ Partial Public Class MainMenu
                                             itmGTP.SubItems(5).Text.ToString.Substring(8, 2), _
                                             itmGTP.SubItems(2).Text, _
                                             itmGTP.SubItems(7).Text, _
-                                            itmGTP.SubItems(8).Text)
+                                            itmGTP.SubItems(9).Text)
                                 ORAcommand.ExecuteNonQuery()
                             End If
                             itmGTP.SubItems(8).BackColor = Color.DarkSeaGreen
@@ -519,9 +527,13 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
+            Finally
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
             myCommand.Parameters.Clear()
             ORAcommand.Parameters.Clear()
             axCZKEM13.EnableDevice(iMachineNumber13, True)
+            End Try
         End If
     End Sub
 
