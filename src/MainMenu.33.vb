@@ -17,7 +17,7 @@ Partial Public Class MainMenu
             ' Checking existence first keeps Process.Start from being handed a missing export
             ' path.
             If File.Exists(ClassCon.myExportFile) Then
-                Process.Start(ClassCon.myExportFile, 3)
+                Process.Start(New ProcessStartInfo(ClassCon.myExportFile) With {.UseShellExecute = True, .WindowStyle = ProcessWindowStyle.Maximized})
             End If
         End If
     End Sub
