@@ -63,6 +63,7 @@ Partial Public Class MainMenu
             ' The clock stays disabled while its log is read. It is enabled again after the read,
             ' in both the success and the empty-or-failed paths.
             AxCZKEM14.EnableDevice(iMachineNumber14, False) 'disable the device
+            Try
             ' When sReadLogData is False, the Else branch reports either the SDK error code or an
             ' empty device.
             If sReadLogData Then
@@ -253,6 +254,7 @@ Partial Public Class MainMenu
 
                         ' Age actually holds the sex code. Image 0 is male, 1 is female, and 2
                         ' covers an unknown code or an unmatched employee.
+                        .Items(.Items.Count - 1).Tag = NumCart
                         If Age = "Homme" Or Age = "M" Then
                             .Items(.Items.Count - 1).ImageIndex = 0
                         ElseIf Age = "Femme" Or Age = "F" Then
@@ -348,7 +350,7 @@ Partial Public Class MainMenu
                                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)" & _
                                                    "values('" & Replace(Lvi.SubItems(0).Text, "'", "''") & "','" & Replace(Lvi.SubItems(1).Text, "'", "''") & "','" & Lvi.SubItems(6).Text.ToString.Substring(0, 2) & "','" & _
                                                     Lvi.SubItems(6).Text.ToString.Substring(3, 2) & "','" & Lvi.SubItems(5).Text.ToString.Substring(0, 2) & "','" & Lvi.SubItems(5).Text.ToString.Substring(3, 2) & "','" & _
-                                                    Lvi.SubItems(5).Text.ToString.Substring(8, 2) & "','" & Replace(Lvi.SubItems(2).Text, "'", "''") & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','','" & Lvi.SubItems(8).Text & "','I','','M')"
+                                                    Lvi.SubItems(5).Text.ToString.Substring(8, 2) & "','" & Replace(Lvi.SubItems(2).Text, "'", "''") & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','','" & Replace(CStr(Lvi.Tag), "'", "''") & "','I','','M')"
                                     .ExecuteNonQuery()
                                 End With
                             End If
@@ -389,7 +391,9 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
+            Finally
             AxCZKEM14.EnableDevice(iMachineNumber14, True) 'enable the device
+            End Try
 
 #End Region
 
@@ -562,6 +566,7 @@ Partial Public Class MainMenu
                             .Add("")
                         End With
 
+                        .Items(.Items.Count - 1).Tag = NumCart
                         If Age = "Homme" Or Age = "M" Then
                             .Items(.Items.Count - 1).ImageIndex = 0
                         ElseIf Age = "Femme" Or Age = "F" Then
@@ -639,7 +644,7 @@ Partial Public Class MainMenu
                                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)" & _
                                                    "values('" & Replace(Lvi.SubItems(0).Text, "'", "''") & "','" & Replace(Lvi.SubItems(1).Text, "'", "''") & "','" & Lvi.SubItems(6).Text.ToString.Substring(0, 2) & "','" & _
                                                     Lvi.SubItems(6).Text.ToString.Substring(3, 2) & "','" & Lvi.SubItems(5).Text.ToString.Substring(0, 2) & "','" & Lvi.SubItems(5).Text.ToString.Substring(3, 2) & "','" & _
-                                                    Lvi.SubItems(5).Text.ToString.Substring(8, 2) & "','" & Replace(Lvi.SubItems(2).Text, "'", "''") & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','','" & Lvi.SubItems(8).Text & "','I','','M')"
+                                                    Lvi.SubItems(5).Text.ToString.Substring(8, 2) & "','" & Replace(Lvi.SubItems(2).Text, "'", "''") & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','','" & Replace(CStr(Lvi.Tag), "'", "''") & "','I','','M')"
                                     .ExecuteNonQuery()
                                 End With
                             End If
