@@ -26,7 +26,7 @@ Partial Public Class MainMenu
         If My.Settings.back_report = "back_report" Then
             ' If no export file was written, nothing is opened.
             If File.Exists(myExportFile) Then
-                Process.Start(myExportFile, 3)
+                Process.Start(myExportFile)
             End If
         End If
 
