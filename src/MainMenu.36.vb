@@ -240,6 +240,7 @@ Partial Public Class MainMenu
                             .Add(iHour.ToString("00") & ":" & iMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(14).SubItems(2).Text) 'IP
                             .Add("")
+                            lvLogs.Items(lvLogs.Items.Count - 1).Tag = N_Carte
                             ' Image index 0 is for men, 1 for women, and 2 for any other value,
                             ' including an unmatched badge.
                             If SexePers = "Homme" Or SexePers = "M" Then
@@ -377,7 +378,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("YEARS", ECHODATA.SubItems(5).Text.ToString.Substring(8, 2))
                                     .Parameters.AddWithValue("N_CARTE", ECHODATA.SubItems(2).Text)
                                     .Parameters.AddWithValue("NUM_POINTEUSE", ECHODATA.SubItems(7).Text)
-                                    .Parameters.AddWithValue("COD_REG", ECHODATA.SubItems(8).Text)
+                                    .Parameters.AddWithValue("COD_REG", If(CStr(ECHODATA.Tag), ""))
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -594,6 +595,7 @@ Partial Public Class MainMenu
                             .Add(nhour.ToString("00") & ":" & nmin.ToString("00"))
                             .Add(ListDevicesConnection.Items(14).SubItems(2).Text) 'IP
                             .Add("")
+                            lvLogs.Items(lvLogs.Items.Count - 1).Tag = N_Carte
                             If SexePers = "Homme" Or SexePers = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
                             ElseIf SexePers = "Femme" Or SexePers = "F" Then
@@ -697,7 +699,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("YEARS", ECHODATA.SubItems(5).Text.ToString.Substring(8, 2))
                                     .Parameters.AddWithValue("N_CARTE", ECHODATA.SubItems(2).Text)
                                     .Parameters.AddWithValue("NUM_POINTEUSE", ECHODATA.SubItems(7).Text)
-                                    .Parameters.AddWithValue("COD_REG", ECHODATA.SubItems(8).Text)
+                                    .Parameters.AddWithValue("COD_REG", If(CStr(ECHODATA.Tag), ""))
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
