@@ -8,12 +8,16 @@ Partial Public Class MainMenu
     Private Sub BackgroundWorker15_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker15.RunWorkerCompleted
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.GetBaseException.Message)
+            Exit Sub
+        End If
         Auto_Log_Data()
         If My.Settings.back_report = "back_report" Then
             ' Skip missing exports, since Process.Start would throw on them.
             If System.IO.File.Exists(ClassCon.myExportFile) Then
 
-                System.Diagnostics.Process.Start(ClassCon.myExportFile, 3)
+                System.Diagnostics.Process.Start(ClassCon.myExportFile)
 
             End If
         End If
