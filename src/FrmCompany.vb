@@ -128,6 +128,7 @@ Public Class FrmCompany
                 ' Doubling single quotes keeps the text inside the quoted filter literal, e.g.
                 ' O'Neil becomes O''Neil.
                 Dim FindSearch As String = Regex.Replace(TxtSearch.Text, "'", "''")
+                FindSearch = Regex.Replace(FindSearch, "[\[\]*%]", "[$0]")
 
                 ' CmbSearchBy.Tag holds the column name set in CmbSearchBy_SelectedIndexChanged;
                 ' the filter uses the Tag, not the displayed text.
