@@ -109,9 +109,10 @@ Public Class FrmDepartement
             If TxtSearch.Text <> Nothing Then 'Condition de recherche
 
                 ' Doubling each single quote keeps the text inside the quoted filter literal, e.g.
-                ' l'usine becomes l''usine. A % or * typed by the user still acts as a wildcard in
-                ' the LIKE pattern.
+                ' l'usine becomes l''usine. A %, * or bracket typed by the user is then put in
+                ' brackets, so it matches itself in the LIKE pattern.
                 Dim txt As String = System.Text.RegularExpressions.Regex.Replace(TxtSearch.Text, "'", "''")
+                txt = System.Text.RegularExpressions.Regex.Replace(txt, "[\[\]*%]", "[$0]")
 
                 ' Choosing a field is what sets CmbSearchBy.Tag, so this check keeps the column
                 ' name used below from being empty.
