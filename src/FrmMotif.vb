@@ -82,6 +82,7 @@ Public Class FrmMotif
                 ' Single quotes are doubled so the typed text stays inside the quoted literal of
                 ' the filter expression. For example, l'ami becomes l''ami.
                 Dim SearchText As String = Regex.Replace(TxtSearch.Text, "'", "''")
+                SearchText = Regex.Replace(SearchText, "[\[\]*%]", "[$0]")
                 ' This checks the combo text, but the column name in the filter comes from
                 ' CmbSearchBy.Tag, which is set in CmbSearchBy_SelectedIndexChanged.
                 If CmbSearchBy.Text <> Nothing Then
