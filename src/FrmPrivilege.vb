@@ -75,6 +75,7 @@ Public Class FrmPrivilege
                 ' Quotes are doubled so the text can sit inside the filter's quoted literal:
                 ' l'accès becomes l''accès.
                 Dim SearchText As String = Regex.Replace(TxtSearch.Text, "'", "''")
+                SearchText = Regex.Replace(SearchText, "[\[\]*%]", "[$0]")
                 ' The Tag holds the column name set in CmbSearchBy_SelectedIndexChanged.
                 If CmbSearchBy.Text <> Nothing Then
                     If StartWithRadioButton.Checked = True Then
