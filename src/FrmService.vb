@@ -108,6 +108,7 @@ Public Class FrmService
                 ' Single quotes are doubled so the text stays inside the filter's string literal;
                 ' for example, l'atelier becomes l''atelier.
                 Dim A As String = Regex.Replace(TxtSearch.Text, "'", "''")
+                A = Regex.Replace(A, "[\[\]*%]", "[$0]")
 
                 ' The column name comes from CmbSearchBy.Tag, which is set only in
                 ' CmbSearchBy_SelectedIndexChanged.
