@@ -125,6 +125,7 @@ Public Class FrmShift
                 ' Single quotes are doubled so the value stays inside the quoted filter literal.
                 ' For example, l'été becomes l''été.
                 Dim ValueToSearch As String = Regex.Replace(TxtSearch.Text, "'", "''")
+                ValueToSearch = Regex.Replace(ValueToSearch, "[\[\]*%]", "[$0]")
                 If CmbSearchBy.Text <> Nothing Then
                     If StartWithRadioButton.Checked Then
                         ' The Tag holds the DataTable column name set when a field is picked. For
