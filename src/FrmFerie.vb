@@ -73,6 +73,7 @@ Public Class FrmFerie
         Try
             If TxtSearch.Text <> Nothing Then
                 Dim SearchText As String = Regex.Replace(TxtSearch.Text, "'", "''")
+                SearchText = Regex.Replace(SearchText, "[\[\]*%]", "[$0]")
                 If CmbSearchBy.Text <> Nothing Then
                     If StartWithRadioButton.Checked = True Then
                         TblFeriesBindingSource.Filter = CmbSearchBy.Tag & " like '" & SearchText & "%'"
@@ -198,9 +199,10 @@ Public Class FrmFerie
         a = a + 1
     End Sub
     Private Sub Rafraichisement(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
-        Dim LePinceau As New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height), Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical)
-        LePinceau.RotateTransform(a)
-        e.Graphics.DrawString("Fériés", New Font("Calibri", 36, FontStyle.Bold), LePinceau, 0, 0)
+        Using LePinceau As New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height), Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical), LaPolice As New Font("Calibri", 36, FontStyle.Bold)
+            LePinceau.RotateTransform(a)
+            e.Graphics.DrawString("Fériés", LaPolice, LePinceau, 0, 0)
+        End Using
 
         e.Graphics.RotateTransform(-90)
     End Sub
