@@ -64,9 +64,9 @@ Public Class FrmSaveDepartement
 
     Private Sub CmbCompany_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbCompany.TextChanged
         ' In VB an empty string equals Nothing, so clearing the field never removes an error.
-        ' Clear removes the error from every control, not just this one.
+        ' Only this control's error is removed; other flagged fields keep theirs.
         If CmbCompany.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbCompany, "")
             PicMandatoryField1.Show()
         End If
     End Sub
@@ -142,14 +142,14 @@ Public Class FrmSaveDepartement
 
     Private Sub TxtCodeDepartement_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtCodeDepartement.TextChanged
         If TxtCodeDepartement.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtCodeDepartement, "")
             PicMandatoryField2.Show()
         End If
     End Sub
 
     Private Sub TxtDepartement_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtDepartement.TextChanged
         If TxtDepartement.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtDepartement, "")
             PicMandatoryField3.Show()
         End If
     End Sub
