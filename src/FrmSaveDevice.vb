@@ -324,8 +324,8 @@ Public Class FrmSaveDevice
 
     Private Sub TxtCodDev_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCodDev.TextChanged
         If TxtCodDev.Text <> Nothing Then
-            ' Clear removes the errors on every control, not only this one.
-            ErrorProvider1.Clear()
+            ' Only this control's error is removed; other flagged fields keep theirs.
+            ErrorProvider1.SetError(TxtCodDev, "")
             PicMandatoryField1.Show()
         End If
     End Sub
@@ -336,7 +336,7 @@ Public Class FrmSaveDevice
 
     Private Sub TxtNameDev_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtNameDev.TextChanged
         If TxtNameDev.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtNameDev, "")
             PicMandatoryField2.Show()
         End If
     End Sub
@@ -347,7 +347,7 @@ Public Class FrmSaveDevice
 
     Private Sub TxtIP_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtIP.TextChanged
         If TxtIP.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtIP, "")
             PicMandatoryField4.Show()
         End If
     End Sub
@@ -358,7 +358,7 @@ Public Class FrmSaveDevice
 
     Private Sub TxtPort_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtPort.TextChanged
         If TxtPort.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtPort, "")
             PicMandatoryField5.Show()
         End If
     End Sub
