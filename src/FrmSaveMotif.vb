@@ -106,14 +106,14 @@ Public Class FrmSaveMotif
 #Region "Key Events"
     Private Sub TxtCodeMotif_TextChanged(sender As Object, e As EventArgs) Handles TxtCodeMotif.TextChanged
         If TxtCodeMotif.Text = Nothing Then : Else
-            ' Clear removes every error on the form, not only this box's.
-            ErrorProvider1.Clear()
+            ' Only this box's error is removed; other flagged fields keep theirs.
+            ErrorProvider1.SetError(TxtCodeMotif, "")
             PicMandatoryField1.Show()
         End If
     End Sub
     Private Sub TxtMotif_TextChanged(sender As Object, e As EventArgs) Handles TxtMotif.TextChanged
         If TxtMotif.Text = Nothing Then : Else
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtMotif, "")
             PicMandatoryField2.Show()
         End If
     End Sub
