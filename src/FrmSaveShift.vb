@@ -191,16 +191,16 @@ Public Class FrmSaveShift
 
     Private Sub TxtCodeShift_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCodeShift.TextChanged
         ' For a String, "<> Nothing" means not empty, so clearing the box leaves the error as it
-        ' is. ErrorProvider1.Clear removes the errors from both fields.
+        ' is. Only this field's error is removed; the other field keeps its own.
         If TxtCodeShift.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtCodeShift, "")
             PicMandatoryField1.Show()
         End If
     End Sub
 
     Private Sub TxtShift_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtShift.TextChanged
         If TxtShift.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtShift, "")
             PicMandatoryField2.Show()
         End If
     End Sub
