@@ -114,8 +114,8 @@ Public Class FrmSaveService
 
     Private Sub CmbCompany_TextChanged(sender As Object, e As System.EventArgs) Handles CmbCompany.TextChanged
         ' In VB a String compared with Nothing is compared with the empty string, so this test
-        ' means "not empty". Clear removes the errors of all controls, not just this one.
-        If CmbCompany.Text <> Nothing Then ErrorProvider1.Clear() : PicMandatoryField1.Show()
+        ' means "not empty". Only this control's error is removed; other flagged fields keep theirs.
+        If CmbCompany.Text <> Nothing Then ErrorProvider1.SetError(CmbCompany, "") : PicMandatoryField1.Show()
     End Sub
 
     Private Sub FrmSaveService_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
@@ -177,12 +177,12 @@ Public Class FrmSaveService
     End Sub
 
     Private Sub TxtCodeDepartement_TextChanged(sender As Object, e As System.EventArgs) Handles TxtCodeService.TextChanged
-        If TxtCodeService.Text <> Nothing Then ErrorProvider1.Clear() : PicMandatoryField2.Show()
+        If TxtCodeService.Text <> Nothing Then ErrorProvider1.SetError(TxtCodeService, "") : PicMandatoryField2.Show()
     End Sub
 
 
     Private Sub TxtDepartement_TextChanged(sender As Object, e As System.EventArgs) Handles TxtService.TextChanged
-        If TxtService.Text <> Nothing Then ErrorProvider1.Clear() : PicMandatoryField3.Show()
+        If TxtService.Text <> Nothing Then ErrorProvider1.SetError(TxtService, "") : PicMandatoryField3.Show()
     End Sub
 
     Private Sub TxtCodeDepartement_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtCodeService.KeyDown
@@ -222,7 +222,7 @@ Public Class FrmSaveService
     End Sub
 
     Private Sub CmbDepartement_TextChanged(sender As Object, e As System.EventArgs) Handles CmbDepartement.TextChanged
-        If CmbDepartement.Text <> Nothing Then ErrorProvider1.Clear() : PicMandatoryField4.Show()
+        If CmbDepartement.Text <> Nothing Then ErrorProvider1.SetError(CmbDepartement, "") : PicMandatoryField4.Show()
         Try
             With mycommand
                 .Connection = sqlcon
