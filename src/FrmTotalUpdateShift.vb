@@ -5,8 +5,6 @@ Public Class FrmTotalUpdateShift
     Private Sub BtnValider_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnValider.Click
 
         If FrmPointagesBrutShift.Visible = True Then
-            ' SelectedCells indexes the current selection, not grid columns.
-            FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(10).Value = CmbShift.Tag ' cod_jour
             Dim Mydate As Date = CDate(FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(4).Value)
             ' Joins the year with the day-of-year padded to three digits; day 45 gives "045", so a
             ' four-digit year makes a seven-digit key.
@@ -28,6 +26,7 @@ Public Class FrmTotalUpdateShift
                     .Parameters.AddWithValue("?", If(FrmPointagesBrutShift.CmbCompany.SelectedValue, "").ToString())
                     Try
                         .ExecuteNonQuery()
+                        FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(10).Value = CmbShift.Tag ' cod_jour
                     Finally
                         ' Cleared in Finally so the shared command keeps no stale parameters for
                         ' its next use.
@@ -35,7 +34,6 @@ Public Class FrmTotalUpdateShift
                     End Try
                 End With
             Catch ex As Exception
-                ' The grid cell above stays changed even when the update fails.
                 MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
             End Try
             '______________________________________
