@@ -15,10 +15,11 @@ Public Class FrmEditPersName
         Try
             With ClassCon.mycommand
                 .Connection = ClassCon.sqlcon
-                .CommandText = "Update TblPersonnel set nom_pers=? where mat_pers=?"
+                .CommandText = "Update TblPersonnel set nom_pers=? where mat_pers=? and cod_soc=?"
                 .Parameters.Clear()
                 .Parameters.AddWithValue("?", NomPers)
                 .Parameters.AddWithValue("?", CStr(dgR.Cells("mat_pers").Value))
+                .Parameters.AddWithValue("?", CStr(dgR.Cells(0).Value)) ' cod_soc
                 .ExecuteNonQuery()
                 .Parameters.Clear()
             End With
