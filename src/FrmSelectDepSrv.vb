@@ -33,12 +33,13 @@ Public Class FrmSelectDepSrv
                 With ClassCon.mycommand
                     .Connection = ClassCon.sqlcon
                     ' OleDb ignores the "?" names and binds by position, so parameters must be
-                    ' added as department, service, then mat_pers.
-                    .CommandText = "Update TblPersonnel set COD_DEP=?,COD_SRV=? where mat_pers=?"
+                    ' added as department, service, mat_pers, then cod_soc.
+                    .CommandText = "Update TblPersonnel set COD_DEP=?,COD_SRV=? where mat_pers=? and cod_soc=?"
                     .Parameters.Clear()
                     .Parameters.AddWithValue("?", CStr(CmbDep.SelectedValue))
                     .Parameters.AddWithValue("?", CStr(CmbSrv.SelectedValue))
                     .Parameters.AddWithValue("?", CStr((dgR.Cells("mat_pers").Value)))
+                    .Parameters.AddWithValue("?", CStr(dgR.Cells(0).Value)) ' cod_soc
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
