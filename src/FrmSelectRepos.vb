@@ -22,10 +22,11 @@ Public Class FrmSelectRepos
 
                     With ClassCon.mycommand
                         .Connection = ClassCon.sqlcon
-                        .CommandText = "Update TblPersonnel set DAYOFF=? where mat_pers=?"
+                        .CommandText = "Update TblPersonnel set DAYOFF=? where mat_pers=? and cod_soc=?"
                         .Parameters.Clear()
                         .Parameters.AddWithValue("?", Repos)
                         .Parameters.AddWithValue("?", CStr((dgR.Cells("mat_pers").Value)))
+                        .Parameters.AddWithValue("?", CStr(dgR.Cells(0).Value)) ' cod_soc
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With
