@@ -21,10 +21,11 @@ Public Class FrmSelectShift
 
                     With ClassCon.mycommand
                         .Connection = ClassCon.sqlcon
-                        .CommandText = "Update TblPersonnel set COD_SHIFT=? where mat_pers=?"
+                        .CommandText = "Update TblPersonnel set COD_SHIFT=? where mat_pers=? and cod_soc=?"
                         .Parameters.Clear()
                         .Parameters.AddWithValue("?", CStr(CmbShift.SelectedValue))
                         .Parameters.AddWithValue("?", CStr((dgR.Cells("mat_pers").Value)))
+                        .Parameters.AddWithValue("?", CStr(dgR.Cells(0).Value)) ' cod_soc
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With
