@@ -216,6 +216,35 @@ Public Class ReferenceDataTests
         Assert.That(Query("select cod_srv from TblServices"), [Is].EqualTo({"V1"}))
     End Sub
 
+    ''' <summary>Two companies use the same department and service codes: capitalising and deleting touch each
+    ''' company's own row only.</summary>
+    <Test>
+    Public Sub DepartmentsAndServicesOfACodeSharedByTwoCompaniesAreCapitalisedAndDeletedApart()
+        Company("S1", "Société Une")
+        Company("S2", "Société Deux")
+        For Each soc In {"S1", "S2"}
+            Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", soc, "D1", "atelier " & soc)
+            Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", soc, "V1", "montage " & soc, "D1")
+        Next
+        Dim dep = Forms.FrmDepartement
+        dep.Show()
+        dep.LePremierCaractèreToolStripMenuItem.PerformClick()
+        Assert.That(Query("select lib_dep from TblDepartements order by cod_soc"), [Is].EqualTo({"Atelier S1", "Atelier S2"}))
+        dep.V_DEPDataGridView.CurrentCell = dep.V_DEPDataGridView.Rows(Column(dep.V_DEPDataGridView, 0).IndexOf("S2")).Cells(3)
+        AnswerYes("supprimer")
+        dep.CmdDelete.PerformClick()
+        Assert.That(Query("select cod_soc from TblDepartements"), [Is].EqualTo({"S1"}))
+
+        Dim srv = Forms.FrmService
+        srv.Show()
+        srv.LePremierCaractèreToolStripMenuItem.PerformClick()
+        Assert.That(Query("select lib_srv from TblServices order by cod_soc"), [Is].EqualTo({"Montage S1", "Montage S2"}))
+        srv.V_SERVDEPDataGridView.CurrentCell = srv.V_SERVDEPDataGridView.Rows(Column(srv.V_SERVDEPDataGridView, 0).IndexOf("S2")).Cells(3)
+        AnswerYes("supprimer")
+        srv.CmdDelete.PerformClick()
+        Assert.That(Query("select cod_soc from TblServices"), [Is].EqualTo({"S1"}))
+    End Sub
+
     <Test>
     Public Sub PrivilegesAreAddedEditedSearchedCapitalisedAndDeletedAndAnEmptyListOffersNoEdit()
         Assert.That(OpenFromMenu(Of FrmPrivilege)(Forms.MainMenu.ToolStripMenuItem6, Function(f) f.TblPrivilegesDataGridView), [Is].EqualTo(0))
