@@ -282,6 +282,8 @@ Partial Public Class FrmTest
                             ' column 24 must hold a number.
                             HeureSupp1 = HeureSupp1.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
                             HeureSupp2 = HeureSupp2.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
+                            If HeureSupp1 < TimeSpan.Zero Then HeureSupp1 = TimeSpan.Zero
+                            If HeureSupp2 < TimeSpan.Zero Then HeureSupp2 = TimeSpan.Zero
                             HeureTravailF = HeureSupp1 + HeureSupp2
                             ' A negative TimeSpan prints with "-". Zero or negative lateness,
                             ' meaning late within the tolerance, is stored as blank.
