@@ -150,11 +150,11 @@ Partial Public Class FrmPointagesBrutShift
                 ClassCon.SQLread.Close()
 
                 ' The next day's code cannot be cod_jour + 1 on 31 December, e.g. 2024366 + 1 =
-                ' 2024367. It is rebuilt as year + 1 with "001", taking the year from the range
-                ' start date. The "31/12" test depends on a day/month short date format.
-                If myitem.SubItems(4).Text.ToString.StartsWith("31/12") Then
-                    dat_fin = CDate(myitem.SubItems(4).Text)
-                    j = dat.Year + 1 & "001"
+                ' 2024367. It is rebuilt as year + 1 with "001", taking the year from the row's
+                ' own date, whatever the culture's short date format.
+                dat_fin = CDate(myitem.SubItems(4).Text)
+                If dat_fin.Month = 12 AndAlso dat_fin.Day = 31 Then
+                    j = dat_fin.Year + 1 & "001"
                 Else
                     j = myitem.SubItems(19).Text + 1
                 End If
