@@ -159,8 +159,7 @@ Public Class FrmFilterReportCollectPntShift
                     .Add(SQLread(1).ToString)
                     .Add(SQLread(2).ToString)
                     .Add(SQLread(3).ToString)
-                    ' Stored as short-date text in the current culture. The "31/12" test below
-                    ' depends on its day/month order.
+                    ' Stored as short-date text in the current culture.
                     .Add(CDate(SQLread(4).ToString).ToShortDateString)
                     .Add("") '-----------Entree
                     .Add("") '-----------Sortie
@@ -256,10 +255,9 @@ Public Class FrmFilterReportCollectPntShift
 
                 ' The next-day code is normally cod_jour + 1, but on 31 December that gives a code
                 ' no day has (2023365 + 1 = 2023366). So 31 December rolls to day 001 of the year
-                ' after the start date: 2024 + 1 & "001" gives 2025001. The "31/12" test expects
-                ' column 4 in day/month order.
-                If db3.SubItems(4).Text.ToString.StartsWith("31/12") Then
-                    DateJour = CDate(db3.SubItems(4).Text)
+                ' after the start date: 2024 + 1 & "001" gives 2025001.
+                DateJour = CDate(db3.SubItems(4).Text)
+                If DateJour.Month = 12 AndAlso DateJour.Day = 31 Then
                     newJours = DateDebut.Year + 1 & "001"
                 Else
                     newJours = db3.SubItems(19).Text + 1
@@ -735,8 +733,7 @@ Public Class FrmFilterReportCollectPntShift
         SQLread.Close()
 
         ' Same 31 December roll-over as in Get_Pointages, here from the end date.
-        ' StartsWith("31/12/") expects a day/month date format.
-        If DateFin.ToString.StartsWith("31/12/") Then
+        If DateFin.Month = 12 AndAlso DateFin.Day = 31 Then
             newJours = DateFin.Year + 1 & "001"
         Else
             newJours = CInt(DbEnd) + 1
@@ -744,10 +741,10 @@ Public Class FrmFilterReportCollectPntShift
 
         With mycommand
             .Connection = sqlcon
-            ' Second pass: night-shift punches from 00:00 to 06:59, up to the day after the range.
+            ' Second pass: night-shift punches from 00:00 to 07:00, up to the day after the range.
             ' They come in ascending time, so a later punch overwrites an earlier one in the same
             ' window.
-            .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & strChampsNuit & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & DbStart & " and " & newJours & " and activ_prv='Oui' and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59'" & " order by heure asc"
+            .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & strChampsNuit & " from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & DbStart & " and " & newJours & " and activ_prv='Oui' and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00'" & " order by heure asc"
             SetParameters(CmbCompany.SelectedValue)
         End With
 
