@@ -306,10 +306,10 @@ Public Class FrmFilterReportIndivPntShift
                 End While
                 ClassCon.SQLread.Close()
                 ' The day after 31 December is day 001 of the next year, while plain +1 would give
-                ' a code such as 2024367 that no day has. The test reads the short date text, so
-                ' it only matches where that format starts with day/month. BtnValider_Click limits
-                ' the period to 31 days, so a 31 December inside it belongs to the start year.
-                If item.SubItems(4).Text.ToString.StartsWith("31/12") Then
+                ' a code such as 2024367 that no day has. The test reads the row's month and day,
+                ' whatever the culture. BtnValider_Click limits the period to 31 days, so a 31
+                ' December inside it belongs to the start year.
+                If CDate(item.SubItems(4).Text).Month = 12 AndAlso CDate(item.SubItems(4).Text).Day = 31 Then
                     DtJour = (StartDate.Year + 1) & "001"
                 Else
                     DtJour = item.SubItems(19).Text + 1
@@ -751,14 +751,14 @@ Public Class FrmFilterReportIndivPntShift
             End If
         End While
         ClassCon.SQLread.Close()
-        If EndDate.ToString.StartsWith("31/12/") = True Then
+        If EndDate.Month = 12 AndAlso EndDate.Day = 31 Then
             DtJour = (EndDate.Year + 1) & "001"
         Else
             DtJour = DateFinTrait + 1
         End If
         With ClassCon.mycommand
             .Connection = ClassCon.sqlcon
-            .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & req_calendar_time_null & " from V_POINTAGE where cod_soc=? and cod_jour between ? and ? and activ_prv='Oui' and mat_pers=? and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59' order by heure asc"
+            .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & req_calendar_time_null & " from V_POINTAGE where cod_soc=? and cod_jour between ? and ? and activ_prv='Oui' and mat_pers=? and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00' order by heure asc"
             .Parameters.Clear()
             AddParameter(CmbCompany.SelectedValue)
             AddParameter(DateDebutTrait)
