@@ -241,7 +241,7 @@ Public Class FrmPointagesBrut
             Else
                 SortT = "DESC"
             End If
-            V_PointBrutBindingSource.Sort = VarSort & " " & SortT
+            V_PointBrutBindingSource.Sort = VarSort.Replace(",", " " & SortT & ",") & " " & SortT
             ' Replaces the emptying filter set by the change handlers and keeps only this
             ' company's rows.
             V_PointBrutBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'"
