@@ -280,9 +280,9 @@ Public Class FrmPointagesBrutPriteno
             Else
                 srt = "DESC"
             End If
-            ' DataView sort gives each column its own direction, so "nom_pers,jour DESC" keeps
-            ' names ascending and only orders days descending within each name.
-            TblPointBrutBindingSource.Sort = sort + " " + srt
+            ' DataView sort gives each column its own direction, so the chosen direction is
+            ' applied to every key: "nom_pers DESC,jour DESC".
+            TblPointBrutBindingSource.Sort = sort.Replace(",", " " & srt & ",") + " " + srt
             ' Replaces the "mat_pers='-1'" filter that the criteria handlers set. Without it the
             ' refreshed grid would stay empty.
             TblPointBrutBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'"
