@@ -165,6 +165,29 @@ Public Class ReportTests
         Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks), "search ends")
         Assert.That(Show(f.V_PointBrutBindingSource.Cast(Of DataRowView), "cod_soc", "mat_pers", "jour", "ent1", "srt2"), [Is].EqualTo({"S2|201|05/02|08:00|17:00"}))
     End Sub
+
+    <Test>
+    Public Sub DetailedShiftReportFindsTheNightExitAfterANewYearInAPeriodFromAnEarlierYear()
+        ' NOE, on night shift N (22:00-06:00, exits read from 05:00 to 07:00), works the night of
+        ' 31 December 2024 and leaves at 06:00 on 1 January 2025; the period starts in 2023.
+        Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "S1", "Societe Un")
+        Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", "S1", "D1", "Production")
+        Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", "S1", "V1", "Atelier", "D1")
+        Execute("Insert into TblShift(COD_SHIFT,LIB_SHIFT,ENT01,SRT01,ENT02,SRT02,TOL_RETARD,TOL_PAUSE,TOL_SORTIE,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT) values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
+                "N", "Nuit", "22:00", "06:00", "00:00", "00:00", "10", "0", "0", "21:00", "23:00", "00:00", "00:00", "00:00", "00:00", "05:00", "07:00", "False", "True")
+        Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,cod_dep,cod_srv,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?,?,?,?)", "S1", "004", "4", "NOE", "Homme", "D1", "V1", "N", "Oui", "Dimanche")
+        Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)", "S1", "004", "31/12/2024", "PR", "N", 2024366)
+        For Each p In {({"31/12/2024", "22:00", "2024366"}), ({"01/01/2025", "06:00", "2025001"})}
+            Execute("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)", "S1", "4", p(0), p(1), "1", CInt(p(2)), "A")
+        Next
+        Dim f = Forms.FrmPointagesBrutShift
+        f.Show()
+        f.DTP1.Value = New Date(2023, 12, 1)
+        f.DTP2.Value = New Date(2024, 12, 31)
+        StartTests.Click(f.BtnSearch)
+        Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks), "search ends")
+        Assert.That(Show(f.V_PointBrutBindingSource.Cast(Of DataRowView), "mat_pers", "jour", "ent1", "srt2"), [Is].EqualTo({"004|31/12|22:00|06:00"}))
+    End Sub
     ' Clicks the button and returns the named data source's rows of the report form it opens (the
     ' first six columns of each, and first the value of a header parameter when one is named).
     Private Function Printed(Of T As Form)(button As Object, source As String, Optional header As String = Nothing) As List(Of String)
