@@ -413,12 +413,14 @@ Public Class FrmFilterReportIndivPntShift
                         End Try
                         ' Lateness is entry past ENT01 plus midday return past ENT02, with
                         ' TOL_RETARD minutes taken off each part separately. A part inside
-                        ' tolerance therefore goes negative and reduces the other: 5 and 30
-                        ' minutes late with tolerance 10 give -5 + 20 = 15 minutes.
+                        ' tolerance counts as the tolerance, so it adds nothing: 5 and 30
+                        ' minutes late with tolerance 10 give 0 + 20 = 20 minutes.
                         If tAEnt1 > TimeSpan.Parse(item.SubItems(25).Text) AndAlso tAHtrst2 > TimeSpan.Parse(item.SubItems(27).Text) Then
                             Dim tAR1, tAR2, tARTotal As TimeSpan
                             tAR1 = tAEnt1 - TimeSpan.Parse(item.SubItems(25).Text)
                             tAR2 = tAHtrst2 - TimeSpan.Parse(item.SubItems(27).Text)
+                            If tAR1 < TimeSpan.FromMinutes(item.SubItems(24).Text) Then tAR1 = TimeSpan.FromMinutes(item.SubItems(24).Text)
+                            If tAR2 < TimeSpan.FromMinutes(item.SubItems(24).Text) Then tAR2 = TimeSpan.FromMinutes(item.SubItems(24).Text)
                             tARTotal = tAR1.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text)) + tAR2.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text))
                             ' A negative TimeSpan prints with a leading minus. Negative or zero
                             ' lateness is stored as empty.
@@ -848,6 +850,8 @@ Public Class FrmFilterReportIndivPntShift
                         Dim tAR1, tAR2, tARTotal As TimeSpan
                         tAR1 = tAEnt1 - TimeSpan.Parse(item.SubItems(11).Text)
                         tAR2 = tAHtrst2 - TimeSpan.Parse(item.SubItems(13).Text)
+                        If tAR1 < TimeSpan.FromMinutes(item.SubItems(15).Text) Then tAR1 = TimeSpan.FromMinutes(item.SubItems(15).Text)
+                        If tAR2 < TimeSpan.FromMinutes(item.SubItems(15).Text) Then tAR2 = TimeSpan.FromMinutes(item.SubItems(15).Text)
                         tARTotal = tAR1.Subtract(TimeSpan.FromMinutes(item.SubItems(15).Text)) + tAR2.Subtract(TimeSpan.FromMinutes(item.SubItems(15).Text))
                         If tARTotal.ToString.Contains("-") Or tARTotal.ToString = "00:00:00" Then
                             item.SubItems(10).Text = ""
