@@ -382,6 +382,8 @@ Public Class FrmFilterReportCollectPntShift
                             newent2 = strDateDebStart - TimeSpan.Parse(db3.SubItems(25).Text)
                             newsrt2 = strDecalage - TimeSpan.Parse(db3.SubItems(27).Text)
 
+                            If newent2 < TimeSpan.FromMinutes(db3.SubItems(24).Text) Then newent2 = TimeSpan.FromMinutes(db3.SubItems(24).Text)
+                            If newsrt2 < TimeSpan.FromMinutes(db3.SubItems(24).Text) Then newsrt2 = TimeSpan.FromMinutes(db3.SubItems(24).Text)
                             newsrt1 = newent2.Subtract(TimeSpan.FromMinutes(db3.SubItems(24).Text)) + newsrt2.Subtract(TimeSpan.FromMinutes(db3.SubItems(24).Text))
 
                             ' A negative TimeSpan prints with "-", and zero prints as 00:00:00.
@@ -859,6 +861,8 @@ Public Class FrmFilterReportCollectPntShift
                         newent2 = strDateDebStart - TimeSpan.Parse(db3.SubItems(11).Text)
                         newsrt2 = strDecalage - TimeSpan.Parse(db3.SubItems(13).Text)
 
+                        If newent2 < TimeSpan.FromMinutes(db3.SubItems(15).Text) Then newent2 = TimeSpan.FromMinutes(db3.SubItems(15).Text)
+                        If newsrt2 < TimeSpan.FromMinutes(db3.SubItems(15).Text) Then newsrt2 = TimeSpan.FromMinutes(db3.SubItems(15).Text)
                         newsrt1 = newent2.Subtract(TimeSpan.FromMinutes(db3.SubItems(15).Text)) + newsrt2.Subtract(TimeSpan.FromMinutes(db3.SubItems(15).Text))
 
                         If newsrt1.ToString.Contains("-") Or newsrt1.ToString = "00:00:00" Then
