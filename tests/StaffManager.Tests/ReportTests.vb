@@ -358,6 +358,28 @@ Public Class ReportTests
     End Sub
 
     <Test>
+    Public Sub IndividualShiftSheetTakesTheToleranceOffEachLatePartDownToZero()
+        ' DAN, on shift M (10 minutes' tolerance), comes 5 minutes late and returns from the break 30
+        ' minutes late on the 5th, and the other way round on the 6th: 20 minutes late each day.
+        ArrangeAttendance()
+        Execute("Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,cod_dep,cod_srv,COD_SHIFT,activ_prv,DAYOFF) values(?,?,?,?,?,?,?,?,?,?)", "S1", "005", "5", "DAN", "Homme", "D1", "V1", "M", "Oui", "Dimanche")
+        For Each p In {({"05/02/2024", "08:05", "13:30", "2024036"}), ({"06/02/2024", "08:30", "13:05", "2024037"})}
+            For Each h In {p(1), "12:00", p(2), "17:00"}
+                Execute("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)", "S1", "5", p(0), h, "1", CInt(p(3)), "A")
+            Next
+            Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)", "S1", "005", p(0), "PR", "M", CInt(p(3)))
+        Next
+        Dim f = Forms.FrmFilterReportIndivPntShift
+        f.Show()
+        f.CmbPersonnel.SelectedValue = "005"
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        f.CalcCheckBox.Checked = True
+        Assert.That(PrintedPointBrut(Of FrmReportIndivPntShift)(f.BtnValider, "mat_pers", "jour", "ent1", "ent2", "retard"),
+                    [Is].EqualTo({"005|05/02|08:05|13:30|00:20", "005|06/02|08:30|13:05|00:20"}))
+    End Sub
+
+    <Test>
     Public Sub CollectiveSheetComputesEveryonesHours()
         ArrangeAttendance()
         ArrangeHalfDayThenAbsence()
