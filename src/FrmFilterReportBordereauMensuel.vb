@@ -58,7 +58,7 @@ Public Class FrmFilterReportBordereauMensuel
         If CheckBox1.Checked = True Then
             CmbDepartement.Enabled = False
             CheckBox2.Enabled = False
-            If CheckBox2.Checked = True Then BtnService.Enabled = False
+            BtnService.Enabled = False
         Else
             CmbDepartement.Enabled = True
             CheckBox2.Enabled = True
@@ -111,7 +111,7 @@ Public Class FrmFilterReportBordereauMensuel
             ' opened in March, the range is 26/02 to 25/03.
             If DTP1.Tag <> "" And DTP2.Tag <> "" Then
                 Dim LastMonth As Date = Date.Today.AddMonths(-1)
-                Dim MyDate1 As Date = New Date(LastMonth.Year, LastMonth.Month, CInt(DTP1.Tag))
+                Dim MyDate1 As Date = New Date(LastMonth.Year, LastMonth.Month, Math.Min(CInt(DTP1.Tag), Date.DaysInMonth(LastMonth.Year, LastMonth.Month)))
                 Dim MyDate2 As Date
                 If DTP1.Tag = "1" Then
                     MyDate2 = New Date(LastMonth.Year, LastMonth.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(LastMonth.Year, LastMonth.Month)))
