@@ -51,7 +51,7 @@ Public Class FrmFilterReportRecapMensuel
         If CheckBox1.Checked = True Then
             CmbDepartement.Enabled = False
             CheckBox2.Enabled = False
-            If CheckBox2.Checked = True Then BtnService.Enabled = False
+            BtnService.Enabled = False
         Else
             CmbDepartement.Enabled = True
             CheckBox2.Enabled = True
