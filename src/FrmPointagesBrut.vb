@@ -359,9 +359,7 @@ Public Class FrmPointagesBrut
         If CheckBox1.Checked = True Then
             CmbDepartement.Enabled = False
             CheckBox2.Enabled = False
-            If CheckBox2.Checked = True Then
-                BtnService.Enabled = False
-            End If
+            BtnService.Enabled = False
         Else
             CmbDepartement.Enabled = True
             CheckBox2.Enabled = True
