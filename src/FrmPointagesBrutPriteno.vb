@@ -407,9 +407,7 @@ Public Class FrmPointagesBrutPriteno
         If CheckBox1.Checked = True Then
             CmbDepartement.Enabled = False
             CheckBox2.Enabled = False
-            ' With all departments checked, the service button stays enabled only if a specific
-            ' service was chosen before.
-            If CheckBox2.Checked = True Then BtnService.Enabled = False
+            BtnService.Enabled = False
         Else
             CmbDepartement.Enabled = True
             CheckBox2.Enabled = True
