@@ -624,10 +624,7 @@ Public Class FrmPointagesPunctuality
         If CheckBox1.Checked = True Then
             CmbDepartement.Enabled = False
             CheckBox2.Enabled = False
-            If CheckBox2.Checked = True Then
-                BtnService.Enabled = False
-
-            End If
+            BtnService.Enabled = False
         Else
             CmbDepartement.Enabled = True
             CheckBox2.Enabled = True
