@@ -268,17 +268,17 @@ Public Class FrmFilterReportIndivPnt
         Try
             ' The tags hold the company's start and end day of the month. A start day of 1 takes
             ' the whole previous month. Otherwise the period runs from the previous month into the
-            ' current one, e.g. 26 and 25 on 10 March give 26 Feb to 25 March. An impossible date
-            ' throws and leaves the pickers unchanged.
+            ' current one, e.g. 26 and 25 on 10 March give 26 Feb to 25 March. A day past the
+            ' month's end is taken as its last day.
             If DTP1.Tag <> "" AndAlso DTP2.Tag <> "" Then
                 Dim MoisPrec As Date = Today.Date.AddMonths(-1)
-                Dim Deb As Date = CDate(DTP1.Tag & "/" & MoisPrec.Month & "/" & MoisPrec.Year)
+                Dim Deb As Date = New Date(MoisPrec.Year, MoisPrec.Month, Math.Min(CInt(DTP1.Tag), Date.DaysInMonth(MoisPrec.Year, MoisPrec.Month)))
                 If DTP1.Tag = "1" Then
-                    Dim Fin As Date = CDate(DTP2.Tag & "/" & MoisPrec.Month & "/" & MoisPrec.Year)
+                    Dim Fin As Date = New Date(MoisPrec.Year, MoisPrec.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(MoisPrec.Year, MoisPrec.Month)))
                     DTP1.Value = Deb
                     DTP2.Value = Fin
                 Else
-                    Dim Fin As Date = CDate(DTP2.Tag & "/" & Today.Date.Month & "/" & Today.Date.Year)
+                    Dim Fin As Date = New Date(Today.Date.Year, Today.Date.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(Today.Date.Year, Today.Date.Month)))
                     DTP1.Value = Deb
                     DTP2.Value = Fin
                 End If
