@@ -237,13 +237,12 @@ Public Class FrmFilterReportIndivPntPriteno
             If DTP1.Tag <> "" AndAlso DTP2.Tag <> "" Then
                 Dim PrevMonth As Date = Today.Date.AddMonths(-1)
                 Dim D4 As Date
-                ' The date is built as day/month/year text. A day that does not exist in that
-                ' month throws, and the pickers then keep their current values.
-                Dim D1 As Date = DTP1.Tag & "/" & PrevMonth.Month & "/" & PrevMonth.Year
+                ' A day that does not exist in that month is taken as the month's last day.
+                Dim D1 As Date = New Date(PrevMonth.Year, PrevMonth.Month, Math.Min(CInt(DTP1.Tag), Date.DaysInMonth(PrevMonth.Year, PrevMonth.Month)))
                 If DTP1.Tag = "1" Then
-                    D4 = DTP2.Tag & "/" & PrevMonth.Month & "/" & PrevMonth.Year
+                    D4 = New Date(PrevMonth.Year, PrevMonth.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(PrevMonth.Year, PrevMonth.Month)))
                 Else
-                    D4 = DTP2.Tag & "/" & Today.Date.Month & "/" & Today.Date.Year
+                    D4 = New Date(Today.Date.Year, Today.Date.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(Today.Date.Year, Today.Date.Month)))
                 End If
                 DTP1.Value = D1
                 DTP2.Value = D4
