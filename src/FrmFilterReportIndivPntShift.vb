@@ -995,15 +995,15 @@ Public Class FrmFilterReportIndivPntShift
             ' DTP1.Tag and DTP2.Tag are bound to the company's Deb_Pnt and Fin_Pnt day numbers. A
             ' start day of 1 keeps the whole period in last month. Any other start day runs from
             ' that day of last month to the end day of this month, so 26 and 25 give the 26th of
-            ' last month to the 25th of this one. The text is parsed as day/month/year; a day the
-            ' month lacks throws, and both pickers keep their values.
+            ' last month to the 25th of this one. A day the month lacks is taken as the month's
+            ' last day.
             If DTP1.Tag <> "" AndAlso DTP2.Tag <> "" Then
-                Dim StartDate As Date = DTP1.Tag & "/" & Today.Date.AddMonths(-1).Month & "/" & Today.Date.AddMonths(-1).Year
+                Dim StartDate As Date = New Date(Today.Date.AddMonths(-1).Year, Today.Date.AddMonths(-1).Month, Math.Min(CInt(DTP1.Tag), Date.DaysInMonth(Today.Date.AddMonths(-1).Year, Today.Date.AddMonths(-1).Month)))
                 Dim EndDate As Date
                 If DTP1.Tag = "1" Then
-                    EndDate = DTP2.Tag & "/" & Today.Date.AddMonths(-1).Month & "/" & Today.Date.AddMonths(-1).Year
+                    EndDate = New Date(Today.Date.AddMonths(-1).Year, Today.Date.AddMonths(-1).Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(Today.Date.AddMonths(-1).Year, Today.Date.AddMonths(-1).Month)))
                 Else
-                    EndDate = DTP2.Tag & "/" & Today.Date.Month & "/" & Today.Date.Year
+                    EndDate = New Date(Today.Date.Year, Today.Date.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(Today.Date.Year, Today.Date.Month)))
                 End If
                 DTP1.Value = StartDate
                 DTP2.Value = EndDate
