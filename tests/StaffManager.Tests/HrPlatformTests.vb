@@ -302,6 +302,30 @@ Public Class HrPlatformTests
         Assert.That(shown, [Is].EqualTo({" 08:05 17:40", " 07:58"}))
     End Sub
 
+    <Test>
+    Public Sub PritenoIndividualSheetTellsNamesakesApartAndOpensWithNoStaff()
+        OpenHrDatabase(1, Platform1Rows &
+            "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PRN_PERS,SEX_PERS,COD_NAT,ACTIVE,COD_AFF,RETR_TYPE,COD_SF,CHEF_FAM,COD_PAY,COD_DEP,COD_SRV,COD_FONC,COD_QUAL,TAUX_CONGE,COD_STATUT,COD_GRILLE,COD_GRAD,COD_ECH,REGIME)" &
+            " VALUES('S1','000099','BEN ALI','Sami','M','N','O','A','R','C','N','TN','D1','SV1','F','Q',1,'S','G','G',1,'M');")
+        Forms.MainMenu.LblCompany.Tag = "S1"
+        Dim filter = Forms.FrmFilterReportIndivPntPriteno
+        filter.Show()
+        Dim tags As New List(Of String)
+        For i = 0 To 1
+            filter.CmbPersonnel.SelectedIndex = i
+            tags.Add(CStr(filter.CmbPersonnel.Tag))
+        Next
+        Assert.That(tags, [Is].EquivalentTo({"000012", "000099"}), "each of two namesakes is searched with his own matricule")
+        filter.Close()
+        Forms.MainMenu.LblCompany.Tag = "S2"
+        Dim failure As Exception = Nothing
+        Dim onFailure As Threading.ThreadExceptionEventHandler = Sub(sender, e) failure = e.Exception
+        AddHandler System.Windows.Forms.Application.ThreadException, onFailure
+        Forms.FrmFilterReportIndivPntPriteno.Show()
+        RemoveHandler System.Windows.Forms.Application.ThreadException, onFailure
+        Assert.That(failure, [Is].Null, "a company with no active staff")
+    End Sub
+
     ''' <summary>Platform 2's detailed report opened for company C2 (the first of two, multi-company mode) on February 2024's clock-ins, its department as shown.</summary>
     Private Shared Function OpenCedarReport() As FrmPointagesBrutSolleRel
         Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "C2", "Cèdre")
