@@ -419,6 +419,28 @@ Public Class ReportTests
         Assert.That(totals, [Is].EqualTo("015:35 002:00 2"), "hours worked, hours off, days")
     End Sub
 
+    <Test>
+    Public Sub MonthlySlipOfAllDepartmentsListsAndHeadsEveryServiceWhenOneWasChosenBefore()
+        ArrangeAttendance()
+        ArrangeHalfDayThenAbsence()
+        Dim f = Forms.FrmFilterReportBordereauMensuel
+        f.Show()
+        f.CheckBox1.Checked = False
+        f.CheckBox2.Checked = False
+        f.BtnService.Tag = "V1" : f.BtnService.Text = "Atelier"
+        f.CheckBox1.Checked = True
+        Assert.That(f.BtnService.Enabled, [Is].False, "no service is picked for all departments")
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        Dim printed As String = Nothing
+        WhenShown(Of FrmReportBordereauMensuel)(Sub(r)
+                                                    printed = Parameter(r.ReportViewer1, "str_com") & " " & ReportRows(r.ReportViewer1, "V_CALENDAR").Count
+                                                    r.Close()
+                                                End Sub)
+        StartTests.Click(f.BtnValider)
+        Assert.That(printed, [Is].EqualTo("Tous les départements 6"), "heading, rows of both services")
+    End Sub
+
     ' The form the menu item's handler opens (closed at once), by its type name.
     Private Function Opens(handler As String) As String
         Dim shown As String = Nothing
