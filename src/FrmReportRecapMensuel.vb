@@ -78,7 +78,7 @@ Public Class FrmReportRecapMensuel
                     .Parameters.AddWithValue("cod_dep", Convert.ToString(FrmFilterReportRecapMensuel.CmbDepartement.Tag))
                     .Parameters.AddWithValue("cod_srv", Convert.ToString(FrmFilterReportRecapMensuel.BtnService.Tag))
                 ElseIf FrmFilterReportRecapMensuel.CheckBox1.Checked = True AndAlso FrmFilterReportRecapMensuel.CheckBox2.Checked = False Then
-                    ' On charge les informations avec le service avec tous les départements
+                    ' On charge les informations avec tous les départements
                     .CommandText = "select DISTINCT COD_MOTIF,LIB_MOTIF from V_CALENDAR where cod_soc=?" & " and cod_jour >= " & Day1 & " and cod_jour <= " & Day2 & " and activ_prv='Oui'"
                 End If
             Else
@@ -117,7 +117,7 @@ Public Class FrmReportRecapMensuel
                 ' On charge les informations avec le département et le service
                 Me.EnrollPntDataSet.V_CALENDAR.DefaultView.RowFilter = "cod_soc='" & FrmFilterReportRecapMensuel.CmbCompany.Tag & "'" & " and cod_jour >= " & Day1 & " and cod_jour <= " & Day2 & " and activ_prv='Oui'" & " and cod_dep='" & FrmFilterReportRecapMensuel.CmbDepartement.Tag & "'" & " and cod_srv='" & FrmFilterReportRecapMensuel.BtnService.Tag & "'"
             ElseIf FrmFilterReportRecapMensuel.CheckBox1.Checked = True AndAlso FrmFilterReportRecapMensuel.CheckBox2.Checked = False Then
-                ' On charge les informations avec le service avec tous les départements
+                ' On charge les informations avec tous les départements
                 Me.EnrollPntDataSet.V_CALENDAR.DefaultView.RowFilter = "cod_soc='" & FrmFilterReportRecapMensuel.CmbCompany.Tag & "'" & " and cod_jour >= " & Day1 & " and cod_jour <= " & Day2 & " and activ_prv='Oui'"
             End If
         Else
@@ -180,13 +180,8 @@ Public Class FrmReportRecapMensuel
                     Str_com = FrmFilterReportRecapMensuel.CmbDepartement.Text
                 End If
             ElseIf FrmFilterReportRecapMensuel.CheckBox1.Checked = True AndAlso FrmFilterReportRecapMensuel.CheckBox2.Checked = False Then
-                If FrmFilterReportRecapMensuel.BtnService.Text <> Nothing Then
-                    ' On charge les informations avec le service avec tous les départements
-                    Str_com = "Tous les départements" & "," & FrmFilterReportRecapMensuel.BtnService.Text
-                Else
-                    ' On affiche tous les départements
-                    Str_com = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows above ignore it).
+                Str_com = "Tous les départements"
             End If
         Else
             ' The employee caption reads "[selected value]-displayed name".
