@@ -111,11 +111,8 @@ Public Class FrmReportPointagesBrut
                 End If
 
             ElseIf FrmPointagesBrut.CheckBox1.Checked = True And FrmPointagesBrut.CheckBox2.Checked = False Then
-                If FrmPointagesBrut.BtnService.Text <> Nothing Then
-                    str_col_right = "Tous les départements," + FrmPointagesBrut.BtnService.Text
-                Else
-                    str_col_right = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                str_col_right = "Tous les départements"
             End If
         Else
             str_col_right = "[" & FrmPointagesBrut.CmbPersonnel.SelectedValue & "]-" & FrmPointagesBrut.CmbPersonnel.Text
