@@ -125,11 +125,8 @@ Public Class FrmReportPointagesBrutSingle
                 End If
             Else
                 If FrmPointagesBrut.CheckBox1.Checked = True And FrmPointagesBrut.CheckBox2.Checked = False Then
-                    If FrmPointagesBrut.BtnService.Text <> Nothing Then
-                        str_com = "Tous les départements," & FrmPointagesBrut.BtnService.Text
-                    Else
-                        str_com = "Tous les départements"
-                    End If
+                    ' With every department the service is not a criterion (the rows ignore it).
+                    str_com = "Tous les départements"
 
                 End If
             End If
