@@ -138,11 +138,8 @@ Public Class FrmReportPointagesBrutShift
                     str_comment = FrmPointagesBrutShift.CmbDepartement.Text
                 End If
             ElseIf FrmPointagesBrutShift.CheckBox1.Checked = True And FrmPointagesBrutShift.CheckBox2.Checked = False Then
-                If FrmPointagesBrutShift.BtnService.Text <> vbNullString Then
-                    str_comment = "Tous les départements," & FrmPointagesBrutShift.BtnService.Text
-                Else
-                    str_comment = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                str_comment = "Tous les départements"
             End If
         Else
             ' Example: value 102 with text "Name" gives "[102]-Name".
