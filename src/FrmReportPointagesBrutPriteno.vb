@@ -102,11 +102,8 @@ Public Class FrmReportPointagesBrutPriteno
                 End If
 
             ElseIf FrmPointagesBrutPriteno.CheckBox1.Checked = True AndAlso FrmPointagesBrutPriteno.CheckBox2.Checked = False Then
-                If FrmPointagesBrutPriteno.BtnService.Text <> Nothing Then
-                    str_com = "Tous les départements" & "," & FrmPointagesBrutPriteno.BtnService.Text
-                Else
-                    str_com = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                str_com = "Tous les départements"
 
             End If
 
