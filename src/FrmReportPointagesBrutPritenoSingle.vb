@@ -96,11 +96,8 @@ Public Class FrmReportPointagesBrutPritenoSingle
                 End If
 
             ElseIf My.Forms.FrmPointagesBrutPriteno.CheckBox1.Checked = True AndAlso My.Forms.FrmPointagesBrutPriteno.CheckBox2.Checked = False Then
-                If My.Forms.FrmPointagesBrutPriteno.BtnService.Text <> Nothing Then
-                    reportComp = "Tous les départements," & My.Forms.FrmPointagesBrutPriteno.BtnService.Text
-                Else
-                    reportComp = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                reportComp = "Tous les départements"
             End If
             '-------------------------------------------------------------------------------------------------------------------------------------
         Else 'bulletin individuel
