@@ -89,11 +89,8 @@ Public Class FrmReportPointagesBrutSolleRel
                     Str_departement = FrmPointagesBrutSolleRel.CmbDepartement.Text
                 End If
             ElseIf FrmPointagesBrutSolleRel.CheckBox1.Checked = True AndAlso FrmPointagesBrutSolleRel.CheckBox2.Checked = False Then
-                If FrmPointagesBrutSolleRel.BtnService.Text <> Nothing Then
-                    Str_departement = "Tous les départements," & FrmPointagesBrutSolleRel.BtnService.Text
-                Else
-                    Str_departement = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                Str_departement = "Tous les départements"
             End If
 
 
