@@ -85,11 +85,8 @@ Public Class FrmReportPointagesBrutSolleRelSingle
                     str_sel_com = FrmPointagesBrutSolleRel.CmbDepartement.Text
                 End If
             ElseIf FrmPointagesBrutSolleRel.CheckBox1.Checked = True And FrmPointagesBrutSolleRel.CheckBox2.Checked = False Then
-                If Not FrmPointagesBrutSolleRel.BtnService.Text = Nothing Then
-                    str_sel_com = "Tous les départements," & FrmPointagesBrutSolleRel.BtnService.Text
-                Else
-                    str_sel_com = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                str_sel_com = "Tous les départements"
             End If
 
         Else : str_sel_com = "[" & FrmPointagesBrutSolleRel.CmbPersonnel.SelectedValue & "]-" & FrmPointagesBrutSolleRel.CmbPersonnel.Text
