@@ -102,11 +102,8 @@ Public Class FrmReportPointagesPunctuality
                         End If
                     Else
                         If FrmPointagesPunctuality.CheckBox1.Checked = True And FrmPointagesPunctuality.CheckBox2.Checked = False Then
-                            If FrmPointagesPunctuality.BtnService.Text <> Nothing Then
-                                str_com = "Tous les départements" & "," & FrmPointagesPunctuality.BtnService.Text
-                            Else
-                                str_com = "Tous les départements"
-                            End If
+                            ' With every department the service is not a criterion (the rows ignore it).
+                            str_com = "Tous les départements"
                         End If
                     End If
                 End If
