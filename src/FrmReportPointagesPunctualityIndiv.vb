@@ -136,12 +136,8 @@ Public Class FrmReportPointagesPunctualityIndiv
                 End If
 
             ElseIf (FrmPointagesPunctuality.CheckBox1.Checked = True And FrmPointagesPunctuality.CheckBox2.Checked = False) Then
-                If (FrmPointagesPunctuality.BtnService.Text <> Nothing) Then
-
-                    title = "Tous les départements" + "," + FrmPointagesPunctuality.BtnService.Text
-                Else
-                    title = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                title = "Tous les départements"
 
             End If
 
