@@ -206,7 +206,7 @@ Partial Public Class FrmTest
 
             CheckBox2.Enabled = False
 
-            If (CheckBox2.Checked) Then BtnService.Enabled = False
+            BtnService.Enabled = False
 
         Else
 
