@@ -162,11 +162,9 @@ Partial Public Class FrmPointagesBrutShift
         If CheckBox1.Checked Then
             CmbDepartement.Enabled = False
             CheckBox2.Enabled = False
-            ' When "all departments" is checked, the service checkbox is locked in its current
-            ' state. Unchecking restores BtnService only if no "all services" choice is active.
-            If CheckBox2.Checked Then
-                BtnService.Enabled = False
-            End If
+            ' When "all departments" is checked, the service checkbox and button are locked (no
+            ' service is a criterion). Unchecking restores BtnService only without "all services".
+            BtnService.Enabled = False
         Else
             CmbDepartement.Enabled = True
             CheckBox2.Enabled = True
