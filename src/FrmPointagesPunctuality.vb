@@ -451,7 +451,7 @@ Public Class FrmPointagesPunctuality
 
         ' jour is a secondary key so that each person's days stay in order. The live sort handlers
         ' below set only the main column.
-        V_PointBrutBindingSource.Sort = filter & " " & sort
+        V_PointBrutBindingSource.Sort = filter.Replace(",", " " & sort & ",") & " " & sort
 
         ' Replaces the mat_pers '-1' filter that the change handlers set when a criterion changes.
         V_PointBrutBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'"
