@@ -292,7 +292,7 @@ Public Class FrmPointagesBrutSolleRel
                 SortType = "DESC"
             End If
 
-            TblPointBrutBindingSource.Sort = SortColumn & " " & SortType
+            TblPointBrutBindingSource.Sort = SortColumn.Replace(",", " " & SortType & ",") & " " & SortType
             ' Fill loads the whole local table, so this filter is what limits the grid to the
             ' selected company. It also replaces the "mat_pers='-1'" filter that the change
             ' handlers set.
