@@ -4,6 +4,7 @@ Public Class FrmReportPersonnel
 
     Private Sub FrmReportPersonnel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            Me.ReportViewer1.Dispose() : components.Dispose()
             Me.Controls.Clear() : InitializeComponent() : Me.WindowState = FormWindowState.Maximized
         Catch ex As Exception
         End Try
