@@ -3,6 +3,8 @@ Public Class FrmReportPointagesBrutSolleRel
 
     Private Sub FrmReportPointagesBrutSolleRel_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Try
+            Me.ReportViewer1.Dispose()
+            components.Dispose()
             Me.Controls.Clear()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
