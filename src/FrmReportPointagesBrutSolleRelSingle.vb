@@ -5,6 +5,8 @@ Public Class FrmReportPointagesBrutSolleRelSingle
         Try
             ' Rebuilds the viewer, dataset and adapters from scratch. Any exception here is
             ' swallowed, so loading goes on with whatever components exist.
+            Me.ReportViewer1.Dispose()
+            components.Dispose()
             Me.Controls.Clear()
             Me.InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
