@@ -6,6 +6,8 @@ Public Class FrmReportPointagesPunctuality
         Try
             ' This rebuilds every designer control, so the fills, filter and parameters below act
             ' on the new viewer and dataset instances.
+            Me.ReportViewer1.Dispose()
+            components.Dispose()
             Me.Controls.Clear()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
