@@ -3,6 +3,8 @@ Public Class FrmReportMotif
 
     Private Sub FrmReportMotif_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            Me.ReportViewer1.Dispose()
+            components.Dispose()
             Me.Controls.Clear()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
