@@ -69,6 +69,7 @@ Partial Public Class MainMenu
             ' The terminal stays disabled during the download and the write. It is enabled again
             ' below on both the data path and the no-data path.
             axCZKEM1.EnableDevice(iMachineNumber, False)
+            Try
 
             If sReadLogData Then
                 ' Each call returns the next record, and the loop ends when the terminal has none
@@ -417,7 +418,11 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
-            axCZKEM1.EnableDevice(iMachineNumber, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM1.EnableDevice(iMachineNumber, True)
+            End Try
 
         Else
 
@@ -430,6 +435,7 @@ Partial Public Class MainMenu
             End If
 
             axCZKEM1.EnableDevice(iMachineNumber, False)
+            Try
 
             If sReadLogData Then
                 ' The legacy call fills its arguments by position, not by name. The row below
@@ -711,7 +717,11 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
-            axCZKEM1.EnableDevice(iMachineNumber, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM1.EnableDevice(iMachineNumber, True)
+            End Try
         End If
 
     End Sub
