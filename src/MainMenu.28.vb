@@ -87,6 +87,7 @@ Partial Public Class MainMenu
             ' The clock is disabled during the download and re-enabled after both the read branch
             ' and the no-data branch.
             axCZKEM11.EnableDevice(iMachineNumber11, False)
+            Try
             If sReadLogData Then
 
                 ' Each call returns the next stored record, and False after the last one. The
@@ -531,7 +532,11 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
 
-            axCZKEM11.EnableDevice(iMachineNumber11, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM11.EnableDevice(iMachineNumber11, True)
+            End Try
 
         Else
             Dim Itema As System.Windows.Forms.ListViewItem
@@ -544,6 +549,7 @@ Partial Public Class MainMenu
                 Next
             End If
             axCZKEM11.EnableDevice(iMachineNumber11, False)
+            Try
             If sReadLogData Then
                 ' The older call returns the enroll number as an Integer and no seconds, so times
                 ' are kept to the minute.
@@ -907,7 +913,11 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
-            axCZKEM11.EnableDevice(iMachineNumber11, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM11.EnableDevice(iMachineNumber11, True)
+            End Try
         End If
     End Sub
 
