@@ -45,6 +45,7 @@ Partial Public Class MainMenu
             ' The terminal is disabled while its log is read and enabled again after either
             ' outcome of the read.
             axCZKEM15.EnableDevice(iMachineNumber15, False)
+            Try
             If sReadLogData = True Then
                 ' Each true return fills the out arguments with the next record. False ends the
                 ' loop, whether the records ran out or the read failed.
@@ -421,7 +422,11 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
             ' The terminal is enabled again whether the read returned records or not.
-            axCZKEM15.EnableDevice(iMachineNumber15, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM15.EnableDevice(iMachineNumber15, True)
+            End Try
         Else
             ' The enroll number is an Integer in this branch, so ToString and padding produce the
             ' text used for lookups and display.
@@ -438,6 +443,7 @@ Partial Public Class MainMenu
                 Next
             End If
             axCZKEM15.EnableDevice(iMachineNumber15, False)
+            Try
             If sReadLogData = True Then
                 ' The older call also returns machine numbers but no seconds or work code, and the
                 ' date parts land in nmonth, nday, nhour and nmin.
@@ -730,7 +736,11 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
-            axCZKEM15.EnableDevice(iMachineNumber15, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM15.EnableDevice(iMachineNumber15, True)
+            End Try
         End If
 
     End Sub
