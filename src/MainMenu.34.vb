@@ -424,6 +424,7 @@ Partial Public Class MainMenu
                 Next
             End If
             AxCZKEM14.EnableDevice(iMachineNumber14, False) 'disable the device
+            Try
             If sReadLogData Then
                 ' Same flow as the SSR branch above. Only the differences are noted from here on.
                 Do While AxCZKEM14.GetGeneralLogData(iMachineNumber14, dwTMachineNumber, sdwEnrollNumber, dwEMachineNumber, sdwVerifyMode, _
@@ -678,7 +679,9 @@ Partial Public Class MainMenu
             End If
             ' The clock accepts punches again once its log has been read and written, or the read
             ' has failed.
-            AxCZKEM14.EnableDevice(iMachineNumber14, True) 'enable the device
+            Finally
+                AxCZKEM14.EnableDevice(iMachineNumber14, True) 'enable the device
+            End Try
 #End Region
 
         End If
