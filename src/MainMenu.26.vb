@@ -525,6 +525,7 @@ Partial Public Class MainMenu
 
             ' The device stays disabled until the EnableDevice(True) at the end of this branch.
             axCZKEM10.EnableDevice(iMachineNumber10, False)
+            Try
 
             If sReadLogData Then
                 ' The enroll number comes back here as an Integer, so any leading zeros stored on
@@ -763,7 +764,7 @@ Partial Public Class MainMenu
                         End If
 
                         If ItemKindWord10.SubItems(3).Text <> Nothing Then
-                            ItemKindWord10.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
+                            ItemKindWord10.SubItems(3).Font = fntNameBold
                         End If
                     Next
                 End If
@@ -902,7 +903,9 @@ Partial Public Class MainMenu
             End If
 
             ' The device is re-enabled after both the read and no-data outcomes.
-            axCZKEM10.EnableDevice(iMachineNumber10, True)
+            Finally
+                axCZKEM10.EnableDevice(iMachineNumber10, True)
+            End Try
 
         End If
 
