@@ -432,7 +432,7 @@ Partial Public Class MainMenu
                             .Add(idwDayl.ToString("00") & "/" & idwMonthl.ToString("00") & "/" & idwYearl.ToString)
                             .Add(idwHourl.ToString("00") & ":" & idwMinutel.ToString("00"))
                             .Add(ListDevicesConnection.Items(6).SubItems(2).Text)
-                            .Add("")
+                            .Add(If(cod_reg, ""))
                             Select Case sexe_pers
                                 Case "Homme", "M"
                                     lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
