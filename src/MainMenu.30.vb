@@ -418,6 +418,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                     Next
                 End If
                 axCZKEM12.EnableDevice(iMachineNumber12, False)
+                Try
                 If sReadLogData = True Then
                     ' ent, sam and sw receive SDK outputs. The badge number arrives as an integer
                     ' in enrollnumberdissolve.
@@ -578,7 +579,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                 .Add(sJour.ToString("00") & "/" & sMois.ToString("00") & "/" & sAnnée.ToString)
                                 .Add(sheure.ToString("00") & ":" & sMinute.ToString("00"))
                                 .Add(ListDevicesConnection.Items(11).SubItems(2).Text)
-                                .Add("")
+                                .Add(If(COD_REG, ""))
                                 If TYPESEXE = "Homme" Or TYPESEXE = "M" Then
                                     lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
                                 ElseIf TYPESEXE = "Femme" Or TYPESEXE = "F" Then
@@ -706,7 +707,9 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                     PnlLoading.Hide()
                 End If
                 ' The clock is re-enabled whether or not records were read.
-                axCZKEM12.EnableDevice(iMachineNumber12, True)
+                Finally
+                    axCZKEM12.EnableDevice(iMachineNumber12, True)
+                End Try
         End Select
 
 
