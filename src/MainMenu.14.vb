@@ -170,7 +170,7 @@ Partial Public Class MainMenu
                         lvi1.Add(idwDay.ToString("00") & "/" & idwMonth.ToString("00") & "/" & idwYear.ToString)
                         lvi1.Add(idwHour.ToString("00") & ":" & idwMinute.ToString("00"))
                         lvi1.Add(ListDevicesConnection.Items.Item(3).SubItems(2).Text)
-                        lvi1.Add("")
+                        lvi1.Add(If(MatriculeLogs, ""))
 
                         If SexeListLogs = "Homme" Or SexeListLogs = "M" Then
                             lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
@@ -302,6 +302,7 @@ Partial Public Class MainMenu
                 Next
             End If
             axCZKEM4.EnableDevice(iMachineNumber4, False)
+            Try
 
             If sReadLogData Then
 
@@ -429,7 +430,7 @@ Partial Public Class MainMenu
                         lvi4.Add(dwDay.ToString("00") & "/" & dwMonth.ToString("00") & "/" & dwYear.ToString)
                         lvi4.Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
                         lvi4.Add(ListDevicesConnection.Items.Item(3).SubItems(2).Text)
-                        lvi4.Add("")
+                        lvi4.Add(If(MatriculeLogs, ""))
 
                         If SexeListLogs = "Homme" Or SexeListLogs = "M" Then
                             lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
@@ -493,13 +494,30 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
 
                                 ClassCon.ORAcommand.Connection = ClassCon.sqlORA
-                                ClassCon.ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values('" & myListViewItem.SubItems(0).Text & "','" & myListViewItem.SubItems(2).Text & "','" & myListViewItem.SubItems(5).Text & "','" & myListViewItem.SubItems(6).Text & "','" & myListViewItem.SubItems(7).Text & "','0','0')"
+                                ClassCon.ORAcommand.Parameters.Clear()
+                                ClassCon.ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:COD_SOC,:NUM_CARTE,:JOUR,:HEURE,:NUM_POINT,'0','0')"
+                                ClassCon.ORAcommand.Parameters.AddWithValue("COD_SOC", myListViewItem.SubItems(0).Text)
+                                ClassCon.ORAcommand.Parameters.AddWithValue("NUM_CARTE", myListViewItem.SubItems(2).Text)
+                                ClassCon.ORAcommand.Parameters.AddWithValue("JOUR", myListViewItem.SubItems(5).Text)
+                                ClassCon.ORAcommand.Parameters.AddWithValue("HEURE", myListViewItem.SubItems(6).Text)
+                                ClassCon.ORAcommand.Parameters.AddWithValue("NUM_POINT", myListViewItem.SubItems(7).Text)
                                 ClassCon.ORAcommand.ExecuteNonQuery()
 
                             ElseIf My.Settings.plat_form = 2 Then
 
                                 ClassCon.ORAcommand.Connection = ClassCon.sqlORA
-                                ClassCon.ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values('" & myListViewItem.SubItems(0).Text & "','" & myListViewItem.SubItems(1).Text & "','" & myListViewItem.SubItems(6).Text.ToString.Substring(0, 2) & "','" & myListViewItem.SubItems(6).Text.ToString.Substring(3, 2) & "','" & myListViewItem.SubItems(5).Text.ToString.Substring(0, 2) & "','" & myListViewItem.SubItems(5).Text.ToString.Substring(3, 2) & "','" & myListViewItem.SubItems(5).Text.ToString.Substring(8, 2) & "','" & myListViewItem.SubItems(2).Text & "','" & myListViewItem.SubItems(7).Text & "','','" & myListViewItem.SubItems(8).Text & "','I','','M')"
+                                ClassCon.ORAcommand.Parameters.Clear()
+                                ClassCon.ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:COD_SOC,:MAT_PERS,:H_POINT,:MIN_POINT,:DAYS,:MONTHS,:YEARS,:N_CARTE,:NUM_POINTEUSE,'',:COD_REG,'I','','M')"
+                                ClassCon.ORAcommand.Parameters.AddWithValue("COD_SOC", myListViewItem.SubItems(0).Text)
+                                ClassCon.ORAcommand.Parameters.AddWithValue("MAT_PERS", myListViewItem.SubItems(1).Text)
+                                ClassCon.ORAcommand.Parameters.AddWithValue("H_POINT", myListViewItem.SubItems(6).Text.ToString.Substring(0, 2))
+                                ClassCon.ORAcommand.Parameters.AddWithValue("MIN_POINT", myListViewItem.SubItems(6).Text.ToString.Substring(3, 2))
+                                ClassCon.ORAcommand.Parameters.AddWithValue("DAYS", myListViewItem.SubItems(5).Text.ToString.Substring(0, 2))
+                                ClassCon.ORAcommand.Parameters.AddWithValue("MONTHS", myListViewItem.SubItems(5).Text.ToString.Substring(3, 2))
+                                ClassCon.ORAcommand.Parameters.AddWithValue("YEARS", myListViewItem.SubItems(5).Text.ToString.Substring(8, 2))
+                                ClassCon.ORAcommand.Parameters.AddWithValue("N_CARTE", myListViewItem.SubItems(2).Text)
+                                ClassCon.ORAcommand.Parameters.AddWithValue("NUM_POINTEUSE", myListViewItem.SubItems(7).Text)
+                                ClassCon.ORAcommand.Parameters.AddWithValue("COD_REG", myListViewItem.SubItems(8).Text)
                                 ClassCon.ORAcommand.ExecuteNonQuery()
 
                             End If
@@ -528,7 +546,11 @@ Partial Public Class MainMenu
                 End If
                 ToolStrip2.Enabled = True : PnlLoading.Hide()
             End If
-            axCZKEM4.EnableDevice(iMachineNumber4, 1)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM4.EnableDevice(iMachineNumber4, 1)
+            End Try
         End If
     End Sub
 
