@@ -76,6 +76,7 @@ Partial Public Class MainMenu
             '//////////////////////////////////////////
 
             Me.axCZKEM16.EnableDevice(Me.iMachineNumber16, False)
+            Try
             ' When the log cannot be read, GetLastError separates a real failure (nonzero
             ' code) from an empty log (zero).
             If sReadLogData Then
@@ -275,9 +276,9 @@ Partial Public Class MainMenu
                             .Add(iday16_Log.ToString("00") & "/" & imonth16_Log.ToString("00") & "/" & iyear16_Log.ToString())
                             .Add(ihour16_Log.ToString("00") & ":" & iminute16_Log.ToString("00"))
                             .Add(Me.ListDevicesConnection.Items(15).SubItems(2).Text)
-                            ' Empty status cell; its back colour becomes green or salmon once
+                            ' COD_REG in the status cell; its back colour becomes green or salmon once
                             ' the write is tried.
-                            .Add("")
+                            .Add(If(sDateEnroll, ""))
 
 
                             ' Icon 0 is male, 1 female and 2 unknown; 2 also covers punches
@@ -426,9 +427,8 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("p_years", OracleValue16(EcrtRowMachine.SubItems(5).Text.ToString().Substring(8, 2)))
                                     .Parameters.AddWithValue("p_n_carte", OracleValue16(EcrtRowMachine.SubItems(2).Text))
                                     .Parameters.AddWithValue("p_num_pointeuse", OracleValue16(EcrtRowMachine.SubItems(7).Text))
-                                    ' Column 8 is the status cell, added as an empty string,
-                                    ' so OracleValue16 sends NULL for COD_REG. The COD_REG
-                                    ' value read into sDateEnroll is never put on the row.
+                                    ' Column 8 holds the COD_REG read into sDateEnroll; an empty
+                                    ' one is sent as NULL by OracleValue16.
                                     .Parameters.AddWithValue("p_cod_reg", OracleValue16(EcrtRowMachine.SubItems(8).Text))
 
                                     Try
@@ -479,7 +479,11 @@ Partial Public Class MainMenu
                 Me.PnlLoading.Hide()
             End If
 
-            Me.axCZKEM16.EnableDevice(Me.iMachineNumber16, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                Me.axCZKEM16.EnableDevice(Me.iMachineNumber16, True)
+            End Try
 
         Else
 
@@ -498,6 +502,7 @@ Partial Public Class MainMenu
             '//////////////////////////////////////////
 
             Me.axCZKEM16.EnableDevice(Me.iMachineNumber16, False)
+            Try
             If sReadLogData Then
                 ' For other models the enroll number is an Integer. It is turned into text for
                 ' every lookup and for column 2.
@@ -666,7 +671,7 @@ Partial Public Class MainMenu
                             .Add(iDay16.ToString("00") & "/" & iMonth16.ToString("00") & "/" & iYear16.ToString())
                             .Add(iHour16.ToString("00") & ":" & iMinute16.ToString("00"))
                             .Add(Me.ListDevicesConnection.Items(15).SubItems(2).Text)
-                            .Add("")
+                            .Add(If(sDateEnroll, ""))
 
 
                             If sSexPers = "Homme" Or sSexPers = "M" Then
@@ -783,8 +788,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("p_years", OracleValue16(EcrtRowMachine.SubItems(5).Text.ToString().Substring(8, 2)))
                                     .Parameters.AddWithValue("p_n_carte", OracleValue16(EcrtRowMachine.SubItems(2).Text))
                                     .Parameters.AddWithValue("p_num_pointeuse", OracleValue16(EcrtRowMachine.SubItems(7).Text))
-                                    ' Column 8 is the empty status cell, so COD_REG is sent as
-                                    ' NULL here too.
+                                    ' Column 8 holds the COD_REG here too.
                                     .Parameters.AddWithValue("p_cod_reg", OracleValue16(EcrtRowMachine.SubItems(8).Text))
 
                                     Try
@@ -828,7 +832,11 @@ Partial Public Class MainMenu
                 Me.PnlLoading.Hide()
             End If
 
-            Me.axCZKEM16.EnableDevice(Me.iMachineNumber16, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                Me.axCZKEM16.EnableDevice(Me.iMachineNumber16, True)
+            End Try
 
         End If
 
