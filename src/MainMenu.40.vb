@@ -65,6 +65,7 @@ Partial Public Class MainMenu
             ' The device is disabled while its log is read. It is enabled again after both the
             ' success and the error paths.
             axCZKEM17.EnableDevice(iMachineNumber17, False)
+            Try
             If sReadLogData Then
                 Do While axCZKEM17.SSR_GetGeneralLogData(iMachineNumber17, EnrollNumber, idwVerifyMode, idwInOutMode,
                                                 idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode)
@@ -218,8 +219,8 @@ Partial Public Class MainMenu
                         End If
 
                         ' Every later index relies on this layout: 1 employee number, 2 enroll
-                        ' number, 3 name, 4 service, 5 date, 6 time, 7 device label, 8 an empty
-                        ' cell later coloured by the write result.
+                        ' number, 3 name, 4 service, 5 date, 6 time, 7 device label, 8 the COD_REG
+                        ' cell, later coloured by the write result.
                         With .Items(.Items.Count - 1).SubItems
                             If My.Settings.plat_form = 0 Then
                                 .Add(sch)
@@ -250,7 +251,7 @@ Partial Public Class MainMenu
 
                             .Add(ListDevicesConnection.Items(16).SubItems(2).Text)
 
-                            .Add("")
+                            .Add(If(sngd, ""))
                             ' Image 0 is used for "Homme" or "M" and 1 for "Femme" or "F". Image 2
                             ' covers anything else, including a punch with no matching employee.
                             If smo = "Homme" Or smo = "M" Then
@@ -410,7 +411,11 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
 
             End If
-            axCZKEM17.EnableDevice(iMachineNumber17, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM17.EnableDevice(iMachineNumber17, True)
+            End Try
 
         Else
 
@@ -424,6 +429,7 @@ Partial Public Class MainMenu
             End If
 
             axCZKEM17.EnableDevice(iMachineNumber17, False)
+            Try
 
             If sReadLogData Then
 
@@ -574,7 +580,7 @@ Partial Public Class MainMenu
                             .Add(idwHour.ToString("00") + ":" + idwMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(16).SubItems(2).Text)
 
-                            .Add("")
+                            .Add(If(scd, ""))
                             If snew2 = "Homme" Or snew2 = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
                             ElseIf snew2 = "Femme" Or snew2 = "F" Then
@@ -685,7 +691,11 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
 
-            axCZKEM17.EnableDevice(iMachineNumber17, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM17.EnableDevice(iMachineNumber17, True)
+            End Try
 
         End If
     End Sub
