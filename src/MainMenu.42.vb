@@ -42,6 +42,7 @@ Partial Public Class MainMenu
             ' Disables the terminal while its log is read, so no punches are taken mid-read. Both
             ' paths below re-enable it at the end.
             axCZKEM18.EnableDevice(iMachineNumber18, False) 'disable the device
+            Try
 
             If sReadLogData Then 'if you want to read All Attendance Logs
                 ' Returns one log record per call and False once the log is exhausted. TFT and
@@ -328,9 +329,9 @@ Partial Public Class MainMenu
                         addList1.Add(myDay.ToString("00") & "/" & myMonth.ToString("00") & "/" & myYear.ToString)
                         addList1.Add(myHour.ToString("00") & ":" & myMinute.ToString("00"))
                         addList1.Add(ListDevicesConnection.Items(17).SubItems(2).Text)
-                        ' Column 8 starts empty. Its background later shows the write result:
+                        ' Column 8 holds the COD_REG. Its background later shows the write result:
                         ' DarkSeaGreen on success, Salmon on failure.
-                        addList1.Add("")
+                        addList1.Add(If(REG_MATRICULE, ""))
 
 
                         ' Accepts both the long and the one-letter gender codes used by the
@@ -539,7 +540,11 @@ Partial Public Class MainMenu
             End If
 
             ' Re-enables the terminal whether or not the read succeeded.
-            axCZKEM18.EnableDevice(iMachineNumber18, True) 'enable the device
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM18.EnableDevice(iMachineNumber18, True) 'enable the device
+            End Try
 
         Else ' F18/Silk Check IN/Out
 
@@ -561,6 +566,7 @@ Partial Public Class MainMenu
             End If
 
             axCZKEM18.EnableDevice(iMachineNumber18, False) 'disable the device
+            Try
 
             If sReadLogData Then
 
@@ -832,7 +838,7 @@ Partial Public Class MainMenu
                         addList1.Add(dwDay18.ToString("00") & "/" & dwMonth18.ToString("00") & "/" & dwYear18.ToString)
                         addList1.Add(dwHour18.ToString("00") & ":" & dwMinute18.ToString("00"))
                         addList1.Add(ListDevicesConnection.Items(17).SubItems(2).Text)
-                        addList1.Add("")
+                        addList1.Add(If(REG_MATRICULE, ""))
 
 
                         ' Image 0 is male, 1 is female, and 2 is for any other value or no match.
@@ -1016,7 +1022,11 @@ Partial Public Class MainMenu
             End If
 
             ' Re-enables the terminal on both the read and the no-data paths.
-            axCZKEM18.EnableDevice(iMachineNumber18, True) 'enable the device
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM18.EnableDevice(iMachineNumber18, True) 'enable the device
+            End Try
 
         End If
 
