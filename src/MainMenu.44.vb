@@ -41,6 +41,7 @@ Partial Public Class MainMenu
                 Next
             End If
             axCZKEM19.EnableDevice(iMachineNumber19, False)
+            Try
             If sReadLogData Then
                 While axCZKEM19.SSR_GetGeneralLogData(iMachineNumber19, sEnrollNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute, dwWorkCode, iGLCount)
 
@@ -167,7 +168,7 @@ Partial Public Class MainMenu
                             .Add(dwDay.ToString("00") & "/" & dwMonth.ToString("00") & "/" & dwYear.ToString)
                             .Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(18).SubItems(2).Text)
-                            .Add("")
+                            .Add(If(COD_REG, ""))
                             If COD_SEXE = "Homme" Or COD_SEXE = "M" Then lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0 Else If COD_SEXE = "Femme" Or COD_SEXE = "F" Then lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1 Else lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2
                         End With
                     End With
@@ -252,7 +253,11 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
-            axCZKEM19.EnableDevice(iMachineNumber19, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM19.EnableDevice(iMachineNumber19, True)
+            End Try
         Else
             Dim TMachineNumber, dwEnrollNumber, dwEMachineNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute As Integer
 
@@ -267,6 +272,7 @@ Partial Public Class MainMenu
             End If
 
             axCZKEM19.EnableDevice(iMachineNumber19, False)
+            Try
             If sReadLogData Then
                 While axCZKEM19.GetGeneralLogData(iMachineNumber19, TMachineNumber, dwEnrollNumber, dwEMachineNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute)
                     Dim P_NOM As String = Nothing, P_PRN As String = Nothing, COD_SEXE As String = Nothing
@@ -390,7 +396,7 @@ Partial Public Class MainMenu
                             .Add(dwDay.ToString("00") & "/" & dwMonth.ToString("00") & "/" & dwYear.ToString)
                             .Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(18).SubItems(2).Text)
-                            .Add("")
+                            .Add(If(COD_REG, ""))
                             If COD_SEXE = "Homme" Or COD_SEXE = "M" Then lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0 Else If COD_SEXE = "Femme" Or COD_SEXE = "F" Then lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1 Else lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2
                         End With
                     End With
@@ -476,7 +482,11 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
-            axCZKEM19.EnableDevice(iMachineNumber19, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM19.EnableDevice(iMachineNumber19, True)
+            End Try
         End If
     End Sub
 
