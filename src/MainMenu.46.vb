@@ -50,6 +50,7 @@ Partial Public Class MainMenu
             ' The device stays disabled through both the read and the write phases and is enabled
             ' again only at the end of this branch.
             axCZKEM20.EnableDevice(iMachineNumber20, False)
+            Try
 
             If sReadLogData Then ''''' Read the AttendanceLogs from machine
 
@@ -226,9 +227,9 @@ Partial Public Class MainMenu
                             .Add(strService)
                             ' The date is built as two-digit day, two-digit month and four-digit
                             ' year. The time is two-digit hour and minute, so 8 and 7 give 08:07,
-                            ' and seconds are dropped. Column 8 starts empty and serves as the
+                            ' and seconds are dropped. Column 8 holds the COD_REG and serves as the
                             ' status cell.
-                            .Add(Iday.ToString("00") & "/" & Imonth.ToString("00") & "/" & Iyear.ToString) : .Add(Ihour.ToString("00") & ":" & Iminute.ToString("00")) : .Add(ListDevicesConnection.Items.Item(19).SubItems(2).Text) : .Add("")
+                            .Add(Iday.ToString("00") & "/" & Imonth.ToString("00") & "/" & Iyear.ToString) : .Add(Ihour.ToString("00") & ":" & Iminute.ToString("00")) : .Add(ListDevicesConnection.Items.Item(19).SubItems(2).Text) : .Add(If(strDevice, ""))
 
                             ' Icon 0 is for Homme or M, icon 1 for Femme or F, and icon 2 for
                             ' anything else, including a record with no match.
@@ -344,7 +345,7 @@ Partial Public Class MainMenu
                                 ORAcommand.Parameters.AddWithValue("pYears", NewItem.SubItems(5).Text.ToString.Substring(8, 2))
                                 ORAcommand.Parameters.AddWithValue("pNCarte", NewItem.SubItems(2).Text)
                                 ORAcommand.Parameters.AddWithValue("pNumPointeuse", NewItem.SubItems(7).Text)
-                                ' pCodReg is bound to the text of column 8, the status cell.
+                                ' pCodReg is bound to the text of column 8, the COD_REG.
                                 ORAcommand.Parameters.AddWithValue("pCodReg", NewItem.SubItems(8).Text)
                                 ORAcommand.ExecuteNonQuery()
                                 ORAcommand.Parameters.Clear()
@@ -383,7 +384,11 @@ Partial Public Class MainMenu
             End If
 
             ' Re-enables the device so it accepts punches again.
-            axCZKEM20.EnableDevice(iMachineNumber20, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM20.EnableDevice(iMachineNumber20, True)
+            End Try
         Else
             ' Older devices report the enroll number as an Integer through GetGeneralLogData, with
             ' no seconds or work code. The steps below mirror the branch above.
@@ -403,6 +408,7 @@ Partial Public Class MainMenu
 
             ' The device stays disabled for both phases, as in the branch above.
             axCZKEM20.EnableDevice(iMachineNumber20, False)
+            Try
 
             If sReadLogData Then ''''' Read the AttendanceLogs from machine
 
@@ -559,8 +565,8 @@ Partial Public Class MainMenu
 
                             .Add(strService)
                             ' The date is dd/MM/yyyy and the time is HH:mm, with seconds dropped.
-                            ' Column 8 is the empty status cell.
-                            .Add(Iday.ToString("00") & "/" & Imonth.ToString("00") & "/" & Iyear.ToString) : .Add(Ihour.ToString("00") & ":" & Iminute.ToString("00")) : .Add(ListDevicesConnection.Items.Item(19).SubItems(2).Text) : .Add("")
+                            ' Column 8 holds the COD_REG and is the status cell.
+                            .Add(Iday.ToString("00") & "/" & Imonth.ToString("00") & "/" & Iyear.ToString) : .Add(Ihour.ToString("00") & ":" & Iminute.ToString("00")) : .Add(ListDevicesConnection.Items.Item(19).SubItems(2).Text) : .Add(If(strDevice, ""))
 
                             ' Icon 0 is for Homme or M, icon 1 for Femme or F, and icon 2
                             ' otherwise.
@@ -697,7 +703,11 @@ Partial Public Class MainMenu
             End If
 
             ' Re-enables the device after both phases.
-            axCZKEM20.EnableDevice(iMachineNumber20, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM20.EnableDevice(iMachineNumber20, True)
+            End Try
 
         End If
 
