@@ -21,7 +21,7 @@ Partial Public Class MainMenu
         If My.Settings.back_report = "back_report" Then
             ' Process.Start throws on a missing file, so open only an existing export.
             If File.Exists(ClassCon.myExportFile) Then
-                Process.Start(ClassCon.myExportFile, 3)
+                Process.Start(ClassCon.myExportFile)
             End If
 
         End If
