@@ -18,6 +18,10 @@ Partial Public Class MainMenu
     Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker3.RunWorkerCompleted
         Me.ToolStrip2.Enabled = True
         Me.PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Call Auto_Log_Data()
 
         ' The report opens only when this setting holds exactly "back_report".
