@@ -24,6 +24,10 @@ Partial Public Class MainMenu
         ' re-enabled and the loading panel hidden every time.
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
 
         Call Auto_Log_Data()
 
