@@ -24,12 +24,16 @@ Partial Public Class MainMenu
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Runs whether the worker finished, failed or was cancelled, since e is never checked, so the
-    ''' toolbar and loading panel are always restored.
+    ''' Runs whether the worker finished, failed or was cancelled, so the toolbar and loading panel
+    ''' are always restored; a failure is shown and stops the log and report.
     ''' </summary>
     Private Sub BackgroundWorker8_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker8.RunWorkerCompleted
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
         ' Only an exact "back_report" setting opens the export.
         If My.Settings.back_report = "back_report" Then
