@@ -12,6 +12,10 @@ Partial Public Class MainMenu
     Private Sub BackgroundWorker13_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker13.RunWorkerCompleted
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
         If My.Settings.back_report = "back_report" Then
             ' Checking existence first keeps Process.Start from being handed a missing export
