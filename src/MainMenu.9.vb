@@ -15,6 +15,10 @@ Partial Public Class MainMenu
         ' Auto_Log_Data throws.
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
 
         Auto_Log_Data()
 
@@ -22,7 +26,7 @@ Partial Public Class MainMenu
         ' exists.
         If My.Settings.back_report = "back_report" Then
             If IO.File.Exists(ClassCon.myExportFile) Then
-                Process.Start(ClassCon.myExportFile, 3)
+                Process.Start(ClassCon.myExportFile)
             End If
         End If
     End Sub
