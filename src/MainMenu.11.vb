@@ -7,12 +7,16 @@ Partial Public Class MainMenu
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
         'Auto export report previuos after excute transaction
         If My.Settings.back_report = "back_report" Then
             ' Checked first because Process.Start throws when the file is missing.
             If System.IO.File.Exists(ClassCon.myExportFile) Then
-                Process.Start(ClassCon.myExportFile, 3)
+                Process.Start(ClassCon.myExportFile)
             End If
         End If
 
