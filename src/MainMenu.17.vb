@@ -10,12 +10,15 @@ Partial Public Class MainMenu
     Private Sub BackgroundWorker5_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker5.RunWorkerCompleted
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
 
         If My.MySettings.Default.back_report = "back_report" Then
             If IO.File.Exists(myExportFile) Then
-                ' The 3 is converted to the argument string "3" passed to the opened file.
-                Process.Start(myExportFile, 3)
+                Process.Start(myExportFile)
             End If
         End If
     End Sub
