@@ -13,13 +13,17 @@ Partial Public Class MainMenu
     Private Sub BackgroundWorker11_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker11.RunWorkerCompleted
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
         ' Only this exact setting value opens the report; any other value skips it.
         If My.Settings.back_report = "back_report" Then
             ' Process.Start throws when the file is missing, so the export file must exist before
             ' the report is opened.
             If System.IO.File.Exists(ClassCon.myExportFile) Then
-                Process.Start(ClassCon.myExportFile, CStr(3))
+                Process.Start(ClassCon.myExportFile)
             End If
         End If
     End Sub
