@@ -14,17 +14,21 @@ Partial Public Class MainMenu
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Runs after DoWork ends, even if it threw or was cancelled; e.Error is not checked, so the
-    ''' toolbar and panel are restored either way.
+    ''' Runs after DoWork ends, even if it threw or was cancelled, so the toolbar and panel are
+    ''' restored either way; a failure is shown and stops the log and report.
     ''' </summary>
     Private Sub BackgroundWorker16_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BackgroundWorker16.RunWorkerCompleted
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
         ' The export file opens only when the setting holds exactly "back_report".
         If My.Settings.back_report = "back_report" Then
             If System.IO.File.Exists(ClassCon.myExportFile) Then
-                Process.Start(ClassCon.myExportFile, 3)
+                Process.Start(ClassCon.myExportFile)
             End If
         End If
     End Sub
