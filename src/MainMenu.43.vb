@@ -9,12 +9,16 @@ Partial Public Class MainMenu
         Me.ToolStrip2.Enabled = True
 
         Me.PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
         ' Only the exact setting value "back_report" opens the report.
         If My.Settings.back_report = "back_report" Then
             ' Skipped when the export file is absent, so Process.Start does not throw.
             If System.IO.File.Exists(ClassCon.myExportFile) Then
-                System.Diagnostics.Process.Start(ClassCon.myExportFile, 3)
+                System.Diagnostics.Process.Start(ClassCon.myExportFile)
 
             End If
         End If
