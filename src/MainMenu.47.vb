@@ -7,23 +7,26 @@ Partial Public Class MainMenu
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Runs on the UI thread once the background work ends. e.Error and e.Cancelled are not read,
-    ''' so these steps run the same way whether the import finished, failed or was cancelled.
+    ''' Runs on the UI thread once the background work ends. The toolbar and panel come back however
+    ''' the import ended; a failure is shown and stops the log and report.
     ''' </summary>
     Private Sub BackgroundWorker20_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker20.RunWorkerCompleted
         ' Undoes the loading state set by the link handlers: the toolbar comes back and the
         ' loading panel is hidden before the log processing starts.
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         ' Log processing runs only after the background import has ended, so it works on the
         ' completed import rather than a partial one.
         Auto_Log_Data()
         'Go to the choosen report
         If My.Settings.back_report = "back_report" Then
             ' Opens the report only when the setting matches and the export file is on disk, so a
-            ' run that wrote no file opens nothing. The 3 is converted to the argument string "3"
-            ' and passed to whatever opens the file.
-            If System.IO.File.Exists(ClassCon.myExportFile) Then Process.Start(ClassCon.myExportFile, 3)
+            ' run that wrote no file opens nothing.
+            If System.IO.File.Exists(ClassCon.myExportFile) Then Process.Start(ClassCon.myExportFile)
         End If
     End Sub
 
