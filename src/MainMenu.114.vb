@@ -451,12 +451,16 @@ Partial Public Class MainMenu
         ' This handler runs on the UI thread after DoWork ends, including when DoWork ended on an
         ' exception.
         ToolStrip2.Enabled = True : PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
 
         If My.Settings.back_report = "back_report" Then
             ' Log writes append, so a file left from an earlier run also exists. In that case it
             ' opens even when this run had no failure.
-            If File.Exists(myExportFile) Then Process.Start(myExportFile, CInt(3))
+            If File.Exists(myExportFile) Then Process.Start(myExportFile)
         End If
 
         Try
