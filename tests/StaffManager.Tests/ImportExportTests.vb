@@ -163,6 +163,25 @@ Public Class ImportExportTests
     End Sub
 
     <Test>
+    Public Sub AnMdbImportWhoseLookupFailsDeletesNothingThere()
+        Dim mdb = Path.Combine(Folder, "att2000.mdb")
+        MakeAttendanceMdb(mdb, New Date(2024, 2, 5, 8, 0, 0), New Date(2024, 2, 5, 17, 0, 0))
+        Dim main = MainWithTerminal()
+        MySettings.Default.plat_form = "1" ' the HR server is not reached: the first badge's lookup fails
+        WhenShown(Of FrmImportFromMdb)(Sub(f)
+                                           f.DTP1.Value = New Date(2024, 2, 5)
+                                           f.DTP2.Value = New Date(2024, 2, 5)
+                                           f.DeletePntCheckBox.Checked = True
+                                           StartTests.Click(f.BtnValider)
+                                       End Sub)
+        main.CMSGeneralLogDataFromMdb.PerformClick()
+        Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.BackgroundWorkerImportMdb.IsBusy), "import done")
+        Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(0))
+        Assert.That(CountCheckInOut(), [Is].EqualTo(2), "punches that were not imported stay in the attendance database")
+        Assert.That(Messages.Count, [Is].EqualTo(1), "the failure is shown")
+    End Sub
+
+    <Test>
     Public Sub ASecondMdbChosenInTheSameSessionIsRead()
         Dim first = Path.Combine(Folder, "first.mdb"), second = Path.Combine(Folder, "second.mdb")
         MakeAttendanceMdb(first, New Date(2024, 2, 5, 8, 0, 0))
