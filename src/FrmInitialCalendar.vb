@@ -166,10 +166,9 @@ Public Class FrmInitialCalendar
 
             ' Not DefaultWorkingsHours
             If Not Item.SubItems(0).Text = Nothing Then
-                ' The date text is built day first (dd/MM/yyyy), so CDate parses it correctly only
-                ' under a day-first culture. January gives "01/01/" & year.
-                Dim Start As Date = CDate("01/" & (CmbMonth.SelectedIndex + 1).ToString("00") & "/" & TxtYear.Text)
-                Dim Last As Date = CDate("31/12/" & TxtYear.Text)
+                ' From the first day of the chosen month to 31 December of the year.
+                Dim Start As Date = New Date(CInt(TxtYear.Text), CmbMonth.SelectedIndex + 1, 1)
+                Dim Last As Date = New Date(CInt(TxtYear.Text), 12, 31)
                 While Start <= Last
 
                     With LVTemp
@@ -265,8 +264,8 @@ Public Class FrmInitialCalendar
 
                 ' Not DefaultWorkingsHours
                 If Not Item.SubItems(0).Text = Nothing Then
-                    Dim Start As Date = CDate("01/01/" & TxtYear.Text)
-                    Dim Last As Date = CDate("01/01/" & TxtYear.Text)
+                    Dim Start As Date = New Date(CInt(TxtYear.Text), 1, 1)
+                    Dim Last As Date = New Date(CInt(TxtYear.Text), 1, 1)
                     While Start <= Last
 
                         With LVTemp
