@@ -403,10 +403,8 @@ Public Class FrmPersInfos
         lvCalendar.Items.Clear()
         For Each lvpers As ListViewItem In Me.lvPersInfos.Items
             If lvpers.SubItems(1).Text <> Nothing Then
-                ' The literal strings are parsed with the current culture, which must read the day
-                ' before the month for "31/12/" to parse.
-                Dim Date1 As Date = CDate("01/01/" & CDate(Today).Year)
-                Dim Date2 As Date = CDate("31/12/" & CDate(Today).Year)
+                Dim Date1 As Date = New Date(Today.Year, 1, 1)
+                Dim Date2 As Date = New Date(Today.Year, 12, 31)
                 Dim IndexDate As Date
                 Dim HollidayOff As String
                 Dim DayIndex As String
