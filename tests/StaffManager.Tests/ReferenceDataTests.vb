@@ -824,6 +824,42 @@ Public Class ReferenceDataTests
     End Sub
 
     <Test>
+    Public Sub TheSameMatriculeInAnotherCompanyIsLeftAloneByCaseChangeTogglesAndDeletes()
+        PersonnelData()
+        Company("S2", "Atelier Deux")
+        Dim pers = "Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,activ_prv) values(?,?,?,?,?,?)"
+        Execute(pers, "S2", "001", "1", "karim", "Homme", "Oui")
+        Execute(pers, "S1", "005", "5", "sami", "Homme", "Oui")
+        Execute(pers, "S2", "005", "5", "mona", "Femme", "Oui")
+        For Each soc In {"S1", "S2"}
+            Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)", soc, "005", "05/02/2024", "PR", "NORM", "2024036")
+            Execute("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)", soc, "5", "05/02/2024", "08:05", "1", "2024036", "A")
+        Next
+        Dim frm = Forms.FrmPersonnel
+        frm.Show()
+        Dim grid = frm.V_PERSDEPDataGridView
+        Dim rowOf = Function(soc As String, mat As String) grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = soc AndAlso CStr(r.Cells(2).Value) = mat).Index
+        Dim field = Function(f As String, soc As String, mat As String) Query("select " & f & " from TblPersonnel where cod_soc=? and mat_pers=?", soc, mat).Single()
+
+        frm.TotalitéToolStripMenuItem.PerformClick()
+        Assert.That({field("nom_pers", "S1", "001"), field("nom_pers", "S2", "001")}, [Is].EqualTo({"ALI BEN SALAH", "KARIM"}))
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(5, rowOf("S1", "001")))
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(18, rowOf("S1", "001")))
+        Assert.That({field("sexe", "S1", "001"), field("activ_prv", "S1", "001")}, [Is].EqualTo({"Femme", "Non"}))
+        Assert.That({field("sexe", "S2", "001"), field("activ_prv", "S2", "001")}, [Is].EqualTo({"Homme", "Oui"}), "the other company's person")
+
+        grid.Rows(rowOf("S1", "001")).Cells("select_").Value = True
+        AnswerYes("supprimer")
+        frm.CmdDelete.PerformClick()
+        grid.CurrentCell = grid.Rows(rowOf("S1", "005")).Cells(4)
+        AnswerYes("supprimer")
+        Raise(frm, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Alt Or Keys.D))
+        Assert.That(Query("select cod_soc||'/'||mat_pers from TblPersonnel order by cod_soc, mat_pers"), [Is].EqualTo({"S2/001", "S2/005"}))
+        Assert.That(Query("select cod_soc from TblCalendar"), [Is].EqualTo({"S2"}))
+        Assert.That(Query("select cod_soc from TblPointages"), [Is].EqualTo({"S2"}))
+    End Sub
+
+    <Test>
     Public Sub TerminalsAreListedAddedEditedAndDeletedButNotWhileOneIsConnected()
         Company("01", "Société Une")
         Company("02", "Atelier Deux")
