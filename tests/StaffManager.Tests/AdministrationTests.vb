@@ -126,6 +126,24 @@ Public Class AdministrationTests
         End Try
     End Sub
 
+    ' Job 64: the year's data, 31 December of a leap year included
+    <Test>
+    Public Sub TheYearsCalendarAndPunchesAreCountedAndDeletedUpToDay366()
+        For Each code In {2024001, 2024366, 2025001}
+            Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)", "S1", "001", New Date(code \ 1000, 1, 1).AddDays(code Mod 1000 - 1), "PR", "M", code)
+        Next
+        Execute("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)", "S1", "1", "31/12/2024", "08:00", "1", 2024366, "A")
+        Dim f = Forms.FrmAdmin
+        f.Show()
+        f.TxtYear.Value = 2024
+        ClickLink(f.LinkSelectFromDb)
+        Assert.That(Messages.Last(), [Is].EqualTo("Calendrier 2024 : 2" & vbNewLine & "Pointages 2024 : 1"))
+        AnswerYes()
+        ClickLink(f.LinkDeleteFromDb)
+        Assert.That(Query("select cod_jour from TblCalendar"), [Is].EqualTo({2025001}))
+        Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(0))
+    End Sub
+
     ' Job 65
     <Test>
     Public Sub TheLicenceCounterPasswordsAddOneOrFiveYears()
