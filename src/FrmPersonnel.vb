@@ -153,7 +153,7 @@ Public Class FrmPersonnel
 
             If TxtSearch.Text <> Nothing Then
                 Dim str As String
-                str = Regex.Replace(TxtSearch.Text, "'", "''")
+                str = Regex.Replace(Regex.Replace(TxtSearch.Text, "[\[\]\*%]", "[$0]"), "'", "''")
 
                 If CmbSearchBy.Text <> Nothing Then
 
