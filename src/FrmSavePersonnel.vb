@@ -312,7 +312,7 @@ Public Class FrmSavePersonnel
     End Sub
     Private Sub CmbCompany_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbCompany.TextChanged
         If CmbCompany.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbCompany, "")
             Me.PicMandatoryField1.Show()
         End If
 
@@ -395,7 +395,7 @@ Public Class FrmSavePersonnel
     End Sub
     Private Sub TxtMatPers_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtMatPers.TextChanged
         If TxtMatPers.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtMatPers, "")
             Me.PicMandatoryField2.Show()
         End If
 
@@ -444,7 +444,7 @@ Public Class FrmSavePersonnel
         BtnService.Tag = Nothing
         BtnService.Text = Nothing
         If CmbDepartement.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbDepartement, "")
             Me.PicMandatoryField5.Show()
         End If
         If CmbDepartement.Text = Nothing Then
@@ -481,7 +481,7 @@ Public Class FrmSavePersonnel
         BtnService.Tag = Nothing
         BtnService.Text = Nothing
         If CmbDepartement.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbDepartement, "")
             Me.PicMandatoryField5.Show()
         End If
         If CmbDepartement.Text = Nothing Then
@@ -543,21 +543,21 @@ Public Class FrmSavePersonnel
     End Sub
     Private Sub TxtNomPers_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtNomPers.TextChanged
         If TxtNomPers.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtNomPers, "")
             Me.PicMandatoryField3.Show()
         End If
 
     End Sub
     Private Sub CmbSex_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbSex.TextChanged
         If CmbSex.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbSex, "")
             Me.PicMandatoryField4.Show()
         End If
 
     End Sub
     Private Sub BtnService_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnService.TextChanged
         If BtnService.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(BtnService, "")
             Me.PicMandatoryField6.Show()
         End If
 
@@ -616,7 +616,7 @@ Public Class FrmSavePersonnel
     ''' </summary>
     Private Sub CmbShift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbShift.TextChanged
         If CmbShift.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbShift, "")
             Me.PicMandatoryField7.Show()
         End If
 
@@ -737,7 +737,7 @@ Public Class FrmSavePersonnel
     End Sub
     Private Sub CmbRepos_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbRepos.TextChanged
         If CmbRepos.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbRepos, "")
             Me.PicMandatoryField8.Show()
         End If
 
