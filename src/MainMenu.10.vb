@@ -656,13 +656,11 @@ Partial Public Class MainMenu
 
                             newlvitem.UseItemStyleForSubItems = False
 
-                            ' For these models the terminal colour is read from column 5 of the
-                            ' device row, not column 6.
                             newlvitem.SubItems(7).BackColor = Color.FromArgb _
                             (
-                            CInt(ListDevicesConnection.Items(1).SubItems(5).Text.Substring(0, 3)),
-                            CInt(ListDevicesConnection.Items(1).SubItems(5).Text.Substring(3, 3)),
-                            CInt(ListDevicesConnection.Items(1).SubItems(5).Text.Substring(6, 3))
+                            CInt(ListDevicesConnection.Items(1).SubItems(6).Text.Substring(0, 3)),
+                            CInt(ListDevicesConnection.Items(1).SubItems(6).Text.Substring(3, 3)),
+                            CInt(ListDevicesConnection.Items(1).SubItems(6).Text.Substring(6, 3))
                             )
 
                         End If
