@@ -89,6 +89,7 @@ Partial Public Class MainMenu
             ' The clock stays disabled while its log buffer is walked. It is enabled again after
             ' both the data and no-data paths.
             Me.axCZKEM16.EnableDevice(Me.iMachineNumber16, False)
+            Try
 
             If Me.sReadLogData Then
 
@@ -150,7 +151,7 @@ Partial Public Class MainMenu
                     ' Column layout used by the save loop below: 0 company, 1 matricule, 2 enroll
                     ' id, 3 name, 4 service, 5 date, 6 time, 7 clock name, 8 save status.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(15).SubItems(7).Text)
                         Else
                             .Items.Add(ComputerName)
@@ -162,6 +163,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 .Add(sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             ElseIf My.Settings.plat_form = 2 Then
+                                .Add("")
                             End If
 
                             .Add(sdwEnrollNumber.ToString)
@@ -275,8 +277,10 @@ Partial Public Class MainMenu
                     If GetMessageBox = True Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
                 End If
             End If
+            Finally
             Me.axCZKEM16.EnableDevice(Me.iMachineNumber16, True)
             Me.Cursor = Cursors.Default
+            End Try
 
         End If
     End Sub
