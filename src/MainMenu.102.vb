@@ -56,10 +56,11 @@ Partial Public Class MainMenu
                     If Me.axCZKEM17.PlayVoiceByIndex(numjrs) Then
                         Dim coma As OleDbCommand = mycommand
                         coma.Connection = sqlcon
-                        ' This update matches on enroll_id only, so the warning is cleared for
-                        ' every row with this enroll_id whatever its company.
-                        coma.CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                        ' This update matches the clock's company and enroll_id, as the lookup
+                        ' above does.
+                        coma.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
                         coma.Parameters.Clear()
+                        coma.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(16).SubItems(7).Text)
                         coma.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
                         coma.ExecuteNonQuery()
                         coma.Parameters.Clear()
