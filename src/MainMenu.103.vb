@@ -119,7 +119,7 @@ Partial Public Class MainMenu
                     ' save status. The highlighting and insert loops below address columns by
                     ' these positions.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(16).SubItems(7).Text)
                         Else
                             .Items.Add(sSqlSoc)
@@ -130,7 +130,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             ElseIf My.Settings.plat_form = 2 Then
-
+                                .Add("")
                             End If
                             .Add(sEnrollNumber.ToString) : .Add(sName) : .Add(sService)
                             .Add(iDay.ToString("00") & "/" & iMonth.ToString("00") & "/" & iYear.ToString) : .Add(iHour.ToString("00") & ":" & iMinute.ToString("00"))
