@@ -165,7 +165,7 @@ Partial Public Class MainMenu
                     ' date dd/MM/yyyy, 6 time HH:mm, 7 device name, 8 save status. The save loop
                     ' and device filters read these indexes.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = Nothing Then
+                        If My.Settings.multi_cmp_mode = Nothing Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(17).SubItems(7).Text)
                         Else
                             .Items.Add(TkMch)
