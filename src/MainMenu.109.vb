@@ -153,8 +153,8 @@ Partial Public Class MainMenu
                 End If
 
                 ' Column layout: 0 company code, 1 matricule, 2 enroll ID, 3 name, 4 service, 5
-                ' date dd/MM/yyyy, 6 HH:mm, 7 clock label, 8 save status. With plat_form 2 nothing
-                ' is added at column 1.
+                ' date dd/MM/yyyy, 6 HH:mm, 7 clock label, 8 save status. With plat_form 2 column 1
+                ' is empty.
                 Dim lv As ListView = lvLogs
                 If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                     lv.Items.Add(ListDevicesConnection.Items(18).SubItems(7).Text)
@@ -168,7 +168,7 @@ Partial Public Class MainMenu
                     ElseIf My.Settings.plat_form = 1 Then
                         .Add(Digit1.ToString.PadLeft(My.Settings.matricule_length, "0"))
                     ElseIf My.Settings.plat_form = 2 Then
-
+                        .Add("")
                     End If
                     .Add(Digit1.ToString)
                     .Add(Mch)
