@@ -241,7 +241,7 @@ Partial Public Class MainMenu
                     End If
 
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(19).SubItems(7).Text)
                         Else
 
@@ -321,9 +321,10 @@ Partial Public Class MainMenu
                 Next
             End If
 
-            ' Every row in the list is written, including rows from other devices that are still
-            ' shown, not only the rows just read.
+            ' Only the rows of this device are written; rows from other devices that are still
+            ' shown are skipped.
             For Each item As ListViewItem In lvLogs.Items
+                If item.SubItems(7).Text <> ListDevicesConnection.Items(19).SubItems(2).Text Then Continue For
 
                 Try
                     If My.Settings.plat_form = 0 Then
