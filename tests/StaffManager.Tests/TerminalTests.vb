@@ -387,4 +387,32 @@ Public Class TerminalTests
         Assert.That(unticked, [Is].EqualTo("False/False"))
         Assert.That(Query("select AUTO_CNX||'/'||AUTO_LOGDATA from TblDevices"), [Is].EqualTo({"False/False"}))
     End Sub
+    <Test>
+    Public Sub ReadingOneClockLeavesTheSavedRowsOfAnotherClockAsTheyWere()
+        Terminal(16, "LOG|5|1|0|2026-12-01 08:05:00|0")
+        Terminal(17, "LOG|6|1|0|2026-12-01 08:06:00|0")
+        Dim mm = ShowMainMenu(17)
+        Choose(mm, 16, mm.SplitCMSConnect)
+        Choose(mm, 17, mm.SplitCMSConnect)
+        Dim status = Function() mm.lvLogs.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(7).Text & "|" & r.SubItems(8).BackColor.Name).ToList()
+        Choose(mm, 16, mm.CMSGeneralLogData)
+        Choose(mm, 17, mm.CMSGeneralLogData)
+        Assert.That(status(), [Is].EqualTo({"16|DarkSeaGreen", "17|DarkSeaGreen"}))
+        Choose(mm, 16, mm.CMSGeneralLogData)
+        Assert.That(status(), [Is].EqualTo({"17|DarkSeaGreen", "16|Salmon"}))
+        Assert.That(Query("select num_point from TblPointages order by num_point"), [Is].EqualTo({"16", "17"}))
+    End Sub
+
+    <Test>
+    Public Sub ALiveWarningIsClearedOnlyInTheClocksCompany()
+        Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,swarning) values('01','0005','5','ALI BEN','Homme','Yes')")
+        Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,swarning) values('02','0005','5','SAMI BEN','Homme','Yes')")
+        Dim file = Terminal(18)
+        Dim mm = ShowMainMenu(18)
+        Choose(mm, 18, mm.SplitCMSConnect)
+        IO.File.AppendAllText(file, "LOG|5|1|0|" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "|0" & Environment.NewLine)
+        Assert.That(WaitFor(Function() CInt(Query("select count(*) from TblPointages where num_point='18'")(0)) = 1, 10), "live punch written")
+        Assert.That(Lines(file, "VOICE|").Length, [Is].EqualTo(1), "the warning was played")
+        Assert.That(Query("select cod_soc from TblPersonnel where swarning='Yes'"), [Is].EqualTo({"02"}))
+    End Sub
 End Class
