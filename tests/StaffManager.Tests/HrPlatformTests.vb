@@ -522,4 +522,33 @@ Public Class HrPlatformTests
             Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Nothing)
         End Try
     End Sub
+    <Test>
+    Public Sub LivePunchOnPritenoInMultiCompanyModeKeepsTheClocksCompany()
+        OpenHrDatabase(1, Platform1Rows)
+        MySettings.Default.multi_cmp_mode = True
+        MySettings.Default.str_ctr_ping = "str_ctr_ping"
+        Dim terminals = Path.Combine(Folder, "terminals")
+        Directory.CreateDirectory(terminals)
+        Dim terminal = Path.Combine(terminals, "127.0.0.18.txt")
+        File.WriteAllLines(terminal, {"SerialNumber=T18"})
+        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", terminals)
+        Try
+            For i = 1 To 18
+                Execute("Insert into TblDevices values(?,?,?,?,?,?,?,?,?)", i, "P" & i, "TFT", "127.0.0." & i, "4370", "255128000", "False", "False", "S1")
+            Next
+            Dim menu = Forms.MainMenu
+            menu.Show()
+            menu.Load_Devices()
+            menu.ListDevicesConnection.Items(17).Selected = True
+            GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(menu.CMS, {New ComponentModel.CancelEventArgs()})
+            menu.SplitCMSConnect.PerformClick()
+            File.AppendAllLines(terminal, {"LOG|12|1|0|2024-02-05 08:05:00|0"})
+            Assert.That(WaitFor(Function() menu.lvLogs.Items.Count = 1 AndAlso menu.lvLogs.Items(0).SubItems(8).BackColor <> Color.Empty, 10), "punch shown")
+            Assert.That(menu.lvLogs.Items(0).SubItems(0).Text, [Is].EqualTo("S1"))
+            Assert.That(HrQuery("select COD_SOC||' '||NUM_CARTE||' '||HEURE from POINT_BRUT"), [Is].EqualTo({"S1 12 08:05"}))
+            menu.SplitCMSConnect.PerformClick()
+        Finally
+            Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Nothing)
+        End Try
+    End Sub
 End Class
