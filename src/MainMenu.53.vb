@@ -117,6 +117,7 @@ Partial Public Class MainMenu
             ' The terminal is disabled while its log is read and re-enabled after both the success
             ' and the error branch.
             axCZKEM1.EnableDevice(iMachineNumber, False)
+            Try
             ' sReadLogData holds the result of the last ReadGeneralLogData or ReadTimeGLogData
             ' call. When it is False, the Else branch tells a device error (nonzero code) from an
             ' empty log.
@@ -197,7 +198,7 @@ Partial Public Class MainMenu
                     End If
 
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             ' Column 0 is the company code. It comes from the device unless
                             ' correspondence or multi-company mode takes it from the lookup.
                             If My.Settings.corresp_mat_pers = False Then lvLogs.Items.Add(ListDevicesConnection.Items.Item(0).SubItems(7).Text) Else lvLogs.Items.Add(sCodeSoc)
@@ -215,6 +216,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 If My.Settings.corresp_mat_pers = False Then .Add(dwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0")) Else .Add(sCardNumber)
                             ElseIf My.Settings.plat_form = 2 Then
+                                .Add("")
                             End If
 
                             .Add(dwEnrollNumber.ToString)
@@ -274,8 +276,10 @@ Partial Public Class MainMenu
                 End If
 
 
-                ' Every listed row is inserted, including rows kept from other devices.
+                ' Every listed row of this device is inserted. Rows kept from other devices are
+                ' skipped.
                 For Each chkDataEntry As ListViewItem In lvLogs.Items
+                    If chkDataEntry.SubItems(7).Text <> ListDevicesConnection.Items.Item(0).SubItems(2).Text Then Continue For
                     Try
                         If My.Settings.plat_form = 0 Then
                             GLTime = CDate(chkDataEntry.SubItems(5).Text)
@@ -317,8 +321,10 @@ Partial Public Class MainMenu
                     End If
                 End If
             End If
+            Finally
             axCZKEM1.EnableDevice(iMachineNumber, True)
             Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
     Private Sub LinkRecordCount_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
