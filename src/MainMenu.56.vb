@@ -119,6 +119,7 @@ Partial Public Class MainMenu
             ' The clock stays disabled while punches are pulled, and it is enabled again below on
             ' both the data and no-data paths.
             axCZKEM2.EnableDevice(iMachineNumber2, False)
+            Try
 
             If sReadLogData Then
 
@@ -254,10 +255,10 @@ Partial Public Class MainMenu
                     End If
 
 
-                    ' With plat_form 0 or 1, columns are: 0 company, 1 matricule, 2 enroll id, 3
+                    ' Columns are: 0 company, 1 matricule (empty with plat_form 2), 2 enroll id, 3
                     ' name, 4 service, 5 date, 6 time, 7 device, 8 save status.
                     With lvLogs
-                        If My.MySettings.Default.multi_cmp_mode = False Then
+                        If My.MySettings.Default.multi_cmp_mode = False Or My.MySettings.Default.plat_form = 1 Then
                             If My.MySettings.Default.corresp_mat_pers = False Then
                                 .Items.Add(ListDevicesConnection.Items(1).SubItems(7).Text)
                             Else
@@ -280,7 +281,7 @@ Partial Public Class MainMenu
                                     .Add(CodeMatricule)
                                 End If
                             ElseIf My.MySettings.Default.plat_form = 2 Then
-
+                                .Add("")
                             End If
                             ' CodeService holds the first column of the lookup, which is the
                             ' person's name.
@@ -356,6 +357,7 @@ Partial Public Class MainMenu
 
                 '------------- Save Log Data ---------------------------
                 For Each lvDevLog As ListViewItem In lvLogs.Items
+                    If lvDevLog.SubItems(7).Text <> ListDevicesConnection.Items(1).SubItems(2).Text Then Continue For
                     ' Each row has its own Try, so a failed insert marks only that row Salmon in
                     ' column 8 and the loop goes on. A saved row is marked DarkSeaGreen.
                     Try
@@ -428,8 +430,10 @@ Partial Public Class MainMenu
                 End If
             End If
 
+            Finally
             axCZKEM2.EnableDevice(iMachineNumber2, True)
             Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
 
