@@ -107,6 +107,7 @@ Partial Public Class MainMenu
             ' The clock is disabled while its records are read and re-enabled once the read and
             ' the inserts are done.
             axCZKEM3.EnableDevice(iMachineNumber3, False)
+            Try
 
             ' This is the Boolean result of the read call. False means either that the read failed
             ' or that the clock has no records.
@@ -172,10 +173,10 @@ Partial Public Class MainMenu
                     End If
 
                     With lvLogs
-                        ' In single-company mode the company comes from the clock. In
-                        ' multi-company mode it comes from the matched V_PERS row and stays
+                        ' In single-company mode or with plat_form 1 the company comes from the
+                        ' clock. Otherwise it comes from the matched V_PERS row and stays
                         ' Nothing when no row matched.
-                        If My.MySettings.Default.multi_cmp_mode = False Then
+                        If My.MySettings.Default.multi_cmp_mode = False Or My.MySettings.Default.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(2).SubItems(7).Text)
                         Else
                             .Items.Add(sMachinePersNumberConverted)
@@ -189,7 +190,7 @@ Partial Public Class MainMenu
                             ElseIf My.MySettings.Default.plat_form = 1 Then
                                 .Add(sMachinePersNumber.ToString.PadLeft(My.MySettings.Default.matricule_length, "0"))
                             ElseIf My.MySettings.Default.plat_form = 2 Then
-
+                                .Add("")
                             End If
 
                             .Add(sMachinePersNumber.ToString)
@@ -249,9 +250,10 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' Every row now in the list is written, one insert each. A failed insert colours
-                ' that row's column 8 salmon and the loop goes on to the next row.
+                ' Every row of this clock in the list is written, one insert each. A failed insert
+                ' colours that row's column 8 salmon and the loop goes on to the next row.
                 For Each Item As ListViewItem In lvLogs.Items
+                    If Item.SubItems(7).Text <> ListDevicesConnection.Items(2).SubItems(2).Text Then Continue For
                     Try
 
                         If My.MySettings.Default.plat_form = 0 Then
@@ -322,9 +324,11 @@ Partial Public Class MainMenu
                 End If
             End If
 
+            Finally
             axCZKEM3.EnableDevice(iMachineNumber3, True)
 
             Cursor = Cursors.Default
+            End Try
         End If
 
     End Sub
