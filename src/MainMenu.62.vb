@@ -84,6 +84,7 @@ Partial Public Class MainMenu
         ' The device is disabled while its log is read and re-enabled once the method reaches its
         ' end, whichever branch is taken.
         axCZKEM4.EnableDevice(iMachineNumber4, False)
+        Try
 
         If sReadLogData Then
             ' Each call fills the ByRef arguments with one punch and returns False when no punch
@@ -153,8 +154,8 @@ Partial Public Class MainMenu
                 With lvLogs
                     ' Column layout read by index further down: 0 company code, 1 matricule, 2
                     ' enrollment id, 3 name, 4 service, 5 date, 6 time, 7 device name, 8 save
-                    ' status. Column 1 is added only for platforms 0 and 1.
-                    If Not My.Settings.multi_cmp_mode Then .Items.Add(ListDevicesConnection.Items(3).SubItems(7).Text) Else .Items.Add(COD_SOC)
+                    ' status. Column 1 is empty for platform 2.
+                    If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then .Items.Add(ListDevicesConnection.Items(3).SubItems(7).Text) Else .Items.Add(COD_SOC)
 
                     With .Items(.Items.Count - 1).SubItems
                         If My.Settings.plat_form = 0 Then
@@ -162,7 +163,7 @@ Partial Public Class MainMenu
                         ElseIf My.Settings.plat_form = 1 Then
                             .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                         ElseIf My.Settings.plat_form = 2 Then
-
+                            .Add("")
                         End If
 
                         .Add(sEnrollNumber.ToString)
@@ -221,8 +222,9 @@ Partial Public Class MainMenu
             End If
 
 
-            ' Every row in the list is saved, not only the ones just read.
+            ' Only the rows of this device in the list are saved.
             For Each items As ListViewItem In lvLogs.Items
+                If items.SubItems(7).Text <> ListDevicesConnection.Items(3).SubItems(2).Text Then Continue For
                 Try
                     If My.Settings.plat_form = 0 Then
                         Dim t As Date = CDate(items.SubItems(5).Text)
@@ -287,8 +289,10 @@ Partial Public Class MainMenu
             End If
 
         End If
+        Finally
         axCZKEM4.EnableDevice(iMachineNumber4, True)
         Cursor = System.Windows.Forms.Cursors.Default
+        End Try
     End Sub
 
     Private Sub LinkRecordCount4_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
