@@ -105,6 +105,7 @@ Partial Public Class MainMenu
             ' The device is disabled while its log buffer is read and re-enabled at the end of the
             ' method.
             axCZKEM5.EnableDevice(iMachineNumber5, False)
+            Try
 
             ' sReadLogData holds the result of the read call above. On False, a last-error code of
             ' 0 is reported as an empty device rather than as a failure.
@@ -174,7 +175,7 @@ Partial Public Class MainMenu
                     End If
 
                     With Me.lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(4).SubItems(7).Text)
                         Else
                             ' In multi-company mode the company code comes from the matched
@@ -190,6 +191,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 .Add(Head.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             ElseIf My.Settings.plat_form = 2 Then
+                                .Add("")
                             End If
 
                             .Add(Head.ToString)
@@ -253,9 +255,10 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' Every row in the list is inserted, including rows kept from other devices. A
-                ' failing insert marks only its own row, and the loop continues.
+                ' Every row of this device in the list is inserted; rows kept from other devices
+                ' are skipped. A failing insert marks only its own row, and the loop continues.
                 For Each x8 As ListViewItem In lvLogs.Items
+                    If x8.SubItems(7).Text <> ListDevicesConnection.Items(4).SubItems(2).Text Then Continue For
                     Try
                         If My.Settings.plat_form = 0 Then
                             ' The text is in dd/MM/yyyy form and is converted using the current
@@ -313,8 +316,10 @@ Partial Public Class MainMenu
                     If GetMessageBox = True Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
                 End If
             End If
+            Finally
             axCZKEM5.EnableDevice(iMachineNumber5, True)
             Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
 #End Region
