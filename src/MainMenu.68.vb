@@ -84,6 +84,7 @@ Partial Public Class MainMenu
             ' The device stays disabled until the EnableDevice True call at the end, which both
             ' the data and no-data branches reach.
             axCZKEM6.EnableDevice(iMachineNumber6, False)
+            Try
             If sReadLogData Then
                 ' Each call fills the ByRef outputs with the next punch and returns False once the
                 ' buffer read above is exhausted.
@@ -193,12 +194,12 @@ Partial Public Class MainMenu
 
                     End If
 
-                    ' Column 0 is the company code: from the lookup in multi-company or card mode,
-                    ' otherwise the device's own company.
-                    lvLogs.Items.Add(If(My.Settings.multi_cmp_mode = True, sCodSoc, If(My.Settings.corresp_mat_pers = False, ListDevicesConnection.Items(5).SubItems(7).Text, sCodSoc)))
+                    ' Column 0 is the company code: from the lookup in multi-company mode (but for
+                    ' plat_form 1) or card mode, otherwise the device's own company.
+                    lvLogs.Items.Add(If(My.Settings.multi_cmp_mode = True And My.Settings.plat_form <> 1, sCodSoc, If(My.Settings.corresp_mat_pers = False, ListDevicesConnection.Items(5).SubItems(7).Text, sCodSoc)))
                     ' Column layout relied on by index below: 0 company, 1 staff number, 2 badge,
                     ' 3 name, 4 service, 5 date, 6 time, 7 device, 8 save status. With plat_form
-                    ' 2, column 1 is never added, so every later index shifts down by one.
+                    ' 2, column 1 is empty.
                     With lvLogs.Items(lvLogs.Items.Count - 1).SubItems
                         If My.Settings.plat_form = 0 Then
                             .Add(sPass)
@@ -209,6 +210,7 @@ Partial Public Class MainMenu
                                 .Add(sPass)
                             End If
                         ElseIf My.Settings.plat_form = 2 Then
+                            .Add("")
                         End If
                         .Add(sPIN2.ToString)
                         .Add(sNomPers)
@@ -266,8 +268,9 @@ Partial Public Class MainMenu
                 End If
 
 
-                ' Every listed row is saved; the outcome shows in column 8.
+                ' Every listed row of this device is saved; the outcome shows in column 8.
                 For Each MyItems As ListViewItem In lvLogs.Items
+                    If MyItems.SubItems(7).Text <> ListDevicesConnection.Items(5).SubItems(2).Text Then Continue For
                     Try
 
                         If My.Settings.plat_form = 0 Then
@@ -345,8 +348,10 @@ Partial Public Class MainMenu
                     End If
                 End If
             End If
+            Finally
             axCZKEM6.EnableDevice(iMachineNumber6, True)
             Cursor = Cursors.Default
+            End Try
 
         End If
     End Sub
