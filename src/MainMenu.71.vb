@@ -123,6 +123,7 @@ Partial Public Class MainMenu
             ' The device stays disabled while records are pulled. Both the data and no-data
             ' branches lead to the EnableDevice(True) call at the end.
             axCZKEM7.EnableDevice(iMachineNumber7, False) 'disable the device
+            Try
 
             If sReadLogData Then
                 ' Each call yields one buffered record and fills var_enroll_id and the date
@@ -257,9 +258,9 @@ Partial Public Class MainMenu
 
                     With lvLogs
                         ' Column 0 holds the company code. It comes from the device row only
-                        ' in single-company mode without card correspondence. Otherwise it
-                        ' comes from the lookup and is empty for an unmatched punch.
-                        If My.Settings.multi_cmp_mode = False Then
+                        ' in single-company mode (or on plat_form 1) without card correspondence.
+                        ' Otherwise it comes from the lookup and is empty for an unmatched punch.
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             If My.Settings.corresp_mat_pers = False Then
                                 .Items.Add(ListDevicesConnection.Items(6).SubItems(7).Text)
                             Else
@@ -281,7 +282,7 @@ Partial Public Class MainMenu
                                     .Add(var_Mat_Pers)
                                 End If
                             ElseIf My.Settings.plat_form = 2 Then
-
+                                .Add("")
                             End If
 
                             .Add(var_enroll_id.ToString)
@@ -347,9 +348,10 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' Every row in the list is written, not only the rows from this read. Each row
-                ' is stored on its own, so one failure does not stop the others.
+                ' Every row of this device in the list is written. Each row is stored on its
+                ' own, so one failure does not stop the others.
                 For Each myLiteViewItems In lvLogs.Items
+                    If myLiteViewItems.SubItems(7).Text <> ListDevicesConnection.Items(6).SubItems(2).Text Then Continue For
                     Try
                         Dim dt_date As Date
                         Dim dwDate As Integer
@@ -417,8 +419,10 @@ Partial Public Class MainMenu
                 End If
 
             End If
+            Finally
             axCZKEM7.EnableDevice(iMachineNumber7, True)
             Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
 
