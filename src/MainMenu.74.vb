@@ -107,6 +107,7 @@ Partial Public Class MainMenu
                 ' The terminal stays disabled from here until the read and save finish below, on
                 ' both the data and no-data paths.
                 axCZKEM8.EnableDevice(iMachineNumber8, False)
+                Try
                 ' False when the read call failed or found nothing; the Else branch uses the last
                 ' error code to tell the two apart.
                 If sReadLogData Then
@@ -178,13 +179,13 @@ Partial Public Class MainMenu
 
                         With lvLogs
 
-                            If My.Settings.multi_cmp_mode = False Then
+                            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                                 .Items.Add(ListDevicesConnection.Items(7).SubItems(7).Text)
                             Else
                                 .Items.Add(idwCompany)
                             End If
 
-                            ' With plat_form 0 or 1 the columns are 0 company, 1 matricule, 2
+                            ' The columns are 0 company, 1 matricule (empty with plat_form 2), 2
                             ' enroll number, 3 name, 4 service, 5 date, 6 time, 7 terminal, 8 save
                             ' status; the save loop below reads them by these indexes.
                             With .Items(.Items.Count - 1).SubItems
@@ -194,6 +195,7 @@ Partial Public Class MainMenu
                                 ElseIf My.Settings.plat_form = 1 Then
                                     .Add(idwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                                 ElseIf My.Settings.plat_form = 2 Then
+                                    .Add("")
                                 End If
                                 .Add(idwEnrollNumber.ToString)
                                 .Add(sName)
@@ -251,11 +253,11 @@ Partial Public Class MainMenu
                             ItemR.SubItems(6).BackColor = Color.Gainsboro
                         Next
                     End If
-                    ' Every row in the list is saved, not only the rows just read from this
-                    ' terminal.
+                    ' Only the rows of this terminal in the list are saved.
                     Dim oneDate As Date
                     Dim oneYearDay As Integer
                     For Each Item3 As System.Windows.Forms.ListViewItem In lvLogs.Items
+                        If Item3.SubItems(7).Text <> ListDevicesConnection.Items(7).SubItems(2).Text Then Continue For
                         ' A failed insert is caught per row, so the remaining rows are still
                         ' tried. Success turns column 8 dark sea green and failure turns it
                         ' salmon.
@@ -313,8 +315,10 @@ Partial Public Class MainMenu
                         End If
                     End If
                 End If
+                Finally
                 axCZKEM8.EnableDevice(iMachineNumber8, True)
                 Me.Cursor = Cursors.Default
+                End Try
             End If
         End If
     End Sub
