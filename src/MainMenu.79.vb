@@ -93,6 +93,7 @@ Partial Public Class MainMenu
             ' The terminal is disabled while its log is read and re-enabled after the save loop or
             ' the error message.
             axCZKEM9.EnableDevice(iMachineNumber9, False)
+            Try
             If sReadLogData Then
                 ' Each call fills the ByRef variables with one record and returns False once no
                 ' record is left.
@@ -150,7 +151,7 @@ Partial Public Class MainMenu
 
                     End If
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(8).SubItems(7).Text)
                         Else
                             .Items.Add(CodeSocieteLabel)
@@ -164,7 +165,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 .Add(EnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
                             ElseIf My.Settings.plat_form = 2 Then
-
+                                .Add("")
                             End If
                             .Add(EnrollNumber.ToString)
                             .Add(NameLabel)
@@ -218,6 +219,7 @@ Partial Public Class MainMenu
                     Next
                 End If
                 For Each itm As ListViewItem In lvLogs.Items
+                    If itm.SubItems(7).Text <> ListDevicesConnection.Items(8).SubItems(2).Text Then Continue For
                     Try
                         Dim Wrrk As Integer
                         If My.Settings.plat_form = 0 Then
@@ -283,8 +285,10 @@ Partial Public Class MainMenu
                     End If
                 End If
             End If
+            Finally
             axCZKEM9.EnableDevice(iMachineNumber9, True)
             Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
     Private Sub LinkRecordCount9_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
