@@ -92,6 +92,7 @@ Partial Public Class MainMenu
             ' The device is disabled while its log is read and enabled again after both the
             ' success and the no-data branches.
             axCZKEM10.EnableDevice(iMachineNumber10, False)
+            Try
             ' Holds the Boolean result of the read call above. False sends control to the
             ' error branch, where an error code of 0 means the device simply holds no punches.
             If sReadLogData Then
@@ -156,11 +157,11 @@ Partial Public Class MainMenu
 
                     End If
 
-                    ' Row columns for platforms 0 and 1: 0 company, 1 matricule, 2 enroll id,
+                    ' Row columns: 0 company, 1 matricule (empty on platform 2), 2 enroll id,
                     ' 3 name, 4 service, 5 date dd/MM/yyyy, 6 time HH:mm, 7 device name, 8
                     ' save status. The inserts below read these indexes.
                     Dim y As ListView = lvLogs
-                    If My.Settings.multi_cmp_mode = False Then
+                    If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                         y.Items.Add(ListDevicesConnection.Items(9).SubItems(7).Text)
                     Else
                         y.Items.Add(u_cmp)
@@ -173,7 +174,7 @@ Partial Public Class MainMenu
                         ElseIf My.Settings.plat_form = 1 Then
                             .Add(sTP.ToString.PadLeft(My.Settings.matricule_length, "0"))
                         ElseIf My.Settings.plat_form = 2 Then
-
+                            .Add("")
                         End If
                         .Add(sTP.ToString)
                         .Add(u_name)
@@ -226,10 +227,11 @@ Partial Public Class MainMenu
                         vrit.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
-                ' Every row in the list is written, not only this device's rows. A failed
-                ' insert colours that row's column 8 salmon and moves on to the next row. A
-                ' saved row turns dark sea green.
+                ' Only this device's rows in the list are written. A failed insert colours
+                ' that row's column 8 salmon and moves on to the next row. A saved row turns
+                ' dark sea green.
                 For Each it As ListViewItem In lvLogs.Items
+                    If it.SubItems(7).Text <> ListDevicesConnection.Items(9).SubItems(2).Text Then Continue For
                     Try
                         If My.Settings.plat_form = 0 Then
                             Dim d As Date = it.SubItems(5).Text
@@ -282,8 +284,10 @@ Partial Public Class MainMenu
                     End If
                 End If
             End If
+            Finally
             axCZKEM10.EnableDevice(iMachineNumber10, True)
             Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
 
