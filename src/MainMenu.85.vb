@@ -98,6 +98,7 @@ Partial Public Class MainMenu
             ' The terminal stays disabled while its records are read, and the EnableDevice(True)
             ' at the end runs on both the data and no-data paths.
             axCZKEM11.EnableDevice(iMachineNumber11, False)
+            Try
 
             If sReadLogData Then
 
@@ -167,7 +168,7 @@ Partial Public Class MainMenu
 
 
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then .Items.Add(ListDevicesConnection.Items(10).SubItems(7).Text) Else .Items.Add(sCodSOC)
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then .Items.Add(ListDevicesConnection.Items(10).SubItems(7).Text) Else .Items.Add(sCodSOC)
                         With .Items(.Items.Count - 1).SubItems
 
                             ' Later code reads columns by index (0 company, 2 enroll, 3 name, 5
@@ -178,6 +179,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             ElseIf My.Settings.plat_form = 2 Then
+                                .Add("")
                             End If
                             .Add(sEnrollNumber.ToString)
                             .Add(sName)
@@ -236,8 +238,10 @@ Partial Public Class MainMenu
                 End If
 
                 Dim sDateLogData As Integer
-                ' Every row in the list is written, including rows left from other terminals.
+                ' Every row of this terminal in the list is written; rows left from other
+                ' terminals are skipped.
                 For Each acrow11 As ListViewItem In lvLogs.Items
+                    If acrow11.SubItems(7).Text <> ListDevicesConnection.Items(10).SubItems(2).Text Then Continue For
                     Try
                         If My.Settings.plat_form = 0 Then
                             Dim sDate As DateTime = CDate(acrow11.SubItems(5).Text)
@@ -294,8 +298,10 @@ Partial Public Class MainMenu
                 End If
             End If
 
+            Finally
             axCZKEM11.EnableDevice(iMachineNumber11, True)
             Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
 
