@@ -91,6 +91,7 @@ Partial Public Class MainMenu
             ' The terminal stays disabled until the end of the method, while its records are
             ' fetched and stored.
             axCZKEM12.EnableDevice(iMachineNumber12, False)
+            Try
 
             ' sReadLogData holds the Boolean result of ReadGeneralLogData or ReadTimeGLogData;
             ' False leads to the error or no-data message.
@@ -157,7 +158,7 @@ Partial Public Class MainMenu
                     ' (held in mat), 5 date dd/MM/yyyy, 6 time HH:mm, 7 terminal name, 8 save
                     ' status. The insert and colouring code below reads these positions.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(11).SubItems(7).Text)
                         Else
                             .Items.Add(device_name)
@@ -169,7 +170,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 .Add(Data.ToString.PadLeft(My.Settings.matricule_length, "0"c))
                             ElseIf My.Settings.plat_form = 2 Then
-
+                                .Add("")
                             End If
                             .Add(Data.ToString)
                             .Add(staff_name)
@@ -229,6 +230,7 @@ Partial Public Class MainMenu
                 End If
 
                 For Each item1 As ListViewItem In lvLogs.Items
+                    If item1.SubItems(7).Text <> ListDevicesConnection.Items(11).SubItems(2).Text Then Continue For
                     Try
                         If My.Settings.plat_form = 0 Then
                             Dim d = (CDate(item1.SubItems(5).Text))
@@ -293,8 +295,10 @@ Partial Public Class MainMenu
                     If GetMessageBox Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
                 End If
             End If
+            Finally
             axCZKEM12.EnableDevice(iMachineNumber12, True)
             Me.Cursor = System.Windows.Forms.Cursors.Default
+            End Try
         End If
     End Sub
 
