@@ -112,6 +112,7 @@ Partial Public Class MainMenu
             ' The terminal is locked while its log is read, and it is unlocked again at the end on
             ' both the data and no-data paths.
             axCZKEM13.EnableDevice(iMachineNumber13, False)
+            Try
 
             ' A False read result is explained by GetLastError further down: a non-zero code means
             ' the read failed, and zero means the terminal holds no records.
@@ -174,7 +175,7 @@ Partial Public Class MainMenu
 
                     End If
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items.Item(12).SubItems.Item(7).Text)
                         Else
                             .Items.Add(MULTICMP_MCH_NAME)
@@ -188,7 +189,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 .Add(sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
                             ElseIf My.Settings.plat_form = 2 Then
-
+                                .Add("")
                             End If
                             .Add(sdwEnrollNumber.ToString)
                             .Add(NAME)
@@ -244,6 +245,7 @@ Partial Public Class MainMenu
                 End If
 
                 For Each loggs In lvLogs.Items
+                    If loggs.SubItems.Item(7).Text <> ListDevicesConnection.Items.Item(12).SubItems.Item(2).Text Then Continue For
                     ' Each row is saved in its own Try, so one failed insert does not stop the
                     ' rest. Column 8 turns green when the row is saved and salmon when it fails.
                     Try
@@ -308,8 +310,10 @@ Partial Public Class MainMenu
                 End If
             End If
 
+            Finally
             axCZKEM13.EnableDevice(iMachineNumber13, True)
             Me.Cursor = Cursors.Default
+            End Try
 
         End If
 
