@@ -94,6 +94,7 @@ Partial Public Class MainMenu
             ' The terminal is disabled while records are pulled. Both outcomes of the read
             ' re-enable it further down.
             axCZKEM14.EnableDevice(iMachineNumber14, False)
+            Try
             If sReadLogData Then
                 ' Each call fetches the next record from the buffer filled by the read above,
                 ' until it returns False.
@@ -173,9 +174,9 @@ Partial Public Class MainMenu
 
                     With lvLogs
 
-                        ' In multi-company mode the company comes from the lookup and is Nothing
-                        ' when no employee matched.
-                        If My.Settings.multi_cmp_mode = False Then
+                        ' In multi-company mode (but for plat_form 1) the company comes from the
+                        ' lookup and is Nothing when no employee matched.
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(13).SubItems(7).Text)
                         Else
                             .Items.Add(soc)
@@ -190,7 +191,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 .Add(sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
                             ElseIf My.Settings.plat_form = 2 Then
-
+                                .Add("")
                             End If
 
                             .Add(sdwEnrollNumber.ToString)
@@ -245,9 +246,10 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' Every row in the list is inserted, including rows from other devices that were
-                ' kept above.
+                ' Every row of this device in the list is inserted; rows from other devices that
+                ' were kept above are skipped.
                 For Each ItemLines As ListViewItem In lvLogs.Items
+                    If ItemLines.SubItems(7).Text <> ListDevicesConnection.Items(13).SubItems(2).Text Then Continue For
                     Try
                         If My.Settings.plat_form = 0 Then
                             Dim YearLog As Date = CDate(ItemLines.SubItems(5).Text)
@@ -310,8 +312,10 @@ Partial Public Class MainMenu
                     If GetMessageBox = True Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
                 End If
             End If
+            Finally
             axCZKEM14.EnableDevice(iMachineNumber14, True)
             Me.Cursor = Cursors.Default
+            End Try
 
         End If
 
