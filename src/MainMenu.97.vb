@@ -107,6 +107,7 @@ Partial Public Class MainMenu
             ' The device stays disabled from here until the line that re-enables it at the end of
             ' this method.
             axCZKEM15.EnableDevice(iMachineNumber15, False)
+            Try
 
             ' sReadLogData holds the result of the read call. When it is False, the error code
             ' tells a failed read from an empty device.
@@ -168,10 +169,10 @@ Partial Public Class MainMenu
                         'Acces DB Platform .............!
                     End If
 
-                    ' Columns for platforms 0 and 1 are: 0 company, 1 matricule, 2 badge, 3 name,
+                    ' Columns are: 0 company, 1 matricule (empty on platform 2), 2 badge, 3 name,
                     ' 4 service, 5 date dd/MM/yyyy, 6 time HH:mm, 7 device id, 8 save status.
                     With lvLogs
-                        If Not (My.Settings.multi_cmp_mode) Then
+                        If Not (My.Settings.multi_cmp_mode) Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(14).SubItems(7).Text)
                         Else
                             .Items.Add(sCmp)
@@ -183,6 +184,7 @@ Partial Public Class MainMenu
                                 .Add(idwEnrollNumber15.ToString.PadLeft(My.Settings.matricule_length, "0"c))
                             ElseIf (My.Settings.plat_form = 2) Then
                                 'Acces DB Platform .............!
+                                .Add("")
                             End If
                             .Add(idwEnrollNumber15.ToString)
                             .Add(sName)
@@ -234,9 +236,9 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' Every row in the list is written here, not only the rows just read from this
-                ' device.
+                ' Only the rows of this device in the list are written here.
                 For Each Item As ListViewItem In lvLogs.Items
+                    If Item.SubItems(7).Text <> ListDevicesConnection.Items(14).SubItems(2).Text Then Continue For
                     Try
                         If (My.Settings.plat_form = 0) Then
                             ' The dd/MM/yyyy text is parsed back with CDate, so it depends on the
@@ -296,11 +298,12 @@ Partial Public Class MainMenu
                     End If
                 End If
             End If
+            Finally
+            ' This runs on the synchronous path only. Every earlier exit leaves before the device
+            ' is disabled.
+            axCZKEM15.EnableDevice(iMachineNumber15, True) : Cursor = Cursors.Default
+            End Try
         End If
-
-        ' This runs on the synchronous path only. Every earlier exit leaves before the device is
-        ' disabled.
-        axCZKEM15.EnableDevice(iMachineNumber15, True) : Cursor = Cursors.Default
     End Sub
 
     ' Nombre de pointages dans la machine
