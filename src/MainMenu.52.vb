@@ -67,7 +67,13 @@ Partial Public Class MainMenu
                         With mycommand
                             .Connection = sqlcon
 
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            ' Single-company mode clears only the clock's company, as the lookup did.
+                            If My.Settings.multi_cmp_mode = False Then
+                                .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
+                                .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(0).SubItems(7).Text)
+                            Else
+                                .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            End If
                             .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
 
                             .ExecuteNonQuery()
@@ -245,9 +251,9 @@ Partial Public Class MainMenu
 
             With lvLogs
 
-                ' Column 0 holds the device's company code only in single-company mode without
-                ' correspondence, and otherwise the looked-up cod_soc.
-                If My.Settings.multi_cmp_mode = False Then
+                ' Column 0 holds the device's company code only in single-company mode (or on
+                ' plat_form 1) without correspondence, and otherwise the looked-up cod_soc.
+                If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                     If My.Settings.corresp_mat_pers = False Then
                         .Items.Add(ListDevicesConnection.Items(0).SubItems(7).Text)
                     Else
