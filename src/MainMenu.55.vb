@@ -48,8 +48,9 @@ Partial Public Class MainMenu
                     If axCZKEM2.PlayVoiceByIndex(i) Then
                         With ClassCon.mycommand
                             .Connection = ClassCon.sqlcon
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
                             .Parameters.Clear()
+                            .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(1).SubItems(7).Text)
                             .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
                             .ExecuteNonQuery()
                             .Parameters.Clear()
@@ -190,7 +191,7 @@ Partial Public Class MainMenu
 
         ' Column 0 holds the company code. It comes from the device row unless the company was
         ' found per employee.
-        If My.Settings.multi_cmp_mode = False Then
+        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
             If My.Settings.corresp_mat_pers = False Then
                 lvLogs.Items.Add(ListDevicesConnection.Items(1).SubItems(7).Text)
             Else
@@ -199,7 +200,7 @@ Partial Public Class MainMenu
         Else
             lvLogs.Items.Add(Rep_cmp_pers)
         End If
-        ' For platforms 0 and 1 the row layout is: 0 company, 1 matricule, 2 enroll number, 3
+        ' The row layout is: 0 company, 1 matricule, 2 enroll number, 3
         ' name, 4 service, 5 date, 6 time, 7 device number, 8 insert status. The inserts and
         ' styling below read these indexes, so the Add order must not change.
         With lvLogs.Items(lvLogs.Items.Count - 1).SubItems
@@ -213,7 +214,7 @@ Partial Public Class MainMenu
                 End If
 
             ElseIf My.Settings.plat_form = 2 Then
-
+                .Add(Rep_chantier_pers)
             End If
 
             .Add(sEnrollNumber.ToString())
