@@ -64,8 +64,9 @@ Partial Public Class MainMenu
                         Dim sql_warning As OleDbCommand
                         sql_warning = mycommand
                         sql_warning.Connection = sqlcon
-                        sql_warning.CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                        sql_warning.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
                         sql_warning.Parameters.Clear()
+                        sql_warning.Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items.Item(2).SubItems(7).Text)
                         sql_warning.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                         sql_warning.ExecuteNonQuery()
                         sql_warning.Parameters.Clear()
@@ -183,7 +184,7 @@ Partial Public Class MainMenu
 
 
         With lvLogs
-            If My.Settings.multi_cmp_mode = False Then
+            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 ' This always reads row index 2 of ListDevicesConnection, whichever device raised
                 ' the event. In multi-company mode CodeSoc is Nothing when no employee matched.
                 .Items.Add(ListDevicesConnection.Items.Item(2).SubItems(7).Text)
@@ -192,16 +193,15 @@ Partial Public Class MainMenu
             End If
 
 
-            ' Columns for plat_form 0 and 1 are: 0 company, 1 matricule, 2 UserID, 3 name, 4
-            ' service, 5 date, 6 time, 7 serial, 8 status. plat_form 2 adds no matricule, so every
-            ' later column sits one index lower.
+            ' Columns are: 0 company, 1 matricule, 2 UserID, 3 name, 4 service, 5 date, 6 time, 7
+            ' serial, 8 status.
             With .Items(.Items.Count - 1).SubItems
                 If My.Settings.plat_form = 0 Then
                     .Add(MatOrigine) 'Matricule origine
                 ElseIf My.Settings.plat_form = 1 Then
                     .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0")) 'Matricule origine
                 ElseIf My.Settings.plat_form = 2 Then
-
+                    .Add(MatOrigine)
                 End If
                 .Add(sEnrollNumber.ToString) 'UserID
                 .Add(name) 'Full Name
