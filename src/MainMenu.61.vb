@@ -58,8 +58,9 @@ Partial Public Class MainMenu
                     If axCZKEM4.PlayVoiceByIndex(id_num) Then
                         With mycommand
                             .Connection = sqlcon
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
                             .Parameters.Clear()
+                            .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(3).SubItems(7).Text)
                             .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                             .ExecuteNonQuery()
                             .Parameters.Clear()
@@ -168,7 +169,7 @@ Partial Public Class MainMenu
             ' Later code reads this row by position (0 company, 2 enroll id, 5 date, 6 time, 7
             ' device, 8 store status), so columns must be added in exactly this order.
             With lvLogs
-                If My.Settings.multi_cmp_mode = False Then
+                If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                     .Items.Add(ListDevicesConnection.Items(3).SubItems(7).Text)
                 Else
                     .Items.Add(pers_cmp)
@@ -180,6 +181,7 @@ Partial Public Class MainMenu
                         .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
 
                     ElseIf My.Settings.plat_form = 2 Then
+                        .Add(pers_matricule)
                     End If
                     .Add(sEnrollNumber.ToString)
                     .Add(pers_name)
