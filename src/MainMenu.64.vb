@@ -74,7 +74,8 @@ Partial Public Class MainMenu
                         cmd = ClassCon.mycommand
                         cmd.Connection = ClassCon.sqlcon
                         cmd.Parameters.Clear()
-                        cmd.CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                        cmd.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
+                        cmd.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(4).SubItems(7).Text)
                         cmd.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                         cmd.ExecuteNonQuery()
                         cmd.Parameters.Clear()
@@ -203,13 +204,13 @@ Partial Public Class MainMenu
         With Me.lvLogs
             ' If no person is found in multi-company mode, str_cod_soc is still Nothing and the
             ' company column stays empty.
-            If My.Settings.multi_cmp_mode = False Then
+            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 .Items.Add(ListDevicesConnection.Items(4).SubItems(7).Text)
             Else
                 .Items.Add(str_cod_soc)
             End If
 
-            ' With plat_form 0 or 1 the columns are: 0 company, 1 matricule, 2 enroll id, 3 name,
+            ' The columns are: 0 company, 1 matricule, 2 enroll id, 3 name,
             ' 4 service, 5 date, 6 time, 7 terminal, 8 save status. The save code below reads
             ' columns 5 to 8 by these positions.
             With .Items(.Items.Count - 1).SubItems
@@ -219,6 +220,7 @@ Partial Public Class MainMenu
                 ElseIf My.Settings.plat_form = 1 Then
                     .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
                 ElseIf My.Settings.plat_form = 2 Then
+                    .Add(num_p_pers)
                 End If
                 .Add(sEnrollNumber.ToString)
                 .Add(Str_names)
