@@ -59,8 +59,9 @@ Partial Public Class MainMenu
                     If (axCZKEM7.PlayVoiceByIndex(retour)) Then
                         With ClassCon.mycommand
                             .Connection = ClassCon.sqlcon
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
                             .Parameters.Clear()
+                            .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(6).SubItems(7).Text)
                             .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                             .ExecuteNonQuery()
                             .Parameters.Clear()
@@ -202,9 +203,9 @@ Partial Public Class MainMenu
             ClassCon.ORAcommand.Parameters.Clear()
         End If
         With lvLogs
-            ' The company column shows the device's company. In multi-company or correspondence
-            ' mode it shows the looked-up company instead.
-            If My.Settings.multi_cmp_mode = False Then
+            ' The company column shows the device's company. In multi-company (but for plat_form
+            ' 1) or correspondence mode it shows the looked-up company instead.
+            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 If My.Settings.corresp_mat_pers = False Then
                     .Items.Add(ListDevicesConnection.Items(6).SubItems(7).Text)
                 Else
@@ -226,6 +227,7 @@ Partial Public Class MainMenu
                         .Add(bbb)
                     End If
                 ElseIf My.Settings.plat_form = 2 Then
+                    .Add(bbb)
                 End If
                 .Add(sEnrollNumber.ToString)
                 .Add(aaa)
