@@ -58,7 +58,13 @@ Partial Public Class MainMenu
                         With mycommand
                             .Connection = sqlcon
                             .Parameters.Clear()
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            ' Single-company mode clears only the clock's company, as the lookup did.
+                            If My.Settings.multi_cmp_mode = False Then
+                                .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
+                                .Parameters.AddWithValue("?", ListDevicesConnection.Items(5).SubItems(7).Text)
+                            Else
+                                .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            End If
                             .Parameters.AddWithValue("?", sEnrollNumber.ToString)
                             .ExecuteNonQuery()
                             .Parameters.Clear()
@@ -196,9 +202,9 @@ Partial Public Class MainMenu
         End If
 
         ' Column 0 holds the company code. It comes from the device row only in single-company
-        ' mode without card correspondence. Otherwise it comes from the lookup.
+        ' mode (or on plat_form 1) without card correspondence. Otherwise it comes from the lookup.
         With lvLogs
-            If Not My.Settings.multi_cmp_mode Then
+            If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then
                 If Not My.Settings.corresp_mat_pers Then
                     .Items.Add(ListDevicesConnection.Items(5).SubItems(7).Text)
                 Else
