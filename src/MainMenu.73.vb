@@ -46,7 +46,8 @@ Partial Public Class MainMenu
                     If axCZKEM8.PlayVoiceByIndex(ISay) Then
                         mycommand.Connection = sqlcon
                         mycommand.Parameters.Clear()
-                        mycommand.CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                        mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
+                        mycommand.Parameters.AddWithValue("@soc", ListDevicesConnection.Items.Item(7).SubItems(7).Text)
                         mycommand.Parameters.AddWithValue("@enroll", sEnrollNumber.ToString)
                         mycommand.ExecuteNonQuery()
                         mycommand.Parameters.Clear()
@@ -151,11 +152,10 @@ Partial Public Class MainMenu
         ' 5 date, 6 time, 7 point number, 8 save status. The inserts and colouring below read
         ' these cells by index.
         With lvLogs
-            If My.Settings.multi_cmp_mode = False Then
+            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 .Items.Add(ListDevicesConnection.Items.Item(7).SubItems(7).Text)
             Else
-                ' Soc is only filled on platform 0 in multi-company mode or on platform 2.
-                ' Otherwise the company cell is empty.
+                ' Soc is filled on platform 0 in multi-company mode and on platform 2.
                 .Items.Add(Soc)
             End If
 
