@@ -42,8 +42,9 @@ Partial Public Class MainMenu
                     If axCZKEM9.PlayVoiceByIndex(CgInt) Then
                         With Global.StaffManager.ClassCon.mycommand
                             .Connection = Global.StaffManager.ClassCon.sqlcon
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
                             .Parameters.Clear()
+                            .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(8).SubItems(7).Text)
                             .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
                             .ExecuteNonQuery()
                             .Parameters.Clear()
@@ -149,7 +150,7 @@ Partial Public Class MainMenu
 
         With lvLogs
             'Ajout soc
-            If My.Settings.multi_cmp_mode = False Then
+            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 .Items.Add(ListDevicesConnection.Items(8).SubItems(7).Text)
             Else
                 ' In multi-company mode the company comes from the person's row. An unknown enroll
