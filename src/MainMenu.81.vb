@@ -43,8 +43,9 @@ Partial Public Class MainMenu
                     Dim number_sound As Integer = Convert.ToInt32("13")
                     If axCZKEM10.PlayVoiceByIndex(number_sound) = True Then
                         mycommand.Connection = sqlcon
-                        mycommand.CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                        mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
                         mycommand.Parameters.Clear()
+                        mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(9).SubItems(7).Text)
                         mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                         mycommand.ExecuteNonQuery()
                         mycommand.Parameters.Clear()
@@ -148,12 +149,12 @@ Partial Public Class MainMenu
             ' Row 9 of the device list describes this clock. Cell 7 is its company code, cell 2
             ' the device number stored with each punch, and cell 6 its colour.
             With lvLogs
-                If My.Settings.multi_cmp_mode = False Then
+                If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                     .Items.Add(ListDevicesConnection.Items(9).SubItems(7).Text)
                 Else
                     .Items.Add(codeSoc)
                 End If
-                ' On platforms 0 and 1 the cells are: 0 company, 1 matricule, 2 enroll number, 3
+                ' The cells are: 0 company, 1 matricule, 2 enroll number, 3
                 ' name, 4 service, 5 date, 6 time, 7 device number and 8 store status. The
                 ' colouring and inserts below read these cells by position, so this order must be
                 ' kept.
@@ -163,7 +164,7 @@ Partial Public Class MainMenu
                     ElseIf My.Settings.plat_form = 1 Then
                         .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
                     ElseIf My.Settings.plat_form = 2 Then
-
+                        .Add(matriculePerson)
                     End If
                     .Add(sEnrollNumber.ToString)
                     .Add(nomPerson)
