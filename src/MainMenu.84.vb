@@ -62,8 +62,8 @@ Partial Public Class MainMenu
                         Dim cmdpoint As OleDb.OleDbCommand
                         cmdpoint = mycommand
                         cmdpoint.Connection = sqlcon
-                        cmdpoint.CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
-                        SetCommandParameters(cmdpoint, sEnrollNumber.ToString)
+                        cmdpoint.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
+                        SetCommandParameters(cmdpoint, ListDevicesConnection.Items(10).SubItems(7).Text, sEnrollNumber.ToString)
                         cmdpoint.ExecuteNonQuery()
                         cmdpoint.Parameters.Clear()
                         cmdpoint = Nothing
@@ -196,7 +196,7 @@ Partial Public Class MainMenu
 
 
             Dim lvItem As ListView = lvLogs
-            If My.Settings.multi_cmp_mode = False Then
+            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 ' Column 0 holds the company code, which the inserts read back as their first
                 ' value.
                 lvItem.Items.Add(ListDevicesConnection.Items(10).SubItems(7).Text)
@@ -205,7 +205,7 @@ Partial Public Class MainMenu
                 lvItem.Items.Add(numCardMult)
             End If
 
-            ' For platforms 0 and 1 the row layout is: 0 company, 1 matricule, 2 enroll number, 3
+            ' The row layout is: 0 company, 1 matricule, 2 enroll number, 3
             ' name, 4 service, 5 date, 6 time, 7 device, 8 save status. The inserts and colouring
             ' below read these indexes.
             With lvItem.Items(lvItem.Items.Count - 1).SubItems
@@ -216,7 +216,7 @@ Partial Public Class MainMenu
                 ElseIf My.Settings.plat_form = 1 Then
                     .Add(sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"))
                 ElseIf My.Settings.plat_form = 2 Then
-
+                    .Add(PersMat)
                 End If
 
                 .Add(sEnrollNumber.ToString)
