@@ -47,7 +47,7 @@ Partial Public Class MainMenu
                     If axCZKEM12.PlayVoiceByIndex(VoiceIndex) = True Then
                         With mycommand
                             .Connection = sqlcon
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?" : .Parameters.Clear() : .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString) : .ExecuteNonQuery() : .Parameters.Clear()
+                            .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?" : .Parameters.Clear() : .Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items(11).SubItems(7).Text) : .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString) : .ExecuteNonQuery() : .Parameters.Clear()
                         End With
                     Else
                         axCZKEM12.GetLastError(idwErrorCode)
@@ -109,15 +109,14 @@ Partial Public Class MainMenu
         With lvLogs
             ' Column 0 is always the company code, taken either from the device row or from the
             ' lookup.
-            If My.Settings.multi_cmp_mode = False Then : .Items.Add(ListDevicesConnection.Items(11).SubItems(7).Text)
+            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then : .Items.Add(ListDevicesConnection.Items(11).SubItems(7).Text)
             Else : .Items.Add(cod_sos)
             End If
             With .Items.Item(.Items.Count - 1).SubItems
-                ' Platforms 0 and 1 add a matricule column. Platform 2 adds none, so the columns
-                ' after it are one position earlier.
+                ' Each platform adds a matricule column.
                 If My.Settings.plat_form = 0 Then : .Add(Matricule)
                 ElseIf My.Settings.plat_form = 1 Then : .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
-                ElseIf My.Settings.plat_form = 2 Then
+                ElseIf My.Settings.plat_form = 2 Then : .Add(Matricule)
                 End If
                 .Add(sEnrollNumber.ToString) : .Add(Name) : .Add(Code_Ser)
                 .Add(iDay.ToString("00") & "/" & iMonth.ToString("00") & "/" & iYear.ToString) : .Add(iHour.ToString("00") & ":" & iMinute.ToString("00")) : .Add(ListDevicesConnection.Items(11).SubItems(2).Text)
