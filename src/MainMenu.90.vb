@@ -48,10 +48,10 @@ Partial Public Class MainMenu
                     If Me.axCZKEM13.PlayVoiceByIndex(idx) Then
                         With mycommand
                             .Connection = sqlcon
-                            ' This update has no COD_SOC filter, so the warning is cleared for
-                            ' this enroll_id in every company.
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            ' The warning is cleared for this enroll_id in the device's company only.
+                            .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
                             .Parameters.Clear()
+                            .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(12).SubItems(7).Text)
                             .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                             .ExecuteNonQuery()
                             .Parameters.Clear()
@@ -180,14 +180,13 @@ Partial Public Class MainMenu
         End If
 
         With lvLogs
-            If My.Settings.multi_cmp_mode = False Then
+            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 .Items.Add(ListDevicesConnection.Items(12).SubItems(7).Text)
             Else
                 .Items.Add(companyname)
             End If
             ' The fixed column indexes used below (2 enroll id, 3 name, 5 date, 6 time, 7 device,
-            ' 8 status) hold only when the platform 0 or 1 branch adds a column here. Platform 2
-            ' adds none.
+            ' 8 status) hold because each platform branch adds a column here.
             With .Items(lvLogs.Items.Count - 1).SubItems
                 If My.Settings.plat_form = 0 Then
                     .Add(matricule)
@@ -195,7 +194,7 @@ Partial Public Class MainMenu
                     ' This holds the same padded value used in the lookup at 126.
                     .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                 ElseIf My.Settings.plat_form = 2 Then
-
+                    .Add(matricule)
                 End If
 
                 .Add(sEnrollNumber.ToString)
