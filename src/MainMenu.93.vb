@@ -50,11 +50,12 @@ Partial Public Class MainMenu
                 If val = "Yes" Then
                     Dim ErrorSpeak As Integer = Convert.ToInt32("13")
                     ' The flag is cleared only when the voice actually plays, so a failed play
-                    ' leaves it set for the next punch. The clear matches on enroll_id alone.
+                    ' leaves it set for the next punch. The clear matches the company and enroll_id.
                     If axCZKEM14.PlayVoiceByIndex(ErrorSpeak) Then
                         ClassCon.mycommand.Connection = ClassCon.sqlcon
-                        ClassCon.mycommand.CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                        ClassCon.mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
                         ClassCon.mycommand.Parameters.Clear()
+                        ClassCon.mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(13).SubItems(7).Text)
                         ClassCon.mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                         ClassCon.mycommand.ExecuteNonQuery()
                         ClassCon.mycommand.Parameters.Clear()
@@ -166,7 +167,7 @@ Partial Public Class MainMenu
         End If
 
         With lvLogs
-            If My.Settings.multi_cmp_mode = False Then
+            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 .Items.Add(ListDevicesConnection.Items(13).SubItems(7).Text)
             Else
                 .Items.Add(pt_soc)
