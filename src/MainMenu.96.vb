@@ -68,7 +68,8 @@ Partial Public Class MainMenu
                         With ClassCon.mycommand
                             .Connection = ClassCon.sqlcon
                             .Parameters.Clear()
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
+                            .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(14).SubItems(7).Text)
                             .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                             .ExecuteNonQuery()
                             .Parameters.Clear()
@@ -198,7 +199,7 @@ Partial Public Class MainMenu
         ' date, 6 time, 7 device, 8 save status. The inserts below read their values back from
         ' these columns.
         With lvLogs
-            If My.Settings.multi_cmp_mode = False Then
+            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 .Items.Add(ListDevicesConnection.Items(14).SubItems(7).Text)
             Else
                 .Items.Add(COD_SOC)
