@@ -59,10 +59,10 @@ Partial Public Class MainMenu
                     If axCZKEM16.PlayVoiceByIndex(nRet) Then
                         With mycommand
                             .Connection = sqlcon
-                            ' This clears the flag for every row with this enroll_id, whatever its
-                            ' COD_SOC, while the lookup above filtered by company.
-                            .CommandText = "Update TblPersonnel set swarning='' where enroll_id=?"
+                            ' This clears the flag in the company the lookup above filtered by.
+                            .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
                             .Parameters.Clear()
+                            .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(15).SubItems(7).Text)
                             .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
                             .ExecuteNonQuery()
                             .Parameters.Clear()
@@ -176,23 +176,22 @@ Partial Public Class MainMenu
         End If
 
         With lvLogs
-            If Not My.Settings.multi_cmp_mode Then
+            If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then
                 ' In multi-company mode the company comes from the employee query rather than the
                 ' device list.
                 .Items.Add(ListDevicesConnection.Items(15).SubItems(7).Text)
             Else : .Items.Add(compname)
             End If
-            ' For forms 0 and 1 the row columns are 0 company, 1 matricule, 2 enroll number, 3
-            ' name, 4 department, 5 date, 6 time, 7 device, 8 save status. Form 2 adds no
-            ' matricule, so every later column sits one index lower. The insert below reads these
-            ' columns by index.
+            ' The row columns are 0 company, 1 matricule, 2 enroll number, 3 name, 4 department,
+            ' 5 date, 6 time, 7 device, 8 save status. The insert below reads these columns by
+            ' index.
             With .Items(.Items.Count - 1).SubItems
                 If My.Settings.plat_form = 0 Then
                     .Add(matpers)
                 ElseIf My.Settings.plat_form = 1 Then
                     .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
                 ElseIf My.Settings.plat_form = 2 Then
-
+                    .Add(matpers)
                 End If
 
                 .Add(sEnrollNumber.ToString())
