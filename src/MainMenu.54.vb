@@ -44,7 +44,15 @@ Partial Public Class MainMenu
         ' ends.
         axCZKEM1.EnableDevice(iMachineNumber, False)
         ' Loads every user record into the SDK buffer that SSR_GetAllUserInfo steps through below.
-        axCZKEM1.ReadAllUserID(iMachineNumber)
+        If axCZKEM1.ReadAllUserID(iMachineNumber) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM1.GetLastError(idwErrorCode)
+            axCZKEM1.EnableDevice(iMachineNumber, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
         Do While axCZKEM1.SSR_GetAllUserInfo(iMachineNumber, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled)
             ' Only users whose card number can be read are listed.
             If axCZKEM1.GetStrCardNumber(sCardnumber) = True Then
