@@ -138,7 +138,15 @@ Partial Public Class MainMenu
         axCZKEM2.EnableDevice(iMachineNumber2, False)
         ' Loads every user into the SDK buffer, and SSR_GetAllUserInfo then reads them one at a
         ' time until it returns False.
-        axCZKEM2.ReadAllUserID(iMachineNumber2)
+        If axCZKEM2.ReadAllUserID(iMachineNumber2) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM2.GetLastError(idwErrorCode)
+            axCZKEM2.EnableDevice(iMachineNumber2, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
 
 
         While (axCZKEM2.SSR_GetAllUserInfo(iMachineNumber2, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled))
