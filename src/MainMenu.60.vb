@@ -54,7 +54,15 @@ Partial Public Class MainMenu
 
         ' This loads the user list that the SSR_GetAllUserInfo loop below then walks one user at a
         ' time.
-        axCZKEM3.ReadAllUserID(iMachineNumber3)
+        If axCZKEM3.ReadAllUserID(iMachineNumber3) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM3.GetLastError(idwErrorCode)
+            axCZKEM3.EnableDevice(iMachineNumber3, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
 
         While axCZKEM3.SSR_GetAllUserInfo(iMachineNumber3, sdwEnrollNumber, name, password, iPrivilege, bEnabled)
 
