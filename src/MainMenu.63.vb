@@ -29,7 +29,15 @@ Partial Public Class MainMenu
         ' The clock stays disabled while its users are read and is re-enabled after the loop, so
         ' nobody can use it mid-read.
         axCZKEM4.EnableDevice(iMachineNumber4, False) 'disable the device
-        axCZKEM4.ReadAllUserID(iMachineNumber4)
+        If axCZKEM4.ReadAllUserID(iMachineNumber4) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM4.GetLastError(idwErrorCode)
+            axCZKEM4.EnableDevice(iMachineNumber4, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
         ' ReadAllUserID must run first to load the users; this call then returns False once the
         ' last user has been read.
         While axCZKEM4.SSR_GetAllUserInfo(iMachineNumber4, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled) 'get all the users' information from the memory 
