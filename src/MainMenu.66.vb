@@ -37,7 +37,15 @@ Partial Public Class MainMenu
         Me.Cursor = Cursors.WaitCursor
         axCZKEM5.EnableDevice(iMachineNumber5, False) 'disable the device before taking informations
         ' SSR_GetAllUserInfo reads from the buffer this call fills, so this call must come first.
-        axCZKEM5.ReadAllUserID(iMachineNumber5)     'read all the user information to the memory
+        If axCZKEM5.ReadAllUserID(iMachineNumber5) = False Then     'read all the user information to the memory
+            Dim idwErrorCode As Integer
+            axCZKEM5.GetLastError(idwErrorCode)
+            axCZKEM5.EnableDevice(iMachineNumber5, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
         While axCZKEM5.SSR_GetAllUserInfo(iMachineNumber5, idwEnrollNumber, sName, idwPassword, iPrivilege, bEnabled)
             'if read success
             If axCZKEM5.GetStrCardNumber(card) = True Then
