@@ -89,7 +89,15 @@ Partial Public Class MainMenu
         Me.Cursor = Cursors.WaitCursor
         ' The terminal stays disabled for the whole download and is enabled again at the end.
         axCZKEM6.EnableDevice(iMachineNumber6, 0)
-        axCZKEM6.ReadAllUserID(iMachineNumber6)
+        If axCZKEM6.ReadAllUserID(iMachineNumber6) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM6.GetLastError(idwErrorCode)
+            axCZKEM6.EnableDevice(iMachineNumber6, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
 
         ' ReadAllUserID loads the user list first; each call here returns the next user, and the
         ' loop ends when none is left.
