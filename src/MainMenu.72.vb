@@ -86,7 +86,15 @@ Partial Public Class MainMenu
         axCZKEM7.EnableDevice(iMachineNumber7, False) 'disable the device
         ' ReadAllUserID loads the user table into SDK memory. SSR_GetAllUserInfo then returns one
         ' user per call until it returns False.
-        axCZKEM7.ReadAllUserID(iMachineNumber7)
+        If axCZKEM7.ReadAllUserID(iMachineNumber7) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM7.GetLastError(idwErrorCode)
+            axCZKEM7.EnableDevice(iMachineNumber7, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
         While axCZKEM7.SSR_GetAllUserInfo(iMachineNumber7, dwEnrollNumber, strName, strPassword, Verify, IsDuressFP)
             ' A user is listed only when GetStrCardNumber succeeds for it. Otherwise the user is
             ' skipped.
