@@ -34,7 +34,15 @@ Partial Public Class MainMenu
         axCZKEM8.EnableDevice(iMachineNumber8, False)
         ' This loads the user list into the SDK so that SSR_GetAllUserInfo can return it one user
         ' at a time.
-        axCZKEM8.ReadAllUserID(iMachineNumber8)
+        If axCZKEM8.ReadAllUserID(iMachineNumber8) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM8.GetLastError(idwErrorCode)
+            axCZKEM8.EnableDevice(iMachineNumber8, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
         ' Each call returns the next user's enroll number, name, password, privilege and enabled
         ' flag. The loop stops when it returns False.
         While (axCZKEM8.SSR_GetAllUserInfo(iMachineNumber8, idwTmpData, idwTmpData2, idwTmpData5, iPrivilege, bEnabled))
