@@ -41,7 +41,15 @@ Partial Public Class MainMenu
         axCZKEM9.EnableDevice(iMachineNumber9, False) 'disable the device 
         ' Every later user and card call below reads from the buffer filled here, not from the
         ' terminal's live memory.
-        axCZKEM9.ReadAllUserID(iMachineNumber9) '(machinenumber as integer) as boolean :read all the user information from the memory into the program, after executing this function, any other related functions indicates reading data from the buffer, not the actual memory. The function returns False if failed,returns true if successful
+        If axCZKEM9.ReadAllUserID(iMachineNumber9) = False Then '(machinenumber as integer) as boolean :read all the user information from the memory into the program, after executing this function, any other related functions indicates reading data from the buffer, not the actual memory. The function returns False if failed,returns true if successful
+            Dim idwErrorCode As Integer
+            axCZKEM9.GetLastError(idwErrorCode)
+            axCZKEM9.EnableDevice(iMachineNumber9, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
         ' The loop ends when the buffer returns no more users, so an empty terminal leaves the
         ' list cleared and empty.
         While axCZKEM9.SSR_GetAllUserInfo(iMachineNumber9, sDwEnrollNumber, sName, sPassword, iPrivilege, bEnabled) = True 'get all the users' information from the memory
