@@ -50,7 +50,15 @@ Partial Public Class MainMenu
         ' The clock is disabled while its users are read, and enabled again once the loop
         ' ends.
         axCZKEM10.EnableDevice(iMachineNumber10, False)
-        axCZKEM10.ReadAllUserID(iMachineNumber10)
+        If axCZKEM10.ReadAllUserID(iMachineNumber10) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM10.GetLastError(idwErrorCode)
+            axCZKEM10.EnableDevice(iMachineNumber10, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
         While axCZKEM10.SSR_GetAllUserInfo(iMachineNumber10, dwEnrollNumber, dwName, dwPassword, iPrivilege, bEnabled)
             ' A user whose card number cannot be read is not listed at all.
             If axCZKEM10.GetStrCardNumber(CardNum) Then
