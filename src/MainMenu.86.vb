@@ -47,7 +47,15 @@ Partial Public Class MainMenu
         ' The terminal is disabled while users are read and re-enabled at the end. If an exception
         ' occurs in between, it stays disabled.
         axCZKEM11.EnableDevice(iMachineNumber11, False)
-        axCZKEM11.ReadAllUserID(iMachineNumber11)
+        If axCZKEM11.ReadAllUserID(iMachineNumber11) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM11.GetLastError(idwErrorCode)
+            axCZKEM11.EnableDevice(iMachineNumber11, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
 
         ' ReadAllUserID loads the user list first so this loop has data to read. The loop ends
         ' when SSR_GetAllUserInfo returns False.
