@@ -34,7 +34,15 @@ Partial Public Class MainMenu
         axCZKEM12.EnableDevice(iMachineNumber12, False) 'disabled the device 
         ' Loads every user into SDK memory; SSR_GetAllUserInfo then returns one user per call
         ' until it returns False.
-        axCZKEM12.ReadAllUserID(iMachineNumber12) 'read all the user information to the memory
+        If axCZKEM12.ReadAllUserID(iMachineNumber12) = False Then 'read all the user information to the memory
+            Dim idwErrorCode As Integer
+            axCZKEM12.GetLastError(idwErrorCode)
+            axCZKEM12.EnableDevice(iMachineNumber12, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
         While axCZKEM12.SSR_GetAllUserInfo(iMachineNumber12, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled) 'get all the users' information from the memory
             'get the card number from the memory
             If (axCZKEM12.GetStrCardNumber(strCardNumber)) Then   'get the card number from the memory
