@@ -180,7 +180,15 @@ line:
         axCZKEM13.EnableDevice(iMachineNumber13, False)
         ' Loads the user list into the SDK buffer. SSR_GetAllUserInfo then returns one user per
         ' call until it returns False.
-        axCZKEM13.ReadAllUserID(iMachineNumber13)
+        If axCZKEM13.ReadAllUserID(iMachineNumber13) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM13.GetLastError(idwErrorCode)
+            axCZKEM13.EnableDevice(iMachineNumber13, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
         While axCZKEM13.SSR_GetAllUserInfo(iMachineNumber13, dwEnrollNumber, sName, sPassword, iDepartment, bEnabled)
             ' Only users whose card number can be read are listed.
             If axCZKEM13.GetStrCardNumber(sCard_No) Then
