@@ -48,7 +48,15 @@ Partial Public Class MainMenu
         axCZKEM14.EnableDevice(iMachineNumber14, False)
         ' Loads all user IDs into the SDK buffer. SSR_GetAllUserInfo then walks that buffer one
         ' user per call.
-        axCZKEM14.ReadAllUserID(iMachineNumber14)
+        If axCZKEM14.ReadAllUserID(iMachineNumber14) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM14.GetLastError(idwErrorCode)
+            axCZKEM14.EnableDevice(iMachineNumber14, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
 
         ' The arguments are filled by reference for the current user. The loop ends when the call
         ' returns False.
