@@ -38,7 +38,15 @@ Partial Public Class MainMenu
         axCZKEM15.EnableDevice(iMachineNumber15, False)
         ' ReadAllUserID loads the user table into SDK memory; SSR_GetAllUserInfo then returns one
         ' user per call until it returns False.
-        axCZKEM15.ReadAllUserID(iMachineNumber15)
+        If axCZKEM15.ReadAllUserID(iMachineNumber15) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM15.GetLastError(idwErrorCode)
+            axCZKEM15.EnableDevice(iMachineNumber15, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
         'below is a loop,and get a user information everytime;
         While axCZKEM15.SSR_GetAllUserInfo(iMachineNumber15, sEnrollNumber, sName, sPassword, iPrivilege, bEnabled)
 
