@@ -38,7 +38,15 @@ Partial Public Class MainMenu
             FrmPersInfos.lvPersInfos.BeginUpdate()
             Cursor = Cursors.WaitCursor
             axCZKEM16.EnableDevice(iMachineNumber16, False)
-            axCZKEM16.ReadAllUserID(iMachineNumber16)
+            If axCZKEM16.ReadAllUserID(iMachineNumber16) = False Then
+                Dim idwErrorCode As Integer
+                axCZKEM16.GetLastError(idwErrorCode)
+                axCZKEM16.EnableDevice(iMachineNumber16, True)
+                FrmPersInfos.lvPersInfos.EndUpdate()
+                Cursor = Cursors.Default
+                MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+                Return
+            End If
 
             ' ReadAllUserID loads every user into SDK memory first; this call then returns one
             ' user per pass and returns False after the last one.
