@@ -56,7 +56,15 @@ Partial Public Class MainMenu
         axCZKEM17.EnableDevice(iMachineNumber17, False)
         ' Loads every user into the SDK's buffer; the SSR_GetAllUserInfo loop below reads from
         ' that buffer one user per call.
-        axCZKEM17.ReadAllUserID(iMachineNumber17)
+        If axCZKEM17.ReadAllUserID(iMachineNumber17) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM17.GetLastError(idwErrorCode)
+            axCZKEM17.EnableDevice(iMachineNumber17, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
 
         ' Each call fills the ByRef variables with the next user and returns False once every user
         ' has been read.
