@@ -42,7 +42,15 @@ Partial Public Class MainMenu
         ' The terminal stays disabled while users are read and is enabled again only after the
         ' loop.
         axCZKEM18.EnableDevice(iMachineNumber18, False)
-        axCZKEM18.ReadAllUserID(iMachineNumber18) 'read all the user information to the memory
+        If axCZKEM18.ReadAllUserID(iMachineNumber18) = False Then 'read all the user information to the memory
+            Dim idwErrorCode As Integer
+            axCZKEM18.GetLastError(idwErrorCode)
+            axCZKEM18.EnableDevice(iMachineNumber18, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
         While axCZKEM18.SSR_GetAllUserInfo(iMachineNumber18, enroll_id, sName, sPassword, idwTMPfunction, bEnabled)
             ' Only users whose card number is read successfully are listed; the others are
             ' skipped.
