@@ -206,9 +206,9 @@ Partial Public Class MainMenu
                     ' belong to the UI thread: they are changed there.
                     Invoke(New Action(Sub()
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            ' In multi-company mode, column 0 is the company found by the lookup
-                            ' and stays Nothing when no employee matched.
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            ' In multi-company mode (but for platform 1), column 0 is the company
+                            ' found by the lookup and stays Nothing when no employee matched.
                             .Items.Add(strIdCmp)
                         Else
                             .Items.Add(strCodoci)
