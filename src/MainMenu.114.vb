@@ -231,7 +231,7 @@ Partial Public Class MainMenu
 
                 Invoke(New Action(Sub()
                 With lvLogs
-                    If My.Settings.multi_cmp_mode = False Then
+                    If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                         If FrmImportFromMdb.CorrespondenceCheckBox.Checked = False Then
                             .Items.Add(If(NewCodSoc, strIdCmp)) ' platforms 0 and 1 look up no company: the terminal's is kept
                         Else
