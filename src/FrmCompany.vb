@@ -128,6 +128,7 @@ Public Class FrmCompany
                 ' Doubling single quotes keeps the text inside the quoted filter literal, e.g.
                 ' O'Neil becomes O''Neil.
                 Dim FindSearch As String = Regex.Replace(TxtSearch.Text, "'", "''")
+                FindSearch = Regex.Replace(FindSearch, "[\[\]*%]", "[$0]")
 
                 ' CmbSearchBy.Tag holds the column name set in CmbSearchBy_SelectedIndexChanged;
                 ' the filter uses the Tag, not the displayed text.
@@ -359,9 +360,10 @@ Public Class FrmCompany
     Private Sub Rafraichisement(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
 
         Dim R As New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
-        Dim Brush As New LinearGradientBrush(R, Color.White, Color.Red, LinearGradientMode.Vertical)
-        Brush.RotateTransform(a)
-        e.Graphics.DrawString("Société", New Font("Calibri", 38, FontStyle.Bold), Brush, 0, 0)
+        Using Brush As New LinearGradientBrush(R, Color.White, Color.Red, LinearGradientMode.Vertical), Police As New Font("Calibri", 38, FontStyle.Bold)
+            Brush.RotateTransform(a)
+            e.Graphics.DrawString("Société", Police, Brush, 0, 0)
+        End Using
 
         e.Graphics.RotateTransform(-90)
 

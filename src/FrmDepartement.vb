@@ -109,9 +109,10 @@ Public Class FrmDepartement
             If TxtSearch.Text <> Nothing Then 'Condition de recherche
 
                 ' Doubling each single quote keeps the text inside the quoted filter literal, e.g.
-                ' l'usine becomes l''usine. A % or * typed by the user still acts as a wildcard in
-                ' the LIKE pattern.
+                ' l'usine becomes l''usine. A %, * or bracket typed by the user is then put in
+                ' brackets, so it matches itself in the LIKE pattern.
                 Dim txt As String = System.Text.RegularExpressions.Regex.Replace(TxtSearch.Text, "'", "''")
+                txt = System.Text.RegularExpressions.Regex.Replace(txt, "[\[\]*%]", "[$0]")
 
                 ' Choosing a field is what sets CmbSearchBy.Tag, so this check keeps the column
                 ' name used below from being empty.
@@ -236,9 +237,9 @@ Public Class FrmDepartement
 
             ' The indexes follow the grid column order: 0 cod_soc, 1 Lib_Soc, 2 cod_dep, 3
             ' lib_dep. The company code goes into CmbCompany.Tag, which Action_Save reads back.
-            FrmSaveDepartement.CmbCompany.Tag = .SelectedCells(0).Value
-            FrmSaveDepartement.TxtCodeDepartement.Text = .SelectedCells(2).Value
-            FrmSaveDepartement.TxtDepartement.Text = .SelectedCells(3).Value
+            FrmSaveDepartement.CmbCompany.Tag = .CurrentRow.Cells(0).Value
+            FrmSaveDepartement.TxtCodeDepartement.Text = .CurrentRow.Cells(2).Value
+            FrmSaveDepartement.TxtDepartement.Text = .CurrentRow.Cells(3).Value
 
         End With
 
@@ -261,9 +262,10 @@ Public Class FrmDepartement
                 With mycommand
 
                     .Connection = sqlcon
-                    .CommandText = "Delete from TblDepartements where cod_dep=?"
+                    .CommandText = "Delete from TblDepartements where cod_dep=? and cod_soc=?"
                     .Parameters.Clear()
-                    .Parameters.AddWithValue("@cod_dep", CStr(V_DEPDataGridView.SelectedCells(2).Value & ""))
+                    .Parameters.AddWithValue("@cod_dep", CStr(V_DEPDataGridView.CurrentRow.Cells(2).Value & ""))
+                    .Parameters.AddWithValue("@cod_soc", CStr(V_DEPDataGridView.CurrentRow.Cells(0).Value & ""))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
 
@@ -344,7 +346,10 @@ Public Class FrmDepartement
         Dim brushA As New System.Drawing.Drawing2D.LinearGradientBrush(rectA, Color.White, Color.Red, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         brushA.RotateTransform(a)
 
-        e.Graphics.DrawString("Départements", New System.Drawing.Font("Calibri", 34, FontStyle.Bold), brushA, 0, 0)
+        Dim fontA As New System.Drawing.Font("Calibri", 34, FontStyle.Bold)
+        e.Graphics.DrawString("Départements", fontA, brushA, 0, 0)
+        fontA.Dispose()
+        brushA.Dispose()
         e.Graphics.RotateTransform(-90.0F)
     End Sub
 #End Region
@@ -453,12 +458,13 @@ Public Class FrmDepartement
                 With mycommand
 
                     .Connection = sqlcon
-                    .CommandText = "Update TblDepartements set lib_dep=? where cod_dep=?"
+                    .CommandText = "Update TblDepartements set lib_dep=? where cod_dep=? and cod_soc=?"
                     .Parameters.Clear()
                     ' ProperCase capitalises the first letter of each word and lowers the rest,
                     ' e.g. "service COMPTABLE" becomes "Service Comptable".
                     .Parameters.AddWithValue("@lib_dep", StrConv(str, VbStrConv.ProperCase) & "")
                     .Parameters.AddWithValue("@cod_dep", CStr(V_DEPDataGridView.Rows(i).Cells(2).Value))
+                    .Parameters.AddWithValue("@cod_soc", CStr(V_DEPDataGridView.Rows(i).Cells(0).Value & ""))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
 
@@ -498,12 +504,13 @@ Public Class FrmDepartement
                 With mycommand
 
                     .Connection = sqlcon
-                    .CommandText = "Update TblDepartements set lib_dep=? where cod_dep=?"
+                    .CommandText = "Update TblDepartements set lib_dep=? where cod_dep=? and cod_soc=?"
                     .Parameters.Clear()
                     ' ToUpper uses the current culture, e.g. "Ressources humaines" becomes
                     ' "RESSOURCES HUMAINES".
                     .Parameters.AddWithValue("@lib_dep", str.ToUpper)
                     .Parameters.AddWithValue("@cod_dep", CStr(V_DEPDataGridView.Rows(i).Cells(2).Value))
+                    .Parameters.AddWithValue("@cod_soc", CStr(V_DEPDataGridView.Rows(i).Cells(0).Value & ""))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
 

@@ -158,6 +158,7 @@ Public Class FrmFilterReportIndivPnt
 
         '---
         SQLread = mycommand.ExecuteReader
+        Try
         While SQLread.Read
             If ListViewPointages.Items.Count <> 0 Then
                 For Each lstv As ListViewItem In ListViewPointages.Items
@@ -172,13 +173,16 @@ Public Class FrmFilterReportIndivPnt
                 Next
             End If
         End While
-        SQLread.Close()
+        Finally
+            SQLread.Close()
+        End Try
         mycommand.Parameters.Clear()
 
         '*********************
         Dim StrEntree As String
         Dim StrSortie As String
         Dim StrPntBrut As String
+        Dim NbErr As Integer = 0
 
         For Each lstv As ListViewItem In ListViewPointages.Items
             ' If one day's insert fails, only that day is skipped and the rest continue.
@@ -244,10 +248,13 @@ Public Class FrmFilterReportIndivPnt
                     .ExecuteNonQuery()
                 End With
             Catch ex As Exception
-
+                NbErr += 1
             End Try
         Next
         mycommand.Parameters.Clear()
+        If NbErr > 0 Then
+            MsgBox("Certains jours n'ont pas pu être enregistrés (" & NbErr & "), le rapport est incomplet.", MsgBoxStyle.Exclamation, My.Application.Info.Title)
+        End If
         '*****************************************
     End Sub
     Private Sub CheckBox4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
@@ -261,17 +268,17 @@ Public Class FrmFilterReportIndivPnt
         Try
             ' The tags hold the company's start and end day of the month. A start day of 1 takes
             ' the whole previous month. Otherwise the period runs from the previous month into the
-            ' current one, e.g. 26 and 25 on 10 March give 26 Feb to 25 March. An impossible date
-            ' throws and leaves the pickers unchanged.
+            ' current one, e.g. 26 and 25 on 10 March give 26 Feb to 25 March. A day past the
+            ' month's end is taken as its last day.
             If DTP1.Tag <> "" AndAlso DTP2.Tag <> "" Then
                 Dim MoisPrec As Date = Today.Date.AddMonths(-1)
-                Dim Deb As Date = CDate(DTP1.Tag & "/" & MoisPrec.Month & "/" & MoisPrec.Year)
+                Dim Deb As Date = New Date(MoisPrec.Year, MoisPrec.Month, Math.Min(CInt(DTP1.Tag), Date.DaysInMonth(MoisPrec.Year, MoisPrec.Month)))
                 If DTP1.Tag = "1" Then
-                    Dim Fin As Date = CDate(DTP2.Tag & "/" & MoisPrec.Month & "/" & MoisPrec.Year)
+                    Dim Fin As Date = New Date(MoisPrec.Year, MoisPrec.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(MoisPrec.Year, MoisPrec.Month)))
                     DTP1.Value = Deb
                     DTP2.Value = Fin
                 Else
-                    Dim Fin As Date = CDate(DTP2.Tag & "/" & Today.Date.Month & "/" & Today.Date.Year)
+                    Dim Fin As Date = New Date(Today.Date.Year, Today.Date.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(Today.Date.Year, Today.Date.Month)))
                     DTP1.Value = Deb
                     DTP2.Value = Fin
                 End If

@@ -306,10 +306,10 @@ Public Class FrmFilterReportIndivPntShift
                 End While
                 ClassCon.SQLread.Close()
                 ' The day after 31 December is day 001 of the next year, while plain +1 would give
-                ' a code such as 2024367 that no day has. The test reads the short date text, so
-                ' it only matches where that format starts with day/month. BtnValider_Click limits
-                ' the period to 31 days, so a 31 December inside it belongs to the start year.
-                If item.SubItems(4).Text.ToString.StartsWith("31/12") Then
+                ' a code such as 2024367 that no day has. The test reads the row's month and day,
+                ' whatever the culture. BtnValider_Click limits the period to 31 days, so a 31
+                ' December inside it belongs to the start year.
+                If CDate(item.SubItems(4).Text).Month = 12 AndAlso CDate(item.SubItems(4).Text).Day = 31 Then
                     DtJour = (StartDate.Year + 1) & "001"
                 Else
                     DtJour = item.SubItems(19).Text + 1
@@ -413,12 +413,14 @@ Public Class FrmFilterReportIndivPntShift
                         End Try
                         ' Lateness is entry past ENT01 plus midday return past ENT02, with
                         ' TOL_RETARD minutes taken off each part separately. A part inside
-                        ' tolerance therefore goes negative and reduces the other: 5 and 30
-                        ' minutes late with tolerance 10 give -5 + 20 = 15 minutes.
+                        ' tolerance counts as the tolerance, so it adds nothing: 5 and 30
+                        ' minutes late with tolerance 10 give 0 + 20 = 20 minutes.
                         If tAEnt1 > TimeSpan.Parse(item.SubItems(25).Text) AndAlso tAHtrst2 > TimeSpan.Parse(item.SubItems(27).Text) Then
                             Dim tAR1, tAR2, tARTotal As TimeSpan
                             tAR1 = tAEnt1 - TimeSpan.Parse(item.SubItems(25).Text)
                             tAR2 = tAHtrst2 - TimeSpan.Parse(item.SubItems(27).Text)
+                            If tAR1 < TimeSpan.FromMinutes(item.SubItems(24).Text) Then tAR1 = TimeSpan.FromMinutes(item.SubItems(24).Text)
+                            If tAR2 < TimeSpan.FromMinutes(item.SubItems(24).Text) Then tAR2 = TimeSpan.FromMinutes(item.SubItems(24).Text)
                             tARTotal = tAR1.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text)) + tAR2.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text))
                             ' A negative TimeSpan prints with a leading minus. Negative or zero
                             ' lateness is stored as empty.
@@ -751,14 +753,14 @@ Public Class FrmFilterReportIndivPntShift
             End If
         End While
         ClassCon.SQLread.Close()
-        If EndDate.ToString.StartsWith("31/12/") = True Then
+        If EndDate.Month = 12 AndAlso EndDate.Day = 31 Then
             DtJour = (EndDate.Year + 1) & "001"
         Else
             DtJour = DateFinTrait + 1
         End If
         With ClassCon.mycommand
             .Connection = ClassCon.sqlcon
-            .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & req_calendar_time_null & " from V_POINTAGE where cod_soc=? and cod_jour between ? and ? and activ_prv='Oui' and mat_pers=? and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '06:59' order by heure asc"
+            .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure" & req_calendar_time_null & " from V_POINTAGE where cod_soc=? and cod_jour between ? and ? and activ_prv='Oui' and mat_pers=? and NIGHT_SHIFT='True' and Format(heure, 'hh:mm')  >= '00:00' and Format(heure, 'hh:mm')  <= '07:00' order by heure asc"
             .Parameters.Clear()
             AddParameter(CmbCompany.SelectedValue)
             AddParameter(DateDebutTrait)
@@ -848,6 +850,8 @@ Public Class FrmFilterReportIndivPntShift
                         Dim tAR1, tAR2, tARTotal As TimeSpan
                         tAR1 = tAEnt1 - TimeSpan.Parse(item.SubItems(11).Text)
                         tAR2 = tAHtrst2 - TimeSpan.Parse(item.SubItems(13).Text)
+                        If tAR1 < TimeSpan.FromMinutes(item.SubItems(15).Text) Then tAR1 = TimeSpan.FromMinutes(item.SubItems(15).Text)
+                        If tAR2 < TimeSpan.FromMinutes(item.SubItems(15).Text) Then tAR2 = TimeSpan.FromMinutes(item.SubItems(15).Text)
                         tARTotal = tAR1.Subtract(TimeSpan.FromMinutes(item.SubItems(15).Text)) + tAR2.Subtract(TimeSpan.FromMinutes(item.SubItems(15).Text))
                         If tARTotal.ToString.Contains("-") Or tARTotal.ToString = "00:00:00" Then
                             item.SubItems(10).Text = ""
@@ -991,15 +995,15 @@ Public Class FrmFilterReportIndivPntShift
             ' DTP1.Tag and DTP2.Tag are bound to the company's Deb_Pnt and Fin_Pnt day numbers. A
             ' start day of 1 keeps the whole period in last month. Any other start day runs from
             ' that day of last month to the end day of this month, so 26 and 25 give the 26th of
-            ' last month to the 25th of this one. The text is parsed as day/month/year; a day the
-            ' month lacks throws, and both pickers keep their values.
+            ' last month to the 25th of this one. A day the month lacks is taken as the month's
+            ' last day.
             If DTP1.Tag <> "" AndAlso DTP2.Tag <> "" Then
-                Dim StartDate As Date = DTP1.Tag & "/" & Today.Date.AddMonths(-1).Month & "/" & Today.Date.AddMonths(-1).Year
+                Dim StartDate As Date = New Date(Today.Date.AddMonths(-1).Year, Today.Date.AddMonths(-1).Month, Math.Min(CInt(DTP1.Tag), Date.DaysInMonth(Today.Date.AddMonths(-1).Year, Today.Date.AddMonths(-1).Month)))
                 Dim EndDate As Date
                 If DTP1.Tag = "1" Then
-                    EndDate = DTP2.Tag & "/" & Today.Date.AddMonths(-1).Month & "/" & Today.Date.AddMonths(-1).Year
+                    EndDate = New Date(Today.Date.AddMonths(-1).Year, Today.Date.AddMonths(-1).Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(Today.Date.AddMonths(-1).Year, Today.Date.AddMonths(-1).Month)))
                 Else
-                    EndDate = DTP2.Tag & "/" & Today.Date.Month & "/" & Today.Date.Year
+                    EndDate = New Date(Today.Date.Year, Today.Date.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(Today.Date.Year, Today.Date.Month)))
                 End If
                 DTP1.Value = StartDate
                 DTP2.Value = EndDate

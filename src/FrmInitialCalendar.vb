@@ -166,10 +166,9 @@ Public Class FrmInitialCalendar
 
             ' Not DefaultWorkingsHours
             If Not Item.SubItems(0).Text = Nothing Then
-                ' The date text is built day first (dd/MM/yyyy), so CDate parses it correctly only
-                ' under a day-first culture. January gives "01/01/" & year.
-                Dim Start As Date = CDate("01/" & (CmbMonth.SelectedIndex + 1).ToString("00") & "/" & TxtYear.Text)
-                Dim Last As Date = CDate("31/12/" & TxtYear.Text)
+                ' From the first day of the chosen month to 31 December of the year.
+                Dim Start As Date = New Date(CInt(TxtYear.Text), CmbMonth.SelectedIndex + 1, 1)
+                Dim Last As Date = New Date(CInt(TxtYear.Text), 12, 31)
                 While Start <= Last
 
                     With LVTemp
@@ -265,8 +264,8 @@ Public Class FrmInitialCalendar
 
                 ' Not DefaultWorkingsHours
                 If Not Item.SubItems(0).Text = Nothing Then
-                    Dim Start As Date = CDate("01/01/" & TxtYear.Text)
-                    Dim Last As Date = CDate("01/01/" & TxtYear.Text)
+                    Dim Start As Date = New Date(CInt(TxtYear.Text), 1, 1)
+                    Dim Last As Date = New Date(CInt(TxtYear.Text), 1, 1)
                     While Start <= Last
 
                         With LVTemp
@@ -392,9 +391,9 @@ Public Class FrmInitialCalendar
 
     Private Sub FrmInitialCalendar_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Closing is refused while either bar is strictly between 0 and 100. Before the run starts
-        ' (0) and after it ends (100), the form can close.
-        If (ProgressCalendar.Value > 0 And ProgressCalendar.Value < 100) Or (ProgressInsert.Value > 0 And ProgressInsert.Value < 100) Then
+        ' Closing is refused while the worker is running. Before the run starts and after it ends,
+        ' the form can close.
+        If BackgroundWorker1.IsBusy Then
             MainMenu.NotifyIcon1.ShowBalloonTip( _
                            100, _
                            "Attention", _

@@ -127,7 +127,9 @@ Public Class FrmPersInfos
                                              lvpers.SubItems(10).Text, _
                                              lvpers.SubItems(1).Text, _
                                              lvpers.SubItems(0).Text)
-                        .ExecuteNonQuery()
+                        If .ExecuteNonQuery() = 0 Then
+                            MsgBox(pname & " : " & ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+                        End If
                     End With
                 Finally
                     mycommand.Parameters.Clear()
@@ -379,8 +381,8 @@ Public Class FrmPersInfos
         TxtSearch.Enabled = True
         Me.LinkSearch.Enabled = True
         Me.CmdDownloadPersInfos.Enabled = True
-        Me.BtnEdit.Enabled = True
-        Me.BtnSave.Enabled = True
+        Me.BtnEdit.Enabled = Me.lvPersInfos.Items.Count <> 0
+        Me.BtnSave.Enabled = Me.lvPersInfos.Items.Count <> 0
     End Sub
     ''' <summary>
     ''' Any exception from SaveMemory is swallowed, so activation changes never surface an error.
@@ -401,10 +403,8 @@ Public Class FrmPersInfos
         lvCalendar.Items.Clear()
         For Each lvpers As ListViewItem In Me.lvPersInfos.Items
             If lvpers.SubItems(1).Text <> Nothing Then
-                ' The literal strings are parsed with the current culture, which must read the day
-                ' before the month for "31/12/" to parse.
-                Dim Date1 As Date = CDate("01/01/" & CDate(Today).Year)
-                Dim Date2 As Date = CDate("31/12/" & CDate(Today).Year)
+                Dim Date1 As Date = New Date(Today.Year, 1, 1)
+                Dim Date2 As Date = New Date(Today.Year, 12, 31)
                 Dim IndexDate As Date
                 Dim HollidayOff As String
                 Dim DayIndex As String

@@ -241,7 +241,7 @@ Public Class FrmPointagesBrut
             Else
                 SortT = "DESC"
             End If
-            V_PointBrutBindingSource.Sort = VarSort & " " & SortT
+            V_PointBrutBindingSource.Sort = VarSort.Replace(",", " " & SortT & ",") & " " & SortT
             ' Replaces the emptying filter set by the change handlers and keeps only this
             ' company's rows.
             V_PointBrutBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'"
@@ -359,9 +359,7 @@ Public Class FrmPointagesBrut
         If CheckBox1.Checked = True Then
             CmbDepartement.Enabled = False
             CheckBox2.Enabled = False
-            If CheckBox2.Checked = True Then
-                BtnService.Enabled = False
-            End If
+            BtnService.Enabled = False
         Else
             CmbDepartement.Enabled = True
             CheckBox2.Enabled = True

@@ -4,7 +4,16 @@ Public Class FrmReportPointagesBrutPritenoSingle
         Try
             ' Rebuilds every control and component, so the fields used below point to the new
             ' instances. Any exception here is ignored and loading carries on.
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
+            Dim oldComponents As System.ComponentModel.IContainer = Me.components
+            Dim oldDataSet As System.Data.DataSet = Me.EnrollPntDataSet
             Me.Controls.Clear()
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            If oldComponents IsNot Nothing Then oldComponents.Dispose()
+            If oldDataSet IsNot Nothing Then oldDataSet.Dispose()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized 'Ecran Total 
         Catch ex As Exception
@@ -87,11 +96,8 @@ Public Class FrmReportPointagesBrutPritenoSingle
                 End If
 
             ElseIf My.Forms.FrmPointagesBrutPriteno.CheckBox1.Checked = True AndAlso My.Forms.FrmPointagesBrutPriteno.CheckBox2.Checked = False Then
-                If My.Forms.FrmPointagesBrutPriteno.BtnService.Text <> Nothing Then
-                    reportComp = "Tous les départements," & My.Forms.FrmPointagesBrutPriteno.BtnService.Text
-                Else
-                    reportComp = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                reportComp = "Tous les départements"
             End If
             '-------------------------------------------------------------------------------------------------------------------------------------
         Else 'bulletin individuel

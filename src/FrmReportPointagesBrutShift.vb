@@ -11,7 +11,13 @@ Public Class FrmReportPointagesBrutShift
         Try
             ' Clearing controls and rerunning InitializeComponent gives each opening a new viewer
             ' and dataset, so WindowState is set after it.
+            Dim old_controls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(old_controls, 0)
             Me.Controls.Clear()     'SUPPRIMER TOUT OBJET CONTENANT DANS CE FORMULAIRE
+            For Each old_ctl As Control In old_controls
+                old_ctl.Dispose()
+            Next
+            If Me.components IsNot Nothing Then Me.components.Dispose()
             Call InitializeComponent()
             'POUR LA REINITIALISATION APRES LA FERMETURE
             'LA RE-INITIALISATION NE PERMET PAS D'AFFICHER LES VARIABLES D'ENVIRONNEMENT COMME: WindowState, Position, Top, ......
@@ -132,11 +138,8 @@ Public Class FrmReportPointagesBrutShift
                     str_comment = FrmPointagesBrutShift.CmbDepartement.Text
                 End If
             ElseIf FrmPointagesBrutShift.CheckBox1.Checked = True And FrmPointagesBrutShift.CheckBox2.Checked = False Then
-                If FrmPointagesBrutShift.BtnService.Text <> vbNullString Then
-                    str_comment = "Tous les départements," & FrmPointagesBrutShift.BtnService.Text
-                Else
-                    str_comment = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                str_comment = "Tous les départements"
             End If
         Else
             ' Example: value 102 with text "Name" gives "[102]-Name".

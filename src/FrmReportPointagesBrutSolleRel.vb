@@ -3,6 +3,8 @@ Public Class FrmReportPointagesBrutSolleRel
 
     Private Sub FrmReportPointagesBrutSolleRel_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Try
+            Me.ReportViewer1.Dispose()
+            components.Dispose()
             Me.Controls.Clear()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
@@ -89,11 +91,8 @@ Public Class FrmReportPointagesBrutSolleRel
                     Str_departement = FrmPointagesBrutSolleRel.CmbDepartement.Text
                 End If
             ElseIf FrmPointagesBrutSolleRel.CheckBox1.Checked = True AndAlso FrmPointagesBrutSolleRel.CheckBox2.Checked = False Then
-                If FrmPointagesBrutSolleRel.BtnService.Text <> Nothing Then
-                    Str_departement = "Tous les départements," & FrmPointagesBrutSolleRel.BtnService.Text
-                Else
-                    Str_departement = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                Str_departement = "Tous les départements"
             End If
 
 

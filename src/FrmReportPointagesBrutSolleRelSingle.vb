@@ -5,6 +5,8 @@ Public Class FrmReportPointagesBrutSolleRelSingle
         Try
             ' Rebuilds the viewer, dataset and adapters from scratch. Any exception here is
             ' swallowed, so loading goes on with whatever components exist.
+            Me.ReportViewer1.Dispose()
+            components.Dispose()
             Me.Controls.Clear()
             Me.InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
@@ -85,11 +87,8 @@ Public Class FrmReportPointagesBrutSolleRelSingle
                     str_sel_com = FrmPointagesBrutSolleRel.CmbDepartement.Text
                 End If
             ElseIf FrmPointagesBrutSolleRel.CheckBox1.Checked = True And FrmPointagesBrutSolleRel.CheckBox2.Checked = False Then
-                If Not FrmPointagesBrutSolleRel.BtnService.Text = Nothing Then
-                    str_sel_com = "Tous les départements," & FrmPointagesBrutSolleRel.BtnService.Text
-                Else
-                    str_sel_com = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                str_sel_com = "Tous les départements"
             End If
 
         Else : str_sel_com = "[" & FrmPointagesBrutSolleRel.CmbPersonnel.SelectedValue & "]-" & FrmPointagesBrutSolleRel.CmbPersonnel.Text

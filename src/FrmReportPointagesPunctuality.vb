@@ -6,6 +6,8 @@ Public Class FrmReportPointagesPunctuality
         Try
             ' This rebuilds every designer control, so the fills, filter and parameters below act
             ' on the new viewer and dataset instances.
+            Me.ReportViewer1.Dispose()
+            components.Dispose()
             Me.Controls.Clear()
             InitializeComponent()
             Me.WindowState = FormWindowState.Maximized
@@ -102,11 +104,8 @@ Public Class FrmReportPointagesPunctuality
                         End If
                     Else
                         If FrmPointagesPunctuality.CheckBox1.Checked = True And FrmPointagesPunctuality.CheckBox2.Checked = False Then
-                            If FrmPointagesPunctuality.BtnService.Text <> Nothing Then
-                                str_com = "Tous les départements" & "," & FrmPointagesPunctuality.BtnService.Text
-                            Else
-                                str_com = "Tous les départements"
-                            End If
+                            ' With every department the service is not a criterion (the rows ignore it).
+                            str_com = "Tous les départements"
                         End If
                     End If
                 End If

@@ -4,7 +4,13 @@ Public Class FrmReportPointagesPunctualityIndiv
 
     Private Sub FrmReportPointagesPunctualityIndiv_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            Dim oldControls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(oldControls, 0)
             Me.Controls.Clear()
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
+            If components IsNot Nothing Then components.Dispose()
             InitializeComponent()
             WindowState = FormWindowState.Maximized
         Catch ex As Exception
@@ -130,12 +136,8 @@ Public Class FrmReportPointagesPunctualityIndiv
                 End If
 
             ElseIf (FrmPointagesPunctuality.CheckBox1.Checked = True And FrmPointagesPunctuality.CheckBox2.Checked = False) Then
-                If (FrmPointagesPunctuality.BtnService.Text <> Nothing) Then
-
-                    title = "Tous les départements" + "," + FrmPointagesPunctuality.BtnService.Text
-                Else
-                    title = "Tous les départements"
-                End If
+                ' With every department the service is not a criterion (the rows ignore it).
+                title = "Tous les départements"
 
             End If
 

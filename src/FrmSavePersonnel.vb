@@ -111,6 +111,7 @@ Public Class FrmSavePersonnel
                     mycommand.Parameters.Clear()
                     Do While SQLread.Read
                         BtnService.Text = SQLread.Item(0).ToString
+                        BtnService.Tag = FrmPersInfos.lvPersInfos.Items(FrmPersInfos.lvPersInfos.SelectedIndices(0)).SubItems(8).Text
                     Loop
                     SQLread.Close()
                 End If
@@ -235,6 +236,7 @@ Public Class FrmSavePersonnel
             Me.PicMandatoryField8.Hide()
             ErrorProvider1.SetError(Me.CmbRepos, "Ajouter le jour de repos")
             CmbRepos.Focus()
+            Exit Sub
         End If
         If yy = String.Empty Then
             Me.PicMandatoryField9.Hide()
@@ -310,7 +312,7 @@ Public Class FrmSavePersonnel
     End Sub
     Private Sub CmbCompany_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbCompany.TextChanged
         If CmbCompany.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbCompany, "")
             Me.PicMandatoryField1.Show()
         End If
 
@@ -393,7 +395,7 @@ Public Class FrmSavePersonnel
     End Sub
     Private Sub TxtMatPers_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtMatPers.TextChanged
         If TxtMatPers.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtMatPers, "")
             Me.PicMandatoryField2.Show()
         End If
 
@@ -442,7 +444,7 @@ Public Class FrmSavePersonnel
         BtnService.Tag = Nothing
         BtnService.Text = Nothing
         If CmbDepartement.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbDepartement, "")
             Me.PicMandatoryField5.Show()
         End If
         If CmbDepartement.Text = Nothing Then
@@ -479,7 +481,7 @@ Public Class FrmSavePersonnel
         BtnService.Tag = Nothing
         BtnService.Text = Nothing
         If CmbDepartement.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbDepartement, "")
             Me.PicMandatoryField5.Show()
         End If
         If CmbDepartement.Text = Nothing Then
@@ -541,21 +543,21 @@ Public Class FrmSavePersonnel
     End Sub
     Private Sub TxtNomPers_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtNomPers.TextChanged
         If TxtNomPers.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(TxtNomPers, "")
             Me.PicMandatoryField3.Show()
         End If
 
     End Sub
     Private Sub CmbSex_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbSex.TextChanged
         If CmbSex.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbSex, "")
             Me.PicMandatoryField4.Show()
         End If
 
     End Sub
     Private Sub BtnService_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnService.TextChanged
         If BtnService.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(BtnService, "")
             Me.PicMandatoryField6.Show()
         End If
 
@@ -614,7 +616,7 @@ Public Class FrmSavePersonnel
     ''' </summary>
     Private Sub CmbShift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbShift.TextChanged
         If CmbShift.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbShift, "")
             Me.PicMandatoryField7.Show()
         End If
 
@@ -735,7 +737,7 @@ Public Class FrmSavePersonnel
     End Sub
     Private Sub CmbRepos_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbRepos.TextChanged
         If CmbRepos.Text <> Nothing Then
-            ErrorProvider1.Clear()
+            ErrorProvider1.SetError(CmbRepos, "")
             Me.PicMandatoryField8.Show()
         End If
 
@@ -766,9 +768,9 @@ Public Class FrmSavePersonnel
         LD.Items.Clear()
         Dim DA As DateTime
         Dim DD As DateTime
-        ' Both strings are read day first, then month, by CDate under the current culture.
-        DD = CDate("01/01/" & Today.Year)
-        DA = CDate("31/12/" & Today.Year)
+        ' The first and last days of the current year.
+        DD = New DateTime(Today.Year, 1, 1)
+        DA = New DateTime(Today.Year, 12, 31)
         Dim it As System.Windows.Forms.ListViewItem
         Dim codjour As Integer
         Dim motif As String

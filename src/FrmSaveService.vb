@@ -42,6 +42,7 @@ Public Class FrmSaveService
             mycommand.Parameters.Clear()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Services")
         End Try
 
         ' This must come after the list fill. CmbDepartement is a DropDownList, so setting Text
@@ -113,8 +114,8 @@ Public Class FrmSaveService
 
     Private Sub CmbCompany_TextChanged(sender As Object, e As System.EventArgs) Handles CmbCompany.TextChanged
         ' In VB a String compared with Nothing is compared with the empty string, so this test
-        ' means "not empty". Clear removes the errors of all controls, not just this one.
-        If CmbCompany.Text <> Nothing Then ErrorProvider1.Clear() : PicMandatoryField1.Show()
+        ' means "not empty". Only this control's error is removed; other flagged fields keep theirs.
+        If CmbCompany.Text <> Nothing Then ErrorProvider1.SetError(CmbCompany, "") : PicMandatoryField1.Show()
     End Sub
 
     Private Sub FrmSaveService_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
@@ -176,12 +177,12 @@ Public Class FrmSaveService
     End Sub
 
     Private Sub TxtCodeDepartement_TextChanged(sender As Object, e As System.EventArgs) Handles TxtCodeService.TextChanged
-        If TxtCodeService.Text <> Nothing Then ErrorProvider1.Clear() : PicMandatoryField2.Show()
+        If TxtCodeService.Text <> Nothing Then ErrorProvider1.SetError(TxtCodeService, "") : PicMandatoryField2.Show()
     End Sub
 
 
     Private Sub TxtDepartement_TextChanged(sender As Object, e As System.EventArgs) Handles TxtService.TextChanged
-        If TxtService.Text <> Nothing Then ErrorProvider1.Clear() : PicMandatoryField3.Show()
+        If TxtService.Text <> Nothing Then ErrorProvider1.SetError(TxtService, "") : PicMandatoryField3.Show()
     End Sub
 
     Private Sub TxtCodeDepartement_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtCodeService.KeyDown
@@ -221,15 +222,16 @@ Public Class FrmSaveService
     End Sub
 
     Private Sub CmbDepartement_TextChanged(sender As Object, e As System.EventArgs) Handles CmbDepartement.TextChanged
-        If CmbDepartement.Text <> Nothing Then ErrorProvider1.Clear() : PicMandatoryField4.Show()
+        If CmbDepartement.Text <> Nothing Then ErrorProvider1.SetError(CmbDepartement, "") : PicMandatoryField4.Show()
         Try
             With mycommand
                 .Connection = sqlcon
-                ' The lookup is by department name only, so Tag ends up with the code of the last
+                ' The lookup is by department name and company, so Tag ends up with the code of the last
                 ' row returned.
-                .CommandText = "select cod_dep from TblDepartements where lib_dep=?"
+                .CommandText = "select cod_dep from TblDepartements where lib_dep=? and cod_soc=?"
                 .Parameters.Clear()
                 .Parameters.AddWithValue("@lib_dep", "" & CmbDepartement.SelectedItem)
+                .Parameters.AddWithValue("@cod_soc", LblCodSoc.Text)
             End With
             SQLread = mycommand.ExecuteReader
             Do While SQLread.Read
@@ -253,9 +255,10 @@ Public Class FrmSaveService
         Try
             With mycommand
                 .Connection = sqlcon
-                .CommandText = "select cod_dep from TblDepartements where lib_dep=?"
+                .CommandText = "select cod_dep from TblDepartements where lib_dep=? and cod_soc=?"
                 .Parameters.Clear()
                 .Parameters.AddWithValue("@lib_dep", "" & CmbDepartement.SelectedItem)
+                .Parameters.AddWithValue("@cod_soc", LblCodSoc.Text)
             End With
 
             SQLread = mycommand.ExecuteReader
@@ -265,6 +268,8 @@ Public Class FrmSaveService
             SQLread.Close()
             mycommand.Parameters.Clear()
         Catch ex As Exception
+            Me.CmbDepartement.Tag = Nothing
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Services")
         End Try
     End Sub
 

@@ -125,6 +125,7 @@ Public Class FrmShift
                 ' Single quotes are doubled so the value stays inside the quoted filter literal.
                 ' For example, l'été becomes l''été.
                 Dim ValueToSearch As String = Regex.Replace(TxtSearch.Text, "'", "''")
+                ValueToSearch = Regex.Replace(ValueToSearch, "[\[\]*%]", "[$0]")
                 If CmbSearchBy.Text <> Nothing Then
                     If StartWithRadioButton.Checked Then
                         ' The Tag holds the DataTable column name set when a field is picked. For
@@ -257,9 +258,10 @@ Public Class FrmShift
     End Sub
     Private Sub Rafraichisement(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         Dim r As Rectangle = New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
-        Dim lgb As LinearGradientBrush = New LinearGradientBrush(r, Color.White, Color.Red, LinearGradientMode.Vertical)
-        lgb.RotateTransform(ClassCon.a)
-        e.Graphics.DrawString("Shifts de Travail", New Font("Calibri", 34, FontStyle.Bold), lgb, 0.0, 0.0)
+        Using lgb As LinearGradientBrush = New LinearGradientBrush(r, Color.White, Color.Red, LinearGradientMode.Vertical), fnt As Font = New Font("Calibri", 34, FontStyle.Bold)
+            lgb.RotateTransform(ClassCon.a)
+            e.Graphics.DrawString("Shifts de Travail", fnt, lgb, 0.0, 0.0)
+        End Using
         e.Graphics.RotateTransform(-90)
     End Sub
     Private Sub BindingNavigatorCountItem_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BindingNavigatorCountItem.TextChanged

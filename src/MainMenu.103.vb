@@ -67,6 +67,7 @@ Partial Public Class MainMenu
             ' The terminal stays disabled while its buffer is read and is re-enabled after both
             ' the success and the failure branches.
             axCZKEM17.EnableDevice(iMachineNumber17, False)
+            Try
             If sReadLogData Then
                 ' Each call returns the next record from the buffer filled by the read above and
                 ' returns False when none remain.
@@ -118,7 +119,7 @@ Partial Public Class MainMenu
                     ' save status. The highlighting and insert loops below address columns by
                     ' these positions.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(16).SubItems(7).Text)
                         Else
                             .Items.Add(sSqlSoc)
@@ -129,7 +130,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             ElseIf My.Settings.plat_form = 2 Then
-
+                                .Add("")
                             End If
                             .Add(sEnrollNumber.ToString) : .Add(sName) : .Add(sService)
                             .Add(iDay.ToString("00") & "/" & iMonth.ToString("00") & "/" & iYear.ToString) : .Add(iHour.ToString("00") & ":" & iMinute.ToString("00"))
@@ -170,9 +171,11 @@ Partial Public Class MainMenu
                         objItem.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
-                ' Every listed row is inserted and each insert has its own Try, so one failure
-                ' does not stop the rest. Column 8 turns green on success and salmon on failure.
+                ' Every listed row of this terminal is inserted and each insert has its own Try,
+                ' so one failure does not stop the rest. Column 8 turns green on success and
+                ' salmon on failure.
                 For Each lvlItem As ListViewItem In lvLogs.Items
+                    If Not lvlItem.SubItems(7).Text = ListDevicesConnection.Items(16).SubItems(2).Text Then Continue For
                     Try
                         If My.Settings.plat_form = 0 Then
                             ' cod_jour is the year followed by the day of year padded to three
@@ -211,8 +214,12 @@ Partial Public Class MainMenu
                     If GetMessageBox Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
                 End If
             End If
-            axCZKEM17.EnableDevice(iMachineNumber17, True)
-            Me.Cursor = Cursors.Default
+            Finally
+                If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+                If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+                axCZKEM17.EnableDevice(iMachineNumber17, True)
+                Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
     Private Sub LinkRecordCount17_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -153,6 +153,7 @@ Partial Public Class MainMenu
             ' The device is disabled while its records are read and is re-enabled after both the
             ' success and the failure paths.
             axCZKEM20.EnableDevice(iMachineNumber20, False)
+            Try
 
             ' sReadLogData is the result of ReadGeneralLogData or ReadTimeGLogData. When it is
             ' false, GetLastError distinguishes a real error (nonzero code) from an empty device
@@ -240,7 +241,7 @@ Partial Public Class MainMenu
                     End If
 
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             .Items.Add(ListDevicesConnection.Items(19).SubItems(7).Text)
                         Else
 
@@ -256,7 +257,7 @@ Partial Public Class MainMenu
                             ElseIf My.Settings.plat_form = 1 Then
                                 .Add(sPers1.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             ElseIf My.Settings.plat_form = 2 Then
-
+                                .Add("")
                             End If
 
                             .Add(sPers1.ToString)
@@ -320,9 +321,10 @@ Partial Public Class MainMenu
                 Next
             End If
 
-            ' Every row in the list is written, including rows from other devices that are still
-            ' shown, not only the rows just read.
+            ' Only the rows of this device are written; rows from other devices that are still
+            ' shown are skipped.
             For Each item As ListViewItem In lvLogs.Items
+                If item.SubItems(7).Text <> ListDevicesConnection.Items(19).SubItems(2).Text Then Continue For
 
                 Try
                     If My.Settings.plat_form = 0 Then
@@ -393,8 +395,10 @@ Partial Public Class MainMenu
             End If
         End If
 
+            Finally
             axCZKEM20.EnableDevice(iMachineNumber20, True)
             Me.Cursor = Cursors.Default
+            End Try
         End If
 
     End Sub

@@ -231,7 +231,7 @@ Partial Public Class MainMenu
 
                 Invoke(New Action(Sub()
                 With lvLogs
-                    If My.Settings.multi_cmp_mode = False Then
+                    If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                         If FrmImportFromMdb.CorrespondenceCheckBox.Checked = False Then
                             .Items.Add(If(NewCodSoc, strIdCmp)) ' platforms 0 and 1 look up no company: the terminal's is kept
                         Else
@@ -451,12 +451,16 @@ Partial Public Class MainMenu
         ' This handler runs on the UI thread after DoWork ends, including when DoWork ended on an
         ' exception.
         ToolStrip2.Enabled = True : PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
 
         If My.Settings.back_report = "back_report" Then
             ' Log writes append, so a file left from an earlier run also exists. In that case it
             ' opens even when this run had no failure.
-            If File.Exists(myExportFile) Then Process.Start(myExportFile, CInt(3))
+            If File.Exists(myExportFile) Then Process.Start(myExportFile)
         End If
 
         Try

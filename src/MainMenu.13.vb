@@ -18,13 +18,17 @@ Partial Public Class MainMenu
     Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker3.RunWorkerCompleted
         Me.ToolStrip2.Enabled = True
         Me.PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Call Auto_Log_Data()
 
         ' The report opens only when this setting holds exactly "back_report".
         If My.Settings.back_report = "back_report" Then
             ' Skips opening when no export file exists.
             If System.IO.File.Exists(myExportFile) Then
-                System.Diagnostics.Process.Start(myExportFile, 3)
+                System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(myExportFile) With {.UseShellExecute = True, .WindowStyle = System.Diagnostics.ProcessWindowStyle.Maximized})
             End If
         End If
     End Sub

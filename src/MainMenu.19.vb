@@ -24,6 +24,10 @@ Partial Public Class MainMenu
         ' re-enabled and the loading panel hidden every time.
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
 
         Call Auto_Log_Data()
 
@@ -32,7 +36,7 @@ Partial Public Class MainMenu
             ' File.Exists returns False for a missing file or an empty path, so nothing is opened
             ' then.
             If File.Exists(myExportFile) Then
-                System.Diagnostics.Process.Start(myExportFile, 3)
+                System.Diagnostics.Process.Start(myExportFile)
             End If
 
         End If

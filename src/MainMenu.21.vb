@@ -21,12 +21,16 @@ Partial Public Class MainMenu
     Private Sub BackgroundWorker7_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker7.RunWorkerCompleted
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
         ' The report opens only when the setting equals exactly "back_report".
         If My.Settings.back_report = "back_report" Then
             ' Skips opening when no export file exists.
             If File.Exists(ClassCon.myExportFile) Then
-                Process.Start(ClassCon.myExportFile, 3)
+                Process.Start(New ProcessStartInfo(ClassCon.myExportFile) With {.UseShellExecute = True, .WindowStyle = ProcessWindowStyle.Maximized})
             End If
         End If
     End Sub

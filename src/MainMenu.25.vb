@@ -13,11 +13,17 @@ Partial Public Class MainMenu
     Private Sub BackgroundWorker9_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker9.RunWorkerCompleted
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
         If My.Settings.back_report = "back_report" Then
             ' Checked first because Process.Start throws when the file is missing.
             If System.IO.File.Exists(ClassCon.myExportFile) Then
-                Process.Start(ClassCon.myExportFile, 3)
+                Dim psi As New ProcessStartInfo(ClassCon.myExportFile)
+                psi.WindowStyle = ProcessWindowStyle.Maximized
+                Process.Start(psi)
             End If
         End If
     End Sub

@@ -12,11 +12,16 @@ Partial Public Class MainMenu
         ToolStrip2.Enabled = True
 
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        If e.Cancelled Then Exit Sub
         Auto_Log_Data()
         If My.Settings.back_report = "back_report" Then
             ' Process.Start throws on a missing file, so open only an existing export.
             If File.Exists(ClassCon.myExportFile) Then
-                Process.Start(ClassCon.myExportFile, 3)
+                Process.Start(ClassCon.myExportFile)
             End If
 
         End If

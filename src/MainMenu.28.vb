@@ -87,6 +87,7 @@ Partial Public Class MainMenu
             ' The clock is disabled during the download and re-enabled after both the read branch
             ' and the no-data branch.
             axCZKEM11.EnableDevice(iMachineNumber11, False)
+            Try
             If sReadLogData Then
 
                 ' Each call returns the next stored record, and False after the last one. The
@@ -239,11 +240,12 @@ Partial Public Class MainMenu
                             .Connection = ClassCon.sqlORA
 
                             .Parameters.Clear()
-                            ' Here the card number is compared as a number. Decimal.Parse with the
-                            ' invariant culture accepts only a numeric enroll number and throws
-                            ' FormatException otherwise, outside any handler in this loop.
+                            ' Here the card number is compared as a number, read with the
+                            ' invariant culture. An enroll number that is not numeric is sent as
+                            ' NULL and matches no card.
+                            Dim dcmCarte As Decimal
                             .CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE " & _
-                            "Where N_CARTE=" & OraParam("p1", Decimal.Parse(sdwEnrollNumber, System.Globalization.CultureInfo.InvariantCulture))
+                            "Where N_CARTE=" & OraParam("p1", If(Decimal.TryParse(sdwEnrollNumber, System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture, dcmCarte), CObj(dcmCarte), Nothing))
 
                         End With
 
@@ -331,6 +333,8 @@ Partial Public Class MainMenu
                             .Add("")
 
                         End With
+
+                        .Items.Item(.Items.Count - 1).Tag = mouchard
 
                         ' Icon 0 is male, 1 is female and 2 is anything else, including a record
                         ' with no matching person.
@@ -483,7 +487,7 @@ Partial Public Class MainMenu
                              OraParam("p7", fItem.SubItems(5).Text.ToString.Substring(8, 2)) & "," & _
                              OraParam("p8", fItem.SubItems(2).Text) & "," & _
                              OraParam("p9", fItem.SubItems(7).Text) & ",''," & _
-                             OraParam("p10", fItem.SubItems(8).Text) & "," & _
+                             OraParam("p10", fItem.Tag) & "," & _
                              "'I','','M')"
                                 End With
 
@@ -528,7 +532,11 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
 
-            axCZKEM11.EnableDevice(iMachineNumber11, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM11.EnableDevice(iMachineNumber11, True)
+            End Try
 
         Else
             Dim Itema As System.Windows.Forms.ListViewItem
@@ -541,6 +549,7 @@ Partial Public Class MainMenu
                 Next
             End If
             axCZKEM11.EnableDevice(iMachineNumber11, False)
+            Try
             If sReadLogData Then
                 ' The older call returns the enroll number as an Integer and no seconds, so times
                 ' are kept to the minute.
@@ -742,6 +751,8 @@ Partial Public Class MainMenu
 
                         End With
 
+                        lvLogs.Items.Item(lvLogs.Items.Count - 1).Tag = mouchard
+
                         If sexe = "Homme" Or sexe = "M" Then
                             lvLogs.Items.Item(lvLogs.Items.Count - 1).ImageIndex = 0
                         ElseIf sexe = "Femme" Or sexe = "F" Then
@@ -862,7 +873,7 @@ Partial Public Class MainMenu
                              OraParam("p7", fItem.SubItems(5).Text.ToString.Substring(8, 2)) & "," & _
                              OraParam("p8", fItem.SubItems(2).Text) & "," & _
                              OraParam("p9", fItem.SubItems(7).Text) & ",''," & _
-                             OraParam("p10", fItem.SubItems(8).Text) & "," & _
+                             OraParam("p10", fItem.Tag) & "," & _
                              "'I','','M')"
                                 End With
 
@@ -902,7 +913,11 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
-            axCZKEM11.EnableDevice(iMachineNumber11, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM11.EnableDevice(iMachineNumber11, True)
+            End Try
         End If
     End Sub
 

@@ -20,13 +20,17 @@ Partial Public Class MainMenu
     Private Sub BackgroundWorker14_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker14.RunWorkerCompleted
         ToolStrip2.Enabled = True
         PnlLoading.Hide()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         Auto_Log_Data()
 
         ' The report opens only when the setting holds exactly "back_report".
         If My.Settings.back_report = "back_report" Then
             ' If no export file was written, nothing is opened.
             If File.Exists(myExportFile) Then
-                Process.Start(myExportFile, 3)
+                Process.Start(myExportFile)
             End If
         End If
 

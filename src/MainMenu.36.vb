@@ -45,6 +45,7 @@ Partial Public Class MainMenu
             ' The terminal is disabled while its log is read and enabled again after either
             ' outcome of the read.
             axCZKEM15.EnableDevice(iMachineNumber15, False)
+            Try
             If sReadLogData = True Then
                 ' Each true return fills the out arguments with the next record. False ends the
                 ' loop, whether the records ran out or the read failed.
@@ -240,6 +241,7 @@ Partial Public Class MainMenu
                             .Add(iHour.ToString("00") & ":" & iMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(14).SubItems(2).Text) 'IP
                             .Add("")
+                            lvLogs.Items(lvLogs.Items.Count - 1).Tag = N_Carte
                             ' Image index 0 is for men, 1 for women, and 2 for any other value,
                             ' including an unmatched badge.
                             If SexePers = "Homme" Or SexePers = "M" Then
@@ -377,7 +379,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("YEARS", ECHODATA.SubItems(5).Text.ToString.Substring(8, 2))
                                     .Parameters.AddWithValue("N_CARTE", ECHODATA.SubItems(2).Text)
                                     .Parameters.AddWithValue("NUM_POINTEUSE", ECHODATA.SubItems(7).Text)
-                                    .Parameters.AddWithValue("COD_REG", ECHODATA.SubItems(8).Text)
+                                    .Parameters.AddWithValue("COD_REG", If(CStr(ECHODATA.Tag), ""))
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -420,7 +422,11 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
             ' The terminal is enabled again whether the read returned records or not.
-            axCZKEM15.EnableDevice(iMachineNumber15, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM15.EnableDevice(iMachineNumber15, True)
+            End Try
         Else
             ' The enroll number is an Integer in this branch, so ToString and padding produce the
             ' text used for lookups and display.
@@ -437,6 +443,7 @@ Partial Public Class MainMenu
                 Next
             End If
             axCZKEM15.EnableDevice(iMachineNumber15, False)
+            Try
             If sReadLogData = True Then
                 ' The older call also returns machine numbers but no seconds or work code, and the
                 ' date parts land in nmonth, nday, nhour and nmin.
@@ -594,6 +601,7 @@ Partial Public Class MainMenu
                             .Add(nhour.ToString("00") & ":" & nmin.ToString("00"))
                             .Add(ListDevicesConnection.Items(14).SubItems(2).Text) 'IP
                             .Add("")
+                            lvLogs.Items(lvLogs.Items.Count - 1).Tag = N_Carte
                             If SexePers = "Homme" Or SexePers = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
                             ElseIf SexePers = "Femme" Or SexePers = "F" Then
@@ -697,7 +705,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("YEARS", ECHODATA.SubItems(5).Text.ToString.Substring(8, 2))
                                     .Parameters.AddWithValue("N_CARTE", ECHODATA.SubItems(2).Text)
                                     .Parameters.AddWithValue("NUM_POINTEUSE", ECHODATA.SubItems(7).Text)
-                                    .Parameters.AddWithValue("COD_REG", ECHODATA.SubItems(8).Text)
+                                    .Parameters.AddWithValue("COD_REG", If(CStr(ECHODATA.Tag), ""))
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -728,7 +736,11 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
-            axCZKEM15.EnableDevice(iMachineNumber15, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM15.EnableDevice(iMachineNumber15, True)
+            End Try
         End If
 
     End Sub

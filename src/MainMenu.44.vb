@@ -41,6 +41,7 @@ Partial Public Class MainMenu
                 Next
             End If
             axCZKEM19.EnableDevice(iMachineNumber19, False)
+            Try
             If sReadLogData Then
                 While axCZKEM19.SSR_GetGeneralLogData(iMachineNumber19, sEnrollNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute, dwWorkCode, iGLCount)
 
@@ -167,7 +168,7 @@ Partial Public Class MainMenu
                             .Add(dwDay.ToString("00") & "/" & dwMonth.ToString("00") & "/" & dwYear.ToString)
                             .Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(18).SubItems(2).Text)
-                            .Add("")
+                            .Add(If(COD_REG, ""))
                             If COD_SEXE = "Homme" Or COD_SEXE = "M" Then lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0 Else If COD_SEXE = "Femme" Or COD_SEXE = "F" Then lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1 Else lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2
                         End With
                     End With
@@ -216,15 +217,15 @@ Partial Public Class MainMenu
                                 Dim dts As Date = lit.SubItems.Item(5).Text
                                 Dim jr As Integer = dts.Year & dts.DayOfYear.ToString.PadLeft(3, "0")
                                 mycommand.Connection = sqlcon
-                                mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & lit.SubItems.Item(0).Text & "','" & lit.SubItems.Item(2).Text & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & lit.SubItems.Item(7).Text & "','" & jr & "','A')"
+                                mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & Replace(lit.SubItems.Item(0).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(2).Text, "'", "''") & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & Replace(lit.SubItems.Item(7).Text, "'", "''") & "','" & jr & "','A')"
                                 mycommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 1 Then
                                 ORAcommand.Connection = sqlORA
-                                ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values('" & lit.SubItems.Item(0).Text & "','" & lit.SubItems.Item(2).Text & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & lit.SubItems.Item(7).Text & "','0','0')"
+                                ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values('" & Replace(lit.SubItems.Item(0).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(2).Text, "'", "''") & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & Replace(lit.SubItems.Item(7).Text, "'", "''") & "','0','0')"
                                 ORAcommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 2 Then
                                 ORAcommand.Connection = sqlORA
-                                ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values('" & lit.SubItems.Item(0).Text & "','" & lit.SubItems.Item(1).Text & "','" & lit.SubItems.Item(6).Text.ToString.Substring(0, 2) & "','" & lit.SubItems.Item(6).Text.ToString.Substring(3, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(0, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(3, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(8, 2) & "','" & lit.SubItems.Item(2).Text & "','" & lit.SubItems.Item(7).Text & "','','" & lit.SubItems.Item(8).Text & "','I','','M')"
+                                ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values('" & Replace(lit.SubItems.Item(0).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(1).Text, "'", "''") & "','" & lit.SubItems.Item(6).Text.ToString.Substring(0, 2) & "','" & lit.SubItems.Item(6).Text.ToString.Substring(3, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(0, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(3, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(8, 2) & "','" & Replace(lit.SubItems.Item(2).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(7).Text, "'", "''") & "','','" & Replace(lit.SubItems.Item(8).Text, "'", "''") & "','I','','M')"
                                 ORAcommand.ExecuteNonQuery()
                             End If
                             lit.SubItems.Item(8).BackColor = Color.DarkSeaGreen
@@ -252,7 +253,11 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
-            axCZKEM19.EnableDevice(iMachineNumber19, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM19.EnableDevice(iMachineNumber19, True)
+            End Try
         Else
             Dim TMachineNumber, dwEnrollNumber, dwEMachineNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute As Integer
 
@@ -267,6 +272,7 @@ Partial Public Class MainMenu
             End If
 
             axCZKEM19.EnableDevice(iMachineNumber19, False)
+            Try
             If sReadLogData Then
                 While axCZKEM19.GetGeneralLogData(iMachineNumber19, TMachineNumber, dwEnrollNumber, dwEMachineNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute)
                     Dim P_NOM As String = Nothing, P_PRN As String = Nothing, COD_SEXE As String = Nothing
@@ -390,7 +396,7 @@ Partial Public Class MainMenu
                             .Add(dwDay.ToString("00") & "/" & dwMonth.ToString("00") & "/" & dwYear.ToString)
                             .Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(18).SubItems(2).Text)
-                            .Add("")
+                            .Add(If(COD_REG, ""))
                             If COD_SEXE = "Homme" Or COD_SEXE = "M" Then lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0 Else If COD_SEXE = "Femme" Or COD_SEXE = "F" Then lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1 Else lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2
                         End With
                     End With
@@ -439,15 +445,15 @@ Partial Public Class MainMenu
                                 Dim dts As Date = lit.SubItems.Item(5).Text
                                 Dim jr As Integer = dts.Year & dts.DayOfYear.ToString.PadLeft(3, "0")
                                 mycommand.Connection = sqlcon
-                                mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & lit.SubItems.Item(0).Text & "','" & lit.SubItems.Item(2).Text & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & lit.SubItems.Item(7).Text & "','" & jr & "','A')"
+                                mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & Replace(lit.SubItems.Item(0).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(2).Text, "'", "''") & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & Replace(lit.SubItems.Item(7).Text, "'", "''") & "','" & jr & "','A')"
                                 mycommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 1 Then
                                 ORAcommand.Connection = sqlORA
-                                ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values('" & lit.SubItems.Item(0).Text & "','" & lit.SubItems.Item(2).Text & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & lit.SubItems.Item(7).Text & "','0','0')"
+                                ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values('" & Replace(lit.SubItems.Item(0).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(2).Text, "'", "''") & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & Replace(lit.SubItems.Item(7).Text, "'", "''") & "','0','0')"
                                 ORAcommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 2 Then
                                 ORAcommand.Connection = sqlORA
-                                ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values('" & lit.SubItems.Item(0).Text & "','" & lit.SubItems.Item(1).Text & "','" & lit.SubItems.Item(6).Text.ToString.Substring(0, 2) & "','" & lit.SubItems.Item(6).Text.ToString.Substring(3, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(0, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(3, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(8, 2) & "','" & lit.SubItems.Item(2).Text & "','" & lit.SubItems.Item(7).Text & "','','" & lit.SubItems.Item(8).Text & "','I','','M')"
+                                ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values('" & Replace(lit.SubItems.Item(0).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(1).Text, "'", "''") & "','" & lit.SubItems.Item(6).Text.ToString.Substring(0, 2) & "','" & lit.SubItems.Item(6).Text.ToString.Substring(3, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(0, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(3, 2) & "','" & lit.SubItems.Item(5).Text.ToString.Substring(8, 2) & "','" & Replace(lit.SubItems.Item(2).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(7).Text, "'", "''") & "','','" & Replace(lit.SubItems.Item(8).Text, "'", "''") & "','I','','M')"
                                 ORAcommand.ExecuteNonQuery()
                             End If
 
@@ -476,7 +482,11 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True
                 PnlLoading.Hide()
             End If
-            axCZKEM19.EnableDevice(iMachineNumber19, True)
+            Finally
+                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                axCZKEM19.EnableDevice(iMachineNumber19, True)
+            End Try
         End If
     End Sub
 

@@ -302,6 +302,30 @@ Public Class HrPlatformTests
         Assert.That(shown, [Is].EqualTo({" 08:05 17:40", " 07:58"}))
     End Sub
 
+    <Test>
+    Public Sub PritenoIndividualSheetTellsNamesakesApartAndOpensWithNoStaff()
+        OpenHrDatabase(1, Platform1Rows &
+            "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PRN_PERS,SEX_PERS,COD_NAT,ACTIVE,COD_AFF,RETR_TYPE,COD_SF,CHEF_FAM,COD_PAY,COD_DEP,COD_SRV,COD_FONC,COD_QUAL,TAUX_CONGE,COD_STATUT,COD_GRILLE,COD_GRAD,COD_ECH,REGIME)" &
+            " VALUES('S1','000099','BEN ALI','Sami','M','N','O','A','R','C','N','TN','D1','SV1','F','Q',1,'S','G','G',1,'M');")
+        Forms.MainMenu.LblCompany.Tag = "S1"
+        Dim filter = Forms.FrmFilterReportIndivPntPriteno
+        filter.Show()
+        Dim tags As New List(Of String)
+        For i = 0 To 1
+            filter.CmbPersonnel.SelectedIndex = i
+            tags.Add(CStr(filter.CmbPersonnel.Tag))
+        Next
+        Assert.That(tags, [Is].EquivalentTo({"000012", "000099"}), "each of two namesakes is searched with his own matricule")
+        filter.Close()
+        Forms.MainMenu.LblCompany.Tag = "S2"
+        Dim failure As Exception = Nothing
+        Dim onFailure As Threading.ThreadExceptionEventHandler = Sub(sender, e) failure = e.Exception
+        AddHandler System.Windows.Forms.Application.ThreadException, onFailure
+        Forms.FrmFilterReportIndivPntPriteno.Show()
+        RemoveHandler System.Windows.Forms.Application.ThreadException, onFailure
+        Assert.That(failure, [Is].Null, "a company with no active staff")
+    End Sub
+
     ''' <summary>Platform 2's detailed report opened for company C2 (the first of two, multi-company mode) on February 2024's clock-ins, its department as shown.</summary>
     Private Shared Function OpenCedarReport() As FrmPointagesBrutSolleRel
         Execute("Update TblSociete set cod_soc=?,Lib_Soc=?", "C2", "Cèdre")
@@ -443,6 +467,45 @@ Public Class HrPlatformTests
         End Try
     End Sub
 
+    ''' <summary>Each of the 20 download slots, for both kinds of terminal, writes the punch with the staff member's COD_REG.</summary>
+    <Test>
+    Public Sub TerminalDownloadsOnCedarKeepTheRegimeOfEachPunch()
+        OpenHrDatabase(2, Platform2Rows)
+        MySettings.Default.loading_enroll_read = Nothing
+        MySettings.Default.str_ctr_ping = "str_ctr_ping"
+        Dim terminals = Path.Combine(Folder, "terminals")
+        Directory.CreateDirectory(terminals)
+        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", terminals)
+        Try
+            Dim menu = Forms.MainMenu
+            menu.Show()
+            For Each type In {"TFT", "BW"}
+                Execute("delete from TblDevices")
+                For slot = 1 To 20
+                    Execute("Insert into TblDevices(ID_DEV,LIB_DEV,TYPE_DEV,IP_DEV,PORT_DEV,COLOR_DEV,AUTO_CNX,AUTO_LOGDATA,COD_SOC) values(?,?,?,?,?,?,?,?,?)",
+                            slot, "P" & slot, type, "127.0.0." & slot, "4370", "255128000", "False", "False", "C2")
+                    File.WriteAllLines(Path.Combine(terminals, "127.0.0." & slot & ".txt"), {"SerialNumber=T" & slot, "LOG|34|1|0|2024-02-05 " & If(type = "TFT", "08:", "09:") & slot.ToString("00") & ":00|0"})
+                Next
+                menu.Load_Devices()
+                For slot = 1 To 20
+                    menu.ListDevicesConnection.SelectedItems.Clear()
+                    menu.ListDevicesConnection.Items(slot - 1).Selected = True
+                    GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(menu.CMS, {New ComponentModel.CancelEventArgs()})
+                    menu.SplitCMSConnect.PerformClick()
+                    menu.CMSGeneralLogData.PerformClick()
+                    Dim worker = CType(GetType(MainMenu).GetProperty("BackgroundWorker" & slot, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(menu), ComponentModel.BackgroundWorker)
+                    Assert.That(WaitFor(Function() Not worker.IsBusy AndAlso menu.ToolStrip2.Enabled), type & " slot " & slot & " downloaded")
+                    menu.SplitCMSConnect.PerformClick()
+                Next
+            Next
+            Assert.That(HrQuery("select H_POINT||':'||MIN_POINT from POINTER_IND where COD_SOC='C2' and MAT_PERS='000034' order by 1"),
+                        [Is].EqualTo({"08", "09"}.SelectMany(Function(h) Enumerable.Range(1, 20).Select(Function(m) h & ":" & m.ToString("00")))))
+            Assert.That(HrQuery("select H_POINT||':'||MIN_POINT from POINTER_IND where COD_REG is null or COD_REG<>'R1' order by 1"), [Is].Empty)
+        Finally
+            Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Nothing)
+        End Try
+    End Sub
+
     <Test>
     Public Sub LivePunchOnCedarIsWrittenToPointerInd()
         OpenHrDatabase(2, Platform2Rows)
@@ -454,6 +517,35 @@ Public Class HrPlatformTests
             Assert.That(menu.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("HAMDI Lina"))
             Assert.That(HrQuery("select MAT_PERS||' '||H_POINT||':'||MIN_POINT||' '||DAYS||'/'||MONTHS||'/'||YEARS||' '||COD_REG from POINTER_IND where COD_SOC='C2'"),
                         [Is].EqualTo({"000034 08:05 05/02/24 R1"}))
+            menu.SplitCMSConnect.PerformClick()
+        Finally
+            Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Nothing)
+        End Try
+    End Sub
+    <Test>
+    Public Sub LivePunchOnPritenoInMultiCompanyModeKeepsTheClocksCompany()
+        OpenHrDatabase(1, Platform1Rows)
+        MySettings.Default.multi_cmp_mode = True
+        MySettings.Default.str_ctr_ping = "str_ctr_ping"
+        Dim terminals = Path.Combine(Folder, "terminals")
+        Directory.CreateDirectory(terminals)
+        Dim terminal = Path.Combine(terminals, "127.0.0.18.txt")
+        File.WriteAllLines(terminal, {"SerialNumber=T18"})
+        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", terminals)
+        Try
+            For i = 1 To 18
+                Execute("Insert into TblDevices values(?,?,?,?,?,?,?,?,?)", i, "P" & i, "TFT", "127.0.0." & i, "4370", "255128000", "False", "False", "S1")
+            Next
+            Dim menu = Forms.MainMenu
+            menu.Show()
+            menu.Load_Devices()
+            menu.ListDevicesConnection.Items(17).Selected = True
+            GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(menu.CMS, {New ComponentModel.CancelEventArgs()})
+            menu.SplitCMSConnect.PerformClick()
+            File.AppendAllLines(terminal, {"LOG|12|1|0|2024-02-05 08:05:00|0"})
+            Assert.That(WaitFor(Function() menu.lvLogs.Items.Count = 1 AndAlso menu.lvLogs.Items(0).SubItems(8).BackColor <> Color.Empty, 10), "punch shown")
+            Assert.That(menu.lvLogs.Items(0).SubItems(0).Text, [Is].EqualTo("S1"))
+            Assert.That(HrQuery("select COD_SOC||' '||NUM_CARTE||' '||HEURE from POINT_BRUT"), [Is].EqualTo({"S1 12 08:05"}))
             menu.SplitCMSConnect.PerformClick()
         Finally
             Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Nothing)

@@ -216,6 +216,35 @@ Public Class ReferenceDataTests
         Assert.That(Query("select cod_srv from TblServices"), [Is].EqualTo({"V1"}))
     End Sub
 
+    ''' <summary>Two companies use the same department and service codes: capitalising and deleting touch each
+    ''' company's own row only.</summary>
+    <Test>
+    Public Sub DepartmentsAndServicesOfACodeSharedByTwoCompaniesAreCapitalisedAndDeletedApart()
+        Company("S1", "Société Une")
+        Company("S2", "Société Deux")
+        For Each soc In {"S1", "S2"}
+            Execute("Insert into TblDepartements(cod_soc,cod_dep,lib_dep) values(?,?,?)", soc, "D1", "atelier " & soc)
+            Execute("Insert into TblServices(cod_soc,cod_srv,lib_srv,cod_dep) values(?,?,?,?)", soc, "V1", "montage " & soc, "D1")
+        Next
+        Dim dep = Forms.FrmDepartement
+        dep.Show()
+        dep.LePremierCaractèreToolStripMenuItem.PerformClick()
+        Assert.That(Query("select lib_dep from TblDepartements order by cod_soc"), [Is].EqualTo({"Atelier S1", "Atelier S2"}))
+        dep.V_DEPDataGridView.CurrentCell = dep.V_DEPDataGridView.Rows(Column(dep.V_DEPDataGridView, 0).IndexOf("S2")).Cells(3)
+        AnswerYes("supprimer")
+        dep.CmdDelete.PerformClick()
+        Assert.That(Query("select cod_soc from TblDepartements"), [Is].EqualTo({"S1"}))
+
+        Dim srv = Forms.FrmService
+        srv.Show()
+        srv.LePremierCaractèreToolStripMenuItem.PerformClick()
+        Assert.That(Query("select lib_srv from TblServices order by cod_soc"), [Is].EqualTo({"Montage S1", "Montage S2"}))
+        srv.V_SERVDEPDataGridView.CurrentCell = srv.V_SERVDEPDataGridView.Rows(Column(srv.V_SERVDEPDataGridView, 0).IndexOf("S2")).Cells(3)
+        AnswerYes("supprimer")
+        srv.CmdDelete.PerformClick()
+        Assert.That(Query("select cod_soc from TblServices"), [Is].EqualTo({"S1"}))
+    End Sub
+
     <Test>
     Public Sub PrivilegesAreAddedEditedSearchedCapitalisedAndDeletedAndAnEmptyListOffersNoEdit()
         Assert.That(OpenFromMenu(Of FrmPrivilege)(Forms.MainMenu.ToolStripMenuItem6, Function(f) f.TblPrivilegesDataGridView), [Is].EqualTo(0))
@@ -792,6 +821,42 @@ Public Class ReferenceDataTests
                                    End Sub)
         Raise(logs, "OnDoubleClick", EventArgs.Empty)
         Assert.That(shown, [Is].EqualTo({"salma"}))
+    End Sub
+
+    <Test>
+    Public Sub TheSameMatriculeInAnotherCompanyIsLeftAloneByCaseChangeTogglesAndDeletes()
+        PersonnelData()
+        Company("S2", "Atelier Deux")
+        Dim pers = "Insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,activ_prv) values(?,?,?,?,?,?)"
+        Execute(pers, "S2", "001", "1", "karim", "Homme", "Oui")
+        Execute(pers, "S1", "005", "5", "sami", "Homme", "Oui")
+        Execute(pers, "S2", "005", "5", "mona", "Femme", "Oui")
+        For Each soc In {"S1", "S2"}
+            Execute("Insert into TblCalendar(cod_soc,mat_pers,JOUR,COD_MOTIF,COD_SHIFT,cod_jour) values(?,?,?,?,?,?)", soc, "005", "05/02/2024", "PR", "NORM", "2024036")
+            Execute("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard) values(?,?,?,?,?,?,?)", soc, "5", "05/02/2024", "08:05", "1", "2024036", "A")
+        Next
+        Dim frm = Forms.FrmPersonnel
+        frm.Show()
+        Dim grid = frm.V_PERSDEPDataGridView
+        Dim rowOf = Function(soc As String, mat As String) grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = soc AndAlso CStr(r.Cells(2).Value) = mat).Index
+        Dim field = Function(f As String, soc As String, mat As String) Query("select " & f & " from TblPersonnel where cod_soc=? and mat_pers=?", soc, mat).Single()
+
+        frm.TotalitéToolStripMenuItem.PerformClick()
+        Assert.That({field("nom_pers", "S1", "001"), field("nom_pers", "S2", "001")}, [Is].EqualTo({"ALI BEN SALAH", "KARIM"}))
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(5, rowOf("S1", "001")))
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(18, rowOf("S1", "001")))
+        Assert.That({field("sexe", "S1", "001"), field("activ_prv", "S1", "001")}, [Is].EqualTo({"Femme", "Non"}))
+        Assert.That({field("sexe", "S2", "001"), field("activ_prv", "S2", "001")}, [Is].EqualTo({"Homme", "Oui"}), "the other company's person")
+
+        grid.Rows(rowOf("S1", "001")).Cells("select_").Value = True
+        AnswerYes("supprimer")
+        frm.CmdDelete.PerformClick()
+        grid.CurrentCell = grid.Rows(rowOf("S1", "005")).Cells(4)
+        AnswerYes("supprimer")
+        Raise(frm, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Alt Or Keys.D))
+        Assert.That(Query("select cod_soc||'/'||mat_pers from TblPersonnel order by cod_soc, mat_pers"), [Is].EqualTo({"S2/001", "S2/005"}))
+        Assert.That(Query("select cod_soc from TblCalendar"), [Is].EqualTo({"S2"}))
+        Assert.That(Query("select cod_soc from TblPointages"), [Is].EqualTo({"S2"}))
     End Sub
 
     <Test>
