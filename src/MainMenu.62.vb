@@ -205,10 +205,14 @@ Partial Public Class MainMenu
                 Next
             End If
 
+            If lvLogs.Items.Count <> 0 Then
             lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-            ' Only the newest row is highlighted, and the row before it is set back to white.
-            If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+            ' Only the newest row is highlighted, and every other row is set back to white.
+            For Each Items As ListViewItem In lvLogs.Items
+                Items.SubItems(3).BackColor = Color.White
+            Next
             lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+            End If
 
 
             If lvLogs.Items.Count <> 0 Then
@@ -290,6 +294,8 @@ Partial Public Class MainMenu
 
         End If
         Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+        If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
         axCZKEM4.EnableDevice(iMachineNumber4, True)
         Cursor = System.Windows.Forms.Cursors.Default
         End Try
