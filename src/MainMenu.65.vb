@@ -235,15 +235,16 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-                ' Only the newest row's name is highlighted. The one before it is set back to
-                ' white.
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                ' Only the newest row's name is highlighted. The others are set back to white.
+                For Each x As ListViewItem In lvLogs.Items
+                    x.SubItems(3).BackColor = Color.White
+                Next
 
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If lvLogs.Items.Count <> 0 Then
                     For Each x7 As ListViewItem In lvLogs.Items
@@ -317,6 +318,8 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
+            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+            If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
             axCZKEM5.EnableDevice(iMachineNumber5, True)
             Me.Cursor = Cursors.Default
             End Try
