@@ -195,8 +195,8 @@ Partial Public Class MainMenu
                     End If
 
                     ' Column 0 is the company code: from the lookup in multi-company mode (but for
-                    ' plat_form 1) or card mode, otherwise the device's own company.
-                    lvLogs.Items.Add(If(My.Settings.multi_cmp_mode = True And My.Settings.plat_form <> 1, sCodSoc, If(My.Settings.corresp_mat_pers = False, ListDevicesConnection.Items(5).SubItems(7).Text, sCodSoc)))
+                    ' plat_form 1) or card mode on plat_form 1, otherwise the device's own company.
+                    lvLogs.Items.Add(If(My.Settings.multi_cmp_mode = True And My.Settings.plat_form <> 1, sCodSoc, If(My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0, ListDevicesConnection.Items(5).SubItems(7).Text, sCodSoc)))
                     ' Column layout relied on by index below: 0 company, 1 staff number, 2 badge,
                     ' 3 name, 4 service, 5 date, 6 time, 7 device, 8 save status. With plat_form
                     ' 2, column 1 is empty.
@@ -251,9 +251,9 @@ Partial Public Class MainMenu
 
                 If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                    If lvLogs.Items.Count >= 2 Then
-                        lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                    End If
+                    For Each MyItems As ListViewItem In lvLogs.Items
+                        MyItems.SubItems(3).BackColor = Color.White
+                    Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
 
@@ -349,6 +349,8 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
             axCZKEM6.EnableDevice(iMachineNumber6, True)
             Cursor = Cursors.Default
             End Try
