@@ -258,10 +258,11 @@ Partial Public Class MainMenu
 
                     With lvLogs
                         ' Column 0 holds the company code. It comes from the device row only
-                        ' in single-company mode (or on plat_form 1) without card correspondence.
-                        ' Otherwise it comes from the lookup and is empty for an unmatched punch.
+                        ' in single-company mode (or on plat_form 1) without card correspondence
+                        ' (which only plat_form 1 looks up). Otherwise it comes from the lookup
+                        ' and is empty for an unmatched punch.
                         If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
-                            If My.Settings.corresp_mat_pers = False Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(6).SubItems(7).Text)
                             Else
                                 .Items.Add(var_Get_Cod_Soc)
@@ -331,10 +332,14 @@ Partial Public Class MainMenu
                 End If
                 ' Only the newest row's name cell stays sky blue, and it is scrolled into
                 ' view.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each lvlist In lvLogs.Items
+                    lvlist.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 ' Columns 0, 2, 4 and 6 are shaded to separate the columns visually.
                 If lvLogs.Items.Count <> 0 Then
@@ -420,6 +425,8 @@ Partial Public Class MainMenu
 
             End If
             Finally
+            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+            If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
             axCZKEM7.EnableDevice(iMachineNumber7, True)
             Me.Cursor = Cursors.Default
             End Try

@@ -415,4 +415,15 @@ Public Class TerminalTests
         Assert.That(Lines(file, "VOICE|").Length, [Is].EqualTo(1), "the warning was played")
         Assert.That(Query("select cod_soc from TblPersonnel where swarning='Yes'"), [Is].EqualTo({"02"}))
     End Sub
+
+    <Test>
+    Public Sub CardCorrespondenceOnTheAccessPlatformKeepsTheClocksCompany()
+        MySettings.Default.corresp_mat_pers = True
+        Terminal(7, "LOG|5|1|0|2026-12-01 08:05:00|0")
+        Dim mm = ShowMainMenu(7)
+        Choose(mm, 7, mm.SplitCMSConnect)
+        Choose(mm, 7, mm.CMSGeneralLogData)
+        Assert.That(Query("select cod_soc from TblPointages where num_point='7'"), [Is].EqualTo({"01"}))
+    End Sub
+
 End Class
