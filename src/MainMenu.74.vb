@@ -236,12 +236,14 @@ Partial Public Class MainMenu
                             End If
                         Next
                     End If
+                    If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
                     ' Only the newest row keeps the sky-blue name highlight.
-                    If lvLogs.Items.Count >= 2 Then
-                        lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                    End If
+                    For Each ItemW As System.Windows.Forms.ListViewItem In lvLogs.Items
+                        ItemW.SubItems(3).BackColor = Color.White
+                    Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                    End If
 
                     If lvLogs.Items.Count <> 0 Then
                         Dim ItemR As System.Windows.Forms.ListViewItem
@@ -316,6 +318,8 @@ Partial Public Class MainMenu
                     End If
                 End If
                 Finally
+                If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+                If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
                 axCZKEM8.EnableDevice(iMachineNumber8, True)
                 Me.Cursor = Cursors.Default
                 End Try
