@@ -203,12 +203,14 @@ Partial Public Class MainMenu
                         End If
                     Next
                 End If
+                If lvLogs.Items.Count Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                ' The newest name is marked sky blue and the one before it goes back to white.
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                ' The newest name is marked sky blue and the others go back to white.
+                For Each itmw As ListViewItem In lvLogs.Items
+                    itmw.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
                 If lvLogs.Items.Count Then
                     For Each itme As ListViewItem In lvLogs.Items
                         itme.UseItemStyleForSubItems = False
@@ -286,6 +288,8 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
             axCZKEM9.EnableDevice(iMachineNumber9, True)
             Me.Cursor = Cursors.Default
             End Try
