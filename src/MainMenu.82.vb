@@ -210,11 +210,15 @@ Partial Public Class MainMenu
                         If xit.SubItems(3).Text <> Nothing Then xit.SubItems(3).Font = New System.Drawing.Font("Tahoma", 8, FontStyle.Bold)
                     Next
                 End If
-                ' Scrolls to the newest punch and marks it sky blue. The row before it is
+                ' Scrolls to the newest punch and marks it sky blue. The other rows are
                 ' reset to white so only the latest one stays highlighted.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems.Item(3).BackColor = Color.White
+                For Each xit As ListViewItem In lvLogs.Items
+                    xit.SubItems.Item(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems.Item(3).BackColor = Color.SkyBlue
+                End If
 
                 ' Greys columns 0, 2, 4 and 6 of every row. UseItemStyleForSubItems must be
                 ' False for sub-item colours to show.
@@ -285,6 +289,8 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
             axCZKEM10.EnableDevice(iMachineNumber10, True)
             Me.Cursor = Cursors.Default
             End Try
