@@ -217,14 +217,16 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-                ' Only the newest row's name stays highlighted, so the previous row is set back to
+                ' Only the newest row's name stays highlighted, so the other rows are set back to
                 ' white.
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each item1 As ListViewItem In lvLogs.Items
+                    item1.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If lvLogs.Items.Count <> 0 Then
                     For Each item1 As ListViewItem In lvLogs.Items
@@ -299,6 +301,8 @@ Partial Public Class MainMenu
             End If
 
             Finally
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
             axCZKEM11.EnableDevice(iMachineNumber11, True)
             Me.Cursor = Cursors.Default
             End Try
