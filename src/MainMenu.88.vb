@@ -210,12 +210,14 @@ Partial Public Class MainMenu
                 End If
 
                 ' The newest row is scrolled into view and its name cell turned sky blue, and the
-                ' row before it is reset to white.
+                ' other rows are reset to white.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each item1 As ListViewItem In lvLogs.Items
+                    item1.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If lvLogs.Items.Count <> 0 Then
                     For Each item1 As ListViewItem In lvLogs.Items
@@ -296,6 +298,8 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
             axCZKEM12.EnableDevice(iMachineNumber12, True)
             Me.Cursor = System.Windows.Forms.Cursors.Default
             End Try
@@ -360,7 +364,7 @@ Partial Public Class MainMenu
                 ' records.
                 axCZKEM12.RefreshData(iMachineNumber12)
                 MsgBox("Tous les pointages ont été supprimés de la machine", MsgBoxStyle.Information, My.Application.Info.Title)
-                Write_Mch("SUPP PNT", ListDevicesConnection.Items(8).SubItems(11).Text)
+                Write_Mch("SUPP PNT", ListDevicesConnection.Items(11).SubItems(2).Text)
             Else
                 axCZKEM12.GetLastError(idwErrorCode)
                 MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode, MsgBoxStyle.Exclamation, My.Application.Info.Title)

@@ -426,4 +426,15 @@ Public Class TerminalTests
         Assert.That(Query("select cod_soc from TblPointages where num_point='7'"), [Is].EqualTo({"01"}))
     End Sub
 
+    <Test>
+    Public Sub ClearingTheLogOfSlot12WritesItsNumberToTheAppLog()
+        Dim file = Terminal(12, "LOG|5|1|0|2026-12-01 08:05:00|0")
+        Dim mm = ShowMainMenu(12)
+        Choose(mm, 12, mm.SplitCMSConnect)
+        AnswerPassword("admin")
+        AnswerYes()
+        Choose(mm, 12, mm.CMSClearGLog)
+        Assert.That(Lines(file, "LOG|"), [Is].Empty)
+        Assert.That(IO.File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AppLog.log")).Last(), Does.StartWith("SUPP PNT").And.Contain("MACHINE : 12 |"))
+    End Sub
 End Class
