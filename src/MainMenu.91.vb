@@ -228,10 +228,14 @@ Partial Public Class MainMenu
                     Next
                 End If
                 ' The newest row is scrolled into view and its name cell is highlighted, and the
-                ' previous last row's highlight is reset to white.
+                ' other rows' highlight is reset to white.
+                If (lvLogs.Items.Count <> 0) Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems.Item(3).BackColor = Color.White
+                For Each lvlSelect As ListViewItem In lvLogs.Items
+                    lvlSelect.SubItems.Item(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems.Item(3).BackColor = Color.SkyBlue
+                End If
 
                 ' Columns 0, 2, 4 and 6 are shaded so they alternate with the unshaded columns.
                 If (lvLogs.Items.Count <> 0) Then
@@ -311,6 +315,8 @@ Partial Public Class MainMenu
             End If
 
             Finally
+            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+            If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
             axCZKEM13.EnableDevice(iMachineNumber13, True)
             Me.Cursor = Cursors.Default
             End Try
