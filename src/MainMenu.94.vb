@@ -230,10 +230,14 @@ Partial Public Class MainMenu
                     Next
                 End If
                 ' The last row added is scrolled into view and highlighted. The highlight is
-                ' cleared from the row before it.
+                ' cleared from the other rows.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each lv As ListViewItem In lvLogs.Items
+                    lv.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
                 If lvLogs.Items.Count <> 0 Then
                     For Each Line As ListViewItem In lvLogs.Items
                         With Line
@@ -313,6 +317,8 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
             axCZKEM14.EnableDevice(iMachineNumber14, True)
             Me.Cursor = Cursors.Default
             End Try
