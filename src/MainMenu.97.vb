@@ -221,10 +221,14 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If (lvLogs.Items.Count <> 0) Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                ' The highlight moves to the last row, and the row before it is set back to white.
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                ' The highlight moves to the last row, and the other rows are set back to white.
+                For Each item As ListViewItem In lvLogs.Items
+                    item.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If (lvLogs.Items.Count <> 0) Then
                     For Each myLvitem As ListViewItem In lvLogs.Items
@@ -301,6 +305,8 @@ Partial Public Class MainMenu
             Finally
             ' This runs on the synchronous path only. Every earlier exit leaves before the device
             ' is disabled.
+            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
+            If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
             axCZKEM15.EnableDevice(iMachineNumber15, True) : Cursor = Cursors.Default
             End Try
         End If
