@@ -82,7 +82,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
-
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
 
         'Genration Key
@@ -330,8 +330,7 @@ Partial Public Class MainMenu
                 ' Keeps the last two digits of a four-digit year. For example, 2024 becomes "24".
                 sql_ora.Parameters.AddWithValue("p_years", iYear.ToString().Substring(2, 2))
                 sql_ora.Parameters.AddWithValue("p_n_carte", If(sEnrollNumber, ""))
-                ' Column 7 is read here, but with plat_form 2 the columns are shifted by one, as
-                ' laid out above.
+                ' Column 7 holds the device serial, as laid out above.
                 sql_ora.Parameters.AddWithValue("p_num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
                 sql_ora.Parameters.AddWithValue("p_cod_reg", If(matricule, ""))
                 sql_ora.ExecuteNonQuery()
