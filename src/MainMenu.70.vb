@@ -78,6 +78,7 @@ Partial Public Class MainMenu
             ElseIf My.Settings.plat_form = 2 Then
             End If
         Catch ex As Exception
+            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         End Try
         ' When BlCheck is True after this call, the punch appears only in lbRTShow. It is never
         ' looked up, added to lvLogs or stored.
