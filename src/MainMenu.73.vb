@@ -61,7 +61,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
-
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
         Product_Activation()
         ' When BlCheck is True after Product_Activation, the punch is neither listed nor saved.
@@ -87,6 +87,7 @@ Partial Public Class MainMenu
                 mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
                 mycommand.Parameters.AddWithValue("@enroll", sEnrollNumber.ToString)
             End If
+            Try
             SQLread = mycommand.ExecuteReader
             mycommand.Parameters.Clear()
             ' If several rows match, the last one wins. If none match, the fields stay Nothing and
@@ -100,7 +101,9 @@ Partial Public Class MainMenu
                     Soc = SQLread.Item(4).ToString()
                 End If
             Loop
-            SQLread.Close()
+            Finally
+                If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+            End Try
         ElseIf My.Settings.plat_form = 1 Then
             ORAcommand.Connection = sqlORA
             ORAcommand.Parameters.Clear()
