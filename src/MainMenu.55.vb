@@ -65,7 +65,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
-
+            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         End Try
 
         ' When BlCheck is set, the event stays in lbRTShow but no lookup, list row or insert
