@@ -92,7 +92,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
-
+            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         End Try
 
 
