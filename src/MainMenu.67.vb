@@ -77,6 +77,7 @@ Partial Public Class MainMenu
             ElseIf My.Settings.plat_form = 2 Then '(SQL Server 2000/2005)
             End If
         Catch ex As Exception
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
         ' This runs after the warning step. When BlCheck is True, the punch is neither shown nor
         ' saved, but any voice has already played and its flag has been cleared.
