@@ -60,6 +60,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
         'tracking de l'existence du produit 
         Call Product_Activation()
