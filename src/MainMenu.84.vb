@@ -80,7 +80,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
-
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
         Product_Activation()
         ' When BlCheck is True, the scan only appears in lbRTShow. Nothing is looked up, displayed
