@@ -61,6 +61,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
         '------------------------------------------------------------------------
         Call Product_Activation()
