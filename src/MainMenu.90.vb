@@ -68,7 +68,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
-
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
 
         ' The warning voice has already played and been cleared before this check. When BlCheck is
