@@ -69,7 +69,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
-
+            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         End Try
 
         ' If BlCheck is True after the activation check, the punch appears only in the event log.
