@@ -88,7 +88,7 @@ Partial Public Class MainMenu
             End If
 
         Catch ex As Exception
-
+            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         End Try
 
         ' This runs after the event is logged and the warning is played. When BlCheck is set, the
