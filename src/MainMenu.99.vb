@@ -77,7 +77,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
-
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
      
         ' This check runs after the warning step, so the voice can play and the flag can be
