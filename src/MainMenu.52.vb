@@ -93,7 +93,7 @@ Partial Public Class MainMenu
             End If
 
         Catch ex As Exception
-
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
 
         ' The punch is displayed and recorded only when BlCheck is False after Product_Activation.
