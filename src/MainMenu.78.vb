@@ -58,7 +58,7 @@ Partial Public Class MainMenu
             End If
 
         Catch ex As Exception
-
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
         ClassCon.Product_Activation()
         ' When the activation check sets BlCheck, the handler stops here. The event lines and any
