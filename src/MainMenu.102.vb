@@ -78,7 +78,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
-
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
 
         ClassCon.Product_Activation()
