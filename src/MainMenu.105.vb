@@ -83,7 +83,7 @@ Partial Public Class MainMenu
 
 
     Catch ex As Exception
-
+      If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
     End Try
 
     ' When BlCheck is True the punch is neither listed nor saved, though the raw event lines are
