@@ -67,6 +67,7 @@ Partial Public Class MainMenu
             ElseIf My.Settings.plat_form = 2 Then
             End If
         Catch ex As Exception
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
         'verification activation produit
         Call Product_Activation()
