@@ -62,7 +62,7 @@ Partial Public Class MainMenu
 
             End If
         Catch ex As Exception
-
+            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         End Try
 
         ' When BlCheck is True the punch is neither shown nor stored, though the log lines and any
