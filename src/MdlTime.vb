@@ -6,7 +6,7 @@ Module MdlTime
         Dim Heures As Integer
         Secondes = Time Mod 60
         Minutes = (Time - Secondes) / 60 Mod 60
-        Heures = (Time - (Secondes + Minutes * 60)) / 3600 Mod 60
+        Heures = (Time - (Secondes + Minutes * 60)) / 3600
         Return Format(Heures, "00") & ":" & Format(Minutes, "00") & ":" & Format(Secondes, "00")
     End Function
 End Module
