@@ -19,7 +19,7 @@ Partial Class MyApplication
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
         ' Repair runs before the backup file is reloaded below, so a repair_DB value restored from
