@@ -7,7 +7,7 @@ Partial Public Class SplashScreen
         My.Settings.Save()
 
         'Set up the dialog text at runtime according to the application's assembly information.  
-        Version.Text = System.String.Format("Version {0}", "{" & My.Application.Info.Version.ToString.Substring(0, 3) & "}")
+        Version.Text = System.String.Format("Version {0}", "{" & My.Application.Info.Version.ToString(2) & "}")
 
         'Copyright info.
         Copyright.Text = My.Application.Info.Copyright
