@@ -54,12 +54,12 @@ Public Class calculatrices
         Dim varTMP As Single
         ' Each record is mode-display-operation followed by "/". Str puts a leading space before
         ' non-negative numbers.
+        If txtDISPLAY.Text = "" Then txtDISPLAY.Text = "0"
         If historyop Then history = history & Str(mmode) & "-" & txtDISPLAY.Text & "-" & Str(newOP) & "/"
         If mmode <> 2 Then
             varTMP = CType(doConvert(mmode, 2, txtDISPLAY.Text), Single)
         Else
-            ' CSng throws on empty or non-numeric display text, for example after backspacing
-            ' everything.
+            ' CSng throws on non-numeric display text. An empty display was set to "0" above.
             varTMP = CSng(txtDISPLAY.Text)
         End If
         If START Then
@@ -129,7 +129,7 @@ cmd4.Click, cmd5.Click, cmd6.Click, cmd7.Click, cmd8.Click, cmd9.Click, cmda.Cli
     ''' inserts ",".
     ''' </summary>
     Private Sub ajouterPOINT(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPOINT.Click
-        If POINT Then
+        If POINT Or [OPERATOR] Then
             Exit Sub
         Else
             POINT = True

@@ -489,4 +489,23 @@ Public Class AdministrationTests
             File.Delete(source)
         End Try
     End Sub
+
+    ' Job 72 (calculator: an operator on an emptied display; commas right after an operator)
+    <Test>
+    Public Sub TheCalculatorTakesAnOperatorOnAnEmptyDisplayAndNoCommaBeforeADigit()
+        Dim results As New List(Of String)
+        WhenOpen(Of calculatrices)(Sub(c)
+                                       For Each b In {c.cmd5, c.BtnBack, c.cmdPLUS, c.cmd2, c.cmdEGAL}
+                                           Click(b)
+                                       Next
+                                       results.Add(c.txtDISPLAY.Text)
+                                       For Each b In {c.cmdPLUS, c.cmdPOINT, c.cmdPOINT, c.cmd5, c.cmdEGAL}
+                                           Click(b)
+                                       Next
+                                       results.Add(c.txtDISPLAY.Text)
+                                       Click(c.BtnExit)
+                                   End Sub)
+        Forms.MainMenu.ToolStripMenuItem19.PerformClick()
+        Assert.That(results, [Is].EqualTo({"2", "7"}))
+    End Sub
 End Class
