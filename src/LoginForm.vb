@@ -276,7 +276,7 @@ Public Class LoginForm
 
     Private Sub LoginForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.Text = My.Application.Info.Title
-        Me.DspLabel1.Text = My.Application.Info.Title & " " & String.Format("Version {0}", "{" & My.Application.Info.Version.ToString.Substring(0, 3) & "}")
+        Me.DspLabel1.Text = My.Application.Info.Title & " " & String.Format("Version {0}", "{" & My.Application.Info.Version.ToString(2) & "}")
         Me.TxtCompany.Text = My.Application.Info.CompanyName
         Me.CmbUsername.Focus()
     End Sub
