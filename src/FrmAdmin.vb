@@ -22,7 +22,7 @@ Public Class FrmAdmin
     Private Sub FrmAdmin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Me.TxtTitle.Text = My.Application.Info.Title & " " & _
-             String.Format("Version {0}", "{" & My.Application.Info.Version.ToString.Substring(0, 3) & "}") & " " & _
+             String.Format("Version {0}", "{" & My.Application.Info.Version.ToString(2) & "}") & " " & _
              My.Application.Info.Copyright
 
         ' TxtYear only accepts 1987 to 2399, so the current year always fits.
