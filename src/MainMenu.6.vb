@@ -11,9 +11,9 @@ Partial Public Class MainMenu
         PnlLoading.Dock = DockStyle.Fill
         PnlVirtualDevice.Height = 50
         Me.Text = My.Application.Info.Title
-        TxtTitle.Text = My.Application.Info.Title & " " & String.Format("Version {0}", "{" & My.Application.Info.Version.ToString.Substring(0, 3) & "}")
+        TxtTitle.Text = My.Application.Info.Title & " " & String.Format("Version {0}", "{" & My.Application.Info.Version.ToString(2) & "}")
         TxtCopyright.Text = My.Application.Info.Copyright
-        NotifyIcon1.Text = My.Application.Info.Title & " " & String.Format("Version {0}", "{" & My.Application.Info.Version.ToString.Substring(0, 3) & "}") & " " & My.Application.Info.Copyright
+        NotifyIcon1.Text = My.Application.Info.Title & " " & String.Format("Version {0}", "{" & My.Application.Info.Version.ToString(2) & "}") & " " & My.Application.Info.Copyright
         ' The clock label is set here once, because rtTimer only rewrites it when the seconds read
         ' 00.
         LblDateTime.Text = Today.ToLongDateString.ToUpper & vbCrLf & TimeOfDay.ToShortTimeString
