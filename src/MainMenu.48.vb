@@ -14,7 +14,7 @@ Partial Public Class MainMenu
 
     Sub Load_Devices()
         ' Update UI with values
-        If osVer.Major >= 6 And osVer.Minor >= 1 Then
+        If osVer.Major > 6 OrElse (osVer.Major = 6 AndAlso osVer.Minor >= 1) Then
             ListDevicesConnection.View = View.Tile
             ' Mono draws a line for every column in a tile, centred on it: the tile holds them all (line height + 2 apart), else they spill above it and the tiles overlap.
             ' Only about three such tiles fit: the list scrolls, and the tile leaves room for its vertical bar (else Mono shows a horizontal one too).
