@@ -44,8 +44,8 @@ Partial Public Class MainMenu
         FrmPersInfos.lvPersInfos.Items.Clear()
         FrmPersInfos.lvPersInfos.BeginUpdate()
         Cursor = Cursors.WaitCursor
-        ' The terminal is disabled while users are read and re-enabled at the end. If an exception
-        ' occurs in between, it stays disabled.
+        ' The terminal is disabled while users are read and re-enabled at the end, even if an
+        ' exception occurs in between.
         axCZKEM11.EnableDevice(iMachineNumber11, False)
         If axCZKEM11.ReadAllUserID(iMachineNumber11) = False Then
             Dim idwErrorCode As Integer
@@ -57,6 +57,7 @@ Partial Public Class MainMenu
             Return
         End If
 
+        Try
         ' ReadAllUserID loads the user list first so this loop has data to read. The loop ends
         ' when SSR_GetAllUserInfo returns False.
         While axCZKEM11.SSR_GetAllUserInfo(iMachineNumber11, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled)
@@ -139,9 +140,12 @@ Partial Public Class MainMenu
             End If
         End While
 
+        Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         axCZKEM11.EnableDevice(iMachineNumber11, True)
         FrmPersInfos.lvPersInfos.EndUpdate()
         Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub LinkUploadPersInfos11_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
