@@ -168,9 +168,9 @@ Partial Public Class MainMenu
             ' String for SSR_SetUserInfo.
             sEnrollNumber = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(3).Value.ToString ' enroll number => enroll_id table v_pers
             sName = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(4).Value.ToString   '=> mat_pers    table v_pers
-            sPassword = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(6).Value.ToString   '=> tel    table v_pers
+            sPassword = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(9).Value.ToString   '=> pass_prv    table v_pers
             iPrivilege = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(7).Value.ToString   ' 0 => user , 1 => enroll  , 2 => admin   , 3 => super admin
-            Cardnumber = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(9).Value.ToString ' cardnumber
+            Cardnumber = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(6).Value.ToString ' num_carte
             If FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(10).Value.ToString = "Oui" Then
                 bEnabled = True
             Else

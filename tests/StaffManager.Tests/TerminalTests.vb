@@ -95,6 +95,20 @@ Public Class TerminalTests
     End Function
 
     <Test>
+    Public Sub SendPersonnelToSlot18WithCardAndPassword()
+        Dim file = Terminal(18)
+        Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,num_carte,cod_prv,pass_prv,activ_prv) values('01','0006','6','SAMI','Homme','9006','0','123','Oui')")
+        Dim mm = ShowMainMenu(18)
+        Choose(mm, 18, mm.SplitCMSConnect)
+        WhenShown(Of FrmSendPersInfos)(Sub(f)
+                                            f.CmdSendPersInfos.PerformClick()
+                                            f.Close()
+                                        End Sub)
+        Choose(mm, 18, mm.CMSUploadPersInfos)
+        Assert.That(Lines(file, "USER|"), [Is].EqualTo({"USER|6|SAMI|123|0|1|9006"}))
+    End Sub
+
+    <Test>
     Public Sub ConnectAndDisconnectSlot13FromTheRowMenu()
         Terminal(13, "SerialNumber=S13")
         Dim mm = ShowMainMenu(13)
