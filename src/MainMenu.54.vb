@@ -53,6 +53,7 @@ Partial Public Class MainMenu
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         Do While axCZKEM1.SSR_GetAllUserInfo(iMachineNumber, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled)
             ' Only users whose card number can be read are listed.
             If axCZKEM1.GetStrCardNumber(sCardnumber) = True Then
@@ -147,9 +148,12 @@ Partial Public Class MainMenu
 
         Loop
 
+        Finally
+        If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         axCZKEM1.EnableDevice(iMachineNumber, True)
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub LinkUploadPersInfos_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
