@@ -149,6 +149,7 @@ Partial Public Class MainMenu
         End If
 
 
+        Try
         While (axCZKEM2.SSR_GetAllUserInfo(iMachineNumber2, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled))
             ' Reads the card of the user just returned. Users for whom this returns False are left
             ' out of the list.
@@ -243,10 +244,13 @@ Partial Public Class MainMenu
             End If
         End While
 
+        Finally
+        If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         axCZKEM2.EnableDevice(iMachineNumber2, True)
 
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
