@@ -64,6 +64,7 @@ Partial Public Class MainMenu
             Return
         End If
 
+        Try
         While axCZKEM3.SSR_GetAllUserInfo(iMachineNumber3, sdwEnrollNumber, name, password, iPrivilege, bEnabled)
 
             ' Only users for which a card number can be read are listed; that card number becomes
@@ -163,11 +164,14 @@ Partial Public Class MainMenu
 
         End While
 
+        Finally
+        If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         axCZKEM3.EnableDevice(iMachineNumber3, True)
 
         FrmPersInfos.lvPersInfos.EndUpdate()
 
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
