@@ -38,6 +38,7 @@ Partial Public Class MainMenu
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         ' ReadAllUserID must run first to load the users; this call then returns False once the
         ' last user has been read.
         While axCZKEM4.SSR_GetAllUserInfo(iMachineNumber4, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled) 'get all the users' information from the memory 
@@ -99,9 +100,12 @@ Partial Public Class MainMenu
                 FrmPersInfos.lvPersInfos.Items.Add(item)
             End If
         End While
+        Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         axCZKEM4.EnableDevice(iMachineNumber4, True) 'enable the device
         FrmPersInfos.lvPersInfos.EndUpdate() 'Addd
         Me.Cursor = Cursors.Default ' change cursor to normal type
+        End Try
 
     End Sub
     Private Sub LinkUploadPersInfos4_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
