@@ -46,6 +46,7 @@ Partial Public Class MainMenu
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         While axCZKEM5.SSR_GetAllUserInfo(iMachineNumber5, idwEnrollNumber, sName, idwPassword, iPrivilege, bEnabled)
             'if read success
             If axCZKEM5.GetStrCardNumber(card) = True Then
@@ -134,9 +135,12 @@ Partial Public Class MainMenu
                 FrmPersInfos.lvPersInfos.Items.Add(itmX)
             End If
         End While
+        Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         axCZKEM5.EnableDevice(iMachineNumber5, True) 'enable the device
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
     Private Sub LinkUploadPersInfos5_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
         If bIsConnected5 = False Then
