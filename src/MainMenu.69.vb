@@ -99,6 +99,7 @@ Partial Public Class MainMenu
             Return
         End If
 
+        Try
         ' ReadAllUserID loads the user list first; each call here returns the next user, and the
         ' loop ends when none is left.
         Do While (axCZKEM6.SSR_GetAllUserInfo(iMachineNumber6, sDwEnrollNumber, sName, sPassword, iPrivilege, bEnabled))
@@ -175,9 +176,12 @@ Partial Public Class MainMenu
                 FrmPersInfos.lvPersInfos.Items.Add(Item)
             End If
         Loop
+        Finally
+        If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         axCZKEM6.EnableDevice(iMachineNumber6, 1)
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
     Private Sub LinkUploadPersInfos6_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If bIsConnected6 = False Then
