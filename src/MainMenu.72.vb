@@ -95,6 +95,7 @@ Partial Public Class MainMenu
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         While axCZKEM7.SSR_GetAllUserInfo(iMachineNumber7, dwEnrollNumber, strName, strPassword, Verify, IsDuressFP)
             ' A user is listed only when GetStrCardNumber succeeds for it. Otherwise the user is
             ' skipped.
@@ -170,9 +171,12 @@ Partial Public Class MainMenu
                 FrmPersInfos.lvPersInfos.Items.Add(lvi) 'from the list by id , echo the user's information 
             End If
         End While
+        Finally
+        If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         axCZKEM7.EnableDevice(iMachineNumber7, True)
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub LinkUploadPersInfos7_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
