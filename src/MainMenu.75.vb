@@ -43,6 +43,7 @@ Partial Public Class MainMenu
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         ' Each call returns the next user's enroll number, name, password, privilege and enabled
         ' flag. The loop stops when it returns False.
         While (axCZKEM8.SSR_GetAllUserInfo(iMachineNumber8, idwTmpData, idwTmpData2, idwTmpData5, iPrivilege, bEnabled))
@@ -124,9 +125,12 @@ Partial Public Class MainMenu
                 FrmPersInfos.lvPersInfos.Items.Add(lvItem_PersInfos)
             End If
         End While
+        Finally
+        If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         axCZKEM8.EnableDevice(iMachineNumber8, True)
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     ''' <summary>
