@@ -59,6 +59,7 @@ Partial Public Class MainMenu
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         While axCZKEM10.SSR_GetAllUserInfo(iMachineNumber10, dwEnrollNumber, dwName, dwPassword, iPrivilege, bEnabled)
             ' A user whose card number cannot be read is not listed at all.
             If axCZKEM10.GetStrCardNumber(CardNum) Then
@@ -146,9 +147,12 @@ Partial Public Class MainMenu
             End If
         End While
 
+        Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         axCZKEM10.EnableDevice(iMachineNumber10, True)
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
 
