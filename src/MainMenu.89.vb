@@ -43,6 +43,7 @@ Partial Public Class MainMenu
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         While axCZKEM12.SSR_GetAllUserInfo(iMachineNumber12, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled) 'get all the users' information from the memory
             'get the card number from the memory
             If (axCZKEM12.GetStrCardNumber(strCardNumber)) Then   'get the card number from the memory
@@ -118,9 +119,12 @@ Partial Public Class MainMenu
                 FrmPersInfos.lvPersInfos.Items.Add(item)
             End If
         End While
+        Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         axCZKEM12.EnableDevice(iMachineNumber12, True)  're-enable the device
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
     Private Sub LinkUploadPersInfos12_LinkClicked(sender As Object, e As EventArgs)
         If bIsConnected12 = False Then
