@@ -189,6 +189,7 @@ line:
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         While axCZKEM13.SSR_GetAllUserInfo(iMachineNumber13, dwEnrollNumber, sName, sPassword, iDepartment, bEnabled)
             ' Only users whose card number can be read are listed.
             If axCZKEM13.GetStrCardNumber(sCard_No) Then
@@ -269,10 +270,13 @@ line:
         End While
 
         ' Re-enables the terminal that was disabled before reading the users.
+        Finally
+        If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         axCZKEM13.EnableDevice(iMachineNumber13, True)
 
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
