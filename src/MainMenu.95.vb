@@ -58,6 +58,7 @@ Partial Public Class MainMenu
             Return
         End If
 
+        Try
         ' The arguments are filled by reference for the current user. The loop ends when the call
         ' returns False.
         While (axCZKEM14.SSR_GetAllUserInfo(iMachineNumber14, sdwEnrollNumber, sName, sPassword, iPrivilage, bEnabled))
@@ -145,10 +146,13 @@ Partial Public Class MainMenu
         End While
 
 
+        Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         axCZKEM14.EnableDevice(iMachineNumber14, True)
 
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
 #End Region
