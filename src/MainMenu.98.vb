@@ -47,6 +47,7 @@ Partial Public Class MainMenu
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         'below is a loop,and get a user information everytime;
         While axCZKEM15.SSR_GetAllUserInfo(iMachineNumber15, sEnrollNumber, sName, sPassword, iPrivilege, bEnabled)
 
@@ -149,9 +150,12 @@ Partial Public Class MainMenu
 
 
 
+        Finally
+        If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         axCZKEM15.EnableDevice(iMachineNumber15, True)
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
