@@ -48,6 +48,7 @@ Partial Public Class MainMenu
                 Return
             End If
 
+            Try
             ' ReadAllUserID loads every user into SDK memory first; this call then returns one
             ' user per pass and returns False after the last one.
             While (axCZKEM16.SSR_GetAllUserInfo(iMachineNumber16, dwEnrollNumber, dwName, dwPassword, iPrivilege, bEnabled))   'get all the users' information from the memory
@@ -139,9 +140,12 @@ Partial Public Class MainMenu
                 End If
 
             End While
+            Finally
+            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
             axCZKEM16.EnableDevice(iMachineNumber16, True)
             FrmPersInfos.lvPersInfos.EndUpdate()
             Cursor = Cursors.Default
+            End Try
 
         End If
     End Sub
