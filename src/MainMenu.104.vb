@@ -66,6 +66,7 @@ Partial Public Class MainMenu
             Return
         End If
 
+        Try
         ' Each call fills the ByRef variables with the next user and returns False once every user
         ' has been read.
         While axCZKEM17.SSR_GetAllUserInfo(iMachineNumber17, idwEnrollNumber, sName, idwPassword, iPrivilege, bEnabled)
@@ -153,10 +154,13 @@ Partial Public Class MainMenu
 
         End While
 
+        Finally
+        If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         axCZKEM17.EnableDevice(iMachineNumber17, True)
 
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub LinkUploadPersInfos17_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
