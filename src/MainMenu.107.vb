@@ -51,6 +51,7 @@ Partial Public Class MainMenu
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         While axCZKEM18.SSR_GetAllUserInfo(iMachineNumber18, enroll_id, sName, sPassword, idwTMPfunction, bEnabled)
             ' Only users whose card number is read successfully are listed; the others are
             ' skipped.
@@ -131,9 +132,12 @@ Partial Public Class MainMenu
             End If
         End While
 
+        Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         axCZKEM18.EnableDevice(iMachineNumber18, True)
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub LinkUploadPersInfos18_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
