@@ -47,6 +47,7 @@ Partial Public Class MainMenu
         End If
 
 
+        Try
         ' The loop reads the users that ReadAllUserID buffered and stops when SSR_GetAllUserInfo
         ' returns False. GetStrCardNumber returns the card of the user just read, so a user is
         ' listed only if that call succeeds.
@@ -131,11 +132,14 @@ Partial Public Class MainMenu
 
         End While
 
+        Finally
+        If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         axCZKEM19.EnableDevice(iMachineNumber19, True)
 
         FrmPersInfos.lvPersInfos.EndUpdate()
 
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub LinkUploadPersInfos19_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
