@@ -43,8 +43,17 @@ Partial Public Class MainMenu
         ' The clock is disabled while its user table is read and is enabled again after the loop.
         axCZKEM20.EnableDevice(iMachineNumber20, False)
         ' Loads the user list into the SDK so the SSR_GetAllUserInfo loop can walk it.
-        axCZKEM20.ReadAllUserID(iMachineNumber20)
+        If axCZKEM20.ReadAllUserID(iMachineNumber20) = False Then
+            Dim idwErrorCode As Integer
+            axCZKEM20.GetLastError(idwErrorCode)
+            axCZKEM20.EnableDevice(iMachineNumber20, True)
+            FrmPersInfos.lvPersInfos.EndUpdate()
+            Me.Cursor = Cursors.Default
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Return
+        End If
 
+        Try
         While axCZKEM20.SSR_GetAllUserInfo(iMachineNumber20, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled)
             If axCZKEM20.GetStrCardNumber(sCardnumber) Then
                 Dim cmd_cs = ClassCon.mycommand
@@ -120,11 +129,14 @@ Partial Public Class MainMenu
             End If
         End While
 
+        Finally
+        If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
         axCZKEM20.EnableDevice(iMachineNumber20, True)
 
         FrmPersInfos.lvPersInfos.EndUpdate()
 
         Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub LinkUploadPersInfos20_LinkClicked(ByVal sender As Object, ByVal e As EventArgs)
