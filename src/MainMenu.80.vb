@@ -50,6 +50,7 @@ Partial Public Class MainMenu
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         ' The loop ends when the buffer returns no more users, so an empty terminal leaves the
         ' list cleared and empty.
         While axCZKEM9.SSR_GetAllUserInfo(iMachineNumber9, sDwEnrollNumber, sName, sPassword, iPrivilege, bEnabled) = True 'get all the users' information from the memory
@@ -139,11 +140,14 @@ Partial Public Class MainMenu
         End While
 
 
+        Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         axCZKEM9.EnableDevice(iMachineNumber9, True)
 
         FrmPersInfos.lvPersInfos.EndUpdate()
 
         Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub LinkUploadPersInfos9_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
