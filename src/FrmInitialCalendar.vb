@@ -126,7 +126,7 @@ Public Class FrmInitialCalendar
     Sub Init_Calendar()
 
         ' Taskbar overlay and progress calls are made only when this version check passes.
-        If osVer.Major >= 6 And osVer.Minor >= 1 Then
+        If osVer.Major > 6 OrElse (osVer.Major = 6 AndAlso osVer.Minor >= 1) Then
             TaskbarManager.Instance.SetOverlayIcon(Me.Icon, "Alimentation de la base de données")
         End If
 
@@ -240,7 +240,7 @@ Public Class FrmInitialCalendar
                 LblPercentCalendar.Text = ProgressCalendar.Value & "%"
                 End Sub))
 
-                If osVer.Major >= 6 And osVer.Minor >= 1 Then
+                If osVer.Major > 6 OrElse (osVer.Major = 6 AndAlso osVer.Minor >= 1) Then
                     ' The taskbar bar shows the calendar build as its first half (0–50) and the
                     ' insert as its second half (50–100). For example, ProgressCalendar at 60
                     ' shows 30, and ProgressInsert at 40 shows 70.
@@ -355,7 +355,7 @@ Public Class FrmInitialCalendar
                 LblPercentInsert.Text = ProgressInsert.Value & "%"
                 End Sub))
 
-                If osVer.Major >= 6 And osVer.Minor >= 1 Then
+                If osVer.Major > 6 OrElse (osVer.Major = 6 AndAlso osVer.Minor >= 1) Then
                     TaskbarManager.Instance.SetProgressValue(50 + (ProgressInsert.Value / 2), 100)
                 End If
 
@@ -367,7 +367,7 @@ Public Class FrmInitialCalendar
                 LblPercentInsert.Text = ProgressInsert.Value & "%"
                 End Sub))
 
-                If osVer.Major >= 6 And osVer.Minor >= 1 Then
+                If osVer.Major > 6 OrElse (osVer.Major = 6 AndAlso osVer.Minor >= 1) Then
                     TaskbarManager.Instance.SetProgressValue(50 + (ProgressInsert.Value / 2), 100)
                 End If
             End Try
@@ -402,7 +402,7 @@ Public Class FrmInitialCalendar
                            )
             e.Cancel = True
         Else
-            If osVer.Major >= 6 And osVer.Minor >= 1 Then
+            If osVer.Major > 6 OrElse (osVer.Major = 6 AndAlso osVer.Minor >= 1) Then
                 TaskbarManager.Instance.SetProgressState(TaskbarProgressBarState.NoProgress)
                 TaskbarManager.Instance.SetOverlayIcon(Nothing, Nothing)
             End If
