@@ -200,8 +200,9 @@ Partial Public Class MainMenu
                     With lvLogs
                         If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                             ' Column 0 is the company code. It comes from the device unless
-                            ' correspondence or multi-company mode takes it from the lookup.
-                            If My.Settings.corresp_mat_pers = False Then lvLogs.Items.Add(ListDevicesConnection.Items.Item(0).SubItems(7).Text) Else lvLogs.Items.Add(sCodeSoc)
+                            ' correspondence (not on plat_form 0, which maps no cards) or
+                            ' multi-company mode takes it from the lookup.
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then lvLogs.Items.Add(ListDevicesConnection.Items.Item(0).SubItems(7).Text) Else lvLogs.Items.Add(sCodeSoc)
                         Else
                             lvLogs.Items.Add(sCodeSoc)
                         End If
@@ -259,11 +260,15 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).EnsureVisible()
-                ' Only the newest row keeps the sky-blue name cell. The row before it is set back
+                ' Only the newest row keeps the sky-blue name cell. Every other row is set back
                 ' to white.
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items.Item(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each DUPdevice As ListViewItem In lvLogs.Items
+                    DUPdevice.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If lvLogs.Items.Count <> 0 Then
                     For Each DUPdevice As ListViewItem In lvLogs.Items
