@@ -259,11 +259,12 @@ Partial Public Class MainMenu
                     ' name, 4 service, 5 date, 6 time, 7 device, 8 save status.
                     With lvLogs
                         If My.MySettings.Default.multi_cmp_mode = False Or My.MySettings.Default.plat_form = 1 Then
-                            If My.MySettings.Default.corresp_mat_pers = False Then
+                            If My.MySettings.Default.corresp_mat_pers = False Or My.MySettings.Default.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(1).SubItems(7).Text)
                             Else
-                                ' In card-matching or multi-company mode, the company comes from
-                                ' the database row rather than from the device entry.
+                                ' In card-matching (not on plat_form 0) or multi-company mode,
+                                ' the company comes from the database row rather than from the
+                                ' device entry.
                                 .Items.Add(var_cmp)
                             End If
                         Else
@@ -329,13 +330,15 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' The view scrolls to the newest row and moves the SkyBlue highlight from the
-                ' previous row's name cell to the last one.
+                ' The view scrolls to the newest row and moves the SkyBlue highlight from every
+                ' other row's name cell to the last one.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each mlvLog As ListViewItem In lvLogs.Items
+                    mlvLog.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 '--------------------------------
 
