@@ -232,11 +232,15 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' Scrolls to the last row and marks its name cell sky blue. The cell before it is
+                ' Scrolls to the last row and marks its name cell sky blue. The other rows' cells are
                 ' set back to white, so only the newest row stands out.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each Item As ListViewItem In lvLogs.Items
+                    Item.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 ' Columns 0, 2, 4 and 6 are shaded grey. UseItemStyleForSubItems must be False for
                 ' these per-cell colours to show.
