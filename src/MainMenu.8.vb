@@ -222,7 +222,7 @@ Partial Public Class MainMenu
                     End If
 
                     'Afficher la liste des pointages
-                    lvLogs.Items.Add(If(My.Settings.multi_cmp_mode = False, If(My.Settings.corresp_mat_pers = False, ListDevicesConnection.Items(0).SubItems(7).Text, strCompById), strCompById))
+                    lvLogs.Items.Add(If(My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1, If(My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0, ListDevicesConnection.Items(0).SubItems(7).Text, strCompById), strCompById))
                     ' The write loop reads each row by index: 0 company code, 1 matricule, 2 raw
                     ' terminal ID, 3 name, 4 service, 5 date, 6 time, 7 device label, 8 COD_REG.
                     ' Adding or moving a column shifts every SubItems(n) used below.
@@ -282,12 +282,16 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-                ' Only the newest row's name is highlighted in blue. The row before it goes back
+                ' Only the newest row's name is highlighted in blue. Every other row goes back
                 ' to white.
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each lwitm As ListViewItem In lvLogs.Items
+                    lwitm.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 ' Columns 0, 2, 4 and 6 are shaded on every row. UseItemStyleForSubItems must be
                 ' False for subitem colours to show.
@@ -565,7 +569,7 @@ Partial Public Class MainMenu
                     End If
 
                     'Afficher la liste des pointages
-                    lvLogs.Items.Add(If(My.Settings.multi_cmp_mode = False, If(My.Settings.corresp_mat_pers = False, ListDevicesConnection.Items(0).SubItems(7).Text, strCompById), strCompById))
+                    lvLogs.Items.Add(If(My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1, If(My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0, ListDevicesConnection.Items(0).SubItems(7).Text, strCompById), strCompById))
                     With lvLogs.Items(lvLogs.Items.Count - 1).SubItems
                         If My.Settings.plat_form = 0 Then
                             .Add(strMatricule)
@@ -615,10 +619,14 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each lwitm As ListViewItem In lvLogs.Items
+                    lwitm.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If (lvLogs.Items.Count = 0) = False Then
                     For Each lwitm As ListViewItem In lvLogs.Items

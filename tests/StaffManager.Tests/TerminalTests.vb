@@ -451,4 +451,16 @@ Public Class TerminalTests
         Assert.That(Lines(file, "LOG|"), [Is].Empty)
         Assert.That(IO.File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AppLog.log")).Last(), Does.StartWith("SUPP PNT").And.Contain("MACHINE : 12 |"))
     End Sub
+
+    <Test>
+    Public Sub ADownloadWithCardCorrespondenceOnTheAccessPlatformWritesTheClocksCompany()
+        MySettings.Default.loading_enroll_read = Nothing
+        MySettings.Default.corresp_mat_pers = True
+        Terminal(1, "LOG|5|1|0|2026-12-01 08:05:00|0")
+        Dim mm = ShowMainMenu(1)
+        Choose(mm, 1, mm.SplitCMSConnect)
+        Choose(mm, 1, mm.CMSGeneralLogData)
+        Assert.That(WaitFor(Function() Not mm.BackgroundWorker1.IsBusy AndAlso mm.ToolStrip2.Enabled), "download finished")
+        Assert.That(Query("select cod_soc from TblPointages where num_point='1'"), [Is].EqualTo({"01"}))
+    End Sub
 End Class
