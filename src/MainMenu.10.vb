@@ -201,8 +201,8 @@ Partial Public Class MainMenu
                     ' below depend on it: 0 company code, 1 matricule, 2 enroll number, 3 name, 4
                     ' service, 5 date dd/MM/yyyy, 6 time HH:mm, 7 terminal id, 8 write status.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(1).SubItems(7).Text)
                             Else
                                 .Items.Add(EnrollNumber)
@@ -294,13 +294,15 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                ' The previous last row goes back to white, so only the newest row is highlighted
-                ' in sky blue.
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                ' Every other row goes back to white, so only the newest row is highlighted in
+                ' sky blue.
+                For Each newlvitem As ListViewItem In lvLogs.Items
+                    newlvitem.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
 
                 ' Columns 0, 2, 4 and 6 are shaded on every row, including rows from other
@@ -601,8 +603,8 @@ Partial Public Class MainMenu
                     End If
 
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(1).SubItems(7).Text)
                             Else
                                 .Items.Add(EnrollNumber)
@@ -672,11 +674,13 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each newlvitem As ListViewItem In lvLogs.Items
+                    newlvitem.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
 
                 If lvLogs.Items.Count <> 0 Then
