@@ -193,9 +193,9 @@ Partial Public Class MainMenu
 
           With Me.lvLogs
             ' Column 0 is the company code. It comes from the device row only in single-company
-            ' mode without correspondence, and from the lookup otherwise.
-            If Not My.Settings.multi_cmp_mode Then
-              If Not My.Settings.corresp_mat_pers Then
+            ' mode (or plat_form 1) without correspondence (plat_form 0 maps no cards), and from the lookup otherwise.
+            If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then
+              If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                 .Items.Add(ListDevicesConnection.Items(2).SubItems(7).Text)
               Else
                 .Items.Add(WorkCodeTemp)
@@ -274,12 +274,16 @@ Partial Public Class MainMenu
             End If
           Next
         End If
+        If Me.lvLogs.Items.Count <> 0 Then
         Me.lvLogs.Items(Me.lvLogs.Items.Count - 1).EnsureVisible()
 
-        ' Only the newest row's name cell is highlighted. The cell that was last before is set
-        ' back to white.
-        If Me.lvLogs.Items.Count >= 2 Then Me.lvLogs.Items(Me.lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+        ' Only the newest row's name cell is highlighted. The other rows' cells are set back
+        ' to white.
+        For Each item2 As ListViewItem In Me.lvLogs.Items
+            item2.SubItems(3).BackColor = Color.White
+        Next
         Me.lvLogs.Items(Me.lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+        End If
 
         '------------------------------------------------------
         If Me.lvLogs.Items.Count <> 0 Then
@@ -550,8 +554,8 @@ Partial Public Class MainMenu
           '----------------------------------------
 
           With Me.lvLogs
-            If Not My.Settings.multi_cmp_mode Then
-              If Not My.Settings.corresp_mat_pers Then
+            If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then
+              If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                 .Items.Add(ListDevicesConnection.Items(2).SubItems(7).Text)
               Else
                 .Items.Add(WorkCodeTemp)
@@ -616,10 +620,14 @@ Partial Public Class MainMenu
             End If
           Next
         End If
+        If Me.lvLogs.Items.Count <> 0 Then
         Me.lvLogs.Items(Me.lvLogs.Items.Count - 1).EnsureVisible()
 
-        If Me.lvLogs.Items.Count >= 2 Then Me.lvLogs.Items(Me.lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+        For Each item2 As ListViewItem In Me.lvLogs.Items
+            item2.SubItems(3).BackColor = Color.White
+        Next
         Me.lvLogs.Items(Me.lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+        End If
 
         '------------------------------------------------------
         If Me.lvLogs.Items.Count <> 0 Then
