@@ -138,8 +138,8 @@ Partial Public Class MainMenu
                     Dim lvi1 As System.Windows.Forms.ListViewItem.ListViewSubItemCollection
 
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items.Item(3).SubItems(7).Text)
                             Else
                                 .Items.Add(CodSocPointeuse)
@@ -195,11 +195,13 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each ContXX As ListViewItem In lvLogs.Items
+                    ContXX.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 'Liste des Logs Bis..., Modification des back colors des lignes
                 If lvLogs.Items.Count <> 0 Then
@@ -398,8 +400,8 @@ Partial Public Class MainMenu
                     Dim lvi4 As System.Windows.Forms.ListViewItem.ListViewSubItemCollection
 
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items.Item(3).SubItems(7).Text)
                             Else
                                 .Items.Add(CodSocPointeuse)
@@ -454,11 +456,13 @@ Partial Public Class MainMenu
                         End If
                     Next
                 End If
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each ContXX As ListViewItem In lvLogs.Items
+                    ContXX.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 'Liste des Logs Bis..., Modification des back colors des lignes
                 If lvLogs.Items.Count <> 0 Then
