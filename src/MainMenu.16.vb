@@ -215,11 +215,11 @@ Partial Public Class MainMenu
                         End If
 
                         ' Column 0 holds the company code. It is the device's own company in
-                        ' single-company mode without card mapping. Otherwise it is the company
+                        ' single-company mode (or plat_form 1) without card mapping (plat_form 0 maps no cards). Otherwise it is the company
                         ' read by the lookup, which is Nothing when no row was read.
                         With Me.lvLogs
-                            If Not My.Settings.multi_cmp_mode Then
-                                If Not My.Settings.corresp_mat_pers Then
+                            If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then
+                                If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                                     .Items.Add(ListDevicesConnection.Items(4).SubItems(7).Text)
                                 Else
                                     .Items.Add(trans_cod_soc)
@@ -305,14 +305,15 @@ Partial Public Class MainMenu
                         Next
                     End If
 
-                    ' This needs at least one row in the list; with none, Items(Count - 1) throws.
-                    ' The previous last row's name cell is set back to white, so only the newest
-                    ' one stays highlighted.
+                    ' Every other row's name cell is set back to white, so only the newest one
+                    ' stays highlighted.
+                    If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                    If lvLogs.Items.Count >= 2 Then
-                        lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                    End If
+                    For Each lastItemProcedBt As System.Windows.Forms.ListViewItem In lvLogs.Items
+                        lastItemProcedBt.SubItems(3).BackColor = Color.White
+                    Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                    End If
 
                     ' This shades columns 0, 2, 4 and 6 of every row from all devices, not just
                     ' this one.
@@ -608,8 +609,8 @@ Partial Public Class MainMenu
                         End If
 
                         With Me.lvLogs
-                            If Not My.Settings.multi_cmp_mode Then
-                                If Not My.Settings.corresp_mat_pers Then
+                            If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then
+                                If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                                     .Items.Add(ListDevicesConnection.Items(4).SubItems(7).Text)
                                 Else
                                     .Items.Add(trans_cod_soc)
@@ -670,11 +671,13 @@ Partial Public Class MainMenu
                         Next
                     End If
 
+                    If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                    If lvLogs.Items.Count >= 2 Then
-                        lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                    End If
+                    For Each lastItemProcedBt As System.Windows.Forms.ListViewItem In lvLogs.Items
+                        lastItemProcedBt.SubItems(3).BackColor = Color.White
+                    Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                    End If
 
                     If Not (lvLogs.Items.Count = 0) Then
                         Dim i As System.Windows.Forms.ListViewItem
