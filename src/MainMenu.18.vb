@@ -186,11 +186,11 @@ Partial Public Class MainMenu
                         ' reordering subitems shifts the indexes used by the removal, the
                         ' colouring and the inserts.
                         With lvLogs
-                            If My.Settings.multi_cmp_mode = False Then
+                            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                                 ' The company column comes from the device row only in
-                                ' single-company mode without card mapping. Otherwise it comes
+                                ' single-company mode (or plat_form 1) without card mapping (plat_form 0 maps no cards). Otherwise it comes
                                 ' from the lookup and is empty when no employee matched.
-                                If My.Settings.corresp_mat_pers = False Then .Items.Add(ListDevicesConnection.Items(5).SubItems(7).Text) Else .Items.Add(sCode_soc)
+                                If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then .Items.Add(ListDevicesConnection.Items(5).SubItems(7).Text) Else .Items.Add(sCode_soc)
                             Else
                                 .Items.Add(sCode_soc)
                             End If
@@ -257,11 +257,15 @@ Partial Public Class MainMenu
                             End If
                         Next
                     End If
-                    ' Only the newest row keeps the sky-blue name cell, because the previous last
-                    ' row is reset to white.
+                    ' Only the newest row keeps the sky-blue name cell, because every other row is
+                    ' reset to white.
+                    If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                    If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                    For Each ai As ListViewItem In lvLogs.Items
+                        ai.SubItems(3).BackColor = Color.White
+                    Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                    End If
                     If lvLogs.Items.Count Then
                         For Each item01 As ListViewItem In lvLogs.Items
                             item01.UseItemStyleForSubItems = False
@@ -506,8 +510,8 @@ Partial Public Class MainMenu
                             End If
                         End If
                         With lvLogs
-                            If My.Settings.multi_cmp_mode = False Then
-                                If My.Settings.corresp_mat_pers = False Then .Items.Add(ListDevicesConnection.Items(5).SubItems(7).Text) Else .Items.Add(sCode_soc)
+                            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                                If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then .Items.Add(ListDevicesConnection.Items(5).SubItems(7).Text) Else .Items.Add(sCode_soc)
                             Else
                                 .Items.Add(sCode_soc)
                             End If
@@ -563,9 +567,13 @@ Partial Public Class MainMenu
                             End If
                         Next
                     End If
+                    If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                    If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                    For Each ai As ListViewItem In lvLogs.Items
+                        ai.SubItems(3).BackColor = Color.White
+                    Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                    End If
                     If lvLogs.Items.Count Then
                         For Each item01 As ListViewItem In lvLogs.Items
                             item01.UseItemStyleForSubItems = False
