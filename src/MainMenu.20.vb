@@ -146,8 +146,8 @@ Partial Public Class MainMenu
                         ORAcommand.Parameters.Clear()
                     End If
                     With lvLogs
-                        If Not My.Settings.multi_cmp_mode Then
-                            If Not My.Settings.corresp_mat_pers Then
+                        If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then
+                            If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(6).SubItems(7).Text)
                             Else
                                 .Items.Add(cod_soc)
@@ -196,9 +196,13 @@ Partial Public Class MainMenu
                         If LastAttendTime.SubItems(3).Text <> Nothing Then LastAttendTime.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                     Next
                 End If
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each LastAttendTime In lvLogs.Items
+                    LastAttendTime.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
                 If lvLogs.Items.Count <> 0 Then
                     For Each LastAttendTime In lvLogs.Items
                         LastAttendTime.UseItemStyleForSubItems = False
@@ -402,8 +406,8 @@ Partial Public Class MainMenu
                     End If
 
                     With lvLogs
-                        If Not My.Settings.multi_cmp_mode Then
-                            If Not My.Settings.corresp_mat_pers Then
+                        If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then
+                            If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(6).SubItems(7).Text)
                             Else
                                 .Items.Add(cod_soc)
@@ -454,9 +458,13 @@ Partial Public Class MainMenu
                         If LastAttendTime.SubItems(3).Text <> Nothing Then LastAttendTime.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                     Next
                 End If
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each LastAttendTime In lvLogs.Items
+                    LastAttendTime.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
                 If lvLogs.Items.Count <> 0 Then
                     For Each LastAttendTime In lvLogs.Items
                         LastAttendTime.UseItemStyleForSubItems = False
