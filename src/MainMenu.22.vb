@@ -211,10 +211,10 @@ Partial Public Class MainMenu
                         End If
 
                         With lvLogs
-                            If My.Settings.multi_cmp_mode = False Then
-                                If My.Settings.corresp_mat_pers = False Then
+                            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                                If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                     ' The company column comes from the device row only in
-                                    ' single-company mode without card mapping. Otherwise it is
+                                    ' single-company mode (or plat_form 1) without card mapping (plat_form 0 maps no cards). Otherwise it is
                                     ' the looked-up code, which stays Nothing when the punch
                                     ' matched no one.
                                     .Items.Add(ListDevicesConnection.Items(7).SubItems(7).Text)
@@ -294,13 +294,15 @@ Partial Public Class MainMenu
                             End If
                         Next
                     End If
+                    If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                    ' Only the newest row's name cell stays sky blue; the one before it is reset
-                    ' to white.
-                    If lvLogs.Items.Count >= 2 Then
-                        lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                    End If
+                    ' Only the newest row's name cell stays sky blue; the others are reset to
+                    ' white.
+                    For Each ls In lvLogs.Items
+                        ls.SubItems(3).BackColor = Color.White
+                    Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                    End If
                     If lvLogs.Items.Count <> 0 Then
                         For Each ls In lvLogs.Items
                             ' Turning off the item style is what lets the per-column grey shading
@@ -614,8 +616,8 @@ Partial Public Class MainMenu
                         End If
 
                         With lvLogs
-                            If My.Settings.multi_cmp_mode = False Then
-                                If My.Settings.corresp_mat_pers = False Then
+                            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                                If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                     .Items.Add(ListDevicesConnection.Items(7).SubItems(7).Text)
                                 Else
                                     .Items.Add(Cod_soc)
@@ -681,11 +683,13 @@ Partial Public Class MainMenu
                             End If
                         Next
                     End If
+                    If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                    If lvLogs.Items.Count >= 2 Then
-                        lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                    End If
+                    For Each NUls In lvLogs.Items
+                        NUls.SubItems(3).BackColor = Color.White
+                    Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                    End If
                     If lvLogs.Items.Count <> 0 Then
                         For Each NUls In lvLogs.Items
                             NUls.UseItemStyleForSubItems = False
