@@ -204,11 +204,11 @@ Partial Public Class MainMenu
                         End If
 
                         ' The company column comes from the terminal row only in single-company
-                        ' mode without card correspondence. In every other mode it is the company
+                        ' mode (or plat_form 1) without card correspondence (plat_form 0 maps no cards). In every other mode it is the company
                         ' found in the database, which stays Nothing if the badge did not match.
                         With LvLogs
-                            If My.Settings.multi_cmp_mode = False Then
-                                If My.Settings.corresp_mat_pers = False Then
+                            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                                If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                     .Items.Add(ListDevicesConnection.Items(8).SubItems(7).Text)
                                 Else
                                     .Items.Add(strSRV_ID_SOC)
@@ -279,10 +279,14 @@ Partial Public Class MainMenu
                         Next
                     End If
                     ' The newest row is scrolled into view and its name highlighted. The highlight
-                    ' is cleared from the row before it.
+                    ' is cleared from every other row.
+                    If LvLogs.Items.Count <> 0 Then
                     LvLogs.Items(LvLogs.Items.Count - 1).EnsureVisible()
-                    If LvLogs.Items.Count >= 2 Then LvLogs.Items(LvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                    For Each Bracelet As ListViewItem In LvLogs.Items
+                        Bracelet.SubItems(3).BackColor = Color.White
+                    Next
                     LvLogs.Items(LvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                    End If
                     If LvLogs.Items.Count <> 0 Then
                         For Each Bracelet As ListViewItem In LvLogs.Items
                             ' Columns 0, 2, 4 and 6 are shaded on every row to give alternating
@@ -573,8 +577,8 @@ Partial Public Class MainMenu
                         End If
 
                         With LvLogs
-                            If My.Settings.multi_cmp_mode = False Then
-                                If My.Settings.corresp_mat_pers = False Then
+                            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                                If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                     .Items.Add(ListDevicesConnection.Items(8).SubItems(7).Text)
                                 Else
                                     .Items.Add(strSRV_ID_SOC)
@@ -626,9 +630,13 @@ Partial Public Class MainMenu
                             If Not Bracelet.SubItems(3).Text = Nothing Then Bracelet.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                         Next
                     End If
+                    If LvLogs.Items.Count <> 0 Then
                     LvLogs.Items(LvLogs.Items.Count - 1).EnsureVisible()
-                    If LvLogs.Items.Count >= 2 Then LvLogs.Items(LvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                    For Each Bracelet As ListViewItem In LvLogs.Items
+                        Bracelet.SubItems(3).BackColor = Color.White
+                    Next
                     LvLogs.Items(LvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                    End If
                     If LvLogs.Items.Count <> 0 Then
                         For Each Bracelet As ListViewItem In LvLogs.Items
                             Bracelet.UseItemStyleForSubItems = False
