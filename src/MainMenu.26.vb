@@ -256,10 +256,10 @@ Partial Public Class MainMenu
                     ' company, 1 matricule, 2 enroll number, 3 name, 4 service, 5 date, 6 time, 7
                     ' device number, 8 status. Reordering these adds breaks every insert below.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 ' The company column holds the device's own code only in
-                                ' single-company mode without card correspondence. Otherwise it
+                                ' single-company mode (or plat_form 1) without card correspondence (plat_form 0 maps no cards). Otherwise it
                                 ' holds the looked-up code, which is Nothing when the lookup
                                 ' fails.
                                 .Items.Add(ListDevicesConnection.Items(9).SubItems(7).Text)
@@ -344,11 +344,15 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' The newest row is scrolled into view and its name cell highlighted. The previous
+                ' The newest row is scrolled into view and its name cell highlighted. Every other
                 ' row's highlight is reset to white, so only the last punch stays blue.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each ItemKindWord As ListViewItem In lvLogs.Items
+                    ItemKindWord.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 ' The company, enroll number, service and time columns are shaded grey on every
                 ' row, not only this device's rows.
@@ -693,8 +697,8 @@ Partial Public Class MainMenu
                     ' status.
                     With lvLogs
 
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(9).SubItems(7).Text)
 
                             Else
@@ -769,9 +773,13 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each ItemKindWord10 As ListViewItem In lvLogs.Items
+                    ItemKindWord10.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If Not (lvLogs.Items.Count = 0) Then
                     For Each ItemKindWord10 As ListViewItem In lvLogs.Items
