@@ -285,10 +285,10 @@ Partial Public Class MainMenu
                     With lvLogs
 
                         ' Column 0 holds the clock's own company code only in single-company mode
-                        ' without card mapping. Otherwise it is the company found by the lookup,
+                        ' (or plat_form 1) without card mapping (plat_form 0 maps no cards). Otherwise it is the company found by the lookup,
                         ' empty when none was found.
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items.Item(10).SubItems(7).Text)
                             Else
                                 .Items.Add(enroll_cod_soc)
@@ -374,14 +374,17 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' Scrolls to the newest row and marks its name cell. The previous last row is set
-                ' back to white so only one row stays highlighted.
+                ' Scrolls to the newest row and marks its name cell. Every other row is set back
+                ' to white so only one row stays highlighted.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).EnsureVisible()
 
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items.Item( _
-                lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each dItem As System.Windows.Forms.ListViewItem In lvLogs.Items
+                    dItem.SubItems(3).BackColor = Color.White
+                Next
 
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If lvLogs.Items.Count <> 0 Then
                     For Each eItem As System.Windows.Forms.ListViewItem In lvLogs.Items
@@ -708,9 +711,9 @@ Partial Public Class MainMenu
 
                     With lvLogs
 
-                        If My.Settings.multi_cmp_mode = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
 
-                            If My.Settings.corresp_mat_pers = False Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items.Item(10).SubItems(7).Text)
                             Else
                                 .Items.Add(enroll_cod_soc)
@@ -781,9 +784,13 @@ Partial Public Class MainMenu
                         End If
                     Next
                 End If
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items.Item(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each dItem As System.Windows.Forms.ListViewItem In lvLogs.Items
+                    dItem.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
                 If lvLogs.Items.Count <> 0 Then
                     For Each eItem As System.Windows.Forms.ListViewItem In lvLogs.Items
 
