@@ -193,9 +193,9 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                         ' badge number, 3 name, 4 service, 5 date, 6 time, 7 clock identifier, 8
                         ' status cell.
                         With lvLogs
-                            If My.Settings.multi_cmp_mode = False Then
-                                If My.Settings.corresp_mat_pers = False Then
-                                    ' In single-company mode with direct matricules, the company
+                            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                                If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
+                                    ' In single-company mode (or plat_form 1) with direct matricules (always on plat_form 0), the company
                                     ' code comes from column 7 of the device row rather than from
                                     ' the database.
                                     .Items.Add(ListDevicesConnection.Items(11).SubItems(7).Text)
@@ -266,10 +266,14 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                         Next
                     End If
                     ' The newest row is scrolled into view and its name cell is highlighted. The
-                    ' previous row's highlight is cleared back to white.
+                    ' other rows' highlight is cleared back to white.
+                    If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                    If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                    For Each item In lvLogs.Items
+                        item.SubItems(3).BackColor = Color.White
+                    Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                    End If
 
                     ' Columns 0, 2, 4 and 6 are shaded grey on every row. UseItemStyleForSubItems
                     ' must be False for per-cell colours to show.
@@ -545,8 +549,8 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                             SQLReadORA.Close()
                         End If
                         With lvLogs
-                            If My.Settings.multi_cmp_mode = False Then
-                                If My.Settings.corresp_mat_pers = False Then
+                            If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                                If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                     .Items.Add(ListDevicesConnection.Items(11).SubItems(7).Text)
                                 Else
                                     .Items.Add(COD_SOC)
@@ -600,9 +604,13 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                             If item.SubItems(3).Text <> Nothing Then item.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                         Next
                     End If
+                    If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                    If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                    For Each item In lvLogs.Items
+                        item.SubItems(3).BackColor = Color.White
+                    Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                    End If
 
                     If lvLogs.Items.Count <> 0 Then
                         For Each item In lvLogs.Items
