@@ -129,11 +129,11 @@ Partial Public Class MainMenu
                         SQLReadORA.Close()
                     End If
                     With lvLogs
-                        ' Picks the company column. In single-company mode without card mapping it
+                        ' Picks the company column. In single-company mode (or plat_form 1) without card mapping (plat_form 0 maps no cards) it
                         ' is the device's company, from column 7 of the device row. Otherwise it
                         ' is the sCode_Soc read from the database, which stays empty when no row
                         ' matched.
-                        If Not My.Settings.multi_cmp_mode Then If Not My.Settings.corresp_mat_pers Then .Items.Add(ListDevicesConnection.Items(12).SubItems(7).Text) Else .Items.Add(sCode_Soc) Else .Items.Add(sCode_Soc)
+                        If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then .Items.Add(ListDevicesConnection.Items(12).SubItems(7).Text) Else .Items.Add(sCode_Soc) Else .Items.Add(sCode_Soc)
                         With .Items(lvLogs.Items.Count - 1).SubItems
                             If My.Settings.plat_form = 0 Then
                                 .Add(strMat_Pers)
@@ -183,11 +183,15 @@ Partial Public Class MainMenu
                         If itmGL.SubItems(3).Text <> Nothing Then itmGL.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                     Next
                 End If
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                ' Only the newest row keeps the sky-blue name cell, and the one before it goes
-                ' back to white.
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                ' Only the newest row keeps the sky-blue name cell, and the others go back to
+                ' white.
+                For Each itmGL As ListViewItem In lvLogs.Items
+                    itmGL.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
                 If lvLogs.Items.Count <> 0 Then
                     For Each itmGL As ListViewItem In lvLogs.Items
                         ' UseItemStyleForSubItems must be False, or the per-cell BackColor and
@@ -392,7 +396,7 @@ Partial Public Class MainMenu
                     End If
                     With lvLogs
                         ' Same company-column rule as in the TFT branch.
-                        If Not My.Settings.multi_cmp_mode Then If Not My.Settings.corresp_mat_pers Then .Items.Add(ListDevicesConnection.Items(12).SubItems(7).Text) Else .Items.Add(sCode_Soc) Else .Items.Add(sCode_Soc)
+                        If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then .Items.Add(ListDevicesConnection.Items(12).SubItems(7).Text) Else .Items.Add(sCode_Soc) Else .Items.Add(sCode_Soc)
                         With .Items(lvLogs.Items.Count - 1).SubItems
                             If My.Settings.plat_form = 0 Then
                                 .Add(strMat_Pers)
@@ -435,9 +439,13 @@ Partial Public Class MainMenu
                         If itmGL.SubItems(3).Text <> Nothing Then itmGL.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                     Next
                 End If
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each itmGL As ListViewItem In lvLogs.Items
+                    itmGL.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
                 If lvLogs.Items.Count <> 0 Then
                     For Each itmGL As ListViewItem In lvLogs.Items
                         itmGL.UseItemStyleForSubItems = False
