@@ -205,10 +205,10 @@ Partial Public Class MainMenu
                     ' name, 8 write status. Changing this order breaks the Substring offsets and
                     ' the inserts.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 ' The company comes from the device row only when there is neither
-                                ' multi-company mode nor card correspondence. Otherwise it is the
+                                ' multi-company mode (plat_form 1 aside) nor card correspondence (plat_form 0 maps no cards). Otherwise it is the
                                 ' company found by the lookup.
                                 .Items.Add(ListDevicesConnection.Items(13).SubItems(7).Text)
                             Else
@@ -285,11 +285,15 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                ' Only the newest row's name cell stays sky blue. The row just before it is set
-                ' back to white.
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                ' Only the newest row's name cell stays sky blue. Every other row is set back to
+                ' white.
+                For Each Lvi In lvLogs.Items
+                    Lvi.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 ' Shades columns 0, 2, 4 and 6 on every row in the list, including rows from other
                 ' devices.
@@ -531,8 +535,8 @@ Partial Public Class MainMenu
                     End If
 
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(13).SubItems(7).Text)
                             Else
                                 .Items.Add(CodeSociete)
@@ -591,9 +595,13 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each Lvi In lvLogs.Items
+                    Lvi.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If lvLogs.Items.Count <> 0 Then
                     For Each l As ListViewItem In lvLogs.Items
