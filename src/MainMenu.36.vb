@@ -195,11 +195,11 @@ Partial Public Class MainMenu
                         ClassCon.ORAcommand.Parameters.Clear()
                     End If
                     ' The first column is the device row's company code only in single-company
-                    ' mode without card correspondence. Otherwise it is the looked-up company,
+                    ' mode (or plat_form 1) without card correspondence (plat_form 0 maps no cards). Otherwise it is the looked-up company,
                     ' which is Nothing for an unmatched badge.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(14).SubItems(7).Text) 'Premier item
                             Else
                                 .Items.Add(CodSoc) 'Premier item
@@ -275,14 +275,16 @@ Partial Public Class MainMenu
                         End If
                     Next
                 End If
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-                ' Only the newest row's name cell is highlighted. The one before it goes back to
+                ' Only the newest row's name cell is highlighted. The others go back to
                 ' white.
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each SearchItemColor In lvLogs.Items
+                    SearchItemColor.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 ' Columns 0, 2, 4 and 6 of every row are shaded, from all terminals, not only this
                 ' one.
@@ -569,8 +571,8 @@ Partial Public Class MainMenu
                         ClassCon.ORAcommand.Parameters.Clear()
                     End If
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(14).SubItems(7).Text) 'Premier item
                             Else
                                 .Items.Add(CodSoc) 'Premier item
@@ -625,12 +627,14 @@ Partial Public Class MainMenu
                         End If
                     Next
                 End If
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each SearchItemColor In lvLogs.Items
+                    SearchItemColor.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If Not lvLogs.Items.Count = 0 Then
                     Dim SearchItemColor As ListViewItem
