@@ -232,11 +232,11 @@ Partial Public Class MainMenu
                     End If
 
                     ' The first column is the company code. It is the device row's code in
-                    ' single-company mode without correspondence. Otherwise it is the code
+                    ' single-company mode (or plat_form 1) without correspondence (plat_form 0 maps no cards). Otherwise it is the code
                     ' found by lookup, which is Nothing when nothing matched.
                     With Me.lvLogs
-                        If Not My.Settings.multi_cmp_mode Then
-                            If Not My.Settings.corresp_mat_pers Then
+                        If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then
+                            If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                                 .Items.Add(Me.ListDevicesConnection.Items(15).SubItems(7).Text)
                             Else
                                 .Items.Add(ComapnyControl)
@@ -315,13 +315,15 @@ Partial Public Class MainMenu
                         End If
                     Next ObjReadItem
                 End If
-                ' The newest row is scrolled into view and its name cell highlighted. The row
-                ' before it is reset to white so only one highlight shows.
+                ' The newest row is scrolled into view and its name cell highlighted. Every
+                ' other row is reset to white so only one highlight shows.
+                If Me.lvLogs.Items.Count <> 0 Then
                 Me.lvLogs.Items(Me.lvLogs.Items.Count - 1).EnsureVisible()
-                If Me.lvLogs.Items.Count >= 2 Then
-                    Me.lvLogs.Items(Me.lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each ObjReadItem In Me.lvLogs.Items
+                    ObjReadItem.SubItems(3).BackColor = Color.White
+                Next
                 Me.lvLogs.Items(Me.lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 ' Columns 0, 2, 4 and 6 turn grey on every row, including other clocks' rows.
                 ' UseItemStyleForSubItems must be False, or the per-cell colours are ignored.
@@ -638,8 +640,8 @@ Partial Public Class MainMenu
                     End If
 
                     With Me.lvLogs
-                        If Not My.Settings.multi_cmp_mode Then
-                            If Not My.Settings.corresp_mat_pers Then
+                        If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then
+                            If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                                 .Items.Add(Me.ListDevicesConnection.Items(15).SubItems(7).Text)
                             Else
                                 .Items.Add(ComapnyControl)
@@ -701,11 +703,13 @@ Partial Public Class MainMenu
                         End If
                     Next ObjReadItem
                 End If
+                If Me.lvLogs.Items.Count <> 0 Then
                 Me.lvLogs.Items(Me.lvLogs.Items.Count - 1).EnsureVisible()
-                If Me.lvLogs.Items.Count >= 2 Then
-                    Me.lvLogs.Items(Me.lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each ObjReadItem In Me.lvLogs.Items
+                    ObjReadItem.SubItems(3).BackColor = Color.White
+                Next
                 Me.lvLogs.Items(Me.lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If (Me.lvLogs.Items.Count <> 0) Then
                     Dim ObjReadItem As System.Windows.Forms.ListViewItem
