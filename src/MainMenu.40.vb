@@ -205,11 +205,11 @@ Partial Public Class MainMenu
                         ClassCon.SQLReadORA.Close()
                     End If
                     ' Column 0 is the company code. It is the device's own code when one company
-                    ' is used without card correspondence, and otherwise the COD_SOC returned by
+                    ' is used (or plat_form 1) without card correspondence (plat_form 0 maps no cards), and otherwise the COD_SOC returned by
                     ' the lookup.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(16).SubItems(7).Text)
                             Else
                                 .Items.Add(phot)
@@ -281,14 +281,15 @@ Partial Public Class MainMenu
                         End If
                     Next
                 End If
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                ' Only the newest row keeps a sky blue name cell. The row before it is set back to
+                ' Only the newest row keeps a sky blue name cell. Every other row is set back to
                 ' white.
-                If lvLogs.Items.Count >= 2 Then
-
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each itmX In lvLogs.Items
+                    itmX.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 ' Shades columns 0, 2, 4 and 6 grey on every row, giving alternating column bands.
                 If lvLogs.Items.Count <> 0 Then
@@ -547,8 +548,8 @@ Partial Public Class MainMenu
                     End If
 
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(16).SubItems(7).Text)
                             Else
                                 .Items.Add(phot)
@@ -602,11 +603,13 @@ Partial Public Class MainMenu
                         End If
                     Next
                 End If
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each itmB In lvLogs.Items
+                    itmB.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
                 If lvLogs.Items.Count <> 0 Then
                     For Each itmB In lvLogs.Items
                         itmB.UseItemStyleForSubItems = False
