@@ -280,10 +280,10 @@ Partial Public Class MainMenu
 
                     With lvLogs
                         ' Column 0 is the company code. It comes from the device row only when
-                        ' there is one company and no card mapping; otherwise it is the code found
+                        ' there is one company (or plat_form 1) and no card mapping (plat_form 0 maps no cards); otherwise it is the code found
                         ' by lookup, which may be Nothing.
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(17).SubItems(7).Text)
                             Else
                                 .Items.Add(listviewItemCod_Soc)
@@ -366,15 +366,16 @@ Partial Public Class MainMenu
                     Next
 
                 End If
-                ' Scrolls to the newest row and marks it. The previous last row's name cell is set
-                ' back to White, so only one row is highlighted.
+                ' Scrolls to the newest row and marks it. Every other row's name cell is set back
+                ' to White, so only one row is highlighted.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-
-                End If
+                For Each objtasklist3 In lvLogs.Items
+                    objtasklist3.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 ' Greys the even columns of every row, including rows from other devices. The
                 ' alternating shading makes the columns easier to tell apart.
@@ -793,9 +794,9 @@ Partial Public Class MainMenu
 
                     With lvLogs
                         ' Column 0 takes the device's company code only in single-company mode
-                        ' without card mapping.
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        ' (or plat_form 1) without card mapping (plat_form 0 maps no cards).
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(17).SubItems(7).Text)
                             Else
                                 .Items.Add(listviewItemCod_Soc)
@@ -871,15 +872,16 @@ Partial Public Class MainMenu
                     Next
 
                 End If
-                ' Marks the newest row and clears the highlight from the row before it.
+                ' Marks the newest row and clears the highlight from every other row.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-
-                End If
+                For Each objtasklist3 In lvLogs.Items
+                    objtasklist3.SubItems(3).BackColor = Color.White
+                Next
 
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If lvLogs.Items.Count <> 0 Then
                     Dim objtasklist2 As ListViewItem
