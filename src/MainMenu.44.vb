@@ -137,8 +137,8 @@ Partial Public Class MainMenu
 
 
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(18).SubItems(7).Text)
                             Else
                                 .Items.Add(COD_SOC)
@@ -188,9 +188,13 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each litem As ListViewItem In lvLogs.Items
+                    litem.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If lvLogs.Items.Count <> 0 Then
                     For Each litem As ListViewItem In lvLogs.Items
@@ -365,8 +369,8 @@ Partial Public Class MainMenu
                     End If
 
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(18).SubItems(7).Text)
                             Else
                                 .Items.Add(COD_SOC)
@@ -416,9 +420,13 @@ Partial Public Class MainMenu
                     Next
                 End If
 
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each litem As ListViewItem In lvLogs.Items
+                    litem.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If lvLogs.Items.Count <> 0 Then
                     For Each litem As ListViewItem In lvLogs.Items
