@@ -186,9 +186,9 @@ Partial Public Class MainMenu
                     ' 1 matricule, 2 enroll number, 3 name, 4 service, 5 date, 6 time, 7 device, 8
                     ' status.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
-                                ' In single-company mode without correspondence, every row takes
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
+                                ' In single-company mode (or plat_form 1) without correspondence (plat_form 0 maps no cards), every row takes
                                 ' the device's company code. Otherwise the code comes from the
                                 ' lookup and is Nothing when nothing matched.
                                 .Items.Add(ListDevicesConnection.Items.Item(19).SubItems(7).Text)
@@ -258,11 +258,15 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' This assumes lvLogs holds at least one row. It scrolls to the newest row and
-                ' moves the sky-blue highlight onto it from the row before.
+                ' With at least one row, it scrolls to the newest row and moves the sky-blue
+                ' highlight onto it from every other row.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each NewItem As ListViewItem In lvLogs.Items
+                    NewItem.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 '''''''''''Formatage de la liste régulairement''''''''''''''''''''''''''''''''''
                 If lvLogs.Items.Count <> 0 Then
@@ -534,8 +538,8 @@ Partial Public Class MainMenu
 
                     ' The column order fixed here is read by index in the write phase.
                     With lvLogs
-                        If My.Settings.multi_cmp_mode = False Then
-                            If My.Settings.corresp_mat_pers = False Then
+                        If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
+                            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items.Item(19).SubItems(7).Text)
                             Else
                                 .Items.Add(strCodsoc)
@@ -592,10 +596,13 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' This needs at least one row in lvLogs.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                For Each NewItem As ListViewItem In lvLogs.Items
+                    NewItem.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
 
                 If lvLogs.Items.Count <> 0 Then
                     For Each NewItem As ListViewItem In lvLogs.Items
