@@ -199,11 +199,15 @@ Partial Public Class MainMenu
                         If Not itm.SubItems.Item(3).Text = Nothing Then itm.SubItems.Item(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                     Next
                 End If
-                ' Scrolls to the newest row and moves the sky-blue highlight to it from the
-                ' previous row.
+                ' Scrolls to the newest row and moves the sky-blue highlight to it from every
+                ' other row.
+                If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems.Item(3).BackColor = Color.White
+                For Each itm As ListViewItem In lvLogs.Items
+                    itm.SubItems.Item(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems.Item(3).BackColor = Color.SkyBlue
+                End If
 
                 If lvLogs.Items.Count <> 0 Then
                     For Each itm As ListViewItem In lvLogs.Items
