@@ -160,10 +160,14 @@ Partial Public Class MainMenu
                         If Not objItem.SubItems(3).Text = Nothing Then objItem.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                     Next
                 End If
+                If Not lvLogs.Items.Count = 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                ' Only the newest row is highlighted; the previous newest goes back to white.
-                If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+                ' Only the newest row is highlighted; every other row goes back to white.
+                For Each objItem As ListViewItem In lvLogs.Items
+                    objItem.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+                End If
                 If Not lvLogs.Items.Count = 0 Then
                     For Each objItem As ListViewItem In lvLogs.Items
                         objItem.UseItemStyleForSubItems = False : objItem.SubItems(0).BackColor = Color.Gainsboro
