@@ -200,11 +200,15 @@ Partial Public Class MainMenu
                     If l.SubItems(3).Text <> Nothing Then l.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                 Next
             End If
+            If (Not lvLogs.Items.Count = 0) Then
             lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-            ' Only the newest row's name cell stays highlighted; the one before it is set back to
+            ' Only the newest row's name cell stays highlighted; the others are set back to
             ' white.
-            If lvLogs.Items.Count >= 2 Then lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
+            For Each l As ListViewItem In lvLogs.Items
+                l.SubItems(3).BackColor = Color.White
+            Next
             lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+            End If
             If (Not lvLogs.Items.Count = 0) Then
                 For Each l As ListViewItem In lvLogs.Items
                     ' Subitem colours show only when UseItemStyleForSubItems is False.
