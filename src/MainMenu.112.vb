@@ -303,13 +303,15 @@ Partial Public Class MainMenu
 
                 Next
             End If
+            If lvLogs.Items.Count <> 0 Then
             lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-            If lvLogs.Items.Count >= 2 Then
-                ' Only the newest row's name cell is highlighted; the previous newest row goes
-                ' back to white.
-                lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-            End If
+            ' Only the newest row's name cell is highlighted; every other row goes back
+            ' to white.
+            For Each item As ListViewItem In lvLogs.Items
+                item.SubItems(3).BackColor = Color.White
+            Next
             lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
+            End If
             ' Columns 0, 2, 4 and 6 are greyed on every row.
             If lvLogs.Items.Count Then
                 For Each item As ListViewItem In lvLogs.Items
