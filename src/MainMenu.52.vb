@@ -252,9 +252,9 @@ Partial Public Class MainMenu
             With lvLogs
 
                 ' Column 0 holds the device's company code only in single-company mode (or on
-                ' plat_form 1) without correspondence, and otherwise the looked-up cod_soc.
+                ' plat_form 1) without correspondence (plat_form 0 maps no cards), and otherwise the looked-up cod_soc.
                 If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
-                    If My.Settings.corresp_mat_pers = False Then
+                    If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                         .Items.Add(ListDevicesConnection.Items(0).SubItems(7).Text)
                     Else
                         .Items.Add(cod_soc)
