@@ -192,7 +192,7 @@ Partial Public Class MainMenu
         ' Column 0 holds the company code. It comes from the device row unless the company was
         ' found per employee.
         If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
-            If My.Settings.corresp_mat_pers = False Then
+            If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                 lvLogs.Items.Add(ListDevicesConnection.Items(1).SubItems(7).Text)
             Else
                 lvLogs.Items.Add(Rep_cmp_pers)
