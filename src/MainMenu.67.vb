@@ -203,10 +203,10 @@ Partial Public Class MainMenu
         End If
 
         ' Column 0 holds the company code. It comes from the device row only in single-company
-        ' mode (or on plat_form 1) without card correspondence. Otherwise it comes from the lookup.
+        ' mode (or on plat_form 1) without card correspondence (plat_form 0 maps no cards). Otherwise it comes from the lookup.
         With lvLogs
             If Not My.Settings.multi_cmp_mode Or My.Settings.plat_form = 1 Then
-                If Not My.Settings.corresp_mat_pers Then
+                If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                     .Items.Add(ListDevicesConnection.Items(5).SubItems(7).Text)
                 Else
                     .Items.Add(vsoc)
