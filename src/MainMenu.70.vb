@@ -205,9 +205,9 @@ Partial Public Class MainMenu
         End If
         With lvLogs
             ' The company column shows the device's company. In multi-company (but for plat_form
-            ' 1) or correspondence mode it shows the looked-up company instead.
+            ' 1) or correspondence mode (but on plat_form 0) it shows the looked-up company instead.
             If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
-                If My.Settings.corresp_mat_pers = False Then
+                If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                     .Items.Add(ListDevicesConnection.Items(6).SubItems(7).Text)
                 Else
                     .Items.Add(mmm)
