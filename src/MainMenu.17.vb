@@ -353,7 +353,9 @@ Partial Public Class MainMenu
                         End If
 
 
-                        If My.MySettings.Default.multi_cmp_mode = False Then
+                        ' plat_form 1 without card correspondence looks up no company, so it keeps the
+                        ' device's, as in single-company mode.
+                        If My.MySettings.Default.multi_cmp_mode = False Or (My.MySettings.Default.plat_form = 1 And My.MySettings.Default.corresp_mat_pers = False) Then
                             lvLogs.Items.Add(strIdCmp)
                         Else
                             lvLogs.Items.Add(cod_soc_result)
