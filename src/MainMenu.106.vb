@@ -220,13 +220,13 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                ' The newest row is scrolled into view and highlighted, and the row before it
+                ' The newest row is scrolled into view and highlighted, and every other row
                 ' loses its highlight.
                 If lvLogs.Items.Count > 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                If lvLogs.Items.Count >= 2 Then
-                    lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-                End If
+                For Each lvi4 As ListViewItem In lvLogs.Items
+                    lvi4.SubItems(3).BackColor = Color.White
+                Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
                 If lvLogs.Items.Count = Nothing Then
