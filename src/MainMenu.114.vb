@@ -318,12 +318,12 @@ Partial Public Class MainMenu
         End If
 
         ' lvLogs cannot be empty here, because at least one row was just added. Only the newest
-        ' row's name is highlighted, and the previous one goes back to white.
+        ' row's name is highlighted, and every other one goes back to white.
         lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-        If lvLogs.Items.Count >= 2 Then
-            lvLogs.Items(lvLogs.Items.Count - 2).SubItems(3).BackColor = Color.White
-        End If
+        For Each oRow As ListViewItem In lvLogs.Items
+            oRow.SubItems(3).BackColor = Color.White
+        Next
         lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
 
 
