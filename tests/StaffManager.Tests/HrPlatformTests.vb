@@ -471,39 +471,10 @@ Public Class HrPlatformTests
     <Test>
     Public Sub TerminalDownloadsOnCedarKeepTheRegimeOfEachPunch()
         OpenHrDatabase(2, Platform2Rows)
-        MySettings.Default.loading_enroll_read = Nothing
-        MySettings.Default.str_ctr_ping = "str_ctr_ping"
-        Dim terminals = Path.Combine(Folder, "terminals")
-        Directory.CreateDirectory(terminals)
-        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", terminals)
-        Try
-            Dim menu = Forms.MainMenu
-            menu.Show()
-            For Each type In {"TFT", "BW"}
-                Execute("delete from TblDevices")
-                For slot = 1 To 20
-                    Execute("Insert into TblDevices(ID_DEV,LIB_DEV,TYPE_DEV,IP_DEV,PORT_DEV,COLOR_DEV,AUTO_CNX,AUTO_LOGDATA,COD_SOC) values(?,?,?,?,?,?,?,?,?)",
-                            slot, "P" & slot, type, "127.0.0." & slot, "4370", "255128000", "False", "False", "C2")
-                    File.WriteAllLines(Path.Combine(terminals, "127.0.0." & slot & ".txt"), {"SerialNumber=T" & slot, "LOG|34|1|0|2024-02-05 " & If(type = "TFT", "08:", "09:") & slot.ToString("00") & ":00|0"})
-                Next
-                menu.Load_Devices()
-                For slot = 1 To 20
-                    menu.ListDevicesConnection.SelectedItems.Clear()
-                    menu.ListDevicesConnection.Items(slot - 1).Selected = True
-                    GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(menu.CMS, {New ComponentModel.CancelEventArgs()})
-                    menu.SplitCMSConnect.PerformClick()
-                    menu.CMSGeneralLogData.PerformClick()
-                    Dim worker = CType(GetType(MainMenu).GetProperty("BackgroundWorker" & slot, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(menu), ComponentModel.BackgroundWorker)
-                    Assert.That(WaitFor(Function() Not worker.IsBusy AndAlso menu.ToolStrip2.Enabled), type & " slot " & slot & " downloaded")
-                    menu.SplitCMSConnect.PerformClick()
-                Next
-            Next
-            Assert.That(HrQuery("select H_POINT||':'||MIN_POINT from POINTER_IND where COD_SOC='C2' and MAT_PERS='000034' order by 1"),
-                        [Is].EqualTo({"08", "09"}.SelectMany(Function(h) Enumerable.Range(1, 20).Select(Function(m) h & ":" & m.ToString("00")))))
-            Assert.That(HrQuery("select H_POINT||':'||MIN_POINT from POINTER_IND where COD_REG is null or COD_REG<>'R1' order by 1"), [Is].Empty)
-        Finally
-            Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Nothing)
-        End Try
+        DownloadFromEverySlot("C2", 34)
+        Assert.That(HrQuery("select H_POINT||':'||MIN_POINT from POINTER_IND where COD_SOC='C2' and MAT_PERS='000034' order by 1"),
+                    [Is].EqualTo({"08", "09"}.SelectMany(Function(h) Enumerable.Range(1, 20).Select(Function(m) h & ":" & m.ToString("00")))))
+        Assert.That(HrQuery("select H_POINT||':'||MIN_POINT from POINTER_IND where COD_REG is null or COD_REG<>'R1' order by 1"), [Is].Empty)
     End Sub
 
     <Test>
@@ -551,11 +522,19 @@ Public Class HrPlatformTests
             Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Nothing)
         End Try
     End Sub
+
     ''' <summary>Each of the 20 download slots, for both kinds of terminal, on Priteno in multi-company mode without cards, writes the punch with the device's company.</summary>
     <Test>
     Public Sub TerminalDownloadsOnPritenoInMultiCompanyModeKeepTheDevicesCompany()
         OpenHrDatabase(1, Platform1Rows)
         MySettings.Default.multi_cmp_mode = True
+        DownloadFromEverySlot("S1", 12)
+        Assert.That(HrQuery("select HEURE from POINT_BRUT where COD_SOC='S1' and NUM_CARTE='12' order by 1"),
+                    [Is].EqualTo({"08", "09"}.SelectMany(Function(h) Enumerable.Range(1, 20).Select(Function(m) h & ":" & m.ToString("00")))))
+    End Sub
+
+    ''' <summary>Downloads from each of the 20 slots, for both kinds of terminal of the given company, one punch of the given enroll id.</summary>
+    Private Sub DownloadFromEverySlot(company As String, enrollId As Integer)
         MySettings.Default.loading_enroll_read = Nothing
         MySettings.Default.str_ctr_ping = "str_ctr_ping"
         Dim terminals = Path.Combine(Folder, "terminals")
@@ -568,8 +547,8 @@ Public Class HrPlatformTests
                 Execute("delete from TblDevices")
                 For slot = 1 To 20
                     Execute("Insert into TblDevices(ID_DEV,LIB_DEV,TYPE_DEV,IP_DEV,PORT_DEV,COLOR_DEV,AUTO_CNX,AUTO_LOGDATA,COD_SOC) values(?,?,?,?,?,?,?,?,?)",
-                            slot, "P" & slot, type, "127.0.0." & slot, "4370", "255128000", "False", "False", "S1")
-                    File.WriteAllLines(Path.Combine(terminals, "127.0.0." & slot & ".txt"), {"SerialNumber=T" & slot, "LOG|12|1|0|2024-02-05 " & If(type = "TFT", "08:", "09:") & slot.ToString("00") & ":00|0"})
+                            slot, "P" & slot, type, "127.0.0." & slot, "4370", "255128000", "False", "False", company)
+                    File.WriteAllLines(Path.Combine(terminals, "127.0.0." & slot & ".txt"), {"SerialNumber=T" & slot, "LOG|" & enrollId & "|1|0|2024-02-05 " & If(type = "TFT", "08:", "09:") & slot.ToString("00") & ":00|0"})
                 Next
                 menu.Load_Devices()
                 For slot = 1 To 20
@@ -583,8 +562,6 @@ Public Class HrPlatformTests
                     menu.SplitCMSConnect.PerformClick()
                 Next
             Next
-            Assert.That(HrQuery("select HEURE from POINT_BRUT where COD_SOC='S1' and NUM_CARTE='12' order by 1"),
-                        [Is].EqualTo({"08", "09"}.SelectMany(Function(h) Enumerable.Range(1, 20).Select(Function(m) h & ":" & m.ToString("00")))))
         Finally
             Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", Nothing)
         End Try
