@@ -51,6 +51,7 @@ Partial Public Class MainMenu
             MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Return
         End If
+        Try
         While axCZKEM18.SSR_GetAllUserInfo(iMachineNumber18, enroll_id, sName, sPassword, idwTMPfunction, bEnabled)
             ' Only users whose card number is read successfully are listed; the others are
             ' skipped.
@@ -131,9 +132,12 @@ Partial Public Class MainMenu
             End If
         End While
 
+        Finally
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
         axCZKEM18.EnableDevice(iMachineNumber18, True)
         FrmPersInfos.lvPersInfos.EndUpdate()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub LinkUploadPersInfos18_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -168,9 +172,9 @@ Partial Public Class MainMenu
             ' String for SSR_SetUserInfo.
             sEnrollNumber = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(3).Value.ToString ' enroll number => enroll_id table v_pers
             sName = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(4).Value.ToString   '=> mat_pers    table v_pers
-            sPassword = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(6).Value.ToString   '=> tel    table v_pers
+            sPassword = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(9).Value.ToString   '=> pass_prv    table v_pers
             iPrivilege = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(7).Value.ToString   ' 0 => user , 1 => enroll  , 2 => admin   , 3 => super admin
-            Cardnumber = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(9).Value.ToString ' cardnumber
+            Cardnumber = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(6).Value.ToString ' num_carte
             If FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(10).Value.ToString = "Oui" Then
                 bEnabled = True
             Else

@@ -95,6 +95,20 @@ Public Class TerminalTests
     End Function
 
     <Test>
+    Public Sub SendPersonnelToSlot18WithCardAndPassword()
+        Dim file = Terminal(18)
+        Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,num_carte,cod_prv,pass_prv,activ_prv) values('01','0006','6','SAMI','Homme','9006','0','123','Oui')")
+        Dim mm = ShowMainMenu(18)
+        Choose(mm, 18, mm.SplitCMSConnect)
+        WhenShown(Of FrmSendPersInfos)(Sub(f)
+                                            f.CmdSendPersInfos.PerformClick()
+                                            f.Close()
+                                        End Sub)
+        Choose(mm, 18, mm.CMSUploadPersInfos)
+        Assert.That(Lines(file, "USER|"), [Is].EqualTo({"USER|6|SAMI|123|0|1|9006"}))
+    End Sub
+
+    <Test>
     Public Sub ConnectAndDisconnectSlot13FromTheRowMenu()
         Terminal(13, "SerialNumber=S13")
         Dim mm = ShowMainMenu(13)
@@ -414,5 +428,39 @@ Public Class TerminalTests
         Assert.That(WaitFor(Function() CInt(Query("select count(*) from TblPointages where num_point='18'")(0)) = 1, 10), "live punch written")
         Assert.That(Lines(file, "VOICE|").Length, [Is].EqualTo(1), "the warning was played")
         Assert.That(Query("select cod_soc from TblPersonnel where swarning='Yes'"), [Is].EqualTo({"02"}))
+    End Sub
+
+    <Test>
+    Public Sub CardCorrespondenceOnTheAccessPlatformKeepsTheClocksCompany()
+        MySettings.Default.corresp_mat_pers = True
+        Terminal(7, "LOG|5|1|0|2026-12-01 08:05:00|0")
+        Dim mm = ShowMainMenu(7)
+        Choose(mm, 7, mm.SplitCMSConnect)
+        Choose(mm, 7, mm.CMSGeneralLogData)
+        Assert.That(Query("select cod_soc from TblPointages where num_point='7'"), [Is].EqualTo({"01"}))
+    End Sub
+
+    <Test>
+    Public Sub ClearingTheLogOfSlot12WritesItsNumberToTheAppLog()
+        Dim file = Terminal(12, "LOG|5|1|0|2026-12-01 08:05:00|0")
+        Dim mm = ShowMainMenu(12)
+        Choose(mm, 12, mm.SplitCMSConnect)
+        AnswerPassword("admin")
+        AnswerYes()
+        Choose(mm, 12, mm.CMSClearGLog)
+        Assert.That(Lines(file, "LOG|"), [Is].Empty)
+        Assert.That(IO.File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AppLog.log")).Last(), Does.StartWith("SUPP PNT").And.Contain("MACHINE : 12 |"))
+    End Sub
+
+    <Test>
+    Public Sub ADownloadWithCardCorrespondenceOnTheAccessPlatformWritesTheClocksCompany()
+        MySettings.Default.loading_enroll_read = Nothing
+        MySettings.Default.corresp_mat_pers = True
+        Terminal(1, "LOG|5|1|0|2026-12-01 08:05:00|0")
+        Dim mm = ShowMainMenu(1)
+        Choose(mm, 1, mm.SplitCMSConnect)
+        Choose(mm, 1, mm.CMSGeneralLogData)
+        Assert.That(WaitFor(Function() Not mm.BackgroundWorker1.IsBusy AndAlso mm.ToolStrip2.Enabled), "download finished")
+        Assert.That(Query("select cod_soc from TblPointages where num_point='1'"), [Is].EqualTo({"01"}))
     End Sub
 End Class
