@@ -230,4 +230,10 @@ Public Class ClassCon
         End Try
     End Sub
 
+    ''' <summary>Closes the shared Enroll and Oracle readers when a lookup that threw left them open.</summary>
+    Public Shared Sub CloseReaders()
+        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
+        If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+    End Sub
+
 End Class

@@ -453,8 +453,7 @@ Partial Public Class MainMenu
             End If
 
             Finally
-                If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-                If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+                CloseReaders()
                 axCZKEM2.EnableDevice(iMachineNumber2, 1)
             End Try
 
@@ -810,8 +809,7 @@ Partial Public Class MainMenu
             End If
 
             Finally
-                If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-                If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+                CloseReaders()
                 axCZKEM2.EnableDevice(iMachineNumber2, 1)
             End Try
 

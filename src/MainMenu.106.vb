@@ -308,8 +308,7 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
-            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+            CloseReaders()
             axCZKEM18.EnableDevice(iMachineNumber18, True)
 
             Me.Cursor = Cursors.Default

@@ -402,8 +402,7 @@ Partial Public Class MainMenu
 
       ' Runs after both the read path and the no-data path.
       Finally
-        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-        If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+        CloseReaders()
         axCZKEM3.EnableDevice(iMachineNumber3, True)
       End Try
     Else
@@ -731,8 +730,7 @@ Partial Public Class MainMenu
       End If
 
       Finally
-        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-        If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+        CloseReaders()
         axCZKEM3.EnableDevice(iMachineNumber3, True)
       End Try
     End If

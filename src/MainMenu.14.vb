@@ -290,8 +290,7 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True : PnlLoading.Hide()
             End If
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM4.EnableDevice(iMachineNumber4, 1)
             End Try
         Else
@@ -551,8 +550,7 @@ Partial Public Class MainMenu
                 ToolStrip2.Enabled = True : PnlLoading.Hide()
             End If
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM4.EnableDevice(iMachineNumber4, 1)
             End Try
         End If

@@ -452,8 +452,7 @@ Partial Public Class MainMenu
                 Finally
                 ' The device is re-enabled here on both the success and the error branch of the
                 ' read.
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM5.EnableDevice(iMachineNumber5, True)
                 End Try
 
@@ -788,8 +787,7 @@ Partial Public Class MainMenu
                 Finally
                 ' The device is re-enabled here after both the success and the error branch of
                 ' this read.
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM5.EnableDevice(iMachineNumber5, True)
                 End Try
 

@@ -375,8 +375,7 @@ Partial Public Class MainMenu
                     PnlLoading.Hide()
                 End If
                 Finally
-                    If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                    If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                    ClassCon.CloseReaders()
                 ' Re-enables the terminal that was disabled before the read, on both the data and
                 ' no-data paths.
                 axCZKEM6.EnableDevice(iMachineNumber6, True)
@@ -647,8 +646,7 @@ Partial Public Class MainMenu
                     PnlLoading.Hide()
                 End If
                 Finally
-                    If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                    If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                    ClassCon.CloseReaders()
                 axCZKEM6.EnableDevice(iMachineNumber6, True)
                 End Try
         End Select

@@ -446,8 +446,7 @@ Partial Public Class MainMenu
 
                 End If
                 Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 ' Re-enables the terminal once both passes are done, in the data path and the
                 ' no-data path alike.
                 axCZKEM8.EnableDevice(iMachineNumber8, True)
@@ -808,8 +807,7 @@ Partial Public Class MainMenu
                     PnlLoading.Hide()
                 End If
                 Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM8.EnableDevice(iMachineNumber8, True)
                 End Try
         End Select

@@ -421,8 +421,7 @@ Partial Public Class MainMenu
                     PnlLoading.Hide()
                 End If
                 Catch
-                    If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-                    If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+                    CloseReaders()
                     axCZKEM9.EnableDevice(Me.iMachineNumber9, True)
                     Throw
                 End Try
@@ -732,8 +731,7 @@ Partial Public Class MainMenu
                     PnlLoading.Hide()
                 End If
                 Catch
-                    If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-                    If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+                    CloseReaders()
                     axCZKEM9.EnableDevice(Me.iMachineNumber9, True)
                     Throw
                 End Try

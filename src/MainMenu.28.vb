@@ -536,8 +536,7 @@ Partial Public Class MainMenu
             End If
 
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM11.EnableDevice(iMachineNumber11, True)
             End Try
 
@@ -921,8 +920,7 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM11.EnableDevice(iMachineNumber11, True)
             End Try
         End If

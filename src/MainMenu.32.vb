@@ -300,8 +300,7 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
             Finally
-            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+            CloseReaders()
             ' Leaves both shared commands without leftover parameters for later queries.
             myCommand.Parameters.Clear()
             ORAcommand.Parameters.Clear()
@@ -536,8 +535,7 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
             Finally
-            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+            CloseReaders()
             myCommand.Parameters.Clear()
             ORAcommand.Parameters.Clear()
             axCZKEM13.EnableDevice(iMachineNumber13, True)

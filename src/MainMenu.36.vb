@@ -425,8 +425,7 @@ Partial Public Class MainMenu
             End If
             ' The terminal is enabled again whether the read returned records or not.
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM15.EnableDevice(iMachineNumber15, True)
             End Try
         Else
@@ -741,8 +740,7 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM15.EnableDevice(iMachineNumber15, True)
             End Try
         End If

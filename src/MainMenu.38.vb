@@ -482,8 +482,7 @@ Partial Public Class MainMenu
             End If
 
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 Me.axCZKEM16.EnableDevice(Me.iMachineNumber16, True)
             End Try
 
@@ -837,8 +836,7 @@ Partial Public Class MainMenu
             End If
 
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 Me.axCZKEM16.EnableDevice(Me.iMachineNumber16, True)
             End Try
 

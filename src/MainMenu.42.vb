@@ -542,8 +542,7 @@ Partial Public Class MainMenu
 
             ' Re-enables the terminal whether or not the read succeeded.
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM18.EnableDevice(iMachineNumber18, True) 'enable the device
             End Try
 
@@ -1025,8 +1024,7 @@ Partial Public Class MainMenu
 
             ' Re-enables the terminal on both the read and the no-data paths.
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM18.EnableDevice(iMachineNumber18, True) 'enable the device
             End Try
 

@@ -258,8 +258,7 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM19.EnableDevice(iMachineNumber19, True)
             End Try
         Else
@@ -491,8 +490,7 @@ Partial Public Class MainMenu
                 PnlLoading.Hide()
             End If
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM19.EnableDevice(iMachineNumber19, True)
             End Try
         End If

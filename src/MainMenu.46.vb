@@ -389,8 +389,7 @@ Partial Public Class MainMenu
 
             ' Re-enables the device so it accepts punches again.
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM20.EnableDevice(iMachineNumber20, True)
             End Try
         Else
@@ -711,8 +710,7 @@ Partial Public Class MainMenu
 
             ' Re-enables the device after both phases.
             Finally
-                If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-                If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+                ClassCon.CloseReaders()
                 axCZKEM20.EnableDevice(iMachineNumber20, True)
             End Try
 

@@ -294,8 +294,7 @@ Partial Public Class MainMenu
 
         End If
         Finally
-        If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-        If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+        CloseReaders()
         axCZKEM4.EnableDevice(iMachineNumber4, True)
         Cursor = System.Windows.Forms.Cursors.Default
         End Try

@@ -318,8 +318,7 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
-            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-            If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+            ClassCon.CloseReaders()
             axCZKEM5.EnableDevice(iMachineNumber5, True)
             Me.Cursor = Cursors.Default
             End Try

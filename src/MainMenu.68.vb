@@ -349,8 +349,7 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
-            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+            CloseReaders()
             axCZKEM6.EnableDevice(iMachineNumber6, True)
             Cursor = Cursors.Default
             End Try

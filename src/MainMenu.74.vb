@@ -318,8 +318,7 @@ Partial Public Class MainMenu
                     End If
                 End If
                 Finally
-                If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-                If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+                CloseReaders()
                 axCZKEM8.EnableDevice(iMachineNumber8, True)
                 Me.Cursor = Cursors.Default
                 End Try

@@ -288,8 +288,7 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
-            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+            CloseReaders()
             axCZKEM9.EnableDevice(iMachineNumber9, True)
             Me.Cursor = Cursors.Default
             End Try

@@ -289,8 +289,7 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
-            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+            CloseReaders()
             axCZKEM10.EnableDevice(iMachineNumber10, True)
             Me.Cursor = Cursors.Default
             End Try

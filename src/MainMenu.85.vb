@@ -301,8 +301,7 @@ Partial Public Class MainMenu
             End If
 
             Finally
-            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+            CloseReaders()
             axCZKEM11.EnableDevice(iMachineNumber11, True)
             Me.Cursor = Cursors.Default
             End Try

@@ -298,8 +298,7 @@ Partial Public Class MainMenu
                 End If
             End If
             Finally
-            If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
-            If SQLReadORA IsNot Nothing AndAlso Not SQLReadORA.IsClosed Then SQLReadORA.Close()
+            CloseReaders()
             axCZKEM12.EnableDevice(iMachineNumber12, True)
             Me.Cursor = System.Windows.Forms.Cursors.Default
             End Try

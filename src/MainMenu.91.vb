@@ -315,8 +315,7 @@ Partial Public Class MainMenu
             End If
 
             Finally
-            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-            If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+            ClassCon.CloseReaders()
             axCZKEM13.EnableDevice(iMachineNumber13, True)
             Me.Cursor = Cursors.Default
             End Try

@@ -305,8 +305,7 @@ Partial Public Class MainMenu
             Finally
             ' This runs on the synchronous path only. Every earlier exit leaves before the device
             ' is disabled.
-            If ClassCon.SQLread IsNot Nothing AndAlso Not ClassCon.SQLread.IsClosed Then ClassCon.SQLread.Close()
-            If ClassCon.SQLReadORA IsNot Nothing AndAlso Not ClassCon.SQLReadORA.IsClosed Then ClassCon.SQLReadORA.Close()
+            ClassCon.CloseReaders()
             axCZKEM15.EnableDevice(iMachineNumber15, True) : Cursor = Cursors.Default
             End Try
         End If
