@@ -94,18 +94,23 @@ Public Class TerminalTests
         Return IO.File.ReadAllLines(file).Where(Function(l) l.StartsWith(prefix)).ToArray()
     End Function
 
-    <Test>
-    Public Sub SendPersonnelToSlot18WithCardAndPassword()
-        Dim file = Terminal(18)
-        Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,num_carte,cod_prv,pass_prv,activ_prv) values('01','0006','6','SAMI','Homme','9006','0','123','Oui')")
-        Dim mm = ShowMainMenu(18)
-        Choose(mm, 18, mm.SplitCMSConnect)
+    ''' <summary>Sends the personnel to the terminal of the slot, as Envoyer does, and returns the users it then holds.</summary>
+    Private Function SentUsers(slot As Integer) As String()
+        Dim file = Terminal(slot)
+        Dim mm = ShowMainMenu(slot)
+        Choose(mm, slot, mm.SplitCMSConnect)
         WhenShown(Of FrmSendPersInfos)(Sub(f)
                                             f.CmdSendPersInfos.PerformClick()
                                             f.Close()
                                         End Sub)
-        Choose(mm, 18, mm.CMSUploadPersInfos)
-        Assert.That(Lines(file, "USER|"), [Is].EqualTo({"USER|6|SAMI|123|0|1|9006"}))
+        Choose(mm, slot, mm.CMSUploadPersInfos)
+        Return Lines(file, "USER|")
+    End Function
+
+    <Test>
+    Public Sub SendPersonnelToSlot18WithCardAndPassword()
+        Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,num_carte,cod_prv,pass_prv,activ_prv) values('01','0006','6','SAMI','Homme','9006','0','123','Oui')")
+        Assert.That(SentUsers(18), [Is].EqualTo({"USER|6|SAMI|123|0|1|9006"}))
     End Sub
 
     <Test>
@@ -251,16 +256,8 @@ Public Class TerminalTests
 
     <Test>
     Public Sub SendPersonnelToSlot15()
-        Dim file = Terminal(15)
         Execute("insert into TblPersonnel(cod_soc,mat_pers,enroll_id,nom_pers,sexe,num_carte,cod_prv,pass_prv,activ_prv) values('01','0005','5','ALI BEN','Homme','9005','0','','Oui')")
-        Dim mm = ShowMainMenu(15)
-        Choose(mm, 15, mm.SplitCMSConnect)
-        WhenShown(Of FrmSendPersInfos)(Sub(f)
-                                            f.CmdSendPersInfos.PerformClick()
-                                            f.Close()
-                                        End Sub)
-        Choose(mm, 15, mm.CMSUploadPersInfos)
-        Assert.That(Lines(file, "USER|"), [Is].EqualTo({"USER|5|ALI BEN||0|1|9005"}))
+        Assert.That(SentUsers(15), [Is].EqualTo({"USER|5|ALI BEN||0|1|9005"}))
     End Sub
 
     <Test>
