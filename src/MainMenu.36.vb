@@ -11,7 +11,7 @@ Partial Public Class MainMenu
         Dim BackgroundWorker15 As New System.ComponentModel.BackgroundWorker
         BackgroundProcessLogicMethod(BackgroundWorker15)
         Dim iLastError, iYear As Integer
-        Dim Mat_pers, N_Carte As String
+        Dim Mat_pers, CodReg As String
         Dim nmonth, nday, nhour, nmin As Integer
         Dim mLineNumber As Integer = 0
         ' Row 14 of ListDevicesConnection is this terminal: column 2 is the IP, 3 the connection
@@ -58,7 +58,7 @@ Partial Public Class MainMenu
                     Mat_pers = Nothing
                     SrvPers = Nothing
                     CodSoc = Nothing
-                    N_Carte = Nothing
+                    CodReg = Nothing
                     ' plat_form picks the backend: 0 is OLE DB through sqlcon, while 1 and 2 are
                     ' Oracle through sqlORA with different table layouts.
                     If My.Settings.plat_form = 0 Then
@@ -187,7 +187,7 @@ Partial Public Class MainMenu
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader()
                         While ClassCon.SQLReadORA.Read
                             NomPers = ClassCon.SQLReadORA(0).ToString()
-                            N_Carte = ClassCon.SQLReadORA(1).ToString()
+                            CodReg = ClassCon.SQLReadORA(1).ToString()
                             SexePers = ClassCon.SQLReadORA(2).ToString()
                             SrvPers = ClassCon.SQLReadORA(3).ToString()
                         End While
@@ -241,7 +241,7 @@ Partial Public Class MainMenu
                             .Add(iHour.ToString("00") & ":" & iMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(14).SubItems(2).Text) 'IP
                             .Add("")
-                            lvLogs.Items(lvLogs.Items.Count - 1).Tag = N_Carte
+                            lvLogs.Items(lvLogs.Items.Count - 1).Tag = CodReg
                             ' Image index 0 is for men, 1 for women, and 2 for any other value,
                             ' including an unmatched badge.
                             If SexePers = "Homme" Or SexePers = "M" Then
@@ -308,8 +308,8 @@ Partial Public Class MainMenu
                 Dim iCtnIns As Integer = 0
                 ' Only rows carrying this terminal's IP are inserted. Rows from other terminals in
                 ' the list are skipped.
-                For Each ECHODATA As ListViewItem In lvLogs.Items
-                    If ECHODATA.SubItems(7).Text = ListDevicesConnection.Items(14).SubItems(2).Text Then
+                For Each itm As ListViewItem In lvLogs.Items
+                    If itm.SubItems(7).Text = ListDevicesConnection.Items(14).SubItems(2).Text Then
                         iCtnIns = iCtnIns + 1
                         LblWriteCount.Text = iCtnIns & "/" & mLineNumber & " ligne(s)"
                         Try
@@ -317,23 +317,23 @@ Partial Public Class MainMenu
                                 ' The "dd/MM/yyyy" text from column 5 is converted to Date using
                                 ' the current culture's rules, so day and month can swap under a
                                 ' culture that puts the month first.
-                                Dim mYeah As Date = ECHODATA.SubItems(5).Text
+                                Dim myDate As Date = itm.SubItems(5).Text
                                 ' cod_jour packs the year and the day of the year into one number:
                                 ' the year digits, then the day of the year padded to three
                                 ' digits. Day 45 of 2020 gives 2020045 and day 300 gives 2020300.
                                 ' The concatenated text is converted to Integer on assignment.
-                                Dim YEAR As Integer = mYeah.Year & mYeah.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
                                     .Parameters.Clear()
                                     ' Every row gets mouchard set to 'A'.
                                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                                    .Parameters.AddWithValue("@cod_soc", ECHODATA.SubItems(0).Text)
-                                    .Parameters.AddWithValue("@enroll_id", ECHODATA.SubItems(2).Text)
-                                    .Parameters.AddWithValue("@jour", ECHODATA.SubItems(5).Text)
-                                    .Parameters.AddWithValue("@heure", ECHODATA.SubItems(6).Text)
-                                    .Parameters.AddWithValue("@num_point", ECHODATA.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(YEAR))
+                                    .Parameters.AddWithValue("@cod_soc", itm.SubItems(0).Text)
+                                    .Parameters.AddWithValue("@enroll_id", itm.SubItems(2).Text)
+                                    .Parameters.AddWithValue("@jour", itm.SubItems(5).Text)
+                                    .Parameters.AddWithValue("@heure", itm.SubItems(6).Text)
+                                    .Parameters.AddWithValue("@num_point", itm.SubItems(7).Text)
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     ' Finally clears the parameters even when the insert throws,
                                     ' so the shared command starts empty for the next row.
                                     Try
@@ -348,11 +348,11 @@ Partial Public Class MainMenu
                                     .Parameters.Clear()
                                     ' REF and IND are written as '0' on every row.
                                     .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:COD_SOC,:NUM_CARTE,:JOUR,:HEURE,:NUM_POINT,'0','0')"
-                                    .Parameters.AddWithValue("COD_SOC", ECHODATA.SubItems(0).Text)
-                                    .Parameters.AddWithValue("NUM_CARTE", ECHODATA.SubItems(2).Text)
-                                    .Parameters.AddWithValue("JOUR", ECHODATA.SubItems(5).Text)
-                                    .Parameters.AddWithValue("HEURE", ECHODATA.SubItems(6).Text)
-                                    .Parameters.AddWithValue("NUM_POINT", ECHODATA.SubItems(7).Text)
+                                    .Parameters.AddWithValue("COD_SOC", itm.SubItems(0).Text)
+                                    .Parameters.AddWithValue("NUM_CARTE", itm.SubItems(2).Text)
+                                    .Parameters.AddWithValue("JOUR", itm.SubItems(5).Text)
+                                    .Parameters.AddWithValue("HEURE", itm.SubItems(6).Text)
+                                    .Parameters.AddWithValue("NUM_POINT", itm.SubItems(7).Text)
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -367,21 +367,21 @@ Partial Public Class MainMenu
                                     ' and TYP_VALID as 'M'. The device IP goes into NUM_POINTEUSE.
                                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(" &
                                         ":COD_SOC,:MAT_PERS,:H_POINT,:MIN_POINT,:DAYS,:MONTHS,:YEARS,:N_CARTE,:NUM_POINTEUSE,'',:COD_REG,'I','','M')"
-                                    .Parameters.AddWithValue("COD_SOC", ECHODATA.SubItems(0).Text)
-                                    .Parameters.AddWithValue("MAT_PERS", ECHODATA.SubItems(1).Text)
+                                    .Parameters.AddWithValue("COD_SOC", itm.SubItems(0).Text)
+                                    .Parameters.AddWithValue("MAT_PERS", itm.SubItems(1).Text)
                                     ' These are fixed positions in "HH:mm" and "dd/MM/yyyy": 0-1
                                     ' is hour and 3-4 is minute, 0-1 is day, 3-4 is month, and 8-9
                                     ' are the last two year digits. "07:45" gives "07" and "45".
                                     ' The offsets hold only while columns 5 and 6 keep the format
                                     ' written when the row is built.
-                                    .Parameters.AddWithValue("H_POINT", ECHODATA.SubItems(6).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("MIN_POINT", ECHODATA.SubItems(6).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("DAYS", ECHODATA.SubItems(5).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("MONTHS", ECHODATA.SubItems(5).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("YEARS", ECHODATA.SubItems(5).Text.ToString.Substring(8, 2))
-                                    .Parameters.AddWithValue("N_CARTE", ECHODATA.SubItems(2).Text)
-                                    .Parameters.AddWithValue("NUM_POINTEUSE", ECHODATA.SubItems(7).Text)
-                                    .Parameters.AddWithValue("COD_REG", If(CStr(ECHODATA.Tag), ""))
+                                    .Parameters.AddWithValue("H_POINT", itm.SubItems(6).Text.ToString.Substring(0, 2))
+                                    .Parameters.AddWithValue("MIN_POINT", itm.SubItems(6).Text.ToString.Substring(3, 2))
+                                    .Parameters.AddWithValue("DAYS", itm.SubItems(5).Text.ToString.Substring(0, 2))
+                                    .Parameters.AddWithValue("MONTHS", itm.SubItems(5).Text.ToString.Substring(3, 2))
+                                    .Parameters.AddWithValue("YEARS", itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("N_CARTE", itm.SubItems(2).Text)
+                                    .Parameters.AddWithValue("NUM_POINTEUSE", itm.SubItems(7).Text)
+                                    .Parameters.AddWithValue("COD_REG", If(CStr(itm.Tag), ""))
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -392,7 +392,7 @@ Partial Public Class MainMenu
                             ' Status cell colours: green when the insert went through, and salmon
                             ' when any exception was raised. The loop then carries on, so one
                             ' failing row does not stop the others.
-                            ECHODATA.SubItems(8).BackColor = Color.DarkSeaGreen
+                            itm.SubItems(8).BackColor = Color.DarkSeaGreen
                         Catch ex As Exception
                             ' The log is written only when back_report holds exactly
                             ' "back_report". Each failed row appends one line with date, time and
@@ -403,7 +403,7 @@ Partial Public Class MainMenu
                                 logFile.WriteLine(Today.ToLongDateString() & " " & TimeOfDay.ToShortTimeString() & " " & ex.Message)
                                 logFile.Close()
                             End If
-                            ECHODATA.SubItems(8).BackColor = Color.Salmon
+                            itm.SubItems(8).BackColor = Color.Salmon
                         End Try
                     End If
                 Next
@@ -455,7 +455,7 @@ Partial Public Class MainMenu
                     Mat_pers = Nothing
                     SrvPers = Nothing
                     CodSoc = Nothing
-                    N_Carte = Nothing
+                    CodReg = Nothing
                     If My.Settings.plat_form = 0 Then
                         With ClassCon.mycommand
                             .Connection = ClassCon.sqlcon
@@ -562,7 +562,7 @@ Partial Public Class MainMenu
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader()
                         While ClassCon.SQLReadORA.Read
                             NomPers = ClassCon.SQLReadORA(0).ToString()
-                            N_Carte = ClassCon.SQLReadORA(1).ToString()
+                            CodReg = ClassCon.SQLReadORA(1).ToString()
                             SexePers = ClassCon.SQLReadORA(2).ToString()
                             SrvPers = ClassCon.SQLReadORA(3).ToString()
                         End While
@@ -602,7 +602,7 @@ Partial Public Class MainMenu
                             .Add(nhour.ToString("00") & ":" & nmin.ToString("00"))
                             .Add(ListDevicesConnection.Items(14).SubItems(2).Text) 'IP
                             .Add("")
-                            lvLogs.Items(lvLogs.Items.Count - 1).Tag = N_Carte
+                            lvLogs.Items(lvLogs.Items.Count - 1).Tag = CodReg
                             If SexePers = "Homme" Or SexePers = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
                             ElseIf SexePers = "Femme" Or SexePers = "F" Then
@@ -651,26 +651,26 @@ Partial Public Class MainMenu
                 Pic2Loading.Image = My.Resources.arrowright24
                 Pic2B.Image = My.Resources.waitgif24
                 Dim iCtnIns As Integer = 0
-                For Each ECHODATA As ListViewItem In lvLogs.Items
-                    If ECHODATA.SubItems(7).Text = ListDevicesConnection.Items(14).SubItems(2).Text Then
+                For Each itm As ListViewItem In lvLogs.Items
+                    If itm.SubItems(7).Text = ListDevicesConnection.Items(14).SubItems(2).Text Then
                         iCtnIns = iCtnIns + 1
                         LblWriteCount.Text = iCtnIns & "/" & mLineNumber & " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
-                                Dim mYeah As Date = ECHODATA.SubItems(5).Text
+                                Dim myDate As Date = itm.SubItems(5).Text
                                 ' Same cod_jour packing as in the SSR branch: year followed by the
                                 ' three-digit day of the year, so day 7 of 2021 gives 2021007.
-                                Dim YEAR As Integer = mYeah.Year & mYeah.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
                                     .Parameters.Clear()
                                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                                    .Parameters.AddWithValue("@cod_soc", ECHODATA.SubItems(0).Text)
-                                    .Parameters.AddWithValue("@enroll_id", ECHODATA.SubItems(2).Text)
-                                    .Parameters.AddWithValue("@jour", ECHODATA.SubItems(5).Text)
-                                    .Parameters.AddWithValue("@heure", ECHODATA.SubItems(6).Text)
-                                    .Parameters.AddWithValue("@num_point", ECHODATA.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(YEAR))
+                                    .Parameters.AddWithValue("@cod_soc", itm.SubItems(0).Text)
+                                    .Parameters.AddWithValue("@enroll_id", itm.SubItems(2).Text)
+                                    .Parameters.AddWithValue("@jour", itm.SubItems(5).Text)
+                                    .Parameters.AddWithValue("@heure", itm.SubItems(6).Text)
+                                    .Parameters.AddWithValue("@num_point", itm.SubItems(7).Text)
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -682,11 +682,11 @@ Partial Public Class MainMenu
                                     .Connection = ClassCon.sqlORA
                                     .Parameters.Clear()
                                     .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:COD_SOC,:NUM_CARTE,:JOUR,:HEURE,:NUM_POINT,'0','0')"
-                                    .Parameters.AddWithValue("COD_SOC", ECHODATA.SubItems(0).Text)
-                                    .Parameters.AddWithValue("NUM_CARTE", ECHODATA.SubItems(2).Text)
-                                    .Parameters.AddWithValue("JOUR", ECHODATA.SubItems(5).Text)
-                                    .Parameters.AddWithValue("HEURE", ECHODATA.SubItems(6).Text)
-                                    .Parameters.AddWithValue("NUM_POINT", ECHODATA.SubItems(7).Text)
+                                    .Parameters.AddWithValue("COD_SOC", itm.SubItems(0).Text)
+                                    .Parameters.AddWithValue("NUM_CARTE", itm.SubItems(2).Text)
+                                    .Parameters.AddWithValue("JOUR", itm.SubItems(5).Text)
+                                    .Parameters.AddWithValue("HEURE", itm.SubItems(6).Text)
+                                    .Parameters.AddWithValue("NUM_POINT", itm.SubItems(7).Text)
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -699,16 +699,16 @@ Partial Public Class MainMenu
                                     .Parameters.Clear()
                                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(" &
                                         ":COD_SOC,:MAT_PERS,:H_POINT,:MIN_POINT,:DAYS,:MONTHS,:YEARS,:N_CARTE,:NUM_POINTEUSE,'',:COD_REG,'I','','M')"
-                                    .Parameters.AddWithValue("COD_SOC", ECHODATA.SubItems(0).Text)
-                                    .Parameters.AddWithValue("MAT_PERS", ECHODATA.SubItems(1).Text)
-                                    .Parameters.AddWithValue("H_POINT", ECHODATA.SubItems(6).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("MIN_POINT", ECHODATA.SubItems(6).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("DAYS", ECHODATA.SubItems(5).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("MONTHS", ECHODATA.SubItems(5).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("YEARS", ECHODATA.SubItems(5).Text.ToString.Substring(8, 2))
-                                    .Parameters.AddWithValue("N_CARTE", ECHODATA.SubItems(2).Text)
-                                    .Parameters.AddWithValue("NUM_POINTEUSE", ECHODATA.SubItems(7).Text)
-                                    .Parameters.AddWithValue("COD_REG", If(CStr(ECHODATA.Tag), ""))
+                                    .Parameters.AddWithValue("COD_SOC", itm.SubItems(0).Text)
+                                    .Parameters.AddWithValue("MAT_PERS", itm.SubItems(1).Text)
+                                    .Parameters.AddWithValue("H_POINT", itm.SubItems(6).Text.ToString.Substring(0, 2))
+                                    .Parameters.AddWithValue("MIN_POINT", itm.SubItems(6).Text.ToString.Substring(3, 2))
+                                    .Parameters.AddWithValue("DAYS", itm.SubItems(5).Text.ToString.Substring(0, 2))
+                                    .Parameters.AddWithValue("MONTHS", itm.SubItems(5).Text.ToString.Substring(3, 2))
+                                    .Parameters.AddWithValue("YEARS", itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("N_CARTE", itm.SubItems(2).Text)
+                                    .Parameters.AddWithValue("NUM_POINTEUSE", itm.SubItems(7).Text)
+                                    .Parameters.AddWithValue("COD_REG", If(CStr(itm.Tag), ""))
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -716,7 +716,7 @@ Partial Public Class MainMenu
                                     End Try
                                 End With
                             End If
-                            ECHODATA.SubItems(8).BackColor = Color.DarkSeaGreen
+                            itm.SubItems(8).BackColor = Color.DarkSeaGreen
                         Catch ex As Exception
                             If My.Settings.back_report = "back_report" Then
                                 ClassCon.myExportFile = My.Settings.str_startup_path & "\" & strPath & ".log"
@@ -724,7 +724,7 @@ Partial Public Class MainMenu
                                 logFile.WriteLine(Today.ToLongDateString() & " " & TimeOfDay.ToShortTimeString() & " " & ex.Message)
                                 logFile.Close()
                             End If
-                            ECHODATA.SubItems(8).BackColor = Color.Salmon
+                            itm.SubItems(8).BackColor = Color.Salmon
                         End Try
                     End If
                 Next
