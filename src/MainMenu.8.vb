@@ -17,10 +17,8 @@ Partial Public Class MainMenu
         If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker1_DoWork), sender, e) : Exit Sub
         Dim bwAsync As New BackgroundWorker()
         BackgroundProcessLogicMethod(bwAsync)
-        Dim sPassword As String
-        Dim idwFingerIndex As Integer
-        Dim idwPassWordLen As Integer
-        Dim idwTmpDataLen As Integer
+        Dim sdwEnrollNumber As String
+        Dim idwTMachineNumber As Integer
         Dim idwVerifyMode As Integer
         Dim idwInOutMode As Integer
         Dim idwYear As Integer
@@ -31,9 +29,8 @@ Partial Public Class MainMenu
         Dim idwSecond As Integer
         Dim idwWorkCode As Integer
         Dim idwErrorCode As Integer
-        Dim myMatricule As Integer
-        Dim myPointerNo As Integer
-        Dim myImageNo As Integer
+        Dim idwEnrollNumber As Integer
+        Dim idwEMachineNumber As Integer
         Dim LineIn As Integer = 0
         Dim okWrite As Integer = 0
 
@@ -49,13 +46,13 @@ Partial Public Class MainMenu
         Dim myexport As StreamWriter
 
         ' Column 3 of the first device row chooses the download call. "TFT" and "IFace" use
-        ' SSR_GetGeneralLogData, which returns the user ID as a string in sPassword. Any other
-        ' value uses GetGeneralLogData, which gives an integer ID in myMatricule. Only the first
+        ' SSR_GetGeneralLogData, which returns the user ID as a string in sdwEnrollNumber. Any other
+        ' value uses GetGeneralLogData, which gives an integer ID in idwEnrollNumber. Only the first
         ' row of ListDevicesConnection is used.
-        Dim mycolor As String = ListDevicesConnection.Items(0).SubItems(3).Text
-        If mycolor = "TFT" Or mycolor = "IFace" Then
+        Dim ConnectionType As String = ListDevicesConnection.Items(0).SubItems(3).Text
+        If ConnectionType = "TFT" Or ConnectionType = "IFace" Then
 
-            sPassword = ""
+            sdwEnrollNumber = ""
             ' Drops rows already listed for this device, so a new download does not add them
             ' twice. Column 7 holds the device label copied from SubItems(2).
             If (lvLogs.Items.Count = 0) = False Then
@@ -74,7 +71,7 @@ Partial Public Class MainMenu
             If sReadLogData Then
                 ' Each call returns the next record, and the loop ends when the terminal has none
                 ' left.
-                While axCZKEM1.SSR_GetGeneralLogData(iMachineNumber, sPassword, idwVerifyMode, idwInOutMode _
+                While axCZKEM1.SSR_GetGeneralLogData(iMachineNumber, sdwEnrollNumber, idwVerifyMode, idwInOutMode _
                 , idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkCode)
 
                     ' These are reset for each record, so a user ID with no match in the HR data
@@ -101,10 +98,10 @@ Partial Public Class MainMenu
                             If My.Settings.multi_cmp_mode = False Then
                                 .CommandText() = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                                 .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(0).SubItems(7).Text)
-                                .Parameters.AddWithValue("@enroll_id", sPassword.ToString)
+                                .Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                             Else
                                 .CommandText() = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                                .Parameters.AddWithValue("@enroll_id", sPassword.ToString)
+                                .Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                             End If
                         End With
                         ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
@@ -132,7 +129,7 @@ Partial Public Class MainMenu
                                 .CommandText() = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
                                 .Parameters.Clear()
                                 .Parameters.AddWithValue("p_cod_soc", ListDevicesConnection.Items(0).SubItems(7).Text)
-                                .Parameters.AddWithValue("p_mat_pers", sPassword.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                .Parameters.AddWithValue("p_mat_pers", sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             End With
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             While ClassCon.SQLReadORA.Read()
@@ -154,7 +151,7 @@ Partial Public Class MainMenu
                                     .CommandText() = "Select COD_SOC,MAT_PERS From point_personnel Where NUM_CARTE=:p_num_carte And rownum=1 and (select ACTIVE from PERSONNEL where PERSONNEL.COD_SOC=point_personnel.COD_SOC and PERSONNEL.MAT_PERS=point_personnel.MAT_PERS)='O'"
                                 End If
                                 .Parameters.Clear()
-                                .Parameters.AddWithValue("p_num_carte", sPassword.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                .Parameters.AddWithValue("p_num_carte", sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             End With
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             While ClassCon.SQLReadORA.Read()
@@ -191,7 +188,7 @@ Partial Public Class MainMenu
                             ' row.
                             .CommandText() = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=:p_n_carte"
                             .Parameters.Clear()
-                            .Parameters.AddWithValue("p_n_carte", sPassword)
+                            .Parameters.AddWithValue("p_n_carte", sdwEnrollNumber)
                         End With
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         While ClassCon.SQLReadORA.Read()
@@ -231,7 +228,7 @@ Partial Public Class MainMenu
                             .Add(strMatricule)
                         ElseIf My.Settings.plat_form = 1 Then
                             If My.Settings.corresp_mat_pers = False Then
-                                .Add(sPassword.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                .Add(sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             Else
                                 .Add(strMatricule)
                             End If
@@ -239,7 +236,7 @@ Partial Public Class MainMenu
                             .Add(strMatricule)
                         End If
 
-                        .Add(sPassword.ToString)
+                        .Add(sdwEnrollNumber.ToString)
                         .Add(strNom)
                         ' Each record raises the read count and resets the write display to 0 of
                         ' that count.
@@ -441,11 +438,8 @@ Partial Public Class MainMenu
             Try
 
             If sReadLogData Then
-                ' The legacy call fills its arguments by position, not by name. The row below
-                ' takes its day from idwMonth, its month from idwSecond, its year from myImageNo,
-                ' its hour from idwHour and its minute from idwDay. Keep this mapping when
-                ' changing the argument list.
-                While axCZKEM1.GetGeneralLogData(iMachineNumber, idwTmpDataLen, myMatricule, myPointerNo, idwFingerIndex, idwPassWordLen, myImageNo, idwSecond, idwMonth, idwHour, idwDay)
+                ' The legacy call fills its arguments by position, not by name.
+                While axCZKEM1.GetGeneralLogData(iMachineNumber, idwTMachineNumber, idwEnrollNumber, idwEMachineNumber, idwVerifyMode, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute)
 
                     strNom = Nothing
                     strSexe = Nothing
@@ -461,10 +455,10 @@ Partial Public Class MainMenu
                             If My.Settings.multi_cmp_mode = False Then
                                 .CommandText() = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                                 .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(0).SubItems(7).Text)
-                                .Parameters.AddWithValue("@enroll_id", myMatricule.ToString)
+                                .Parameters.AddWithValue("@enroll_id", idwEnrollNumber.ToString)
                             Else
                                 .CommandText() = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                                .Parameters.AddWithValue("@enroll_id", myMatricule.ToString)
+                                .Parameters.AddWithValue("@enroll_id", idwEnrollNumber.ToString)
                             End If
                         End With
                         ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
@@ -486,7 +480,7 @@ Partial Public Class MainMenu
                                 .CommandText() = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
                                 .Parameters.Clear()
                                 .Parameters.AddWithValue("p_cod_soc", ListDevicesConnection.Items(0).SubItems(7).Text)
-                                .Parameters.AddWithValue("p_mat_pers", myMatricule.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                .Parameters.AddWithValue("p_mat_pers", idwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             End With
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             While ClassCon.SQLReadORA.Read()
@@ -505,7 +499,7 @@ Partial Public Class MainMenu
                                     .CommandText() = "Select COD_SOC,MAT_PERS From point_personnel Where NUM_CARTE=:p_num_carte And rownum=1 and (select ACTIVE from PERSONNEL where PERSONNEL.COD_SOC=point_personnel.COD_SOC and PERSONNEL.MAT_PERS=point_personnel.MAT_PERS)='O'"
                                 End If
                                 .Parameters.Clear()
-                                .Parameters.AddWithValue("p_num_carte", myMatricule.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                .Parameters.AddWithValue("p_num_carte", idwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             End With
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             While ClassCon.SQLReadORA.Read()
@@ -539,7 +533,7 @@ Partial Public Class MainMenu
                             .Parameters.Clear()
                             ' The integer ID is zero-padded to matricule_length before the card
                             ' lookup, as in the plat_form 1 queries.
-                            .Parameters.AddWithValue("p_n_carte", myMatricule.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                            .Parameters.AddWithValue("p_n_carte", idwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                         End With
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         While ClassCon.SQLReadORA.Read()
@@ -574,7 +568,7 @@ Partial Public Class MainMenu
                             .Add(strMatricule)
                         ElseIf My.Settings.plat_form = 1 Then
                             If My.Settings.corresp_mat_pers = False Then
-                                .Add(myMatricule.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                .Add(idwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             Else
                                 .Add(strMatricule)
                             End If
@@ -583,7 +577,7 @@ Partial Public Class MainMenu
                         End If
                         ' Column 2 always holds the raw ID without padding. Column 1 holds the
                         ' padded form only for plat_form 1 without corresp_mat_pers.
-                        .Add(myMatricule.ToString)
+                        .Add(idwEnrollNumber.ToString)
                         .Add(strNom)
                         LineIn = LineIn + 1 : LblReadCount.Text = LineIn & " ligne(s)"
                         LblWriteCount.Text = "0/" & LineIn & " ligne(s)"
@@ -592,8 +586,8 @@ Partial Public Class MainMenu
                         ' This is the same dd/MM/yyyy layout as the other branch. The POINTER_IND
                         ' insert cuts it with Substring(0,2), (3,2) and (8,2), so day and month
                         ' need two digits and the year needs four.
-                        .Add(idwMonth.ToString("00") & "/" & idwSecond.ToString("00") & "/" & myImageNo.ToString)
-                        .Add(idwHour.ToString("00") & ":" & idwDay.ToString("00"))
+                        .Add(idwDay.ToString("00") & "/" & idwMonth.ToString("00") & "/" & idwYear.ToString)
+                        .Add(idwHour.ToString("00") & ":" & idwMinute.ToString("00"))
                         .Add(ListDevicesConnection.Items(0).SubItems(2).Text)
                         .Add(strReg)
                         If strSexe = "Homme" Or strSexe = "M" Then
