@@ -20,10 +20,10 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
 
         Dim cpt As Integer = 0
         Dim idwErrorCode As Integer
-        Dim dwLog, ent, sam, sw As Integer
+        Dim CodeJour, dwTMachineNumber, dwEMachineNumber, dwWorkCode As Integer
         Dim dwVerifyMode, dwInOutMode, sAnnée, sMois, sJour, sheure, sMinute, sSeconde As Integer
         Dim EnrollNum As String
-        Dim enrollnumberdissolve As Integer
+        Dim dwEnrollNumber As Integer
 
         Dim cpt_ As Integer
 
@@ -48,7 +48,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                 axCZKEM12.EnableDevice(iMachineNumber12, False)
                 Try
                 If sReadLogData = True Then
-                    While axCZKEM12.SSR_GetGeneralLogData(iMachineNumber12, EnrollNum, dwVerifyMode, dwInOutMode, sAnnée, sMois, sJour, sheure, sMinute, sSeconde, dwLog)
+                    While axCZKEM12.SSR_GetGeneralLogData(iMachineNumber12, EnrollNum, dwVerifyMode, dwInOutMode, sAnnée, sMois, sJour, sheure, sMinute, sSeconde, dwWorkCode)
                         ' Reset for every record, so a badge with no HR match is listed with empty
                         ' values rather than the previous employee's.
                         Dim Sn As String = Nothing
@@ -308,10 +308,8 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                     ' month first.
                                     Dim dtJour As Date = CDate(item.SubItems(5).Text)
                                     ' cod_jour is the year followed by the day of the year padded
-                                    ' to three digits. Day 36 of year 2024 gives 2024036. The SDK
-                                    ' output dwLog is reused here, which works only because the
-                                    ' read loop has already finished.
-                                    dwLog = (dtJour.Year & dtJour.DayOfYear.ToString.PadLeft(3, "0"))
+                                    ' to three digits. Day 36 of year 2024 gives 2024036.
+                                    CodeJour = (dtJour.Year & dtJour.DayOfYear.ToString.PadLeft(3, "0"))
                                     With mycommand
                                         .Connection = sqlcon
                                         ' The mouchard column is always written as 'A' by this
@@ -323,7 +321,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                         .Parameters.AddWithValue("jour", item.SubItems(5).Text)
                                         .Parameters.AddWithValue("heure", item.SubItems(6).Text)
                                         .Parameters.AddWithValue("num_point", item.SubItems(7).Text)
-                                        .Parameters.AddWithValue("cod_jour", dwLog.ToString)
+                                        .Parameters.AddWithValue("cod_jour", CodeJour.ToString)
                                         .ExecuteNonQuery()
                                     End With
                                 ElseIf My.Settings.plat_form = 1 Then
@@ -424,9 +422,8 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                 axCZKEM12.EnableDevice(iMachineNumber12, False)
                 Try
                 If sReadLogData = True Then
-                    ' ent, sam and sw receive SDK outputs. The badge number arrives as an integer
-                    ' in enrollnumberdissolve.
-                    While axCZKEM12.GetGeneralLogData(iMachineNumber12, ent, enrollnumberdissolve, sam, sw, dwInOutMode, sAnnée, sMois, sJour, sheure, sMinute)
+                    ' The badge number arrives as an integer in dwEnrollNumber.
+                    While axCZKEM12.GetGeneralLogData(iMachineNumber12, dwTMachineNumber, dwEnrollNumber, dwEMachineNumber, dwVerifyMode, dwInOutMode, sAnnée, sMois, sJour, sheure, sMinute)
                         Dim Sn As String = Nothing
                         Dim TYPESEXE As String = Nothing
                         Dim sMAT_PERS As String = Nothing
@@ -442,10 +439,10 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                     .Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(11).SubItems(7).Text)
                                     ' The integer badge is matched as its decimal text, without
                                     ' padding, on platform 0.
-                                    .Parameters.AddWithValue("enroll_id", enrollnumberdissolve.ToString)
+                                    .Parameters.AddWithValue("enroll_id", dwEnrollNumber.ToString)
                                 Else
                                     .CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS" & " where enroll_id =?"
-                                    .Parameters.AddWithValue("enroll_id", enrollnumberdissolve.ToString)
+                                    .Parameters.AddWithValue("enroll_id", dwEnrollNumber.ToString)
                                 End If
 
                             End With
@@ -469,7 +466,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                     .Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(11).SubItems(7).Text)
                                     ' The padding rule is the same as for TFT/IFace clocks. With
                                     ' matricule_length 6, badge 42 becomes "000042".
-                                    .Parameters.AddWithValue("mat_pers", enrollnumberdissolve.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                    .Parameters.AddWithValue("mat_pers", dwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                                 End With
                                 SQLReadORA = ORAcommand.ExecuteReader
                                 Do While SQLReadORA.Read
@@ -487,7 +484,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                         .CommandText = "Select COD_SOC,MAT_PERS" & " From point_personnel" & " Where NUM_CARTE=:num_carte And rownum=1 and (select ACTIVE" & " from PERSONNEL where PERSONNEL.COD_SOC=point_personnel.COD_SOC and PERSONNEL.MAT_PERS=point_personnel.MAT_PERS)='O'"
                                     End If
                                     .Parameters.Clear()
-                                    .Parameters.AddWithValue("num_carte", enrollnumberdissolve.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                    .Parameters.AddWithValue("num_carte", dwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
 
                                 End With
                                 SQLReadORA = ORAcommand.ExecuteReader
@@ -522,7 +519,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                 ' branch matches a Decimal and keeps the last row.
                                 .CommandText = "Select COD_SOC,MAT_PERS" & " From PERS_CARTE" & " Where N_CARTE=:n_carte And rownum=1"
                                 .Parameters.Clear()
-                                .Parameters.AddWithValue("n_carte", enrollnumberdissolve.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                .Parameters.AddWithValue("n_carte", dwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             End With
                             SQLReadORA = ORAcommand.ExecuteReader
                             Do While SQLReadORA.Read
@@ -566,7 +563,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                     If My.Settings.corresp_mat_pers = False Then
                                         ' The padded integer badge is shown as the matricule when
                                         ' badge equals matricule.
-                                        .Add(enrollnumberdissolve.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                        .Add(dwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                                     Else
                                         .Add(sMAT_PERS)
                                     End If
@@ -574,7 +571,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                 ElseIf My.Settings.plat_form = 2 Then
                                     .Add(sMAT_PERS)
                                 End If
-                                .Add(enrollnumberdissolve.ToString)
+                                .Add(dwEnrollNumber.ToString)
                                 .Add(Sn)
                                 cpt = cpt + 1
                                 Me.LblReadCount.Text = cpt & " ligne(s)"
@@ -636,7 +633,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                     Dim dtJour As Date = CDate(item.SubItems(5).Text)
                                     ' cod_jour is built the same way as above: year followed by
                                     ' the three-digit day of the year.
-                                    dwLog = (dtJour.Year & dtJour.DayOfYear.ToString.PadLeft(3, "0"))
+                                    CodeJour = (dtJour.Year & dtJour.DayOfYear.ToString.PadLeft(3, "0"))
                                     With mycommand
                                         .Connection = sqlcon
                                         .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & "values(?,?,?,?,?,?,'A')"
@@ -646,7 +643,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                         .Parameters.AddWithValue("jour", item.SubItems(5).Text)
                                         .Parameters.AddWithValue("heure", item.SubItems(6).Text)
                                         .Parameters.AddWithValue("num_point", item.SubItems(7).Text)
-                                        .Parameters.AddWithValue("cod_jour", dwLog.ToString)
+                                        .Parameters.AddWithValue("cod_jour", CodeJour.ToString)
                                         .ExecuteNonQuery()
                                     End With
                                 ElseIf My.Settings.plat_form = 1 Then

@@ -20,7 +20,7 @@ Partial Public Class MainMenu
         BackgroundProcessLogicMethod(backGrounder)
 
         Dim idwErrorCode As Integer
-        Dim iGLCount As Integer = 0
+        Dim dwWorkCode As Integer = 0
         Dim Nbr As Integer
 
         Dim index As Integer = 0
@@ -29,7 +29,7 @@ Partial Public Class MainMenu
 
             Dim TMachineNumber, dwYear, dwMonth, dwDay, dwHour, dwMinute As Integer
             Dim sEnrollNumber As String = ""
-            Dim dwVerifyMode, dwInOutMode, dwWorkCode As Integer
+            Dim dwVerifyMode, dwInOutMode, dwSecond As Integer
 
             Dim TItem As New ListViewItem("Items", 0)
 
@@ -43,7 +43,7 @@ Partial Public Class MainMenu
             axCZKEM19.EnableDevice(iMachineNumber19, False)
             Try
             If sReadLogData Then
-                While axCZKEM19.SSR_GetGeneralLogData(iMachineNumber19, sEnrollNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute, dwWorkCode, iGLCount)
+                While axCZKEM19.SSR_GetGeneralLogData(iMachineNumber19, sEnrollNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute, dwSecond, dwWorkCode)
 
                     Dim P_NOM As String = Nothing, P_PRN As String = Nothing, COD_SEXE As String = Nothing
                     Dim MAT_PERS As String = Nothing, TITRE As String = Nothing
