@@ -35,19 +35,19 @@ Partial Public Class MainMenu
         iCount = 0
 
         Dim EnrollNumber As String
-        Dim sch, sos, snew1, snew2, snew3, snew4, sngd, scd, smg, smo, phot As String
+        Dim strMatricule, strService, strNom, strSexe, strReg, strCodsoc As String
 
         Dim itmX As ListViewItem
-        Dim iExist As Integer
-        Dim sMachineNumber As String
+        Dim CountWrite As Integer
+        Dim ConnectionType As String
         ' Row 16 of the device list describes this worker's device. Column 3 is its model type, 2
         ' is the label stamped into column 7 of its punches, 6 is its row colour and 7 is its
         ' company code.
-        sMachineNumber = ListDevicesConnection.Items(16).SubItems(3).Text
+        ConnectionType = ListDevicesConnection.Items(16).SubItems(3).Text
 
         ' TFT and IFace models return the enroll number as a string through SSR_GetGeneralLogData.
         ' Other models use GetGeneralLogData, which returns an integer enroll number.
-        If sMachineNumber = "TFT" OrElse sMachineNumber = "IFace" Then
+        If ConnectionType = "TFT" OrElse ConnectionType = "IFace" Then
             EnrollNumber = ""
             itmX = New ListViewItem("Items", 0)
             ' Drops rows left from an earlier read of this same device, matched by the label in
@@ -71,12 +71,12 @@ Partial Public Class MainMenu
                                                 idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode)
                     ' Reset for each punch, so an enroll number with no matching employee shows a
                     ' blank name, sex and service instead of the previous punch's values.
-                    smg = Nothing
-                    smo = Nothing
-                    sch = Nothing
-                    sos = Nothing
-                    phot = Nothing
-                    sngd = Nothing
+                    strNom = Nothing
+                    strSexe = Nothing
+                    strMatricule = Nothing
+                    strService = Nothing
+                    strCodsoc = Nothing
+                    strReg = Nothing
                     If My.Settings.plat_form = 0 Then
                         With ClassCon.mycommand
                             .Connection = ClassCon.sqlcon
@@ -100,12 +100,12 @@ Partial Public Class MainMenu
 
                         ' If more than one row matches, the last row read wins.
                         Do While ClassCon.SQLread.Read = True
-                            smg = ClassCon.SQLread.Item(0).ToString
-                            smo = ClassCon.SQLread.Item(1).ToString
-                            sch = ClassCon.SQLread.Item(2).ToString
-                            sos = ClassCon.SQLread.Item(3).ToString
+                            strNom = ClassCon.SQLread.Item(0).ToString
+                            strSexe = ClassCon.SQLread.Item(1).ToString
+                            strMatricule = ClassCon.SQLread.Item(2).ToString
+                            strService = ClassCon.SQLread.Item(3).ToString
                             If My.Settings.multi_cmp_mode = True Then
-                                phot = ClassCon.SQLread.Item(4).ToString
+                                strCodsoc = ClassCon.SQLread.Item(4).ToString
                             End If
                         Loop
                         ClassCon.SQLread.Close()
@@ -126,9 +126,9 @@ Partial Public Class MainMenu
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             ClassCon.ORAcommand.Parameters.Clear()
                             Do While ClassCon.SQLReadORA.Read = True
-                                smg = ClassCon.SQLReadORA.Item(0).ToString
-                                smo = ClassCon.SQLReadORA.Item(1).ToString
-                                sos = ClassCon.SQLReadORA.Item(2).ToString
+                                strNom = ClassCon.SQLReadORA.Item(0).ToString
+                                strSexe = ClassCon.SQLReadORA.Item(1).ToString
+                                strService = ClassCon.SQLReadORA.Item(2).ToString
                             Loop
                             ClassCon.SQLReadORA.Close()
                         Else
@@ -147,8 +147,8 @@ Partial Public Class MainMenu
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             ClassCon.ORAcommand.Parameters.Clear()
                             Do While ClassCon.SQLReadORA.Read = True
-                                phot = ClassCon.SQLReadORA.Item(0).ToString
-                                sch = ClassCon.SQLReadORA.Item(1).ToString
+                                strCodsoc = ClassCon.SQLReadORA.Item(0).ToString
+                                strMatricule = ClassCon.SQLReadORA.Item(1).ToString
                             Loop
                             ClassCon.SQLReadORA.Close()
 
@@ -158,14 +158,14 @@ Partial Public Class MainMenu
                                 ' COD_SOC and MAT_PERS come from the card lookup above. When that
                                 ' lookup found nothing, both are Nothing and bind as null, so this
                                 ' query returns no row.
-                                BindValues(ClassCon.ORAcommand, phot, sch)
+                                BindValues(ClassCon.ORAcommand, strCodsoc, strMatricule)
                             End With
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             ClassCon.ORAcommand.Parameters.Clear()
                             Do While ClassCon.SQLReadORA.Read = True
-                                smg = ClassCon.SQLReadORA.Item(0).ToString
-                                smo = ClassCon.SQLReadORA.Item(1).ToString
-                                sos = ClassCon.SQLReadORA.Item(2).ToString
+                                strNom = ClassCon.SQLReadORA.Item(0).ToString
+                                strSexe = ClassCon.SQLReadORA.Item(1).ToString
+                                strService = ClassCon.SQLReadORA.Item(2).ToString
                             Loop
                             ClassCon.SQLReadORA.Close()
                         End If
@@ -182,8 +182,8 @@ Partial Public Class MainMenu
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         ClassCon.ORAcommand.Parameters.Clear()
                         Do While ClassCon.SQLReadORA.Read = True
-                            phot = ClassCon.SQLReadORA.Item(0).ToString
-                            sch = ClassCon.SQLReadORA.Item(1).ToString
+                            strCodsoc = ClassCon.SQLReadORA.Item(0).ToString
+                            strMatricule = ClassCon.SQLReadORA.Item(1).ToString
                         Loop
                         ClassCon.SQLReadORA.Close()
 
@@ -192,15 +192,15 @@ Partial Public Class MainMenu
                             ' The column order differs from the other platforms: COD_REG sits at
                             ' index 1 and the sex at index 2.
                             .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:p0 and MAT_PERS =:p1"
-                            BindValues(ClassCon.ORAcommand, phot, sch)
+                            BindValues(ClassCon.ORAcommand, strCodsoc, strMatricule)
                         End With
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         ClassCon.ORAcommand.Parameters.Clear()
                         Do While ClassCon.SQLReadORA.Read = True
-                            smg = ClassCon.SQLReadORA.Item(0).ToString
-                            sngd = ClassCon.SQLReadORA.Item(1).ToString
-                            smo = ClassCon.SQLReadORA.Item(2).ToString
-                            sos = ClassCon.SQLReadORA.Item(3).ToString
+                            strNom = ClassCon.SQLReadORA.Item(0).ToString
+                            strReg = ClassCon.SQLReadORA.Item(1).ToString
+                            strSexe = ClassCon.SQLReadORA.Item(2).ToString
+                            strService = ClassCon.SQLReadORA.Item(3).ToString
                         Loop
                         ClassCon.SQLReadORA.Close()
                     End If
@@ -212,10 +212,10 @@ Partial Public Class MainMenu
                             If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(16).SubItems(7).Text)
                             Else
-                                .Items.Add(phot)
+                                .Items.Add(strCodsoc)
                             End If
                         Else
-                            .Items.Add(phot)
+                            .Items.Add(strCodsoc)
                         End If
 
                         ' Every later index relies on this layout: 1 employee number, 2 enroll
@@ -223,26 +223,26 @@ Partial Public Class MainMenu
                         ' cell, later coloured by the write result.
                         With .Items(.Items.Count - 1).SubItems
                             If My.Settings.plat_form = 0 Then
-                                .Add(sch)
+                                .Add(strMatricule)
                             ElseIf My.Settings.plat_form = 1 Then
                                 If My.Settings.corresp_mat_pers = False Then
                                     ' With no correspondence, column 1 shows the padded enroll
                                     ' number as the employee number.
                                     .Add(EnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                                 Else
-                                    .Add(sch)
+                                    .Add(strMatricule)
                                 End If
                             ElseIf My.Settings.plat_form = 2 Then
-                                .Add(sch)
+                                .Add(strMatricule)
                             End If
                             .Add(EnrollNumber.ToString)
-                            .Add(smg)
+                            .Add(strNom)
                             ' Both counters are refreshed for each punch. The write counter shows
                             ' 0 of the running total until the write pass starts.
                             iCount = iCount + 1
                             LblReadCount.Text = iCount.ToString + " ligne(s)"
                             LblWriteCount.Text = "0/" + iCount.ToString + " ligne(s)"
-                            .Add(sos)
+                            .Add(strService)
                             ' The date is zero-padded: day 5 and month 3 give "05/03/" followed by
                             ' the four-digit year.
                             .Add(idwDay.ToString("00") + "/" + idwMonth.ToString("00") + "/" + idwYear.ToString)
@@ -251,12 +251,12 @@ Partial Public Class MainMenu
 
                             .Add(ListDevicesConnection.Items(16).SubItems(2).Text)
 
-                            .Add(If(sngd, ""))
+                            .Add(If(strReg, ""))
                             ' Image 0 is used for "Homme" or "M" and 1 for "Femme" or "F". Image 2
                             ' covers anything else, including a punch with no matching employee.
-                            If smo = "Homme" Or smo = "M" Then
+                            If strSexe = "Homme" Or strSexe = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
-                            ElseIf smo = "Femme" Or smo = "F" Then
+                            ElseIf strSexe = "Femme" Or strSexe = "F" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1
                             Else
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2
@@ -307,12 +307,12 @@ Partial Public Class MainMenu
                 Pic2B.Image = My.Resources.waitgif24
 
                 ' Writes only this device's rows and leaves rows from other devices in the list
-                ' untouched. iExist counts attempts, whether or not each insert succeeds, and is
+                ' untouched. CountWrite counts attempts, whether or not each insert succeeds, and is
                 ' shown against the read count.
                 For Each itmX In lvLogs.Items
                     If itmX.SubItems(7).Text = ListDevicesConnection.Items(16).SubItems(2).Text Then
-                        iExist = iExist + 1
-                        LblWriteCount.Text = iExist.ToString + "/" + iCount.ToString + " ligne(s)"
+                        CountWrite = CountWrite + 1
+                        LblWriteCount.Text = CountWrite.ToString + "/" + iCount.ToString + " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
                                 ' The implicit conversion parses with the current culture, but the
@@ -321,14 +321,14 @@ Partial Public Class MainMenu
                                 Dim _dt As Date = itmX.SubItems(5).Text
                                 ' Joins the year to the day of year padded to three digits: year
                                 ' 2023 and day 7 give "2023007", stored as 2023007.
-                                Dim mynumber As Integer = (_dt.Year & _dt.DayOfYear.ToString().PadLeft(3, "0"))
+                                Dim CodeJour As Integer = (_dt.Year & _dt.DayOfYear.ToString().PadLeft(3, "0"))
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
 
                                     ' cod_jour receives the year and day number computed above.
                                     ' mouchard is always 'A'.
                                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                                    BindValues(ClassCon.mycommand, itmX.SubItems(0).Text, itmX.SubItems(2).Text, itmX.SubItems(5).Text, itmX.SubItems(6).Text, itmX.SubItems(7).Text, mynumber.ToString)
+                                    BindValues(ClassCon.mycommand, itmX.SubItems(0).Text, itmX.SubItems(2).Text, itmX.SubItems(5).Text, itmX.SubItems(6).Text, itmX.SubItems(7).Text, CodeJour.ToString)
                                     ' Parameters are cleared even when the insert throws, so the
                                     ' shared command does not carry them into the next statement.
                                     Try
@@ -436,12 +436,12 @@ Partial Public Class MainMenu
                 ' Same steps as the branch above, keyed on the integer enroll number.
                 Do While axCZKEM17.GetGeneralLogData(iMachineNumber17, idwTMachineNumber, idwEnrollNumber,
                                     idwEMachineNumber, idwVerifyMode, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute)
-                    snew1 = Nothing
-                    snew2 = Nothing
-                    snew3 = Nothing
-                    snew4 = Nothing
-                    phot = Nothing
-                    scd = Nothing
+                    strNom = Nothing
+                    strSexe = Nothing
+                    strMatricule = Nothing
+                    strService = Nothing
+                    strCodsoc = Nothing
+                    strReg = Nothing
 
                     If My.Settings.plat_form = 0 Then
                         With ClassCon.mycommand
@@ -457,12 +457,12 @@ Partial Public Class MainMenu
                         ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
                         ClassCon.mycommand.Parameters.Clear()
                         Do While ClassCon.SQLread.Read = True
-                            snew1 = ClassCon.SQLread.Item(0).ToString
-                            snew2 = ClassCon.SQLread.Item(1).ToString
-                            snew3 = ClassCon.SQLread.Item(2).ToString
-                            snew4 = ClassCon.SQLread.Item(3).ToString
+                            strNom = ClassCon.SQLread.Item(0).ToString
+                            strSexe = ClassCon.SQLread.Item(1).ToString
+                            strMatricule = ClassCon.SQLread.Item(2).ToString
+                            strService = ClassCon.SQLread.Item(3).ToString
                             If My.Settings.multi_cmp_mode = True Then
-                                phot = ClassCon.SQLread.Item(4).ToString
+                                strCodsoc = ClassCon.SQLread.Item(4).ToString
                             End If
                         Loop
                         ClassCon.SQLread.Close()
@@ -476,9 +476,9 @@ Partial Public Class MainMenu
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             ClassCon.ORAcommand.Parameters.Clear()
                             Do While ClassCon.SQLReadORA.Read = True
-                                snew1 = ClassCon.SQLReadORA.Item(0).ToString
-                                snew2 = ClassCon.SQLReadORA.Item(1).ToString
-                                snew4 = ClassCon.SQLReadORA.Item(2).ToString
+                                strNom = ClassCon.SQLReadORA.Item(0).ToString
+                                strSexe = ClassCon.SQLReadORA.Item(1).ToString
+                                strService = ClassCon.SQLReadORA.Item(2).ToString
                             Loop
                             ClassCon.SQLReadORA.Close()
                         Else
@@ -494,22 +494,22 @@ Partial Public Class MainMenu
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             ClassCon.ORAcommand.Parameters.Clear()
                             Do While ClassCon.SQLReadORA.Read = True
-                                phot = ClassCon.SQLReadORA.Item(0).ToString
-                                snew3 = ClassCon.SQLReadORA.Item(1).ToString
+                                strCodsoc = ClassCon.SQLReadORA.Item(0).ToString
+                                strMatricule = ClassCon.SQLReadORA.Item(1).ToString
                             Loop
                             ClassCon.SQLReadORA.Close()
 
                             With ClassCon.ORAcommand
                                 .Connection = ClassCon.sqlORA
                                 .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:p0 and MAT_PERS =:p1"
-                                BindValues(ClassCon.ORAcommand, phot, snew3)
+                                BindValues(ClassCon.ORAcommand, strCodsoc, strMatricule)
                             End With
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             ClassCon.ORAcommand.Parameters.Clear()
                             Do While ClassCon.SQLReadORA.Read = True
-                                snew1 = ClassCon.SQLReadORA.Item(0).ToString
-                                snew2 = ClassCon.SQLReadORA.Item(1).ToString
-                                snew4 = ClassCon.SQLReadORA.Item(2).ToString
+                                strNom = ClassCon.SQLReadORA.Item(0).ToString
+                                strSexe = ClassCon.SQLReadORA.Item(1).ToString
+                                strService = ClassCon.SQLReadORA.Item(2).ToString
                             Loop
                             ClassCon.SQLReadORA.Close()
                         End If
@@ -524,23 +524,23 @@ Partial Public Class MainMenu
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         ClassCon.ORAcommand.Parameters.Clear()
                         Do While ClassCon.SQLReadORA.Read = True
-                            phot = ClassCon.SQLReadORA.Item(0).ToString
-                            snew3 = ClassCon.SQLReadORA.Item(1).ToString
+                            strCodsoc = ClassCon.SQLReadORA.Item(0).ToString
+                            strMatricule = ClassCon.SQLReadORA.Item(1).ToString
                         Loop
                         ClassCon.SQLReadORA.Close()
 
                         With ClassCon.ORAcommand
                             .Connection = ClassCon.sqlORA
                             .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:p0 and MAT_PERS =:p1"
-                            BindValues(ClassCon.ORAcommand, phot, snew3)
+                            BindValues(ClassCon.ORAcommand, strCodsoc, strMatricule)
                         End With
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         ClassCon.ORAcommand.Parameters.Clear()
                         Do While ClassCon.SQLReadORA.Read = True
-                            snew1 = ClassCon.SQLReadORA.Item(0).ToString
-                            scd = ClassCon.SQLReadORA.Item(1).ToString
-                            snew2 = ClassCon.SQLReadORA.Item(2).ToString
-                            snew4 = ClassCon.SQLReadORA.Item(3).ToString
+                            strNom = ClassCon.SQLReadORA.Item(0).ToString
+                            strReg = ClassCon.SQLReadORA.Item(1).ToString
+                            strSexe = ClassCon.SQLReadORA.Item(2).ToString
+                            strService = ClassCon.SQLReadORA.Item(3).ToString
                         Loop
                         ClassCon.SQLReadORA.Close()
 
@@ -551,39 +551,39 @@ Partial Public Class MainMenu
                             If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(16).SubItems(7).Text)
                             Else
-                                .Items.Add(phot)
+                                .Items.Add(strCodsoc)
                             End If
                         Else
-                            .Items.Add(phot)
+                            .Items.Add(strCodsoc)
                         End If
 
                         With .Items(.Items.Count - 1).SubItems
 
                             If My.Settings.plat_form = 0 Then
-                                .Add(snew3)
+                                .Add(strMatricule)
                             ElseIf My.Settings.plat_form = 1 Then
                                 If My.Settings.corresp_mat_pers = False Then
                                     .Add(idwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                                 Else
-                                    .Add(snew3)
+                                    .Add(strMatricule)
                                 End If
                             ElseIf My.Settings.plat_form = 2 Then
-                                .Add(snew3)
+                                .Add(strMatricule)
                             End If
                             .Add(idwEnrollNumber.ToString)
-                            .Add(snew1)
+                            .Add(strNom)
                             iCount = iCount + 1
                             LblReadCount.Text = iCount.ToString + " ligne(s)"
                             LblWriteCount.Text = "0/" + iCount.ToString + " ligne(s)"
-                            .Add(snew4)
+                            .Add(strService)
                             .Add(idwDay.ToString("00") + "/" + idwMonth.ToString("00") + "/" + idwYear.ToString)
                             .Add(idwHour.ToString("00") + ":" + idwMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(16).SubItems(2).Text)
 
-                            .Add(If(scd, ""))
-                            If snew2 = "Homme" Or snew2 = "M" Then
+                            .Add(If(strReg, ""))
+                            If strSexe = "Homme" Or strSexe = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
-                            ElseIf snew2 = "Femme" Or snew2 = "F" Then
+                            ElseIf strSexe = "Femme" Or strSexe = "F" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1
                             Else
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2
@@ -625,16 +625,16 @@ Partial Public Class MainMenu
 
                 For Each itmB In lvLogs.Items
                     If itmB.SubItems(7).Text = ListDevicesConnection.Items(16).SubItems(2).Text Then
-                        iExist = iExist + 1
-                        LblWriteCount.Text = iExist.ToString + "/" + iCount.ToString + " ligne(s)"
+                        CountWrite = CountWrite + 1
+                        LblWriteCount.Text = CountWrite.ToString + "/" + iCount.ToString + " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
                                 Dim _dt As Date = itmB.SubItems(5).Text
-                                Dim mynumber As Integer = (_dt.Year & _dt.DayOfYear.ToString().PadLeft(3, "0"))
+                                Dim CodeJour As Integer = (_dt.Year & _dt.DayOfYear.ToString().PadLeft(3, "0"))
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
                                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                                    BindValues(ClassCon.mycommand, itmB.SubItems(0).Text, itmB.SubItems(2).Text, itmB.SubItems(5).Text, itmB.SubItems(6).Text, itmB.SubItems(7).Text, mynumber.ToString)
+                                    BindValues(ClassCon.mycommand, itmB.SubItems(0).Text, itmB.SubItems(2).Text, itmB.SubItems(5).Text, itmB.SubItems(6).Text, itmB.SubItems(7).Text, CodeJour.ToString)
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
