@@ -60,7 +60,7 @@ Partial Public Class MainMenu
 
                 Dim vNomPERS As String : Dim vSEX As String : Dim vMATPERS As String
                 Dim vLnSrv As String
-                Dim vOrgaEntity As String : Dim EnrollNumber As String
+                Dim vOrgaEntity As String : Dim vCodSoc As String
 
                 ' Each call yields one record and returns False once the log is exhausted.
                 While axCZKEM2.SSR_GetGeneralLogData(iMachineNumber2, vEnrollNumber, VerifyMode, InOutMode, vYear, vMonth, vDay, vHour, vMin, vSec, VWorkCode)
@@ -71,7 +71,7 @@ Partial Public Class MainMenu
                     vSEX = Nothing
                     vMATPERS = Nothing
                     vLnSrv = Nothing
-                    EnrollNumber = Nothing
+                    vCodSoc = Nothing
                     vOrgaEntity = Nothing
 
                     ' plat_form 0 queries through mycommand on sqlcon; 1 and 2 query through
@@ -82,7 +82,7 @@ Partial Public Class MainMenu
                             .Connection = sqlcon
                             ' In single-company mode the company code comes from column 7 of the
                             ' device row. In multi-company mode the lookup uses enroll_id alone,
-                            ' and the COD_SOC it returns is kept in EnrollNumber and later fills
+                            ' and the COD_SOC it returns is kept in vCodSoc and later fills
                             ' column 0.
                             If My.Settings.multi_cmp_mode = False Then
                                 .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC='" & SqlText(ListDevicesConnection.Items(1).SubItems(7).Text) & "' and enroll_id ='" & SqlText(vEnrollNumber.ToString) & "'"
@@ -99,7 +99,7 @@ Partial Public Class MainMenu
                             vMATPERS = SQLread(2).ToString
                             vLnSrv = SQLread(3).ToString
                             If My.Settings.multi_cmp_mode = True Then
-                                EnrollNumber = SQLread(4).ToString
+                                vCodSoc = SQLread(4).ToString
                             End If
                         End While
                         SQLread.Close()
@@ -141,7 +141,7 @@ Partial Public Class MainMenu
                             End With
                             SQLReadORA = ORAcommand.ExecuteReader
                             While SQLReadORA.Read
-                                EnrollNumber = SQLReadORA(0).ToString
+                                vCodSoc = SQLReadORA(0).ToString
                                 vMATPERS = SQLReadORA(1).ToString
                             End While
                             SQLReadORA.Close()
@@ -151,7 +151,7 @@ Partial Public Class MainMenu
                             With ORAcommand
                                 .Connection = sqlORA
                                 .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS," & _
-                                "(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC='" & SqlText(EnrollNumber) & "' and MAT_PERS ='" & SqlText(vMATPERS) & "'"
+                                "(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC='" & SqlText(vCodSoc) & "' and MAT_PERS ='" & SqlText(vMATPERS) & "'"
                             End With
                             SQLReadORA = ORAcommand.ExecuteReader
                             While SQLReadORA.Read
@@ -174,7 +174,7 @@ Partial Public Class MainMenu
                         End With
                         SQLReadORA = ORAcommand.ExecuteReader
                         While SQLReadORA.Read
-                            EnrollNumber = SQLReadORA(0).ToString
+                            vCodSoc = SQLReadORA(0).ToString
                             vMATPERS = SQLReadORA(1).ToString
                         End While
                         SQLReadORA.Close()
@@ -184,7 +184,7 @@ Partial Public Class MainMenu
                             ' This layout returns COD_REG before SEXE, so the sex is column 2 here
                             ' and not column 1.
                             .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE," & _
-                            "(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC='" & SqlText(EnrollNumber) & "' and MAT_PERS ='" & SqlText(vMATPERS) & "'"
+                            "(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC='" & SqlText(vCodSoc) & "' and MAT_PERS ='" & SqlText(vMATPERS) & "'"
                         End With
                         SQLReadORA = ORAcommand.ExecuteReader
                         While SQLReadORA.Read
@@ -205,10 +205,10 @@ Partial Public Class MainMenu
                             If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(1).SubItems(7).Text)
                             Else
-                                .Items.Add(EnrollNumber)
+                                .Items.Add(vCodSoc)
                             End If
                         Else
-                            .Items.Add(EnrollNumber)
+                            .Items.Add(vCodSoc)
                         End If
 
                         ' Column 1 is added only for plat_form 0, 1 or 2; any other value leaves
@@ -482,7 +482,7 @@ Partial Public Class MainMenu
 
                 Dim vNomPERS As String : Dim vSEX As String : Dim vMATPERS As String
                 Dim vLnSrv As String
-                Dim vOrgaEntity As String : Dim EnrollNumber As String
+                Dim vOrgaEntity As String : Dim vCodSoc As String
 
                 ' This call returns no seconds and gives the enroll number as an Integer.
                 While axCZKEM2.GetGeneralLogData(iMachineNumber2, dwTMachineNumber, dwEnrollNumber, dwEMachineNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute)
@@ -491,7 +491,7 @@ Partial Public Class MainMenu
                     vSEX = Nothing
                     vMATPERS = Nothing
                     vLnSrv = Nothing
-                    EnrollNumber = Nothing
+                    vCodSoc = Nothing
                     vOrgaEntity = Nothing
 
                     If My.Settings.plat_form = 0 Then
@@ -513,7 +513,7 @@ Partial Public Class MainMenu
                             vMATPERS = SQLread(2).ToString
                             vLnSrv = SQLread(3).ToString
                             If My.Settings.multi_cmp_mode = True Then
-                                EnrollNumber = SQLread(4).ToString
+                                vCodSoc = SQLread(4).ToString
                             End If
                         End While
                         SQLread.Close()
@@ -550,7 +550,7 @@ Partial Public Class MainMenu
                             End With
                             SQLReadORA = ORAcommand.ExecuteReader
                             While SQLReadORA.Read
-                                EnrollNumber = SQLReadORA(0).ToString
+                                vCodSoc = SQLReadORA(0).ToString
                                 vMATPERS = SQLReadORA(1).ToString
                             End While
                             SQLReadORA.Close()
@@ -558,7 +558,7 @@ Partial Public Class MainMenu
                             With ORAcommand
                                 .Connection = sqlORA
                                 .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS," & _
-                                "(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC='" & SqlText(EnrollNumber) & "' and MAT_PERS ='" & SqlText(vMATPERS) & "'"
+                                "(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC='" & SqlText(vCodSoc) & "' and MAT_PERS ='" & SqlText(vMATPERS) & "'"
                             End With
                             SQLReadORA = ORAcommand.ExecuteReader
                             While SQLReadORA.Read
@@ -580,7 +580,7 @@ Partial Public Class MainMenu
                         End With
                         SQLReadORA = ORAcommand.ExecuteReader
                         While SQLReadORA.Read
-                            EnrollNumber = SQLReadORA(0).ToString
+                            vCodSoc = SQLReadORA(0).ToString
                             vMATPERS = SQLReadORA(1).ToString
                         End While
                         SQLReadORA.Close()
@@ -588,7 +588,7 @@ Partial Public Class MainMenu
                         With ORAcommand
                             .Connection = sqlORA
                             .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE," & _
-                            "(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC='" & SqlText(EnrollNumber) & "' and MAT_PERS ='" & SqlText(vMATPERS) & "'"
+                            "(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC='" & SqlText(vCodSoc) & "' and MAT_PERS ='" & SqlText(vMATPERS) & "'"
                         End With
                         SQLReadORA = ORAcommand.ExecuteReader
                         While SQLReadORA.Read
@@ -606,10 +606,10 @@ Partial Public Class MainMenu
                             If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                                 .Items.Add(ListDevicesConnection.Items(1).SubItems(7).Text)
                             Else
-                                .Items.Add(EnrollNumber)
+                                .Items.Add(vCodSoc)
                             End If
                         Else
-                            .Items.Add(EnrollNumber)
+                            .Items.Add(vCodSoc)
                         End If
 
                         With .Items(.Items.Count - 1).SubItems

@@ -9,7 +9,7 @@ Partial Public Class MainMenu
     ' from the worker crash the program or stop painting once a terminal holds a few hundred records.
     If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker3_DoWork), sender, e) : Exit Sub
     '-----------------------------------------------
-    Dim Idwepwd As Integer
+    Dim idwErrorCode As Integer
     ' Counts rows of this device sent to insert. It is incremented before the attempt, so failed
     ' inserts are included.
     Dim CountWrite As Integer
@@ -22,13 +22,13 @@ Partial Public Class MainMenu
 
     CountCurr = 0
     '-----------------------------------------------
-    Dim idMouchard As String = ListDevicesConnection.Items(2).SubItems(3).Text
+    Dim ConnectionType As String = ListDevicesConnection.Items(2).SubItems(3).Text
     '-----------------------------------------------
-    If ((idMouchard = "TFT") Or (idMouchard = "IFace")) Then
+    If ((ConnectionType = "TFT") Or (ConnectionType = "IFace")) Then
       Dim Enrollnumber As String
-      Dim NomPers, SexePers, MatPers, SrvPers, WorkCodeTemp, Flag As String
+      Dim NomPers, SexePers, MatPers, SrvPers, CodSoc, CodReg As String
       Dim VerifyMode, InOutMode, LogYear, LogMonth, LogDay, LogHour, LogMinute, LogSecond, WorkCode As Integer
-      Dim idx As Integer
+      Dim CodeJour As Integer
 
       'Effacement de la liste
       Enrollnumber = ""
@@ -59,8 +59,8 @@ Partial Public Class MainMenu
           SexePers = Nothing
           MatPers = Nothing
           SrvPers = Nothing
-          WorkCodeTemp = Nothing
-          Flag = Nothing
+          CodSoc = Nothing
+          CodReg = Nothing
 
           ' Platform 0 uses the OleDb command, whose ? placeholders are bound by position, so the
           ' AddWithValue order must match the SQL. Platforms 1 and 2 use named Oracle parameters.
@@ -87,7 +87,7 @@ Partial Public Class MainMenu
               SexePers = SQLread(1).ToString '-sexe
               MatPers = SQLread(2).ToString '-Mat
               SrvPers = SQLread(3).ToString '-Srv
-              If My.Settings.multi_cmp_mode Then WorkCodeTemp = SQLread(4).ToString '-cod_soc
+              If My.Settings.multi_cmp_mode Then CodSoc = SQLread(4).ToString '-cod_soc
             End While
             SQLread.Close()
             mycommand.Parameters.Clear()
@@ -127,7 +127,7 @@ Partial Public Class MainMenu
               End With
               SQLReadORA = ORAcommand.ExecuteReader
               While SQLReadORA.Read
-                WorkCodeTemp = SQLReadORA(0).ToString '-cod_soc
+                CodSoc = SQLReadORA(0).ToString '-cod_soc
                 MatPers = SQLReadORA(1).ToString '-Mat
               End While
               SQLReadORA.Close()
@@ -140,7 +140,7 @@ Partial Public Class MainMenu
                 .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
                 ' Reuses the company and personnel number from the card lookup. When no card
                 ' matched, both are Nothing and no person is found.
-                .Parameters.AddWithValue("cod_soc", WorkCodeTemp)
+                .Parameters.AddWithValue("cod_soc", CodSoc)
                 .Parameters.AddWithValue("mat_pers", MatPers)
               End With
               SQLReadORA = ORAcommand.ExecuteReader
@@ -164,7 +164,7 @@ Partial Public Class MainMenu
             End With
             SQLReadORA = ORAcommand.ExecuteReader
             While SQLReadORA.Read
-              WorkCodeTemp = SQLReadORA(0).ToString '-cod_soc
+              CodSoc = SQLReadORA(0).ToString '-cod_soc
               MatPers = SQLReadORA(1).ToString '-mat_pers
             End While
             SQLReadORA.Close()
@@ -174,13 +174,13 @@ Partial Public Class MainMenu
               .Connection = sqlORA
               .Parameters.Clear()
               .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
-              .Parameters.AddWithValue("cod_soc", WorkCodeTemp)
+              .Parameters.AddWithValue("cod_soc", CodSoc)
               .Parameters.AddWithValue("mat_pers", MatPers)
             End With
             SQLReadORA = ORAcommand.ExecuteReader
             While SQLReadORA.Read
               NomPers = SQLReadORA(0).ToString '-nom
-              Flag = SQLReadORA(1).ToString '-flag
+              CodReg = SQLReadORA(1).ToString '-cod_reg
               SexePers = SQLReadORA(2).ToString '-sexe
               SrvPers = SQLReadORA(3).ToString '-Srv
             End While
@@ -198,10 +198,10 @@ Partial Public Class MainMenu
               If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                 .Items.Add(ListDevicesConnection.Items(2).SubItems(7).Text)
               Else
-                .Items.Add(WorkCodeTemp)
+                .Items.Add(CodSoc)
               End If
             Else
-              .Items.Add(WorkCodeTemp)
+              .Items.Add(CodSoc)
             End If
 
             ' Column layout: 0 company, 1 personnel number, 2 enroll id, 3 name, 4 service, 5
@@ -242,7 +242,7 @@ Partial Public Class MainMenu
               ' Status column: empty at first, then coloured by the write pass.
               .Add("") 'statut
             End With
-            .Items(.Items.Count - 1).Tag = Flag
+            .Items(.Items.Count - 1).Tag = CodReg
 
             ' "Homme" or "M" uses image 0, and "Femme" or "F" uses image 1. Anything else,
             ' including a person not found, uses image 2.
@@ -310,11 +310,11 @@ Partial Public Class MainMenu
             ' turns green on success and salmon on failure.
             Try
               If My.Settings.plat_form = 0 Then 'JD_Edwards_World
-                ' Parses the dd/MM/yyyy text with the current culture. idx is the year followed by
+                ' Parses the dd/MM/yyyy text with the current culture. CodeJour is the year followed by
                 ' the day of the year padded to three digits, so day 36 gives the year digits
                 ' followed by "036".
                 Dim Mydate_pnt As Date = CType(item2.SubItems(5).Text, Date)
-                idx = CStr(Mydate_pnt.Year & Mydate_pnt.DayOfYear.ToString.PadLeft(3, "0"c))
+                CodeJour = CStr(Mydate_pnt.Year & Mydate_pnt.DayOfYear.ToString.PadLeft(3, "0"c))
                 With mycommand
                   .Connection = sqlcon
                   .Parameters.Clear()
@@ -325,7 +325,7 @@ Partial Public Class MainMenu
                   .Parameters.AddWithValue("@jour", item2.SubItems(5).Text)
                   .Parameters.AddWithValue("@heure", item2.SubItems(6).Text)
                   .Parameters.AddWithValue("@num_point", item2.SubItems(7).Text)
-                  .Parameters.AddWithValue("@cod_jour", CStr(idx))
+                  .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                   mycommand.ExecuteNonQuery()
                   .Parameters.Clear()
                 End With
@@ -388,9 +388,9 @@ Partial Public Class MainMenu
       Else
         ' Reached when sReadLogData is False. A nonzero device error code means the read failed,
         ' and zero means the device holds no records.
-        axCZKEM3.GetLastError(Idwepwd)
-        If Idwepwd <> 0 Then
-          If GetMessageBox Then MsgBox("La lecture des données est échouée,Code d'erreur = " & Idwepwd, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+        axCZKEM3.GetLastError(idwErrorCode)
+        If idwErrorCode <> 0 Then
+          If GetMessageBox Then MsgBox("La lecture des données est échouée,Code d'erreur = " & idwErrorCode, MsgBoxStyle.Exclamation, My.Application.Info.Title)
         Else
           If GetMessageBox Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
         End If
@@ -406,11 +406,11 @@ Partial Public Class MainMenu
         axCZKEM3.EnableDevice(iMachineNumber3, True)
       End Try
     Else
-      Dim NomPers, SexePers, MatPers, SrvPers, WorkCodeTemp, Flag As String
+      Dim NomPers, SexePers, MatPers, SrvPers, CodSoc, CodReg As String
       ' GetGeneralLogData gives an integer card number and no seconds. The lookups below pass it
       ' as text.
       Dim dwTMachineNumber, CardNo, dwEMachineNumber, VerifyMode, InOutMode, LogYear, LogMonth, LogDay, LogHour, LogMinute As Integer
-      Dim idx As Integer
+      Dim CodeJour As Integer
 
       'Effacement de la liste
       Dim lvItem As New ListViewItem("Items", 0)
@@ -433,8 +433,8 @@ Partial Public Class MainMenu
           SexePers = Nothing
           MatPers = Nothing
           SrvPers = Nothing
-          WorkCodeTemp = Nothing
-          Flag = Nothing
+          CodSoc = Nothing
+          CodReg = Nothing
 
           If My.Settings.plat_form = 0 Then 'JD_Edwards_World
             With mycommand
@@ -455,7 +455,7 @@ Partial Public Class MainMenu
               SexePers = SQLread(1).ToString '-sexe
               MatPers = SQLread(2).ToString '-Mat
               SrvPers = SQLread(3).ToString '-Srv
-              If My.Settings.multi_cmp_mode Then WorkCodeTemp = SQLread(4).ToString '-cod_soc
+              If My.Settings.multi_cmp_mode Then CodSoc = SQLread(4).ToString '-cod_soc
             End While
             SQLread.Close()
             mycommand.Parameters.Clear()
@@ -491,7 +491,7 @@ Partial Public Class MainMenu
               End With
               SQLReadORA = ORAcommand.ExecuteReader
               While SQLReadORA.Read
-                WorkCodeTemp = SQLReadORA(0).ToString '-cod_soc
+                CodSoc = SQLReadORA(0).ToString '-cod_soc
                 MatPers = SQLReadORA(1).ToString '-Mat
               End While
               SQLReadORA.Close()
@@ -501,7 +501,7 @@ Partial Public Class MainMenu
                 .Connection = sqlORA
                 .Parameters.Clear()
                 .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
-                .Parameters.AddWithValue("cod_soc", WorkCodeTemp)
+                .Parameters.AddWithValue("cod_soc", CodSoc)
                 .Parameters.AddWithValue("mat_pers", MatPers)
               End With
               SQLReadORA = ORAcommand.ExecuteReader
@@ -525,7 +525,7 @@ Partial Public Class MainMenu
             End With
             SQLReadORA = ORAcommand.ExecuteReader
             While SQLReadORA.Read
-              WorkCodeTemp = SQLReadORA(0).ToString '-cod_soc
+              CodSoc = SQLReadORA(0).ToString '-cod_soc
               MatPers = SQLReadORA(1).ToString '-mat_pers
             End While
             SQLReadORA.Close()
@@ -535,13 +535,13 @@ Partial Public Class MainMenu
               .Connection = sqlORA
               .Parameters.Clear()
               .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
-              .Parameters.AddWithValue("cod_soc", WorkCodeTemp)
+              .Parameters.AddWithValue("cod_soc", CodSoc)
               .Parameters.AddWithValue("mat_pers", MatPers)
             End With
             SQLReadORA = ORAcommand.ExecuteReader
             While SQLReadORA.Read
               NomPers = SQLReadORA(0).ToString '-nom
-              Flag = SQLReadORA(1).ToString '-flag
+              CodReg = SQLReadORA(1).ToString '-cod_reg
               SexePers = SQLReadORA(2).ToString '-sexe
               SrvPers = SQLReadORA(3).ToString '-Srv
             End While
@@ -557,10 +557,10 @@ Partial Public Class MainMenu
               If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                 .Items.Add(ListDevicesConnection.Items(2).SubItems(7).Text)
               Else
-                .Items.Add(WorkCodeTemp)
+                .Items.Add(CodSoc)
               End If
             Else
-              .Items.Add(WorkCodeTemp)
+              .Items.Add(CodSoc)
             End If
 
             With .Items(.Items.Count - 1).SubItems()
@@ -590,7 +590,7 @@ Partial Public Class MainMenu
               .Add(ListDevicesConnection.Items(2).SubItems(2).Text) 'num_point
               .Add("") 'statut
             End With
-            .Items(.Items.Count - 1).Tag = Flag
+            .Items(.Items.Count - 1).Tag = CodReg
 
 
             If SexePers = "Homme" Or SexePers = "M" Then
@@ -653,7 +653,7 @@ Partial Public Class MainMenu
                 Dim Mydate_pnt As Date = CType(item2.SubItems(5).Text, Date)
                 ' Year followed by the three-digit day of the year, for example day 36 gives the
                 ' year digits followed by "036".
-                idx = CStr(Mydate_pnt.Year & Mydate_pnt.DayOfYear.ToString.PadLeft(3, "0"c))
+                CodeJour = CStr(Mydate_pnt.Year & Mydate_pnt.DayOfYear.ToString.PadLeft(3, "0"c))
                 With mycommand
                   .Connection = sqlcon
                   .Parameters.Clear()
@@ -663,7 +663,7 @@ Partial Public Class MainMenu
                   .Parameters.AddWithValue("@jour", item2.SubItems(5).Text)
                   .Parameters.AddWithValue("@heure", item2.SubItems(6).Text)
                   .Parameters.AddWithValue("@num_point", item2.SubItems(7).Text)
-                  .Parameters.AddWithValue("@cod_jour", CStr(idx))
+                  .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                   mycommand.ExecuteNonQuery()
                   .Parameters.Clear()
                 End With
@@ -719,9 +719,9 @@ Partial Public Class MainMenu
         '----------------fin---------------------------
       Else
         ' A nonzero error code means the read failed, and zero means the device has no records.
-        axCZKEM3.GetLastError(Idwepwd)
-        If Idwepwd <> 0 Then
-          If GetMessageBox Then MsgBox("La lecture des données est échouée,Code d'erreur = " & Idwepwd, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+        axCZKEM3.GetLastError(idwErrorCode)
+        If idwErrorCode <> 0 Then
+          If GetMessageBox Then MsgBox("La lecture des données est échouée,Code d'erreur = " & idwErrorCode, MsgBoxStyle.Exclamation, My.Application.Info.Title)
         Else
           If GetMessageBox Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
         End If
