@@ -12,8 +12,8 @@ Partial Public Class MainMenu
         Dim DevDwEnrollNumber4 As String
         Dim idwVerifyMode, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode As Integer
         Dim dwTMachineNumber, dwEnrollNumber, dwEMachineNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute As Integer
-        Dim MotifCounterA As Integer = 0
-        Dim MotifCounterB As Integer
+        Dim CountRead As Integer = 0
+        Dim CountWrite As Integer
 
         If ListDevicesConnection.Items.Item(3).SubItems(3).Text = "TFT" OrElse ListDevicesConnection.Items.Item(3).SubItems(3).Text = "IFace" Then
             'Importation et Affichage des données stockées au niveau de la pointeuse
@@ -31,7 +31,7 @@ Partial Public Class MainMenu
 
                 While axCZKEM4.SSR_GetGeneralLogData(iMachineNumber4, DevDwEnrollNumber4, idwVerifyMode, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode)
 
-                    Dim NomPrnList, MatPointeuse, MatriculeLogs As String
+                    Dim NomPrnList, MatPointeuse, CodReg As String
                     Dim SexeListLogs, LibService As String
                     Dim CodSocPointeuse As String
                     NomPrnList = Nothing
@@ -39,7 +39,7 @@ Partial Public Class MainMenu
                     MatPointeuse = Nothing
                     LibService = Nothing
                     CodSocPointeuse = Nothing
-                    MatriculeLogs = Nothing
+                    CodReg = Nothing
                     If My.Settings.plat_form = 0 Then
                         ClassCon.mycommand.Connection = ClassCon.sqlcon
                         ClassCon.mycommand.Parameters.Clear()
@@ -128,7 +128,7 @@ Partial Public Class MainMenu
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         Do While ClassCon.SQLReadORA.Read
                             NomPrnList = ClassCon.SQLReadORA.Item(0).ToString
-                            MatriculeLogs = ClassCon.SQLReadORA.Item(1).ToString
+                            CodReg = ClassCon.SQLReadORA.Item(1).ToString
                             SexeListLogs = ClassCon.SQLReadORA.Item(2).ToString
                             LibService = ClassCon.SQLReadORA.Item(3).ToString
                         Loop
@@ -163,14 +163,14 @@ Partial Public Class MainMenu
 
                         lvi1.Add(DevDwEnrollNumber4.ToString)
                         lvi1.Add(NomPrnList)
-                        MotifCounterA += 1
-                        LblReadCount.Text = MotifCounterA & " ligne(s)"
-                        LblWriteCount.Text = "0/" & MotifCounterA & " ligne(s)"
+                        CountRead += 1
+                        LblReadCount.Text = CountRead & " ligne(s)"
+                        LblWriteCount.Text = "0/" & CountRead & " ligne(s)"
                         lvi1.Add(LibService)
                         lvi1.Add(idwDay.ToString("00") & "/" & idwMonth.ToString("00") & "/" & idwYear.ToString)
                         lvi1.Add(idwHour.ToString("00") & ":" & idwMinute.ToString("00"))
                         lvi1.Add(ListDevicesConnection.Items.Item(3).SubItems(2).Text)
-                        lvi1.Add(If(MatriculeLogs, ""))
+                        lvi1.Add(If(CodReg, ""))
 
                         If SexeListLogs = "Homme" Or SexeListLogs = "M" Then
                             lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
@@ -184,45 +184,45 @@ Partial Public Class MainMenu
                 End While
 
                 If lvLogs.Items.Count <> 0 Then
-                    For Each ContXX As ListViewItem In lvLogs.Items
-                        If ContXX.SubItems(7).Text = ListDevicesConnection.Items.Item(3).SubItems(2).Text Then
-                            ContXX.UseItemStyleForSubItems = False
-                            ContXX.SubItems(7).BackColor = Drawing.Color.FromArgb(ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(6, 3))
+                    For Each myListViewItem As ListViewItem In lvLogs.Items
+                        If myListViewItem.SubItems(7).Text = ListDevicesConnection.Items.Item(3).SubItems(2).Text Then
+                            myListViewItem.UseItemStyleForSubItems = False
+                            myListViewItem.SubItems(7).BackColor = Drawing.Color.FromArgb(ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(6, 3))
                         End If
-                        If ContXX.SubItems(3).Text <> vbNullString Then
-                            ContXX.SubItems(3).Font = New Font("Tahoma", 8.0!, Drawing.FontStyle.Bold)
+                        If myListViewItem.SubItems(3).Text <> vbNullString Then
+                            myListViewItem.SubItems(3).Font = New Font("Tahoma", 8.0!, Drawing.FontStyle.Bold)
                         End If
                     Next
                 End If
 
                 If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                For Each ContXX As ListViewItem In lvLogs.Items
-                    ContXX.SubItems(3).BackColor = Color.White
+                For Each myListViewItem As ListViewItem In lvLogs.Items
+                    myListViewItem.SubItems(3).BackColor = Color.White
                 Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
 
                 'Liste des Logs Bis..., Modification des back colors des lignes
                 If lvLogs.Items.Count <> 0 Then
-                    For Each ContX As ListViewItem In lvLogs.Items
-                        ContX.UseItemStyleForSubItems = False
-                        ContX.SubItems.Item(0).BackColor = Drawing.Color.Gainsboro
-                        ContX.SubItems.Item(2).BackColor = Drawing.Color.Gainsboro
-                        ContX.SubItems.Item(4).BackColor = Drawing.Color.Gainsboro
-                        ContX.SubItems.Item(6).BackColor = Drawing.Color.Gainsboro
+                    For Each myListViewItem As ListViewItem In lvLogs.Items
+                        myListViewItem.UseItemStyleForSubItems = False
+                        myListViewItem.SubItems.Item(0).BackColor = Drawing.Color.Gainsboro
+                        myListViewItem.SubItems.Item(2).BackColor = Drawing.Color.Gainsboro
+                        myListViewItem.SubItems.Item(4).BackColor = Drawing.Color.Gainsboro
+                        myListViewItem.SubItems.Item(6).BackColor = Drawing.Color.Gainsboro
                     Next
                 End If
                 Pic1A.Image = My.Resources.ok24 : Pic1Loading.Image = Nothing : Pic2Loading.Image = My.Resources.arrowright24 : Pic2B.Image = My.Resources.waitgif24
 
                 For Each myListViewItem As ListViewItem In lvLogs.Items
                     If myListViewItem.SubItems(7).Text = ListDevicesConnection.Items.Item(3).SubItems(2).Text Then
-                        MotifCounterB += 1
-                        LblWriteCount.Text = MotifCounterB & "/" & MotifCounterA & " ligne(s)"
+                        CountWrite += 1
+                        LblWriteCount.Text = CountWrite & "/" & CountRead & " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
-                                Dim cDateTimeddd As Date = myListViewItem.SubItems(5).Text
-                                Dim CodeJour As Integer = cDateTimeddd.Year & cDateTimeddd.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim myDate As Date = myListViewItem.SubItems(5).Text
+                                Dim CodeJour As Integer = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
 
                                 ClassCon.mycommand.Connection = ClassCon.sqlcon
                                 ClassCon.mycommand.Parameters.Clear()
@@ -308,7 +308,7 @@ Partial Public Class MainMenu
             If sReadLogData Then
 
                 While axCZKEM4.GetGeneralLogData(iMachineNumber4, dwTMachineNumber, dwEnrollNumber, dwEMachineNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute)
-                    Dim NomPrnList, MatPointeuse, MatriculeLogs As String
+                    Dim NomPrnList, MatPointeuse, CodReg As String
                     Dim SexeListLogs, LibService As String
                     Dim CodSocPointeuse As String
                     NomPrnList = Nothing
@@ -316,7 +316,7 @@ Partial Public Class MainMenu
                     MatPointeuse = Nothing
                     LibService = Nothing
                     CodSocPointeuse = Nothing
-                    MatriculeLogs = Nothing
+                    CodReg = Nothing
                     If My.Settings.plat_form = 0 Then
                         ClassCon.mycommand.Connection = ClassCon.sqlcon
                         If My.Settings.multi_cmp_mode = False Then
@@ -389,7 +389,7 @@ Partial Public Class MainMenu
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         Do While ClassCon.SQLReadORA.Read
                             NomPrnList = ClassCon.SQLReadORA.Item(0).ToString
-                            MatriculeLogs = ClassCon.SQLReadORA.Item(1).ToString
+                            CodReg = ClassCon.SQLReadORA.Item(1).ToString
                             SexeListLogs = ClassCon.SQLReadORA.Item(2).ToString
                             LibService = ClassCon.SQLReadORA.Item(3).ToString
                         Loop
@@ -424,14 +424,14 @@ Partial Public Class MainMenu
 
                         lvi4.Add(dwEnrollNumber.ToString)
                         lvi4.Add(NomPrnList)
-                        MotifCounterA += 1
-                        LblReadCount.Text = MotifCounterA & " ligne(s)"
-                        LblWriteCount.Text = "0/" & MotifCounterA & " ligne(s)"
+                        CountRead += 1
+                        LblReadCount.Text = CountRead & " ligne(s)"
+                        LblWriteCount.Text = "0/" & CountRead & " ligne(s)"
                         lvi4.Add(LibService)
                         lvi4.Add(dwDay.ToString("00") & "/" & dwMonth.ToString("00") & "/" & dwYear.ToString)
                         lvi4.Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
                         lvi4.Add(ListDevicesConnection.Items.Item(3).SubItems(2).Text)
-                        lvi4.Add(If(MatriculeLogs, ""))
+                        lvi4.Add(If(CodReg, ""))
 
                         If SexeListLogs = "Homme" Or SexeListLogs = "M" Then
                             lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
@@ -445,44 +445,44 @@ Partial Public Class MainMenu
 
                 End While
                 If lvLogs.Items.Count <> 0 Then
-                    For Each ContXX As ListViewItem In lvLogs.Items
-                        If ContXX.SubItems(7).Text = ListDevicesConnection.Items.Item(3).SubItems(2).Text Then
-                            ContXX.UseItemStyleForSubItems = False
-                            ContXX.SubItems(7).BackColor = Drawing.Color.FromArgb(ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(6, 3))
+                    For Each myListViewItem As ListViewItem In lvLogs.Items
+                        If myListViewItem.SubItems(7).Text = ListDevicesConnection.Items.Item(3).SubItems(2).Text Then
+                            myListViewItem.UseItemStyleForSubItems = False
+                            myListViewItem.SubItems(7).BackColor = Drawing.Color.FromArgb(ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items.Item(3).SubItems(6).Text.Substring(6, 3))
                         End If
-                        If ContXX.SubItems(3).Text <> vbNullString Then
-                            ContXX.SubItems(3).Font = New Font("Tahoma", 8.0!, Drawing.FontStyle.Bold)
+                        If myListViewItem.SubItems(3).Text <> vbNullString Then
+                            myListViewItem.SubItems(3).Font = New Font("Tahoma", 8.0!, Drawing.FontStyle.Bold)
                         End If
                     Next
                 End If
                 If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                For Each ContXX As ListViewItem In lvLogs.Items
-                    ContXX.SubItems(3).BackColor = Color.White
+                For Each myListViewItem As ListViewItem In lvLogs.Items
+                    myListViewItem.SubItems(3).BackColor = Color.White
                 Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
 
                 'Liste des Logs Bis..., Modification des back colors des lignes
                 If lvLogs.Items.Count <> 0 Then
-                    For Each ContX As ListViewItem In lvLogs.Items
-                        ContX.UseItemStyleForSubItems = False
-                        ContX.SubItems.Item(0).BackColor = Drawing.Color.Gainsboro
-                        ContX.SubItems.Item(2).BackColor = Drawing.Color.Gainsboro
-                        ContX.SubItems.Item(4).BackColor = Drawing.Color.Gainsboro
-                        ContX.SubItems.Item(6).BackColor = Drawing.Color.Gainsboro
+                    For Each myListViewItem As ListViewItem In lvLogs.Items
+                        myListViewItem.UseItemStyleForSubItems = False
+                        myListViewItem.SubItems.Item(0).BackColor = Drawing.Color.Gainsboro
+                        myListViewItem.SubItems.Item(2).BackColor = Drawing.Color.Gainsboro
+                        myListViewItem.SubItems.Item(4).BackColor = Drawing.Color.Gainsboro
+                        myListViewItem.SubItems.Item(6).BackColor = Drawing.Color.Gainsboro
                     Next
                 End If
                 Pic1A.Image = My.Resources.ok24 : Pic1Loading.Image = Nothing : Pic2Loading.Image = My.Resources.arrowright24 : Pic2B.Image = My.Resources.waitgif24
 
                 For Each myListViewItem As ListViewItem In lvLogs.Items
                     If myListViewItem.SubItems(7).Text = ListDevicesConnection.Items.Item(3).SubItems(2).Text Then
-                        MotifCounterB += 1
-                        LblWriteCount.Text = MotifCounterB & "/" & MotifCounterA & " ligne(s)"
+                        CountWrite += 1
+                        LblWriteCount.Text = CountWrite & "/" & CountRead & " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
-                                Dim cDateTimeddd As Date = myListViewItem.SubItems(5).Text
-                                Dim CodeJour As Integer = cDateTimeddd.Year & cDateTimeddd.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim myDate As Date = myListViewItem.SubItems(5).Text
+                                Dim CodeJour As Integer = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
 
                                 ClassCon.mycommand.Connection = ClassCon.sqlcon
                                 ClassCon.mycommand.Parameters.Clear()
