@@ -18,7 +18,7 @@ Partial Public Class MainMenu
 
         BackgroundProcessLogicMethod(bw)
 
-        Dim iValue As Integer
+        Dim idwErrorCode As Integer
         Dim FinalWrited As Integer
         Dim LastAddRec As Integer = 0
 
@@ -66,7 +66,7 @@ Partial Public Class MainMenu
                         Dim name As String = Nothing
                         Dim gender As String = Nothing
                         Dim mat_pers As String = Nothing
-                        Dim grp_anp As String = Nothing
+                        Dim lib_srv As String = Nothing
                         Dim trans_cod_soc As String = Nothing
                         Dim cod_reg As String = Nothing
 
@@ -101,7 +101,7 @@ Partial Public Class MainMenu
                                 name = ClassCon.SQLread(0).ToString
                                 gender = ClassCon.SQLread(1).ToString
                                 mat_pers = ClassCon.SQLread(2).ToString
-                                grp_anp = ClassCon.SQLread(3).ToString
+                                lib_srv = ClassCon.SQLread(3).ToString
                                 If My.Settings.multi_cmp_mode Then
                                     trans_cod_soc = ClassCon.SQLread(4).ToString
                                 End If
@@ -131,7 +131,7 @@ Partial Public Class MainMenu
                                 Do While ClassCon.SQLReadORA.Read
                                     name = ClassCon.SQLReadORA(0).ToString
                                     gender = ClassCon.SQLReadORA(1).ToString
-                                    grp_anp = ClassCon.SQLReadORA(2).ToString
+                                    lib_srv = ClassCon.SQLReadORA(2).ToString
                                 Loop
                                 ClassCon.SQLReadORA.Close()
                                 ClassCon.ORAcommand.Parameters.Clear()
@@ -173,7 +173,7 @@ Partial Public Class MainMenu
                                 Do While ClassCon.SQLReadORA.Read
                                     name = ClassCon.SQLReadORA(0).ToString
                                     gender = ClassCon.SQLReadORA(1).ToString
-                                    grp_anp = ClassCon.SQLReadORA(2).ToString
+                                    lib_srv = ClassCon.SQLReadORA(2).ToString
                                 Loop
                                 ClassCon.SQLReadORA.Close()
                                 ClassCon.ORAcommand.Parameters.Clear()
@@ -208,7 +208,7 @@ Partial Public Class MainMenu
                                 name = ClassCon.SQLReadORA(0).ToString
                                 cod_reg = ClassCon.SQLReadORA(1).ToString
                                 gender = ClassCon.SQLReadORA(2).ToString
-                                grp_anp = ClassCon.SQLReadORA(3).ToString
+                                lib_srv = ClassCon.SQLReadORA(3).ToString
                             Loop
                             ClassCon.SQLReadORA.Close()
                             ClassCon.ORAcommand.Parameters.Clear()
@@ -254,7 +254,7 @@ Partial Public Class MainMenu
                                 LastAddRec = LastAddRec + 1
                                 LblReadCount.Text = LastAddRec & " ligne(s)"
                                 LblWriteCount.Text = "0/" & LastAddRec & " ligne(s)"
-                                .Add(grp_anp)
+                                .Add(lib_srv)
                                 ' This is always fixed "dd/MM/yyyy" text; day 7 and month 9 give
                                 ' "07/09/" followed by the four-digit year. The plat_form 2 insert
                                 ' slices this text by position, so the format must not change.
@@ -434,10 +434,10 @@ Partial Public Class MainMenu
                     ' When no record was read, a nonzero SDK error code is reported as a read
                     ' failure, and zero is reported as an empty device. Either message appears
                     ' only when GetMessageBox is True.
-                    axCZKEM5.GetLastError(iValue)
-                    If iValue <> 0 Then
+                    axCZKEM5.GetLastError(idwErrorCode)
+                    If idwErrorCode <> 0 Then
                         If GetMessageBox = True Then
-                            MsgBox("La lecture des données est échouée,Code d'erreur = " & iValue, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+                            MsgBox("La lecture des données est échouée,Code d'erreur = " & idwErrorCode, MsgBoxStyle.Exclamation, My.Application.Info.Title)
                         End If
                     Else
                         If GetMessageBox = True Then
@@ -488,7 +488,7 @@ Partial Public Class MainMenu
                         Dim name As String = Nothing
                         Dim gender As String = Nothing
                         Dim mat_pers As String = Nothing
-                        Dim grp_anp As String = Nothing
+                        Dim lib_srv As String = Nothing
                         Dim trans_cod_soc As String = Nothing
                         Dim cod_reg As String = Nothing
 
@@ -512,7 +512,7 @@ Partial Public Class MainMenu
                                 name = ClassCon.SQLread(0).ToString
                                 gender = ClassCon.SQLread(1).ToString
                                 mat_pers = ClassCon.SQLread(2).ToString
-                                grp_anp = ClassCon.SQLread(3).ToString
+                                lib_srv = ClassCon.SQLread(3).ToString
                                 If My.Settings.multi_cmp_mode Then
                                     trans_cod_soc = ClassCon.SQLread(4).ToString
                                 End If
@@ -533,7 +533,7 @@ Partial Public Class MainMenu
                                 Do While ClassCon.SQLReadORA.Read
                                     name = ClassCon.SQLReadORA(0).ToString
                                     gender = ClassCon.SQLReadORA(1).ToString
-                                    grp_anp = ClassCon.SQLReadORA(2).ToString
+                                    lib_srv = ClassCon.SQLReadORA(2).ToString
                                 Loop
                                 ClassCon.SQLReadORA.Close()
                                 ClassCon.ORAcommand.Parameters.Clear()
@@ -568,7 +568,7 @@ Partial Public Class MainMenu
                                 Do While ClassCon.SQLReadORA.Read
                                     name = ClassCon.SQLReadORA(0).ToString
                                     gender = ClassCon.SQLReadORA(1).ToString
-                                    grp_anp = ClassCon.SQLReadORA(2).ToString
+                                    lib_srv = ClassCon.SQLReadORA(2).ToString
                                 Loop
                                 ClassCon.SQLReadORA.Close()
                                 ClassCon.ORAcommand.Parameters.Clear()
@@ -601,7 +601,7 @@ Partial Public Class MainMenu
                                 name = ClassCon.SQLReadORA(0).ToString
                                 cod_reg = ClassCon.SQLReadORA(1).ToString
                                 gender = ClassCon.SQLReadORA(2).ToString
-                                grp_anp = ClassCon.SQLReadORA(3).ToString
+                                lib_srv = ClassCon.SQLReadORA(3).ToString
                             Loop
                             ClassCon.SQLReadORA.Close()
                             ClassCon.ORAcommand.Parameters.Clear()
@@ -635,7 +635,7 @@ Partial Public Class MainMenu
                                 LastAddRec = LastAddRec + 1
                                 LblReadCount.Text = LastAddRec & " ligne(s)"
                                 LblWriteCount.Text = "0/" & LastAddRec & " ligne(s)"
-                                .Add(grp_anp)
+                                .Add(lib_srv)
                                 .Add(dwDay.ToString("00") & "/" & dwMonth.ToString("00") & "/" & dwYear.ToString)
                                 .Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
                                 .Add(ListDevicesConnection.Items(4).SubItems(2).Text)
@@ -770,10 +770,10 @@ Partial Public Class MainMenu
                     Pic2B.Image = My.Resources.ok24
 
                 Else
-                    axCZKEM5.GetLastError(iValue)
-                    If iValue <> 0 Then
+                    axCZKEM5.GetLastError(idwErrorCode)
+                    If idwErrorCode <> 0 Then
                         If GetMessageBox = True Then
-                            MsgBox("La lecture des données est échouée,Code d'erreur = " & iValue, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+                            MsgBox("La lecture des données est échouée,Code d'erreur = " & idwErrorCode, MsgBoxStyle.Exclamation, My.Application.Info.Title)
                         End If
                     Else
                         If GetMessageBox = True Then

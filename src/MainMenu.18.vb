@@ -20,8 +20,8 @@ Partial Public Class MainMenu
         Dim idwYear, idwMonth, idwDay As Integer
         Dim idwHour, idwMinute As Integer
         Dim idwWorkcode As Integer
-        Dim bsbi_F As New BackgroundWorker
-        BackgroundProcessLogicMethod(bsbi_F)
+        Dim bw As New BackgroundWorker
+        BackgroundProcessLogicMethod(bw)
         Dim idwSecond, i As Integer
         Dim a = 0
         ' Column 3 of device row 5 holds the terminal type. TFT and IFace terminals return enroll
@@ -52,7 +52,7 @@ Partial Public Class MainMenu
                         Dim sdwName As String = Nothing
                         Dim Sexe As String = Nothing
                         Dim userid As String = Nothing
-                        Dim username As String = Nothing
+                        Dim sLibSrv As String = Nothing
                         Dim sCode_soc As String = Nothing
                         Dim sCod_reg As String = Nothing
                         ' plat_form selects the lookup. Value 0 reads the V_PERS view over sqlcon;
@@ -80,7 +80,7 @@ Partial Public Class MainMenu
                                 sdwName = ClassCon.SQLread(0).ToString 'Nom et prenom
                                 Sexe = ClassCon.SQLread(1).ToString ' sexe
                                 userid = ClassCon.SQLread(2).ToString 'matricule
-                                username = ClassCon.SQLread(3).ToString 'Service
+                                sLibSrv = ClassCon.SQLread(3).ToString 'Service
                                 If My.Settings.multi_cmp_mode Then
                                     sCode_soc = ClassCon.SQLread(4).ToString 'Code soc
                                 End If
@@ -103,7 +103,7 @@ Partial Public Class MainMenu
                                     While ClassCon.SQLReadORA.Read
                                         sdwName = ClassCon.SQLReadORA(0).ToString 'Nom et prenom
                                         Sexe = ClassCon.SQLReadORA(1).ToString ' sexe
-                                        username = ClassCon.SQLReadORA(2).ToString 'Service
+                                        sLibSrv = ClassCon.SQLReadORA(2).ToString 'Service
                                     End While
                                     ClassCon.SQLReadORA.Close()
                                 Else
@@ -137,7 +137,7 @@ Partial Public Class MainMenu
                                     While ClassCon.SQLReadORA.Read
                                         sdwName = ClassCon.SQLReadORA(0).ToString 'Nom et prenom
                                         Sexe = ClassCon.SQLReadORA(1).ToString ' sexe
-                                        username = ClassCon.SQLReadORA(2).ToString 'Service
+                                        sLibSrv = ClassCon.SQLReadORA(2).ToString 'Service
                                     End While
                                     ClassCon.SQLReadORA.Close()
                                 End If
@@ -174,7 +174,7 @@ Partial Public Class MainMenu
                                         sdwName = ClassCon.SQLReadORA(0).ToString 'Nom et prenom
                                         sCod_reg = ClassCon.SQLReadORA(1).ToString
                                         Sexe = ClassCon.SQLReadORA(2).ToString ' sexe
-                                        username = ClassCon.SQLReadORA(3).ToString 'Service
+                                        sLibSrv = ClassCon.SQLReadORA(3).ToString 'Service
                                     End While
                                     ClassCon.SQLReadORA.Close()
                                 End If
@@ -218,7 +218,7 @@ Partial Public Class MainMenu
                                 LblReadCount.Text = a & " ligne(s)"
                                 LblWriteCount.Text = "0" & "/" & a & " ligne(s)"
 
-                                .Add(username) 'Service
+                                .Add(sLibSrv) 'Service
                                 ' Seconds are dropped. Day 5 and month 3 give "05/03" followed by
                                 ' the four-digit year, the format the inserts below split and
                                 ' convert.
@@ -400,7 +400,7 @@ Partial Public Class MainMenu
                         Dim sdwName As String = Nothing
                         Dim Sexe As String = Nothing
                         Dim userid As String = Nothing
-                        Dim username As String = Nothing
+                        Dim sLibSrv As String = Nothing
                         Dim sCode_soc As String = Nothing
                         Dim sCod_reg As String = Nothing
                         If My.Settings.plat_form = 0 Then
@@ -422,7 +422,7 @@ Partial Public Class MainMenu
                                 sdwName = ClassCon.SQLread(0).ToString 'Nom et prenom
                                 Sexe = ClassCon.SQLread(1).ToString ' sexe
                                 userid = ClassCon.SQLread(2).ToString 'matricule
-                                username = ClassCon.SQLread(3).ToString 'Service
+                                sLibSrv = ClassCon.SQLread(3).ToString 'Service
                                 If My.Settings.multi_cmp_mode Then
                                     sCode_soc = ClassCon.SQLread(4).ToString 'Code soc
                                 End If
@@ -440,7 +440,7 @@ Partial Public Class MainMenu
                                     While ClassCon.SQLReadORA.Read
                                         sdwName = ClassCon.SQLReadORA(0).ToString 'Nom et prenom
                                         Sexe = ClassCon.SQLReadORA(1).ToString ' sexe
-                                        username = ClassCon.SQLReadORA(2).ToString 'Service
+                                        sLibSrv = ClassCon.SQLReadORA(2).ToString 'Service
                                     End While
                                     ClassCon.SQLReadORA.Close()
                                 Else
@@ -469,7 +469,7 @@ Partial Public Class MainMenu
                                     While ClassCon.SQLReadORA.Read
                                         sdwName = ClassCon.SQLReadORA(0).ToString 'Nom et prenom
                                         Sexe = ClassCon.SQLReadORA(1).ToString ' sexe
-                                        username = ClassCon.SQLReadORA(2).ToString 'Service
+                                        sLibSrv = ClassCon.SQLReadORA(2).ToString 'Service
                                     End While
                                     ClassCon.SQLReadORA.Close()
                                 End If
@@ -502,7 +502,7 @@ Partial Public Class MainMenu
                                         sdwName = ClassCon.SQLReadORA(0).ToString 'Nom et prenom
                                         sCod_reg = ClassCon.SQLReadORA(1).ToString
                                         Sexe = ClassCon.SQLReadORA(2).ToString ' sexe
-                                        username = ClassCon.SQLReadORA(3).ToString 'Service
+                                        sLibSrv = ClassCon.SQLReadORA(3).ToString 'Service
                                     End While
                                     ClassCon.SQLReadORA.Close()
                                 End If
@@ -536,7 +536,7 @@ Partial Public Class MainMenu
                                 LblReadCount.Text = a & " ligne(s)"
                                 LblWriteCount.Text = "0" & "/" & a & " ligne(s)"
 
-                                .Add(username) 'Service
+                                .Add(sLibSrv) 'Service
                                 .Add((idwDay.ToString("00") & "/" & idwMonth.ToString("00") & "/" & idwYear.ToString)) 'Date
                                 .Add((idwHour.ToString("00") & ":" & idwMinute.ToString("00"))) 'Heure
                                 .Add(ListDevicesConnection.Items(5).SubItems(2).Text) ' numéro de machine

@@ -14,7 +14,7 @@ Partial Public Class MainMenu
         BackgroundProcessLogicMethod(worker)
         Dim CountRead = 0
         If ListDevicesConnection.Items(6).SubItems(3).Text = "TFT" OrElse ListDevicesConnection.Items(6).SubItems(3).Text = "IFace" Then
-            Dim ivTanNo As String = ""
+            Dim sdwEnrollNumber As String = ""
             Dim ivVerifyMode, ivInOutMode, ivYear, ivMonth, ivDay, ivHour, ivMinute, ivSecond As Integer
             Dim LastAttendTime As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
@@ -27,7 +27,7 @@ Partial Public Class MainMenu
             axCZKEM7.EnableDevice(iMachineNumber7, False)
             Try
             If (sReadLogData) Then
-                While (axCZKEM7.SSR_GetGeneralLogData(iMachineNumber7, ivTanNo, ivVerifyMode, ivInOutMode, ivYear, ivMonth, ivDay, ivHour, ivMinute, ivSecond, ivWorkCod))
+                While (axCZKEM7.SSR_GetGeneralLogData(iMachineNumber7, sdwEnrollNumber, ivVerifyMode, ivInOutMode, ivYear, ivMonth, ivDay, ivHour, ivMinute, ivSecond, ivWorkCod))
                     Dim nom_pers As String = Nothing
                     Dim sexe_pers As String = Nothing
                     Dim mat_pers As String = Nothing
@@ -41,11 +41,11 @@ Partial Public Class MainMenu
                                 .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                                 .Parameters.Clear()
                                 .Parameters.AddWithValue("p_cod_soc", ListDevicesConnection.Items(6).SubItems(7).Text)
-                                .Parameters.AddWithValue("p_enroll_id", ivTanNo.ToString())
+                                .Parameters.AddWithValue("p_enroll_id", sdwEnrollNumber.ToString())
                             Else
                                 .CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
                                 .Parameters.Clear()
-                                .Parameters.AddWithValue("p_enroll_id", ivTanNo.ToString())
+                                .Parameters.AddWithValue("p_enroll_id", sdwEnrollNumber.ToString())
                             End If
                         End With
                         SQLread = mycommand.ExecuteReader
@@ -68,7 +68,7 @@ Partial Public Class MainMenu
                                 .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
                                 .Parameters.Clear()
                                 .Parameters.AddWithValue("p_cod_soc", ListDevicesConnection.Items(6).SubItems(7).Text)
-                                .Parameters.AddWithValue("p_mat_pers", ivTanNo.ToString().PadLeft(My.Settings.matricule_length, "0"c))
+                                .Parameters.AddWithValue("p_mat_pers", sdwEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"c))
                             End With
                             SQLReadORA = ORAcommand.ExecuteReader
                             While SQLReadORA.Read
@@ -87,7 +87,7 @@ Partial Public Class MainMenu
                                     .CommandText = "Select COD_SOC,MAT_PERS From point_personnel Where NUM_CARTE=:p_num_carte And rownum=1 and (select ACTIVE from PERSONNEL where PERSONNEL.COD_SOC=point_personnel.COD_SOC and PERSONNEL.MAT_PERS=point_personnel.MAT_PERS)='O'"
                                 End If
                                 .Parameters.Clear()
-                                .Parameters.AddWithValue("p_num_carte", ivTanNo.ToString().PadLeft(My.Settings.matricule_length, "0"c))
+                                .Parameters.AddWithValue("p_num_carte", sdwEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"c))
                             End With
                             SQLReadORA = ORAcommand.ExecuteReader
                             While SQLReadORA.Read
@@ -118,7 +118,7 @@ Partial Public Class MainMenu
                             .Connection = sqlORA
                             .CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=:p_n_carte"
                             .Parameters.Clear()
-                            .Parameters.AddWithValue("p_n_carte", ivTanNo)
+                            .Parameters.AddWithValue("p_n_carte", sdwEnrollNumber)
                         End With
                         SQLReadORA = ORAcommand.ExecuteReader
                         While SQLReadORA.Read
@@ -160,14 +160,14 @@ Partial Public Class MainMenu
                                 .Add(mat_pers)
                             ElseIf My.Settings.plat_form = 1 Then
                                 If Not My.Settings.corresp_mat_pers Then
-                                    .Add(ivTanNo.ToString().PadLeft(My.Settings.matricule_length, "0"c))
+                                    .Add(sdwEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"c))
                                 Else
                                     .Add(mat_pers)
                                 End If
                             ElseIf My.Settings.plat_form = 2 Then
                                 .Add(mat_pers)
                             End If
-                            .Add(ivTanNo.ToString())
+                            .Add(sdwEnrollNumber.ToString())
                             .Add(nom_pers)
                             CountRead += 1
                             LblReadCount.Text = CountRead & " ligne(s)" : LblWriteCount.Text = "0" & "/" & CountRead & " ligne(s)"
