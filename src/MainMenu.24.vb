@@ -41,13 +41,13 @@ Partial Public Class MainMenu
                 Dim idwSecond As Int32
                 Dim idwWorkCode As Integer
                 Dim TheDate As DateTime
-                Dim dwYear As Integer
+                Dim CodeJour As Integer
                 Dim strName As String
                 Dim strSexe As String
                 Dim strMatricule As String
                 Dim strServiceDesignation As String
                 Dim strSRV_ID_SOC As String
-                Dim strNumCNI As String
+                Dim strCodReg As String
 
                 If LvLogs.Items.Count <> 0 Then
                     For Each Bracelet As ListViewItem In LvLogs.Items.Cast(Of ListViewItem).ToArray()
@@ -72,7 +72,7 @@ Partial Public Class MainMenu
                         strMatricule = Nothing
                         strServiceDesignation = Nothing
                         strSRV_ID_SOC = Nothing
-                        strNumCNI = Nothing
+                        strCodReg = Nothing
                         ' plat_form 0 goes through OLE DB (sqlcon, mycommand). Values 1 and 2 go
                         ' through OracleClient (sqlORA, ORAcommand) with named :p_ parameters.
                         If My.Settings.plat_form = 0 Then
@@ -195,7 +195,7 @@ Partial Public Class MainMenu
                             SQLReadORA = ORAcommand.ExecuteReader
                             Do While SQLReadORA.Read = True
                                 strName = SQLReadORA(0).ToString
-                                strNumCNI = SQLReadORA(1).ToString
+                                strCodReg = SQLReadORA(1).ToString
                                 strSexe = SQLReadORA(2).ToString
                                 strServiceDesignation = SQLReadORA(3).ToString
                             Loop
@@ -249,7 +249,7 @@ Partial Public Class MainMenu
                                 ' terminal are not kept.
                                 .Add(idwHour.ToString("00") & ":" & idwMinute.ToString("00"))
                                 .Add(ListDevicesConnection.Items(8).SubItems(2).Text)
-                                .Add(If(strNumCNI, ""))
+                                .Add(If(strCodReg, ""))
 
                                 ' "Homme"/"M" selects image 0 and "Femme"/"F" image 1. Any other
                                 ' value, including an unmatched badge, selects image 2.
@@ -323,7 +323,7 @@ Partial Public Class MainMenu
                                     ' stored as an integer. For day 45 the value is the year
                                     ' followed by "045", which gives seven digits for a four-digit
                                     ' year.
-                                    dwYear = TheDate.Year & TheDate.DayOfYear.ToString.PadLeft(3, "0")
+                                    CodeJour = TheDate.Year & TheDate.DayOfYear.ToString.PadLeft(3, "0")
                                     With mycommand
                                         .Connection = sqlcon
                                         .Parameters.Clear()
@@ -336,7 +336,7 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("@jour", Bracelet.SubItems(5).Text)
                                         .Parameters.AddWithValue("@heure", Bracelet.SubItems(6).Text)
                                         .Parameters.AddWithValue("@num_point", Bracelet.SubItems(7).Text)
-                                        .Parameters.AddWithValue("@cod_jour", CStr(dwYear))
+                                        .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
                                     End With
@@ -441,13 +441,13 @@ Partial Public Class MainMenu
                 Dim idwHour As Integer
                 Dim idwMinute As Integer
                 Dim TheDate As DateTime
-                Dim dwYear As Integer
+                Dim CodeJour As Integer
                 Dim strName As String
                 Dim strSexe As String
                 Dim strMatricule As String
                 Dim strServiceDesignation As String
                 Dim strSRV_ID_SOC As String
-                Dim strNumCNI As String
+                Dim strCodReg As String
 
                 If LvLogs.Items.Count <> 0 Then
                     For Each Bracelet As ListViewItem In LvLogs.Items.Cast(Of ListViewItem).ToArray()
@@ -465,7 +465,7 @@ Partial Public Class MainMenu
                         strMatricule = Nothing
                         strServiceDesignation = Nothing
                         strSRV_ID_SOC = Nothing
-                        strNumCNI = Nothing
+                        strCodReg = Nothing
 
                         If My.Settings.plat_form = 0 Then
                             With mycommand
@@ -567,7 +567,7 @@ Partial Public Class MainMenu
                             SQLReadORA = ORAcommand.ExecuteReader
                             Do While SQLReadORA.Read = True
                                 strName = SQLReadORA(0).ToString
-                                strNumCNI = SQLReadORA(1).ToString
+                                strCodReg = SQLReadORA(1).ToString
                                 strSexe = SQLReadORA(2).ToString
                                 strServiceDesignation = SQLReadORA(3).ToString
                             Loop
@@ -608,7 +608,7 @@ Partial Public Class MainMenu
                                 .Add(idwDay.ToString("00") & "/" & idwMonth.ToString("00") & "/" & idwYear.ToString)
                                 .Add(idwHour.ToString("00") & ":" & idwMinute.ToString("00"))
                                 .Add(ListDevicesConnection.Items(8).SubItems(2).Text)
-                                .Add(If(strNumCNI, ""))
+                                .Add(If(strCodReg, ""))
 
                                 If strSexe = "Homme" Or strSexe = "M" Then
                                     LvLogs.Items(LvLogs.Items.Count - 1).ImageIndex = 0
@@ -657,7 +657,7 @@ Partial Public Class MainMenu
                             Try
                                 If My.Settings.plat_form = 0 Then
                                     TheDate = Bracelet.SubItems(5).Text
-                                    dwYear = TheDate.Year & TheDate.DayOfYear.ToString.PadLeft(3, "0")
+                                    CodeJour = TheDate.Year & TheDate.DayOfYear.ToString.PadLeft(3, "0")
                                     With mycommand
                                         .Connection = sqlcon
                                         .Parameters.Clear()
@@ -667,7 +667,7 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("@jour", Bracelet.SubItems(5).Text)
                                         .Parameters.AddWithValue("@heure", Bracelet.SubItems(6).Text)
                                         .Parameters.AddWithValue("@num_point", Bracelet.SubItems(7).Text)
-                                        .Parameters.AddWithValue("@cod_jour", CStr(dwYear))
+                                        .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
                                     End With

@@ -56,15 +56,15 @@ Partial Public Class MainMenu
         ' Device row 9 describes this terminal. Column 3 is its model, column 2 its number, column
         ' 6 its colour and column 7 its company code. TFT and IFace models go through the SSR path
         ' with string enroll numbers. All other models use the integer path below.
-        Dim sn2 As String = ListDevicesConnection.Items(9).SubItems(3).Text
-        Dim sn As Integer
-        If sn2 = "TFT" Or sn2 = "IFace" Then
-            sn = 1
+        Dim ConnectionType As String = ListDevicesConnection.Items(9).SubItems(3).Text
+        Dim iMode As Integer
+        If ConnectionType = "TFT" Or ConnectionType = "IFace" Then
+            iMode = 1
         Else
-            sn = 0
+            iMode = 0
         End If
 
-        If sn <> 0 Then
+        If iMode <> 0 Then
             Dim sEnrollNumber As String = ""
             Dim Lvicc As New ListViewItem("Items", 0)
 
@@ -94,7 +94,7 @@ Partial Public Class MainMenu
                     Dim sMatricule As String = Nothing
                     Dim sService10 As String = Nothing
                     Dim sCode_soc10 As String = Nothing
-                    Dim sExec10_1 As String = Nothing
+                    Dim sCod_reg10 As String = Nothing
 
                     If My.Settings.plat_form = 0 Then
                         With ClassCon.mycommand
@@ -242,7 +242,7 @@ Partial Public Class MainMenu
 
                         Do While ClassCon.SQLReadORA.Read
                             sName10 = ClassCon.SQLReadORA.Item(0).ToString
-                            sExec10_1 = ClassCon.SQLReadORA.Item(1).ToString
+                            sCod_reg10 = ClassCon.SQLReadORA.Item(1).ToString
                             sGender10 = ClassCon.SQLReadORA.Item(2).ToString
                             sService10 = ClassCon.SQLReadORA.Item(3).ToString
                         Loop
@@ -310,7 +310,7 @@ Partial Public Class MainMenu
                             .Add(ListDevicesConnection.Items(9).SubItems(2).Text)
                             .Add("")
                         End With
-                        .Items(.Items.Count - 1).Tag = sExec10_1
+                        .Items(.Items.Count - 1).Tag = sCod_reg10
 
                         ' The icon index is 0 for "Homme" or "M", 1 for "Femme" or "F", and 2 for
                         ' anything else, including a failed lookup.
@@ -543,7 +543,7 @@ Partial Public Class MainMenu
                     Dim sMatricule As String = Nothing
                     Dim sService10 As String = Nothing
                     Dim sCode_soc10 As String = Nothing
-                    Dim sExec10_2_1 As String = Nothing
+                    Dim sCod_reg10 As String = Nothing
 
                     If My.Settings.plat_form = 0 Then
                         With ClassCon.mycommand
@@ -682,7 +682,7 @@ Partial Public Class MainMenu
 
                         Do While ClassCon.SQLReadORA.Read
                             sName10 = ClassCon.SQLReadORA.Item(0).ToString
-                            sExec10_2_1 = ClassCon.SQLReadORA.Item(1).ToString
+                            sCod_reg10 = ClassCon.SQLReadORA.Item(1).ToString
                             sGender10 = ClassCon.SQLReadORA.Item(2).ToString
                             sService10 = ClassCon.SQLReadORA.Item(3).ToString
                         Loop
@@ -745,7 +745,7 @@ Partial Public Class MainMenu
                             .Add("")
 
                         End With
-                        .Items(.Items.Count - 1).Tag = sExec10_2_1
+                        .Items(.Items.Count - 1).Tag = sCod_reg10
 
                         If sGender10 = "Homme" Or sGender10 = "M" Then
                             .Items(.Items.Count - 1).ImageIndex = 0

@@ -26,8 +26,6 @@ Partial Public Class MainMenu
         Call BackgroundProcessLogicMethod(WC)
 
         Dim jour_pointage As Integer
-        Dim strSQLFormat As Integer
-        Dim dtmSQLFormat As DateTime
         Dim dtmSaveDate As DateTime
         Dim LogCount As Integer = 0
         Dim ValidCount As Integer
@@ -98,7 +96,7 @@ Partial Public Class MainMenu
                     Dim enroll_id As String = Nothing
                     Dim lib_srv As String = Nothing
                     Dim enroll_cod_soc As String = Nothing
-                    Dim mouchard As String = Nothing
+                    Dim cod_reg As String = Nothing
 
                     ' plat_form 0 looks the person up in V_PERS through mycommand. 1 and 2 use
                     ' Oracle PERSONNEL with different column names. Any other value leaves name,
@@ -272,7 +270,7 @@ Partial Public Class MainMenu
 
                         While ClassCon.SQLReadORA.Read
                             nom_pers = ClassCon.SQLReadORA.Item(0).ToString
-                            mouchard = ClassCon.SQLReadORA.Item(1).ToString
+                            cod_reg = ClassCon.SQLReadORA.Item(1).ToString
                             sexe = ClassCon.SQLReadORA.Item(2).ToString
                             lib_srv = ClassCon.SQLReadORA.Item(3).ToString
                         End While
@@ -334,7 +332,7 @@ Partial Public Class MainMenu
 
                         End With
 
-                        .Items.Item(.Items.Count - 1).Tag = mouchard
+                        .Items.Item(.Items.Count - 1).Tag = cod_reg
 
                         ' Icon 0 is male, 1 is female and 2 is anything else, including a record
                         ' with no matching person.
@@ -561,7 +559,7 @@ Partial Public Class MainMenu
                     Dim enroll_id As String = Nothing
                     Dim srv As String = Nothing
                     Dim enroll_cod_soc As String = Nothing
-                    Dim mouchard As String = Nothing
+                    Dim cod_reg As String = Nothing
                     If My.Settings.plat_form = 0 Then
 
                         With ClassCon.mycommand
@@ -700,7 +698,7 @@ Partial Public Class MainMenu
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         While ClassCon.SQLReadORA.Read
                             nom_pers = ClassCon.SQLReadORA.Item(0).ToString
-                            mouchard = ClassCon.SQLReadORA.Item(1).ToString
+                            cod_reg = ClassCon.SQLReadORA.Item(1).ToString
                             sexe = ClassCon.SQLReadORA.Item(2).ToString
                             srv = ClassCon.SQLReadORA.Item(3).ToString
                         End While
@@ -753,7 +751,7 @@ Partial Public Class MainMenu
 
                         End With
 
-                        lvLogs.Items.Item(lvLogs.Items.Count - 1).Tag = mouchard
+                        lvLogs.Items.Item(lvLogs.Items.Count - 1).Tag = cod_reg
 
                         If sexe = "Homme" Or sexe = "M" Then
                             lvLogs.Items.Item(lvLogs.Items.Count - 1).ImageIndex = 0
@@ -816,8 +814,8 @@ Partial Public Class MainMenu
                             If My.Settings.plat_form = 0 Then
                                 ' Same culture-dependent date conversion and yyyyDDD day code as
                                 ' in the TFT branch.
-                                dtmSQLFormat = fItem.SubItems(5).Text
-                                strSQLFormat = dtmSQLFormat.Year & dtmSQLFormat.DayOfYear.ToString.PadLeft(3, "0")
+                                dtmSaveDate = fItem.SubItems(5).Text
+                                jour_pointage = dtmSaveDate.Year & dtmSaveDate.DayOfYear.ToString.PadLeft(3, "0")
                                 With ClassCon.mycommand
 
                                     .Connection = ClassCon.sqlcon
@@ -830,7 +828,7 @@ Partial Public Class MainMenu
                                                                 SqlParam("p3", fItem.SubItems(5).Text) & "," & _
                                                                 SqlParam("p4", fItem.SubItems(6).Text) & "," & _
                                                                 SqlParam("p5", fItem.SubItems(7).Text) & "," & _
-                                                                SqlParam("p6", CStr(strSQLFormat)) & "," & _
+                                                                SqlParam("p6", CStr(jour_pointage)) & "," & _
                                                                 "'A')"
                                 End With
 
