@@ -18,7 +18,7 @@ Partial Public Class MainMenu
         BackgroundProcessLogicMethod(BackgroundWorker)
 
         Dim iCount As Integer = 0
-        Dim iDelCount, idwErrorCode As Integer
+        Dim CountWrite, idwErrorCode As Integer
         'Vérifier la machine s'il est du type TFT et IFace
         If ListDevicesConnection.Items(12).SubItems(3).Text = "TFT" OrElse ListDevicesConnection.Items(12).SubItems(3).Text = "IFace" Then
             Dim sdwEnrollNumber As String = ""
@@ -37,12 +37,12 @@ Partial Public Class MainMenu
             If sReadLogData Then
                 Dim idwVerifyMode, idwInOutMode As Integer
                 Dim iYear, iMonth, iDay, iHour, iMinute, iSecond, iWorkCode As Integer
-                Dim strNom_Pers, strSex_Pers, strMat_Pers, strLib_Srv, sCode_Soc, strSRV As String
+                Dim strNom_Pers, strSex_Pers, strMat_Pers, strLib_Srv, sCode_Soc, strCod_Reg As String
                 Dim curdate As Date
                 Do While axCZKEM13.SSR_GetGeneralLogData(iMachineNumber13, sdwEnrollNumber, idwVerifyMode, idwInOutMode, iYear, iMonth, iDay, iHour, iMinute, iSecond, iWorkCode)
                     ' Resets every lookup field for each punch, so an enroll id with no matching
                     ' employee shows empty cells instead of the previous employee's data.
-                    strMat_Pers = Nothing : strSex_Pers = Nothing : strNom_Pers = Nothing : strLib_Srv = Nothing : sCode_Soc = Nothing : strSRV = Nothing
+                    strMat_Pers = Nothing : strSex_Pers = Nothing : strNom_Pers = Nothing : strLib_Srv = Nothing : sCode_Soc = Nothing : strCod_Reg = Nothing
 
                     If My.Settings.plat_form = 0 Then
                         myCommand.Connection = sqlCon
@@ -122,7 +122,7 @@ Partial Public Class MainMenu
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read
                             strNom_Pers = SQLReadORA.Item(0).ToString
-                            strSRV = SQLReadORA.Item(1).ToString
+                            strCod_Reg = SQLReadORA.Item(1).ToString
                             strSex_Pers = SQLReadORA.Item(2).ToString
                             strLib_Srv = SQLReadORA.Item(3).ToString
                         Loop
@@ -156,7 +156,7 @@ Partial Public Class MainMenu
                             .Add(iHour.ToString("00") & ":" & iMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(12).SubItems(2).Text)
                             .Add("")
-                            .Add(strSRV)
+                            .Add(strCod_Reg)
                             ' Image 0 is male, 1 is female, and 2 covers any other value,
                             ' including unresolved employees.
                             If strSex_Pers = "Homme" Or strSex_Pers = "M" Then
@@ -207,12 +207,12 @@ Partial Public Class MainMenu
                 Pic1Loading.Image = Nothing
                 Pic2Loading.Image = My.Resources.arrowright24
                 Pic2B.Image = My.Resources.waitgif24
-                ' Writes only rows from this device. iDelCount counts every row attempted, whether
+                ' Writes only rows from this device. CountWrite counts every row attempted, whether
                 ' or not the insert succeeds.
                 For Each itmGTP As ListViewItem In lvLogs.Items
                     If itmGTP.SubItems(7).Text = ListDevicesConnection.Items(12).SubItems(2).Text Then
-                        iDelCount += 1
-                        LblWriteCount.Text = iDelCount & "/" & iCount & " ligne(s)"
+                        CountWrite += 1
+                        LblWriteCount.Text = CountWrite & "/" & iCount & " ligne(s)"
                         ' Each row has its own Try, so one failed insert marks only that row and
                         ' the loop goes on with the next.
                         Try
@@ -220,12 +220,12 @@ Partial Public Class MainMenu
                                 ' CDate parses with the current culture, so that culture must read
                                 ' day first for the dd/MM/yyyy text built earlier.
                                 curdate = CDate(itmGTP.SubItems(5).Text)
-                                Dim iEXF As Integer
+                                Dim jour As Integer
                                 ' Builds a numeric day code as the year followed by the
                                 ' zero-padded day of year, so day 45 becomes the year followed by
                                 ' "045" and day 300 the year followed by "300". The year part
                                 ' keeps the codes ordered across year ends.
-                                iEXF = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
+                                jour = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
                                 myCommand.Connection = sqlCon
                                 SetCommandQuery("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & _
                                             "values(?,?,?,?,?,?,'A')", _
@@ -234,7 +234,7 @@ Partial Public Class MainMenu
                                             itmGTP.SubItems(5).Text, _
                                             itmGTP.SubItems(6).Text, _
                                             itmGTP.SubItems(7).Text, _
-                                            iEXF.ToString)
+                                            jour.ToString)
                                 myCommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 1 Then
                                 ORAcommand.Connection = sqlORA
@@ -318,12 +318,12 @@ Partial Public Class MainMenu
             If sReadLogData Then
                 Dim iTMachineNumber, iEnrollNumber, iEMachineNumber, iVerifyMode, iInOutMode As Integer
                 Dim iYear, iMonth, iDay, iHour, iMinute As Integer
-                Dim strNom_Pers, strSex_Pers, strMat_Pers, strLib_Srv, sCode_Soc, strSRV As String
+                Dim strNom_Pers, strSex_Pers, strMat_Pers, strLib_Srv, sCode_Soc, strCod_Reg As String
                 Dim curdate As Date
                 ' This call returns the enroll id as an integer and gives no seconds or work code,
                 ' which the display does not use anyway.
                 Do While axCZKEM13.GetGeneralLogData(iMachineNumber13, iTMachineNumber, iEnrollNumber, iEMachineNumber, iVerifyMode, iInOutMode, iYear, iMonth, iDay, iHour, iMinute)
-                    strMat_Pers = Nothing : strSex_Pers = Nothing : strNom_Pers = Nothing : strLib_Srv = Nothing : sCode_Soc = Nothing : strSRV = Nothing
+                    strMat_Pers = Nothing : strSex_Pers = Nothing : strNom_Pers = Nothing : strLib_Srv = Nothing : sCode_Soc = Nothing : strCod_Reg = Nothing
                     If My.Settings.plat_form = 0 Then
                         myCommand.Connection = sqlCon
                         If Not My.Settings.multi_cmp_mode Then SetCommandQuery("select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?", ListDevicesConnection.Items(12).SubItems(7).Text, iEnrollNumber.ToString) Else SetCommandQuery("select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?", iEnrollNumber.ToString)
@@ -387,7 +387,7 @@ Partial Public Class MainMenu
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read
                             strNom_Pers = SQLReadORA.Item(0).ToString
-                            strSRV = SQLReadORA.Item(1).ToString
+                            strCod_Reg = SQLReadORA.Item(1).ToString
                             strSex_Pers = SQLReadORA.Item(2).ToString
                             strLib_Srv = SQLReadORA.Item(3).ToString
                         Loop
@@ -416,7 +416,7 @@ Partial Public Class MainMenu
                             .Add(iHour.ToString("00") & ":" & iMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(12).SubItems(2).Text)
                             .Add("")
-                            .Add(strSRV)
+                            .Add(strCod_Reg)
                             If strSex_Pers = "Homme" Or strSex_Pers = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
                             ElseIf strSex_Pers = "Femme" Or strSex_Pers = "F" Then
@@ -460,17 +460,17 @@ Partial Public Class MainMenu
                 Pic2B.Image = My.Resources.waitgif24
                 For Each itmGTP As ListViewItem In lvLogs.Items
                     If itmGTP.SubItems(7).Text = ListDevicesConnection.Items(12).SubItems(2).Text Then
-                        iDelCount += 1
-                        LblWriteCount.Text = iDelCount & "/" & iCount & " ligne(s)"
+                        CountWrite += 1
+                        LblWriteCount.Text = CountWrite & "/" & iCount & " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
                                 ' Needs a current culture that reads day first to parse the
                                 ' dd/MM/yyyy text.
                                 curdate = CDate(itmGTP.SubItems(5).Text)
-                                Dim iEXF As Integer
+                                Dim jour As Integer
                                 ' The year followed by the three-digit day of year, so day 7
                                 ' becomes the year followed by "007".
-                                iEXF = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
+                                jour = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
                                 myCommand.Connection = sqlCon
                                 SetCommandQuery("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & _
                                             "values(?,?,?,?,?,?,'A')", _
@@ -479,7 +479,7 @@ Partial Public Class MainMenu
                                             itmGTP.SubItems(5).Text, _
                                             itmGTP.SubItems(6).Text, _
                                             itmGTP.SubItems(7).Text, _
-                                            iEXF.ToString)
+                                            jour.ToString)
                                 myCommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 1 Then
                                 ORAcommand.Connection = sqlORA

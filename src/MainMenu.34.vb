@@ -31,8 +31,8 @@ Partial Public Class MainMenu
         ' through SSR_GetGeneralLogData, which returns the enroll number as a string and includes
         ' seconds. Every other type uses GetGeneralLogData further down, with an integer enroll
         ' number and no seconds.
-        Dim EmployeeId As String = ListDevicesConnection.Items(13).SubItems(3).Text
-        If EmployeeId = "TFT" OrElse EmployeeId = "IFace" Then
+        Dim ConnectionType As String = ListDevicesConnection.Items(13).SubItems(3).Text
+        If ConnectionType = "TFT" OrElse ConnectionType = "IFace" Then
 #Region "_pointByPayElem "
             Dim idwErrorCode, countimport As Integer
 
@@ -44,9 +44,9 @@ Partial Public Class MainMenu
 
             Dim NameEmp As String = Nothing
             Dim SrvEmp As String = Nothing
-            Dim NumCart As String = Nothing
+            Dim CodReg As String = Nothing
             Dim CodeSociete As String = Nothing
-            Dim Age As String = Nothing
+            Dim SexEmp As String = Nothing
             Dim RefPers As String = Nothing
             Lvi = New ListViewItem("Items", 0)
 
@@ -72,11 +72,11 @@ Partial Public Class MainMenu
                     ' Cleared for each punch so an enroll number with no match shows blank fields
                     ' instead of the previous employee's data.
                     NameEmp = Nothing
-                    NumCart = Nothing
+                    CodReg = Nothing
                     RefPers = Nothing
                     CodeSociete = Nothing
 
-                    Age = Nothing
+                    SexEmp = Nothing
                     SrvEmp = Nothing
 
                     ' plat_form 0 looks up the SQL view V_PERS, 1 uses Oracle PERSONNEL, and 2
@@ -100,7 +100,7 @@ Partial Public Class MainMenu
                         ' variables stay Nothing.
                         Do While SQLread.Read
                             NameEmp = SQLread.Item(0).ToString
-                            Age = SQLread.Item(1).ToString
+                            SexEmp = SQLread.Item(1).ToString
                             RefPers = SQLread.Item(2).ToString
                             SrvEmp = SQLread.Item(3).ToString
                             If My.Settings.multi_cmp_mode Then
@@ -120,7 +120,7 @@ Partial Public Class MainMenu
                             SQLReadORA = ORAcommand.ExecuteReader
                             Do While SQLReadORA.Read
                                 NameEmp = SQLReadORA.Item(0).ToString
-                                Age = SQLReadORA.Item(1).ToString
+                                SexEmp = SQLReadORA.Item(1).ToString
                                 SrvEmp = SQLReadORA.Item(2).ToString
                             Loop
                             SQLReadORA.Close()
@@ -154,7 +154,7 @@ Partial Public Class MainMenu
                             SQLReadORA = ORAcommand.ExecuteReader
                             Do While SQLReadORA.Read
                                 NameEmp = SQLReadORA.Item(0).ToString
-                                Age = SQLReadORA.Item(1).ToString
+                                SexEmp = SQLReadORA.Item(1).ToString
                                 SrvEmp = SQLReadORA.Item(2).ToString
                             Loop
                             SQLReadORA.Close()
@@ -186,15 +186,15 @@ Partial Public Class MainMenu
                         With ORAcommand
                             .Connection = sqlORA
                             ' The column order differs from plat_form 1: the second column is
-                            ' COD_REG, which goes into NumCart, and the sex code moves to the
+                            ' COD_REG, which goes into CodReg, and the sex code moves to the
                             ' third column.
                             .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC='" & Replace(CodeSociete, "'", "''") & "' and MAT_PERS ='" + Replace(RefPers, "'", "''") + "'"
                         End With
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read
                             NameEmp = SQLReadORA.Item(0).ToString
-                            NumCart = SQLReadORA.Item(1).ToString
-                            Age = SQLReadORA.Item(2).ToString
+                            CodReg = SQLReadORA.Item(1).ToString
+                            SexEmp = SQLReadORA.Item(2).ToString
                             SrvEmp = SQLReadORA.Item(3).ToString
                         Loop
                         SQLReadORA.Close()
@@ -252,12 +252,11 @@ Partial Public Class MainMenu
                             .Add("")
                         End With
 
-                        ' Age actually holds the sex code. Image 0 is male, 1 is female, and 2
-                        ' covers an unknown code or an unmatched employee.
-                        .Items(.Items.Count - 1).Tag = NumCart
-                        If Age = "Homme" Or Age = "M" Then
+                        ' Image 0 is male, 1 is female, and 2 covers an unknown code or an unmatched employee.
+                        .Items(.Items.Count - 1).Tag = CodReg
+                        If SexEmp = "Homme" Or SexEmp = "M" Then
                             .Items(.Items.Count - 1).ImageIndex = 0
-                        ElseIf Age = "Femme" Or Age = "F" Then
+                        ElseIf SexEmp = "Femme" Or SexEmp = "F" Then
                             .Items(.Items.Count - 1).ImageIndex = 1
                         Else
                             .Items(.Items.Count - 1).ImageIndex = 2
@@ -414,9 +413,9 @@ Partial Public Class MainMenu
 
             Dim NameEmp As String = Nothing
             Dim SrvEmp As String = Nothing
-            Dim NumCart As String = Nothing
+            Dim CodReg As String = Nothing
             Dim CodeSociete As String = Nothing
-            Dim Age As String = Nothing
+            Dim SexEmp As String = Nothing
             Dim RefPers As String = Nothing
             Lvi = New ListViewItem("Items", 0)
 
@@ -434,11 +433,11 @@ Partial Public Class MainMenu
                 Do While AxCZKEM14.GetGeneralLogData(iMachineNumber14, dwTMachineNumber, sdwEnrollNumber, dwEMachineNumber, sdwVerifyMode, _
                                                        sdwetat, Year, Month, Day, Hour, Minute) 'get records from the device
                     NameEmp = Nothing
-                    NumCart = Nothing
+                    CodReg = Nothing
                     RefPers = Nothing
                     CodeSociete = Nothing
 
-                    Age = Nothing
+                    SexEmp = Nothing
                     SrvEmp = Nothing
 
                     If My.Settings.plat_form = 0 Then ' SQL access
@@ -456,7 +455,7 @@ Partial Public Class MainMenu
 
                         Do While SQLread.Read
                             NameEmp = SQLread.Item(0).ToString
-                            Age = SQLread.Item(1).ToString
+                            SexEmp = SQLread.Item(1).ToString
                             RefPers = SQLread.Item(2).ToString
                             SrvEmp = SQLread.Item(3).ToString
                             If My.Settings.multi_cmp_mode Then
@@ -473,7 +472,7 @@ Partial Public Class MainMenu
                             SQLReadORA = ORAcommand.ExecuteReader
                             Do While SQLReadORA.Read
                                 NameEmp = SQLReadORA.Item(0).ToString
-                                Age = SQLReadORA.Item(1).ToString
+                                SexEmp = SQLReadORA.Item(1).ToString
                                 SrvEmp = SQLReadORA.Item(2).ToString
                             Loop
                             SQLReadORA.Close()
@@ -500,7 +499,7 @@ Partial Public Class MainMenu
                             SQLReadORA = ORAcommand.ExecuteReader
                             Do While SQLReadORA.Read
                                 NameEmp = SQLReadORA.Item(0).ToString
-                                Age = SQLReadORA.Item(1).ToString
+                                SexEmp = SQLReadORA.Item(1).ToString
                                 SrvEmp = SQLReadORA.Item(2).ToString
                             Loop
                             SQLReadORA.Close()
@@ -527,8 +526,8 @@ Partial Public Class MainMenu
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read
                             NameEmp = SQLReadORA.Item(0).ToString
-                            NumCart = SQLReadORA.Item(1).ToString
-                            Age = SQLReadORA.Item(2).ToString
+                            CodReg = SQLReadORA.Item(1).ToString
+                            SexEmp = SQLReadORA.Item(2).ToString
                             SrvEmp = SQLReadORA.Item(3).ToString
                         Loop
                         SQLReadORA.Close()
@@ -571,10 +570,10 @@ Partial Public Class MainMenu
                             .Add("")
                         End With
 
-                        .Items(.Items.Count - 1).Tag = NumCart
-                        If Age = "Homme" Or Age = "M" Then
+                        .Items(.Items.Count - 1).Tag = CodReg
+                        If SexEmp = "Homme" Or SexEmp = "M" Then
                             .Items(.Items.Count - 1).ImageIndex = 0
-                        ElseIf Age = "Femme" Or Age = "F" Then
+                        ElseIf SexEmp = "Femme" Or SexEmp = "F" Then
                             .Items(.Items.Count - 1).ImageIndex = 1
                         Else
                             .Items(.Items.Count - 1).ImageIndex = 2

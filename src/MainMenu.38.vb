@@ -89,7 +89,7 @@ Partial Public Class MainMenu
                     Dim PersID As String = Nothing
                     Dim sLibSrv As String = Nothing
                     Dim ComapnyControl As String = Nothing
-                    Dim sDateEnroll As String = Nothing
+                    Dim sCodReg As String = Nothing
 
                     ' plat_form picks the HR source: 0 is the OLE DB view V_PERS, and 1 and 2
                     ' are two Oracle schemas with different table and column names.
@@ -223,7 +223,7 @@ Partial Public Class MainMenu
 
                         While ClassCon.SQLReadORA.Read
                             sNomPers = ClassCon.SQLReadORA.Item(0).ToString
-                            sDateEnroll = ClassCon.SQLReadORA.Item(1).ToString
+                            sCodReg = ClassCon.SQLReadORA.Item(1).ToString
                             sSexPers = ClassCon.SQLReadORA.Item(2).ToString
                             sLibSrv = ClassCon.SQLReadORA.Item(3).ToString
                         End While
@@ -278,7 +278,7 @@ Partial Public Class MainMenu
                             .Add(Me.ListDevicesConnection.Items(15).SubItems(2).Text)
                             ' COD_REG in the status cell; its back colour becomes green or salmon once
                             ' the write is tried.
-                            .Add(If(sDateEnroll, ""))
+                            .Add(If(sCodReg, ""))
 
 
                             ' Icon 0 is male, 1 female and 2 unknown; 2 also covers punches
@@ -429,7 +429,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("p_years", OracleValue16(EcrtRowMachine.SubItems(5).Text.ToString().Substring(8, 2)))
                                     .Parameters.AddWithValue("p_n_carte", OracleValue16(EcrtRowMachine.SubItems(2).Text))
                                     .Parameters.AddWithValue("p_num_pointeuse", OracleValue16(EcrtRowMachine.SubItems(7).Text))
-                                    ' Column 8 holds the COD_REG read into sDateEnroll; an empty
+                                    ' Column 8 holds the COD_REG read into sCodReg; an empty
                                     ' one is sent as NULL by OracleValue16.
                                     .Parameters.AddWithValue("p_cod_reg", OracleValue16(EcrtRowMachine.SubItems(8).Text))
 
@@ -514,7 +514,7 @@ Partial Public Class MainMenu
                     Dim PersID As String = Nothing
                     Dim sLibSrv As String = Nothing
                     Dim ComapnyControl As String = Nothing
-                    Dim sDateEnroll As String = Nothing
+                    Dim sCodReg As String = Nothing
 
                     If My.Settings.plat_form = 0 Then
 
@@ -630,7 +630,7 @@ Partial Public Class MainMenu
 
                         While ClassCon.SQLReadORA.Read
                             sNomPers = ClassCon.SQLReadORA.Item(0).ToString
-                            sDateEnroll = ClassCon.SQLReadORA.Item(1).ToString
+                            sCodReg = ClassCon.SQLReadORA.Item(1).ToString
                             sSexPers = ClassCon.SQLReadORA.Item(2).ToString
                             sLibSrv = ClassCon.SQLReadORA.Item(3).ToString
                         End While
@@ -672,7 +672,7 @@ Partial Public Class MainMenu
                             .Add(iDay16.ToString("00") & "/" & iMonth16.ToString("00") & "/" & iYear16.ToString())
                             .Add(iHour16.ToString("00") & ":" & iMinute16.ToString("00"))
                             .Add(Me.ListDevicesConnection.Items(15).SubItems(2).Text)
-                            .Add(If(sDateEnroll, ""))
+                            .Add(If(sCodReg, ""))
 
 
                             If sSexPers = "Homme" Or sSexPers = "M" Then

@@ -14,7 +14,7 @@ Partial Public Class MainMenu
 
         Dim TotalCnt As Integer = 0
 
-        Dim informationlog As Integer
+        Dim idwErrorCode As Integer
 
         Dim myCurrentCount As Integer
 
@@ -417,7 +417,7 @@ Partial Public Class MainMenu
                                 ' For 05/03/2024, day 65 gives "2024" & "065" = 2024065. The
                                 ' padding to three digits keeps every day of one year at seven
                                 ' digits, so the codes sort in date order.
-                                Dim customMonthDay As Integer = myTransDateTime1.Year & myTransDateTime1.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = myTransDateTime1.Year & myTransDateTime1.DayOfYear.ToString.PadLeft(3, "0")
 
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
@@ -426,7 +426,7 @@ Partial Public Class MainMenu
                                     ' The day code is put into the SQL text. The other values go
                                     ' in as positional parameters in the same order as the "?"
                                     ' marks.
-                                    .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,'" & customMonthDay & "','A')"
+                                    .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,'" & CodeJour & "','A')"
                                     .Parameters.AddWithValue("@cod_soc", (objtasklist.SubItems(0)).Text)
                                     .Parameters.AddWithValue("@enroll_id", (objtasklist.SubItems(2)).Text)
                                     .Parameters.AddWithValue("@jour", (objtasklist.SubItems(5)).Text)
@@ -526,12 +526,12 @@ Partial Public Class MainMenu
             Else
                 ' An error code of 0 means the read did not fail but the terminal had no records.
                 ' Any other code is shown to the user.
-                axCZKEM18.GetLastError(informationlog)
-                If informationlog <> 0 Then
+                axCZKEM18.GetLastError(idwErrorCode)
+                If idwErrorCode <> 0 Then
 
                     ' Messages are shown only when GetMessageBox is set. Otherwise a failed read
                     ' only restores the toolbar and hides the loading panel.
-                    If GetMessageBox = True Then MsgBox("La lecture des données est échouée,Code d'erreur = " & informationlog, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, My.Application.Info.Title)
+                    If GetMessageBox = True Then MsgBox("La lecture des données est échouée,Code d'erreur = " & idwErrorCode, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, My.Application.Info.Title)
                 Else
 
                     If GetMessageBox = True Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, My.Application.Info.Title)
@@ -914,7 +914,7 @@ Partial Public Class MainMenu
                             If My.Settings.plat_form = 0 Then
                                 Dim myTransDateTime1 As DateTime = objtasklist.SubItems(5).Text()
                                 ' For example, 31/12/2023 gives "2023" & "365" = 2023365.
-                                Dim customMonthDay As Integer = myTransDateTime1.Year & myTransDateTime1.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = myTransDateTime1.Year & myTransDateTime1.DayOfYear.ToString.PadLeft(3, "0")
 
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
@@ -922,7 +922,7 @@ Partial Public Class MainMenu
 
                                     ' The parameter order matches the "?" order: company, enroll
                                     ' ID, date, time, device.
-                                    .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,'" & customMonthDay & "','A')"
+                                    .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,'" & CodeJour & "','A')"
                                     .Parameters.AddWithValue("@cod_soc", (objtasklist.SubItems(0)).Text)
                                     .Parameters.AddWithValue("@enroll_id", (objtasklist.SubItems(2)).Text)
                                     .Parameters.AddWithValue("@jour", (objtasklist.SubItems(5)).Text)
@@ -1010,10 +1010,10 @@ Partial Public Class MainMenu
                 Pic2B.Image = My.Resources.ok24
             Else
                 ' 0 means no records on the terminal. Any other value is the SDK error code.
-                axCZKEM18.GetLastError(informationlog)
-                If informationlog <> 0 Then
+                axCZKEM18.GetLastError(idwErrorCode)
+                If idwErrorCode <> 0 Then
 
-                    If GetMessageBox = True Then MsgBox("La lecture des données est échouée,Code d'erreur = " & informationlog, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, My.Application.Info.Title)
+                    If GetMessageBox = True Then MsgBox("La lecture des données est échouée,Code d'erreur = " & idwErrorCode, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, My.Application.Info.Title)
                 Else
 
                     If GetMessageBox = True Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, My.Application.Info.Title)

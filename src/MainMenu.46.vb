@@ -58,10 +58,10 @@ Partial Public Class MainMenu
                 ' no records are left. Isecond and Iworkcode are filled but never shown or
                 ' written.
                 While axCZKEM20.SSR_GetGeneralLogData(iMachineNumber20, sdwEnrollNumber, IverifyMode, IinOutMode, Iyear, Imonth, Iday, Ihour, Iminute, Isecond, Iworkcode)
-                    Dim strDesignation, strGender, strMatricule, strService, strCodsoc, strDevice As String
+                    Dim strDesignation, strGender, strMatricule, strService, strCodsoc, strCodreg As String
                     ' Reset for every record, so an enroll number with no match leaves Nothing
                     ' instead of the previous employee's values.
-                    strDesignation = Nothing : strGender = Nothing : strMatricule = Nothing : strService = Nothing : strCodsoc = Nothing : strDevice = Nothing
+                    strDesignation = Nothing : strGender = Nothing : strMatricule = Nothing : strService = Nothing : strCodsoc = Nothing : strCodreg = Nothing
 
                     '''' here we are get enrollnumber only not verifymode_ because 
                     '''  finding the attached user name in the table is only on enrollnumber not verifymode
@@ -167,7 +167,7 @@ Partial Public Class MainMenu
 
 
                         ORAcommand.Connection = sqlORA
-                        ' This schema also returns COD_REG, read into strDevice, and uses SEXE and
+                        ' This schema also returns COD_REG, read into strCodreg, and uses SEXE and
                         ' PREN_PERS where plat_form 1 uses SEX_PERS and PRN_PERS.
                         ORAcommand.CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:pCodSoc and MAT_PERS =:pMatPers"
                         ORAcommand.Parameters.AddWithValue("pCodSoc", If(strCodsoc, ""))
@@ -175,7 +175,7 @@ Partial Public Class MainMenu
                         SQLReadORA = ORAcommand.ExecuteReader
                         While SQLReadORA.Read
                             strDesignation = SQLReadORA.Item(0).ToString
-                            strDevice = SQLReadORA.Item(1).ToString
+                            strCodreg = SQLReadORA.Item(1).ToString
                             strGender = SQLReadORA.Item(2).ToString
                             strService = SQLReadORA.Item(3).ToString
 
@@ -229,7 +229,7 @@ Partial Public Class MainMenu
                             ' year. The time is two-digit hour and minute, so 8 and 7 give 08:07,
                             ' and seconds are dropped. Column 8 holds the COD_REG and serves as the
                             ' status cell.
-                            .Add(Iday.ToString("00") & "/" & Imonth.ToString("00") & "/" & Iyear.ToString) : .Add(Ihour.ToString("00") & ":" & Iminute.ToString("00")) : .Add(ListDevicesConnection.Items.Item(19).SubItems(2).Text) : .Add(If(strDevice, ""))
+                            .Add(Iday.ToString("00") & "/" & Imonth.ToString("00") & "/" & Iyear.ToString) : .Add(Ihour.ToString("00") & ":" & Iminute.ToString("00")) : .Add(ListDevicesConnection.Items.Item(19).SubItems(2).Text) : .Add(If(strCodreg, ""))
 
                             ' Icon 0 is for Homme or M, icon 1 for Femme or F, and icon 2 for
                             ' anything else, including a record with no match.
@@ -283,13 +283,13 @@ Partial Public Class MainMenu
                 Pic1A.Image = My.Resources.ok24 : Pic1Loading.Image = Nothing : Pic2Loading.Image = My.Resources.arrowright24 : Pic2B.Image = My.Resources.waitgif24
 
                 ''''''''''Envoie au serveur''''''''''''''''''''''''''''''''''
-                Dim pRequest As Integer = 0
+                Dim CountWrite As Integer = 0
 
-                ' Only rows of this device are written. pRequest counts attempts, so the label
+                ' Only rows of this device are written. CountWrite counts attempts, so the label
                 ' advances even when an insert fails.
                 For Each NewItem As ListViewItem In lvLogs.Items
                     If NewItem.SubItems(7).Text = ListDevicesConnection.Items.Item(19).SubItems(2).Text Then
-                        pRequest += 1 : LblWriteCount.Text = pRequest & "/" & n_Count & " ligne(s)"
+                        CountWrite += 1 : LblWriteCount.Text = CountWrite & "/" & n_Count & " ligne(s)"
 
                         Try
                             If My.Settings.plat_form = 0 Then
@@ -420,10 +420,10 @@ Partial Public Class MainMenu
                 While axCZKEM20.GetGeneralLogData(iMachineNumber20, dwTMachineNumber, sdwEnrollNumber, dwEMachineNumber, _
                                                    IverifyMode, IinOutMode, Iyear, Imonth, Iday, Ihour, Iminute)
 
-                    Dim strDesignation, strGender, strMatricule, strService, strCodsoc, strDevice As String
+                    Dim strDesignation, strGender, strMatricule, strService, strCodsoc, strCodreg As String
                     ' Reset for every record, so a failed lookup shows Nothing rather than the
                     ' previous employee's values.
-                    strDesignation = Nothing : strGender = Nothing : strMatricule = Nothing : strService = Nothing : strCodsoc = Nothing : strDevice = Nothing
+                    strDesignation = Nothing : strGender = Nothing : strMatricule = Nothing : strService = Nothing : strCodsoc = Nothing : strCodreg = Nothing
 
                     '''' here we are get enrollnumber only not verifymode_ because 
                     '''  finding the attached user name in the table is only on enrollnumber not verifymode
@@ -527,7 +527,7 @@ Partial Public Class MainMenu
                         SQLReadORA = ORAcommand.ExecuteReader
                         While SQLReadORA.Read
                             strDesignation = SQLReadORA.Item(0).ToString
-                            strDevice = SQLReadORA.Item(1).ToString
+                            strCodreg = SQLReadORA.Item(1).ToString
                             strGender = SQLReadORA.Item(2).ToString
                             strService = SQLReadORA.Item(3).ToString
 
@@ -569,7 +569,7 @@ Partial Public Class MainMenu
                             .Add(strService)
                             ' The date is dd/MM/yyyy and the time is HH:mm, with seconds dropped.
                             ' Column 8 holds the COD_REG and is the status cell.
-                            .Add(Iday.ToString("00") & "/" & Imonth.ToString("00") & "/" & Iyear.ToString) : .Add(Ihour.ToString("00") & ":" & Iminute.ToString("00")) : .Add(ListDevicesConnection.Items.Item(19).SubItems(2).Text) : .Add(If(strDevice, ""))
+                            .Add(Iday.ToString("00") & "/" & Imonth.ToString("00") & "/" & Iyear.ToString) : .Add(Ihour.ToString("00") & ":" & Iminute.ToString("00")) : .Add(ListDevicesConnection.Items.Item(19).SubItems(2).Text) : .Add(If(strCodreg, ""))
 
                             ' Icon 0 is for Homme or M, icon 1 for Femme or F, and icon 2
                             ' otherwise.
@@ -614,11 +614,11 @@ Partial Public Class MainMenu
                 Pic1A.Image = My.Resources.ok24 : Pic1Loading.Image = Nothing : Pic2Loading.Image = My.Resources.arrowright24 : Pic2B.Image = My.Resources.waitgif24
 
                 ''''''''''Envoie au serveur''''''''''''''''''''''''''''''''''
-                Dim pRequest As Integer = 0
+                Dim CountWrite As Integer = 0
                 For Each NewItem As ListViewItem In lvLogs.Items
 
                     If NewItem.SubItems(7).Text = ListDevicesConnection.Items.Item(19).SubItems(2).Text Then
-                        pRequest += 1 : LblWriteCount.Text = pRequest & "/" & n_Count & " ligne(s)"
+                        CountWrite += 1 : LblWriteCount.Text = CountWrite & "/" & n_Count & " ligne(s)"
 
                         Try
                             If My.Settings.plat_form = 0 Then
