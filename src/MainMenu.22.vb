@@ -435,9 +435,9 @@ Partial Public Class MainMenu
 
                         ' Messages appear only when GetMessageBox is set, so silent runs leave no
                         ' notice of an empty or failed read.
-                        If GetMessageBox = True Then MsgBox("La lecture des données est échouée,Code d'erreur = " & idvErrorCode.ToString, 48, My.Application.Info.Title)
+                        If GetMessageBox = True Then MsgBox("La lecture des données est échouée,Code d'erreur = " & idvErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
                     Else
-                        If GetMessageBox = True Then MsgBox("Pas de données dans la machine", 48 + 0, My.Application.Info.Title)
+                        If GetMessageBox = True Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
                     End If
                     ' The toolbar is re-enabled and the loading panel hidden only in this no-data
                     ' path.
@@ -799,9 +799,9 @@ Partial Public Class MainMenu
                     'ON AFFICHE LA MESSAGE SI LA CONNEXION EST ETABLIE
                     If idvErrorCode <> 0 Then
 
-                        If GetMessageBox = True Then MsgBox("La lecture des données est échouée,Code d'erreur = " & idvErrorCode.ToString, 48, My.Application.Info.Title)
+                        If GetMessageBox = True Then MsgBox("La lecture des données est échouée,Code d'erreur = " & idvErrorCode.ToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
                     Else
-                        If GetMessageBox = True Then MsgBox("Pas de données dans la machine", 48 + 0, My.Application.Info.Title)
+                        If GetMessageBox = True Then MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
                     End If
                     ToolStrip2.Enabled = True
                     PnlLoading.Hide()
