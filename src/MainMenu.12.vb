@@ -314,7 +314,7 @@ Partial Public Class MainMenu
                 ' the day of the year padded to three digits, so day 36 gives the year digits
                 ' followed by "036".
                 Dim Mydate_pnt As Date = CType(item2.SubItems(5).Text, Date)
-                CodeJour = CStr(Mydate_pnt.Year & Mydate_pnt.DayOfYear.ToString.PadLeft(3, "0"c))
+                CodeJour = Mydate_pnt.Year & Mydate_pnt.DayOfYear.ToString.PadLeft(3, "0"c)
                 With mycommand
                   .Connection = sqlcon
                   .Parameters.Clear()
@@ -653,7 +653,7 @@ Partial Public Class MainMenu
                 Dim Mydate_pnt As Date = CType(item2.SubItems(5).Text, Date)
                 ' Year followed by the three-digit day of the year, for example day 36 gives the
                 ' year digits followed by "036".
-                CodeJour = CStr(Mydate_pnt.Year & Mydate_pnt.DayOfYear.ToString.PadLeft(3, "0"c))
+                CodeJour = Mydate_pnt.Year & Mydate_pnt.DayOfYear.ToString.PadLeft(3, "0"c)
                 With mycommand
                   .Connection = sqlcon
                   .Parameters.Clear()

@@ -374,11 +374,11 @@ Partial Public Class MainMenu
                                     ' are the last two year digits. "07:45" gives "07" and "45".
                                     ' The offsets hold only while columns 5 and 6 keep the format
                                     ' written when the row is built.
-                                    .Parameters.AddWithValue("H_POINT", itm.SubItems(6).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("MIN_POINT", itm.SubItems(6).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("DAYS", itm.SubItems(5).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("MONTHS", itm.SubItems(5).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("YEARS", itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("H_POINT", itm.SubItems(6).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("MIN_POINT", itm.SubItems(6).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("DAYS", itm.SubItems(5).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("MONTHS", itm.SubItems(5).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("YEARS", itm.SubItems(5).Text.Substring(8, 2))
                                     .Parameters.AddWithValue("N_CARTE", itm.SubItems(2).Text)
                                     .Parameters.AddWithValue("NUM_POINTEUSE", itm.SubItems(7).Text)
                                     .Parameters.AddWithValue("COD_REG", If(CStr(itm.Tag), ""))
@@ -701,11 +701,11 @@ Partial Public Class MainMenu
                                         ":COD_SOC,:MAT_PERS,:H_POINT,:MIN_POINT,:DAYS,:MONTHS,:YEARS,:N_CARTE,:NUM_POINTEUSE,'',:COD_REG,'I','','M')"
                                     .Parameters.AddWithValue("COD_SOC", itm.SubItems(0).Text)
                                     .Parameters.AddWithValue("MAT_PERS", itm.SubItems(1).Text)
-                                    .Parameters.AddWithValue("H_POINT", itm.SubItems(6).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("MIN_POINT", itm.SubItems(6).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("DAYS", itm.SubItems(5).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("MONTHS", itm.SubItems(5).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("YEARS", itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("H_POINT", itm.SubItems(6).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("MIN_POINT", itm.SubItems(6).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("DAYS", itm.SubItems(5).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("MONTHS", itm.SubItems(5).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("YEARS", itm.SubItems(5).Text.Substring(8, 2))
                                     .Parameters.AddWithValue("N_CARTE", itm.SubItems(2).Text)
                                     .Parameters.AddWithValue("NUM_POINTEUSE", itm.SubItems(7).Text)
                                     .Parameters.AddWithValue("COD_REG", If(CStr(itm.Tag), ""))

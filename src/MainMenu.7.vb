@@ -278,7 +278,7 @@ Partial Public Class MainMenu
             Catch ex As Exception
                 ' ORA-00942 is the Oracle error for a missing table or view, so it gets a French
                 ' explanation. Any other error shows its raw message.
-                If ex.Message.ToString.Contains("ORA-00942") Then
+                If ex.Message.Contains("ORA-00942") Then
                     MsgBox("Table ou vue inexistante,Il ne faut pas hésiter à demander de l'aide technique,Merci", MsgBoxStyle.Critical, My.Application.Info.Title)
                 Else
                     MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
@@ -288,7 +288,7 @@ Partial Public Class MainMenu
             Try
                 FrmPointagesBrutSolleRel.ShowDialog()
             Catch ex As Exception
-                If ex.Message.ToString.Contains("ORA-00942") Then
+                If ex.Message.Contains("ORA-00942") Then
                     MsgBox("Table ou vue inexistante,Il ne faut pas hésiter à demander de l'aide technique,Merci", MsgBoxStyle.Critical, My.Application.Info.Title)
                 Else
                     MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
@@ -307,7 +307,7 @@ Partial Public Class MainMenu
                 'pointage priteno
                 FrmPointagesBrutPriteno.ShowDialog()
             Catch ex As Exception
-                If ex.Message.ToString.Contains("ORA-00942") Then
+                If ex.Message.Contains("ORA-00942") Then
                     MsgBox("Table ou vue inexistante,Il ne faut pas hésiter à demander de l'aide technique,Merci", MsgBoxStyle.Critical, My.Application.Info.Title)
                 Else
                     MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
