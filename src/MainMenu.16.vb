@@ -284,23 +284,23 @@ Partial Public Class MainMenu
                     Loop
 
                     If Not (lvLogs.Items.Count = 0) Then
-                        For Each lastItemProcedBt As System.Windows.Forms.ListViewItem In Me.lvLogs.Items
-                            If lastItemProcedBt.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
+                        For Each lvItem As System.Windows.Forms.ListViewItem In Me.lvLogs.Items
+                            If lvItem.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
                                 ' This must be False, or the per-column colours and fonts set
                                 ' below are ignored.
-                                lastItemProcedBt.UseItemStyleForSubItems = False
+                                lvItem.UseItemStyleForSubItems = False
 
                                 ' Column 6 of the device row must hold at least nine digits, read
                                 ' as three 3-digit components. "255128000" gives red 255, green
                                 ' 128, blue 0. Fewer digits, non-digits or a component above 255
                                 ' throw here.
-                                lastItemProcedBt.SubItems(7).BackColor = System.Drawing.Color.FromArgb(CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(0, 3)), CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(3, 3)), CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(6, 3)))
+                                lvItem.SubItems(7).BackColor = System.Drawing.Color.FromArgb(CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(0, 3)), CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(3, 3)), CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(6, 3)))
                             End If
 
                             ' In VB a String compared with Nothing equals the empty string, so
                             ' only rows with a matched name are made bold.
-                            If lastItemProcedBt.SubItems(3).Text <> Nothing Then
-                                lastItemProcedBt.SubItems(3).Font = New System.Drawing.Font("Tahoma", 8, System.Drawing.FontStyle.Bold)
+                            If lvItem.SubItems(3).Text <> Nothing Then
+                                lvItem.SubItems(3).Font = New System.Drawing.Font("Tahoma", 8, System.Drawing.FontStyle.Bold)
                             End If
                         Next
                     End If
@@ -309,8 +309,8 @@ Partial Public Class MainMenu
                     ' stays highlighted.
                     If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                    For Each lastItemProcedBt As System.Windows.Forms.ListViewItem In lvLogs.Items
-                        lastItemProcedBt.SubItems(3).BackColor = Color.White
+                    For Each lvItem As System.Windows.Forms.ListViewItem In lvLogs.Items
+                        lvItem.SubItems(3).BackColor = Color.White
                     Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                     End If
@@ -655,25 +655,25 @@ Partial Public Class MainMenu
                     Loop
 
                     If Not (lvLogs.Items.Count = 0) Then
-                        For Each lastItemProcedBt As System.Windows.Forms.ListViewItem In Me.lvLogs.Items
-                            If lastItemProcedBt.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
-                                lastItemProcedBt.UseItemStyleForSubItems = False
+                        For Each lvItem As System.Windows.Forms.ListViewItem In Me.lvLogs.Items
+                            If lvItem.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
+                                lvItem.UseItemStyleForSubItems = False
 
                                 ' The device colour rule above applies: nine digits, each 3-digit
                                 ' component no higher than 255.
-                                lastItemProcedBt.SubItems(7).BackColor = System.Drawing.Color.FromArgb(CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(0, 3)), CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(3, 3)), CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(6, 3)))
+                                lvItem.SubItems(7).BackColor = System.Drawing.Color.FromArgb(CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(0, 3)), CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(3, 3)), CInt(ListDevicesConnection.Items(4).SubItems(6).Text.Substring(6, 3)))
                             End If
 
-                            If lastItemProcedBt.SubItems(3).Text <> Nothing Then
-                                lastItemProcedBt.SubItems(3).Font = New System.Drawing.Font("Tahoma", 8, System.Drawing.FontStyle.Bold)
+                            If lvItem.SubItems(3).Text <> Nothing Then
+                                lvItem.SubItems(3).Font = New System.Drawing.Font("Tahoma", 8, System.Drawing.FontStyle.Bold)
                             End If
                         Next
                     End If
 
                     If lvLogs.Items.Count <> 0 Then
                     lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                    For Each lastItemProcedBt As System.Windows.Forms.ListViewItem In lvLogs.Items
-                        lastItemProcedBt.SubItems(3).BackColor = Color.White
+                    For Each lvItem As System.Windows.Forms.ListViewItem In lvLogs.Items
+                        lvItem.SubItems(3).BackColor = Color.White
                     Next
                     lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                     End If

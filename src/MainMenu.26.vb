@@ -326,20 +326,20 @@ Partial Public Class MainMenu
                 End While
 
                 If Not (lvLogs.Items.Count = 0) Then
-                    For Each ItemKindWord As ListViewItem In lvLogs.Items
-                        If ItemKindWord.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then
-                            ItemKindWord.UseItemStyleForSubItems = False
+                    For Each Itm As ListViewItem In lvLogs.Items
+                        If Itm.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then
+                            Itm.UseItemStyleForSubItems = False
                             ' The device colour in column 6 is read as nine digits, three per
                             ' channel. For example, "255128000" gives red 255, green 128 and blue
                             ' 0. The text must be at least nine characters long and each triple
                             ' must be 0-255, or FromArgb or Substring throws.
-                            ItemKindWord.SubItems(7).BackColor = Color.FromArgb(CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(0, 3), Int32), CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(3, 3), Int32), CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(6, 3), Int32))
+                            Itm.SubItems(7).BackColor = Color.FromArgb(CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(0, 3), Int32), CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(3, 3), Int32), CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(6, 3), Int32))
                         End If
 
                         ' VB treats Nothing as an empty string here, so only rows with a found
                         ' name get the bold font.
-                        If ItemKindWord.SubItems(3).Text <> Nothing Then
-                            ItemKindWord.SubItems(3).Font = fntNameBold
+                        If Itm.SubItems(3).Text <> Nothing Then
+                            Itm.SubItems(3).Font = fntNameBold
                         End If
                     Next
                 End If
@@ -348,8 +348,8 @@ Partial Public Class MainMenu
                 ' row's highlight is reset to white, so only the last punch stays blue.
                 If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                For Each ItemKindWord As ListViewItem In lvLogs.Items
-                    ItemKindWord.SubItems(3).BackColor = Color.White
+                For Each Itm As ListViewItem In lvLogs.Items
+                    Itm.SubItems(3).BackColor = Color.White
                 Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
@@ -357,12 +357,12 @@ Partial Public Class MainMenu
                 ' The company, enroll number, service and time columns are shaded grey on every
                 ' row, not only this device's rows.
                 If Not (lvLogs.Items.Count = 0) Then
-                    For Each ItemKindWord As ListViewItem In lvLogs.Items
-                        ItemKindWord.UseItemStyleForSubItems = False
-                        ItemKindWord.SubItems(0).BackColor = Color.Gainsboro
-                        ItemKindWord.SubItems(2).BackColor = Color.Gainsboro
-                        ItemKindWord.SubItems(4).BackColor = Color.Gainsboro
-                        ItemKindWord.SubItems(6).BackColor = Color.Gainsboro
+                    For Each Itm As ListViewItem In lvLogs.Items
+                        Itm.UseItemStyleForSubItems = False
+                        Itm.SubItems(0).BackColor = Color.Gainsboro
+                        Itm.SubItems(2).BackColor = Color.Gainsboro
+                        Itm.SubItems(4).BackColor = Color.Gainsboro
+                        Itm.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
 
@@ -759,35 +759,35 @@ Partial Public Class MainMenu
                 End While
 
                 If Not (lvLogs.Items.Count = 0) Then
-                    For Each ItemKindWord10 As ListViewItem In lvLogs.Items
-                        If ItemKindWord10.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then
-                            ItemKindWord10.UseItemStyleForSubItems = False
+                    For Each Itm10 As ListViewItem In lvLogs.Items
+                        If Itm10.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then
+                            Itm10.UseItemStyleForSubItems = False
                             ' The colour text must be nine digits in the form RRRGGGBBB, each
                             ' channel 0-255, as in the other branch.
-                            ItemKindWord10.SubItems(7).BackColor = Color.FromArgb(CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(0, 3), Int32), CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(3, 3), Int32), CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(6, 3), Int32))
+                            Itm10.SubItems(7).BackColor = Color.FromArgb(CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(0, 3), Int32), CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(3, 3), Int32), CType(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(6, 3), Int32))
                         End If
 
-                        If ItemKindWord10.SubItems(3).Text <> Nothing Then
-                            ItemKindWord10.SubItems(3).Font = fntNameBold
+                        If Itm10.SubItems(3).Text <> Nothing Then
+                            Itm10.SubItems(3).Font = fntNameBold
                         End If
                     Next
                 End If
 
                 If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                For Each ItemKindWord10 As ListViewItem In lvLogs.Items
-                    ItemKindWord10.SubItems(3).BackColor = Color.White
+                For Each Itm10 As ListViewItem In lvLogs.Items
+                    Itm10.SubItems(3).BackColor = Color.White
                 Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
 
                 If Not (lvLogs.Items.Count = 0) Then
-                    For Each ItemKindWord10 As ListViewItem In lvLogs.Items
-                        ItemKindWord10.UseItemStyleForSubItems = False
-                        ItemKindWord10.SubItems(0).BackColor = Color.Gainsboro
-                        ItemKindWord10.SubItems(2).BackColor = Color.Gainsboro
-                        ItemKindWord10.SubItems(4).BackColor = Color.Gainsboro
-                        ItemKindWord10.SubItems(6).BackColor = Color.Gainsboro
+                    For Each Itm10 As ListViewItem In lvLogs.Items
+                        Itm10.UseItemStyleForSubItems = False
+                        Itm10.SubItems(0).BackColor = Color.Gainsboro
+                        Itm10.SubItems(2).BackColor = Color.Gainsboro
+                        Itm10.SubItems(4).BackColor = Color.Gainsboro
+                        Itm10.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
 
