@@ -501,7 +501,7 @@ Partial Public Class MainMenu
     ''' corner. A second screen at (1920,0) puts the form at (2020,100). With only one screen,
     ''' AllScreens(1) throws and the catch shows it modally instead.
     ''' </summary>
-    Private Sub CmdAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdScreesaver.Click
+    Private Sub CmdScreesaver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdScreesaver.Click
         ' To determine which screens exist, use the AllScreens property. This returns a collection of Screen objects that you can access by index and iterate through:
         Try
             ' /* Set the second screen index */
