@@ -76,7 +76,7 @@ Partial Public Class MainMenu
                     ' Example: company "X", last row's first column "3", 42 rows, saved at
                     ' 09:05:07 gives "PNT-X-yyyy.MM.dd-03-00042-09.05.07". The row count grows
                     ' past five digits when it exceeds 99999.
-                    Dim logFileName As String = "PNT-" & LblCompany.Text & "-" & Microsoft.VisualBasic.Today.Year & "." & Microsoft.VisualBasic.Today.Month.ToString.PadLeft(2, "0") & "." & Microsoft.VisualBasic.Today.Day.ToString.PadLeft(2, "0") & "-" & lvLogs.Items.Item(lvLogs.Items.Count - 1).Text.ToString.PadLeft(2, "0") & "-" & lvLogs.Items.Count.ToString.PadLeft(5, "0") & "-" & Microsoft.VisualBasic.TimeOfDay.Hour.ToString.PadLeft(2, "0") & "." & Microsoft.VisualBasic.TimeOfDay.Minute.ToString.PadLeft(2, "0") & "." & Microsoft.VisualBasic.TimeOfDay.Second.ToString.PadLeft(2, "0")
+                    Dim logFileName As String = "PNT-" & LblCompany.Text & "-" & Microsoft.VisualBasic.Today.Year & "." & Microsoft.VisualBasic.Today.Month.ToString.PadLeft(2, "0") & "." & Microsoft.VisualBasic.Today.Day.ToString.PadLeft(2, "0") & "-" & lvLogs.Items.Item(lvLogs.Items.Count - 1).Text.PadLeft(2, "0") & "-" & lvLogs.Items.Count.ToString.PadLeft(5, "0") & "-" & Microsoft.VisualBasic.TimeOfDay.Hour.ToString.PadLeft(2, "0") & "." & Microsoft.VisualBasic.TimeOfDay.Minute.ToString.PadLeft(2, "0") & "." & Microsoft.VisualBasic.TimeOfDay.Second.ToString.PadLeft(2, "0")
 
 
                     ' Without the append flag, an existing file with the same name is overwritten.
