@@ -476,7 +476,7 @@ Partial Public Class MainMenu
 #Region " Appareil 15 "
 
     ''' <summary>
-    ''' Works the same as slot 6, for slot 15. It reads row 14, the highest row any handler touches.
+    ''' Works the same as slot 6, for slot 15. It reads row 14.
     ''' </summary>
     Private Sub LinkDeviceInfos15_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If (bIsConnected15 = False) Then

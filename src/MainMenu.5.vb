@@ -14,7 +14,7 @@ Partial Public Class MainMenu
 #Region "Declare variables"
 
     Private Sub LinkDeviceInfos16_LinkClicked(sender As Object, e As EventArgs)
-        ' bIsConnected16 has no type, so it is an Object; until something assigns it, it is
+        ' bIsConnected16 is declared As Object; until something assigns it, it is
         ' Nothing, which compares equal to False here, so a clock never connected takes this
         ' branch.
         If bIsConnected16 = False Then
