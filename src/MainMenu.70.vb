@@ -31,7 +31,7 @@ Partial Public Class MainMenu
         ' punch from being logged and stored. Only plat_form 0 has a warning step.
         Try
             If My.Settings.plat_form = 0 Then
-                Dim aa As String = Nothing
+                Dim swarning As String = Nothing
                 With ClassCon.mycommand
                     .Connection = ClassCon.sqlcon
                     ' OLE DB binds "?" placeholders by position, not by name, so AddWithValue
@@ -41,22 +41,22 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items(6).SubItems(7).Text)
                     .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                 End With
-                Dim retour As Integer
+                Dim VoiceIndex As Integer
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
-                ' If several rows match, the last one read wins; if none match, aa stays Nothing
+                ' If several rows match, the last one read wins; if none match, swarning stays Nothing
                 ' and no warning plays.
                 Do While ClassCon.SQLread.Read()
-                    aa = ClassCon.SQLread.Item(0).ToString
+                    swarning = ClassCon.SQLread.Item(0).ToString
                 Loop
                 ClassCon.SQLread.Close()
                 ClassCon.mycommand.Parameters.Clear()
-                If aa = "Yes" Then
-                    retour = System.Convert.ToInt32("13")
+                If swarning = "Yes" Then
+                    VoiceIndex = System.Convert.ToInt32("13")
 
                     ' The swarning flag is cleared only after the terminal accepts the voice
                     ' prompt. If the prompt fails, the flag stays set and the warning is tried
                     ' again on the next punch.
-                    If (axCZKEM7.PlayVoiceByIndex(retour)) Then
+                    If (axCZKEM7.PlayVoiceByIndex(VoiceIndex)) Then
                         With ClassCon.mycommand
                             .Connection = ClassCon.sqlcon
                             .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
@@ -86,18 +86,18 @@ Partial Public Class MainMenu
         If ClassCon.BlCheck = True Then
             Return
         End If
-        Dim aaa As String = Nothing
-        Dim bbb As String = Nothing
-        Dim rrr As String = Nothing
-        Dim ccc As String = Nothing
-        Dim mmm As String = Nothing
-        Dim ddd As String = Nothing
+        Dim nom_pers As String = Nothing
+        Dim mat_pers As String = Nothing
+        Dim sexe As String = Nothing
+        Dim cod_reg As String = Nothing
+        Dim cod_soc As String = Nothing
+        Dim lib_srv As String = Nothing
         If My.Settings.plat_form = 0 Then
             With ClassCon.mycommand
                 .Connection = ClassCon.sqlcon
                 .Parameters.Clear()
                 ' In multi-company mode the employee is matched by enroll_id alone, and the
-                ' company comes from the row (mmm) instead of the device.
+                ' company comes from the row (cod_soc) instead of the device.
                 If My.Settings.multi_cmp_mode = False Then
                     .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                     .Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items(6).SubItems(7).Text)
@@ -111,9 +111,9 @@ Partial Public Class MainMenu
             Do While ClassCon.SQLread.Read()
                 ' These variables keep the last matching row. With no match they stay Nothing,
                 ' which later shows the employee as unknown.
-                aaa = ClassCon.SQLread.Item(0).ToString : rrr = ClassCon.SQLread.Item(1).ToString : bbb = ClassCon.SQLread.Item(2).ToString : ddd = ClassCon.SQLread.Item(3).ToString
+                nom_pers = ClassCon.SQLread.Item(0).ToString : sexe = ClassCon.SQLread.Item(1).ToString : mat_pers = ClassCon.SQLread.Item(2).ToString : lib_srv = ClassCon.SQLread.Item(3).ToString
                 If My.Settings.multi_cmp_mode = True Then
-                    mmm = ClassCon.SQLread.Item(4).ToString
+                    cod_soc = ClassCon.SQLread.Item(4).ToString
                 End If
             Loop
             ClassCon.SQLread.Close()
@@ -132,7 +132,7 @@ Partial Public Class MainMenu
                 End With
                 ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                 Do While ClassCon.SQLReadORA.Read()
-                    aaa = ClassCon.SQLReadORA.Item(0).ToString : rrr = ClassCon.SQLReadORA.Item(1).ToString : ddd = ClassCon.SQLReadORA.Item(2).ToString
+                    nom_pers = ClassCon.SQLReadORA.Item(0).ToString : sexe = ClassCon.SQLReadORA.Item(1).ToString : lib_srv = ClassCon.SQLReadORA.Item(2).ToString
                 Loop
                 ClassCon.SQLReadORA.Close()
                 ClassCon.ORAcommand.Parameters.Clear()
@@ -152,7 +152,7 @@ Partial Public Class MainMenu
                 End With
                 ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                 Do While ClassCon.SQLReadORA.Read()
-                    mmm = ClassCon.SQLReadORA.Item(0).ToString : bbb = ClassCon.SQLReadORA.Item(1).ToString
+                    cod_soc = ClassCon.SQLReadORA.Item(0).ToString : mat_pers = ClassCon.SQLReadORA.Item(1).ToString
                 Loop
                 ClassCon.SQLReadORA.Close()
                 ClassCon.ORAcommand.Parameters.Clear()
@@ -161,14 +161,14 @@ Partial Public Class MainMenu
                     .Connection = ClassCon.sqlORA
                     .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:pSoc and MAT_PERS =:pMat"
                     .Parameters.Clear()
-                    ' An unresolved card leaves mmm and bbb as Nothing. Empty strings are bound
+                    ' An unresolved card leaves cod_soc and mat_pers as Nothing. Empty strings are bound
                     ' instead, so the second query simply finds no row.
-                    .Parameters.AddWithValue("pSoc", If(mmm, ""))
-                    .Parameters.AddWithValue("pMat", If(bbb, ""))
+                    .Parameters.AddWithValue("pSoc", If(cod_soc, ""))
+                    .Parameters.AddWithValue("pMat", If(mat_pers, ""))
                 End With
                 ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                 Do While ClassCon.SQLReadORA.Read()
-                    aaa = ClassCon.SQLReadORA.Item(0).ToString : rrr = ClassCon.SQLReadORA.Item(1).ToString : ddd = ClassCon.SQLReadORA.Item(2).ToString
+                    nom_pers = ClassCon.SQLReadORA.Item(0).ToString : sexe = ClassCon.SQLReadORA.Item(1).ToString : lib_srv = ClassCon.SQLReadORA.Item(2).ToString
                 Loop
                 ClassCon.SQLReadORA.Close()
                 ClassCon.ORAcommand.Parameters.Clear()
@@ -182,23 +182,23 @@ Partial Public Class MainMenu
             End With
             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
             Do While ClassCon.SQLReadORA.Read()
-                mmm = ClassCon.SQLReadORA.Item(0).ToString : bbb = ClassCon.SQLReadORA.Item(1).ToString
+                cod_soc = ClassCon.SQLReadORA.Item(0).ToString : mat_pers = ClassCon.SQLReadORA.Item(1).ToString
             Loop
             ClassCon.SQLReadORA.Close()
             ClassCon.ORAcommand.Parameters.Clear()
 
             With ClassCon.ORAcommand
                 .Connection = ClassCon.sqlORA
-                ' Unlike plat_form 1, this schema also returns COD_REG (ccc), and it is written
+                ' Unlike plat_form 1, this schema also returns COD_REG (cod_reg), and it is written
                 ' back with the punch.
                 .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:pSoc and MAT_PERS =:pMat"
                 .Parameters.Clear()
-                .Parameters.AddWithValue("pSoc", If(mmm, ""))
-                .Parameters.AddWithValue("pMat", If(bbb, ""))
+                .Parameters.AddWithValue("pSoc", If(cod_soc, ""))
+                .Parameters.AddWithValue("pMat", If(mat_pers, ""))
             End With
             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
             Do While ClassCon.SQLReadORA.Read()
-                aaa = ClassCon.SQLReadORA.Item(0).ToString : ccc = ClassCon.SQLReadORA.Item(1).ToString : rrr = ClassCon.SQLReadORA.Item(2).ToString : ddd = ClassCon.SQLReadORA.Item(3).ToString
+                nom_pers = ClassCon.SQLReadORA.Item(0).ToString : cod_reg = ClassCon.SQLReadORA.Item(1).ToString : sexe = ClassCon.SQLReadORA.Item(2).ToString : lib_srv = ClassCon.SQLReadORA.Item(3).ToString
             Loop
             ClassCon.SQLReadORA.Close()
             ClassCon.ORAcommand.Parameters.Clear()
@@ -210,29 +210,29 @@ Partial Public Class MainMenu
                 If My.Settings.corresp_mat_pers = False Or My.Settings.plat_form = 0 Then
                     .Items.Add(ListDevicesConnection.Items(6).SubItems(7).Text)
                 Else
-                    .Items.Add(mmm)
+                    .Items.Add(cod_soc)
                 End If
             Else
-                .Items.Add(mmm)
+                .Items.Add(cod_soc)
             End If
             ' Later code reads these sub-items by position: 0 company, 2 enroll number, 5 date, 6
             ' time, 7 terminal, 8 store status. Adding or removing a column here shifts all of
             ' them.
             With .Items(.Items.Count - 1).SubItems
                 If My.Settings.plat_form = 0 Then
-                    .Add(bbb)
+                    .Add(mat_pers)
                 ElseIf My.Settings.plat_form = 1 Then
                     If My.Settings.corresp_mat_pers = False Then
                         .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                     Else
-                        .Add(bbb)
+                        .Add(mat_pers)
                     End If
                 ElseIf My.Settings.plat_form = 2 Then
-                    .Add(bbb)
+                    .Add(mat_pers)
                 End If
                 .Add(sEnrollNumber.ToString)
-                .Add(aaa)
-                .Add(ddd)
+                .Add(nom_pers)
+                .Add(lib_srv)
                 ' The date and time stored in the database are taken from this text. Minutes are
                 ' kept and seconds are dropped.
                 .Add(iDay.ToString("00") & "/" & iMonth.ToString("00") & "/" & iYear.ToString)
@@ -276,15 +276,15 @@ Partial Public Class MainMenu
         ' Only "Homme"/"M" and "Femme"/"F" are recognised. Anything else, including a failed
         ' lookup, shows the anonymous picture, but the punch is still stored. ImageIndex 0, 1 and
         ' 2 must match the order of the list view's image list.
-        If rrr = "Homme" Or rrr = "M" Then
+        If sexe = "Homme" Or sexe = "M" Then
             PicPers.Image = My.Resources.male96
             TxtLbl.ForeColor = Color.Blue
-            TxtLbl.Text = aaa
+            TxtLbl.Text = nom_pers
             lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
-        ElseIf rrr = "Femme" Or rrr = "F" Then
+        ElseIf sexe = "Femme" Or sexe = "F" Then
             PicPers.Image = My.Resources.femelle96
             TxtLbl.ForeColor = Color.Red
-            TxtLbl.Text = aaa
+            TxtLbl.Text = nom_pers
             lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1
         Else
             PicPers.Image = My.Resources.anonymous96
@@ -296,10 +296,10 @@ Partial Public Class MainMenu
             If My.Settings.plat_form = 0 Then
                 ' CDate reads the dd/MM/yyyy text using the current culture, so that culture's
                 ' day/month order must match.
-                Dim jj As Date = CDate(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
+                Dim FullDate As Date = CDate(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                 ' Builds the day code as the year followed by the day-of-year padded to three
                 ' digits. For example, day 7 of 1999 gives 1999007.
-                Dim jjjee As Integer = CInt(jj.Year & jj.DayOfYear.ToString.PadLeft(3, "0"))
+                Dim vcod_jour As Integer = CInt(FullDate.Year & FullDate.DayOfYear.ToString.PadLeft(3, "0"))
                 With ClassCon.mycommand
                     .Connection = ClassCon.sqlcon
                     ' Records with mouchard 'A' are the punches inserted here.
@@ -310,7 +310,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                     .Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                     .Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("@cod_jour", CStr(jjjee))
+                    .Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
@@ -332,8 +332,8 @@ Partial Public Class MainMenu
                     .Connection = ClassCon.sqlORA
                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:pSoc,:pMat,:pHour,:pMin,:pDay,:pMonth,:pYear,:pCard,:pPoint,'',:pReg,'I','','M')"
                     .Parameters.Clear()
-                    .Parameters.AddWithValue("pSoc", If(mmm, ""))
-                    .Parameters.AddWithValue("pMat", If(bbb, ""))
+                    .Parameters.AddWithValue("pSoc", If(cod_soc, ""))
+                    .Parameters.AddWithValue("pMat", If(mat_pers, ""))
                     .Parameters.AddWithValue("pHour", iHour.ToString("00"))
                     .Parameters.AddWithValue("pMin", iMinute.ToString("00"))
                     .Parameters.AddWithValue("pDay", iDay.ToString("00"))
@@ -343,7 +343,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("pYear", iYear.ToString().Substring(2, 2))
                     .Parameters.AddWithValue("pCard", If(sEnrollNumber, ""))
                     .Parameters.AddWithValue("pPoint", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("pReg", If(ccc, ""))
+                    .Parameters.AddWithValue("pReg", If(cod_reg, ""))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
