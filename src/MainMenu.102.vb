@@ -25,9 +25,9 @@ Partial Public Class MainMenu
             ' Any failure in the warning step is swallowed, so the punch is still shown and stored
             ' below.
             If My.Settings.plat_form = 0 Then
-                Dim numjrs As Integer
-                Dim tsw As String
-                tsw = Nothing
+                Dim VoiceIndex As Integer
+                Dim swarning As String
+                swarning = Nothing
                 Dim coms As OleDbCommand = mycommand
                 coms.Connection = sqlcon
                 coms.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
@@ -43,17 +43,17 @@ Partial Public Class MainMenu
                 ' object, so it still runs with the text and parameters set on coms.
                 SQLread = mycommand.ExecuteReader
                 While SQLread.Read
-                    tsw = SQLread(0).ToString
+                    swarning = SQLread(0).ToString
                 End While
                 SQLread.Close()
                 mycommand.Parameters.Clear()
                 ' Only the exact value "Yes" triggers the message. The flag is cleared only after
                 ' PlayVoiceByIndex returns True, so a failed play leaves the warning set for the
                 ' next punch.
-                If tsw = "Yes" Then
+                If swarning = "Yes" Then
 
-                    numjrs = System.Convert.ToInt32("13")
-                    If Me.axCZKEM17.PlayVoiceByIndex(numjrs) Then
+                    VoiceIndex = System.Convert.ToInt32("13")
+                    If Me.axCZKEM17.PlayVoiceByIndex(VoiceIndex) Then
                         Dim coma As OleDbCommand = mycommand
                         coma.Connection = sqlcon
                         ' This update matches the clock's company and enroll_id, as the lookup
@@ -87,14 +87,14 @@ Partial Public Class MainMenu
         If ClassCon.BlCheck Then
 
         Else
-            Dim numb_d As Integer
-            Dim rec As Date
+            Dim vcod_jour As Integer
+            Dim FullDate As Date
             Dim nom_s As String = Nothing
-            Dim pren_s As String = Nothing
+            Dim sexe As String = Nothing
             Dim mat_pers As String = Nothing
             Dim srv As String = Nothing
             Dim cod_emp As String = Nothing
-            Dim nyansha As String = Nothing
+            Dim cod_reg As String = Nothing
 
             If My.Settings.plat_form = 0 Then
                 Dim comse As OleDbCommand = mycommand
@@ -117,7 +117,7 @@ Partial Public Class MainMenu
                 ' Nothing and the person is shown as unknown.
                 While SQLread.Read
                     nom_s = SQLread(0).ToString
-                    pren_s = SQLread(1).ToString
+                    sexe = SQLread(1).ToString
                     mat_pers = SQLread(2).ToString
                     srv = SQLread(3).ToString
                     If My.Settings.multi_cmp_mode Then
@@ -142,7 +142,7 @@ Partial Public Class MainMenu
                 SQLReadORA = ORAcommand.ExecuteReader
                 While SQLReadORA.Read
                     nom_s = SQLReadORA(0).ToString
-                    pren_s = SQLReadORA(1).ToString
+                    sexe = SQLReadORA(1).ToString
                     srv = SQLReadORA(2).ToString
                 End While
                 SQLReadORA.Close()
@@ -179,9 +179,9 @@ Partial Public Class MainMenu
                 While SQLReadORA.Read
                     nom_s = SQLReadORA(0).ToString
                     ' The columns come back as name, COD_REG, SEXE and service, so COD_REG goes to
-                    ' nyansha and the sex goes to pren_s.
-                    nyansha = SQLReadORA(1).ToString
-                    pren_s = SQLReadORA(2).ToString
+                    ' cod_reg and the sex goes to sexe.
+                    cod_reg = SQLReadORA(1).ToString
+                    sexe = SQLReadORA(2).ToString
                     srv = SQLReadORA(3).ToString
                 End While
                 SQLReadORA.Close()
@@ -265,16 +265,16 @@ Partial Public Class MainMenu
             End If
             PnlRealTime.BackgroundImage = Nothing
             TxtLbl.Show()
-            ' Despite its name, pren_s holds the sex column from every lookup. "Homme"/"M" and
+            ' sexe holds the sex column from every lookup. "Homme"/"M" and
             ' "Femme"/"F" are recognised. Any other value, including Nothing when no employee row
             ' was found, shows the unknown picture and label. ImageIndex 0, 1 and 2 pair with the
             ' male, female and unknown pictures.
-            If pren_s = "Homme" Or pren_s = "M" Then
+            If sexe = "Homme" Or sexe = "M" Then
                 PicPers.Image = My.Resources.male96
                 TxtLbl.ForeColor = Color.Blue
                 TxtLbl.Text = nom_s
                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
-            ElseIf pren_s = "Femme" Or pren_s = "F" Then
+            ElseIf sexe = "Femme" Or sexe = "F" Then
                 PicPers.Image = My.Resources.femelle96
                 TxtLbl.ForeColor = Color.Red
                 TxtLbl.Text = nom_s
@@ -293,11 +293,11 @@ Partial Public Class MainMenu
                     ' CDate parses the dd/MM/yyyy text built for column 5 with the current
                     ' culture. Day and month come out in the right order only under a culture that
                     ' puts the day first.
-                    rec = CDate(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
+                    FullDate = CDate(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                     ' Joining the year with the zero-padded day of year gives a number like
                     ' 2024036 for 5 Feb 2024, that is "2024" & "036". The string is converted to
                     ' Integer on assignment.
-                    numb_d = rec.Year & rec.DayOfYear.ToString.PadLeft(3, "0"c)
+                    vcod_jour = FullDate.Year & FullDate.DayOfYear.ToString.PadLeft(3, "0"c)
                     Dim coma = mycommand
                     coma.Connection = sqlcon
                     coma.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
@@ -307,7 +307,7 @@ Partial Public Class MainMenu
                     coma.Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                     coma.Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                     coma.Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    coma.Parameters.AddWithValue("@cod_jour", CStr(numb_d))
+                    coma.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                     coma.ExecuteNonQuery()
                     coma.Parameters.Clear()
                     coma = Nothing
@@ -343,7 +343,7 @@ Partial Public Class MainMenu
                     coma.Parameters.AddWithValue("years", iYear.ToString().Substring(2, 2))
                     coma.Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
                     coma.Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    coma.Parameters.AddWithValue("cod_reg", If(nyansha, ""))
+                    coma.Parameters.AddWithValue("cod_reg", If(cod_reg, ""))
                     coma.ExecuteNonQuery()
                     coma.Parameters.Clear()
                     coma = Nothing
