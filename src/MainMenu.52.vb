@@ -25,7 +25,7 @@ Partial Public Class MainMenu
         ' recorded.
         Try
             If My.Settings.plat_form = 0 Then
-                Dim tmppnt As String = Nothing
+                Dim swarning As String = Nothing
 
                 ' mycommand and sqlcon are shared, so parameters are cleared before each reuse.
                 With mycommand
@@ -48,17 +48,17 @@ Partial Public Class MainMenu
                 End With
 
                 SQLread = mycommand.ExecuteReader()
-                ' With several matching rows the last one wins, and with none tmppnt stays
+                ' With several matching rows the last one wins, and with none swarning stays
                 ' Nothing.
                 While SQLread.Read
-                    tmppnt = SQLread.Item(0).ToString
+                    swarning = SQLread.Item(0).ToString
                 End While
                 ' The reader must be closed before the shared command runs again on the same
                 ' connection.
                 SQLread.Close()
                 mycommand.Parameters.Clear()
 
-                If tmppnt = "Yes" Then
+                If swarning = "Yes" Then
 
                     Dim vIndex As Integer = Convert.ToInt32("13")
                     ' The flag is cleared only when the device accepts the voice prompt, so a
@@ -100,7 +100,7 @@ Partial Public Class MainMenu
         Product_Activation()
         If ClassCon.BlCheck = False Then
 
-            Dim cod_soc_pers As String = Nothing
+            Dim nom_pers As String = Nothing
             Dim sexe_pers As String = Nothing
             Dim mat_pers As String = Nothing
             Dim lib_srv As String = Nothing
@@ -124,9 +124,9 @@ Partial Public Class MainMenu
                 End With
                 SQLread = mycommand.ExecuteReader()
                 While SQLread.Read
-                    ' In this query column 0 is nom_pers, so cod_soc_pers holds the display name
+                    ' Column 0 is nom_pers, the display name
                     ' that TxtLbl and column 3 show.
-                    cod_soc_pers = SQLread.Item(0).ToString
+                    nom_pers = SQLread.Item(0).ToString
                     sexe_pers = SQLread.Item(1).ToString
                     mat_pers = SQLread.Item(2).ToString
                     lib_srv = SQLread.Item(3).ToString
@@ -153,7 +153,7 @@ Partial Public Class MainMenu
                     SQLReadORA = ORAcommand.ExecuteReader
 
                     While SQLReadORA.Read
-                        cod_soc_pers = SQLReadORA.Item(0).ToString
+                        nom_pers = SQLReadORA.Item(0).ToString
                         sexe_pers = SQLReadORA.Item(1).ToString
                         lib_srv = SQLReadORA.Item(2).ToString
 
@@ -199,7 +199,7 @@ Partial Public Class MainMenu
                     SQLReadORA = ORAcommand.ExecuteReader
 
                     While SQLReadORA.Read
-                        cod_soc_pers = SQLReadORA.Item(0).ToString
+                        nom_pers = SQLReadORA.Item(0).ToString
                         sexe_pers = SQLReadORA.Item(1).ToString
                         lib_srv = SQLReadORA.Item(2).ToString
 
@@ -238,7 +238,7 @@ Partial Public Class MainMenu
                 SQLReadORA = ORAcommand.ExecuteReader
 
                 While SQLReadORA.Read
-                    cod_soc_pers = SQLReadORA.Item(0).ToString
+                    nom_pers = SQLReadORA.Item(0).ToString
                     codreg_srv = SQLReadORA.Item(1).ToString
                     sexe_pers = SQLReadORA.Item(2).ToString
                     lib_srv = SQLReadORA.Item(3).ToString
@@ -280,7 +280,7 @@ Partial Public Class MainMenu
                         .Add(mat_pers)
                     End If
                     .Add(sEnrollNumber.ToString)
-                    .Add(cod_soc_pers)
+                    .Add(nom_pers)
                     .Add(lib_srv)
                     .Add(iDay.ToString("00") + "/" + iMonth.ToString("00") + "/" + iYear.ToString)
                     .Add(iHour.ToString("00") + ":" + iMinute.ToString("00"))
@@ -327,13 +327,13 @@ Partial Public Class MainMenu
             If sexe_pers = "Homme" Or sexe_pers = "M" Then
                 PicPers.Image = My.Resources.male96
                 TxtLbl.ForeColor = Color.Blue
-                TxtLbl.Text = cod_soc_pers
+                TxtLbl.Text = nom_pers
                 ' Image indexes 0, 1 and 2 must match the order of the list view's image list.
                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
             ElseIf sexe_pers = "Femme" Or sexe_pers = "F" Then
                 PicPers.Image = My.Resources.femelle96
                 TxtLbl.ForeColor = Color.Red
-                TxtLbl.Text = cod_soc_pers
+                TxtLbl.Text = nom_pers
                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1
             Else
                 PicPers.Image = My.Resources.anonymous96
@@ -353,7 +353,7 @@ Partial Public Class MainMenu
                         ' cod_jour is the four-digit year followed by the day of the year padded
                         ' to three digits. Day 7 gives the year followed by "007", a seven-digit
                         ' value that fits in an Integer.
-                        Dim tmpHeurePnt As Integer = CInt(CStr(DateTmp.Year) & DateTmp.DayOfYear.ToString.PadLeft(3, "0"))
+                        Dim vcod_jour As Integer = CInt(DateTmp.Year & DateTmp.DayOfYear.ToString.PadLeft(3, "0"))
 
                         With mycommand
                         .Connection = sqlcon
@@ -366,7 +366,7 @@ Partial Public Class MainMenu
                         .Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                         .Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                         .Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                        .Parameters.AddWithValue("@cod_jour", CStr(Int(tmpHeurePnt)))
+                        .Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                             ' The Finally clears the shared command's parameters even when the
                             ' insert throws, and the exception still reaches the outer Catch.
                             Try

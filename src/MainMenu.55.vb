@@ -76,7 +76,7 @@ Partial Public Class MainMenu
         End If
         ' Each field stays Nothing if no employee row matches, and that case falls through to the
         ' unknown-personnel display below.
-        Dim Reponse As String = Nothing, Rep_region_pers As String = Nothing, Rep_cmp_pers As String = Nothing, Rep_chantier_pers As String = Nothing, Rep_srv As String = Nothing, cod_index As String = Nothing
+        Dim nom_pers As String = Nothing, sexe As String = Nothing, Rep_cmp_pers As String = Nothing, mat_pers As String = Nothing, Rep_srv As String = Nothing, cod_reg As String = Nothing
         If My.Settings.plat_form = 0 Then 'SQL server
 
             With ClassCon.mycommand
@@ -94,9 +94,9 @@ Partial Public Class MainMenu
             ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
             ' If several rows match, the last row read wins.
             Do While ClassCon.SQLread.Read
-                Reponse = ClassCon.SQLread.Item(0).ToString
-                Rep_region_pers = ClassCon.SQLread.Item(1).ToString
-                Rep_chantier_pers = ClassCon.SQLread.Item(2).ToString
+                nom_pers = ClassCon.SQLread.Item(0).ToString
+                sexe = ClassCon.SQLread.Item(1).ToString
+                mat_pers = ClassCon.SQLread.Item(2).ToString
                 Rep_srv = ClassCon.SQLread.Item(3).ToString
                 If My.Settings.multi_cmp_mode = True Then Rep_cmp_pers = ClassCon.SQLread.Item(4).ToString
             Loop : ClassCon.SQLread.Close()
@@ -118,8 +118,8 @@ Partial Public Class MainMenu
                 End With
                 ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                 Do While ClassCon.SQLReadORA.Read
-                    Reponse = ClassCon.SQLReadORA.Item(0).ToString
-                    Rep_region_pers = ClassCon.SQLReadORA.Item(1).ToString
+                    nom_pers = ClassCon.SQLReadORA.Item(0).ToString
+                    sexe = ClassCon.SQLReadORA.Item(1).ToString
                     Rep_srv = ClassCon.SQLReadORA.Item(2).ToString
                 Loop : ClassCon.SQLReadORA.Close()
                 ClassCon.ORAcommand.Parameters.Clear()
@@ -139,7 +139,7 @@ Partial Public Class MainMenu
                 ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                 Do While ClassCon.SQLReadORA.Read
                     Rep_cmp_pers = ClassCon.SQLReadORA.Item(0).ToString
-                    Rep_chantier_pers = ClassCon.SQLReadORA.Item(1).ToString
+                    mat_pers = ClassCon.SQLReadORA.Item(1).ToString
                 Loop : ClassCon.SQLReadORA.Close()
                 With ClassCon.ORAcommand
                     .Connection = ClassCon.sqlORA
@@ -148,12 +148,12 @@ Partial Public Class MainMenu
                     ' If the card lookup found nothing, these keys are empty strings rather than
                     ' Nothing.
                     .Parameters.AddWithValue("p_cod_soc", If(Rep_cmp_pers, String.Empty))
-                    .Parameters.AddWithValue("p_mat_pers", If(Rep_chantier_pers, String.Empty))
+                    .Parameters.AddWithValue("p_mat_pers", If(mat_pers, String.Empty))
                 End With
                 ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                 Do While ClassCon.SQLReadORA.Read
-                    Reponse = ClassCon.SQLReadORA.Item(0).ToString
-                    Rep_region_pers = ClassCon.SQLReadORA.Item(1).ToString
+                    nom_pers = ClassCon.SQLReadORA.Item(0).ToString
+                    sexe = ClassCon.SQLReadORA.Item(1).ToString
                     Rep_srv = ClassCon.SQLReadORA.Item(2).ToString
                 Loop : ClassCon.SQLReadORA.Close()
                 ClassCon.ORAcommand.Parameters.Clear()
@@ -170,20 +170,20 @@ Partial Public Class MainMenu
             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
             Do While ClassCon.SQLReadORA.Read
                 Rep_cmp_pers = ClassCon.SQLReadORA.Item(0).ToString
-                Rep_chantier_pers = ClassCon.SQLReadORA.Item(1).ToString
+                mat_pers = ClassCon.SQLReadORA.Item(1).ToString
             Loop : ClassCon.SQLReadORA.Close()
             With ClassCon.ORAcommand
                 .Connection = ClassCon.sqlORA
                 .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
                 .Parameters.Clear()
                 .Parameters.AddWithValue("p_cod_soc", If(Rep_cmp_pers, String.Empty))
-                .Parameters.AddWithValue("p_mat_pers", If(Rep_chantier_pers, String.Empty))
+                .Parameters.AddWithValue("p_mat_pers", If(mat_pers, String.Empty))
             End With
             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
             Do While ClassCon.SQLReadORA.Read
-                Reponse = ClassCon.SQLReadORA.Item(0).ToString
-                cod_index = ClassCon.SQLReadORA.Item(1).ToString
-                Rep_region_pers = ClassCon.SQLReadORA.Item(2).ToString
+                nom_pers = ClassCon.SQLReadORA.Item(0).ToString
+                cod_reg = ClassCon.SQLReadORA.Item(1).ToString
+                sexe = ClassCon.SQLReadORA.Item(2).ToString
                 Rep_srv = ClassCon.SQLReadORA.Item(3).ToString
             Loop : ClassCon.SQLReadORA.Close()
             ClassCon.ORAcommand.Parameters.Clear()
@@ -205,20 +205,20 @@ Partial Public Class MainMenu
         ' styling below read these indexes, so the Add order must not change.
         With lvLogs.Items(lvLogs.Items.Count - 1).SubItems
             If My.Settings.plat_form = 0 Then
-                .Add(Rep_chantier_pers)
+                .Add(mat_pers)
             ElseIf My.Settings.plat_form = 1 Then
                 If My.Settings.corresp_mat_pers = False Then
                     .Add(sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"c))
                 Else
-                    .Add(Rep_chantier_pers)
+                    .Add(mat_pers)
                 End If
 
             ElseIf My.Settings.plat_form = 2 Then
-                .Add(Rep_chantier_pers)
+                .Add(mat_pers)
             End If
 
             .Add(sEnrollNumber.ToString())
-            .Add(Reponse)
+            .Add(nom_pers)
             .Add(Rep_srv)
             ' Day and month are padded to two digits, so day 5 and month 3 give "05/03/" followed
             ' by the four-digit year.
@@ -261,15 +261,15 @@ Partial Public Class MainMenu
         TxtLbl.Show()
         ' Sex values "Homme"/"M" and "Femme"/"F" choose the photo and colour. ImageIndex 0, 1 and
         ' 2 must match the order of lvLogs' image list.
-        If Rep_region_pers = "Homme" Or Rep_region_pers = "M" Then
+        If sexe = "Homme" Or sexe = "M" Then
             PicPers.Image = My.Resources.male96
             TxtLbl.ForeColor = Color.Blue
-            TxtLbl.Text = Reponse
+            TxtLbl.Text = nom_pers
             lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
-        ElseIf Rep_region_pers = "Femme" Or Rep_region_pers = "F" Then
+        ElseIf sexe = "Femme" Or sexe = "F" Then
             PicPers.Image = My.Resources.femelle96
             TxtLbl.ForeColor = Color.Red
-            TxtLbl.Text = Reponse
+            TxtLbl.Text = nom_pers
             lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1
         Else
             PicPers.Image = My.Resources.anonymous96
@@ -322,7 +322,7 @@ Partial Public Class MainMenu
                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p_cod_soc,:p_mat_pers,:p_h_point,:p_min_point,:p_days,:p_months,:p_years,:p_n_carte,:p_num_pointeuse,'',:p_cod_reg,'I','','M')"
                     .Parameters.Clear()
                     .Parameters.AddWithValue("p_cod_soc", If(Rep_cmp_pers, String.Empty))
-                    .Parameters.AddWithValue("p_mat_pers", If(Rep_chantier_pers, String.Empty))
+                    .Parameters.AddWithValue("p_mat_pers", If(mat_pers, String.Empty))
                     .Parameters.AddWithValue("p_h_point", iHour.ToString("00"))
                     .Parameters.AddWithValue("p_min_point", iMinute.ToString("00"))
                     .Parameters.AddWithValue("p_days", iDay.ToString("00"))
@@ -331,7 +331,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("p_years", iYear.ToString().Substring(2, 2))
                     .Parameters.AddWithValue("p_n_carte", sEnrollNumber)
                     .Parameters.AddWithValue("p_num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("p_cod_reg", If(cod_index, String.Empty))
+                    .Parameters.AddWithValue("p_cod_reg", If(cod_reg, String.Empty))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With

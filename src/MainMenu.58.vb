@@ -94,7 +94,7 @@ Partial Public Class MainMenu
         End If
         Dim name As String = Nothing
         Dim gender As String = Nothing
-        Dim matricule As String = Nothing
+        Dim cod_reg As String = Nothing
         Dim Service As String = Nothing
         Dim MatOrigine As String = Nothing
         Dim CodeSoc As String = Nothing
@@ -174,7 +174,7 @@ Partial Public Class MainMenu
             SQLReadORA = ORAcommand.ExecuteReader
             Do While SQLReadORA.Read()
                 name = SQLReadORA.Item(0).ToString
-                matricule = SQLReadORA.Item(1).ToString
+                cod_reg = SQLReadORA.Item(1).ToString
                 gender = SQLReadORA.Item(2).ToString
                 Service = SQLReadORA.Item(3).ToString
             Loop
@@ -279,13 +279,13 @@ Partial Public Class MainMenu
                 Dim Mydate As Date = CType(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, Date)
                 ' Joins the year with the zero-padded day of the year. For example, 14 February
                 ' 2024 gives "2024" & "045", which is 2024045.
-                Dim num_point As Integer = Mydate.Year & Mydate.DayOfYear.ToString.PadLeft(3, "0")
+                Dim vcod_jour As Integer = Mydate.Year & Mydate.DayOfYear.ToString.PadLeft(3, "0")
                 '1) Insert in Tblpointages
                 Dim sql_cmaaxion As OleDbCommand
                 sql_cmaaxion = mycommand
                 sql_cmaaxion.Connection = sqlcon
                 ' The num_point column receives the device serial from column 7. cod_jour receives
-                ' the computed num_point value.
+                ' the computed vcod_jour value.
                 sql_cmaaxion.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
                 sql_cmaaxion.Parameters.Clear()
                 sql_cmaaxion.Parameters.AddWithValue("@cod_soc", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(0).Text)
@@ -293,7 +293,7 @@ Partial Public Class MainMenu
                 sql_cmaaxion.Parameters.AddWithValue("@jour", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(5).Text)
                 sql_cmaaxion.Parameters.AddWithValue("@heure", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(6).Text)
                 sql_cmaaxion.Parameters.AddWithValue("@num_point", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(7).Text)
-                sql_cmaaxion.Parameters.AddWithValue("@cod_jour", num_point.ToString)
+                sql_cmaaxion.Parameters.AddWithValue("@cod_jour", vcod_jour.ToString)
                 sql_cmaaxion.ExecuteNonQuery()
                 sql_cmaaxion.Parameters.Clear()
                 sql_cmaaxion = Nothing
@@ -332,7 +332,7 @@ Partial Public Class MainMenu
                 sql_ora.Parameters.AddWithValue("p_n_carte", If(sEnrollNumber, ""))
                 ' Column 7 holds the device serial, as laid out above.
                 sql_ora.Parameters.AddWithValue("p_num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                sql_ora.Parameters.AddWithValue("p_cod_reg", If(matricule, ""))
+                sql_ora.Parameters.AddWithValue("p_cod_reg", If(cod_reg, ""))
                 sql_ora.ExecuteNonQuery()
                 sql_ora.Parameters.Clear()
                 sql_ora = Nothing

@@ -29,7 +29,7 @@ Partial Public Class MainMenu
         Try
             ' Platform 0 uses the OLE DB connection; platforms 1 and 2 use the Oracle connection.
             If My.Settings.plat_form = 0 Then
-                Dim id_pers As String = Nothing
+                Dim swarning As String = Nothing
                 With mycommand
                     .Connection = sqlcon
                     ' OLE DB binds ? placeholders by position, so parameters must be added in the
@@ -47,15 +47,15 @@ Partial Public Class MainMenu
                 ' If several rows match, the last one read wins; with no row the value stays
                 ' Nothing.
                 Do While SQLread.Read
-                    id_pers = SQLread(0).ToString
+                    swarning = SQLread(0).ToString
                 Loop
                 SQLread.Close()
                 ' Only the exact text "Yes" plays the warning.
-                If id_pers = "Yes" Then
-                    Dim id_num As Integer = Convert.ToInt32("13")
+                If swarning = "Yes" Then
+                    Dim VoiceIndex As Integer = Convert.ToInt32("13")
                     ' The warning flag is cleared only when the voice plays, so a failed play
                     ' leaves it pending for the next punch.
-                    If axCZKEM4.PlayVoiceByIndex(id_num) Then
+                    If axCZKEM4.PlayVoiceByIndex(VoiceIndex) Then
                         With mycommand
                             .Connection = sqlcon
                             .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
@@ -87,7 +87,7 @@ Partial Public Class MainMenu
             Dim pers_matricule As String = Nothing
             Dim pers_srv As String = Nothing
             Dim pers_cmp As String = Nothing
-            Dim pers_cod_soc As String = Nothing
+            Dim cod_reg As String = Nothing
             ' With no matching row every field stays Nothing and the person is shown as unknown
             ' below.
             If My.Settings.plat_form = 0 Then
@@ -161,7 +161,7 @@ Partial Public Class MainMenu
                 Do While SQLReadORA.Read
                     pers_name = SQLReadORA(0).ToString
                     ' This variable receives COD_REG and is later bound to p_cod_reg.
-                    pers_cod_soc = SQLReadORA(1).ToString
+                    cod_reg = SQLReadORA(1).ToString
                     pers_genre = SQLReadORA(2).ToString
                     pers_srv = SQLReadORA(3).ToString
                 Loop
@@ -255,7 +255,7 @@ Partial Public Class MainMenu
                     Dim dat As DateTime = lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text
                     ' Joins the year with the zero-padded day of year, so 5 February 2024 gives
                     ' "2024" & "036" = 2024036.
-                    Dim ido As Integer = dat.Year & dat.DayOfYear.ToString.PadLeft(3, "0"c)
+                    Dim vcod_jour As Integer = dat.Year & dat.DayOfYear.ToString.PadLeft(3, "0"c)
 
 
                     With mycommand
@@ -268,7 +268,7 @@ Partial Public Class MainMenu
                         .Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                         .Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                         .Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                        .Parameters.AddWithValue("@cod_jour", ido.ToString)
+                        .Parameters.AddWithValue("@cod_jour", vcod_jour.ToString)
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With
@@ -302,7 +302,7 @@ Partial Public Class MainMenu
                         .Parameters.AddWithValue("p_years", iYear.ToString.Substring(2, 2))
                         .Parameters.AddWithValue("p_n_carte", OracleValue(sEnrollNumber))
                         .Parameters.AddWithValue("p_num_pointeuse", OracleValue(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text))
-                        .Parameters.AddWithValue("p_cod_reg", OracleValue(pers_cod_soc))
+                        .Parameters.AddWithValue("p_cod_reg", OracleValue(cod_reg))
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With

@@ -19,13 +19,13 @@ Partial Public Class MainMenu
         lbRTShow.Items.Add("...Date:" + iDay.ToString("00") + "/" + iMonth.ToString("00") + "/" + iYear.ToString)
         lbRTShow.Items.Add("...Time:" + iHour.ToString + ":" + iMinute.ToString + ":" + iSecond.ToString("00"))
         'Search Alarm
-        Dim bz As String
+        Dim swarning As String
         Dim idwErrorCode As Integer
         ' Any failure in the warning step is swallowed, so the punch is still looked up, shown and
         ' saved.
         Try
             If My.Settings.plat_form = 0 Then '(Access)
-                bz = Nothing
+                swarning = Nothing
                 With mycommand
                     .Connection = sqlcon
                     .Parameters.Clear()
@@ -39,19 +39,19 @@ Partial Public Class MainMenu
                     End If
                 End With
                 SQLread = mycommand.ExecuteReader
-                ' If several rows match, the last one wins. With no row, bz stays Nothing and no
+                ' If several rows match, the last one wins. With no row, swarning stays Nothing and no
                 ' voice is played.
                 While SQLread.Read
-                    bz = SQLread(0).ToString
+                    swarning = SQLread(0).ToString
                 End While
                 SQLread.Close()
                 mycommand.Parameters.Clear()
                 ' The comparison is exact and case-sensitive, so only "Yes" triggers the voice.
-                If bz = "Yes" Then
-                    Dim iGroupID As Integer
+                If swarning = "Yes" Then
+                    Dim VoiceIndex As Integer
                     Dim vPlayVoiceByIndex As Boolean
-                    iGroupID = Convert.ToInt32("13")
-                    vPlayVoiceByIndex = axCZKEM6.PlayVoiceByIndex(iGroupID)
+                    VoiceIndex = Convert.ToInt32("13")
+                    vPlayVoiceByIndex = axCZKEM6.PlayVoiceByIndex(VoiceIndex)
                     ' The flag is cleared only after the voice played. If playing fails, the flag
                     ' stays set and the warning repeats on the next punch.
                     If vPlayVoiceByIndex = True Then
@@ -88,7 +88,7 @@ Partial Public Class MainMenu
         ' Each field stays Nothing when no row matches. An empty sex value leads to the "unknown"
         ' branch below.
         Dim prsname As String = Nothing, prssex As String = Nothing, prsmat As String = Nothing, prssrv As String = Nothing
-        Dim vsoc As String = Nothing, viscan As String = Nothing
+        Dim vsoc As String = Nothing, cod_reg As String = Nothing
         If My.Settings.plat_form = 0 Then '(Access)
             With mycommand
                 .Connection = sqlcon
@@ -194,7 +194,7 @@ Partial Public Class MainMenu
             SQLReadORA = ORAcommand.ExecuteReader
             While SQLReadORA.Read
                 prsname = SQLReadORA(0).ToString
-                viscan = SQLReadORA(1).ToString
+                cod_reg = SQLReadORA(1).ToString
                 prssex = SQLReadORA(2).ToString
                 prssrv = SQLReadORA(3).ToString
             End While
@@ -259,12 +259,12 @@ Partial Public Class MainMenu
         If lvLogs.Items.Count <> Nothing Then
             ' Every row is restyled on each punch, so the cost grows with the number of rows
             ' shown.
-            For Each photo As ListViewItem In lvLogs.Items
-                photo.UseItemStyleForSubItems = False
-                photo.SubItems(0).BackColor = Color.Gainsboro
-                photo.SubItems(2).BackColor = Color.Gainsboro
-                photo.SubItems(4).BackColor = Color.Gainsboro
-                photo.SubItems(6).BackColor = Color.Gainsboro
+            For Each item As ListViewItem In lvLogs.Items
+                item.UseItemStyleForSubItems = False
+                item.SubItems(0).BackColor = Color.Gainsboro
+                item.SubItems(2).BackColor = Color.Gainsboro
+                item.SubItems(4).BackColor = Color.Gainsboro
+                item.SubItems(6).BackColor = Color.Gainsboro
             Next
         End If
         PnlRealTime.BackgroundImage = Nothing
@@ -340,7 +340,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("years", iYear.ToString.Substring(2, 2))
                     .Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
                     .Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("cod_reg", If(viscan, ""))
+                    .Parameters.AddWithValue("cod_reg", If(cod_reg, ""))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
