@@ -395,7 +395,7 @@ Partial Public Class MainMenu
         End If
         Dim Cde As Short = Asc(e.KeyChar)
         ' Only digits and backspace reach the box, so pasted text is not filtered here.
-        If InStr("0123456789" & Chr(8), Chr(Cde)) = 0 Then e.Handled = True
+        If InStr("0123456789" & ControlChars.Back, Chr(Cde)) = 0 Then e.Handled = True
     End Sub
 
 

@@ -31,7 +31,7 @@ Partial Public Class MainMenu
                 ' When GetMessageBox is False, this and the later read messages are not shown and
                 ' the method just returns.
                 If GetMessageBox = True Then
-                    MsgBox("S'il vous plaît connecter d'abord la machine", 48, My.Application.Info.Title)
+                    MsgBox("S'il vous plaît connecter d'abord la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
                 End If
                 Exit Sub
             End If
@@ -73,7 +73,7 @@ Partial Public Class MainMenu
             Me.Refresh()
             If bIsConnected = False Then
                 If GetMessageBox = True Then
-                    MsgBox("S'il vous plaît connecter d'abord la machine", 48, My.Application.Info.Title)
+                    MsgBox("S'il vous plaît connecter d'abord la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
                 End If
                 Exit Sub
             End If
@@ -318,11 +318,11 @@ Partial Public Class MainMenu
                 axCZKEM1.GetLastError(idwErrorCode)
                 If idwErrorCode <> 0 Then
                     If GetMessageBox = True Then
-                        MsgBox("La lecture des données est échouée,Code d'erreur = " & idwErrorCode, 48, My.Application.Info.Title)
+                        MsgBox("La lecture des données est échouée,Code d'erreur = " & idwErrorCode, MsgBoxStyle.Exclamation, My.Application.Info.Title)
                     End If
                 Else
                     If GetMessageBox = True Then
-                        MsgBox("Pas de données dans la machine", 48, My.Application.Info.Title)
+                        MsgBox("Pas de données dans la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
                     End If
                 End If
             End If
@@ -335,7 +335,7 @@ Partial Public Class MainMenu
     Private Sub LinkRecordCount_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.Refresh()
         If bIsConnected = False Then
-            MsgBox("S'il vous plaît connecter d'abord la machine", 48, My.Application.Info.Title)
+            MsgBox("S'il vous plaît connecter d'abord la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Exit Sub
         End If
 
@@ -344,17 +344,17 @@ Partial Public Class MainMenu
         ' The terminal is disabled during the status query and re-enabled after both outcomes.
         axCZKEM1.EnableDevice(iMachineNumber, False)
         If axCZKEM1.GetDeviceStatus(iMachineNumber, 6, iValue) Then
-            MsgBox("Le nombre de pointages dans la machine est " & iValue.ToString, 64, My.Application.Info.Title)
+            MsgBox("Le nombre de pointages dans la machine est " & iValue.ToString, MsgBoxStyle.Information, My.Application.Info.Title)
         Else
             axCZKEM1.GetLastError(idwErrorCode)
-            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode, 48, My.Application.Info.Title)
+            MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode, MsgBoxStyle.Exclamation, My.Application.Info.Title)
         End If
         axCZKEM1.EnableDevice(iMachineNumber, True)
     End Sub
     Private Sub LinkClearGLog_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.Refresh()
         If bIsConnected = False Then
-            MsgBox("S'il vous plaît connecter d'abord la machine", 48, My.Application.Info.Title)
+            MsgBox("S'il vous plaît connecter d'abord la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Exit Sub
         End If
 
@@ -364,7 +364,7 @@ Partial Public Class MainMenu
 
         Dim idwErrorCode As Integer
         ' Style 36 is Yes/No buttons with the question icon. Only Yes clears the log.
-        If MsgBox("Êtes-vous sûr que vous voulez supprimer les pointages ?", 36, My.Application.Info.Title) = MsgBoxResult.Yes Then
+        If MsgBox("Êtes-vous sûr que vous voulez supprimer les pointages ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, My.Application.Info.Title) = MsgBoxResult.Yes Then
             ' Listed rows from this device are dropped, since the records behind them are about to
             ' be cleared from the terminal.
             If lvLogs.Items.Count <> 0 Then
@@ -385,11 +385,11 @@ Partial Public Class MainMenu
                 ' After a successful clear the device data is refreshed and the action is logged
                 ' with the device identifier.
                 axCZKEM1.RefreshData(iMachineNumber)
-                MsgBox("Tous les pointages ont été supprimés de la machine", 64, My.Application.Info.Title)
+                MsgBox("Tous les pointages ont été supprimés de la machine", MsgBoxStyle.Information, My.Application.Info.Title)
                 Write_Mch("SUPP PNT", ListDevicesConnection.Items.Item(0).SubItems(2).Text)
             Else
                 axCZKEM1.GetLastError(idwErrorCode)
-                MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode, 48, My.Application.Info.Title)
+                MsgBox("L'opération a échoué,Code d'erreur = " & idwErrorCode, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             End If
             axCZKEM1.EnableDevice(iMachineNumber, True)
         Else
@@ -398,7 +398,7 @@ Partial Public Class MainMenu
     End Sub
     Private Sub LinkPersInfos_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs)
         If bIsConnected = False Then
-            MsgBox("S'il vous plaît connecter d'abord la machine", 48, My.Application.Info.Title)
+            MsgBox("S'il vous plaît connecter d'abord la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Exit Sub
         End If
         CheckDevice = "1"
