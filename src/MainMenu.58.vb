@@ -33,20 +33,15 @@ Partial Public Class MainMenu
         Try
             If My.Settings.plat_form = 0 Then
                 Dim Warning As String = Nothing
-                Dim sql_cmaaxion As OleDbCommand
                 ' mycommand is one shared command reused for every query. That is why parameters
                 ' are cleared both before and after each use.
-                sql_cmaaxion = mycommand
-                sql_cmaaxion.Connection = sqlcon
-                sql_cmaaxion.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
-                sql_cmaaxion.Parameters.Clear()
+                mycommand.Connection = sqlcon
+                mycommand.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
+                mycommand.Parameters.Clear()
                 ' OleDb binds "?" placeholders by position, not by name. The AddWithValue calls
                 ' must follow the placeholder order in the SQL.
-                sql_cmaaxion.Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items.Item(2).SubItems(7).Text)
-                sql_cmaaxion.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
-                ' This only drops the local alias. mycommand still holds the text and parameters,
-                ' so it is the one executed.
-                sql_cmaaxion = Nothing
+                mycommand.Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items.Item(2).SubItems(7).Text)
+                mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                 SQLread = mycommand.ExecuteReader
                 ' If several rows match, the last one wins. If none match, Warning stays Nothing
                 ' and no voice is played.
@@ -59,7 +54,7 @@ Partial Public Class MainMenu
                     Dim iIndex As Integer = Convert.ToInt32("13")
                     ' The flag is cleared only after the voice plays. If playback fails, the
                     ' warning stays pending for the next punch.
-                    If CType(axCZKEM3, zkemkeeper.IZKEM).PlayVoiceByIndex(iIndex) Then
+                    If axCZKEM3.PlayVoiceByIndex(iIndex) Then
 
                         Dim sql_warning As OleDbCommand
                         sql_warning = mycommand
@@ -73,7 +68,7 @@ Partial Public Class MainMenu
                         sql_warning = Nothing
 
                     Else
-                        CType(axCZKEM3, zkemkeeper.IZKEM).GetLastError(idwErrorCode)
+                        axCZKEM3.GetLastError(idwErrorCode)
                     End If
                 End If
             ElseIf My.Settings.plat_form = 1 Then
@@ -99,21 +94,18 @@ Partial Public Class MainMenu
         Dim MatOrigine As String = Nothing
         Dim CodeSoc As String = Nothing
         If My.Settings.plat_form = 0 Then '0=Lorlato Logic 1=Lorlato Client/Server
-            Dim sql_cmaaxion As OleDbCommand
-            sql_cmaaxion = mycommand
-            sql_cmaaxion.Connection = sqlcon
-            sql_cmaaxion.Parameters.Clear()
+            mycommand.Connection = sqlcon
+            mycommand.Parameters.Clear()
             ' In single-company mode the company code comes from the device row. In multi-company
             ' mode it comes from V_PERS and is read back into CodeSoc.
             If My.Settings.multi_cmp_mode = False Then
-                sql_cmaaxion.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
-                sql_cmaaxion.Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items.Item(2).SubItems(7).Text)
-                sql_cmaaxion.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
+                mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
+                mycommand.Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items.Item(2).SubItems(7).Text)
+                mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
             Else
-                sql_cmaaxion.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                sql_cmaaxion.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
+                mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
+                mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
             End If
-            sql_cmaaxion = Nothing
             SQLread = mycommand.ExecuteReader
             Do While SQLread.Read()
                 name = SQLread.Item(0).ToString
@@ -127,17 +119,14 @@ Partial Public Class MainMenu
             SQLread.Close()
             mycommand.Parameters.Clear()
         ElseIf My.Settings.plat_form = 1 Then '0=Lorlato Logic 1=Lorlato Client/Server
-            Dim ora_cmaaxion As OracleCommand
-            ora_cmaaxion = ORAcommand
-            ora_cmaaxion.Connection = sqlORA
+            ORAcommand.Connection = sqlORA
             ' Oracle binds by name. The parameter names below omit the leading colon.
-            ora_cmaaxion.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
-            ora_cmaaxion.Parameters.Clear()
-            ora_cmaaxion.Parameters.AddWithValue("p_cod_soc", ListDevicesConnection.Items.Item(2).SubItems(7).Text)
+            ORAcommand.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
+            ORAcommand.Parameters.Clear()
+            ORAcommand.Parameters.AddWithValue("p_cod_soc", ListDevicesConnection.Items.Item(2).SubItems(7).Text)
             ' Pads the enroll number to the matricule length. For example, "42" with length 6
             ' becomes "000042".
-            ora_cmaaxion.Parameters.AddWithValue("p_mat_pers", sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
-            ora_cmaaxion = Nothing
+            ORAcommand.Parameters.AddWithValue("p_mat_pers", sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
             SQLReadORA = ORAcommand.ExecuteReader
             Do While SQLReadORA.Read()
                 name = SQLReadORA.Item(0).ToString
@@ -281,22 +270,19 @@ Partial Public Class MainMenu
                 ' 2024 gives "2024" & "045", which is 2024045.
                 Dim vcod_jour As Integer = Mydate.Year & Mydate.DayOfYear.ToString.PadLeft(3, "0")
                 '1) Insert in Tblpointages
-                Dim sql_cmaaxion As OleDbCommand
-                sql_cmaaxion = mycommand
-                sql_cmaaxion.Connection = sqlcon
+                mycommand.Connection = sqlcon
                 ' The num_point column receives the device serial from column 7. cod_jour receives
                 ' the computed vcod_jour value.
-                sql_cmaaxion.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                sql_cmaaxion.Parameters.Clear()
-                sql_cmaaxion.Parameters.AddWithValue("@cod_soc", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(0).Text)
-                sql_cmaaxion.Parameters.AddWithValue("@enroll_id", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(2).Text)
-                sql_cmaaxion.Parameters.AddWithValue("@jour", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(5).Text)
-                sql_cmaaxion.Parameters.AddWithValue("@heure", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(6).Text)
-                sql_cmaaxion.Parameters.AddWithValue("@num_point", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(7).Text)
-                sql_cmaaxion.Parameters.AddWithValue("@cod_jour", vcod_jour.ToString)
-                sql_cmaaxion.ExecuteNonQuery()
-                sql_cmaaxion.Parameters.Clear()
-                sql_cmaaxion = Nothing
+                mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
+                mycommand.Parameters.Clear()
+                mycommand.Parameters.AddWithValue("@cod_soc", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(0).Text)
+                mycommand.Parameters.AddWithValue("@enroll_id", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(2).Text)
+                mycommand.Parameters.AddWithValue("@jour", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(5).Text)
+                mycommand.Parameters.AddWithValue("@heure", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(6).Text)
+                mycommand.Parameters.AddWithValue("@num_point", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(7).Text)
+                mycommand.Parameters.AddWithValue("@cod_jour", vcod_jour.ToString)
+                mycommand.ExecuteNonQuery()
+                mycommand.Parameters.Clear()
             ElseIf My.Settings.plat_form = 1 Then '0=Lorlato Logic 1=Lorlato Client/Server
                 '1) Insert in point_brut
                 Dim sql_ora As OracleCommand
