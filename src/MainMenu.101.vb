@@ -23,8 +23,8 @@ Partial Public Class MainMenu
             Dim iPrivilege As Integer
             Dim bEnabled As Boolean = False
             Dim sCardnumber As String = ""
+            Dim cod_soc As String = Nothing
             Dim mat_pers As String = Nothing
-            Dim name_pers As String = Nothing
             Dim dept As String = Nothing
             Dim sex As String = Nothing
             Dim cin As String = Nothing
@@ -77,8 +77,8 @@ Partial Public Class MainMenu
 
                     ' Reset for each user so that an enroll number with no V_PERS row gets empty
                     ' fields, not the previous user's values.
+                    cod_soc = Nothing
                     mat_pers = Nothing
-                    name_pers = Nothing
                     cin = Nothing
                     dept = Nothing
                     SHIFT = Nothing
@@ -89,7 +89,7 @@ Partial Public Class MainMenu
                     ' If several V_PERS rows share this enroll number, the last row read wins.
                     While ClassCon.SQLread.Read
 
-                        name_pers = ClassCon.SQLread.Item(0).ToString
+                        mat_pers = ClassCon.SQLread.Item(0).ToString
                         sex = ClassCon.SQLread.Item(1).ToString
                         cin = ClassCon.SQLread.Item(2).ToString
                         dept = ClassCon.SQLread.Item(3).ToString
@@ -97,9 +97,9 @@ Partial Public Class MainMenu
                         SHIFT = ClassCon.SQLread.Item(5).ToString
                         DAYOFF = ClassCon.SQLread.Item(6).ToString
                         If My.Settings.multi_cmp_mode = True Then
-                            ' mat_pers is filled only in multi-company mode. In single-company
+                            ' cod_soc is filled only in multi-company mode. In single-company
                             ' mode the first column shows the company code instead.
-                            mat_pers = ClassCon.SQLread.Item(7).ToString
+                            cod_soc = ClassCon.SQLread.Item(7).ToString
                         End If
 
                     End While
@@ -112,10 +112,10 @@ Partial Public Class MainMenu
                     If My.Settings.multi_cmp_mode = False Then
                         lvitem.Text = ListDevicesConnection.Items(15).SubItems(7).Text.ToString
                     Else
-                        lvitem.Text = mat_pers
+                        lvitem.Text = cod_soc
                     End If
 
-                    lvitem.SubItems.Add(name_pers)
+                    lvitem.SubItems.Add(mat_pers)
                     lvitem.SubItems.Add(dwEnrollNumber.ToString)
                     lvitem.SubItems.Add(dwName)
                     lvitem.SubItems.Add(sex)

@@ -26,7 +26,7 @@ Partial Public Class MainMenu
         Dim bEnabled As Boolean = False
         Dim sCardnumber As String = ""
         Dim strMatriculeDB As String = Nothing
-        Dim strPrenomsnom As String = Nothing
+        Dim strCodShift As String = Nothing
         Dim strSex As String = Nothing
         Dim strCin As String = Nothing
         Dim strCodDep As String = Nothing
@@ -76,7 +76,7 @@ Partial Public Class MainMenu
                 ' These are reset for each user, so an enroll number with no V_PERS row gets blank
                 ' columns instead of the previous user's values.
                 strMatriculeDB = Nothing
-                strPrenomsnom = Nothing
+                strCodShift = Nothing
                 strSex = Nothing
                 strCin = Nothing
                 strCodDep = Nothing
@@ -87,11 +87,11 @@ Partial Public Class MainMenu
                 ' order, and index 7 exists only in the multi-company query.
                 While ClassCon.SQLread.Read
                     strMatriculeDB = ClassCon.SQLread(0).ToString
-                    strPrenomsnom = ClassCon.SQLread(1).ToString
-                    strSex = ClassCon.SQLread(2).ToString
-                    strCin = ClassCon.SQLread(3).ToString
-                    strCodDep = ClassCon.SQLread(4).ToString
-                    strCodSce = ClassCon.SQLread(5).ToString
+                    strSex = ClassCon.SQLread(1).ToString
+                    strCin = ClassCon.SQLread(2).ToString
+                    strCodDep = ClassCon.SQLread(3).ToString
+                    strCodSce = ClassCon.SQLread(4).ToString
+                    strCodShift = ClassCon.SQLread(5).ToString
                     intDayoff = ClassCon.SQLread(6).ToString
                     If My.Settings.multi_cmp_mode Then strCodCmp = ClassCon.SQLread(7).ToString
                 End While
@@ -108,12 +108,12 @@ Partial Public Class MainMenu
                 itmX.SubItems.Add(strMatriculeDB)
                 itmX.SubItems.Add(sdwEnrollNumber.ToString)
                 itmX.SubItems.Add(sName)
-                itmX.SubItems.Add(strPrenomsnom)
                 itmX.SubItems.Add(strSex)
-                itmX.SubItems.Add(sCardnumber)
                 itmX.SubItems.Add(strCin)
+                itmX.SubItems.Add(sCardnumber)
                 itmX.SubItems.Add(strCodDep)
                 itmX.SubItems.Add(strCodSce)
+                itmX.SubItems.Add(strCodShift)
                 itmX.SubItems.Add(intDayoff)
                 itmX.SubItems.Add(iPrivilege.ToString)
                 itmX.SubItems.Add(sPassword)

@@ -25,9 +25,9 @@ Partial Public Class MainMenu
         Dim SEX As String = Nothing
         Dim Matric As String = Nothing
         Dim cin_ As String = Nothing
-        Dim Type As String = Nothing
         Dim Code_Dep As String = Nothing
-        Dim code_srv As String = Nothing
+        Dim Code_Srv As String = Nothing
+        Dim Code_Shift As String = Nothing
         Dim DAYOFF As String = Nothing
 
 
@@ -77,9 +77,9 @@ Partial Public Class MainMenu
                 Matric = Nothing
                 SEX = Nothing
                 cin_ = Nothing
-                Type = Nothing
                 Code_Dep = Nothing
-                code_srv = Nothing
+                Code_Srv = Nothing
+                Code_Shift = Nothing
                 DAYOFF = Nothing
 
                 ' If several rows match the enroll id, the values of the last row are kept.
@@ -87,9 +87,9 @@ Partial Public Class MainMenu
                     Matric = SQLread(0).ToString
                     SEX = SQLread(1).ToString
                     cin_ = SQLread(2).ToString
-                    Type = SQLread(3).ToString
-                    Code_Dep = SQLread(4).ToString
-                    code_srv = SQLread(5).ToString
+                    Code_Dep = SQLread(3).ToString
+                    Code_Srv = SQLread(4).ToString
+                    Code_Shift = SQLread(5).ToString
                     DAYOFF = SQLread(6).ToString
                     ' Column 7 exists only in the multi-company query, so SOC stays Nothing
                     ' otherwise.
@@ -118,9 +118,9 @@ Partial Public Class MainMenu
                 itmX.SubItems.Add(SEX)
                 itmX.SubItems.Add(cin_)
                 itmX.SubItems.Add(card)
-                itmX.SubItems.Add(Type)
                 itmX.SubItems.Add(Code_Dep)
-                itmX.SubItems.Add(code_srv)
+                itmX.SubItems.Add(Code_Srv)
+                itmX.SubItems.Add(Code_Shift)
                 itmX.SubItems.Add(DAYOFF)
                 itmX.SubItems.Add(iPrivilege.ToString)
                 itmX.SubItems.Add(idwPassword)

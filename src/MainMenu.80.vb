@@ -24,7 +24,7 @@ Partial Public Class MainMenu
         Dim iPrivilege As Integer ' the user privilege of the user 
         Dim bEnabled As Boolean ' the enabled sign of the user 
         Dim sCardNumbers As String = "" ' the all card number(s) that the user enrolled
-        Dim ienroll_id As String = Nothing
+        Dim imat_pers As String = Nothing
         Dim icod_dep As String = Nothing
         Dim icod_srv As String = Nothing
         Dim icin As String = Nothing
@@ -78,7 +78,7 @@ Partial Public Class MainMenu
                 ' previous user's values.
                 mycommand.Parameters.Clear()
                 icod_soc = Nothing
-                ienroll_id = Nothing
+                imat_pers = Nothing
                 icod_srv = Nothing
                 icin = Nothing
                 isexe = Nothing
@@ -90,11 +90,11 @@ Partial Public Class MainMenu
                 While SQLread.Read
                     ' Columns are read by position, so this order must follow the SELECT list
                     ' above.
-                    ienroll_id = SQLread(0).ToString
-                    icod_srv = SQLread(1).ToString
+                    imat_pers = SQLread(0).ToString
+                    isexe = SQLread(1).ToString
                     icin = SQLread(2).ToString
-                    isexe = SQLread(3).ToString
-                    icod_dep = SQLread(4).ToString
+                    icod_dep = SQLread(3).ToString
+                    icod_srv = SQLread(4).ToString
                     icod_shift = SQLread(5).ToString
                     idayoff = SQLread(6).ToString
                     If My.Settings.multi_cmp_mode = True Then
@@ -114,14 +114,14 @@ Partial Public Class MainMenu
                 End If
 
                 ' The subitem order must follow the column order of lvPersInfos.
-                LstVueItem.SubItems.Add(ienroll_id)
+                LstVueItem.SubItems.Add(imat_pers)
                 LstVueItem.SubItems.Add(sDwEnrollNumber.ToString)
                 LstVueItem.SubItems.Add(sName)
-                LstVueItem.SubItems.Add(icod_srv)
+                LstVueItem.SubItems.Add(isexe)
                 LstVueItem.SubItems.Add(icin)
                 LstVueItem.SubItems.Add(sCardNumbers)
-                LstVueItem.SubItems.Add(isexe)
                 LstVueItem.SubItems.Add(icod_dep)
+                LstVueItem.SubItems.Add(icod_srv)
                 LstVueItem.SubItems.Add(icod_shift)
                 LstVueItem.SubItems.Add(idayoff)
                 LstVueItem.SubItems.Add(iPrivilege.ToString)

@@ -17,13 +17,13 @@ Partial Public Class MainMenu
         Dim sPassword As String
         Dim iPrivilege As Integer
         Dim bEnabled As Boolean
-        Dim string1 As String
-        Dim string2 As String
+        Dim MAT_PERS As String
+        Dim SEXE As String
         Dim CODESOC As String
         Dim CODE_DEP As String
-        Dim code_shift As String
-        Dim SEXE As String
-        Dim Telephone As String
+        Dim DAYOFF As String
+        Dim COD_SHIFT As String
+        Dim COD_SRV As String
         Dim CIN As String
         Dim dwCardNumber As String
 
@@ -33,13 +33,13 @@ Partial Public Class MainMenu
         bEnabled = False
         dwCardNumber = ""
         CODESOC = Nothing
-        string2 = Nothing
-        string1 = Nothing
+        SEXE = Nothing
+        MAT_PERS = Nothing
         CIN = Nothing
         CODE_DEP = Nothing
-        Telephone = Nothing
-        SEXE = Nothing
-        code_shift = Nothing
+        COD_SRV = Nothing
+        COD_SHIFT = Nothing
+        DAYOFF = Nothing
 
         FrmPersInfos.lvPersInfos.Items.Clear()
         FrmPersInfos.lvPersInfos.BeginUpdate()
@@ -84,24 +84,24 @@ Partial Public Class MainMenu
                 ' Reset for each user so that a user with no matching V_PERS row does not keep the
                 ' previous user's values in the list.
                 CODESOC = Nothing
-                string1 = Nothing
-                string2 = Nothing
+                MAT_PERS = Nothing
+                SEXE = Nothing
                 CIN = Nothing
                 CODE_DEP = Nothing
-                Telephone = Nothing
-                SEXE = Nothing
-                code_shift = Nothing
+                COD_SRV = Nothing
+                COD_SHIFT = Nothing
+                DAYOFF = Nothing
 
                 ' If no row matches, the sub-items stay Nothing. If several rows match, the values
                 ' from the last row are kept.
                 While SQLread.Read
-                    string1 = SQLread(0).ToString
-                    string2 = SQLread(1).ToString
+                    MAT_PERS = SQLread(0).ToString
+                    SEXE = SQLread(1).ToString
                     CIN = SQLread(2).ToString
                     CODE_DEP = SQLread(3).ToString
-                    Telephone = SQLread(4).ToString
-                    SEXE = SQLread(5).ToString
-                    code_shift = SQLread(6).ToString
+                    COD_SRV = SQLread(4).ToString
+                    COD_SHIFT = SQLread(5).ToString
+                    DAYOFF = SQLread(6).ToString
 
                     If My.Settings.multi_cmp_mode Then
                         CODESOC = SQLread(7).ToString
@@ -117,16 +117,16 @@ Partial Public Class MainMenu
                     lvitem.Text = CODESOC
                 End If
 
-                lvitem.SubItems.Add(string1)
+                lvitem.SubItems.Add(MAT_PERS)
                 lvitem.SubItems.Add(sdwEnrollNumber.ToString)
                 lvitem.SubItems.Add(sName)
-                lvitem.SubItems.Add(string2)
+                lvitem.SubItems.Add(SEXE)
                 lvitem.SubItems.Add(CIN)
                 lvitem.SubItems.Add(dwCardNumber)
                 lvitem.SubItems.Add(CODE_DEP)
-                lvitem.SubItems.Add(Telephone)
-                lvitem.SubItems.Add(SEXE)
-                lvitem.SubItems.Add(code_shift)
+                lvitem.SubItems.Add(COD_SRV)
+                lvitem.SubItems.Add(COD_SHIFT)
+                lvitem.SubItems.Add(DAYOFF)
                 lvitem.SubItems.Add(iPrivilege.ToString) 'pr check
                 lvitem.SubItems.Add(sPassword)
                 If bEnabled = True Then

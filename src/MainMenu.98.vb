@@ -20,14 +20,14 @@ Partial Public Class MainMenu
         Dim iPrivilege As Integer
         Dim bEnabled As Boolean = False
         Dim iCardNumber As String = ""
-        Dim iBadgenumber As String = Nothing
-        Dim stitre As String = Nothing
-        Dim sCodDep As String = Nothing
-        Dim tel As String = Nothing
-        Dim eml As String = Nothing
+        Dim mat_pers As String = Nothing
+        Dim sexe As String = Nothing
+        Dim cod_soc As String = Nothing
         Dim cin As String = Nothing
-        Dim lieuRC As String = Nothing
-        Dim dateRC As String = Nothing
+        Dim cod_dep As String = Nothing
+        Dim cod_srv As String = Nothing
+        Dim cod_shift As String = Nothing
+        Dim dayoff As String = Nothing
 
 
         FrmPersInfos.lvPersInfos.Items.Clear()
@@ -83,30 +83,30 @@ Partial Public Class MainMenu
 
                 ' These are reset for each user so that, when no V_PERS row matches, the values of
                 ' the previous user are not carried over.
-                sCodDep = Nothing
-                iBadgenumber = Nothing
-                stitre = Nothing
-                tel = Nothing
-                eml = Nothing
+                cod_soc = Nothing
+                mat_pers = Nothing
+                sexe = Nothing
                 cin = Nothing
-                lieuRC = Nothing
-                dateRC = Nothing
+                cod_dep = Nothing
+                cod_srv = Nothing
+                cod_shift = Nothing
+                dayoff = Nothing
 
                 ' Columns are read by position, so the select list order decides each field. If
                 ' several rows match, the last one wins.
                 While ClassCon.SQLread.Read()
-                    iBadgenumber = (ClassCon.SQLread.Item(0).ToString())
-                    stitre = (ClassCon.SQLread.Item(1).ToString())
-                    tel = (ClassCon.SQLread.Item(2).ToString())
-                    eml = (ClassCon.SQLread.Item(3).ToString())
-                    cin = (ClassCon.SQLread.Item(4).ToString())
-                    lieuRC = (ClassCon.SQLread.Item(5).ToString())
-                    dateRC = (ClassCon.SQLread.Item(6).ToString())
+                    mat_pers = (ClassCon.SQLread.Item(0).ToString())
+                    sexe = (ClassCon.SQLread.Item(1).ToString())
+                    cin = (ClassCon.SQLread.Item(2).ToString())
+                    cod_dep = (ClassCon.SQLread.Item(3).ToString())
+                    cod_srv = (ClassCon.SQLread.Item(4).ToString())
+                    cod_shift = (ClassCon.SQLread.Item(5).ToString())
+                    dayoff = (ClassCon.SQLread.Item(6).ToString())
                     If My.Settings.multi_cmp_mode = True Then
 
 
                         ' Only the multi-company query selects an eighth column.
-                        sCodDep = (ClassCon.SQLread.Item(7).ToString())
+                        cod_soc = (ClassCon.SQLread.Item(7).ToString())
 
                     End If
 
@@ -121,19 +121,19 @@ Partial Public Class MainMenu
                 If My.Settings.multi_cmp_mode = False Then
                     lvItem.Text = Me.ListDevicesConnection.Items(14).SubItems(7).Text.ToString
                 Else
-                    lvItem.Text = sCodDep
+                    lvItem.Text = cod_soc
                 End If
 
-                lvItem.SubItems.Add(iBadgenumber)
+                lvItem.SubItems.Add(mat_pers)
                 lvItem.SubItems.Add(sEnrollNumber.ToString)
                 lvItem.SubItems.Add(sName)
-                lvItem.SubItems.Add(stitre)
-                lvItem.SubItems.Add(tel)
-                lvItem.SubItems.Add(iCardNumber)
-                lvItem.SubItems.Add(eml)
+                lvItem.SubItems.Add(sexe)
                 lvItem.SubItems.Add(cin)
-                lvItem.SubItems.Add(lieuRC)
-                lvItem.SubItems.Add(dateRC)
+                lvItem.SubItems.Add(iCardNumber)
+                lvItem.SubItems.Add(cod_dep)
+                lvItem.SubItems.Add(cod_srv)
+                lvItem.SubItems.Add(cod_shift)
+                lvItem.SubItems.Add(dayoff)
                 lvItem.SubItems.Add(iPrivilege.ToString)
                 lvItem.SubItems.Add(sPassword)
                 If bEnabled Then
