@@ -41,11 +41,11 @@ Partial Public Class MainMenu
         Dim sName As String = ""
         Dim dep As String = Nothing
         Dim grp As String = Nothing
-        Dim timez2 As String = Nothing
+        Dim shift As String = Nothing
         Dim sx As String = Nothing
         Dim pers As String = Nothing
-        Dim card As String = Nothing
-        Dim loc As String = Nothing
+        Dim cin As String = Nothing
+        Dim soc As String = Nothing
         Dim dayOff As String = Nothing
 
         FrmPersInfos.lvPersInfos.Items.Clear()
@@ -92,26 +92,26 @@ Partial Public Class MainMenu
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader()
                 ' Reset before each lookup so a user without a V_PERS match gets empty columns
                 ' instead of the previous user's values.
-                loc = Nothing
+                soc = Nothing
                 pers = Nothing
                 sx = Nothing
-                card = Nothing
+                cin = Nothing
                 dep = Nothing
                 grp = Nothing
-                timez2 = Nothing
+                shift = Nothing
                 dayOff = Nothing
                 ' If several rows match the enroll id, the last one read wins.
                 While ClassCon.SQLread.Read()
                     pers = ClassCon.SQLread.Item(0).ToString
                     sx = ClassCon.SQLread.Item(1).ToString
-                    card = ClassCon.SQLread.Item(2).ToString
+                    cin = ClassCon.SQLread.Item(2).ToString
                     dep = ClassCon.SQLread.Item(3).ToString
                     grp = ClassCon.SQLread.Item(4).ToString
-                    timez2 = ClassCon.SQLread.Item(5).ToString
+                    shift = ClassCon.SQLread.Item(5).ToString
                     dayOff = ClassCon.SQLread.Item(6).ToString
                     If My.Settings.multi_cmp_mode Then
                         ' Column 7 exists only in the multi-company query.
-                        loc = ClassCon.SQLread.Item(7).ToString
+                        soc = ClassCon.SQLread.Item(7).ToString
                     End If
                 End While
 
@@ -124,18 +124,18 @@ Partial Public Class MainMenu
                 If My.Settings.multi_cmp_mode = False Then
                     itmX.Text = ListDevicesConnection.Items(16).SubItems(7).Text.ToString
                 Else
-                    itmX.Text = loc
+                    itmX.Text = soc
                 End If
                 ' The order of these subitems sets the column layout of lvPersInfos.
                 itmX.SubItems.Add(pers)
                 itmX.SubItems.Add(idwEnrollNumber.ToString)
                 itmX.SubItems.Add(sName)
                 itmX.SubItems.Add(sx)
-                itmX.SubItems.Add(card)
+                itmX.SubItems.Add(cin)
                 itmX.SubItems.Add(sTmpData)
                 itmX.SubItems.Add(dep)
                 itmX.SubItems.Add(grp)
-                itmX.SubItems.Add(timez2)
+                itmX.SubItems.Add(shift)
                 itmX.SubItems.Add(dayOff)
                 itmX.SubItems.Add(iPrivilege.ToString)
                 itmX.SubItems.Add(idwPassword)

@@ -26,7 +26,7 @@ Partial Public Class MainMenu
         Dim iPrivilege As Integer
         Dim bEnabled As Boolean = False
         Dim sCardnumber As String = ""
-        Dim enroll_no2 As String = Nothing
+        Dim mat_pers2 As String = Nothing
         Dim sexe2 As String = Nothing
         Dim cin2 As String = Nothing
         Dim cod_dep2 As String = Nothing
@@ -83,7 +83,7 @@ Partial Public Class MainMenu
                 ' Reset for every terminal user, so a user with no database match shows blank
                 ' columns instead of the previous user's values.
                 cod_soc2 = Nothing
-                enroll_no2 = Nothing
+                mat_pers2 = Nothing
                 sexe2 = Nothing
                 cin2 = Nothing
                 cod_dep2 = Nothing
@@ -94,7 +94,7 @@ Partial Public Class MainMenu
 
                 ' If several V_PERS rows match one enroll ID, the last row read wins.
                 Do While ClassCon.SQLread.Read
-                    enroll_no2 = ClassCon.SQLread.Item(0).ToString
+                    mat_pers2 = ClassCon.SQLread.Item(0).ToString
                     sexe2 = ClassCon.SQLread.Item(1).ToString
                     cin2 = ClassCon.SQLread.Item(2).ToString
                     cod_dep2 = ClassCon.SQLread.Item(3).ToString
@@ -122,7 +122,7 @@ Partial Public Class MainMenu
                     lvPersInfos.Text = cod_soc2
                 End If
 
-                lvPersInfos.SubItems.Add(enroll_no2)
+                lvPersInfos.SubItems.Add(mat_pers2)
                 lvPersInfos.SubItems.Add(sdwEnrollNumber.ToString)
                 lvPersInfos.SubItems.Add(sName)
                 lvPersInfos.SubItems.Add(sexe2)

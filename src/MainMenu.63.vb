@@ -15,7 +15,7 @@ Partial Public Class MainMenu
         Dim bEnabled = False
 
         Dim sCardNumber = ""
-        Dim sNom As String = Nothing
+        Dim sMatricule As String = Nothing
         Dim sSexe As String = Nothing
         Dim sCin As String = Nothing
         Dim SCOD_CMP As String = Nothing
@@ -60,10 +60,10 @@ Partial Public Class MainMenu
                 SQLread = mycommand.ExecuteReader
                 ' Reset for each user so that one with no V_PERS row shows blanks instead of the
                 ' previous user's details.
-                sCOD_CMP = Nothing : sNom = Nothing : sSexe = Nothing : sCin = Nothing : sDep = Nothing : sServ = Nothing : sShf = Nothing : sDof = Nothing
+                sCOD_CMP = Nothing : sMatricule = Nothing : sSexe = Nothing : sCin = Nothing : sDep = Nothing : sServ = Nothing : sShf = Nothing : sDof = Nothing
                 ' If several rows match, the last row's values are kept.
                 While SQLread.Read
-                    sNom = SQLread(0).ToString
+                    sMatricule = SQLread(0).ToString
                     sSexe = SQLread(1).ToString
                     sCin = SQLread(2).ToString
                     sDep = SQLread(3).ToString
@@ -78,7 +78,7 @@ Partial Public Class MainMenu
                 ' In single-company mode the company code comes from the device list, otherwise
                 ' from the eighth column of V_PERS.
                 If My.Settings.multi_cmp_mode = False Then item.Text = ListDevicesConnection.Items(3).SubItems(7).Text.ToString Else item.Text = sCOD_CMP
-                item.SubItems.Add(sNom)
+                item.SubItems.Add(sMatricule)
                 item.SubItems.Add(sdwEnrollNumber.ToString) 'update the list
                 item.SubItems.Add(sName)
                 item.SubItems.Add(sSexe)

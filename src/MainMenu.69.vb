@@ -74,13 +74,13 @@ Partial Public Class MainMenu
         Dim iPrivilege As Integer
         Dim bEnabled As Boolean = False
         Dim sCardnumber As String = ""
-        Dim vmat As String, vnom As String, vmc1 As String, vmc4 As String, vmc5 As String, vdayoff As String, vcin As String
+        Dim vmat As String, vsexe As String, vcod_dep As String, vcod_srv As String, vcod_shift As String, vdayoff As String, vcin As String
         vmat = Nothing
-        vnom = Nothing
+        vsexe = Nothing
         vcin = Nothing
-        vmc1 = Nothing
-        vmc4 = Nothing
-        vmc5 = Nothing
+        vcod_dep = Nothing
+        vcod_srv = Nothing
+        vcod_shift = Nothing
         vdayoff = Nothing
         Dim vsoc As String = Nothing
 
@@ -127,20 +127,20 @@ Partial Public Class MainMenu
                 ' empty fields instead of the previous user's data.
                 vsoc = Nothing
                 vmat = Nothing
-                vnom = Nothing
+                vsexe = Nothing
                 vcin = Nothing
-                vmc1 = Nothing
-                vmc4 = Nothing
-                vmc5 = Nothing
+                vcod_dep = Nothing
+                vcod_srv = Nothing
+                vcod_shift = Nothing
                 vdayoff = Nothing
                 ' If several HR rows share this enroll id, the last row read wins.
                 Do While ClassCon.SQLread.Read
                     vmat = ClassCon.SQLread.Item(0).ToString
-                    vnom = ClassCon.SQLread.Item(1).ToString
+                    vsexe = ClassCon.SQLread.Item(1).ToString
                     vcin = ClassCon.SQLread.Item(2).ToString
-                    vmc1 = ClassCon.SQLread.Item(3).ToString
-                    vmc4 = ClassCon.SQLread.Item(4).ToString
-                    vmc5 = ClassCon.SQLread.Item(5).ToString
+                    vcod_dep = ClassCon.SQLread.Item(3).ToString
+                    vcod_srv = ClassCon.SQLread.Item(4).ToString
+                    vcod_shift = ClassCon.SQLread.Item(5).ToString
                     vdayoff = ClassCon.SQLread.Item(6).ToString
                     If My.Settings.multi_cmp_mode = True Then
                         vsoc = ClassCon.SQLread.Item(7).ToString
@@ -157,12 +157,12 @@ Partial Public Class MainMenu
                 Item.SubItems.Add(vmat)
                 Item.SubItems.Add(sDwEnrollNumber.ToString())
                 Item.SubItems.Add(sName)
-                Item.SubItems.Add(vnom)
+                Item.SubItems.Add(vsexe)
                 Item.SubItems.Add(vcin)
                 Item.SubItems.Add(sCardnumber)
-                Item.SubItems.Add(vmc1)
-                Item.SubItems.Add(vmc4)
-                Item.SubItems.Add(vmc5)
+                Item.SubItems.Add(vcod_dep)
+                Item.SubItems.Add(vcod_srv)
+                Item.SubItems.Add(vcod_shift)
                 Item.SubItems.Add(vdayoff)
                 Item.SubItems.Add(iPrivilege.ToString())
                 Item.SubItems.Add(sPassword)

@@ -69,16 +69,16 @@ Partial Public Class MainMenu
         Dim dwEnrollNumber As String = ""
         Dim strName As String = ""
         Dim strPassword As String = ""
-        Dim IsDuressFP As Boolean = False
+        Dim bEnabled As Boolean = False
         Dim strCardnumbers As String = ""
-        Dim Verify As Integer
-        Dim Co As String = Nothing
-        Dim servd As String = Nothing
-        Dim node As String = Nothing
-        Dim dephd As String = Nothing
-        Dim zon As String = Nothing
-        Dim sh As String = Nothing
-        Dim wcod As String = Nothing
+        Dim iPrivilege As Integer
+        Dim cod_soc As String = Nothing
+        Dim sexe As String = Nothing
+        Dim mat_pers As String = Nothing
+        Dim cin As String = Nothing
+        Dim cod_dep As String = Nothing
+        Dim cod_srv As String = Nothing
+        Dim cod_shift As String = Nothing
         Dim dayoff As String = Nothing
         FrmPersInfos.lvPersInfos.Items.Clear()
         FrmPersInfos.lvPersInfos.BeginUpdate()
@@ -96,7 +96,7 @@ Partial Public Class MainMenu
             Return
         End If
         Try
-        While axCZKEM7.SSR_GetAllUserInfo(iMachineNumber7, dwEnrollNumber, strName, strPassword, Verify, IsDuressFP)
+        While axCZKEM7.SSR_GetAllUserInfo(iMachineNumber7, dwEnrollNumber, strName, strPassword, iPrivilege, bEnabled)
             ' A user is listed only when GetStrCardNumber succeeds for it. Otherwise the user is
             ' skipped.
             If (axCZKEM7.GetStrCardNumber(strCardnumbers)) Then
@@ -118,26 +118,26 @@ Partial Public Class MainMenu
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
                 ' These are reset for each user so that an unmatched enroll id shows empty cells,
                 ' not the previous user's values.
-                Co = Nothing
-                node = Nothing
-                servd = Nothing
-                dephd = Nothing
-                zon = Nothing
-                sh = Nothing
-                wcod = Nothing
+                cod_soc = Nothing
+                mat_pers = Nothing
+                sexe = Nothing
+                cin = Nothing
+                cod_dep = Nothing
+                cod_srv = Nothing
+                cod_shift = Nothing
                 dayoff = Nothing
                 ' Columns are read by position, so they must follow the SELECT order. If several
                 ' rows match, the last one wins.
                 While ClassCon.SQLread.Read
-                    node = ClassCon.SQLread.Item(0).ToString
-                    servd = ClassCon.SQLread.Item(1).ToString
-                    dephd = ClassCon.SQLread.Item(2).ToString
-                    zon = ClassCon.SQLread.Item(3).ToString
-                    sh = ClassCon.SQLread.Item(4).ToString
-                    wcod = ClassCon.SQLread.Item(5).ToString
+                    mat_pers = ClassCon.SQLread.Item(0).ToString
+                    sexe = ClassCon.SQLread.Item(1).ToString
+                    cin = ClassCon.SQLread.Item(2).ToString
+                    cod_dep = ClassCon.SQLread.Item(3).ToString
+                    cod_srv = ClassCon.SQLread.Item(4).ToString
+                    cod_shift = ClassCon.SQLread.Item(5).ToString
                     dayoff = ClassCon.SQLread.Item(6).ToString
                     If My.Settings.multi_cmp_mode Then
-                        Co = ClassCon.SQLread.Item(7).ToString
+                        cod_soc = ClassCon.SQLread.Item(7).ToString
                     End If
                 End While
                 ClassCon.SQLread.Close()
@@ -148,21 +148,21 @@ Partial Public Class MainMenu
                 If Not My.Settings.multi_cmp_mode Then
                     lvi.Text = ListDevicesConnection.Items(6).SubItems(7).Text.ToString
                 Else
-                    lvi.Text = Co
+                    lvi.Text = cod_soc
                 End If
-                lvi.SubItems.Add(node)
+                lvi.SubItems.Add(mat_pers)
                 lvi.SubItems.Add(dwEnrollNumber.ToString) 'id_machine
                 lvi.SubItems.Add(strName)
-                lvi.SubItems.Add(servd)
-                lvi.SubItems.Add(dephd)
+                lvi.SubItems.Add(sexe)
+                lvi.SubItems.Add(cin)
                 lvi.SubItems.Add(strCardnumbers)
-                lvi.SubItems.Add(zon)
-                lvi.SubItems.Add(sh)
-                lvi.SubItems.Add(wcod)
+                lvi.SubItems.Add(cod_dep)
+                lvi.SubItems.Add(cod_srv)
+                lvi.SubItems.Add(cod_shift)
                 lvi.SubItems.Add(dayoff)
-                lvi.SubItems.Add(Verify.ToString)
+                lvi.SubItems.Add(iPrivilege.ToString)
                 lvi.SubItems.Add(strPassword)
-                If IsDuressFP Then
+                If bEnabled Then
                     lvi.SubItems.Add("Oui")
                 Else
                     lvi.SubItems.Add("Non")
@@ -204,9 +204,9 @@ Partial Public Class MainMenu
             ' The implicit conversions here and for chk throw if the cell is not numeric.
             Dim id As Integer = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(3).Value.ToString
             Dim n As String = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(4).Value.ToString
-            Dim pass As String = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(6).Value.ToString
+            Dim sCardnumber As String = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(6).Value.ToString
             Dim chk As Integer = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(7).Value.ToString
-            Dim Masteru As String = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(9).Value.ToString
+            Dim sPassword As String = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(9).Value.ToString
             If FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(10).Value.ToString = "Oui" Then
                 enabled = True
             Else
@@ -217,10 +217,10 @@ Partial Public Class MainMenu
             axCZKEM7.EnableDevice(iMachineNumber7, False)
             ' The staged card number is stored by the next SSR_SetUserInfo call, so it must come
             ' first.
-            axCZKEM7.SetStrCardNumber(pass)
+            axCZKEM7.SetStrCardNumber(sCardnumber)
             ' The arguments are enroll id (column 3), name (4), password (column 9), privilege
             ' (column 7) and enabled (column 10 = "Oui").
-            If axCZKEM7.SSR_SetUserInfo(iMachineNumber7, id, n, Masteru, chk, enabled) Then
+            If axCZKEM7.SSR_SetUserInfo(iMachineNumber7, id, n, sPassword, chk, enabled) Then
                 ' Column 11 holds the result for each row, so failed rows can be seen after the
                 ' loop.
                 FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(11).Value = True

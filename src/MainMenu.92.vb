@@ -79,7 +79,7 @@ Partial Public Class MainMenu
         End If
 
         Dim sName, sPassword, sCard_No As String
-        Dim dwEnrollNumber, idwErrorCode, iDepartment As Integer
+        Dim dwEnrollNumber, idwErrorCode, iPrivilege As Integer
         Dim bEnabled As Boolean
 
 
@@ -100,7 +100,7 @@ Partial Public Class MainMenu
             sName = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(4).Value.ToString()
             sCard_No = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(6).Value.ToString()
 
-            iDepartment = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(7).Value.ToString()
+            iPrivilege = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(7).Value.ToString()
             sPassword = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(9).Value.ToString()
 
             ' Only the exact text "Oui" enables the user. Any other value uploads the user as
@@ -120,7 +120,7 @@ Partial Public Class MainMenu
             ' record.
             axCZKEM13.SetStrCardNumber(sCard_No)
 
-            If axCZKEM13.SSR_SetUserInfo(iMachineNumber13, dwEnrollNumber, sName, sPassword, iDepartment, bEnabled) = True Then
+            If axCZKEM13.SSR_SetUserInfo(iMachineNumber13, dwEnrollNumber, sName, sPassword, iPrivilege, bEnabled) = True Then
 
 
                 ' Cell 11 holds the upload result for this row.
@@ -155,7 +155,7 @@ line:
 
         Dim mat_pers, sexe, cin, dep, serv, shift, dayoff, mcmp As String
         Dim dwEnrollNumber, sName, sPassword, sCard_No As String
-        Dim iDepartment As Integer
+        Dim iPrivilege As Integer
         Dim bEnabled As Boolean
 
         dwEnrollNumber = ""
@@ -190,7 +190,7 @@ line:
             Return
         End If
         Try
-        While axCZKEM13.SSR_GetAllUserInfo(iMachineNumber13, dwEnrollNumber, sName, sPassword, iDepartment, bEnabled)
+        While axCZKEM13.SSR_GetAllUserInfo(iMachineNumber13, dwEnrollNumber, sName, sPassword, iPrivilege, bEnabled)
             ' Only users whose card number can be read are listed.
             If axCZKEM13.GetStrCardNumber(sCard_No) Then
                 With ClassCon.mycommand
@@ -255,7 +255,7 @@ line:
                 lviitemToDisplay.SubItems.Add(serv)
                 lviitemToDisplay.SubItems.Add(shift)
                 lviitemToDisplay.SubItems.Add(dayoff)
-                lviitemToDisplay.SubItems.Add(iDepartment.ToString)
+                lviitemToDisplay.SubItems.Add(iPrivilege.ToString)
                 lviitemToDisplay.SubItems.Add(sPassword)
                 If bEnabled = True Then
                     lviitemToDisplay.SubItems.Add("Oui")
