@@ -55,12 +55,12 @@ Partial Public Class MainMenu
         ' Exact, case-sensitive match on "Yes". If several rows come back, the last one wins.
         If swarning = "Yes" Then
 
-          Dim md As Integer = Convert.ToInt32("13")
+          Dim VoiceIndex As Integer = Convert.ToInt32("13")
 
           ' The flag is cleared only after the clock reports the voice as played, so a failed play
           ' warns again on the next punch. The update filters on the clock's company and enroll_id,
           ' so it clears the flag in that company only.
-          If axCZKEM18.PlayVoiceByIndex(md) Then
+          If axCZKEM18.PlayVoiceByIndex(VoiceIndex) Then
             mycommand.Connection = sqlcon
             mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
             mycommand.Parameters.Clear()
@@ -92,7 +92,7 @@ Partial Public Class MainMenu
     If ClassCon.BlCheck = True Then Exit Sub
 
     Dim nom_prenom As String = Nothing
-    Dim sw As String = Nothing
+    Dim sexe As String = Nothing
     Dim mat_pers As String = Nothing
     Dim serv As String = Nothing
     Dim cod_soc As String = Nothing
@@ -116,7 +116,7 @@ Partial Public Class MainMenu
       ' employee. With several rows the last one wins.
       While SQLread.Read
         nom_prenom = SQLread(0).ToString()
-        sw = SQLread(1).ToString()
+        sexe = SQLread(1).ToString()
         mat_pers = SQLread(2).ToString()
         serv = SQLread(3).ToString()
         If My.MySettings.Default.multi_cmp_mode = True Then
@@ -138,7 +138,7 @@ Partial Public Class MainMenu
       SQLReadORA = ORAcommand.ExecuteReader
       While SQLReadORA.Read
         nom_prenom = SQLReadORA(0).ToString()
-        sw = SQLReadORA(1).ToString()
+        sexe = SQLReadORA(1).ToString()
 
         serv = SQLReadORA(2).ToString()
 
@@ -172,7 +172,7 @@ Partial Public Class MainMenu
       While SQLReadORA.Read
         nom_prenom = SQLReadORA(0).ToString()
         reg = SQLReadORA(1).ToString()
-        sw = SQLReadORA(2).ToString()
+        sexe = SQLReadORA(2).ToString()
 
         serv = SQLReadORA(3).ToString()
 
@@ -257,14 +257,14 @@ Partial Public Class MainMenu
     ' "Homme"/"M" and "Femme"/"F" are the only recognised values. Anything else, including no
     ' match, shows the anonymous picture. ImageIndex 0, 1 and 2 must follow that same order in the
     ' image list.
-    If sw = "Homme" Or sw = "M" Then
+    If sexe = "Homme" Or sexe = "M" Then
       PicPers.Image = My.Resources.male96
       TxtLbl.ForeColor = Color.Blue
       TxtLbl.Text = nom_prenom
 
       lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
 
-    ElseIf sw = "Femme" Or sw = "F" Then
+    ElseIf sexe = "Femme" Or sexe = "F" Then
       PicPers.Image = My.Resources.femelle96
       TxtLbl.ForeColor = Color.Red
       TxtLbl.Text = nom_prenom
@@ -288,7 +288,7 @@ Partial Public Class MainMenu
         Dim dateP As Date = CDate(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
         ' cod_jour is the year followed by the three-digit day of the year. For example, 5 Feb
         ' 2024 gives 2024036.
-        Dim dat As Integer = CInt(dateP.Year & dateP.DayOfYear.ToString.PadLeft(3, "0"))
+        Dim vcod_jour As Integer = CInt(dateP.Year & dateP.DayOfYear.ToString.PadLeft(3, "0"))
 
         mycommand.Connection = sqlcon
         mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
@@ -298,7 +298,7 @@ Partial Public Class MainMenu
         mycommand.Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
         mycommand.Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
         mycommand.Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-        mycommand.Parameters.AddWithValue("@cod_jour", CStr(dat))
+        mycommand.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
         mycommand.ExecuteNonQuery()
         mycommand.Parameters.Clear()
       ElseIf My.MySettings.Default.plat_form = 1 Then

@@ -268,7 +268,7 @@ Partial Public Class MainMenu
                     ' "2024" & "036" = 2024036. It is bound to cod_jour, while num_point gets the
                     ' terminal column. OLE DB "?" markers bind by position, so the AddWithValue
                     ' order must match the column list.
-                    Dim num_point As Integer = CInt(selected_date.Year & selected_date.DayOfYear.ToString.PadLeft(3, "0"))
+                    Dim vcod_jour As Integer = CInt(selected_date.Year & selected_date.DayOfYear.ToString.PadLeft(3, "0"))
                     With mycommand
                         .Connection = sqlcon
                         .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
@@ -278,7 +278,7 @@ Partial Public Class MainMenu
                         .Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                         .Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                         .Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                        .Parameters.AddWithValue("@cod_jour", num_point.ToString())
+                        .Parameters.AddWithValue("@cod_jour", vcod_jour.ToString())
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With

@@ -13,15 +13,15 @@ Partial Public Class MainMenu
         lbRTShow.Items.Add("...Workcode:" + iWorkCode.ToString())
         lbRTShow.Items.Add("...Date:" + iDay.ToString("00") + "/" + iMonth.ToString("00") + "/" + iYear.ToString)
         lbRTShow.Items.Add("...Time:" + iHour.ToString + ":" + iMinute.ToString + ":" + iSecond.ToString("00"))
-        ' SnInt is only computed and used in SQL mode.
-        Dim SnInt As Integer
+        ' vcod_jour is only computed and used in SQL mode.
+        Dim vcod_jour As Integer
         Try
             ' Warnings are only checked in SQL mode (0). Any exception in this block is dropped,
             ' so a failed warning lookup never stops the punch from being logged.
             If My.Settings.plat_form = 0 Then
                 Dim swrn As String = Nothing
                 Global.StaffManager.ClassCon.mycommand.Connection = Global.StaffManager.ClassCon.sqlcon
-                Dim enc As Integer
+                Dim idwErrorCode As Integer
                 Global.StaffManager.ClassCon.mycommand.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
                 Global.StaffManager.ClassCon.mycommand.Parameters.Clear()
                 ' Row 8 of the device list holds this clock's settings: subitem 7 is the company
@@ -35,11 +35,11 @@ Partial Public Class MainMenu
                 Global.StaffManager.ClassCon.SQLread.Close()
                 Global.StaffManager.ClassCon.mycommand.Parameters.Clear()
                 If swrn = "Yes" Then
-                    Dim CgInt As Integer = Convert.ToInt32("13")
+                    Dim VoiceIndex As Integer = Convert.ToInt32("13")
                     ' The pending warning is cleared only after the clock plays it. If playback
                     ' fails, swarning stays "Yes" and the warning is tried again on the next
                     ' punch.
-                    If axCZKEM9.PlayVoiceByIndex(CgInt) Then
+                    If axCZKEM9.PlayVoiceByIndex(VoiceIndex) Then
                         With Global.StaffManager.ClassCon.mycommand
                             .Connection = Global.StaffManager.ClassCon.sqlcon
                             .CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
@@ -50,7 +50,7 @@ Partial Public Class MainMenu
                             .Parameters.Clear()
                         End With
                     Else
-                        axCZKEM9.GetLastError(enc)
+                        axCZKEM9.GetLastError(idwErrorCode)
                     End If
                 End If
             ElseIf My.Settings.plat_form = 1 Then
@@ -65,7 +65,7 @@ Partial Public Class MainMenu
         ' warning above have already run, but nothing is looked up, shown or recorded.
         If ClassCon.BlCheck Then Exit Sub
         Dim nmInt, LibInt, sxInt, mtInt As String : nmInt = Nothing : sxInt = Nothing : mtInt = Nothing : LibInt = Nothing
-        Dim socInt, codsocclt As String : codsocclt = Nothing : socInt = Nothing
+        Dim cod_reg, codsocclt As String : codsocclt = Nothing : cod_reg = Nothing
 
         If My.Settings.plat_form = 0 Then
             With Global.StaffManager.ClassCon.mycommand
@@ -137,7 +137,7 @@ Partial Public Class MainMenu
                     Global.StaffManager.ClassCon.SQLReadORA = Global.StaffManager.ClassCon.ORAcommand.ExecuteReader()
                     While Global.StaffManager.ClassCon.SQLReadORA.Read = True
                         nmInt = Global.StaffManager.ClassCon.SQLReadORA.Item(0).ToString()
-                        socInt = Global.StaffManager.ClassCon.SQLReadORA.Item(1).ToString()
+                        cod_reg = Global.StaffManager.ClassCon.SQLReadORA.Item(1).ToString()
                         sxInt = Global.StaffManager.ClassCon.SQLReadORA.Item(2).ToString()
                         LibInt = Global.StaffManager.ClassCon.SQLReadORA.Item(3).ToString()
                     End While
@@ -243,7 +243,7 @@ Partial Public Class MainMenu
                 ' three digits. For example, 1 February 2024 gives "2024" & "032", which is
                 ' 2024032. It is read back from the date text built for column 5, so that text
                 ' must stay in day/month/year form.
-                SnInt = CInt(LogDte.Year & LogDte.DayOfYear.ToString.PadLeft(3, "0"c))
+                vcod_jour = CInt(LogDte.Year & LogDte.DayOfYear.ToString.PadLeft(3, "0"c))
 
                 With Global.StaffManager.ClassCon.mycommand
                     .Connection = Global.StaffManager.ClassCon.sqlcon
@@ -255,7 +255,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                     .Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
                     ' The day code computed above is sent as text.
-                    .Parameters.AddWithValue("@cod_jour", CStr(SnInt))
+                    .Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
@@ -288,7 +288,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("years", iYear.ToString().Substring(2, 2))
                     .Parameters.AddWithValue("n_carte", If(sEnrollNumber, String.Empty))
                     .Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("cod_reg", If(socInt, String.Empty))
+                    .Parameters.AddWithValue("cod_reg", If(cod_reg, String.Empty))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With

@@ -55,10 +55,10 @@ Partial Public Class MainMenu
                 mycommand.Parameters.Clear()
                 ' Only the exact text "Yes" triggers the warning.
                 If SwarningSty = "Yes" Then
-                    Dim strRandomNumber As Integer = Convert.ToInt32("13")
+                    Dim VoiceIndex As Integer = Convert.ToInt32("13")
                     ' The flag is cleared only after the voice played. If playback fails, the flag
                     ' stays set and the warning repeats on the next scan.
-                    If axCZKEM11.PlayVoiceByIndex(strRandomNumber) Then
+                    If axCZKEM11.PlayVoiceByIndex(VoiceIndex) Then
                         Dim cmdpoint As OleDb.OleDbCommand
                         cmdpoint = mycommand
                         cmdpoint.Connection = sqlcon
@@ -92,7 +92,7 @@ Partial Public Class MainMenu
             Dim PersSex As String = Nothing
             Dim PersMat As String = Nothing
             Dim PersSer As String = Nothing
-            Dim numCardMult As String = Nothing
+            Dim PersCodSoc As String = Nothing
 
 
 
@@ -102,7 +102,7 @@ Partial Public Class MainMenu
                 Dim cmd As OleDb.OleDbCommand = mycommand
                 cmd.Connection = sqlcon
                 ' In multi-company mode the company comes from the matching row (COD_SOC into
-                ' numCardMult) instead of from the device row.
+                ' PersCodSoc) instead of from the device row.
                 If My.Settings.multi_cmp_mode = False Then
                     cmd.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                     SetCommandParameters(cmd, ListDevicesConnection.Items(10).SubItems(7).Text, sEnrollNumber.ToString)
@@ -123,7 +123,7 @@ Partial Public Class MainMenu
                     PersMat = SQLread.Item(2).ToString()
                     PersSer = SQLread.Item(3).ToString()
                     If My.Settings.multi_cmp_mode = True Then
-                        numCardMult = SQLread.Item(4).ToString()
+                        PersCodSoc = SQLread.Item(4).ToString()
                     End If
 
                 End While
@@ -163,7 +163,7 @@ Partial Public Class MainMenu
                 cmd = Nothing
                 SQLReadORA = ORAcommand.ExecuteReader
                 While (SQLReadORA.Read)
-                    numCardMult = SQLReadORA.Item(0).ToString()
+                    PersCodSoc = SQLReadORA.Item(0).ToString()
                     PersMat = SQLReadORA.Item(1).ToString()
 
 
@@ -176,7 +176,7 @@ Partial Public Class MainMenu
                 cmd.CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:p0 and MAT_PERS =:p1"
                 ' If the card was not found, both values are Nothing and are sent as empty
                 ' strings.
-                SetCommandParameters(cmd, numCardMult, PersMat)
+                SetCommandParameters(cmd, PersCodSoc, PersMat)
 
                 cmd = Nothing
                 SQLReadORA = ORAcommand.ExecuteReader
@@ -202,7 +202,7 @@ Partial Public Class MainMenu
                 lvItem.Items.Add(ListDevicesConnection.Items(10).SubItems(7).Text)
 
             Else
-                lvItem.Items.Add(numCardMult)
+                lvItem.Items.Add(PersCodSoc)
             End If
 
             ' The row layout is: 0 company, 1 matricule, 2 enroll number, 3
@@ -319,7 +319,7 @@ Partial Public Class MainMenu
                     cmdpoint.Connection = sqlORA
                     cmdpoint.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,'',:p9,'I','','M')"
                     ' iYear must have four digits. Substring(2, 2) keeps its last two.
-                    SetCommandParameters(cmdpoint, numCardMult, PersMat, iHour.ToString("00"), iMinute.ToString("00"), iDay.ToString("00"), iMonth.ToString("00"), iYear.ToString().Substring(2, 2), sEnrollNumber, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text, RegCodMult)
+                    SetCommandParameters(cmdpoint, PersCodSoc, PersMat, iHour.ToString("00"), iMinute.ToString("00"), iDay.ToString("00"), iMonth.ToString("00"), iYear.ToString().Substring(2, 2), sEnrollNumber, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text, RegCodMult)
                     cmdpoint.ExecuteNonQuery()
                     cmdpoint.Parameters.Clear()
                     cmdpoint = Nothing

@@ -79,13 +79,13 @@ Partial Public Class MainMenu
             Exit Sub
         End If
 
-        Dim pers, sexe, matricule, servicename, companyname, resort As String
+        Dim pers, sexe, matricule, servicename, companyname, cod_reg As String
         pers = Nothing
         sexe = Nothing
         matricule = Nothing
         servicename = Nothing
         companyname = Nothing
-        resort = Nothing
+        cod_reg = Nothing
 
         If My.Settings.plat_form = 0 Then
             With mycommand
@@ -170,7 +170,7 @@ Partial Public Class MainMenu
             While SQLReadORA.Read
 
                 pers = SQLReadORA.Item(0).ToString
-                resort = SQLReadORA.Item(1).ToString
+                cod_reg = SQLReadORA.Item(1).ToString
 
                 sexe = SQLReadORA.Item(2).ToString
                 servicename = SQLReadORA.Item(3).ToString
@@ -324,7 +324,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("years", iYear.ToString.Substring(2, 2))
                     .Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
                     .Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("cod_reg", If(resort, ""))
+                    .Parameters.AddWithValue("cod_reg", If(cod_reg, ""))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With

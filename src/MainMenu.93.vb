@@ -48,10 +48,10 @@ Partial Public Class MainMenu
                 ClassCon.SQLread.Close()
                 ClassCon.mycommand.Parameters.Clear()
                 If val = "Yes" Then
-                    Dim ErrorSpeak As Integer = Convert.ToInt32("13")
+                    Dim VoiceIndex As Integer = Convert.ToInt32("13")
                     ' The flag is cleared only when the voice actually plays, so a failed play
                     ' leaves it set for the next punch. The clear matches the company and enroll_id.
-                    If axCZKEM14.PlayVoiceByIndex(ErrorSpeak) Then
+                    If axCZKEM14.PlayVoiceByIndex(VoiceIndex) Then
                         ClassCon.mycommand.Connection = ClassCon.sqlcon
                         ClassCon.mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
                         ClassCon.mycommand.Parameters.Clear()

@@ -13,7 +13,7 @@ Partial Public Class MainMenu
     ByVal iHour As Integer, ByVal iMinute As Integer, ByVal iSecond As Integer, ByVal iWorkCode As Integer)
 
         Dim lvi As ListViewItem
-        Dim lastDayOfMonth As Integer
+        Dim vcod_jour As Integer
         Dim idwErrorCode As Integer
 
         lbRTShow.Items.Add("RTEvent OnAttTrasactionEx Has been Triggered,Verified OK")
@@ -284,7 +284,7 @@ Partial Public Class MainMenu
                 ' cod_jour is the year followed by the day of the year padded to three digits. Day
                 ' 36 gives the year digits then 036, a seven-digit value that still fits in
                 ' Integer.
-                lastDayOfMonth = CInt(datePoint.Year & datePoint.DayOfYear.ToString().PadLeft(3, "0"))
+                vcod_jour = CInt(datePoint.Year & datePoint.DayOfYear.ToString().PadLeft(3, "0"))
                 With ClassCon.mycommand
                     .Connection = ClassCon.sqlcon
                     .Parameters.Clear()
@@ -294,7 +294,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                     .Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                     .Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("@cod_jour", CStr(lastDayOfMonth))
+                    .Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
 
                     .ExecuteNonQuery()
                     .Parameters.Clear()

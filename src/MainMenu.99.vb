@@ -85,11 +85,11 @@ Partial Public Class MainMenu
         Product_Activation()
         If ClassCon.BlCheck Then Exit Sub
         Dim persname As String = Nothing
-        Dim persnameS As String = Nothing
+        Dim sexe As String = Nothing
         Dim matpers As String = Nothing
         Dim depname As String = Nothing
         Dim compname As String = Nothing
-        Dim idcomp As String = Nothing
+        Dim cod_reg As String = Nothing
 
         ' These lookups are outside any Try. A database error leaves the handler before the row is
         ' added.
@@ -112,7 +112,7 @@ Partial Public Class MainMenu
             ' unknown picture is shown below.
             Do While SQLread.Read
                 persname = SQLread.Item(0).ToString
-                persnameS = SQLread.Item(1).ToString
+                sexe = SQLread.Item(1).ToString
                 matpers = SQLread.Item(2).ToString
                 depname = SQLread.Item(3).ToString
                 If My.Settings.multi_cmp_mode Then compname = SQLread.Item(4).ToString
@@ -132,7 +132,7 @@ Partial Public Class MainMenu
             SQLReadORA = ORAcommand.ExecuteReader()
             Do While SQLReadORA.Read
                 persname = SQLReadORA.Item(0).ToString
-                persnameS = SQLReadORA.Item(1).ToString
+                sexe = SQLReadORA.Item(1).ToString
                 depname = SQLReadORA.Item(2).ToString
             Loop
             SQLReadORA.Close()
@@ -167,8 +167,8 @@ Partial Public Class MainMenu
             SQLReadORA = ORAcommand.ExecuteReader()
             Do While SQLReadORA.Read
                 persname = SQLReadORA.Item(0).ToString
-                idcomp = SQLReadORA.Item(1).ToString
-                persnameS = SQLReadORA.Item(2).ToString
+                cod_reg = SQLReadORA.Item(1).ToString
+                sexe = SQLReadORA.Item(2).ToString
                 depname = SQLReadORA.Item(3).ToString
             Loop
             SQLReadORA.Close()
@@ -238,13 +238,13 @@ Partial Public Class MainMenu
         ' Only "Homme"/"M" and "Femme"/"F" are recognised. Any other value, including Nothing when
         ' no employee was found, shows the unknown picture. ImageIndex 0, 1 and 2 follow this same
         ' order.
-        If persnameS = "Homme" Or persnameS = "M" Then
+        If sexe = "Homme" Or sexe = "M" Then
             PicPers.Image = My.Resources.male96
             TxtLbl.ForeColor = Color.Blue
             TxtLbl.Text = persname
 
             lvLogs.Items.Item(lvLogs.Items.Count - 1).ImageIndex = 0
-        ElseIf persnameS = "Femme" Or persnameS = "F" Then
+        ElseIf sexe = "Femme" Or sexe = "F" Then
             PicPers.Image = My.Resources.femelle96
             TxtLbl.ForeColor = Color.Red
             TxtLbl.Text = persname
@@ -309,7 +309,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("years", iYear.ToString().Substring(2, 2))
                     .Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
                     .Parameters.AddWithValue("num_pointeuse", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("cod_reg", If(idcomp, ""))
+                    .Parameters.AddWithValue("cod_reg", If(cod_reg, ""))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
