@@ -53,7 +53,7 @@ Partial Public Class MainMenu
             End If
             Call Product_Activation() : If ClassCon.BlCheck = True Then Exit Sub
             Dim sEnrollNumber As String = "", sName, sMat_pers, sSex, sService, sSqlSoc As String
-            Dim iVerifyMode, iCount, iIndex, iReserved, iYear, iMonth, iDay, iHour, iMinute, iSecond, Result As Integer
+            Dim iVerifyMode, iCount, vcod_jour, iReserved, iYear, iMonth, iDay, iHour, iMinute, iSecond, Result As Integer
             Dim CheckDate As Date
             Dim lviItem As New ListViewItem("Items", 0)
             Me.Cursor = Cursors.WaitCursor
@@ -185,13 +185,13 @@ Partial Public Class MainMenu
                             ' cod_jour is the year followed by the day of year padded to three
                             ' digits; day 7 of 2025 gives 2025007. CDate reads the dd/MM/yyyy text
                             ' with the current culture.
-                            CheckDate = CDate(lvlItem.SubItems(5).Text) : iIndex = CInt(CheckDate.Year & CheckDate.DayOfYear.ToString.PadLeft(3, "0"))
+                            CheckDate = CDate(lvlItem.SubItems(5).Text) : vcod_jour = CInt(CheckDate.Year & CheckDate.DayOfYear.ToString.PadLeft(3, "0"))
                             With mycommand : .Connection = sqlcon : .Parameters.Clear()
                                 .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & _
                                                     "values(?,?,?,?,?,?,'A')"
                                 .Parameters.AddWithValue("@cod_soc", lvlItem.SubItems(0).Text) : .Parameters.AddWithValue("@enroll_id", lvlItem.SubItems(2).Text)
                                 .Parameters.AddWithValue("@jour", lvlItem.SubItems(5).Text) : .Parameters.AddWithValue("@heure", lvlItem.SubItems(6).Text)
-                                .Parameters.AddWithValue("@num_point", lvlItem.SubItems(7).Text) : .Parameters.AddWithValue("@cod_jour", CStr(iIndex))
+                                .Parameters.AddWithValue("@num_point", lvlItem.SubItems(7).Text) : .Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                                 .ExecuteNonQuery() : .Parameters.Clear()
                             End With
                         ElseIf My.Settings.plat_form = 1 Then

@@ -255,7 +255,7 @@ Partial Public Class MainMenu
                             ' cod_jour is the year followed by the day of the year padded to three
                             ' digits, so the 45th day of year YYYY gives YYYY045. CDate reads the
                             ' dd/MM/yyyy text by the current culture.
-                            Dim intt As Integer = CInt(dtt.Year & dtt.DayOfYear.ToString.PadLeft(3, "0"))
+                            Dim vcod_jour As Integer = CInt(dtt.Year & dtt.DayOfYear.ToString.PadLeft(3, "0"))
                             mycommand.Connection = sqlcon
                             mycommand.Parameters.Clear()
                             ' Every row saved here gets the fixed mouchard value 'A'.
@@ -265,7 +265,7 @@ Partial Public Class MainMenu
                             mycommand.Parameters.AddWithValue("@jour", lvi.SubItems(5).Text)
                             mycommand.Parameters.AddWithValue("@heure", lvi.SubItems(6).Text)
                             mycommand.Parameters.AddWithValue("@num_point", lvi.SubItems(7).Text)
-                            mycommand.Parameters.AddWithValue("@cod_jour", intt.ToString)
+                            mycommand.Parameters.AddWithValue("@cod_jour", vcod_jour.ToString)
                             mycommand.ExecuteNonQuery()
                             mycommand.Parameters.Clear()
                         ElseIf My.Settings.plat_form = 1 Then

@@ -219,7 +219,7 @@ Partial Public Class MainMenu
                     l.SubItems(6).BackColor = Color.Gainsboro
                 Next
             End If
-            Dim FinCount As Integer
+            Dim vcod_jour As Integer
             ' Every row of this clock in the list is written. Column 8 turns green on success or
             ' salmon on any exception, and a failed row does not stop the rest.
             For Each lv As ListViewItem In lvLogs.Items
@@ -230,7 +230,7 @@ Partial Public Class MainMenu
                         ' The year is joined with the zero-padded day of the year. Day 45, for
                         ' example, appends "045" to the four-digit year, giving a seven-digit
                         ' code.
-                        FinCount = dtpoint.Year & dtpoint.DayOfYear.ToString.PadLeft(3, "0")
+                        vcod_jour = dtpoint.Year & dtpoint.DayOfYear.ToString.PadLeft(3, "0")
 
                         With ClassCon.mycommand
                             .Connection = ClassCon.sqlcon
@@ -243,7 +243,7 @@ Partial Public Class MainMenu
                             .Parameters.AddWithValue("@jour", lv.SubItems(5).Text)
                             .Parameters.AddWithValue("@heure", lv.SubItems(6).Text)
                             .Parameters.AddWithValue("@num_point", lv.SubItems(7).Text)
-                            .Parameters.AddWithValue("@cod_jour", FinCount.ToString)
+                            .Parameters.AddWithValue("@cod_jour", vcod_jour.ToString)
                             .ExecuteNonQuery()
                             .Parameters.Clear()
                         End With

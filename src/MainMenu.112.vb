@@ -120,7 +120,7 @@ Partial Public Class MainMenu
                 Exit Sub
             End If
 
-            Dim dwTMachineNumber20 As Integer
+            Dim vcod_jour As Integer
             Dim dwVerifyMode20 As Integer
             Dim dwInOutMode20 As Integer
             Dim dwYear20 As Integer
@@ -335,7 +335,7 @@ Partial Public Class MainMenu
                         ' cod_jour is the year followed by the day of the year padded to three
                         ' digits; for year Y, 1 February is day 32, giving Y032. The concatenated
                         ' text is converted to Integer on assignment.
-                        dwTMachineNumber20 = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
+                        vcod_jour = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
 
                         mycommand.Connection = sqlcon
                         mycommand.Parameters.Clear()
@@ -346,7 +346,7 @@ Partial Public Class MainMenu
                         mycommand.Parameters.AddWithValue("@jour", item.SubItems(5).Text)
                         mycommand.Parameters.AddWithValue("@heure", item.SubItems(6).Text)
                         mycommand.Parameters.AddWithValue("@num_point", item.SubItems(7).Text)
-                        mycommand.Parameters.AddWithValue("@cod_jour", CStr(dwTMachineNumber20))
+                        mycommand.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
 
                         mycommand.ExecuteNonQuery()
                         mycommand.Parameters.Clear()

@@ -364,7 +364,7 @@ Partial Public Class MainMenu
                         ' The day of year is padded to three digits after the year. Day 36 gives
                         ' the year digits followed by 036, and day 300 gives the year followed by
                         ' 300.
-                        Dim docTimeStamp As Integer = dateHeures.Year & dateHeures.DayOfYear.ToString.PadLeft(3, "0")
+                        Dim vcod_jour As Integer = dateHeures.Year & dateHeures.DayOfYear.ToString.PadLeft(3, "0")
                         With mycommand
                             .Connection = sqlcon
                             .Parameters.Clear()
@@ -376,7 +376,7 @@ Partial Public Class MainMenu
                             .Parameters.AddWithValue("@jour", item0.SubItems(5).Text)
                             .Parameters.AddWithValue("@heure", item0.SubItems(6).Text)
                             .Parameters.AddWithValue("@num_point", item0.SubItems(7).Text)
-                            .Parameters.AddWithValue("@cod_jour", docTimeStamp.ToString)
+                            .Parameters.AddWithValue("@cod_jour", vcod_jour.ToString)
                             .ExecuteNonQuery()
                         End With
                     ElseIf My.Settings.plat_form = 1 Then 'CTP2

@@ -291,10 +291,10 @@ Partial Public Class MainMenu
                             ' The year followed by the day of the year padded to 3 digits, e.g.
                             ' day 45 ends in "045". The largest value, 9999366, fits in an
                             ' Integer.
-                            Dim IND_POINT As Integer = CStr(GLTime.Year) & GLTime.DayOfYear.ToString.PadLeft(3, "0")
+                            Dim vcod_jour As Integer = GLTime.Year & GLTime.DayOfYear.ToString.PadLeft(3, "0")
 
                             ClassCon.mycommand.Connection = ClassCon.sqlcon
-                            ClassCon.mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & QuoteSql(chkDataEntry.SubItems.Item(0).Text) & "','" & QuoteSql(chkDataEntry.SubItems.Item(2).Text) & "','" & QuoteSql(chkDataEntry.SubItems.Item(5).Text) & "','" & QuoteSql(chkDataEntry.SubItems.Item(6).Text) & "','" & QuoteSql(chkDataEntry.SubItems.Item(7).Text) & "','" & IND_POINT & "','" & "A" & "')"
+                            ClassCon.mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & QuoteSql(chkDataEntry.SubItems.Item(0).Text) & "','" & QuoteSql(chkDataEntry.SubItems.Item(2).Text) & "','" & QuoteSql(chkDataEntry.SubItems.Item(5).Text) & "','" & QuoteSql(chkDataEntry.SubItems.Item(6).Text) & "','" & QuoteSql(chkDataEntry.SubItems.Item(7).Text) & "','" & vcod_jour & "','" & "A" & "')"
                             ClassCon.mycommand.ExecuteNonQuery()
 
                         ElseIf My.Settings.plat_form = 1 Then

@@ -368,7 +368,7 @@ Partial Public Class MainMenu
                             Dim idate As Date = CDate(lvDevLog.SubItems(5).Text)
                             ' Builds the four-digit year followed by the day of the year padded to
                             ' three digits. For example, day 45 of 2023 gives 2023045.
-                            Dim JourSem As Integer = CInt(idate.Year & idate.DayOfYear.ToString.PadLeft(3, "0"))
+                            Dim vcod_jour As Integer = CInt(idate.Year & idate.DayOfYear.ToString.PadLeft(3, "0"))
                             Dim cmd = ClassCon.mycommand
                             cmd.Connection = ClassCon.sqlcon
                             cmd.Parameters.Clear()
@@ -379,7 +379,7 @@ Partial Public Class MainMenu
                             cmd.Parameters.AddWithValue("@jour", lvDevLog.SubItems(5).Text)
                             cmd.Parameters.AddWithValue("@heure", lvDevLog.SubItems(6).Text)
                             cmd.Parameters.AddWithValue("@num_point", lvDevLog.SubItems(7).Text)
-                            cmd.Parameters.AddWithValue("@cod_jour", CStr(JourSem))
+                            cmd.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                             Try
                                 cmd.ExecuteNonQuery()
                             Finally

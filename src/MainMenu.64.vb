@@ -290,7 +290,7 @@ Partial Public Class MainMenu
             Me.TxtLbl.Text = "Personnel inconnu"
             lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2
         End If
-        Dim num_cmp As Integer
+        Dim vcod_jour As Integer
 
         ' A failed insert leaves the row in the log and only turns its status cell salmon. A
         ' successful one turns it dark sea green.
@@ -309,7 +309,7 @@ Partial Public Class MainMenu
                 LastDate = d1.Year
                 d2 = d1.DayOfYear
                 cm = LastDate + d2.ToString.PadLeft(3, "0"c)
-                num_cmp = cm
+                vcod_jour = cm
                 Dim cmd0 As OleDbCommand
                 cmd0 = ClassCon.mycommand
                 cmd0.Connection = ClassCon.sqlcon
@@ -321,7 +321,7 @@ Partial Public Class MainMenu
                 cmd0.Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                 cmd0.Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                 cmd0.Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                cmd0.Parameters.AddWithValue("@cod_jour", CStr(num_cmp))
+                cmd0.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                 cmd0.ExecuteNonQuery()
                 cmd0.Parameters.Clear()
                 cmd0 = Nothing

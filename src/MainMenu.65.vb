@@ -98,7 +98,7 @@ Partial Public Class MainMenu
             Dim idwWorkCode As Integer
             Dim dwEnrollNumber As Integer
 
-            Dim LastDayOfYear As Integer
+            Dim vcod_jour As Integer
 
             Dim dwVerifyMode As Integer
 
@@ -268,7 +268,7 @@ Partial Public Class MainMenu
                             ' Builds the year followed by the zero-padded day of the year, so the
                             ' 75th day of the year gives the year digits then "075" as one
                             ' integer.
-                            LastDayOfYear = CInt(mydate.Year & mydate.DayOfYear.ToString.PadLeft(3, "0"))
+                            vcod_jour = CInt(mydate.Year & mydate.DayOfYear.ToString.PadLeft(3, "0"))
 
                             With ClassCon.mycommand
                                 .Connection = ClassCon.sqlcon
@@ -279,7 +279,7 @@ Partial Public Class MainMenu
                                 .Parameters.AddWithValue("?", x8.SubItems(5).Text)
                                 .Parameters.AddWithValue("?", x8.SubItems(6).Text)
                                 .Parameters.AddWithValue("?", x8.SubItems(7).Text)
-                                .Parameters.AddWithValue("?", LastDayOfYear.ToString)
+                                .Parameters.AddWithValue("?", vcod_jour.ToString)
                                 .ExecuteNonQuery()
                                 .Parameters.Clear()
                             End With

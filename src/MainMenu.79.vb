@@ -223,7 +223,7 @@ Partial Public Class MainMenu
                 For Each itm As ListViewItem In lvLogs.Items
                     If itm.SubItems(7).Text <> ListDevicesConnection.Items(8).SubItems(2).Text Then Continue For
                     Try
-                        Dim Wrrk As Integer
+                        Dim vcod_jour As Integer
                         If My.Settings.plat_form = 0 Then
                             Dim DayJour As Date
                             ' CDate parses with the current culture, so the dd/MM/yyyy text
@@ -233,7 +233,7 @@ Partial Public Class MainMenu
                             ' The day code is the year digits followed by the day of the year
                             ' padded to three digits. The 36th day gives the suffix 036 and the
                             ' 365th gives 365, so codes for one year rise with the date.
-                            Wrrk = CInt(DayJour.Year & DayJour.DayOfYear.ToString.PadLeft(3, "0"c))
+                            vcod_jour = CInt(DayJour.Year & DayJour.DayOfYear.ToString.PadLeft(3, "0"c))
                             mycommand.Connection = ClassCon.sqlcon
                             mycommand.Parameters.Clear()
                             mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
@@ -242,7 +242,7 @@ Partial Public Class MainMenu
                             mycommand.Parameters.AddWithValue("@jour", itm.SubItems(5).Text)
                             mycommand.Parameters.AddWithValue("@heure", itm.SubItems(6).Text)
                             mycommand.Parameters.AddWithValue("@num_point", itm.SubItems(7).Text)
-                            mycommand.Parameters.AddWithValue("@cod_jour", Wrrk.ToString)
+                            mycommand.Parameters.AddWithValue("@cod_jour", vcod_jour.ToString)
                             mycommand.ExecuteNonQuery()
                         ElseIf My.Settings.plat_form = 1 Then
                             ORAcommand.Connection = ClassCon.sqlORA

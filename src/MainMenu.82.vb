@@ -242,7 +242,7 @@ Partial Public Class MainMenu
                             ' Builds a year-plus-day-of-year key from the dd/MM/yyyy text in
                             ' column 5. For example, the 45th day of year 2024 gives "2024" &
                             ' "045", which is 2024045.
-                            Dim pnc As Integer = d.Year & d.DayOfYear.ToString.PadLeft(3, "0")
+                            Dim vcod_jour As Integer = d.Year & d.DayOfYear.ToString.PadLeft(3, "0")
 
                             mycommand.Connection = sqlcon
                             mycommand.Parameters.Clear()
@@ -254,7 +254,7 @@ Partial Public Class MainMenu
                             mycommand.Parameters.AddWithValue("@jour", it.SubItems(5).Text)
                             mycommand.Parameters.AddWithValue("@heure", it.SubItems(6).Text)
                             mycommand.Parameters.AddWithValue("@num_point", it.SubItems(7).Text)
-                            mycommand.Parameters.AddWithValue("@cod_jour", CStr(pnc))
+                            mycommand.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                             mycommand.ExecuteNonQuery()
                         ElseIf My.Settings.plat_form = 1 Then
                             ORAcommand.Connection = sqlORA

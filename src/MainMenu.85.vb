@@ -239,7 +239,7 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                Dim sDateLogData As Integer
+                Dim vcod_jour As Integer
                 ' Every row of this terminal in the list is written; rows left from other
                 ' terminals are skipped.
                 For Each acrow11 As ListViewItem In lvLogs.Items
@@ -250,7 +250,7 @@ Partial Public Class MainMenu
                             ' The day code is the year followed by the day of the year padded to
                             ' three digits, so day 7 appends "007". CDate reads the dd/MM/yyyy
                             ' text with the current culture.
-                            sDateLogData = sDate.Year & sDate.DayOfYear.ToString.PadLeft(3, "0")
+                            vcod_jour = sDate.Year & sDate.DayOfYear.ToString.PadLeft(3, "0")
                             With mycommand
                                 .Connection = sqlcon
                                 .Parameters.Clear()
@@ -260,7 +260,7 @@ Partial Public Class MainMenu
                                 .Parameters.AddWithValue("@jour", acrow11.SubItems(5).Text)
                                 .Parameters.AddWithValue("@heure", acrow11.SubItems(6).Text)
                                 .Parameters.AddWithValue("@num_point", acrow11.SubItems(7).Text)
-                                .Parameters.AddWithValue("@cod_jour", CStr(sDateLogData))
+                                .Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                                 .ExecuteNonQuery()
                                 .Parameters.Clear()
                             End With
