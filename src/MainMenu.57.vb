@@ -119,13 +119,13 @@ Partial Public Class MainMenu
         Dim idwCardNumber As String = ""
 
 
-        Dim ss2 As String = Nothing
-        Dim ss3 As String = Nothing
-        Dim ss4 As String = Nothing
-        Dim ss5 As String = Nothing
-        Dim ss6 As String = Nothing
-        Dim ss7 As String = Nothing
-        Dim ss8 As String = Nothing
+        Dim mat_pers As String = Nothing
+        Dim sexe As String = Nothing
+        Dim cin As String = Nothing
+        Dim cod_dep As String = Nothing
+        Dim cod_srv As String = Nothing
+        Dim cod_shift As String = Nothing
+        Dim dayoff As String = Nothing
         Dim ss9 As String = Nothing
 
 
@@ -177,24 +177,24 @@ Partial Public Class MainMenu
                 Dim cmp As String = Nothing
                 ' Reset for each user so that an enroll id with no staff row shows empty cells
                 ' instead of the previous user's data.
-                ss2 = Nothing
-                ss3 = Nothing
-                ss4 = Nothing
-                ss5 = Nothing
-                ss6 = Nothing
-                ss7 = Nothing
-                ss8 = Nothing
+                mat_pers = Nothing
+                sexe = Nothing
+                cin = Nothing
+                cod_dep = Nothing
+                cod_srv = Nothing
+                cod_shift = Nothing
+                dayoff = Nothing
 
                 ' If several staff rows share the enroll id, the last row read fills the fields.
                 While ClassCon.SQLread.Read
 
-                    ss2 = ClassCon.SQLread(0).ToString
-                    ss3 = ClassCon.SQLread(1).ToString
-                    ss4 = ClassCon.SQLread(2).ToString
-                    ss5 = ClassCon.SQLread(3).ToString
-                    ss6 = ClassCon.SQLread(4).ToString
-                    ss7 = ClassCon.SQLread(5).ToString
-                    ss8 = ClassCon.SQLread(6).ToString
+                    mat_pers = ClassCon.SQLread(0).ToString
+                    sexe = ClassCon.SQLread(1).ToString
+                    cin = ClassCon.SQLread(2).ToString
+                    cod_dep = ClassCon.SQLread(3).ToString
+                    cod_srv = ClassCon.SQLread(4).ToString
+                    cod_shift = ClassCon.SQLread(5).ToString
+                    dayoff = ClassCon.SQLread(6).ToString
 
                     If My.Settings.multi_cmp_mode Then
                         cmp = ClassCon.SQLread(7).ToString
@@ -218,16 +218,16 @@ Partial Public Class MainMenu
 
                 ' The column order must stay as it is. Column 13 holds "Oui" or "Non", the same
                 ' text Send_Pers_Infos2 compares against.
-                itm.SubItems.Add(ss2)
+                itm.SubItems.Add(mat_pers)
                 itm.SubItems.Add(sdwEnrollNumber.ToString)
                 itm.SubItems.Add(sName)
-                itm.SubItems.Add(ss3)
-                itm.SubItems.Add(ss4)
+                itm.SubItems.Add(sexe)
+                itm.SubItems.Add(cin)
                 itm.SubItems.Add(idwCardNumber)
-                itm.SubItems.Add(ss5)
-                itm.SubItems.Add(ss6)
-                itm.SubItems.Add(ss7)
-                itm.SubItems.Add(ss8)
+                itm.SubItems.Add(cod_dep)
+                itm.SubItems.Add(cod_srv)
+                itm.SubItems.Add(cod_shift)
+                itm.SubItems.Add(dayoff)
                 itm.SubItems.Add(iPrivilege.ToString)
                 itm.SubItems.Add(sPassword)
 
