@@ -106,9 +106,9 @@ Partial Public Class MainMenu
             ' Rows already listed from the connected device (column 7 matches its identifier) are
             ' removed first, so reading it again does not list them twice.
             If lvLogs.Items.Count <> 0 Then
-                For Each DUPdevice As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
-                    If DUPdevice.SubItems(7).Text = ListDevicesConnection.Items.Item(0).SubItems(2).Text Then
-                        DUPdevice.Remove()
+                For Each item As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
+                    If item.SubItems(7).Text = ListDevicesConnection.Items.Item(0).SubItems(2).Text Then
+                        item.Remove()
                     End If
                 Next
             End If
@@ -243,19 +243,19 @@ Partial Public Class MainMenu
                 End While
 
                 If lvLogs.Items.Count <> 0 Then
-                    For Each DUPdevice As ListViewItem In lvLogs.Items
-                        If DUPdevice.SubItems(7).Text = ListDevicesConnection.Items.Item(0).SubItems(2).Text Then
+                    For Each item As ListViewItem In lvLogs.Items
+                        If item.SubItems(7).Text = ListDevicesConnection.Items.Item(0).SubItems(2).Text Then
                             ' Per-cell colours only show once UseItemStyleForSubItems is False.
-                            DUPdevice.UseItemStyleForSubItems = False
+                            item.UseItemStyleForSubItems = False
                             ' The device colour is a 9-digit RRRGGGBBB string, e.g. "255128000"
                             ' gives (255, 128, 0). Each part must be 0–255, and a shorter string
                             ' makes Substring throw.
-                            DUPdevice.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items.Item(0).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items.Item(0).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items.Item(0).SubItems(6).Text.Substring(6, 3))
+                            item.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items.Item(0).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items.Item(0).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items.Item(0).SubItems(6).Text.Substring(6, 3))
                         End If
                         ' Comparing with Nothing treats an empty string as Nothing, so only
                         ' matched names become bold.
-                        If DUPdevice.SubItems(3).Text <> Nothing Then
-                            DUPdevice.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
+                        If item.SubItems(3).Text <> Nothing Then
+                            item.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                         End If
                     Next
                 End If
@@ -264,19 +264,19 @@ Partial Public Class MainMenu
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).EnsureVisible()
                 ' Only the newest row keeps the sky-blue name cell. Every other row is set back
                 ' to white.
-                For Each DUPdevice As ListViewItem In lvLogs.Items
-                    DUPdevice.SubItems(3).BackColor = Color.White
+                For Each item As ListViewItem In lvLogs.Items
+                    item.SubItems(3).BackColor = Color.White
                 Next
                 lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
 
                 If lvLogs.Items.Count <> 0 Then
-                    For Each DUPdevice As ListViewItem In lvLogs.Items
-                        DUPdevice.UseItemStyleForSubItems = False
-                        DUPdevice.SubItems(0).BackColor = Color.Gainsboro
-                        DUPdevice.SubItems(2).BackColor = Color.Gainsboro
-                        DUPdevice.SubItems(4).BackColor = Color.Gainsboro
-                        DUPdevice.SubItems(6).BackColor = Color.Gainsboro
+                    For Each item As ListViewItem In lvLogs.Items
+                        item.UseItemStyleForSubItems = False
+                        item.SubItems(0).BackColor = Color.Gainsboro
+                        item.SubItems(2).BackColor = Color.Gainsboro
+                        item.SubItems(4).BackColor = Color.Gainsboro
+                        item.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
 
@@ -368,9 +368,9 @@ Partial Public Class MainMenu
             ' Listed rows from this device are dropped, since the records behind them are about to
             ' be cleared from the terminal.
             If lvLogs.Items.Count <> 0 Then
-                For Each DUPdevice As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
-                    If DUPdevice.SubItems(7).Text = ListDevicesConnection.Items.Item(0).SubItems(2).Text Then
-                        DUPdevice.Remove()
+                For Each item As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
+                    If item.SubItems(7).Text = ListDevicesConnection.Items.Item(0).SubItems(2).Text Then
+                        item.Remove()
                     End If
                 Next
             End If
