@@ -301,14 +301,14 @@ Partial Public Class MainMenu
                 ' digits, so day 45 ends in "045" and the result is a seven-digit number that fits
                 ' in an Integer. d1 is parsed from the dd/MM/yyyy text in column 5 using the
                 ' current culture, so the culture must read day before month.
-                Dim cm, LastDate, Date1 As String
+                Dim cm, nyear, Date1 As String
                 Dim d1 As Date
                 Dim d2 As Integer
                 Date1 = lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text
                 d1 = Date1
-                LastDate = d1.Year
+                nyear = d1.Year
                 d2 = d1.DayOfYear
-                cm = LastDate + d2.ToString.PadLeft(3, "0"c)
+                cm = nyear + d2.ToString.PadLeft(3, "0"c)
                 vcod_jour = cm
                 Dim cmd0 As OleDbCommand
                 cmd0 = ClassCon.mycommand
