@@ -24,8 +24,7 @@ Public Class FrmManualPnt
             Dim I As Integer = D1.Year & D1.DayOfYear.ToString.PadLeft(3, "0")
             Select Case FrmSaveManualPnt.CmdSave.Tag
                 Case "ADD"
-                    Dim Sqlcheckcmd As System.Data.OleDb.OleDbCommand = ClassCon.mycommand
-                    With Sqlcheckcmd
+                    With ClassCon.mycommand
                         .Connection = ClassCon.sqlcon
                         ' OLE DB binds "?" placeholders by position, not by name, so the
                         ' parameters below must be added in the same order as the placeholders.
@@ -43,7 +42,6 @@ Public Class FrmManualPnt
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With
-                    Sqlcheckcmd = Nothing
                     MessageBox.Show("Pointage ajouté avec succès", "Pointage Manuel", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     FrmSaveManualPnt.Close()
 
@@ -58,8 +56,7 @@ Public Class FrmManualPnt
                         MessageBox.Show("Pas de changement", "Pointage Manuel", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
-                    Dim Sqlcheckcmd As System.Data.OleDb.OleDbCommand = ClassCon.mycommand
-                    With Sqlcheckcmd
+                    With ClassCon.mycommand
                         .Connection = ClassCon.sqlcon
                         ' The parameter order must match the placeholders, with id_pnt last.
                         .CommandText = "Update TblPointages set jour=?,heure=?,cod_jour=?,mouchard='M' where id_pnt=?"
@@ -71,7 +68,6 @@ Public Class FrmManualPnt
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With
-                    Sqlcheckcmd = Nothing
                     ' The selected row is patched in place so it shows the saved values without
                     ' running the search again.
                     V_POINTAGEDataGridView.SelectedCells(3).Value = D1.ToShortDateString
@@ -200,8 +196,7 @@ Public Class FrmManualPnt
     Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
         Try
             If MsgBox("Êtes-vous sûr que vous voulez supprimer le pointage ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Pointage Manuel") = MsgBoxResult.Yes Then
-                Dim Sqlcheckcmd As System.Data.OleDb.OleDbCommand = ClassCon.mycommand
-                With Sqlcheckcmd
+                With ClassCon.mycommand
                     .Connection = ClassCon.sqlcon
                     .CommandText = "Delete from TblPointages where id_pnt=?"
                     .Parameters.Clear()
@@ -209,7 +204,6 @@ Public Class FrmManualPnt
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
-                Sqlcheckcmd = Nothing
                 ' Removes the row locally instead of reloading the grid.
                 V_POINTAGEDataGridView.Rows.Remove(V_POINTAGEDataGridView.SelectedRows(0))
                 If V_POINTAGEDataGridView.Rows.Count = 0 Then
