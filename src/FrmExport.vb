@@ -31,7 +31,7 @@ Public Class FrmExport
                 ' Name pattern: PNT-company-yyyy.MM.dd-lastItemText-count-HH.mm.ss.log, with the
                 ' count padded to five digits (42 rows gives "00042") and the other numbers to
                 ' two.
-                ClassCon.myExportFile = TxtExportEmplacement.Text & "\" & "PNT" & "-" & MainMenu.LblCompany.Text & "-" & Today.Year & "." & Today.Month.ToString.PadLeft(2, "0") & "." & Today.Day.ToString.PadLeft(2, "0") & "-" & MainMenu.lvLogs.Items(MainMenu.lvLogs.Items.Count - 1).Text.ToString.PadLeft(2, "0") & "-" & MainMenu.lvLogs.Items.Count.ToString.PadLeft(5, "0") & "-" & TimeOfDay.Hour.ToString.PadLeft(2, "0") & "." & TimeOfDay.Minute.ToString.PadLeft(2, "0") & "." & TimeOfDay.Second.ToString.PadLeft(2, "0") & ".log"
+                ClassCon.myExportFile = TxtExportEmplacement.Text & "\" & "PNT" & "-" & MainMenu.LblCompany.Text & "-" & Today.Year & "." & Today.Month.ToString.PadLeft(2, "0") & "." & Today.Day.ToString.PadLeft(2, "0") & "-" & MainMenu.lvLogs.Items(MainMenu.lvLogs.Items.Count - 1).Text.PadLeft(2, "0") & "-" & MainMenu.lvLogs.Items.Count.ToString.PadLeft(5, "0") & "-" & TimeOfDay.Hour.ToString.PadLeft(2, "0") & "." & TimeOfDay.Minute.ToString.PadLeft(2, "0") & "." & TimeOfDay.Second.ToString.PadLeft(2, "0") & ".log"
                 Dim fic As New IO.StreamWriter(ClassCon.myExportFile)
                 For Each lvw As ListViewItem In MainMenu.lvLogs.Items
                     ' Writes the same columns as ColNumbers in the Excel export (0, 1, 2, 5, 6,

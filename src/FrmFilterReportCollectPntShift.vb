@@ -683,14 +683,14 @@ Public Class FrmFilterReportCollectPntShift
                     ' employee and the same day text in column 4 as the query returns.
                     If delta.SubItems(0).Text = SQLread(0) AndAlso delta.SubItems(4).Text = SQLread(4) Then
 
-                        delta.SubItems(11).Text = CStr(SQLread(16).ToString)
-                        delta.SubItems(12).Text = CStr(SQLread(17).ToString)
-                        delta.SubItems(13).Text = CStr(SQLread(18).ToString)
-                        delta.SubItems(14).Text = CStr(SQLread(19).ToString)
-                        delta.SubItems(15).Text = CStr(SQLread(20).ToString)
+                        delta.SubItems(11).Text = SQLread(16).ToString
+                        delta.SubItems(12).Text = SQLread(17).ToString
+                        delta.SubItems(13).Text = SQLread(18).ToString
+                        delta.SubItems(14).Text = SQLread(19).ToString
+                        delta.SubItems(15).Text = SQLread(20).ToString
                         ' SQLread(14) is DBL_SEANCE. Split shifts use all four windows; other
                         ' shifts use only the entry window and the final exit window.
-                        If CStr(SQLread(14).ToString) = "True" Then
+                        If SQLread(14).ToString = "True" Then
 
                             If strExit.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
                                 delta.SubItems(5).Text = strExit.ToShortTimeString
@@ -719,7 +719,7 @@ Public Class FrmFilterReportCollectPntShift
                         ' SQLread(15) is NIGHT_SHIFT. A punch between 00:00 and 07:00 is cleared
                         ' from this day's exit, and the pass below assigns early punches to the
                         ' previous day's row.
-                        If CStr(SQLread(15).ToString) = "True" Then
+                        If SQLread(15).ToString = "True" Then
                             If strExit.ToShortTimeString >= "00:00" AndAlso strExit.ToShortTimeString <= "07:00" Then
                                 delta.SubItems(8).Text = ""
                             End If
@@ -738,7 +738,7 @@ Public Class FrmFilterReportCollectPntShift
         If DateFin.Month = 12 AndAlso DateFin.Day = 31 Then
             newJours = DateFin.Year + 1 & "001"
         Else
-            newJours = CInt(DbEnd) + 1
+            newJours = DbEnd + 1
         End If
 
         With mycommand
@@ -770,7 +770,7 @@ Public Class FrmFilterReportCollectPntShift
                     ' shift began.
                     If delta1.SubItems(0).Text = SQLread(0) AndAlso CDate(delta1.SubItems(4).Text) = DateShift.AddDays(-1) Then
 
-                        If CStr(SQLread(14).ToString) = "True" Then
+                        If SQLread(14).ToString = "True" Then
 
                             If strExit.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
                                 delta1.SubItems(5).Text = strExit.ToShortTimeString

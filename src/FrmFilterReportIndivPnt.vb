@@ -217,7 +217,7 @@ Public Class FrmFilterReportIndivPnt
                 Else
                     If lstv.SubItems(5).Text <> "" Then
                         '---point brut
-                        StrPntBrut = lstv.SubItems(5).Text.ToString.Substring(1, lstv.SubItems(5).Text.ToString.Length - 1)
+                        StrPntBrut = lstv.SubItems(5).Text.Substring(1, lstv.SubItems(5).Text.Length - 1)
                     Else
                         StrPntBrut = lstv.SubItems(5).Text
                     End If

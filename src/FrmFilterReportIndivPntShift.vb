@@ -565,13 +565,13 @@ Public Class FrmFilterReportIndivPntShift
                         ' Each value is read as HH:mm: "07:45" gives 7 * 60 + 45 = 465 minutes.
                         ' Text of any other shape throws here, and the Catch leaves all three
                         ' shared totals as they were.
-                        total_min = total_min + ((item.SubItems(21).Text.ToString.Substring(0, 2) * 60) + item.SubItems(21).Text.ToString.Substring(3, 2))
+                        total_min = total_min + ((item.SubItems(21).Text.Substring(0, 2) * 60) + item.SubItems(21).Text.Substring(3, 2))
                     End If
                     If item.SubItems(22).Text <> "" Then
-                        total_min_retard = total_min_retard + ((item.SubItems(22).Text.ToString.Substring(0, 2) * 60) + item.SubItems(22).Text.ToString.Substring(3, 2))
+                        total_min_retard = total_min_retard + ((item.SubItems(22).Text.Substring(0, 2) * 60) + item.SubItems(22).Text.Substring(3, 2))
                     End If
                     If item.SubItems(23).Text <> "" Then
-                        total_min_hour_supp = total_min_hour_supp + ((item.SubItems(23).Text.ToString.Substring(0, 2) * 60) + item.SubItems(23).Text.ToString.Substring(3, 2))
+                        total_min_hour_supp = total_min_hour_supp + ((item.SubItems(23).Text.Substring(0, 2) * 60) + item.SubItems(23).Text.Substring(3, 2))
                     End If
                 Next
                 Dim hrs As Integer = total_min \ 60
@@ -955,13 +955,13 @@ Public Class FrmFilterReportIndivPntShift
         Try
             For Each item As ListViewItem In ListViewPointages.Items
                 If item.SubItems(9).Text <> "" Then
-                    total_min = total_min + ((item.SubItems(9).Text.ToString.Substring(0, 2) * 60) + item.SubItems(9).Text.ToString.Substring(3, 2))
+                    total_min = total_min + ((item.SubItems(9).Text.Substring(0, 2) * 60) + item.SubItems(9).Text.Substring(3, 2))
                 End If
                 If item.SubItems(10).Text <> "" Then
-                    total_min_retard = total_min_retard + ((item.SubItems(10).Text.ToString.Substring(0, 2) * 60) + item.SubItems(10).Text.ToString.Substring(3, 2))
+                    total_min_retard = total_min_retard + ((item.SubItems(10).Text.Substring(0, 2) * 60) + item.SubItems(10).Text.Substring(3, 2))
                 End If
                 If item.SubItems(16).Text <> "" Then
-                    total_min_hour_supp = total_min_hour_supp + ((item.SubItems(16).Text.ToString.Substring(0, 2) * 60) + item.SubItems(16).Text.ToString.Substring(3, 2))
+                    total_min_hour_supp = total_min_hour_supp + ((item.SubItems(16).Text.Substring(0, 2) * 60) + item.SubItems(16).Text.Substring(3, 2))
                 End If
             Next
             Dim hrs As Integer = total_min \ 60

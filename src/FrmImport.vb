@@ -236,7 +236,7 @@ Public Class FrmImport
                         If My.Settings.plat_form = 0 Then
                             With mycommand
                                 .Connection = sqlcon
-                                .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC='" & pnt_data(0).Replace("'", "''") & "' and enroll_id ='" & str_cod_soc.ToString.Replace("'", "''") & "'"   ' --> mat user
+                                .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC='" & pnt_data(0).Replace("'", "''") & "' and enroll_id ='" & str_cod_soc.Replace("'", "''") & "'"   ' --> mat user
                             End With
                             SQLread = mycommand.ExecuteReader
                             ' The last matching person wins; with no match the name, sex and
@@ -272,12 +272,12 @@ Public Class FrmImport
                         ElseIf My.Settings.plat_form = 1 Then
                             ' Left-padded with zeros to matricule_length; e.g. "123" with length 6
                             ' gives "000123". Longer values are kept as they are.
-                            .Add(pnt_data(1).ToString.PadLeft(My.Settings.matricule_length, "0"c))
+                            .Add(pnt_data(1).PadLeft(My.Settings.matricule_length, "0"c))
 
                         ElseIf My.Settings.plat_form = 2 Then
 
                         End If
-                        .Add(str_cod_soc.ToString)
+                        .Add(str_cod_soc)
                         .Add(PersName)
                         RowsCount = RowsCount + 1
                         .Add(LibeSrv)

@@ -198,7 +198,7 @@ Public Class FrmImportFromUSB
                                 .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                                 .Parameters.Clear()
                                 .Parameters.AddWithValue("?", TxtCodCmp.Text)
-                                .Parameters.AddWithValue("?", enroll_id_.ToString)
+                                .Parameters.AddWithValue("?", enroll_id_)
                             End With
                             ClassCon.SQLread = ClassCon.mycommand.ExecuteReader()
                             ' If several rows match, the last one wins. With no match, the four
@@ -216,7 +216,7 @@ Public Class FrmImportFromUSB
                             ' below reads 0, 2, 5, 6 and 7 by position. With a length of 6, "42"
                             ' becomes "000042", and an unmatched id becomes all zeros.
                             .Add((serie_srv & "").PadLeft(My.Settings.matricule_length, "0"))
-                            .Add(enroll_id_.ToString)
+                            .Add(enroll_id_)
                             .Add(matricule_prs)
                             enroll_id += 1
                             .Add(lib_srv)

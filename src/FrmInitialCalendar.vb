@@ -178,7 +178,7 @@ Public Class FrmInitialCalendar
                         With .Items(.Items.Count - 1).SubItems
                             ' The employee number is left-padded with zeros to the configured
                             ' length. With a length of 6, "123" becomes "000123".
-                            .Add(Item.SubItems(0).Text.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                            .Add(Item.SubItems(0).Text.PadLeft(My.Settings.matricule_length, "0"))
                             .Add(Start.Date)
 
                             Dim Motif As String = "PR"
@@ -225,7 +225,7 @@ Public Class FrmInitialCalendar
 
                     Invoke(New Action(Sub()
                     LblProgressInsert.Text = "0/" & LVTemp.Items.Count & " Ligne(s)"
-                    LblProgressPers.Text = "Calendrier " & TxtYear.Text & " : " & Start.Date & " " & Item.SubItems(1).Text.ToString
+                    LblProgressPers.Text = "Calendrier " & TxtYear.Text & " : " & Start.Date & " " & Item.SubItems(1).Text
                     End Sub))
 
                     Start = Start.AddDays(1)
@@ -271,7 +271,7 @@ Public Class FrmInitialCalendar
                         With LVTemp
                             .Items.Add(New ListViewItem(strCompany))
                             With .Items(.Items.Count - 1).SubItems
-                                .Add(Item.SubItems(0).Text.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                .Add(Item.SubItems(0).Text.PadLeft(My.Settings.matricule_length, "0"))
                                 .Add(Start.Date)
 
                                 Dim Motif As String = "PR"
@@ -308,7 +308,7 @@ Public Class FrmInitialCalendar
 
                         Invoke(New Action(Sub()
                         LblProgressInsert.Text = "0/" & LVTemp.Items.Count & " Ligne(s)"
-                        LblProgressPers.Text = "Calendrier " & TxtYear.Text & " : " & Start.Date & " " & Item.SubItems(1).Text.ToString
+                        LblProgressPers.Text = "Calendrier " & TxtYear.Text & " : " & Start.Date & " " & Item.SubItems(1).Text
                         End Sub))
 
                         Start = Start.AddDays(1)
