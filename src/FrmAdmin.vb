@@ -321,8 +321,8 @@ Public Class FrmAdmin
             e.Handled = True
         End If
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        ' Only digits and Backspace (Chr(8)) get through. Every other key is marked handled.
-        If InStr("0123456789" & Chr(8), Chr(KeyAscii)) = 0 Then e.Handled = True
+        ' Only digits and Backspace get through. Every other key is marked handled.
+        If InStr("0123456789" & ControlChars.Back, Chr(KeyAscii)) = 0 Then e.Handled = True
     End Sub
 
     Private Sub TxtMatriculeLength_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtMatriculeLength.KeyPress
@@ -331,7 +331,7 @@ Public Class FrmAdmin
             e.Handled = True
         End If
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If InStr("0123456789" & Chr(8), Chr(KeyAscii)) = 0 Then e.Handled = True
+        If InStr("0123456789" & ControlChars.Back, Chr(KeyAscii)) = 0 Then e.Handled = True
     End Sub
 
     Private Sub CalendarCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalendarCheckBox.CheckedChanged

@@ -173,7 +173,7 @@ Public Class FrmGeneralSettings
         Dim sngTemp As Short
 
         sngTemp = Asc(e.KeyChar)
-        If (InStr("12345" & Chr(8), Chr(sngTemp)) = 0) Then e.Handled = True ' Chr(8)=BkSp
+        If (InStr("12345" & ControlChars.Back, Chr(sngTemp)) = 0) Then e.Handled = True
     End Sub
 
     Private Sub TxtMatriculeLength_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtMatriculeLength.KeyPress
@@ -187,7 +187,7 @@ Public Class FrmGeneralSettings
         Dim sngTemp As Short
 
         sngTemp = Asc(e.KeyChar)
-        If (InStr("0123456789" & Chr(8), Chr(sngTemp)) = 0) Then e.Handled = True ' Chr(8)=BkSp
+        If (InStr("0123456789" & ControlChars.Back, Chr(sngTemp)) = 0) Then e.Handled = True
     End Sub
 
     Private Sub TxtSpeedScreensaver_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtSpeedScreensaver.KeyPress
@@ -201,7 +201,7 @@ Public Class FrmGeneralSettings
         Dim sngTemp As Short
 
         sngTemp = Asc(e.KeyChar)
-        If (InStr("0123456789" & Chr(8), Chr(sngTemp)) = 0) Then e.Handled = True ' Chr(8)=BkSp
+        If (InStr("0123456789" & ControlChars.Back, Chr(sngTemp)) = 0) Then e.Handled = True
     End Sub
 
     Private Sub TxtDevicesCount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtDevicesCount.TextChanged
