@@ -10,10 +10,10 @@ Public Class FrmGeneralSettings
 
             ' StreamWriter with a bare path overwrites SauveParam.log on each close instead of
             ' appending.
-            Dim dossierLog As New System.IO.StreamWriter(AppDomain.CurrentDomain.BaseDirectory & "SauveParam.log")
-            dossierLog.Write(strSauveParam.ToString & Environment.NewLine)
+            Dim objWriter As New System.IO.StreamWriter(AppDomain.CurrentDomain.BaseDirectory & "SauveParam.log")
+            objWriter.Write(strSauveParam.ToString & Environment.NewLine)
 
-            dossierLog.Close()
+            objWriter.Close()
         Catch ex As Exception
 
         End Try
@@ -23,7 +23,7 @@ Public Class FrmGeneralSettings
     ''' Assigning the controls below raises their TextChanged and CheckedChanged handlers, so
     ''' loading re-saves each setting and, when startup is on, rewrites the Run registry value.
     ''' </summary>
-    Private Sub FrmDatabase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmGeneralSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Device count, ID length, startup and repair settings are editable only when a product
         ' key is stored.
@@ -113,20 +113,20 @@ Public Class FrmGeneralSettings
 
     Private Sub AddCurrentKey(ByVal name As String, ByVal path As String)
         'Ajouter l'application dans le registre.
-        Dim HKLM As RegistryKey
+        Dim HKCU As RegistryKey
         ' Per-user Run key: Windows starts the entry at logon. The value name is the assembly
         ' name, so add and remove must use the same name.
-        HKLM = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
-        HKLM.SetValue(name, path)
+        HKCU = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+        HKCU.SetValue(name, path)
         'Application enregistré dans le registre.
     End Sub
 
     Private Sub RemoveCurrentKey(ByVal name As String)
         'Supprimer l'application dans le registre.
-        Dim HKLM As RegistryKey
-        HKLM = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+        Dim HKCU As RegistryKey
+        HKCU = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
         ' False means a missing value raises no error, so unchecking twice is harmless.
-        HKLM.DeleteValue(name, False)
+        HKCU.DeleteValue(name, False)
         'Application supprimé dans le registre.
     End Sub
 
@@ -170,10 +170,10 @@ Public Class FrmGeneralSettings
                 e.Handled = True
         End Select
 
-        Dim sngTemp As Short
+        Dim KeyAscii As Short
 
-        sngTemp = Asc(e.KeyChar)
-        If (InStr("12345" & ControlChars.Back, Chr(sngTemp)) = 0) Then e.Handled = True
+        KeyAscii = Asc(e.KeyChar)
+        If (InStr("12345" & ControlChars.Back, Chr(KeyAscii)) = 0) Then e.Handled = True
     End Sub
 
     Private Sub TxtMatriculeLength_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtMatriculeLength.KeyPress
@@ -184,10 +184,10 @@ Public Class FrmGeneralSettings
                 e.Handled = True
         End Select
 
-        Dim sngTemp As Short
+        Dim KeyAscii As Short
 
-        sngTemp = Asc(e.KeyChar)
-        If (InStr("0123456789" & ControlChars.Back, Chr(sngTemp)) = 0) Then e.Handled = True
+        KeyAscii = Asc(e.KeyChar)
+        If (InStr("0123456789" & ControlChars.Back, Chr(KeyAscii)) = 0) Then e.Handled = True
     End Sub
 
     Private Sub TxtSpeedScreensaver_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtSpeedScreensaver.KeyPress
@@ -198,10 +198,10 @@ Public Class FrmGeneralSettings
                 e.Handled = True
         End Select
 
-        Dim sngTemp As Short
+        Dim KeyAscii As Short
 
-        sngTemp = Asc(e.KeyChar)
-        If (InStr("0123456789" & ControlChars.Back, Chr(sngTemp)) = 0) Then e.Handled = True
+        KeyAscii = Asc(e.KeyChar)
+        If (InStr("0123456789" & ControlChars.Back, Chr(KeyAscii)) = 0) Then e.Handled = True
     End Sub
 
     Private Sub TxtDevicesCount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtDevicesCount.TextChanged
