@@ -21,7 +21,7 @@ Public Class FrmAddCompany
 
     End Sub
 
-    Private Sub FrmAddAgency_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub FrmAddCompany_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Grid focus lets Enter pick a row at once.
         TblSocieteDataGridView.Focus()
     End Sub

@@ -73,7 +73,7 @@ Public Class FrmAddService
 
     End Sub
 
-    Private Sub FrmAddAgency_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub FrmAddService_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' The grid gets focus at once so Enter and the arrow keys act on its rows.
         TblServicesDataGridView.Focus()
     End Sub

@@ -69,7 +69,7 @@ Public Class FrmAddServiceOracle
             Me.Close()
         End If
     End Sub
-    Private Sub FrmAddAgency_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub FrmAddServiceOracle_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         TblServicesDataGridView.Focus()
     End Sub
     Private Sub FrmAddServiceOracle_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

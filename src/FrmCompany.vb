@@ -11,7 +11,7 @@ Public Class FrmCompany
         MainMenu.TblSocieteTableAdapter.Fill(MainMenu.EnrollPntDataSet.TblSociete)
     End Sub
 
-    Private Sub FrmAgency_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmCompany_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Load_Data()
 

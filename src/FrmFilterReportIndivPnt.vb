@@ -303,7 +303,7 @@ Public Class FrmFilterReportIndivPnt
         End Try
     End Sub
 
-    Private Sub FrmFilterReportIndivPntShift_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub FrmFilterReportIndivPnt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F7 Then
             ' This works only because KeyPreview is True on the form.
             BtnValider_Click(Nothing, Nothing)

@@ -446,7 +446,7 @@ Public Class FrmInitialCalendar
         strCompany = LblCodSoc.Text
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDeleteCalender.Click
+    Private Sub BtnDeleteCalender_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDeleteCalender.Click
 
         Try
             If MsgBox("Êtes-vous sûr que vous voulez supprimer le calendrier ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Calendrier") = MsgBoxResult.Yes Then
