@@ -198,13 +198,13 @@ Public Class FrmImport
         End If
 
         Dim RowsCount As Integer = 0
-        Dim str_cod_soc As String = ""
+        Dim EnrollId As String = ""
         Dim row_count As Integer = 0
         Dim errors_compteur As Integer = 0
-        Dim _jour As Integer = Today.Year
-        Dim _jour_plus As Integer = Today.Month
-        Dim _heure As Integer = Today.Day
-        Dim _heure_plus As Integer = TimeOfDay.Hour
+        Dim annee As Integer = Today.Year
+        Dim mois As Integer = Today.Month
+        Dim jour As Integer = Today.Day
+        Dim heure As Integer = TimeOfDay.Hour
         Dim minute As Integer = TimeOfDay.Minute
         Dim seconde As Integer = TimeOfDay.Second
 
@@ -222,7 +222,7 @@ Public Class FrmImport
                 ' hour, 5 point number. A line with fewer than six fields throws and stops the
                 ' loop.
                 Dim pnt_data As String() = ReadLine.Split("#"c)
-                str_cod_soc = pnt_data(2)      'enroll
+                EnrollId = pnt_data(2)      'enroll
                 With MainMenu.lvLogs
                     .Items.Add(pnt_data(0))
                     ' For platforms 0 and 1 the subitems end up as 0 company, 1 matricule, 2
@@ -236,7 +236,7 @@ Public Class FrmImport
                         If My.Settings.plat_form = 0 Then
                             With mycommand
                                 .Connection = sqlcon
-                                .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC='" & pnt_data(0).Replace("'", "''") & "' and enroll_id ='" & str_cod_soc.Replace("'", "''") & "'"   ' --> mat user
+                                .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC='" & pnt_data(0).Replace("'", "''") & "' and enroll_id ='" & EnrollId.Replace("'", "''") & "'"   ' --> mat user
                             End With
                             SQLread = mycommand.ExecuteReader
                             ' The last matching person wins; with no match the name, sex and
@@ -277,7 +277,7 @@ Public Class FrmImport
                         ElseIf My.Settings.plat_form = 2 Then
 
                         End If
-                        .Add(str_cod_soc)
+                        .Add(EnrollId)
                         .Add(PersName)
                         RowsCount = RowsCount + 1
                         .Add(LibeSrv)
