@@ -154,7 +154,7 @@ Public Class FrmImportFromUSB
         ' When BlCheck is True, nothing is read or inserted.
         If ClassCon.BlCheck = True Then
         Else
-            Dim enroll_id As Integer = 0
+            Dim RowsCount As Integer = 0
             Dim enroll_id_ As String = ""
             Dim tmp_jour, tmp_mois, tmp_annee, tmp_heure, tmp_minute, tmp_seconde As Integer
             tmp_annee = Today.Year
@@ -166,9 +166,9 @@ Public Class FrmImportFromUSB
             Dim matricule As Integer = 0
             Dim num_import As Integer = 0
             Dim ch_sql As String
-            Dim matricule_prs As String = Nothing
+            Dim PersName As String = Nothing
             Dim TmpSexe As String = Nothing
-            Dim serie_srv As String = Nothing
+            Dim MatPers As String = Nothing
             Dim lib_srv As String = Nothing
             Dim lbl_item As New ListViewItem("Items", 0)
             ' The log is cleared first, so it only shows the lines from this file.
@@ -189,9 +189,9 @@ Public Class FrmImportFromUSB
                         ' as cod_soc. ListDevicesConnection must hold at least one row.
                         .Items.Add(MainMenu.ListDevicesConnection.Items(0).SubItems(7).Text)
                         With .Items(.Items.Count - 1).SubItems
-                            matricule_prs = vbNullString
+                            PersName = vbNullString
                             TmpSexe = vbNullString
-                            serie_srv = vbNullString
+                            MatPers = vbNullString
                             lib_srv = vbNullString
                             With ClassCon.mycommand
                                 .Connection = ClassCon.sqlcon
@@ -204,9 +204,9 @@ Public Class FrmImportFromUSB
                             ' If several rows match, the last one wins. With no match, the four
                             ' values stay empty.
                             Do While ClassCon.SQLread.Read
-                                matricule_prs = ClassCon.SQLread(0).ToString
+                                PersName = ClassCon.SQLread(0).ToString
                                 TmpSexe = ClassCon.SQLread(1).ToString
-                                serie_srv = ClassCon.SQLread(2).ToString
+                                MatPers = ClassCon.SQLread(2).ToString
                                 lib_srv = ClassCon.SQLread(3).ToString
                             Loop
                             ClassCon.SQLread.Close()
@@ -215,10 +215,10 @@ Public Class FrmImportFromUSB
                             ' name, 4 service, 5 date, 6 time, 7 device, 8 status. The insert
                             ' below reads 0, 2, 5, 6 and 7 by position. With a length of 6, "42"
                             ' becomes "000042", and an unmatched id becomes all zeros.
-                            .Add((serie_srv & "").PadLeft(My.Settings.matricule_length, "0"))
+                            .Add((MatPers & "").PadLeft(My.Settings.matricule_length, "0"))
                             .Add(enroll_id_)
-                            .Add(matricule_prs)
-                            enroll_id += 1
+                            .Add(PersName)
+                            RowsCount += 1
                             .Add(lib_srv)
                             ' The text is converted to a Date using the current culture. A date
                             ' that cannot be read throws, and nothing here catches it.
@@ -284,7 +284,7 @@ Public Class FrmImportFromUSB
                 ' The day code is the year followed by the day of the year padded to three digits.
                 ' Day 36 gives the four-digit year then 036, so a four-digit year always makes
                 ' seven digits, which fits in an Integer.
-                Dim enroll_ As Integer = ddate.Year & ddate.DayOfYear.ToString.PadLeft(3, "0")
+                Dim CodJour As Integer = ddate.Year & ddate.DayOfYear.ToString.PadLeft(3, "0")
                 Try
                     With ClassCon.mycommand
                         .Connection = ClassCon.sqlcon
@@ -297,7 +297,7 @@ Public Class FrmImportFromUSB
                         .Parameters.AddWithValue("?", lis.SubItems(5).Text)
                         .Parameters.AddWithValue("?", lis.SubItems(6).Text)
                         .Parameters.AddWithValue("?", lis.SubItems(7).Text)
-                        .Parameters.AddWithValue("?", CStr(enroll_))
+                        .Parameters.AddWithValue("?", CStr(CodJour))
                         .ExecuteNonQuery()
                     End With
                     ' Subitem 8 shows the result per row. A failed insert colours that row and the
