@@ -24,9 +24,8 @@ Public Class FrmMotif
     'save
     Public Sub Action_Save()
         Try
-            ' Despite its name, this holds the label typed in the dialog, and both branches write
-            ' it to LIB_MOTIF.
-            Dim CodeMotif As String = FrmSaveMotif.TxtMotif.Text
+            ' This holds the label typed in the dialog, and both branches write it to LIB_MOTIF.
+            Dim LibMotif As String = FrmSaveMotif.TxtMotif.Text
             'Enr
             Select Case FrmSaveMotif.CmdSave.Tag
                 ' "ADD" and "EDIT" are set on the dialog's save button by CmdAdd_Click and
@@ -39,7 +38,7 @@ Public Class FrmMotif
                         .CommandText = "Insert into TblMotifs(COD_MOTIF,LIB_MOTIF,DEDUCTIBLE)values(?,?,?)"
                         .Parameters.Clear()
                         .Parameters.AddWithValue("@COD_MOTIF", FrmSaveMotif.TxtCodeMotif.Text)
-                        .Parameters.AddWithValue("@LIB_MOTIF", CodeMotif)
+                        .Parameters.AddWithValue("@LIB_MOTIF", LibMotif)
                         .Parameters.AddWithValue("@DEDUCTIBLE", FrmSaveMotif.CmbDeductible.Text)
                         .ExecuteNonQuery()
                         .Parameters.Clear()
@@ -55,7 +54,7 @@ Public Class FrmMotif
                         ' the values into the wrong columns.
                         .CommandText = "Update TblMotifs set LIB_MOTIF=?,DEDUCTIBLE=? where COD_MOTIF=?"
                         .Parameters.Clear()
-                        .Parameters.AddWithValue("@LIB_MOTIF", CodeMotif)
+                        .Parameters.AddWithValue("@LIB_MOTIF", LibMotif)
                         .Parameters.AddWithValue("@DEDUCTIBLE", FrmSaveMotif.CmbDeductible.Text)
                         .Parameters.AddWithValue("@COD_MOTIF", FrmSaveMotif.TxtCodeMotif.Text)
                         .ExecuteNonQuery()
@@ -274,14 +273,14 @@ Public Class FrmMotif
         ' search are rewritten. Load_Data then clears the filter.
         For i As Integer = 0 To TblMotifsDataGridView.Rows.Count - 1
             ' Cell 1 is the label column, and cell 0 holds the key used in the WHERE clause.
-            Dim MotifCode As String = CStr(TblMotifsDataGridView.Rows.Item(i).Cells(1).Value)
+            Dim LibMotif As String = CStr(TblMotifsDataGridView.Rows.Item(i).Cells(1).Value)
             With mycommand
                 .Connection = sqlcon
                 .CommandText = "Update TblMotifs set LIB_MOTIF=? where COD_MOTIF=?"
                 .Parameters.Clear()
                 ' ProperCase capitalises the first letter of each word and lowercases the rest,
                 ' for example "conge MALADIE" becomes "Conge Maladie".
-                .Parameters.AddWithValue("@LIB_MOTIF", StrConv(MotifCode, VbStrConv.ProperCase))
+                .Parameters.AddWithValue("@LIB_MOTIF", StrConv(LibMotif, VbStrConv.ProperCase))
                 .Parameters.AddWithValue("@COD_MOTIF", CStr(TblMotifsDataGridView.Rows.Item(i).Cells(0).Value))
                 .ExecuteNonQuery()
                 .Parameters.Clear()
@@ -301,13 +300,13 @@ Public Class FrmMotif
     Private Sub TotalitéToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TotalitéToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         For i As Integer = 0 To TblMotifsDataGridView.Rows.Count - 1
-            Dim MotifCode As String = CStr(TblMotifsDataGridView.Rows.Item(i).Cells(1).Value)
+            Dim LibMotif As String = CStr(TblMotifsDataGridView.Rows.Item(i).Cells(1).Value)
             With mycommand
                 .Connection = sqlcon
                 .CommandText = "Update TblMotifs set LIB_MOTIF=? where COD_MOTIF=?"
                 .Parameters.Clear()
                 ' ToUpper follows the current culture, so "congé" becomes "CONGÉ".
-                .Parameters.AddWithValue("@LIB_MOTIF", MotifCode.ToUpper)
+                .Parameters.AddWithValue("@LIB_MOTIF", LibMotif.ToUpper)
                 .Parameters.AddWithValue("@COD_MOTIF", CStr(TblMotifsDataGridView.Rows.Item(i).Cells(0).Value))
                 .ExecuteNonQuery()
                 .Parameters.Clear()
