@@ -62,13 +62,13 @@ Public Class FrmFilterReportIndivPnt
     End Sub
     Private Sub Get_Pointages()
         '********************
-        Dim dateEnt As Date = DTP1.Value
-        Dim dateSrt As Date = DTP2.Value
+        Dim StartDate As Date = DTP1.Value
+        Dim EndDate As Date = DTP2.Value
         ' Day codes are the year followed by the zero-padded day of the year, e.g. 14 Feb 2024
         ' gives 2024045. Because the year comes first, the BETWEEN range still orders correctly
         ' across a year end (2023365 < 2024001).
-        Dim JourEnt As Integer = dateEnt.Year & dateEnt.DayOfYear.ToString.PadLeft(3, "0"c)
-        Dim JourSrt As Integer = dateSrt.Year & dateSrt.DayOfYear.ToString.PadLeft(3, "0"c)
+        Dim DtJourDebut As Integer = StartDate.Year & StartDate.DayOfYear.ToString.PadLeft(3, "0"c)
+        Dim DtJourFin As Integer = EndDate.Year & EndDate.DayOfYear.ToString.PadLeft(3, "0"c)
         '*******************
         'Efface les pointages bruts 
         With mycommand
@@ -91,7 +91,7 @@ Public Class FrmFilterReportIndivPnt
         If PgtsRDB.Checked = True Then
             With mycommand
                 .Connection = sqlcon
-                .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc=?" & " and cod_jour between " & JourEnt & " and " & JourSrt & " and activ_prv='" + "Oui" + "'" & " and mat_pers=?"
+                .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc=?" & " and cod_jour between " & DtJourDebut & " and " & DtJourFin & " and activ_prv='" + "Oui" + "'" & " and mat_pers=?"
                 .Parameters.Clear()
                 .Parameters.AddWithValue("cod_soc", CmbCompany.SelectedValue & "")
                 .Parameters.AddWithValue("mat_pers", CmbPersonnel.SelectedValue & "")
@@ -115,8 +115,8 @@ Public Class FrmFilterReportIndivPnt
             SQLread.Close()
             mycommand.Parameters.Clear()
         Else
-            Dim DB As Date = CType(dateEnt.ToShortDateString, Date)
-            Dim DF As Date = CType(dateSrt.ToShortDateString, Date)
+            Dim DB As Date = CType(StartDate.ToShortDateString, Date)
+            Dim DF As Date = CType(EndDate.ToShortDateString, Date)
             Dim dt As Date = DB
             While dt <= DF
                 With mycommand
@@ -150,7 +150,7 @@ Public Class FrmFilterReportIndivPnt
             .Connection = sqlcon
             ' Ordering by heure ascending makes the times join each day's text in chronological
             ' order, so the first time is the entry and the last is the exit.
-            .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & JourEnt & " and " & JourSrt & " and activ_prv='" + "Oui" + "'" & " and mat_pers=?" & " order by heure asc"
+            .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc=?" & " and cod_jour between " & DtJourDebut & " and " & DtJourFin & " and activ_prv='" + "Oui" + "'" & " and mat_pers=?" & " order by heure asc"
             .Parameters.Clear()
             .Parameters.AddWithValue("cod_soc", CmbCompany.SelectedValue & "")
             .Parameters.AddWithValue("mat_pers", CmbPersonnel.SelectedValue & "")
