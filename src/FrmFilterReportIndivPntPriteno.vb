@@ -122,9 +122,9 @@ Public Class FrmFilterReportIndivPntPriteno
         Else
             Dim Db As Date = DateDeb.ToShortDateString
             Dim Fn As Date = DateFin.ToShortDateString
-            Dim dbd As Date = Db
+            Dim dt As Date = Db
             ' The loop includes both ends and runs one V_PERS query per day.
-            Do While dbd <= Fn
+            Do While dt <= Fn
                 With ORAcommand
                     .Connection = sqlORA
                     .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv from V_PERS " & "where cod_soc=:cod_soc" & _
@@ -142,13 +142,13 @@ Public Class FrmFilterReportIndivPntPriteno
                             .Add(SQLReadORA(1))
                             .Add(SQLReadORA(2))
                             .Add(SQLReadORA(3))
-                            .Add(dbd.Date)
+                            .Add(dt.Date)
                             .Add("")
                         End With
                     End With
                 End While
                 SQLReadORA.Close()
-                dbd = dbd.AddDays(1)
+                dt = dt.AddDays(1)
             Loop
         End If
         With ORAcommand
@@ -236,16 +236,16 @@ Public Class FrmFilterReportIndivPntPriteno
             ' 25 Mar.
             If DTP1.Tag <> "" AndAlso DTP2.Tag <> "" Then
                 Dim PrevMonth As Date = Today.Date.AddMonths(-1)
-                Dim D4 As Date
+                Dim D2 As Date
                 ' A day that does not exist in that month is taken as the month's last day.
                 Dim D1 As Date = New Date(PrevMonth.Year, PrevMonth.Month, Math.Min(CInt(DTP1.Tag), Date.DaysInMonth(PrevMonth.Year, PrevMonth.Month)))
                 If DTP1.Tag = "1" Then
-                    D4 = New Date(PrevMonth.Year, PrevMonth.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(PrevMonth.Year, PrevMonth.Month)))
+                    D2 = New Date(PrevMonth.Year, PrevMonth.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(PrevMonth.Year, PrevMonth.Month)))
                 Else
-                    D4 = New Date(Today.Date.Year, Today.Date.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(Today.Date.Year, Today.Date.Month)))
+                    D2 = New Date(Today.Date.Year, Today.Date.Month, Math.Min(CInt(DTP2.Tag), Date.DaysInMonth(Today.Date.Year, Today.Date.Month)))
                 End If
                 DTP1.Value = D1
-                DTP2.Value = D4
+                DTP2.Value = D2
             End If
         Catch ex As Exception
 
