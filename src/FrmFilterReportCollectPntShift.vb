@@ -191,16 +191,16 @@ Public Class FrmFilterReportCollectPntShift
         Loop
         SQLread.Close()
 
-        For Each db3 As ListViewItem In ListViewPointages.Items
+        For Each item As ListViewItem In ListViewPointages.Items
             '    ^^^^^^^^^^^ --POINTAGES--^^^^^^^^^^^^^^
             strExit = Nothing
-            If db3.SubItems(18).Text = "False" Then
+            If item.SubItems(18).Text = "False" Then
                 With mycommand
                     .Connection = sqlcon
                     .CommandText = "select heure from V_POINTAGE where cod_soc=? and cod_jour=? and mat_pers=?"
                     ' Column 19 holds COD_JOUR as text and is converted back to an integer for the
                     ' parameter.
-                    SetParameters(CmbCompany.SelectedValue, CInt(db3.SubItems(19).Text), db3.SubItems(0).Text)
+                    SetParameters(CmbCompany.SelectedValue, CInt(item.SubItems(19).Text), item.SubItems(0).Text)
                 End With
                 SQLread = mycommand.ExecuteReader
                 Do While SQLread.Read
@@ -213,16 +213,16 @@ Public Class FrmFilterReportCollectPntShift
                         ' one. All comparisons are on short-time text, so they order correctly
                         ' only while punches and schedule columns share the same zero-padded
                         ' 24-hour format.
-                        If strExit.ToShortTimeString >= db3.SubItems(9).Text And strExit.ToShortTimeString <= db3.SubItems(10).Text Then
-                            db3.SubItems(5).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString >= db3.SubItems(15).Text And strExit.ToShortTimeString <= db3.SubItems(16).Text Then
-                            db3.SubItems(8).Text = strExit.ToShortTimeString
-                        ElseIf db3.SubItems(6).Text = "" Then
-                            db3.SubItems(6).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString <> db3.SubItems(6).Text Then
+                        If strExit.ToShortTimeString >= item.SubItems(9).Text And strExit.ToShortTimeString <= item.SubItems(10).Text Then
+                            item.SubItems(5).Text = strExit.ToShortTimeString
+                        ElseIf strExit.ToShortTimeString >= item.SubItems(15).Text And strExit.ToShortTimeString <= item.SubItems(16).Text Then
+                            item.SubItems(8).Text = strExit.ToShortTimeString
+                        ElseIf item.SubItems(6).Text = "" Then
+                            item.SubItems(6).Text = strExit.ToShortTimeString
+                        ElseIf strExit.ToShortTimeString <> item.SubItems(6).Text Then
                             ' The inequality stops a repeat punch in the same minute as column 6
                             ' from also being taken as the afternoon entry.
-                            db3.SubItems(7).Text = strExit.ToShortTimeString
+                            item.SubItems(7).Text = strExit.ToShortTimeString
                         End If
                     End If
                 Loop
@@ -234,20 +234,20 @@ Public Class FrmFilterReportCollectPntShift
                     ' Date.FromOADate(0) is the OLE Automation base date. Adding only the time of
                     ' day gives a time-only value of the same kind as the #23:59# literal in the
                     ' query.
-                    SetParameters(CmbCompany.SelectedValue, CInt(db3.SubItems(19).Text), db3.SubItems(0).Text, Date.FromOADate(0).Add(CDate(db3.SubItems(9).Text).TimeOfDay))
+                    SetParameters(CmbCompany.SelectedValue, CInt(item.SubItems(19).Text), item.SubItems(0).Text, Date.FromOADate(0).Add(CDate(item.SubItems(9).Text).TimeOfDay))
                 End With
                 SQLread = mycommand.ExecuteReader
                 Do While SQLread.Read
                     If SQLread(0).ToString <> "" Then
                         strExit = CDate(SQLread(0).ToString)
-                        If strExit.ToShortTimeString >= db3.SubItems(9).Text And strExit.ToShortTimeString <= db3.SubItems(10).Text Then
-                            db3.SubItems(5).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString >= db3.SubItems(15).Text And strExit.ToShortTimeString <= db3.SubItems(16).Text Then
-                            db3.SubItems(8).Text = strExit.ToShortTimeString
-                        ElseIf db3.SubItems(6).Text = "" Then
-                            db3.SubItems(6).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString <> db3.SubItems(6).Text Then
-                            db3.SubItems(7).Text = strExit.ToShortTimeString
+                        If strExit.ToShortTimeString >= item.SubItems(9).Text And strExit.ToShortTimeString <= item.SubItems(10).Text Then
+                            item.SubItems(5).Text = strExit.ToShortTimeString
+                        ElseIf strExit.ToShortTimeString >= item.SubItems(15).Text And strExit.ToShortTimeString <= item.SubItems(16).Text Then
+                            item.SubItems(8).Text = strExit.ToShortTimeString
+                        ElseIf item.SubItems(6).Text = "" Then
+                            item.SubItems(6).Text = strExit.ToShortTimeString
+                        ElseIf strExit.ToShortTimeString <> item.SubItems(6).Text Then
+                            item.SubItems(7).Text = strExit.ToShortTimeString
                         End If
                     End If
                 Loop
@@ -256,11 +256,11 @@ Public Class FrmFilterReportCollectPntShift
                 ' The next-day code is normally cod_jour + 1, but on 31 December that gives a code
                 ' no day has (2023365 + 1 = 2023366). So 31 December rolls to day 001 of the year
                 ' after the start date: 2024 + 1 & "001" gives 2025001.
-                DateJour = CDate(db3.SubItems(4).Text)
+                DateJour = CDate(item.SubItems(4).Text)
                 If DateJour.Month = 12 AndAlso DateJour.Day = 31 Then
                     newJours = DateDebut.Year + 1 & "001"
                 Else
-                    newJours = db3.SubItems(19).Text + 1
+                    newJours = item.SubItems(19).Text + 1
                 End If
 
                 With mycommand
@@ -268,20 +268,20 @@ Public Class FrmFilterReportCollectPntShift
                     .CommandText = "select heure from V_POINTAGE where cod_soc=? and cod_jour=? and mat_pers=? and heure between #00:00# and ?"
                     ' Column 16 is FIN_SRT2, so next-day punches are taken only up to the end of
                     ' the final exit window.
-                    SetParameters(CmbCompany.SelectedValue, newJours, db3.SubItems(0).Text, Date.FromOADate(0).Add(CDate(db3.SubItems(16).Text).TimeOfDay))
+                    SetParameters(CmbCompany.SelectedValue, newJours, item.SubItems(0).Text, Date.FromOADate(0).Add(CDate(item.SubItems(16).Text).TimeOfDay))
                 End With
                 SQLread = mycommand.ExecuteReader
                 Do While SQLread.Read
                     If SQLread(0).ToString <> "" Then
                         strExit = CDate(SQLread(0).ToString)
-                        If strExit.ToShortTimeString >= db3.SubItems(9).Text And strExit.ToShortTimeString <= db3.SubItems(10).Text Then
-                            db3.SubItems(5).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString >= db3.SubItems(15).Text And strExit.ToShortTimeString <= db3.SubItems(16).Text Then
-                            db3.SubItems(8).Text = strExit.ToShortTimeString
-                        ElseIf db3.SubItems(6).Text = "" Then
-                            db3.SubItems(6).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString <> db3.SubItems(6).Text Then
-                            db3.SubItems(7).Text = strExit.ToShortTimeString
+                        If strExit.ToShortTimeString >= item.SubItems(9).Text And strExit.ToShortTimeString <= item.SubItems(10).Text Then
+                            item.SubItems(5).Text = strExit.ToShortTimeString
+                        ElseIf strExit.ToShortTimeString >= item.SubItems(15).Text And strExit.ToShortTimeString <= item.SubItems(16).Text Then
+                            item.SubItems(8).Text = strExit.ToShortTimeString
+                        ElseIf item.SubItems(6).Text = "" Then
+                            item.SubItems(6).Text = strExit.ToShortTimeString
+                        ElseIf strExit.ToShortTimeString <> item.SubItems(6).Text Then
+                            item.SubItems(7).Text = strExit.ToShortTimeString
                         End If
                     End If
                 Loop
@@ -292,11 +292,11 @@ Public Class FrmFilterReportCollectPntShift
             ' punch assigned above) goes into column 6 if it falls in the midday exit window
             ' [DEB_SRT, FIN_SRT], or into column 7 if it falls in the afternoon entry window
             ' [DEB_ENT2, FIN_ENT2]. A day with no punch has none to place.
-            If db3.SubItems(17).Text = "True" AndAlso strExit <> Nothing Then
-                If strExit.ToShortTimeString >= db3.SubItems(11).Text AndAlso strExit.ToShortTimeString <= db3.SubItems(12).Text Then
-                    db3.SubItems(6).Text = strExit.ToShortTimeString
-                ElseIf strExit.ToShortTimeString >= db3.SubItems(13).Text AndAlso strExit.ToShortTimeString <= db3.SubItems(14).Text Then
-                    db3.SubItems(7).Text = strExit.ToShortTimeString
+            If item.SubItems(17).Text = "True" AndAlso strExit <> Nothing Then
+                If strExit.ToShortTimeString >= item.SubItems(11).Text AndAlso strExit.ToShortTimeString <= item.SubItems(12).Text Then
+                    item.SubItems(6).Text = strExit.ToShortTimeString
+                ElseIf strExit.ToShortTimeString >= item.SubItems(13).Text AndAlso strExit.ToShortTimeString <= item.SubItems(14).Text Then
+                    item.SubItems(7).Text = strExit.ToShortTimeString
                 End If
             End If
 
@@ -305,34 +305,34 @@ Public Class FrmFilterReportCollectPntShift
                 ' With all four punches, the day is two sessions: morning (5 to 6) and afternoon
                 ' (7 to 8). With only 5 and 8, it is a single span, handled in the Else branch. A
                 ' row with 6 and 7 but missing 5 or 8 gets no totals.
-                If db3.SubItems(6).Text <> "" AndAlso db3.SubItems(7).Text <> "" Then
-                    If db3.SubItems(5).Text <> "" AndAlso db3.SubItems(8).Text <> "" Then
+                If item.SubItems(6).Text <> "" AndAlso item.SubItems(7).Text <> "" Then
+                    If item.SubItems(5).Text <> "" AndAlso item.SubItems(8).Text <> "" Then
 
                         ' Static mode counts from the actual entry punch. Dynamic mode never
                         ' counts before the scheduled entry ENT01 (column 25): with ENT01 at 08:00
                         ' and a punch at 07:50, time is counted from 08:00.
                         If RDBCalcStatic.Checked = True Then
-                            strDateDebStart = TimeSpan.Parse(db3.SubItems(5).Text)
+                            strDateDebStart = TimeSpan.Parse(item.SubItems(5).Text)
 
-                        ElseIf db3.SubItems(5).Text >= db3.SubItems(25).Text Then
-                            strDateDebStart = TimeSpan.Parse(db3.SubItems(5).Text)
+                        ElseIf item.SubItems(5).Text >= item.SubItems(25).Text Then
+                            strDateDebStart = TimeSpan.Parse(item.SubItems(5).Text)
 
                         Else
-                            strDateDebStart = TimeSpan.Parse(db3.SubItems(25).Text)
+                            strDateDebStart = TimeSpan.Parse(item.SubItems(25).Text)
 
                         End If
 
-                        strDateFinStart = TimeSpan.Parse(db3.SubItems(6).Text)
-                        strDecalage = TimeSpan.Parse(db3.SubItems(7).Text)
+                        strDateFinStart = TimeSpan.Parse(item.SubItems(6).Text)
+                        strDecalage = TimeSpan.Parse(item.SubItems(7).Text)
 
                         ' Likewise, dynamic mode never counts past the scheduled exit SRT02
                         ' (column 28): an exit at 17:40 against 17:00 counts up to 17:00.
                         If RDBCalcStatic.Checked = True Then
-                            strDecalage_2 = TimeSpan.Parse(db3.SubItems(8).Text)
-                        ElseIf db3.SubItems(8).Text <= db3.SubItems(28).Text Then
-                            strDecalage_2 = TimeSpan.Parse(db3.SubItems(8).Text)
+                            strDecalage_2 = TimeSpan.Parse(item.SubItems(8).Text)
+                        ElseIf item.SubItems(8).Text <= item.SubItems(28).Text Then
+                            strDecalage_2 = TimeSpan.Parse(item.SubItems(8).Text)
                         Else
-                            strDecalage_2 = TimeSpan.Parse(db3.SubItems(28).Text)
+                            strDecalage_2 = TimeSpan.Parse(item.SubItems(28).Text)
                         End If
 
                         strEntr1 = strDateFinStart - strDateDebStart
@@ -359,10 +359,10 @@ Public Class FrmFilterReportCollectPntShift
 
                         Try
                             '--------------------HEURES TRAVAILLEES----------------
-                            If db3.SubItems(29).Text = "0" Then
-                                db3.SubItems(21).Text = FormatDateTime(CDate(Day_Shift.ToString), DateFormat.ShortTime)
+                            If item.SubItems(29).Text = "0" Then
+                                item.SubItems(21).Text = FormatDateTime(CDate(Day_Shift.ToString), DateFormat.ShortTime)
                             Else
-                                db3.SubItems(21).Text = CDate(FormatDateTime(CDate(Day_Shift.ToString), DateFormat.ShortTime)).AddMinutes(-CDbl(db3.SubItems(29).Text))
+                                item.SubItems(21).Text = CDate(FormatDateTime(CDate(Day_Shift.ToString), DateFormat.ShortTime)).AddMinutes(-CDbl(item.SubItems(29).Text))
                             End If
                         Catch ex As Exception
 
@@ -374,45 +374,45 @@ Public Class FrmFilterReportCollectPntShift
                         ' tolerance, give 15 + 5 = 00:20. Every branch needs strict comparisons,
                         ' so a punch exactly on its scheduled time matches none of them and column
                         ' 22 stays blank.
-                        If strDateDebStart > TimeSpan.Parse(db3.SubItems(25).Text) AndAlso strDecalage > TimeSpan.Parse(db3.SubItems(27).Text) Then
+                        If strDateDebStart > TimeSpan.Parse(item.SubItems(25).Text) AndAlso strDecalage > TimeSpan.Parse(item.SubItems(27).Text) Then
                             '--------------------RETARD-----------------------------------
                             '============================================
                             '============------TOLERENCE--------------------
                             '-----------------------------------------------------------
-                            newent2 = strDateDebStart - TimeSpan.Parse(db3.SubItems(25).Text)
-                            newsrt2 = strDecalage - TimeSpan.Parse(db3.SubItems(27).Text)
+                            newent2 = strDateDebStart - TimeSpan.Parse(item.SubItems(25).Text)
+                            newsrt2 = strDecalage - TimeSpan.Parse(item.SubItems(27).Text)
 
-                            If newent2 < TimeSpan.FromMinutes(db3.SubItems(24).Text) Then newent2 = TimeSpan.FromMinutes(db3.SubItems(24).Text)
-                            If newsrt2 < TimeSpan.FromMinutes(db3.SubItems(24).Text) Then newsrt2 = TimeSpan.FromMinutes(db3.SubItems(24).Text)
-                            newsrt1 = newent2.Subtract(TimeSpan.FromMinutes(db3.SubItems(24).Text)) + newsrt2.Subtract(TimeSpan.FromMinutes(db3.SubItems(24).Text))
+                            If newent2 < TimeSpan.FromMinutes(item.SubItems(24).Text) Then newent2 = TimeSpan.FromMinutes(item.SubItems(24).Text)
+                            If newsrt2 < TimeSpan.FromMinutes(item.SubItems(24).Text) Then newsrt2 = TimeSpan.FromMinutes(item.SubItems(24).Text)
+                            newsrt1 = newent2.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text)) + newsrt2.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text))
 
                             ' A negative TimeSpan prints with "-", and zero prints as 00:00:00.
                             ' Both mean no lateness is left after tolerance, and both leave the
                             ' column blank.
                             If newsrt1.ToString.Contains("-") Or newsrt1.ToString = "00:00:00" Then
-                                db3.SubItems(22).Text = ""
+                                item.SubItems(22).Text = ""
                             Else
-                                db3.SubItems(22).Text = FormatDateTime(CDate(newsrt1.ToString), DateFormat.ShortTime)
+                                item.SubItems(22).Text = FormatDateTime(CDate(newsrt1.ToString), DateFormat.ShortTime)
                             End If
                             '------------------------------------------------------------------------------------------------------------------
-                        ElseIf strDateDebStart > TimeSpan.Parse(db3.SubItems(25).Text) AndAlso strDecalage <= TimeSpan.Parse(db3.SubItems(27).Text) Then
-                            newent2 = strDateDebStart - TimeSpan.Parse(db3.SubItems(25).Text)
-                            newent2 = newent2.Subtract(TimeSpan.FromMinutes(db3.SubItems(24).Text))
+                        ElseIf strDateDebStart > TimeSpan.Parse(item.SubItems(25).Text) AndAlso strDecalage <= TimeSpan.Parse(item.SubItems(27).Text) Then
+                            newent2 = strDateDebStart - TimeSpan.Parse(item.SubItems(25).Text)
+                            newent2 = newent2.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text))
                             If newent2.ToString.Contains("-") Or newent2.ToString = "00:00:00" Then
-                                db3.SubItems(22).Text = ""
+                                item.SubItems(22).Text = ""
                             Else
-                                db3.SubItems(22).Text = FormatDateTime(CDate(newent2.ToString), DateFormat.ShortTime)
+                                item.SubItems(22).Text = FormatDateTime(CDate(newent2.ToString), DateFormat.ShortTime)
                             End If
                             '-----------------------------------------------------
 
-                        ElseIf strDateDebStart <= TimeSpan.Parse(db3.SubItems(25).Text) AndAlso strDecalage > TimeSpan.Parse(db3.SubItems(27).Text) Then
-                            newsrt2 = strDecalage - TimeSpan.Parse(db3.SubItems(27).Text)
-                            newsrt2 = newsrt2.Subtract(TimeSpan.FromMinutes(db3.SubItems(24).Text))
+                        ElseIf strDateDebStart <= TimeSpan.Parse(item.SubItems(25).Text) AndAlso strDecalage > TimeSpan.Parse(item.SubItems(27).Text) Then
+                            newsrt2 = strDecalage - TimeSpan.Parse(item.SubItems(27).Text)
+                            newsrt2 = newsrt2.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text))
 
                             If newsrt2.ToString.Contains("-") Or newsrt2.ToString = "00:00:00" Then
-                                db3.SubItems(22).Text = ""
+                                item.SubItems(22).Text = ""
                             Else
-                                db3.SubItems(22).Text = FormatDateTime(CDate(newsrt2.ToString), DateFormat.ShortTime)
+                                item.SubItems(22).Text = FormatDateTime(CDate(newsrt2.ToString), DateFormat.ShortTime)
                             End If
                         End If
 
@@ -423,35 +423,35 @@ Public Class FrmFilterReportCollectPntShift
                             ' below "08:00", so a row without a total gets no overtime. Example:
                             ' exit 18:15 against 17:00 gives 01:15. This branch applies no
                             ' CmbMinutes threshold.
-                            If db3.SubItems(8).Text > db3.SubItems(28).Text AndAlso Not db3.SubItems(21).Text < "08:00" Then
+                            If item.SubItems(8).Text > item.SubItems(28).Text AndAlso Not item.SubItems(21).Text < "08:00" Then
 
-                                oldtime = TimeSpan.Parse(db3.SubItems(28).Text)
-                                newtime = TimeSpan.Parse(db3.SubItems(8).Text)
+                                oldtime = TimeSpan.Parse(item.SubItems(28).Text)
+                                newtime = TimeSpan.Parse(item.SubItems(8).Text)
                                 Subtotal = newtime - oldtime
-                                db3.SubItems(23).Text = FormatDateTime(CDate(Subtotal.ToString), DateFormat.ShortTime)
+                                item.SubItems(23).Text = FormatDateTime(CDate(Subtotal.ToString), DateFormat.ShortTime)
 
                             End If
                         End If
                     End If
                 Else
 
-                    If db3.SubItems(5).Text <> "" AndAlso db3.SubItems(8).Text <> "" Then
+                    If item.SubItems(5).Text <> "" AndAlso item.SubItems(8).Text <> "" Then
 
                         If RDBCalcStatic.Checked = True Then
-                            strDebStart = TimeSpan.Parse(db3.SubItems(5).Text)
-                            strFinStart = TimeSpan.Parse(db3.SubItems(8).Text)
+                            strDebStart = TimeSpan.Parse(item.SubItems(5).Text)
+                            strFinStart = TimeSpan.Parse(item.SubItems(8).Text)
                         Else
 
-                            If db3.SubItems(5).Text >= db3.SubItems(25).Text Then
-                                strDebStart = TimeSpan.Parse(db3.SubItems(5).Text)
+                            If item.SubItems(5).Text >= item.SubItems(25).Text Then
+                                strDebStart = TimeSpan.Parse(item.SubItems(5).Text)
                             Else
-                                strDebStart = TimeSpan.Parse(db3.SubItems(25).Text)
+                                strDebStart = TimeSpan.Parse(item.SubItems(25).Text)
                             End If
 
-                            If db3.SubItems(8).Text <= db3.SubItems(28).Text Then
-                                strFinStart = TimeSpan.Parse(db3.SubItems(8).Text)
+                            If item.SubItems(8).Text <= item.SubItems(28).Text Then
+                                strFinStart = TimeSpan.Parse(item.SubItems(8).Text)
                             Else
-                                strFinStart = TimeSpan.Parse(db3.SubItems(28).Text)
+                                strFinStart = TimeSpan.Parse(item.SubItems(28).Text)
                             End If
                         End If
 
@@ -463,32 +463,32 @@ Public Class FrmFilterReportCollectPntShift
 
                         Try
                             '--------------------HEURES TRAVAILLEES--------------
-                            If db3.SubItems(29).Text = "0" Then
-                                db3.SubItems(21).Text = strTotal.Hours.ToString("00") & ":" & strTotal.Minutes.ToString("00")
+                            If item.SubItems(29).Text = "0" Then
+                                item.SubItems(21).Text = strTotal.Hours.ToString("00") & ":" & strTotal.Minutes.ToString("00")
                             Else
-                                db3.SubItems(21).Text = CDate(strTotal.Hours.ToString("00") & ":" & strTotal.Minutes.ToString("00")).AddMinutes(-CDbl(db3.SubItems(29).Text)).ToShortTimeString
+                                item.SubItems(21).Text = CDate(strTotal.Hours.ToString("00") & ":" & strTotal.Minutes.ToString("00")).AddMinutes(-CDbl(item.SubItems(29).Text)).ToShortTimeString
                             End If
                         Catch ex As Exception
 
                         End Try
 
                         '------------RETARD---------------
-                        If strDebStart > TimeSpan.Parse(db3.SubItems(25).Text) Then
-                            newRetard = strDebStart - TimeSpan.Parse(db3.SubItems(25).Text)
-                            newRetard = newRetard.Subtract(TimeSpan.FromMinutes(db3.SubItems(24).Text))
+                        If strDebStart > TimeSpan.Parse(item.SubItems(25).Text) Then
+                            newRetard = strDebStart - TimeSpan.Parse(item.SubItems(25).Text)
+                            newRetard = newRetard.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text))
                             If newRetard.ToString.Contains("-") Or newRetard.ToString = "00:00:00" Then
-                                db3.SubItems(22).Text = ""
+                                item.SubItems(22).Text = ""
                             Else
-                                db3.SubItems(22).Text = FormatDateTime(CDate(newRetard.ToString), DateFormat.ShortTime)
+                                item.SubItems(22).Text = FormatDateTime(CDate(newRetard.ToString), DateFormat.ShortTime)
                             End If
                         End If
 
                         '--------------SUPPLEMENTAIRE---------------------------
                         If HourSuppCheckBox.Checked = True Then
-                            If db3.SubItems(8).Text > db3.SubItems(28).Text AndAlso Not db3.SubItems(21).Text < "08:00" Then
+                            If item.SubItems(8).Text > item.SubItems(28).Text AndAlso Not item.SubItems(21).Text < "08:00" Then
 
-                                oldtime2 = TimeSpan.Parse(db3.SubItems(28).Text)
-                                newtime2 = TimeSpan.Parse(db3.SubItems(8).Text)
+                                oldtime2 = TimeSpan.Parse(item.SubItems(28).Text)
+                                newtime2 = TimeSpan.Parse(item.SubItems(8).Text)
                                 Subtotal2 = newtime2 - oldtime2
 
                                 ' The CmbMinutes threshold applies only here. With "30", an
@@ -496,14 +496,14 @@ Public Class FrmFilterReportCollectPntShift
                                 ' 01:00 or more is kept. Below the threshold, column 23 stays
                                 ' blank.
                                 If CmbMinutes.Text = "00" Then
-                                    db3.SubItems(23).Text = FormatDateTime(CDate(Subtotal2.ToString), DateFormat.ShortTime)
+                                    item.SubItems(23).Text = FormatDateTime(CDate(Subtotal2.ToString), DateFormat.ShortTime)
                                 ElseIf CmbMinutes.Text = "30" Then
                                     If FormatDateTime(CDate(Subtotal2.ToString), DateFormat.ShortTime) >= "00:30" Then
-                                        db3.SubItems(23).Text = FormatDateTime(CDate(Subtotal2.ToString), DateFormat.ShortTime)
+                                        item.SubItems(23).Text = FormatDateTime(CDate(Subtotal2.ToString), DateFormat.ShortTime)
                                     End If
                                 ElseIf CmbMinutes.Text = "60" Then
                                     If FormatDateTime(CDate(Subtotal2.ToString), DateFormat.ShortTime) >= "01:00" Then
-                                        db3.SubItems(23).Text = FormatDateTime(CDate(Subtotal2.ToString), DateFormat.ShortTime)
+                                        item.SubItems(23).Text = FormatDateTime(CDate(Subtotal2.ToString), DateFormat.ShortTime)
                                     End If
                                 End If
 
@@ -522,13 +522,13 @@ Public Class FrmFilterReportCollectPntShift
                 With mycommand
                     .Connection = sqlcon
                     If PgtsRDB.Checked = True Then
-                        If db3.SubItems(5).Text <> "" Or db3.SubItems(6).Text <> "" Or db3.SubItems(7).Text <> "" Or db3.SubItems(8).Text <> "" Then
+                        If item.SubItems(5).Text <> "" Or item.SubItems(6).Text <> "" Or item.SubItems(7).Text <> "" Or item.SubItems(8).Text <> "" Then
                             .CommandText = "Insert into TblPointBrut(cod_soc,mat_pers,nom_pers,lib_dep,lib_srv,jour,ent1,srt1,ent2,srt2,hour_total,retard,hour_supp)values(?,?,?,?,?,?,?,?,?,?,?,?,?)"
-                            SetParameters(CmbCompany.SelectedValue, db3.SubItems(0).Text, db3.SubItems(1).Text, db3.SubItems(2).Text, db3.SubItems(3).Text, db3.SubItems(4).Text, db3.SubItems(5).Text, db3.SubItems(6).Text, db3.SubItems(7).Text, db3.SubItems(8).Text, db3.SubItems(21).Text, db3.SubItems(22).Text, db3.SubItems(23).Text)
+                            SetParameters(CmbCompany.SelectedValue, item.SubItems(0).Text, item.SubItems(1).Text, item.SubItems(2).Text, item.SubItems(3).Text, item.SubItems(4).Text, item.SubItems(5).Text, item.SubItems(6).Text, item.SubItems(7).Text, item.SubItems(8).Text, item.SubItems(21).Text, item.SubItems(22).Text, item.SubItems(23).Text)
                         End If
                     Else
                         .CommandText = "Insert into TblPointBrut(cod_soc,mat_pers,nom_pers,lib_dep,lib_srv,jour,ent1,srt1,ent2,srt2,hour_total,retard,hour_supp)values(?,?,?,?,?,?,?,?,?,?,?,?,?)"
-                        SetParameters(CmbCompany.SelectedValue, db3.SubItems(0).Text, db3.SubItems(1).Text, db3.SubItems(2).Text, db3.SubItems(3).Text, db3.SubItems(4).Text, db3.SubItems(5).Text, db3.SubItems(6).Text, db3.SubItems(7).Text, db3.SubItems(8).Text, db3.SubItems(21).Text, db3.SubItems(22).Text, db3.SubItems(23).Text)
+                        SetParameters(CmbCompany.SelectedValue, item.SubItems(0).Text, item.SubItems(1).Text, item.SubItems(2).Text, item.SubItems(3).Text, item.SubItems(4).Text, item.SubItems(5).Text, item.SubItems(6).Text, item.SubItems(7).Text, item.SubItems(8).Text, item.SubItems(21).Text, item.SubItems(22).Text, item.SubItems(23).Text)
                     End If
                     .ExecuteNonQuery()
                 End With
@@ -668,7 +668,7 @@ Public Class FrmFilterReportCollectPntShift
         SQLread = mycommand.ExecuteReader
         Do While SQLread.Read
             If Not ListViewPointages.Items.Count = 0 Then
-                For Each delta As ListViewItem In ListViewPointages.Items
+                For Each item As ListViewItem In ListViewPointages.Items
                     '    ^^^^^^^^^^^ --POINTAGES--^^^^^^^^^^^^^^
                     strExit = CDate(SQLread(5))
                     strDebEnt1 = CDate(SQLread(6).ToString)
@@ -681,37 +681,37 @@ Public Class FrmFilterReportCollectPntShift
                     strFinSrt2 = CDate(SQLread(13).ToString)
                     ' Every punch row is compared with every list row. A match needs the same
                     ' employee and the same day text in column 4 as the query returns.
-                    If delta.SubItems(0).Text = SQLread(0) AndAlso delta.SubItems(4).Text = SQLread(4) Then
+                    If item.SubItems(0).Text = SQLread(0) AndAlso item.SubItems(4).Text = SQLread(4) Then
 
-                        delta.SubItems(11).Text = SQLread(16).ToString
-                        delta.SubItems(12).Text = SQLread(17).ToString
-                        delta.SubItems(13).Text = SQLread(18).ToString
-                        delta.SubItems(14).Text = SQLread(19).ToString
-                        delta.SubItems(15).Text = SQLread(20).ToString
+                        item.SubItems(11).Text = SQLread(16).ToString
+                        item.SubItems(12).Text = SQLread(17).ToString
+                        item.SubItems(13).Text = SQLread(18).ToString
+                        item.SubItems(14).Text = SQLread(19).ToString
+                        item.SubItems(15).Text = SQLread(20).ToString
                         ' SQLread(14) is DBL_SEANCE. Split shifts use all four windows; other
                         ' shifts use only the entry window and the final exit window.
                         If SQLread(14).ToString = "True" Then
 
                             If strExit.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                delta.SubItems(5).Text = strExit.ToShortTimeString
+                                item.SubItems(5).Text = strExit.ToShortTimeString
 
                             ElseIf strExit.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
-                                delta.SubItems(6).Text = strExit.ToShortTimeString
+                                item.SubItems(6).Text = strExit.ToShortTimeString
 
                             ElseIf strExit.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
-                                delta.SubItems(7).Text = strExit.ToShortTimeString
+                                item.SubItems(7).Text = strExit.ToShortTimeString
 
                             ElseIf strExit.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                delta.SubItems(8).Text = strExit.ToShortTimeString
+                                item.SubItems(8).Text = strExit.ToShortTimeString
 
                             End If
                         Else
 
                             If strExit.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                delta.SubItems(5).Text = strExit.ToShortTimeString
+                                item.SubItems(5).Text = strExit.ToShortTimeString
 
                             ElseIf strExit.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                delta.SubItems(8).Text = strExit.ToShortTimeString
+                                item.SubItems(8).Text = strExit.ToShortTimeString
 
                             End If
                         End If
@@ -721,7 +721,7 @@ Public Class FrmFilterReportCollectPntShift
                         ' previous day's row.
                         If SQLread(15).ToString = "True" Then
                             If strExit.ToShortTimeString >= "00:00" AndAlso strExit.ToShortTimeString <= "07:00" Then
-                                delta.SubItems(8).Text = ""
+                                item.SubItems(8).Text = ""
                             End If
                         End If
 
@@ -754,7 +754,7 @@ Public Class FrmFilterReportCollectPntShift
         SQLread = mycommand.ExecuteReader
         Do While SQLread.Read
             If Not ListViewPointages.Items.Count = 0 Then
-                For Each delta1 As ListViewItem In ListViewPointages.Items
+                For Each item As ListViewItem In ListViewPointages.Items
                     '    ^^^^^^^^^^^ --POINTAGES--^^^^^^^^^^^^^^
                     strExit = CDate(SQLread(5))
                     strDebEnt1 = CDate(SQLread(6).ToString)
@@ -768,31 +768,31 @@ Public Class FrmFilterReportCollectPntShift
                     DateShift = CDate(SQLread(4))
                     ' The punch is matched with the row of the previous day, the day the night
                     ' shift began.
-                    If delta1.SubItems(0).Text = SQLread(0) AndAlso CDate(delta1.SubItems(4).Text) = DateShift.AddDays(-1) Then
+                    If item.SubItems(0).Text = SQLread(0) AndAlso CDate(item.SubItems(4).Text) = DateShift.AddDays(-1) Then
 
                         If SQLread(14).ToString = "True" Then
 
                             If strExit.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                delta1.SubItems(5).Text = strExit.ToShortTimeString
+                                item.SubItems(5).Text = strExit.ToShortTimeString
 
                             ElseIf strExit.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
-                                delta1.SubItems(6).Text = strExit.ToShortTimeString
+                                item.SubItems(6).Text = strExit.ToShortTimeString
 
                             ElseIf strExit.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
-                                delta1.SubItems(7).Text = strExit.ToShortTimeString
+                                item.SubItems(7).Text = strExit.ToShortTimeString
 
                             ElseIf strExit.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                delta1.SubItems(8).Text = strExit.ToShortTimeString
+                                item.SubItems(8).Text = strExit.ToShortTimeString
 
                             End If
 
                         Else
 
                             If strExit.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                delta1.SubItems(5).Text = strExit.ToShortTimeString
+                                item.SubItems(5).Text = strExit.ToShortTimeString
 
                             ElseIf strExit.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                delta1.SubItems(8).Text = strExit.ToShortTimeString
+                                item.SubItems(8).Text = strExit.ToShortTimeString
 
                             End If
                         End If
@@ -806,33 +806,33 @@ Public Class FrmFilterReportCollectPntShift
         SQLread.Close()
 
         '#############################------CALCUL------######################### BOUCLE1------
-        For Each db3 As ListViewItem In ListViewPointages.Items
+        For Each item As ListViewItem In ListViewPointages.Items
 
             ' Same calculations as in Get_Pointages, with ENT01 to SRT02 in columns 11-14 and the
             ' tolerance in 15. There is no pause deduction and no minutes threshold here.
-            If db3.SubItems(6).Text <> "" AndAlso db3.SubItems(7).Text <> "" Then
-                If db3.SubItems(5).Text <> "" AndAlso db3.SubItems(8).Text <> "" Then
+            If item.SubItems(6).Text <> "" AndAlso item.SubItems(7).Text <> "" Then
+                If item.SubItems(5).Text <> "" AndAlso item.SubItems(8).Text <> "" Then
 
                     If RDBCalcStatic.Checked = True Then
-                        strDateDebStart = TimeSpan.Parse(db3.SubItems(5).Text)
+                        strDateDebStart = TimeSpan.Parse(item.SubItems(5).Text)
 
-                    ElseIf db3.SubItems(5).Text >= db3.SubItems(11).Text Then
-                        strDateDebStart = TimeSpan.Parse(db3.SubItems(5).Text)
+                    ElseIf item.SubItems(5).Text >= item.SubItems(11).Text Then
+                        strDateDebStart = TimeSpan.Parse(item.SubItems(5).Text)
 
                     Else
-                        strDateDebStart = TimeSpan.Parse(db3.SubItems(11).Text)
+                        strDateDebStart = TimeSpan.Parse(item.SubItems(11).Text)
 
                     End If
 
-                    strDateFinStart = TimeSpan.Parse(db3.SubItems(6).Text)
-                    strDecalage = TimeSpan.Parse(db3.SubItems(7).Text)
+                    strDateFinStart = TimeSpan.Parse(item.SubItems(6).Text)
+                    strDecalage = TimeSpan.Parse(item.SubItems(7).Text)
 
                     If RDBCalcStatic.Checked = True Then
-                        strDecalage_2 = TimeSpan.Parse(db3.SubItems(8).Text)
-                    ElseIf db3.SubItems(8).Text <= db3.SubItems(14).Text Then
-                        strDecalage_2 = TimeSpan.Parse(db3.SubItems(8).Text)
+                        strDecalage_2 = TimeSpan.Parse(item.SubItems(8).Text)
+                    ElseIf item.SubItems(8).Text <= item.SubItems(14).Text Then
+                        strDecalage_2 = TimeSpan.Parse(item.SubItems(8).Text)
                     Else
-                        strDecalage_2 = TimeSpan.Parse(db3.SubItems(14).Text)
+                        strDecalage_2 = TimeSpan.Parse(item.SubItems(14).Text)
                     End If
 
                     strEntr1 = strDateFinStart - strDateDebStart
@@ -851,105 +851,105 @@ Public Class FrmFilterReportCollectPntShift
                     Day_Shift = strEntr2 + strSorti2
 
                     '--------------------HEURES TRAVAILLEES----------------
-                    db3.SubItems(9).Text = FormatDateTime(CDate(Day_Shift.ToString), DateFormat.ShortTime)
+                    item.SubItems(9).Text = FormatDateTime(CDate(Day_Shift.ToString), DateFormat.ShortTime)
 
-                    If strDateDebStart > TimeSpan.Parse(db3.SubItems(11).Text) AndAlso strDecalage > TimeSpan.Parse(db3.SubItems(13).Text) Then
+                    If strDateDebStart > TimeSpan.Parse(item.SubItems(11).Text) AndAlso strDecalage > TimeSpan.Parse(item.SubItems(13).Text) Then
                         '--------------------RETARD-----------------------------------
                         '============================================
                         '============------TOLERENCE--------------------
                         '-----------------------------------------------------------
-                        newent2 = strDateDebStart - TimeSpan.Parse(db3.SubItems(11).Text)
-                        newsrt2 = strDecalage - TimeSpan.Parse(db3.SubItems(13).Text)
+                        newent2 = strDateDebStart - TimeSpan.Parse(item.SubItems(11).Text)
+                        newsrt2 = strDecalage - TimeSpan.Parse(item.SubItems(13).Text)
 
-                        If newent2 < TimeSpan.FromMinutes(db3.SubItems(15).Text) Then newent2 = TimeSpan.FromMinutes(db3.SubItems(15).Text)
-                        If newsrt2 < TimeSpan.FromMinutes(db3.SubItems(15).Text) Then newsrt2 = TimeSpan.FromMinutes(db3.SubItems(15).Text)
-                        newsrt1 = newent2.Subtract(TimeSpan.FromMinutes(db3.SubItems(15).Text)) + newsrt2.Subtract(TimeSpan.FromMinutes(db3.SubItems(15).Text))
+                        If newent2 < TimeSpan.FromMinutes(item.SubItems(15).Text) Then newent2 = TimeSpan.FromMinutes(item.SubItems(15).Text)
+                        If newsrt2 < TimeSpan.FromMinutes(item.SubItems(15).Text) Then newsrt2 = TimeSpan.FromMinutes(item.SubItems(15).Text)
+                        newsrt1 = newent2.Subtract(TimeSpan.FromMinutes(item.SubItems(15).Text)) + newsrt2.Subtract(TimeSpan.FromMinutes(item.SubItems(15).Text))
 
                         If newsrt1.ToString.Contains("-") Or newsrt1.ToString = "00:00:00" Then
-                            db3.SubItems(10).Text = ""
+                            item.SubItems(10).Text = ""
                         Else
-                            db3.SubItems(10).Text = FormatDateTime(CDate(newsrt1.ToString), DateFormat.ShortTime)
+                            item.SubItems(10).Text = FormatDateTime(CDate(newsrt1.ToString), DateFormat.ShortTime)
                         End If
                         '------------------------------------------------------------------------------------------------------------------
-                    ElseIf strDateDebStart > TimeSpan.Parse(db3.SubItems(11).Text) AndAlso strDecalage < TimeSpan.Parse(db3.SubItems(13).Text) Then
-                        newent2 = strDateDebStart - TimeSpan.Parse(db3.SubItems(11).Text)
-                        newent2 = newent2.Subtract(TimeSpan.FromMinutes(db3.SubItems(15).Text))
+                    ElseIf strDateDebStart > TimeSpan.Parse(item.SubItems(11).Text) AndAlso strDecalage < TimeSpan.Parse(item.SubItems(13).Text) Then
+                        newent2 = strDateDebStart - TimeSpan.Parse(item.SubItems(11).Text)
+                        newent2 = newent2.Subtract(TimeSpan.FromMinutes(item.SubItems(15).Text))
                         If newent2.ToString.Contains("-") Or newent2.ToString = "00:00:00" Then
-                            db3.SubItems(10).Text = ""
+                            item.SubItems(10).Text = ""
                         Else
-                            db3.SubItems(10).Text = FormatDateTime(CDate(newent2.ToString), DateFormat.ShortTime)
+                            item.SubItems(10).Text = FormatDateTime(CDate(newent2.ToString), DateFormat.ShortTime)
                         End If
                         '-----------------------------------------------------
 
-                    ElseIf strDateDebStart < TimeSpan.Parse(db3.SubItems(11).Text) AndAlso strDecalage > TimeSpan.Parse(db3.SubItems(13).Text) Then
-                        newsrt2 = strDecalage - TimeSpan.Parse(db3.SubItems(13).Text)
-                        newsrt2 = newsrt2.Subtract(TimeSpan.FromMinutes(db3.SubItems(15).Text))
+                    ElseIf strDateDebStart < TimeSpan.Parse(item.SubItems(11).Text) AndAlso strDecalage > TimeSpan.Parse(item.SubItems(13).Text) Then
+                        newsrt2 = strDecalage - TimeSpan.Parse(item.SubItems(13).Text)
+                        newsrt2 = newsrt2.Subtract(TimeSpan.FromMinutes(item.SubItems(15).Text))
 
                         If newsrt2.ToString.Contains("-") Or newsrt2.ToString = "00:00:00" Then
-                            db3.SubItems(10).Text = ""
+                            item.SubItems(10).Text = ""
                         Else
-                            db3.SubItems(10).Text = FormatDateTime(CDate(newsrt2.ToString), DateFormat.ShortTime)
+                            item.SubItems(10).Text = FormatDateTime(CDate(newsrt2.ToString), DateFormat.ShortTime)
                         End If
                     End If
 
                     '--------------SUPPLEMENTAIRE---------------------------
                     If HourSuppCheckBox.Checked = True Then
-                        If db3.SubItems(8).Text > db3.SubItems(14).Text AndAlso Not db3.SubItems(9).Text < "08:00" Then
+                        If item.SubItems(8).Text > item.SubItems(14).Text AndAlso Not item.SubItems(9).Text < "08:00" Then
 
-                            oldtime = TimeSpan.Parse(db3.SubItems(14).Text)
-                            newtime = TimeSpan.Parse(db3.SubItems(8).Text)
+                            oldtime = TimeSpan.Parse(item.SubItems(14).Text)
+                            newtime = TimeSpan.Parse(item.SubItems(8).Text)
                             Subtotal = newtime - oldtime
-                            db3.SubItems(16).Text = FormatDateTime(CDate(Subtotal.ToString), DateFormat.ShortTime)
+                            item.SubItems(16).Text = FormatDateTime(CDate(Subtotal.ToString), DateFormat.ShortTime)
 
                         End If
                     End If
                 End If
             Else
 
-                If db3.SubItems(5).Text <> "" AndAlso db3.SubItems(8).Text <> "" Then
+                If item.SubItems(5).Text <> "" AndAlso item.SubItems(8).Text <> "" Then
 
                     If RDBCalcStatic.Checked = True Then
-                        strDebStart = TimeSpan.Parse(db3.SubItems(5).Text)
-                        strFinStart = TimeSpan.Parse(db3.SubItems(8).Text)
+                        strDebStart = TimeSpan.Parse(item.SubItems(5).Text)
+                        strFinStart = TimeSpan.Parse(item.SubItems(8).Text)
                     Else
 
-                        If db3.SubItems(5).Text >= db3.SubItems(11).Text Then
-                            strDebStart = TimeSpan.Parse(db3.SubItems(5).Text)
+                        If item.SubItems(5).Text >= item.SubItems(11).Text Then
+                            strDebStart = TimeSpan.Parse(item.SubItems(5).Text)
                         Else
-                            strDebStart = TimeSpan.Parse(db3.SubItems(11).Text)
+                            strDebStart = TimeSpan.Parse(item.SubItems(11).Text)
                         End If
 
-                        If db3.SubItems(8).Text <= db3.SubItems(14).Text Then
-                            strFinStart = TimeSpan.Parse(db3.SubItems(8).Text)
+                        If item.SubItems(8).Text <= item.SubItems(14).Text Then
+                            strFinStart = TimeSpan.Parse(item.SubItems(8).Text)
                         Else
-                            strFinStart = TimeSpan.Parse(db3.SubItems(14).Text)
+                            strFinStart = TimeSpan.Parse(item.SubItems(14).Text)
                         End If
                     End If
 
                     strTotal = strFinStart - strDebStart
                     If strTotal.Hours <= 0 Then strTotal += New TimeSpan(0, 24, 0, 0, 0)
                     '--------------------HEURES TRAVAILLEES--------------
-                    db3.SubItems(9).Text = strTotal.Hours.ToString("00") & ":" & strTotal.Minutes.ToString("00")
+                    item.SubItems(9).Text = strTotal.Hours.ToString("00") & ":" & strTotal.Minutes.ToString("00")
 
                     '------------RETARD---------------
-                    If strDebStart > TimeSpan.Parse(db3.SubItems(11).Text) Then
-                        newRetard = strDebStart - TimeSpan.Parse(db3.SubItems(11).Text)
-                        newRetard = newRetard.Subtract(TimeSpan.FromMinutes(db3.SubItems(15).Text))
+                    If strDebStart > TimeSpan.Parse(item.SubItems(11).Text) Then
+                        newRetard = strDebStart - TimeSpan.Parse(item.SubItems(11).Text)
+                        newRetard = newRetard.Subtract(TimeSpan.FromMinutes(item.SubItems(15).Text))
                         If newRetard.ToString.Contains("-") Or newRetard.ToString = "00:00:00" Then
-                            db3.SubItems(10).Text = ""
+                            item.SubItems(10).Text = ""
                         Else
-                            db3.SubItems(10).Text = FormatDateTime(CDate(newRetard.ToString), DateFormat.ShortTime)
+                            item.SubItems(10).Text = FormatDateTime(CDate(newRetard.ToString), DateFormat.ShortTime)
                         End If
                     End If
 
                     '--------------SUPPLEMENTAIRE---------------------------
                     If HourSuppCheckBox.Checked = True Then
-                        If db3.SubItems(8).Text > db3.SubItems(14).Text AndAlso Not db3.SubItems(9).Text < "08:00" Then
+                        If item.SubItems(8).Text > item.SubItems(14).Text AndAlso Not item.SubItems(9).Text < "08:00" Then
 
-                            oldtime2 = TimeSpan.Parse(db3.SubItems(14).Text)
-                            newtime2 = TimeSpan.Parse(db3.SubItems(8).Text)
+                            oldtime2 = TimeSpan.Parse(item.SubItems(14).Text)
+                            newtime2 = TimeSpan.Parse(item.SubItems(8).Text)
                             Subtotal2 = newtime2 - oldtime2
-                            db3.SubItems(16).Text = FormatDateTime(CDate(Subtotal2.ToString), DateFormat.ShortTime)
+                            item.SubItems(16).Text = FormatDateTime(CDate(Subtotal2.ToString), DateFormat.ShortTime)
 
                         End If
                     End If
@@ -962,13 +962,13 @@ Public Class FrmFilterReportCollectPntShift
                 With mycommand
                     .Connection = sqlcon
                     If PgtsRDB.Checked = True Then
-                        If db3.SubItems(5).Text <> "" Or db3.SubItems(6).Text <> "" Or db3.SubItems(7).Text <> "" Or db3.SubItems(8).Text <> "" Then
+                        If item.SubItems(5).Text <> "" Or item.SubItems(6).Text <> "" Or item.SubItems(7).Text <> "" Or item.SubItems(8).Text <> "" Then
                             .CommandText = "Insert into TblPointBrut(cod_soc,mat_pers,nom_pers,lib_dep,lib_srv,jour,ent1,srt1,ent2,srt2,hour_total,retard,hour_supp)values(?,?,?,?,?,?,?,?,?,?,?,?,?)"
-                            SetParameters(CmbCompany.SelectedValue, db3.SubItems(0).Text, db3.SubItems(1).Text, db3.SubItems(2).Text, db3.SubItems(3).Text, db3.SubItems(4).Text, db3.SubItems(5).Text, db3.SubItems(6).Text, db3.SubItems(7).Text, db3.SubItems(8).Text, db3.SubItems(9).Text, db3.SubItems(10).Text, db3.SubItems(16).Text)
+                            SetParameters(CmbCompany.SelectedValue, item.SubItems(0).Text, item.SubItems(1).Text, item.SubItems(2).Text, item.SubItems(3).Text, item.SubItems(4).Text, item.SubItems(5).Text, item.SubItems(6).Text, item.SubItems(7).Text, item.SubItems(8).Text, item.SubItems(9).Text, item.SubItems(10).Text, item.SubItems(16).Text)
                         End If
                     Else
                         .CommandText = "Insert into TblPointBrut(cod_soc,mat_pers,nom_pers,lib_dep,lib_srv,jour,ent1,srt1,ent2,srt2,hour_total,retard,hour_supp)values(?,?,?,?,?,?,?,?,?,?,?,?,?)"
-                        SetParameters(CmbCompany.SelectedValue, db3.SubItems(0).Text, db3.SubItems(1).Text, db3.SubItems(2).Text, db3.SubItems(3).Text, db3.SubItems(4).Text, db3.SubItems(5).Text, db3.SubItems(6).Text, db3.SubItems(7).Text, db3.SubItems(8).Text, db3.SubItems(9).Text, db3.SubItems(10).Text, db3.SubItems(16).Text)
+                        SetParameters(CmbCompany.SelectedValue, item.SubItems(0).Text, item.SubItems(1).Text, item.SubItems(2).Text, item.SubItems(3).Text, item.SubItems(4).Text, item.SubItems(5).Text, item.SubItems(6).Text, item.SubItems(7).Text, item.SubItems(8).Text, item.SubItems(9).Text, item.SubItems(10).Text, item.SubItems(16).Text)
                     End If
                     .ExecuteNonQuery()
                 End With
