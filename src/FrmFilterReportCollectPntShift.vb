@@ -110,7 +110,7 @@ Public Class FrmFilterReportCollectPntShift
     End Sub
     Private Sub Get_Pointages()
         Dim newJours, DbStart, DbEnd As Integer
-        Dim strExit As Date
+        Dim pt_time As Date
         Dim DateDebut As DateTime = DTP1.Value
         Dim DateFin As DateTime = DTP2.Value
         ' cod_jour is the year followed by the three-digit day of year, so 5 March 2024 (day 65)
@@ -193,7 +193,7 @@ Public Class FrmFilterReportCollectPntShift
 
         For Each item As ListViewItem In ListViewPointages.Items
             '    ^^^^^^^^^^^ --POINTAGES--^^^^^^^^^^^^^^
-            strExit = Nothing
+            pt_time = Nothing
             If item.SubItems(18).Text = "False" Then
                 With mycommand
                     .Connection = sqlcon
@@ -205,7 +205,7 @@ Public Class FrmFilterReportCollectPntShift
                 SQLread = mycommand.ExecuteReader
                 Do While SQLread.Read
                     If SQLread(0).ToString <> "" Then
-                        strExit = CDate(SQLread(0).ToString)
+                        pt_time = CDate(SQLread(0).ToString)
                         ' A punch inside the entry window [DEB_ENT, FIN_ENT] fills column 5. One
                         ' inside the final exit window [DEB_SRT2, FIN_SRT2] fills column 8. The
                         ' first other punch fills column 6, and any later one that differs from it
@@ -213,16 +213,16 @@ Public Class FrmFilterReportCollectPntShift
                         ' one. All comparisons are on short-time text, so they order correctly
                         ' only while punches and schedule columns share the same zero-padded
                         ' 24-hour format.
-                        If strExit.ToShortTimeString >= item.SubItems(9).Text And strExit.ToShortTimeString <= item.SubItems(10).Text Then
-                            item.SubItems(5).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString >= item.SubItems(15).Text And strExit.ToShortTimeString <= item.SubItems(16).Text Then
-                            item.SubItems(8).Text = strExit.ToShortTimeString
+                        If pt_time.ToShortTimeString >= item.SubItems(9).Text And pt_time.ToShortTimeString <= item.SubItems(10).Text Then
+                            item.SubItems(5).Text = pt_time.ToShortTimeString
+                        ElseIf pt_time.ToShortTimeString >= item.SubItems(15).Text And pt_time.ToShortTimeString <= item.SubItems(16).Text Then
+                            item.SubItems(8).Text = pt_time.ToShortTimeString
                         ElseIf item.SubItems(6).Text = "" Then
-                            item.SubItems(6).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString <> item.SubItems(6).Text Then
+                            item.SubItems(6).Text = pt_time.ToShortTimeString
+                        ElseIf pt_time.ToShortTimeString <> item.SubItems(6).Text Then
                             ' The inequality stops a repeat punch in the same minute as column 6
                             ' from also being taken as the afternoon entry.
-                            item.SubItems(7).Text = strExit.ToShortTimeString
+                            item.SubItems(7).Text = pt_time.ToShortTimeString
                         End If
                     End If
                 Loop
@@ -239,15 +239,15 @@ Public Class FrmFilterReportCollectPntShift
                 SQLread = mycommand.ExecuteReader
                 Do While SQLread.Read
                     If SQLread(0).ToString <> "" Then
-                        strExit = CDate(SQLread(0).ToString)
-                        If strExit.ToShortTimeString >= item.SubItems(9).Text And strExit.ToShortTimeString <= item.SubItems(10).Text Then
-                            item.SubItems(5).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString >= item.SubItems(15).Text And strExit.ToShortTimeString <= item.SubItems(16).Text Then
-                            item.SubItems(8).Text = strExit.ToShortTimeString
+                        pt_time = CDate(SQLread(0).ToString)
+                        If pt_time.ToShortTimeString >= item.SubItems(9).Text And pt_time.ToShortTimeString <= item.SubItems(10).Text Then
+                            item.SubItems(5).Text = pt_time.ToShortTimeString
+                        ElseIf pt_time.ToShortTimeString >= item.SubItems(15).Text And pt_time.ToShortTimeString <= item.SubItems(16).Text Then
+                            item.SubItems(8).Text = pt_time.ToShortTimeString
                         ElseIf item.SubItems(6).Text = "" Then
-                            item.SubItems(6).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString <> item.SubItems(6).Text Then
-                            item.SubItems(7).Text = strExit.ToShortTimeString
+                            item.SubItems(6).Text = pt_time.ToShortTimeString
+                        ElseIf pt_time.ToShortTimeString <> item.SubItems(6).Text Then
+                            item.SubItems(7).Text = pt_time.ToShortTimeString
                         End If
                     End If
                 Loop
@@ -273,30 +273,30 @@ Public Class FrmFilterReportCollectPntShift
                 SQLread = mycommand.ExecuteReader
                 Do While SQLread.Read
                     If SQLread(0).ToString <> "" Then
-                        strExit = CDate(SQLread(0).ToString)
-                        If strExit.ToShortTimeString >= item.SubItems(9).Text And strExit.ToShortTimeString <= item.SubItems(10).Text Then
-                            item.SubItems(5).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString >= item.SubItems(15).Text And strExit.ToShortTimeString <= item.SubItems(16).Text Then
-                            item.SubItems(8).Text = strExit.ToShortTimeString
+                        pt_time = CDate(SQLread(0).ToString)
+                        If pt_time.ToShortTimeString >= item.SubItems(9).Text And pt_time.ToShortTimeString <= item.SubItems(10).Text Then
+                            item.SubItems(5).Text = pt_time.ToShortTimeString
+                        ElseIf pt_time.ToShortTimeString >= item.SubItems(15).Text And pt_time.ToShortTimeString <= item.SubItems(16).Text Then
+                            item.SubItems(8).Text = pt_time.ToShortTimeString
                         ElseIf item.SubItems(6).Text = "" Then
-                            item.SubItems(6).Text = strExit.ToShortTimeString
-                        ElseIf strExit.ToShortTimeString <> item.SubItems(6).Text Then
-                            item.SubItems(7).Text = strExit.ToShortTimeString
+                            item.SubItems(6).Text = pt_time.ToShortTimeString
+                        ElseIf pt_time.ToShortTimeString <> item.SubItems(6).Text Then
+                            item.SubItems(7).Text = pt_time.ToShortTimeString
                         End If
                     End If
                 Loop
                 SQLread.Close()
             End If
 
-            ' Column 17 is DBL_SEANCE. For split shifts, the value now in strExit (the most recent
+            ' Column 17 is DBL_SEANCE. For split shifts, the value now in pt_time (the most recent
             ' punch assigned above) goes into column 6 if it falls in the midday exit window
             ' [DEB_SRT, FIN_SRT], or into column 7 if it falls in the afternoon entry window
             ' [DEB_ENT2, FIN_ENT2]. A day with no punch has none to place.
-            If item.SubItems(17).Text = "True" AndAlso strExit <> Nothing Then
-                If strExit.ToShortTimeString >= item.SubItems(11).Text AndAlso strExit.ToShortTimeString <= item.SubItems(12).Text Then
-                    item.SubItems(6).Text = strExit.ToShortTimeString
-                ElseIf strExit.ToShortTimeString >= item.SubItems(13).Text AndAlso strExit.ToShortTimeString <= item.SubItems(14).Text Then
-                    item.SubItems(7).Text = strExit.ToShortTimeString
+            If item.SubItems(17).Text = "True" AndAlso pt_time <> Nothing Then
+                If pt_time.ToShortTimeString >= item.SubItems(11).Text AndAlso pt_time.ToShortTimeString <= item.SubItems(12).Text Then
+                    item.SubItems(6).Text = pt_time.ToShortTimeString
+                ElseIf pt_time.ToShortTimeString >= item.SubItems(13).Text AndAlso pt_time.ToShortTimeString <= item.SubItems(14).Text Then
+                    item.SubItems(7).Text = pt_time.ToShortTimeString
                 End If
             End If
 
@@ -555,7 +555,7 @@ Public Class FrmFilterReportCollectPntShift
         Dim strChamps As String = ",DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT,ENT01,SRT01,ENT02,SRT02,TOL_RETARD"
         Dim strChampsNuit As String = ",DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT"
 
-        Dim strExit, DateShift As Date
+        Dim pt_time, DateShift As Date
         Dim strDateDebStart, strDateFinStart, strDecalage, strDecalage_2 As TimeSpan
         Dim strEntr1, strSorti1, strEntr2, strSorti2, Day_Shift As TimeSpan
         Dim newent2, newsrt2, newsrt1 As TimeSpan
@@ -670,7 +670,7 @@ Public Class FrmFilterReportCollectPntShift
             If Not ListViewPointages.Items.Count = 0 Then
                 For Each item As ListViewItem In ListViewPointages.Items
                     '    ^^^^^^^^^^^ --POINTAGES--^^^^^^^^^^^^^^
-                    strExit = CDate(SQLread(5))
+                    pt_time = CDate(SQLread(5))
                     strDebEnt1 = CDate(SQLread(6).ToString)
                     strFinEnt1 = CDate(SQLread(7).ToString)
                     strDebSrt1 = CDate(SQLread(8).ToString)
@@ -692,26 +692,26 @@ Public Class FrmFilterReportCollectPntShift
                         ' shifts use only the entry window and the final exit window.
                         If SQLread(14).ToString = "True" Then
 
-                            If strExit.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                item.SubItems(5).Text = strExit.ToShortTimeString
+                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                                item.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf strExit.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
-                                item.SubItems(6).Text = strExit.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                                item.SubItems(6).Text = pt_time.ToShortTimeString
 
-                            ElseIf strExit.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
-                                item.SubItems(7).Text = strExit.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                                item.SubItems(7).Text = pt_time.ToShortTimeString
 
-                            ElseIf strExit.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                item.SubItems(8).Text = strExit.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                                item.SubItems(8).Text = pt_time.ToShortTimeString
 
                             End If
                         Else
 
-                            If strExit.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                item.SubItems(5).Text = strExit.ToShortTimeString
+                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                                item.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf strExit.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                item.SubItems(8).Text = strExit.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                                item.SubItems(8).Text = pt_time.ToShortTimeString
 
                             End If
                         End If
@@ -720,7 +720,7 @@ Public Class FrmFilterReportCollectPntShift
                         ' from this day's exit, and the pass below assigns early punches to the
                         ' previous day's row.
                         If SQLread(15).ToString = "True" Then
-                            If strExit.ToShortTimeString >= "00:00" AndAlso strExit.ToShortTimeString <= "07:00" Then
+                            If pt_time.ToShortTimeString >= "00:00" AndAlso pt_time.ToShortTimeString <= "07:00" Then
                                 item.SubItems(8).Text = ""
                             End If
                         End If
@@ -756,7 +756,7 @@ Public Class FrmFilterReportCollectPntShift
             If Not ListViewPointages.Items.Count = 0 Then
                 For Each item As ListViewItem In ListViewPointages.Items
                     '    ^^^^^^^^^^^ --POINTAGES--^^^^^^^^^^^^^^
-                    strExit = CDate(SQLread(5))
+                    pt_time = CDate(SQLread(5))
                     strDebEnt1 = CDate(SQLread(6).ToString)
                     strFinEnt1 = CDate(SQLread(7).ToString)
                     strDebSrt1 = CDate(SQLread(8).ToString)
@@ -772,27 +772,27 @@ Public Class FrmFilterReportCollectPntShift
 
                         If SQLread(14).ToString = "True" Then
 
-                            If strExit.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                item.SubItems(5).Text = strExit.ToShortTimeString
+                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                                item.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf strExit.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
-                                item.SubItems(6).Text = strExit.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                                item.SubItems(6).Text = pt_time.ToShortTimeString
 
-                            ElseIf strExit.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
-                                item.SubItems(7).Text = strExit.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                                item.SubItems(7).Text = pt_time.ToShortTimeString
 
-                            ElseIf strExit.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                item.SubItems(8).Text = strExit.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                                item.SubItems(8).Text = pt_time.ToShortTimeString
 
                             End If
 
                         Else
 
-                            If strExit.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                item.SubItems(5).Text = strExit.ToShortTimeString
+                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                                item.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf strExit.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strExit.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                item.SubItems(8).Text = strExit.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                                item.SubItems(8).Text = pt_time.ToShortTimeString
 
                             End If
                         End If
