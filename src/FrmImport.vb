@@ -333,11 +333,11 @@ Public Class FrmImport
                     ' Year followed by the three-digit day of year; e.g. 5 February 2024 gives
                     ' "2024" & "036" = 2024036. The day text is converted to a date using the
                     ' current culture.
-                    Dim dts As Integer = CStr(DateHeure.Year) & DateHeure.DayOfYear.ToString.PadLeft(3, "0"c)
+                    Dim CodJour As Integer = CStr(DateHeure.Year) & DateHeure.DayOfYear.ToString.PadLeft(3, "0"c)
                     With mycommand
                         .Connection = sqlcon
                         ' mouchard is always 'I' for rows written from this form.
-                        .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & "values('" & oItems.SubItems(0).Text.Replace("'", "''") & "','" & oItems.SubItems(2).Text.Replace("'", "''") & "','" & oItems.SubItems(5).Text.Replace("'", "''") & "','" & oItems.SubItems(6).Text.Replace("'", "''") & "','" & oItems.SubItems(7).Text.Replace("'", "''") & "','" & dts & "','" & "I" & "')"
+                        .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & "values('" & oItems.SubItems(0).Text.Replace("'", "''") & "','" & oItems.SubItems(2).Text.Replace("'", "''") & "','" & oItems.SubItems(5).Text.Replace("'", "''") & "','" & oItems.SubItems(6).Text.Replace("'", "''") & "','" & oItems.SubItems(7).Text.Replace("'", "''") & "','" & CodJour & "','" & "I" & "')"
                         .ExecuteNonQuery()
                     End With
                 ElseIf My.Settings.plat_form = 1 Then
