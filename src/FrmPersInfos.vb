@@ -186,7 +186,7 @@ Public Class FrmPersInfos
         n = Microsoft.VisualBasic.Asc(e.KeyChar)
         ' Only digits and backspace get through. Every other key is swallowed, including the
         ' Ctrl+A handled above.
-        If InStr("0123456789" & Microsoft.VisualBasic.ChrW(8), Microsoft.VisualBasic.Chr(n)) = 0 Then
+        If InStr("0123456789" & vbBack, Microsoft.VisualBasic.Chr(n)) = 0 Then
             e.Handled = True
         End If
     End Sub

@@ -90,10 +90,9 @@ Public Class FrmReportIndivPntShift
     End Sub
 
     Private Sub FrmReportIndivPntShift_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        Dim nkeycode As Long = e.KeyCode
-        Select Case nkeycode
+        Select Case e.KeyCode
             ' KeyPreview lets the form receive Escape before the report viewer does.
-            Case 27 'Esc	
+            Case Keys.Escape
                 Me.Close()
         End Select
     End Sub

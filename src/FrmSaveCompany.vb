@@ -90,7 +90,7 @@ Public Class FrmSaveCompany
 #Region "Key Press"
     Private Sub TxtPnt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtDebPnt.KeyPress, TxtFinPnt.KeyPress
         ' Only digits and Backspace get through; MaxLength 2 keeps a day number.
-        If InStr("0123456789" & Chr(8), e.KeyChar) = 0 Then
+        If InStr("0123456789" & vbBack, e.KeyChar) = 0 Then
             e.Handled = True
         End If
     End Sub

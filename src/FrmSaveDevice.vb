@@ -174,7 +174,7 @@ Public Class FrmSaveDevice
         End If
         iKeyAscii = Asc(e.KeyChar)
 
-        If InStr("0123456789" & Chr(8), Chr(iKeyAscii)) = 0 Then
+        If InStr("0123456789" & vbBack, Chr(iKeyAscii)) = 0 Then
             e.Handled = True
         End If
     End Sub
@@ -204,7 +204,7 @@ Public Class FrmSaveDevice
 
         ' Only the characters are limited, not the address shape. MaxLength 15 fits the longest
         ' dotted quad: 4 × 3 digits + 3 dots.
-        If InStr("0123456789." & Chr(8), Chr(iKeyAscii)) = 0 Then
+        If InStr("0123456789." & vbBack, Chr(iKeyAscii)) = 0 Then
             e.Handled = True
         End If
     End Sub
@@ -221,7 +221,7 @@ Public Class FrmSaveDevice
         End If
         iKeyAscii = Asc(e.KeyChar)
 
-        If InStr("0123456789" & Chr(8), Chr(iKeyAscii)) = 0 Then
+        If InStr("0123456789" & vbBack, Chr(iKeyAscii)) = 0 Then
             e.Handled = True
         End If
     End Sub

@@ -119,7 +119,7 @@ Public Class FrmSaveFerie
         keycode = Asc(e.KeyChar)
         ' Only digits and Backspace (Chr(8)) get through. Together with MaxLength 4, the year is
         ' at most four digits.
-        If InStr("0123456789" & Chr(8), Chr(keycode)) = 0 Then
+        If InStr("0123456789" & vbBack, Chr(keycode)) = 0 Then
             e.Handled = True
         End If
     End Sub

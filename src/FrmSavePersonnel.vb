@@ -278,7 +278,7 @@ Public Class FrmSavePersonnel
 
 
             ' Style 36 is Yes/No buttons (4) plus the question icon (32).
-            If MsgBox("Êtes-vous sûr que vous voulez enregistrer le personnel ?", 36, "Personnels") = MsgBoxResult.Yes Then
+            If MsgBox("Êtes-vous sûr que vous voulez enregistrer le personnel ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Personnels") = MsgBoxResult.Yes Then
                 FrmPersonnel.Action_Save()
             Else
                 Exit Sub

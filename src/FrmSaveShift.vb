@@ -285,7 +285,7 @@ Public Class FrmSaveShift
         ' This runs even after Ctrl+A. Character 1 is not in the allowed list, so Handled stays
         ' True. Only digits and backspace (Chr(8)) reach the box.
         keyASC = Asc(e.KeyChar)
-        If InStr("0123456789" & Chr(8), Chr(keyASC)) = 0 Then e.Handled = True
+        If InStr("0123456789" & vbBack, Chr(keyASC)) = 0 Then e.Handled = True
     End Sub
 
     'Tolérance de la pause
@@ -298,7 +298,7 @@ Public Class FrmSaveShift
         End If
 
         keyASC = Asc(e.KeyChar)
-        If InStr("0123456789" & Chr(8), Chr(keyASC)) = 0 Then e.Handled = True
+        If InStr("0123456789" & vbBack, Chr(keyASC)) = 0 Then e.Handled = True
     End Sub
 
     'Tolérance de la sortie
@@ -311,7 +311,7 @@ Public Class FrmSaveShift
         End If
 
         keyASC = Asc(e.KeyChar)
-        If InStr("0123456789" & Chr(8), Chr(keyASC)) = 0 Then e.Handled = True
+        If InStr("0123456789" & vbBack, Chr(keyASC)) = 0 Then e.Handled = True
     End Sub
 
     ''' <summary>
