@@ -495,14 +495,12 @@ Public Class FrmPointagesPunctuality
                 Dim hn_On As Integer = minutesOn \ 60
                 Dim mn_On As Integer = minutesOn - hn_On * 60
 
-                Dim price As String = hn_On.ToString("000") & ":" & mn_On.ToString("00")
-                strTotalHourOn = price
+                strTotalHourOn = hn_On.ToString("000") & ":" & mn_On.ToString("00")
 
                 Dim hn_Off As Integer = minutesOff \ 60
                 Dim mn_Off As Integer = minutesOff - hn_Off * 60
 
-                Dim price_off As String = hn_Off.ToString("000") & ":" & mn_Off.ToString("00")
-                strTotalHourOff = price_off
+                strTotalHourOff = hn_Off.ToString("000") & ":" & mn_Off.ToString("00")
 
             Catch ex As Exception
                 strTotalHourOn = ""
@@ -764,13 +762,13 @@ Public Class FrmPointagesPunctuality
 
                 ' Cell 8 is COD_MOTIF. Each known code gets its own background color; any other
                 ' value, including an empty one, is shown in pink.
-                If CStr(V_PointBrutDataGridView.Rows(i).Cells(8).Value.ToString) = "PR" Then
+                If V_PointBrutDataGridView.Rows(i).Cells(8).Value.ToString = "PR" Then
                     V_PointBrutDataGridView.Rows(i).Cells(8).Style.BackColor = Color.White
-                ElseIf CStr(V_PointBrutDataGridView.Rows(i).Cells(8).Value.ToString) = "RH" Then
+                ElseIf V_PointBrutDataGridView.Rows(i).Cells(8).Value.ToString = "RH" Then
                     V_PointBrutDataGridView.Rows(i).Cells(8).Style.BackColor = ColorTranslator.FromHtml("#ffffc0")
-                ElseIf CStr(V_PointBrutDataGridView.Rows(i).Cells(8).Value.ToString) = "JF" Then
+                ElseIf V_PointBrutDataGridView.Rows(i).Cells(8).Value.ToString = "JF" Then
                     V_PointBrutDataGridView.Rows(i).Cells(8).Style.BackColor = ColorTranslator.FromHtml("#c0ffc0")
-                ElseIf CStr(V_PointBrutDataGridView.Rows(i).Cells(8).Value.ToString) = "DB" Then
+                ElseIf V_PointBrutDataGridView.Rows(i).Cells(8).Value.ToString = "DB" Then
                     V_PointBrutDataGridView.Rows(i).Cells(8).Style.BackColor = Color.LightBlue
                 Else
                     V_PointBrutDataGridView.Rows(i).Cells(8).Style.BackColor = ColorTranslator.FromHtml("#FFC0C0")

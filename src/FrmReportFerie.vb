@@ -4,7 +4,7 @@ Imports System.Drawing.Printing
 Public Class FrmReportFerie
 
     Private Sub FrmReportFerie_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim str_date, Date_Time, Page_Number, str_img As String
+        Dim Date_Time, Page_Number, str_img As String
         Dim DateParam, PageParam, CompanyParam, UserParam, ImgParam As ReportParameter
         Dim str_user As String
 
@@ -25,9 +25,8 @@ Public Class FrmReportFerie
         ' ClearBeforeFill is set, so reopening the form does not duplicate rows.
         Me.TblFeriesTableAdapter.Fill(Me.EnrollPntDataSet.TblFeries)
         Me.TblLogoTableAdapter.Fill(Me.EnrollPntDataSet.TblLogo)
-        str_date = "Edité le : " & Today.ToLongDateString & " à " & TimeOfDay.ToShortTimeString
+        Date_Time = "Edité le : " & Today.ToLongDateString & " à " & TimeOfDay.ToShortTimeString
 
-        Date_Time = str_date
         Page_Number = Nothing
 
         str_user = MainMenu.LblUsername.Text

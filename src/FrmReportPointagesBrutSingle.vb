@@ -30,7 +30,6 @@ Public Class FrmReportPointagesBrutSingle
         Dim str_user As String = MainMenu.LblUsername.Text
         V_PointBrutBindingSource.DataSource = EnrollPntDataSet.V_PointBrut.DefaultView
         EnrollPntDataSet.V_PointBrut.DefaultView.RowFilter = "cod_soc='" & FrmPointagesBrut.CmbCompany.Tag & "'"
-        Dim CMD As OleDb.OleDbCommand
 
 
         Dim sort As String
@@ -81,15 +80,10 @@ Public Class FrmReportPointagesBrutSingle
 
         Dim zone_legend As String = ""
 
-        ' CMD is only another name for the shared ClassCon.mycommand. Setting CMD to Nothing below
-        ' drops that local name, while the shared command keeps its text and parameter and is run
-        ' through ClassCon.mycommand.
-        CMD = ClassCon.mycommand
-        CMD.Connection = ClassCon.sqlcon
-        CMD.CommandText = "select DISTINCT COD_MOTIF,LIB_MOTIF from V_PointBrut where cod_soc=?"
-        CMD.Parameters.Clear()
-        CMD.Parameters.AddWithValue("?", CStr(FrmPointagesBrut.CmbCompany.Tag))
-        CMD = Nothing
+        ClassCon.mycommand.Connection = ClassCon.sqlcon
+        ClassCon.mycommand.CommandText = "select DISTINCT COD_MOTIF,LIB_MOTIF from V_PointBrut where cod_soc=?"
+        ClassCon.mycommand.Parameters.Clear()
+        ClassCon.mycommand.Parameters.AddWithValue("?", CStr(FrmPointagesBrut.CmbCompany.Tag))
 
         ClassCon.SQLread = ClassCon.mycommand.ExecuteReader()
 

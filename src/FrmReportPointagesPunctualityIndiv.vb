@@ -24,7 +24,6 @@ Public Class FrmReportPointagesPunctualityIndiv
         str_title = "Edité le : " & Today.ToLongDateString & " à " & TimeOfDay.ToShortTimeString
 
         Dim str_com As String
-        Dim mycommand As OleDb.OleDbCommand
 
         str_com = Nothing
 
@@ -92,7 +91,6 @@ Public Class FrmReportPointagesPunctualityIndiv
 
         title = ""
         Dates = ""
-        mycommand = ClassCon.mycommand
         mycommand.Connection = ClassCon.sqlcon
 
         ' OLE DB binds ? markers by position, so the "@cod_soc" name is ignored and parameter
@@ -101,9 +99,6 @@ Public Class FrmReportPointagesPunctualityIndiv
         mycommand.Parameters.Clear()
         ' A Tag of Nothing is sent as an empty string rather than a null parameter.
         mycommand.Parameters.AddWithValue("@cod_soc", If(CStr(FrmPointagesPunctuality.CmbCompany.Tag), ""))
-        ' Only the local alias is cleared. ClassCon.mycommand is the same command object, so the
-        ' SQL and parameter set above still apply when it executes.
-        mycommand = Nothing
         ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
         Dates = Nothing
         While ClassCon.SQLread.Read

@@ -257,7 +257,6 @@ Partial Public Class FrmTest
 
                         HeureTravail1 = HeureSP1 - Heure1
                         HeureTravail2 = Heure2 - HeureSP2
-                        Dim Minutes As Integer
                         ' Adding a day handles sessions that cross midnight, e.g. 22:00 to 06:00
                         ' gives -16:00, which becomes 08:00.
                         If HeureTravail1.Hours <= 0 Then
@@ -268,9 +267,8 @@ Partial Public Class FrmTest
                         End If
                         ' Only the hour and minute parts are carried over, so seconds are dropped.
                         ' For example 04:00 and 04:30 add up to 08:30.
-                        Minutes = CInt(HeureTravail1.Hours)
-                        HeureTravailF = TimeSpan.Parse(Minutes.ToString("00") & ":" & HeureTravail1.Minutes.ToString("00"))
-                        HeureTravailF += TimeSpan.Parse(HeureTravail2.Hours.ToString("00") & ":" & CInt(HeureTravail2.Minutes).ToString("00"))
+                        HeureTravailF = TimeSpan.Parse(HeureTravail1.Hours.ToString("00") & ":" & HeureTravail1.Minutes.ToString("00"))
+                        HeureTravailF += TimeSpan.Parse(HeureTravail2.Hours.ToString("00") & ":" & HeureTravail2.Minutes.ToString("00"))
                         litem.SubItems(21).Text = FormatDateTime(CDate(HeureTravailF.ToString), DateFormat.ShortTime)
                         ' Column 22 holds lateness: arrival after ENT01 and return after ENT02,
                         ' each reduced by the TOL_RETARD minutes in column 24. For example, ENT01

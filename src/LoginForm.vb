@@ -21,8 +21,7 @@ Public Class LoginForm
         End Select
     End Sub
     Private Sub Load_UsersList()
-        Dim myusercmd As OleDbCommand = mycommand
-        With myusercmd
+        With mycommand
             .Connection = sqlcon
             .CommandText = "select user_login from TblUser order by IDUser"
         End With
@@ -219,8 +218,7 @@ Public Class LoginForm
             PasswordTextBox.Focus()
             Exit Sub
         End If
-        Dim myusercmd As OleDbCommand = mycommand
-        With myusercmd
+        With mycommand
             .Connection = sqlcon
             .CommandText = "SELECT IDUser,ty_pe,config,ctrl,rpt,sett,opt,tools_,cnx,enroll_,del_,download_,upload_,usb_,time_,param,prvadmins,manualpnt,mdb_ FROM TblUser WHERE user_login=? and pass=?"
             .Parameters.Clear()
