@@ -213,13 +213,13 @@ Public Class FrmPersInfos
     ''' left as they are.
     ''' </summary>
     Private Sub Ceck_Pers_Changing()
-        Dim IdDepartementEx As String = Nothing
-        Dim IdsrvPers As String = Nothing
+        Dim DepPers As String = Nothing
+        Dim CinPers As String = Nothing
         Dim MatPers As String = Nothing
         Dim SexPers As String = Nothing
-        Dim IdshiftEx As String = Nothing
-        Dim DayOffEx As String = Nothing
-        Dim IdDepartement As String = Nothing
+        Dim SrvPers As String = Nothing
+        Dim ShiftPers As String = Nothing
+        Dim DayOffPers As String = Nothing
         For Each lvpers As ListViewItem In Me.lvPersInfos.Items
             With mycommand
                 .Connection = sqlcon
@@ -229,35 +229,34 @@ Public Class FrmPersInfos
             SQLread = mycommand.ExecuteReader
             MatPers = Nothing
             SexPers = Nothing
-            IdsrvPers = Nothing
-            IdDepartementEx = Nothing
-            IdshiftEx = Nothing
-            DayOffEx = Nothing
-            IdDepartement = Nothing
+            CinPers = Nothing
+            DepPers = Nothing
+            SrvPers = Nothing
+            ShiftPers = Nothing
+            DayOffPers = Nothing
             ' If several rows match, the last one read wins.
             While SQLread.Read = True
                 MatPers = SQLread.Item(0).ToString
                 SexPers = SQLread.Item(1).ToString
-                IdsrvPers = SQLread.Item(2).ToString
-                IdDepartementEx = SQLread.Item(3).ToString
-                IdshiftEx = SQLread.Item(4).ToString
-                DayOffEx = SQLread.Item(5).ToString
-                IdDepartement = SQLread.Item(6).ToString
+                CinPers = SQLread.Item(2).ToString
+                DepPers = SQLread.Item(3).ToString
+                SrvPers = SQLread.Item(4).ToString
+                ShiftPers = SQLread.Item(5).ToString
+                DayOffPers = SQLread.Item(6).ToString
             End While
             SQLread.Close()
             mycommand.Parameters.Clear()
 
             ' The selected fields land in columns in order: mat_pers to 1, sexe to 4, cin to 5,
-            ' cod_dep to 7, cod_srv to 8, COD_SHIFT to 9, DAYOFF to 10. The local variable names
-            ' do not follow that mapping. When no row matches, these columns are emptied, so the
-            ' row turns Salmon and a later save skips it.
+            ' cod_dep to 7, cod_srv to 8, COD_SHIFT to 9, DAYOFF to 10. When no row matches, these
+            ' columns are emptied, so the row turns Salmon and a later save skips it.
             lvpers.SubItems(1).Text = MatPers
             lvpers.SubItems(4).Text = SexPers
-            lvpers.SubItems(5).Text = IdsrvPers
-            lvpers.SubItems(7).Text = IdDepartementEx
-            lvpers.SubItems(8).Text = IdshiftEx
-            lvpers.SubItems(9).Text = DayOffEx
-            lvpers.SubItems(10).Text = IdDepartement
+            lvpers.SubItems(5).Text = CinPers
+            lvpers.SubItems(7).Text = DepPers
+            lvpers.SubItems(8).Text = SrvPers
+            lvpers.SubItems(9).Text = ShiftPers
+            lvpers.SubItems(10).Text = DayOffPers
         Next
         If Me.lvPersInfos.Items.Count <> 0 Then
             For Each lvpers As ListViewItem In Me.lvPersInfos.Items
