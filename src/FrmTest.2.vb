@@ -228,7 +228,7 @@ Partial Public Class FrmTest
                 ' single-session branch below uses slots 5 and 8 only.
                 If litem.SubItems(6).Text <> "" AndAlso litem.SubItems(7).Text <> "" Then
                     If litem.SubItems(5).Text <> "" AndAlso litem.SubItems(8).Text <> "" Then
-                        Dim Heure1, HeureSP1, HeureSP2, Heure2, HeureTravail1, HeureTravail2, HeureTravailF, HeureSupp1, HeureSupp2 As TimeSpan
+                        Dim Heure1, HeureSP1, HeureSP2, Heure2, HeureTravail1, HeureTravail2, HeureTravailF, HeureRetard1, HeureRetard2 As TimeSpan
                         ' In static mode the raw punches are used. Otherwise an entry before ENT01
                         ' counts from ENT01, e.g. a punch at 07:50 with ENT01 at 08:00 counts as
                         ' 08:00.
@@ -274,15 +274,15 @@ Partial Public Class FrmTest
                         ' each reduced by the TOL_RETARD minutes in column 24. For example, ENT01
                         ' 08:00, arrival 08:20 and tolerance 10 give 00:10.
                         If Heure1 > TimeSpan.Parse(litem.SubItems(25).Text) AndAlso HeureSP2 > TimeSpan.Parse(litem.SubItems(27).Text) Then
-                            HeureSupp1 = Heure1 - TimeSpan.Parse(litem.SubItems(25).Text)
-                            HeureSupp2 = HeureSP2 - TimeSpan.Parse(litem.SubItems(27).Text)
+                            HeureRetard1 = Heure1 - TimeSpan.Parse(litem.SubItems(25).Text)
+                            HeureRetard2 = HeureSP2 - TimeSpan.Parse(litem.SubItems(27).Text)
                             ' FromMinutes gets the tolerance as text, converted implicitly, so
                             ' column 24 must hold a number.
-                            HeureSupp1 = HeureSupp1.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
-                            HeureSupp2 = HeureSupp2.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
-                            If HeureSupp1 < TimeSpan.Zero Then HeureSupp1 = TimeSpan.Zero
-                            If HeureSupp2 < TimeSpan.Zero Then HeureSupp2 = TimeSpan.Zero
-                            HeureTravailF = HeureSupp1 + HeureSupp2
+                            HeureRetard1 = HeureRetard1.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
+                            HeureRetard2 = HeureRetard2.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
+                            If HeureRetard1 < TimeSpan.Zero Then HeureRetard1 = TimeSpan.Zero
+                            If HeureRetard2 < TimeSpan.Zero Then HeureRetard2 = TimeSpan.Zero
+                            HeureTravailF = HeureRetard1 + HeureRetard2
                             ' A negative TimeSpan prints with "-". Zero or negative lateness,
                             ' meaning late within the tolerance, is stored as blank.
                             If HeureTravailF.ToString.Contains("-") Or HeureTravailF.ToString = "00:00:00" Then
@@ -291,20 +291,20 @@ Partial Public Class FrmTest
                                 litem.SubItems(22).Text = FormatDateTime(CDate(HeureTravailF.ToString), DateFormat.ShortTime)
                             End If
                         ElseIf Heure1 > TimeSpan.Parse(litem.SubItems(25).Text) AndAlso HeureSP2 < TimeSpan.Parse(litem.SubItems(27).Text) Then
-                            HeureSupp1 = Heure1 - TimeSpan.Parse(litem.SubItems(25).Text)
-                            HeureSupp1 = HeureSupp1.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
-                            If HeureSupp1.ToString.Contains("-") Or HeureSupp1.ToString = "00:00:00" Then
+                            HeureRetard1 = Heure1 - TimeSpan.Parse(litem.SubItems(25).Text)
+                            HeureRetard1 = HeureRetard1.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
+                            If HeureRetard1.ToString.Contains("-") Or HeureRetard1.ToString = "00:00:00" Then
                                 litem.SubItems(22).Text = ""
                             Else
-                                litem.SubItems(22).Text = FormatDateTime(CDate(HeureSupp1.ToString), DateFormat.ShortTime)
+                                litem.SubItems(22).Text = FormatDateTime(CDate(HeureRetard1.ToString), DateFormat.ShortTime)
                             End If
                         ElseIf Heure1 <= TimeSpan.Parse(litem.SubItems(25).Text) AndAlso HeureSP2 > TimeSpan.Parse(litem.SubItems(27).Text) Then
-                            HeureSupp2 = HeureSP2 - TimeSpan.Parse(litem.SubItems(27).Text)
-                            HeureSupp2 = HeureSupp2.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
-                            If HeureSupp2.ToString.Contains("-") Or HeureSupp2.ToString = "00:00:00" Then
+                            HeureRetard2 = HeureSP2 - TimeSpan.Parse(litem.SubItems(27).Text)
+                            HeureRetard2 = HeureRetard2.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
+                            If HeureRetard2.ToString.Contains("-") Or HeureRetard2.ToString = "00:00:00" Then
                                 litem.SubItems(22).Text = ""
                             Else
-                                litem.SubItems(22).Text = FormatDateTime(CDate(HeureSupp2.ToString), DateFormat.ShortTime)
+                                litem.SubItems(22).Text = FormatDateTime(CDate(HeureRetard2.ToString), DateFormat.ShortTime)
                             End If
                         End If
                         If HourSuppCheckBox.Checked = True Then
@@ -313,10 +313,10 @@ Partial Public Class FrmTest
                             ' unclamped punch in slot 8, e.g. SRT02 17:00 and exit 18:15 give
                             ' 01:15.
                             If litem.SubItems(8).Text > litem.SubItems(28).Text AndAlso litem.SubItems(21).Text >= "08:00" Then
-                                Dim HeureSupp, HeureSortieSP, SupTime As TimeSpan
+                                Dim HeureSortie, HeureSortieSP, SupTime As TimeSpan
                                 HeureSortieSP = TimeSpan.Parse(litem.SubItems(28).Text)
-                                HeureSupp = TimeSpan.Parse(litem.SubItems(8).Text)
-                                SupTime = HeureSupp - HeureSortieSP
+                                HeureSortie = TimeSpan.Parse(litem.SubItems(8).Text)
+                                SupTime = HeureSortie - HeureSortieSP
                                 litem.SubItems(23).Text = FormatDateTime(CDate(SupTime.ToString), DateFormat.ShortTime)
                             End If
                         End If
@@ -324,7 +324,7 @@ Partial Public Class FrmTest
                     End If
                 Else
                     If litem.SubItems(5).Text <> "" AndAlso litem.SubItems(8).Text <> "" Then
-                        Dim Heure1, Heure2, HeureTravailF, HeureSupp1 As TimeSpan
+                        Dim Heure1, Heure2, HeureTravailF, HeureRetard1 As TimeSpan
                         If RDBCalcStatic.Checked = True Then
                             Heure1 = TimeSpan.Parse(litem.SubItems(5).Text)
                             Heure2 = TimeSpan.Parse(litem.SubItems(8).Text)
@@ -351,21 +351,21 @@ Partial Public Class FrmTest
                         ' Only a late first arrival is counted here. An arrival at or before ENT01
                         ' leaves column 22 blank.
                         If Heure1 > TimeSpan.Parse(litem.SubItems(25).Text) Then
-                            HeureSupp1 = Heure1 - TimeSpan.Parse(litem.SubItems(25).Text)
-                            HeureSupp1 = HeureSupp1.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
-                            If HeureSupp1.ToString.Contains("-") Or HeureSupp1.ToString = "00:00:00" Then
+                            HeureRetard1 = Heure1 - TimeSpan.Parse(litem.SubItems(25).Text)
+                            HeureRetard1 = HeureRetard1.Subtract(TimeSpan.FromMinutes(litem.SubItems(24).Text))
+                            If HeureRetard1.ToString.Contains("-") Or HeureRetard1.ToString = "00:00:00" Then
                                 litem.SubItems(22).Text = ""
                             Else
-                                litem.SubItems(22).Text = FormatDateTime(CDate(HeureSupp1.ToString), DateFormat.ShortTime)
+                                litem.SubItems(22).Text = FormatDateTime(CDate(HeureRetard1.ToString), DateFormat.ShortTime)
                             End If
 
                         End If
                         If HourSuppCheckBox.Checked = True Then
                             If litem.SubItems(8).Text > litem.SubItems(28).Text AndAlso litem.SubItems(21).Text >= "08:00" Then
-                                Dim HeureSupp, HeureSortieSP, SupTime1 As TimeSpan
+                                Dim HeureSortie, HeureSortieSP, SupTime1 As TimeSpan
                                 HeureSortieSP = TimeSpan.Parse(litem.SubItems(28).Text)
-                                HeureSupp = TimeSpan.Parse(litem.SubItems(8).Text)
-                                SupTime1 = HeureSupp - HeureSortieSP
+                                HeureSortie = TimeSpan.Parse(litem.SubItems(8).Text)
+                                SupTime1 = HeureSortie - HeureSortieSP
                                 ' The CmbMinutes threshold: "00" keeps any overtime, "30" keeps it
                                 ' only from 00:30, and "60" only from 01:00. Any other value
                                 ' leaves column 23 blank.
