@@ -71,10 +71,10 @@ Public Class FrmPointagesBrut
             ' end time would skip the last day.
             Dim DT1 As Date = D1.ToShortDateString
             Dim DT2 As Date = D2.ToShortDateString
-            Dim VAR1 As Date = DT1
+            Dim currentDate As Date = DT1
             ' The employee list does not depend on the day, so the same employees are read again
             ' for each day. This gives days × employees rows, whether or not anyone punched.
-            While VAR1 <= DT2
+            While currentDate <= DT2
                 With mycommand
                     .Connection = sqlcon
                     If CheckBox3.Checked = True Then
@@ -100,13 +100,13 @@ Public Class FrmPointagesBrut
                             .Add(SQLread(1))
                             .Add(SQLread(2))
                             .Add(SQLread(3))
-                            .Add(VAR1.Date)
+                            .Add(currentDate.Date)
                             .Add("")
                         End With
                     End With
                 End While
                 SQLread.Close()
-                VAR1 = VAR1.AddDays(1)
+                currentDate = currentDate.AddDays(1)
             End While
         End If
 

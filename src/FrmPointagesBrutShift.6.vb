@@ -4,19 +4,19 @@ Partial Public Class FrmPointagesBrutShift
     Inherits Form
 
     Private Sub Get_Pointages_BETA()
-        Dim dt12, dt13 As DateTime
+        Dim DbStartDate, DbEndDate As DateTime
         Dim dte1, dte2 As Integer
-        dt12 = Me.DTP1.Value
-        dt13 = Me.DTP2.Value
+        DbStartDate = Me.DTP1.Value
+        DbEndDate = Me.DTP2.Value
         ' Builds a sortable day code from the year followed by the day of the year, padded to
         ' three digits. For example, 5 February 2024 is day 36, so the code is 2024036. Because
         ' the codes order like the dates, the query can use "between" on cod_jour.
-        dte1 = CInt(dt12.Year & (dt12.DayOfYear.ToString.PadLeft(3, "0")))
-        dte2 = CInt(dt13.Year & (dt13.DayOfYear.ToString.PadLeft(3, "0")))
+        dte1 = CInt(DbStartDate.Year & (DbStartDate.DayOfYear.ToString.PadLeft(3, "0")))
+        dte2 = CInt(DbEndDate.Year & (DbEndDate.DayOfYear.ToString.PadLeft(3, "0")))
         ' The order of these columns fixes the reader indexes 6 to 15 used below, after jour (4)
         ' and heure (5). Reordering them breaks those indexes.
         Dim Col As String = ",DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT"
-        Dim d1, d2, d, pr As Date
+        Dim d1, d2, d, jr As Date
         Dim it As ListViewItem
         Dim itLATE As ListViewItem
         With mycommand
@@ -74,8 +74,8 @@ Partial Public Class FrmPointagesBrutShift
         Else
             ' Converting through the short date string drops the time of day, so the loop steps
             ' through whole days up to and including d2.
-            d1 = CDate(dt12.ToShortDateString)
-            d2 = CDate(dt13.ToShortDateString)
+            d1 = CDate(DbStartDate.ToShortDateString)
+            d2 = CDate(DbEndDate.ToShortDateString)
             d = d1
             Do While d <= d2
                 With mycommand
@@ -192,8 +192,8 @@ Partial Public Class FrmPointagesBrutShift
         ' chosen day. Adding 1 to a 31 December code such as 2024366 would give 2024367, which
         ' names no day, so the code rolls over to 2025001 instead. The test reads the month and
         ' day directly, so it does not depend on the current culture.
-        If dt13.Month = 12 AndAlso dt13.Day = 31 Then
-            dte2 = CInt((dt13.Year + 1) & "001")
+        If DbEndDate.Month = 12 AndAlso DbEndDate.Day = 31 Then
+            dte2 = CInt((DbEndDate.Year + 1) & "001")
         Else
             dte2 = dte2 + 1
         End If
@@ -229,10 +229,10 @@ Partial Public Class FrmPointagesBrutShift
                     strFinEnt2 = CDate(SQLread(11).ToString)
                     strDebSrt2 = CDate(SQLread(12).ToString)
                     strFinSrt2 = CDate(SQLread(13).ToString)
-                    pr = CDate(SQLread(4))
+                    jr = CDate(SQLread(4))
                     ' A night-shift punch made after midnight belongs to the previous day's row.
                     ' For example, a punch on 06/03 at 05:40 fills the row dated 05/03.
-                    If itLATE.SubItems(0).Text = SQLread(0) AndAlso CDate(itLATE.SubItems(4).Text) = pr.AddDays(-1) Then
+                    If itLATE.SubItems(0).Text = SQLread(0) AndAlso CDate(itLATE.SubItems(4).Text) = jr.AddDays(-1) Then
                         If SQLread(14).ToString = "True" Then
                             If d.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso d.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
                                 itLATE.SubItems(5).Text = d.ToShortTimeString
@@ -256,7 +256,7 @@ Partial Public Class FrmPointagesBrutShift
         Loop
         SQLread.Close()
         Dim insertError As String = Nothing
-        For Each item11 As ListViewItem In Me.ListViewPointages.Items
+        For Each itm As ListViewItem In Me.ListViewPointages.Items
             Try
                 With mycommand
                     .Connection = sqlcon
@@ -264,13 +264,13 @@ Partial Public Class FrmPointagesBrutShift
                         ' In punch mode a row is only saved when at least one of its four slots is
                         ' filled. This can happen when its only punches were moved to the previous
                         ' day.
-                        If item11.SubItems(5).Text <> "" Or item11.SubItems(6).Text <> "" Or item11.SubItems(7).Text <> "" Or item11.SubItems(8).Text <> "" Then
-                            PrepareCommand("Insert into TblPointBrut(cod_soc,mat_pers,nom_pers,lib_dep,lib_srv,jour,ent1,srt1,ent2,srt2)" & "values(?,?,?,?,?,?,?,?,?,?)", CmbCompany.SelectedValue, item11.SubItems(0).Text, item11.SubItems(1).Text, item11.SubItems(2).Text, item11.SubItems(3).Text, item11.SubItems(4).Text, item11.SubItems(5).Text, item11.SubItems(6).Text, item11.SubItems(7).Text, item11.SubItems(8).Text)
+                        If itm.SubItems(5).Text <> "" Or itm.SubItems(6).Text <> "" Or itm.SubItems(7).Text <> "" Or itm.SubItems(8).Text <> "" Then
+                            PrepareCommand("Insert into TblPointBrut(cod_soc,mat_pers,nom_pers,lib_dep,lib_srv,jour,ent1,srt1,ent2,srt2)" & "values(?,?,?,?,?,?,?,?,?,?)", CmbCompany.SelectedValue, itm.SubItems(0).Text, itm.SubItems(1).Text, itm.SubItems(2).Text, itm.SubItems(3).Text, itm.SubItems(4).Text, itm.SubItems(5).Text, itm.SubItems(6).Text, itm.SubItems(7).Text, itm.SubItems(8).Text)
                         Else
                             Continue For
                         End If
                     Else
-                        PrepareCommand("Insert into TblPointBrut(cod_soc,mat_pers,nom_pers,lib_dep,lib_srv,jour,ent1,srt1,ent2,srt2)" & "values(?,?,?,?,?,?,?,?,?,?)", CmbCompany.SelectedValue, item11.SubItems(0).Text, item11.SubItems(1).Text, item11.SubItems(2).Text, item11.SubItems(3).Text, item11.SubItems(4).Text, item11.SubItems(5).Text, item11.SubItems(6).Text, item11.SubItems(7).Text, item11.SubItems(8).Text)
+                        PrepareCommand("Insert into TblPointBrut(cod_soc,mat_pers,nom_pers,lib_dep,lib_srv,jour,ent1,srt1,ent2,srt2)" & "values(?,?,?,?,?,?,?,?,?,?)", CmbCompany.SelectedValue, itm.SubItems(0).Text, itm.SubItems(1).Text, itm.SubItems(2).Text, itm.SubItems(3).Text, itm.SubItems(4).Text, itm.SubItems(5).Text, itm.SubItems(6).Text, itm.SubItems(7).Text, itm.SubItems(8).Text)
                     End If
                     .ExecuteNonQuery()
                 End With

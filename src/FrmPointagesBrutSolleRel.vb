@@ -26,10 +26,10 @@ Public Class FrmPointagesBrutSolleRel
     ''' twice gives the same table rather than duplicates.
     ''' </summary>
     Private Sub Get_Pointages()
-        Dim DTP1 As Date
-        Dim DTP2 As Date
-        DTP1 = Me.DTP1.Value
-        DTP2 = Me.DTP2.Value
+        Dim D1 As Date
+        Dim D2 As Date
+        D1 = Me.DTP1.Value
+        D2 = Me.DTP2.Value
 
         With mycommand
             .Connection = sqlcon
@@ -51,16 +51,16 @@ Public Class FrmPointagesBrutSolleRel
                 ' used.
                 If CheckBox3.Checked = True Then
                     If CheckBox1.Checked = False AndAlso CheckBox2.Checked = True Then
-                        .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & DTP1.ToShortDateString & "' and '" & DTP2.ToShortDateString & "' and ACTIVE='A'" & " and cod_dep='" & Quote(CmbDepartement.Tag) & "'"
+                        .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & D1.ToShortDateString & "' and '" & D2.ToShortDateString & "' and ACTIVE='A'" & " and cod_dep='" & Quote(CmbDepartement.Tag) & "'"
                     ElseIf CheckBox1.Checked = True AndAlso CheckBox2.Checked = True Then
-                        .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & DTP1.ToShortDateString & "' and '" & DTP2.ToShortDateString & "' and ACTIVE='A'"
+                        .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & D1.ToShortDateString & "' and '" & D2.ToShortDateString & "' and ACTIVE='A'"
                     ElseIf CheckBox1.Checked = False AndAlso CheckBox2.Checked = False Then
-                        .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & DTP1.ToShortDateString & "' and '" & DTP2.ToShortDateString & "' and ACTIVE='A'" & " and cod_dep='" & Quote(CmbDepartement.Tag) & "'" & " and cod_srv='" & Quote(BtnService.Tag) & "'"
+                        .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & D1.ToShortDateString & "' and '" & D2.ToShortDateString & "' and ACTIVE='A'" & " and cod_dep='" & Quote(CmbDepartement.Tag) & "'" & " and cod_srv='" & Quote(BtnService.Tag) & "'"
                     ElseIf CheckBox1.Checked = True AndAlso CheckBox2.Checked = False Then
-                        .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & DTP1.ToShortDateString & "' and '" & DTP2.ToShortDateString & "' and ACTIVE='A'"
+                        .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & D1.ToShortDateString & "' and '" & D2.ToShortDateString & "' and ACTIVE='A'"
                     End If
                 Else
-                    .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & DTP1.ToShortDateString & "' and '" & DTP2.ToShortDateString & "' and ACTIVE='A'" & " and mat_pers='" & Quote(CmbPersonnel.SelectedValue) & "'"
+                    .CommandText = "select DISTINCT mat_pers,nom_pers,lib_dep,lib_srv,jour from V_POINTAGE where cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & D1.ToShortDateString & "' and '" & D2.ToShortDateString & "' and ACTIVE='A'" & " and mat_pers='" & Quote(CmbPersonnel.SelectedValue) & "'"
                 End If
             End With
 
@@ -81,8 +81,8 @@ Public Class FrmPointagesBrutSolleRel
         Else
             ' Going through the short date string drops the time of day, so the loop counts whole
             ' days. For the 1st to the 7th it makes 7 passes, and 30 employees give 210 rows.
-            Dim DateA As Date = DTP1.ToShortDateString
-            Dim DateB As Date = DTP2.ToShortDateString
+            Dim DateA As Date = D1.ToShortDateString
+            Dim DateB As Date = D2.ToShortDateString
             Do While (DateA <= DateB)
 
                 With ORAcommand
@@ -130,16 +130,16 @@ Public Class FrmPointagesBrutSolleRel
             .Connection = sqlORA
             If CheckBox3.Checked = True Then
                 If CheckBox1.Checked = False AndAlso CheckBox2.Checked = True Then
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & DTP1.ToShortDateString & "' and '" & DTP2.ToShortDateString & "' and ACTIVE='A'" & " and cod_dep='" & Quote(CmbDepartement.Tag) & "'" & " order by heure asc"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & D1.ToShortDateString & "' and '" & D2.ToShortDateString & "' and ACTIVE='A'" & " and cod_dep='" & Quote(CmbDepartement.Tag) & "'" & " order by heure asc"
                 ElseIf CheckBox1.Checked = True AndAlso CheckBox2.Checked = True Then
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & DTP1.ToShortDateString & "' and '" & DTP2.ToShortDateString & "' and ACTIVE='A'" & " order by heure asc"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & D1.ToShortDateString & "' and '" & D2.ToShortDateString & "' and ACTIVE='A'" & " order by heure asc"
                 ElseIf CheckBox1.Checked = False AndAlso CheckBox2.Checked = False Then
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & DTP1.ToShortDateString & "' and '" & DTP2.ToShortDateString & "' and ACTIVE='A'" & " and cod_dep='" & Quote(CmbDepartement.Tag) & "'" & " and cod_srv='" & Quote(BtnService.Tag) & "'" & " order by heure asc"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & D1.ToShortDateString & "' and '" & D2.ToShortDateString & "' and ACTIVE='A'" & " and cod_dep='" & Quote(CmbDepartement.Tag) & "'" & " and cod_srv='" & Quote(BtnService.Tag) & "'" & " order by heure asc"
                 ElseIf CheckBox1.Checked = True AndAlso CheckBox2.Checked = False Then
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & DTP1.ToShortDateString & "' and '" & DTP2.ToShortDateString & "' and ACTIVE='A'" & " order by heure asc"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & D1.ToShortDateString & "' and '" & D2.ToShortDateString & "' and ACTIVE='A'" & " order by heure asc"
                 End If
             Else
-                .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & DTP1.ToShortDateString & "' and '" & DTP2.ToShortDateString & "' and ACTIVE='A'" & " and mat_pers='" & Quote(CmbPersonnel.SelectedValue) & "'" & " order by heure asc"
+                .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,heure from V_POINTAGE where  cod_soc='" & Quote(CmbCompany.Tag) & "'" & " and jour between '" & D1.ToShortDateString & "' and '" & D2.ToShortDateString & "' and ACTIVE='A'" & " and mat_pers='" & Quote(CmbPersonnel.SelectedValue) & "'" & " order by heure asc"
             End If
         End With
 
