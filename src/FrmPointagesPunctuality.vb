@@ -213,10 +213,10 @@ Public Class FrmPointagesPunctuality
         mycommand.Parameters.Clear()
 
         Dim hrOn, hrOff As String
-        Dim time_OnOff As TimeSpan
+        Dim time_OnHM As TimeSpan
         Dim time_On As TimeSpan
         Dim time_Off As TimeSpan
-        Dim time_changeday As TimeSpan
+        Dim time_OffHM As TimeSpan
         Dim rowErrors As Integer = 0
         Dim lastRowError As String = ""
         For Each LVI As ListViewItem In ListViewPointages.Items
@@ -340,20 +340,20 @@ Public Class FrmPointagesPunctuality
                     ' Only Hours and Minutes are kept, so whole days are dropped. A zero total
                     ' that became 1.00:00 reads back as 00:00 and is then blanked by the next
                     ' step.
-                    time_OnOff = TimeSpan.Parse(time_On.Hours.ToString("00") & ":" & time_On.Minutes.ToString("00"))
-                    time_changeday = TimeSpan.Parse(time_Off.Hours.ToString("00") & ":" & time_Off.Minutes.ToString("00"))
+                    time_OnHM = TimeSpan.Parse(time_On.Hours.ToString("00") & ":" & time_On.Minutes.ToString("00"))
+                    time_OffHM = TimeSpan.Parse(time_Off.Hours.ToString("00") & ":" & time_Off.Minutes.ToString("00"))
 
                     ' A zero duration is stored as an empty string rather than 00:00. This
                     ' comparison relies on the short time format giving two-digit 24-hour text.
-                    If FormatDateTime(CDate(time_OnOff.ToString), DateFormat.ShortTime) = "00:00" Then
+                    If FormatDateTime(CDate(time_OnHM.ToString), DateFormat.ShortTime) = "00:00" Then
                         hrOn = ""
                     Else
-                        hrOn = FormatDateTime(CDate(time_OnOff.ToString), DateFormat.ShortTime)
+                        hrOn = FormatDateTime(CDate(time_OnHM.ToString), DateFormat.ShortTime)
                     End If
-                    If FormatDateTime(CDate(time_changeday.ToString), DateFormat.ShortTime) = "00:00" Then
+                    If FormatDateTime(CDate(time_OffHM.ToString), DateFormat.ShortTime) = "00:00" Then
                         hrOff = ""
                     Else
-                        hrOff = FormatDateTime(CDate(time_changeday.ToString), DateFormat.ShortTime)
+                        hrOff = FormatDateTime(CDate(time_OffHM.ToString), DateFormat.ShortTime)
                     End If
 
                     ' A single punch (S1 = 5) matches no branch above, so whatever time_On and
@@ -409,8 +409,8 @@ Public Class FrmPointagesPunctuality
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
-        Dim filter As String
-        Dim sort As String
+        Dim SortColumn As String
+        Dim SortType As String
         Dim minutesOn, minutesOff As Integer
 
         DTP1.Enabled = False
@@ -432,26 +432,26 @@ Public Class FrmPointagesPunctuality
         System.Threading.Thread.Sleep(1000)
 
         If CmbSort.SelectedIndex = 0 Then
-            filter = "mat_pers,jour"
+            SortColumn = "mat_pers,jour"
         ElseIf CmbSort.SelectedIndex = 1 Then
-            filter = "nom_pers,jour"
+            SortColumn = "nom_pers,jour"
         ElseIf CmbSort.SelectedIndex = 2 Then
-            filter = "lib_dep,jour"
+            SortColumn = "lib_dep,jour"
         ElseIf CmbSort.SelectedIndex = 3 Then
-            filter = "lib_srv,jour"
+            SortColumn = "lib_srv,jour"
         Else
-            filter = "jour"
+            SortColumn = "jour"
         End If
 
         If CmbSortType.SelectedIndex = 0 Then
-            sort = "ASC"
+            SortType = "ASC"
         Else
-            sort = "DESC"
+            SortType = "DESC"
         End If
 
         ' jour is a secondary key so that each person's days stay in order. The live sort handlers
         ' below set only the main column.
-        V_PointBrutBindingSource.Sort = filter.Replace(",", " " & sort & ",") & " " & sort
+        V_PointBrutBindingSource.Sort = SortColumn.Replace(",", " " & SortType & ",") & " " & SortType
 
         ' Replaces the mat_pers '-1' filter that the change handlers set when a criterion changes.
         V_PointBrutBindingSource.Filter = "cod_soc='" & CmbCompany.Tag & "'"
@@ -553,55 +553,55 @@ Public Class FrmPointagesPunctuality
     ''' </summary>
     Private Sub CmbSort_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbSort.SelectedIndexChanged
 
-        Dim filter As String
-        Dim sort As String
+        Dim SortColumn As String
+        Dim SortType As String
 
         If CmbSort.SelectedIndex = 0 Then
-            filter = "mat_pers"
+            SortColumn = "mat_pers"
         ElseIf CmbSort.SelectedIndex = 1 Then
-            filter = "nom_pers"
+            SortColumn = "nom_pers"
         ElseIf CmbSort.SelectedIndex = 2 Then
-            filter = "lib_dep"
+            SortColumn = "lib_dep"
         ElseIf CmbSort.SelectedIndex = 3 Then
-            filter = "lib_srv"
+            SortColumn = "lib_srv"
         Else
-            filter = "jour"
+            SortColumn = "jour"
         End If
 
         If CmbSortType.SelectedIndex = 0 Then
-            sort = "ASC"
+            SortType = "ASC"
         Else
-            sort = "DESC"
+            SortType = "DESC"
         End If
 
-        V_PointBrutBindingSource.Sort = filter & " " & sort
+        V_PointBrutBindingSource.Sort = SortColumn & " " & SortType
 
     End Sub
 
     Private Sub CmbSortType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbSortType.SelectedIndexChanged
 
-        Dim filter As String
-        Dim sort As String
+        Dim SortColumn As String
+        Dim SortType As String
 
         If CmbSort.SelectedIndex = 0 Then
-            filter = "mat_pers"
+            SortColumn = "mat_pers"
         ElseIf CmbSort.SelectedIndex = 1 Then
-            filter = "nom_pers"
+            SortColumn = "nom_pers"
         ElseIf CmbSort.SelectedIndex = 2 Then
-            filter = "lib_dep"
+            SortColumn = "lib_dep"
         ElseIf CmbSort.SelectedIndex = 3 Then
-            filter = "lib_srv"
+            SortColumn = "lib_srv"
         Else
-            filter = "jour"
+            SortColumn = "jour"
         End If
 
         If CmbSortType.SelectedIndex = 0 Then
-            sort = "ASC"
+            SortType = "ASC"
         Else
-            sort = "DESC"
+            SortType = "DESC"
         End If
 
-        V_PointBrutBindingSource.Sort = filter & " " & sort
+        V_PointBrutBindingSource.Sort = SortColumn & " " & SortType
 
     End Sub
 
@@ -881,12 +881,12 @@ Public Class FrmPointagesPunctuality
                 End If
 
 
-                Dim time_changeday As TimeSpan = TimeSpan.Parse(time_Off.Hours.ToString("00") & ":" & time_Off.Minutes.ToString("00"))
+                Dim time_OffHM As TimeSpan = TimeSpan.Parse(time_Off.Hours.ToString("00") & ":" & time_Off.Minutes.ToString("00"))
 
-                Dim time_OnOff As TimeSpan = TimeSpan.Parse(time_On.Hours.ToString("00") & ":" & time_On.Minutes.ToString("00"))
+                Dim time_OnHM As TimeSpan = TimeSpan.Parse(time_On.Hours.ToString("00") & ":" & time_On.Minutes.ToString("00"))
 
-                MsgBox(FormatDateTime(CDate(time_OnOff.ToString), DateFormat.ShortTime) _
-                       & vbCrLf & FormatDateTime(CDate(time_changeday.ToString), DateFormat.ShortTime))
+                MsgBox(FormatDateTime(CDate(time_OnHM.ToString), DateFormat.ShortTime) _
+                       & vbCrLf & FormatDateTime(CDate(time_OffHM.ToString), DateFormat.ShortTime))
 
             End If
         End If
