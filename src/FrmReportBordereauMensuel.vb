@@ -54,7 +54,7 @@ Public Class FrmReportBordereauMensuel
 
         'Add report Parameter
         Dim rp1, rp2, rp4, rp8 As Microsoft.Reporting.WinForms.ReportParameter
-        Dim rpAllDNSJF As Microsoft.Reporting.WinForms.ReportParameter
+        Dim rpLegend As Microsoft.Reporting.WinForms.ReportParameter
         Dim rpComment As Microsoft.Reporting.WinForms.ReportParameter
 
 
@@ -62,7 +62,7 @@ Public Class FrmReportBordereauMensuel
 
         Dim LegendStr As String = ""
 
-        Dim Datefield As String
+        Dim SortColumn As String
         Dim SortType As String
 
         With ClassCon.mycommand
@@ -135,15 +135,15 @@ Public Class FrmReportBordereauMensuel
 
         ' Any other index, including -1 for no selection, sorts by jour.
         If FrmFilterReportBordereauMensuel.CmbSort.SelectedIndex = 0 Then
-            Datefield = "mat_pers"
+            SortColumn = "mat_pers"
         ElseIf FrmFilterReportBordereauMensuel.CmbSort.SelectedIndex = 1 Then
-            Datefield = "nom_pers"
+            SortColumn = "nom_pers"
         ElseIf FrmFilterReportBordereauMensuel.CmbSort.SelectedIndex = 2 Then
-            Datefield = "lib_dep"
+            SortColumn = "lib_dep"
         ElseIf FrmFilterReportBordereauMensuel.CmbSort.SelectedIndex = 3 Then
-            Datefield = "lib_srv"
+            SortColumn = "lib_srv"
         Else
-            Datefield = "jour"
+            SortColumn = "jour"
         End If
 
         ' Only index 0 is ascending. No selection gives descending.
@@ -153,7 +153,7 @@ Public Class FrmReportBordereauMensuel
             SortType = "DESC"
         End If
 
-        Me.EnrollPntDataSet.V_CALENDAR.DefaultView.Sort = Datefield & " " & SortType
+        Me.EnrollPntDataSet.V_CALENDAR.DefaultView.Sort = SortColumn & " " & SortType
 
         Me.ReportViewer1.ShowParameterPrompts = True
         ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent
@@ -216,7 +216,7 @@ Public Class FrmReportBordereauMensuel
         str_DateTime = "Du " & FrmFilterReportBordereauMensuel.DTP1.Value.ToShortDateString & " Au " & FrmFilterReportBordereauMensuel.DTP2.Value.ToShortDateString
         rp8 = New Microsoft.Reporting.WinForms.ReportParameter("str_periode", str_DateTime)
 
-        rpAllDNSJF = New Microsoft.Reporting.WinForms.ReportParameter("str_legend", LegendStr)
+        rpLegend = New Microsoft.Reporting.WinForms.ReportParameter("str_legend", LegendStr)
 
 
         'Show Report
@@ -224,7 +224,7 @@ Public Class FrmReportBordereauMensuel
         ' Every name here must match a parameter declared in the embedded report. Page_Number is
         ' sent empty.
         Me.ReportViewer1.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter() _
-        {rp3, rp_PageNumber, rp1, rp2, rp4, rpComment, rp8, rpAllDNSJF})
+        {rp3, rp_PageNumber, rp1, rp2, rp4, rpComment, rp8, rpLegend})
         Me.ReportViewer1.RefreshReport()
 
     End Sub

@@ -17,12 +17,12 @@ Public Class FrmReportPointagesBrutSolleRelSingle
         Me.TblLogoTableAdapter.Fill(Me.EnrollPntDataSet.TblLogo)
 
         Dim str_date As String = "Edité le : " & Today.ToLongDateString & " à " & TimeOfDay.ToShortTimeString
-        Dim str_sort, str_sort_type, list_user As String
+        Dim str_sort, str_sort_type, str_user As String
         Dim str_periode As String = Nothing
 
         '-------Sélection du type de rapport-------------
 
-        list_user = MainMenu.LblUsername.Text
+        str_user = MainMenu.LblUsername.Text
 
         ' Binding to DefaultView rather than the table is what carries the filter and sort into
         ' the report.
@@ -65,7 +65,7 @@ Public Class FrmReportPointagesBrutSolleRelSingle
         ClassCon.Company_Name()
 
         Dim ReportParameter3 As ReportParameter = New ReportParameter("str_company", ClassCon.str_company)
-        Dim ReportParameter4 As ReportParameter = New ReportParameter("str_user", list_user)
+        Dim ReportParameter4 As ReportParameter = New ReportParameter("str_user", str_user)
         Dim ReportParameter5 As ReportParameter = New ReportParameter("str_img", System.AppDomain.CurrentDomain.BaseDirectory & "logo.jpg")
 
         Dim str_sel_com As String = ""

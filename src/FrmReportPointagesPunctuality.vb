@@ -67,7 +67,7 @@ Public Class FrmReportPointagesPunctuality
         Dim ReportParameter6 As ReportParameter = New ReportParameter("str_user", str_user)
         Dim ReportParameter7 As ReportParameter = New ReportParameter("str_img", AppDomain.CurrentDomain.BaseDirectory & "logo.jpg")
         Dim str_Libmotif As String = ""
-        Dim str_filtrage As String
+        Dim str_periode As String
         ClassCon.mycommand.Connection = ClassCon.sqlcon
         ' OLE DB binds "?" by position, so the parameter name is not used; a Nothing company tag
         ' is sent as an empty string.
@@ -114,8 +114,8 @@ Public Class FrmReportPointagesPunctuality
             str_com = "[" & FrmPointagesPunctuality.CmbPersonnel.SelectedValue & "]-" & FrmPointagesPunctuality.CmbPersonnel.Text
         End If
         Dim ReportParameter3 As ReportParameter = New ReportParameter("str_com", str_com)
-        str_filtrage = "Du " & FrmPointagesPunctuality.DTP1.Value.ToShortDateString & " Au " & FrmPointagesPunctuality.DTP2.Value.ToShortDateString
-        Dim ReportParameter4 As ReportParameter = New ReportParameter("str_periode", str_filtrage)
+        str_periode = "Du " & FrmPointagesPunctuality.DTP1.Value.ToShortDateString & " Au " & FrmPointagesPunctuality.DTP2.Value.ToShortDateString
+        Dim ReportParameter4 As ReportParameter = New ReportParameter("str_periode", str_periode)
         Dim ReportParameter5 As ReportParameter = New ReportParameter("str_legend", str_legend)
         ' The logo is passed as a file path to logo.jpg in the application folder, so the local
         ' report must be allowed to load external images.

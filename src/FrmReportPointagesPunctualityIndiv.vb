@@ -32,7 +32,7 @@ Public Class FrmReportPointagesPunctualityIndiv
         Dim ReportParamterCompany As ReportParameter
         Dim ReportParamterUser As ReportParameter
         Dim ReportParamterImg As ReportParameter
-        Dim ReportParamterCom As ReportParameter
+        Dim ReportParamterLegend As ReportParameter
         Dim ReportParamterTitle As ReportParameter
         Dim Rptparam_periode As ReportParameter
 
@@ -86,11 +86,11 @@ Public Class FrmReportPointagesPunctualityIndiv
 
 
         Dim title As String
-        Dim Dates As String
+        Dim str_legend As String
         Dim str_periode As String
 
         title = ""
-        Dates = ""
+        str_legend = ""
         mycommand.Connection = ClassCon.sqlcon
 
         ' OLE DB binds ? markers by position, so the "@cod_soc" name is ignored and parameter
@@ -100,17 +100,17 @@ Public Class FrmReportPointagesPunctualityIndiv
         ' A Tag of Nothing is sent as an empty string rather than a null parameter.
         mycommand.Parameters.AddWithValue("@cod_soc", If(CStr(FrmPointagesPunctuality.CmbCompany.Tag), ""))
         ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
-        Dates = Nothing
+        str_legend = Nothing
         While ClassCon.SQLread.Read
 
-            ' Builds the legend as "code : label " pairs on one line. With no rows, Dates stays
+            ' Builds the legend as "code : label " pairs on one line. With no rows, str_legend stays
             ' Nothing and the next concatenation leaves a single space.
-            Dates = Dates + ClassCon.SQLread.Item(0).ToString + " : " + ClassCon.SQLread.Item(1).ToString + " "
+            str_legend = str_legend + ClassCon.SQLread.Item(0).ToString + " : " + ClassCon.SQLread.Item(1).ToString + " "
 
         End While
         ClassCon.SQLread.Close()
         ClassCon.mycommand.Parameters.Clear()
-        Dates = Dates + " "
+        str_legend = str_legend + " "
         ' CheckBox3 selects a department or service scope. Otherwise the title names one employee
         ' as "[id]-name".
         If (FrmPointagesPunctuality.CheckBox3.Checked) Then
@@ -150,7 +150,7 @@ Public Class FrmReportPointagesPunctualityIndiv
         str_periode = "Du " + FrmPointagesPunctuality.DTP1.Value.ToShortDateString + " Au " + FrmPointagesPunctuality.DTP2.Value.ToShortDateString
         Rptparam_periode = New ReportParameter("str_periode", str_periode)
 
-        ReportParamterCom = New ReportParameter("str_legend", Dates)
+        ReportParamterLegend = New ReportParameter("str_legend", str_legend)
         Dim tot_date_on As String
         Dim tot_date_off As String
         tot_date_on = FrmPointagesPunctuality.strTotalHourOn
@@ -163,7 +163,7 @@ Public Class FrmReportPointagesPunctualityIndiv
         ReportViewer1.LocalReport.EnableExternalImages = True
 
         ' Each name here must be declared in the .rdlc, or SetParameters throws.
-        ReportViewer1.LocalReport.SetParameters(New ReportParameter() {ReportParamterDateTime, ReportParamterPageNumber, ReportParamterCompany, ReportParamterUser, ReportParamterImg, ReportParamterTitle, Rptparam_periode, ReportParamterCom, ReportParamterTotOn, ReportParamterTotOff})
+        ReportViewer1.LocalReport.SetParameters(New ReportParameter() {ReportParamterDateTime, ReportParamterPageNumber, ReportParamterCompany, ReportParamterUser, ReportParamterImg, ReportParamterTitle, Rptparam_periode, ReportParamterLegend, ReportParamterTotOn, ReportParamterTotOff})
 
         ReportViewer1.RefreshReport()
 
