@@ -635,12 +635,12 @@ Public Class FrmPersonnel
     Private Sub LePremierCaractèreToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LePremierCaractèreToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         For i As Integer = 0 To Me.V_PERSDEPDataGridView.Rows.Count - 1
-            Dim STR_Object As String = CStr(Me.V_PERSDEPDataGridView.Rows(i).Cells(4).Value)
+            Dim nom_pers As String = CStr(Me.V_PERSDEPDataGridView.Rows(i).Cells(4).Value)
             With mycommand
                 .Connection = sqlcon
                 .CommandText = "Update TblPersonnel set nom_pers=? where mat_pers=? and cod_soc=?"
                 .Parameters.Clear()
-                .Parameters.AddWithValue("?", StrConv(STR_Object, VbStrConv.ProperCase))
+                .Parameters.AddWithValue("?", StrConv(nom_pers, VbStrConv.ProperCase))
                 .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(2).Value))
                 .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(0).Value))
                 .ExecuteNonQuery()
@@ -660,12 +660,12 @@ Public Class FrmPersonnel
     Private Sub TotalitéToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TotalitéToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         For i As Integer = 0 To Me.V_PERSDEPDataGridView.Rows.Count - 1
-            Dim STR_Object As String = CStr(Me.V_PERSDEPDataGridView.Rows(i).Cells(4).Value)
+            Dim nom_pers As String = CStr(Me.V_PERSDEPDataGridView.Rows(i).Cells(4).Value)
             With mycommand
                 .Connection = sqlcon
                 .CommandText = "Update TblPersonnel set nom_pers=? where mat_pers=? and cod_soc=?"
                 .Parameters.Clear()
-                .Parameters.AddWithValue("?", STR_Object.ToUpper)
+                .Parameters.AddWithValue("?", nom_pers.ToUpper)
                 .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(2).Value))
                 .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(0).Value))
                 .ExecuteNonQuery()

@@ -107,8 +107,8 @@ Public Class FrmService
 
                 ' Single quotes are doubled so the text stays inside the filter's string literal;
                 ' for example, l'atelier becomes l''atelier.
-                Dim A As String = Regex.Replace(TxtSearch.Text, "'", "''")
-                A = Regex.Replace(A, "[\[\]*%]", "[$0]")
+                Dim SearchText As String = Regex.Replace(TxtSearch.Text, "'", "''")
+                SearchText = Regex.Replace(SearchText, "[\[\]*%]", "[$0]")
 
                 ' The column name comes from CmbSearchBy.Tag, which is set only in
                 ' CmbSearchBy_SelectedIndexChanged.
@@ -117,22 +117,22 @@ Public Class FrmService
                     If StartWithRadioButton.Checked = True Then
 
                         ' Example: searching Service for "Com" builds lib_srv like 'Com%'.
-                        V_SERVBindingSource.Filter = CmbSearchBy.Tag & " like '" & A & "%'"
+                        V_SERVBindingSource.Filter = CmbSearchBy.Tag & " like '" & SearchText & "%'"
 
                     ElseIf ContainsRadioButton.Checked = True Then
 
-                        V_SERVBindingSource.Filter = CmbSearchBy.Tag & " like '%" & A & "%'"
+                        V_SERVBindingSource.Filter = CmbSearchBy.Tag & " like '%" & SearchText & "%'"
 
                     ElseIf ContainsExactRadioButton.Checked = True Then
 
                         ' With no wildcard, the pattern must match the whole value, so "Paie"
                         ' finds only "Paie".
-                        V_SERVBindingSource.Filter = CmbSearchBy.Tag & " like '" & A & "'"
+                        V_SERVBindingSource.Filter = CmbSearchBy.Tag & " like '" & SearchText & "'"
 
 
                     ElseIf EndWithRadioButton.Checked = True Then
 
-                        V_SERVBindingSource.Filter = CmbSearchBy.Tag & " like '%" & A & "'"
+                        V_SERVBindingSource.Filter = CmbSearchBy.Tag & " like '%" & SearchText & "'"
 
                     End If
 
@@ -327,18 +327,18 @@ Public Class FrmService
 
     Private Sub Rafraichisement(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
 
-        Dim zonea As New Rectangle(0, 0, Me.EtiPendu.Width, Me.EtiPendu.Height)
+        Dim rect As New Rectangle(0, 0, Me.EtiPendu.Width, Me.EtiPendu.Height)
 
-        Dim coulor As New Drawing2D.LinearGradientBrush(zonea, Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical)
+        Dim Pinceau As New Drawing2D.LinearGradientBrush(rect, Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical)
 
         ' RotateTransform takes degrees. The timer ticks every 35 ms and adds one per tick, so the
         ' gradient turns about 28.6 degrees per second.
-        coulor.RotateTransform(a)
+        Pinceau.RotateTransform(a)
 
         Using police As New Font("Calibri", 38, System.Drawing.FontStyle.Bold)
-            e.Graphics.DrawString("Services", police, coulor, 0, 0)
+            e.Graphics.DrawString("Services", police, Pinceau, 0, 0)
         End Using
-        coulor.Dispose()
+        Pinceau.Dispose()
 
 
         e.Graphics.RotateTransform(-90)
@@ -387,7 +387,7 @@ Public Class FrmService
         For i = 0 To V_SERVDEPDataGridView.Rows.Count - 1
 
             ' Cell 3 holds lib_srv and cell 2 holds cod_srv.
-            Dim FirstCarachter As String = V_SERVDEPDataGridView.Rows(i).Cells(3).Value
+            Dim lib_srv As String = V_SERVDEPDataGridView.Rows(i).Cells(3).Value
 
             With mycommand
                 .Connection = sqlcon
@@ -395,7 +395,7 @@ Public Class FrmService
                 .Parameters.Clear()
                 ' ProperCase capitalises the first letter of each word, so "SERVICE PAIE" becomes
                 ' "Service Paie".
-                .Parameters.AddWithValue("@lib_srv", StrConv(FirstCarachter, VbStrConv.ProperCase))
+                .Parameters.AddWithValue("@lib_srv", StrConv(lib_srv, VbStrConv.ProperCase))
                 .Parameters.AddWithValue("@cod_srv", Convert.ToString(V_SERVDEPDataGridView.Rows(i).Cells(2).Value))
                 .Parameters.AddWithValue("@cod_soc", Convert.ToString(V_SERVDEPDataGridView.Rows(i).Cells(0).Value))
                 .ExecuteNonQuery()
@@ -427,14 +427,14 @@ Public Class FrmService
 
         For i = 0 To V_SERVDEPDataGridView.Rows.Count - 1
 
-            Dim FirstCarachter As String = V_SERVDEPDataGridView.Rows(i).Cells(3).Value
+            Dim lib_srv As String = V_SERVDEPDataGridView.Rows(i).Cells(3).Value
 
             With mycommand
                 .Connection = sqlcon
                 .CommandText = "Update TblServices set lib_srv=? where cod_srv=? and cod_soc=?"
                 .Parameters.Clear()
                 ' The whole name is upper-cased, so "service paie" becomes "SERVICE PAIE".
-                .Parameters.AddWithValue("@lib_srv", FirstCarachter.ToUpper())
+                .Parameters.AddWithValue("@lib_srv", lib_srv.ToUpper())
                 .Parameters.AddWithValue("@cod_srv", Convert.ToString(V_SERVDEPDataGridView.Rows(i).Cells(2).Value))
                 .Parameters.AddWithValue("@cod_soc", Convert.ToString(V_SERVDEPDataGridView.Rows(i).Cells(0).Value))
                 .ExecuteNonQuery()
