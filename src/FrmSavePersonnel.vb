@@ -187,26 +187,26 @@ Public Class FrmSavePersonnel
     ''' handler brings the marker back once the field is filled.
     ''' </summary>
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
-        Dim x As String = Trim(CmbCompany.Text)
-        Dim y As String = Trim(TxtMatPers.Text)
-        Dim p As String = Trim(TxtNomPers.Text)
+        Dim company As String = Trim(CmbCompany.Text)
+        Dim mat_pers As String = Trim(TxtMatPers.Text)
+        Dim nom_pers As String = Trim(TxtNomPers.Text)
         Dim sex As String = Trim(CmbSex.Text)
-        Dim d As String = Trim(CmbDepartement.Text)
-        Dim s As String = Trim(BtnService.Text)
-        Dim j As String = Trim(CmbShift.Text)
+        Dim departement As String = Trim(CmbDepartement.Text)
+        Dim service As String = Trim(BtnService.Text)
+        Dim shift As String = Trim(CmbShift.Text)
         Dim reposj As String = Trim(CmbRepos.Text)
-        Dim yy As String = Trim(CmbPrivilege.Text)
-        If x = String.Empty Then
+        Dim privilege As String = Trim(CmbPrivilege.Text)
+        If company = String.Empty Then
             Me.PicMandatoryField1.Hide()
             ErrorProvider1.SetError(Me.CmbCompany, "Ajouter la société")
             CmbCompany.Focus()
             Exit Sub
-        ElseIf y = String.Empty Then
+        ElseIf mat_pers = String.Empty Then
             Me.PicMandatoryField2.Hide()
             ErrorProvider1.SetError(Me.TxtMatPers, "Ajouter le matricule personnel")
             TxtMatPers.Focus()
             Exit Sub
-        ElseIf p = String.Empty Then
+        ElseIf nom_pers = String.Empty Then
             Me.PicMandatoryField3.Hide()
             ErrorProvider1.SetError(Me.TxtNomPers, "Ajouter le nom personnel")
             TxtNomPers.Focus()
@@ -216,17 +216,17 @@ Public Class FrmSavePersonnel
             ErrorProvider1.SetError(Me.CmbSex, "Ajouter le sexe")
             CmbSex.Focus()
             Exit Sub
-        ElseIf d = String.Empty Then
+        ElseIf departement = String.Empty Then
             Me.PicMandatoryField5.Hide()
             ErrorProvider1.SetError(Me.CmbDepartement, "Ajouter le département")
             CmbDepartement.Focus()
             Exit Sub
-        ElseIf s = String.Empty Then
+        ElseIf service = String.Empty Then
             Me.PicMandatoryField6.Hide()
             ErrorProvider1.SetError(Me.BtnService, "Ajouter le service")
             BtnService.Focus()
             Exit Sub
-        ElseIf j = String.Empty Then
+        ElseIf shift = String.Empty Then
             Me.PicMandatoryField7.Hide()
             ErrorProvider1.SetError(Me.CmbShift, "Ajouter le shift de travail")
             CmbShift.Focus()
@@ -238,7 +238,7 @@ Public Class FrmSavePersonnel
             CmbRepos.Focus()
             Exit Sub
         End If
-        If yy = String.Empty Then
+        If privilege = String.Empty Then
             Me.PicMandatoryField9.Hide()
             ErrorProvider1.SetError(Me.CmbPrivilege, "Ajouter le privilège")
             CmbPrivilege.Focus()
@@ -349,7 +349,7 @@ Public Class FrmSavePersonnel
     ''' <summary>
     ''' This works from any control because the form has KeyPreview on.
     ''' </summary>
-    Private Sub FrmSaveBank_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub FrmSavePersonnel_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
                 Me.Close()
@@ -371,7 +371,7 @@ Public Class FrmSavePersonnel
     ''' Only digits and Backspace get through. Ctrl+A arrives as character 1, selects the whole text
     ''' and is then swallowed like any other key.
     ''' </summary>
-    Private Sub TxtCodeDepartement_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtMatPers.KeyPress
+    Private Sub TxtMatPers_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtMatPers.KeyPress
         Dim valeur As Short
         If e.KeyChar = Convert.ToChar(1) Then
             DirectCast(sender, TextBox).SelectAll()
@@ -382,7 +382,7 @@ Public Class FrmSavePersonnel
             e.Handled = True
         End If
     End Sub
-    Private Sub TxtDepartement_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtEnrollID.KeyPress
+    Private Sub TxtEnrollID_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtEnrollID.KeyPress
         Dim valeur As Short
         If e.KeyChar = Convert.ToChar(1) Then
             DirectCast(sender, TextBox).SelectAll()
@@ -404,7 +404,7 @@ Public Class FrmSavePersonnel
     ''' Enter moves to the next field in the form's order. A required field left empty shows its
     ''' error instead and keeps the focus.
     ''' </summary>
-    Private Sub TxtCodeDepartement_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtMatPers.KeyDown
+    Private Sub TxtMatPers_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtMatPers.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
                 If TxtMatPers.Text <> Nothing Then
@@ -416,7 +416,7 @@ Public Class FrmSavePersonnel
                 End If
         End Select
     End Sub
-    Private Sub TxtService_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtEnrollID.KeyDown
+    Private Sub TxtEnrollID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtEnrollID.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
                 TxtNomPers.Focus()
@@ -763,9 +763,9 @@ Public Class FrmSavePersonnel
     ''' </summary>
     Public Sub Init_Calendar()
         Cursor = Cursors.WaitCursor
-        Dim LD As ListView
-        LD = New ListView
-        LD.Items.Clear()
+        Dim lvCalendar As ListView
+        lvCalendar = New ListView
+        lvCalendar.Items.Clear()
         Dim DA As DateTime
         Dim DD As DateTime
         ' The first and last days of the current year.
@@ -775,9 +775,9 @@ Public Class FrmSavePersonnel
         Dim codjour As Integer
         Dim motif As String
         Do Until DD > DA
-            LD.Items.Add(CmbCompany.Tag) ' code société
-            LD.Items(LD.Items.Count - 1).SubItems.Add(TxtMatPers.Text) 'matricule perso
-            LD.Items(LD.Items.Count - 1).SubItems.Add(DD.Date)
+            lvCalendar.Items.Add(CmbCompany.Tag) ' code société
+            lvCalendar.Items(lvCalendar.Items.Count - 1).SubItems.Add(TxtMatPers.Text) 'matricule perso
+            lvCalendar.Items(lvCalendar.Items.Count - 1).SubItems.Add(DD.Date)
             motif = "PR"
             ' CmbRepos.Tag holds the selected index, and the list runs Dimanche to Samedi, so
             ' index 0 to 6 lines up with DayOfWeek Sunday (0) to Saturday (6). Reordering the list
@@ -802,13 +802,13 @@ Public Class FrmSavePersonnel
                 End If
             Loop
             SQLread.Close()
-            LD.Items(LD.Items.Count - 1).SubItems.Add(motif)
-            LD.Items(LD.Items.Count - 1).SubItems.Add(CmbShift.Tag)
+            lvCalendar.Items(lvCalendar.Items.Count - 1).SubItems.Add(motif)
+            lvCalendar.Items(lvCalendar.Items.Count - 1).SubItems.Add(CmbShift.Tag)
             DD = DD.AddDays(1)
         Loop
         ' Each day is inserted separately. An exception on one day ends only that day's insert,
         ' and the loop goes on with the next.
-        For Each it In LD.Items
+        For Each it In lvCalendar.Items
             Dim dt As Date = it.SubItems(2).Text
             Try
                 With mycommand
