@@ -110,7 +110,7 @@ Public Class FrmSaveFerie
     End Sub
 
 
-    Private Sub TxtFerie_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtYear.KeyPress
+    Private Sub TxtYear_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtYear.KeyPress
         Dim keycode As Short
         If e.KeyChar = Convert.ToChar(1) Then
             CType(sender, TextBox).SelectAll()

@@ -142,7 +142,7 @@ Public Class FrmSaveService
     ''' <summary>
     ''' Escape reaches the form even from child controls because KeyPreview is set in the designer.
     ''' </summary>
-    Private Sub FrmSaveBank_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub FrmSaveService_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case (e.KeyCode)
             Case Keys.Escape : Me.Close()
         End Select
@@ -160,7 +160,7 @@ Public Class FrmSaveService
         End Select
     End Sub
 
-    Private Sub TxtCodeDepartement_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtCodeService.KeyPress
+    Private Sub TxtCodeService_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtCodeService.KeyPress
         ' Ctrl+A arrives here as character 1. Marking it handled keeps it from being processed as
         ' input.
         If e.KeyChar = Convert.ToChar(1) Then
@@ -169,23 +169,23 @@ Public Class FrmSaveService
         End If
     End Sub
 
-    Private Sub TxtDepartement_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtService.KeyPress
+    Private Sub TxtService_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtService.KeyPress
         If e.KeyChar = Convert.ToChar(1) Then
             CType(sender, System.Windows.Forms.TextBox).SelectAll()
             e.Handled = True
         End If
     End Sub
 
-    Private Sub TxtCodeDepartement_TextChanged(sender As Object, e As System.EventArgs) Handles TxtCodeService.TextChanged
+    Private Sub TxtCodeService_TextChanged(sender As Object, e As System.EventArgs) Handles TxtCodeService.TextChanged
         If TxtCodeService.Text <> Nothing Then ErrorProvider1.SetError(TxtCodeService, "") : PicMandatoryField2.Show()
     End Sub
 
 
-    Private Sub TxtDepartement_TextChanged(sender As Object, e As System.EventArgs) Handles TxtService.TextChanged
+    Private Sub TxtService_TextChanged(sender As Object, e As System.EventArgs) Handles TxtService.TextChanged
         If TxtService.Text <> Nothing Then ErrorProvider1.SetError(TxtService, "") : PicMandatoryField3.Show()
     End Sub
 
-    Private Sub TxtCodeDepartement_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtCodeService.KeyDown
+    Private Sub TxtCodeService_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtCodeService.KeyDown
         Select Case (e.KeyCode)
             Case Keys.Enter
                 If TxtCodeService.Text <> Nothing Then TxtService.Focus() : Exit Sub

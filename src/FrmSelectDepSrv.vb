@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 
 Public Class FrmSelectDepSrv
-    Private Sub FrmSelectRepos_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FrmSelectDepSrv_Load(sender As Object, e As EventArgs) Handles Me.Load
         TblDepartementsBindingSource.Filter = "cod_soc='" & MainMenu.LblCompany.Tag & "'"
         TblDepartementsTableAdapter.Fill(EnrollPntDataSet.TblDepartements)
 

@@ -137,7 +137,7 @@ cmd4.Click, cmd5.Click, cmd6.Click, cmd7.Click, cmd8.Click, cmd9.Click, cmda.Cli
         Call displayCar(",")
     End Sub
 
-    Private Sub faireDIV(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDIV.Click, cmdMUL.Click, _
+    Private Sub mettreOperateur(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDIV.Click, cmdMUL.Click, _
     cmdMOINS.Click, cmdPLUS.Click, cmdEGAL.Click
         Dim newOP As Byte = 255
         Dim btn As Button = sender
@@ -160,7 +160,7 @@ cmd4.Click, cmd5.Click, cmd6.Click, cmd7.Click, cmd8.Click, cmd9.Click, cmda.Cli
     ''' Handles the form's KeyPress, which sees keys first because KeyPreview is on. Backspace (8)
     ''' is left unhandled, and every other key is marked handled.
     ''' </summary>
-    Private Sub txtDISPLAY_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub calculatrices_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim btn As String
         Dim btnn As Integer
         btn = UCase(e.KeyChar)
