@@ -1,6 +1,6 @@
 Public Class FrmScreensaver
-    Dim Check_Empty As Int32
-    Dim Check_Empty_Count As Int32
+    Dim BlinkState As Int32
+    Dim BlinkCount As Int32
    
     Private Sub FrmScreensaver_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TxtCompany.Text = MainMenu.LblCompany.Text
@@ -47,23 +47,23 @@ Public Class FrmScreensaver
 
     ''' <summary>
     ''' Timer2 keeps the default 100 ms interval, so 30 ticks alternate red and blue for about 3
-    ''' seconds and then reset to black. Because 30 is even, Check_Empty ends at 0 and the next
+    ''' seconds and then reset to black. Because 30 is even, BlinkState ends at 0 and the next
     ''' flash starts red.
     ''' </summary>
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Try
-            Check_Empty_Count = Check_Empty_Count + 1
-            If Check_Empty = 0 Then
+            BlinkCount = BlinkCount + 1
+            If BlinkState = 0 Then
                 LBlHighlight.ForeColor = Color.Red
-                Check_Empty = 1
+                BlinkState = 1
             Else
-                Check_Empty = 0
+                BlinkState = 0
                 LBlHighlight.ForeColor = Color.Blue
             End If
-            If Check_Empty_Count = 30 Then
+            If BlinkCount = 30 Then
 
                 Timer2.Stop()
-                Check_Empty_Count = 0
+                BlinkCount = 0
                 LBlHighlight.ForeColor = Color.Black
             End If
         Catch ex As Exception

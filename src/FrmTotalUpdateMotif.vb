@@ -5,10 +5,10 @@ Public Class FrmTotalUpdateMotif
         If My.Forms.FrmPointagesBrutShift.Visible Then
             ' Tag is bound to COD_MOTIF; ValueMember is LIB_MOTIF, so SelectedValue would give the
             ' label, not the code.
-            Dim CodJour As Date = My.Forms.FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(4).Value
+            Dim Mydate As Date = My.Forms.FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(4).Value
             ' Year followed by the zero-padded day of year, e.g. 5 Feb 2024 gives "2024036",
             ' stored as 2024036.
-            Dim CodJ As Integer = CodJour.Year & CodJour.DayOfYear.ToString.PadLeft(3, "0")
+            Dim Cod_jour As Integer = Mydate.Year & Mydate.DayOfYear.ToString.PadLeft(3, "0")
             Try
                 With ClassCon.mycommand
                     .Connection = ClassCon.sqlcon
@@ -17,7 +17,7 @@ Public Class FrmTotalUpdateMotif
                     .CommandText = "Update TblCalendar set COD_MOTIF=?" & " where cod_jour=?" & " and mat_pers=?" & " and cod_soc=?"
                     .Parameters.Clear()
                     .Parameters.AddWithValue("@COD_MOTIF", Convert.ToString(CmbMotif.Tag))
-                    .Parameters.AddWithValue("@COD_JOUR", CodJ)
+                    .Parameters.AddWithValue("@COD_JOUR", Cod_jour)
                     .Parameters.AddWithValue("@MAT_PERS", Convert.ToString(My.Forms.FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(0).Value))
                     .Parameters.AddWithValue("@COD_SOC", Convert.ToString(My.Forms.FrmPointagesBrutShift.CmbCompany.SelectedValue))
                     .ExecuteNonQuery()

@@ -255,7 +255,7 @@ Public Class FrmTransferFingerPrint
         Dim vEnabled As Boolean = False
 
         Dim vFlag As Integer
-        Dim iCardNumber As String = ""
+        Dim sCardnumber As String = ""
 
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -287,7 +287,7 @@ Public Class FrmTransferFingerPrint
                 vPassword = Item.SubItems(5).Text.Trim
                 vActivation = Item.SubItems(6).Text.Trim
                 vFlag = Convert.ToInt32(Item.SubItems(7).Text.Trim)
-                iCardNumber = Item.SubItems(8).Text.Trim
+                sCardnumber = Item.SubItems(8).Text.Trim
 
                 ' Only the exact text "Oui" enables the user. Any other value, including "oui"
                 ' from an edited log, is uploaded as disabled.
@@ -299,7 +299,7 @@ Public Class FrmTransferFingerPrint
 
                 ' The card number is set before SSR_SetUserInfo for the same row; keep this order
                 ' so the card belongs to the user written next.
-                axCZKEM1.SetStrCardNumber(iCardNumber)            ' SimpleEnroll-Upadate-1
+                axCZKEM1.SetStrCardNumber(sCardnumber)            ' SimpleEnroll-Upadate-1
 
                 ' A failure here stops the loop at the first bad row. Rows already written stay on
                 ' the device, and the device is re-enabled before returning. The template write
