@@ -26,7 +26,7 @@ Public Class FrmTotalUpdateShift
                     .Parameters.AddWithValue("?", If(FrmPointagesBrutShift.CmbCompany.SelectedValue, "").ToString())
                     Try
                         .ExecuteNonQuery()
-                        FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(10).Value = CmbShift.Tag ' cod_jour
+                        FrmPointagesBrutShift.V_PointBrutDataGridView.SelectedCells(10).Value = CmbShift.Tag ' COD_SHIFT
                     Finally
                         ' Cleared in Finally so the shared command keeps no stale parameters for
                         ' its next use.

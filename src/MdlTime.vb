@@ -1,5 +1,5 @@
 Module MdlTime
-    'Function Convert TimeValue(Minute) To hour
+    'Function Convert TimeValue(Seconds) To hh:mm:ss
     Public Function GetTime(ByVal Time As Double) As String
         Dim Secondes As Integer
         Dim Minutes As Integer
