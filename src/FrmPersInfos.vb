@@ -225,7 +225,7 @@ Public Class FrmPersInfos
                 .Connection = sqlcon
                 .CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
             End With
-            SetCommandParameters(lvpers.SubItems(0).Text.ToString, lvpers.SubItems(2).Text.ToString)
+            SetCommandParameters(lvpers.SubItems(0).Text, lvpers.SubItems(2).Text)
             SQLread = mycommand.ExecuteReader
             MatPers = Nothing
             SexPers = Nothing
@@ -490,13 +490,13 @@ Public Class FrmPersInfos
         Me.Cursor = Cursors.WaitCursor
         For Each lvpers As ListViewItem In Me.lvPersInfos.Items
             If lvpers.SubItems(3).Text = "" Then
-                lvpers.SubItems(3).Text = lvpers.SubItems(2).Text.ToString.PadLeft(My.Settings.matricule_length, "0")
+                lvpers.SubItems(3).Text = lvpers.SubItems(2).Text.PadLeft(My.Settings.matricule_length, "0")
             End If
             If lvpers.SubItems(0).Text = "" Then
                 lvpers.SubItems(0).Text = MainMenu.CheckDevice.ToString.PadLeft(2, "0")
             End If
             If lvpers.SubItems(1).Text = "" Then
-                lvpers.SubItems(1).Text = lvpers.SubItems(2).Text.ToString.PadLeft(My.Settings.matricule_length, "0")
+                lvpers.SubItems(1).Text = lvpers.SubItems(2).Text.PadLeft(My.Settings.matricule_length, "0")
             End If
             If lvpers.SubItems(4).Text = "" Then
                 lvpers.SubItems(4).Text = "Homme"

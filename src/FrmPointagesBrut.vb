@@ -182,7 +182,7 @@ Public Class FrmPointagesBrut
                 Else
                     If LVI.SubItems(5).Text <> "" Then
                         ' Drops the leading space, so " 08:00 12:30" becomes "08:00 12:30".
-                        H = LVI.SubItems(5).Text.ToString.Substring(1, LVI.SubItems(5).Text.ToString.Length - 1)
+                        H = LVI.SubItems(5).Text.Substring(1, LVI.SubItems(5).Text.Length - 1)
                     Else
                         H = LVI.SubItems(5).Text
                     End If

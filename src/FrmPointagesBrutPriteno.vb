@@ -220,7 +220,7 @@ Public Class FrmPointagesBrutPriteno
                     If Not Item.SubItems(5).Text = "" Then
                         ' Drops the leading space that every appended punch carries, so " 08:02
                         ' 12:30" is stored as "08:02 12:30".
-                        part = Item.SubItems(5).Text.ToString.Substring(1, Item.SubItems(5).Text.ToString.Length - 1)
+                        part = Item.SubItems(5).Text.Substring(1, Item.SubItems(5).Text.Length - 1)
                     Else
                         part = Item.SubItems(5).Text
                     End If

@@ -210,7 +210,7 @@ Public Class FrmPointagesBrutSolleRel
                     If MyItem.SubItems.Item(5).Text <> "" Then
                         ' Removes only the leading space: " 08:02 12:30" is stored as "08:02
                         ' 12:30".
-                        TargetPnt = MyItem.SubItems.Item(5).Text.ToString.Substring(1, MyItem.SubItems.Item(5).Text.ToString.Length - 1)
+                        TargetPnt = MyItem.SubItems.Item(5).Text.Substring(1, MyItem.SubItems.Item(5).Text.Length - 1)
                     Else
                         TargetPnt = MyItem.SubItems.Item(5).Text
                     End If

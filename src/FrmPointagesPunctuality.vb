@@ -231,7 +231,7 @@ Public Class FrmPointagesPunctuality
                 Dim S1 As String = ""
                 If LVI.SubItems(5).Text <> "" Then
                     ' Drops the leading space that was added when the punches were appended.
-                    strHRa = LVI.SubItems(5).Text.ToString.Substring(1, LVI.SubItems(5).Text.ToString.Length - 1)
+                    strHRa = LVI.SubItems(5).Text.Substring(1, LVI.SubItems(5).Text.Length - 1)
                 Else
                     strHRa = LVI.SubItems(5).Text
                 End If
@@ -243,7 +243,7 @@ Public Class FrmPointagesPunctuality
                     ' S1 is the length of the punch list with its spaces removed. Each punch is a
                     ' five-character HH:mm time, so S1 is five times the punch count: "08:00 12:00
                     ' 13:00 17:00" gives 20, which is four punches.
-                    S1 = chaine.Replace(" ", "").ToString.Length
+                    S1 = chaine.Replace(" ", "").Length
                     ' Punches are taken in pairs as in and out. An even count (S1 = 10, 20, ...)
                     ' adds each pair to time_On and each gap between pairs to time_Off. An odd
                     ' count (15, 25, ...) also adds the stretch from the end of the last pair to
@@ -794,7 +794,7 @@ Public Class FrmPointagesPunctuality
             S1 = ""
             d = chaine.Split(" ")
             If chaine <> "" Then
-                S1 = chaine.Replace(" ", "").ToString.Length
+                S1 = chaine.Replace(" ", "").Length
                 If S1 = "10" Or S1 = "15" Then
                     time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0))
                     If S1 = "15" Then

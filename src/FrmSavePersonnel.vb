@@ -687,7 +687,7 @@ Public Class FrmSavePersonnel
     Private Sub TxtMatPers_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtMatPers.LostFocus
 
         If TxtMatPers.Text <> Nothing Then
-            TxtMatPers.Text = TxtMatPers.Text.ToString.PadLeft(My.Settings.matricule_length, "0")
+            TxtMatPers.Text = TxtMatPers.Text.PadLeft(My.Settings.matricule_length, "0")
         End If
 
     End Sub
