@@ -148,7 +148,7 @@ Public Class ClassCon
         Try
             Dim Base1 As String
             Dim Base2 As String
-            Dim Fic1 As Object
+            Dim JetEngine As Object
             Dim Fic2 As IO.FileStream
             Dim ir As Long
             Dim T As Long
@@ -170,8 +170,8 @@ Public Class ClassCon
             If IO.File.Exists(DBENROLL & "Compact_Enroll.mdb") Then
                 IO.File.Delete(DBENROLL & "Compact_Enroll.mdb")
             End If
-            Fic1 = CreateObject("JRO.JetEngine")
-            Fic1.CompactDatabase("provider=microsoft.jet.oledb.4.0;data source=" & DBENROLL & "Enroll.mdb;Jet OLEDB:Database Password=<db-password>", "provider=microsoft.jet.oledb.4.0;data source=" & DBENROLL & "Compact_Enroll.mdb;Jet OLEDB:Database Password=<db-password>")
+            JetEngine = CreateObject("JRO.JetEngine")
+            JetEngine.CompactDatabase("provider=microsoft.jet.oledb.4.0;data source=" & DBENROLL & "Enroll.mdb;Jet OLEDB:Database Password=<db-password>", "provider=microsoft.jet.oledb.4.0;data source=" & DBENROLL & "Compact_Enroll.mdb;Jet OLEDB:Database Password=<db-password>")
             Base1 = DBENROLL & "Compact_Enroll.mdb"
             Base2 = DBENROLL & "DataCopy\Enroll.mdb"
             st1 = New System.IO.FileStream(Base1, IO.FileMode.Open)

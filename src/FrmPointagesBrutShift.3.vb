@@ -3,7 +3,7 @@ Partial Public Class FrmPointagesBrutShift
 
     Private Sub Get_Pointages()
 
-        Dim p, s As Integer
+        Dim DateDu, DateAu As Integer
         Dim dat, dat2, TmpDate As Date
         Dim myitem As ListViewItem
         Dim j As Integer
@@ -16,8 +16,8 @@ Partial Public Class FrmPointagesBrutShift
         ' Day codes are the year followed by the zero-padded day of year, e.g. 5 Feb 2024 gives
         ' "2024" & "036" = 2024036. Because the year leads, numeric BETWEEN orders days correctly
         ' across a year change.
-        p = dat.Year & dat.DayOfYear.ToString().PadLeft(3, "0"c)
-        s = dat2.Year & dat2.DayOfYear.ToString().PadLeft(3, "0"c)
+        DateDu = dat.Year & dat.DayOfYear.ToString().PadLeft(3, "0"c)
+        DateAu = dat2.Year & dat2.DayOfYear.ToString().PadLeft(3, "0"c)
 
         With ClassCon.mycommand
             .Connection = ClassCon.sqlcon
@@ -35,16 +35,16 @@ Partial Public Class FrmPointagesBrutShift
             ' department only, and CheckBox2 off filters by department and service.
             If CheckBox3.Checked = True Then
                 If CheckBox1.Checked = False And CheckBox2.Checked = True Then
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT,COD_JOUR,COD_SHIFT,TOL_RETARD,ENT01,SRT01,ENT02,SRT02 from V_CALENDAR where cod_soc='" & SqlText(CmbCompany.SelectedValue) & "'" & " and cod_jour between " & p & " and " & s & " and activ_prv='Oui'" & " and cod_dep='" & SqlText(CmbDepartement.Tag) & "'"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT,COD_JOUR,COD_SHIFT,TOL_RETARD,ENT01,SRT01,ENT02,SRT02 from V_CALENDAR where cod_soc='" & SqlText(CmbCompany.SelectedValue) & "'" & " and cod_jour between " & DateDu & " and " & DateAu & " and activ_prv='Oui'" & " and cod_dep='" & SqlText(CmbDepartement.Tag) & "'"
                 ElseIf CheckBox1.Checked = True And CheckBox2.Checked = True Then
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT,COD_JOUR,COD_SHIFT,TOL_RETARD,ENT01,SRT01,ENT02,SRT02 from V_CALENDAR where cod_soc='" & SqlText(CmbCompany.SelectedValue) & "'" & " and cod_jour between " & p & " and " & s & " and activ_prv='Oui'"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT,COD_JOUR,COD_SHIFT,TOL_RETARD,ENT01,SRT01,ENT02,SRT02 from V_CALENDAR where cod_soc='" & SqlText(CmbCompany.SelectedValue) & "'" & " and cod_jour between " & DateDu & " and " & DateAu & " and activ_prv='Oui'"
                 ElseIf CheckBox1.Checked = False And CheckBox2.Checked = False Then
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT,COD_JOUR,COD_SHIFT,TOL_RETARD,ENT01,SRT01,ENT02,SRT02 from V_CALENDAR where cod_soc='" & SqlText(CmbCompany.SelectedValue) & "'" & " and cod_jour between " & p & " and " & s & " and activ_prv='Oui'" & " and cod_dep='" & SqlText(CmbDepartement.Tag) & "'" & " and cod_srv='" & SqlText(BtnService.Tag) & "'"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT,COD_JOUR,COD_SHIFT,TOL_RETARD,ENT01,SRT01,ENT02,SRT02 from V_CALENDAR where cod_soc='" & SqlText(CmbCompany.SelectedValue) & "'" & " and cod_jour between " & DateDu & " and " & DateAu & " and activ_prv='Oui'" & " and cod_dep='" & SqlText(CmbDepartement.Tag) & "'" & " and cod_srv='" & SqlText(BtnService.Tag) & "'"
                 ElseIf CheckBox1.Checked = True And CheckBox2.Checked = False Then
-                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT,COD_JOUR,COD_SHIFT,TOL_RETARD,ENT01,SRT01,ENT02,SRT02 from V_CALENDAR where cod_soc='" & SqlText(CmbCompany.SelectedValue) & "'" & " and cod_jour between " & p & " and " & s & " and activ_prv='Oui'"
+                    .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT,COD_JOUR,COD_SHIFT,TOL_RETARD,ENT01,SRT01,ENT02,SRT02 from V_CALENDAR where cod_soc='" & SqlText(CmbCompany.SelectedValue) & "'" & " and cod_jour between " & DateDu & " and " & DateAu & " and activ_prv='Oui'"
                 End If
             Else
-                .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT,COD_JOUR,COD_SHIFT,TOL_RETARD,ENT01,SRT01,ENT02,SRT02 from V_CALENDAR where cod_soc='" & SqlText(CmbCompany.SelectedValue) & "'" & " and cod_jour between " & p & " and " & s & " and activ_prv='Oui'" & " and mat_pers='" & SqlText(CmbPersonnel.SelectedValue) & "'"
+                .CommandText = "select mat_pers,nom_pers,lib_dep,lib_srv,jour,DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT,COD_JOUR,COD_SHIFT,TOL_RETARD,ENT01,SRT01,ENT02,SRT02 from V_CALENDAR where cod_soc='" & SqlText(CmbCompany.SelectedValue) & "'" & " and cod_jour between " & DateDu & " and " & DateAu & " and activ_prv='Oui'" & " and mat_pers='" & SqlText(CmbPersonnel.SelectedValue) & "'"
             End If
 
         End With

@@ -564,9 +564,9 @@ Partial Public Class FrmTest
         Dim DiffMax As TimeSpan
         ' 1 when both middle punches (subitems 6 and 7) are filled. The day is then split into two
         ' spans around a break, and otherwise only the first and last punch are used.
-        Dim thsRawValues As Integer = If(lvi.SubItems(6).Text = "" OrElse lvi.SubItems(7).Text = "", 0, 1)
+        Dim HasBreakPunches As Integer = If(lvi.SubItems(6).Text = "" OrElse lvi.SubItems(7).Text = "", 0, 1)
 
-        If thsRawValues Then
+        If HasBreakPunches Then
 
             'verifier s'il y a des pointage Entre Min et max ou pas ( pour calculer retard et tot travaill)
 
