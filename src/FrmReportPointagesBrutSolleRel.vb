@@ -56,8 +56,8 @@ Public Class FrmReportPointagesBrutSolleRel
         Me.ReportViewer1.ShowParameterPrompts = True
         Me.ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent
 
-        Dim p5_datetime = New ReportParameter("Date_Time", HDate)
-        Dim pa5_pagenum = New ReportParameter("Page_Number", "")
+        Dim p_DateTime = New ReportParameter("Date_Time", HDate)
+        Dim p_PageNumber = New ReportParameter("Page_Number", "")
 
 
 
@@ -66,7 +66,7 @@ Public Class FrmReportPointagesBrutSolleRel
         ClassCon.str_cod_company = FrmPointagesBrutSolleRel.CmbCompany.Tag
         ClassCon.Company_Name()
 
-        Dim p5_Company = New ReportParameter("str_company", ClassCon.str_company)
+        Dim p_Company = New ReportParameter("str_company", ClassCon.str_company)
 
 
         Dim p_User = New ReportParameter("str_user", NomAgent)
@@ -101,17 +101,17 @@ Public Class FrmReportPointagesBrutSolleRel
             Str_departement = "[" & FrmPointagesBrutSolleRel.CmbPersonnel.SelectedValue & "]-" & FrmPointagesBrutSolleRel.CmbPersonnel.Text
         End If
 
-        Dim p = New ReportParameter("str_com", Str_departement)
+        Dim p_Com = New ReportParameter("str_com", Str_departement)
         Dim PeriodeEdition As String = "Du " & FrmPointagesBrutSolleRel.DTP1.Value.ToShortDateString & " Au " & FrmPointagesBrutSolleRel.DTP2.Value.ToShortDateString
 
-        Dim strPeriode = New ReportParameter("str_periode", PeriodeEdition)
+        Dim p_Periode = New ReportParameter("str_periode", PeriodeEdition)
 
 
         ' Report Viewer ignores external image paths unless this is set before rendering, so the
         ' logo path would not load.
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
         ' Each name must match a parameter declared in the report.
-        Me.ReportViewer1.LocalReport.SetParameters(New ReportParameter() {p5_datetime, pa5_pagenum, p5_Company, p_User, p_Logo, p, strPeriode})
+        Me.ReportViewer1.LocalReport.SetParameters(New ReportParameter() {p_DateTime, p_PageNumber, p_Company, p_User, p_Logo, p_Com, p_Periode})
 
         Me.ReportViewer1.RefreshReport()
     End Sub
