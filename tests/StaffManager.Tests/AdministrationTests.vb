@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Mono.Data.Sqlite
 Imports StaffManager.My
 
-''' <summary>Administration, settings, users and tools (jobs 7, 8, 64-72) from the main window's menus.</summary>
+''' <summary>Administration, settings, users and tools from the main window's menus.</summary>
 <TestFixture>
 Public Class AdministrationTests
     Inherits TestBase
@@ -55,7 +55,6 @@ Public Class AdministrationTests
         Return File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SauveParam.log")).Split("|"c)
     End Function
 
-    ' Job 64
     <Test>
     Public Sub AdministrationOpensOnlyWithTheAdminPasswordAndItsSettingsTakeEffect()
         Dim main = LogIn("admin", "admin")
@@ -126,7 +125,7 @@ Public Class AdministrationTests
         End Try
     End Sub
 
-    ' Job 64: the year's data, 31 December of a leap year included
+    ' The year's data, 31 December of a leap year included
     <Test>
     Public Sub TheYearsCalendarAndPunchesAreCountedAndDeletedUpToDay366()
         For Each code In {2024001, 2024366, 2025001}
@@ -144,7 +143,6 @@ Public Class AdministrationTests
         Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(0))
     End Sub
 
-    ' Job 65
     <Test>
     Public Sub TheLicenceCounterPasswordsAddOneOrFiveYears()
         Dim year = MySettings.Default.str_security
@@ -169,7 +167,6 @@ Public Class AdministrationTests
         MySettings.Default.Save()
     End Sub
 
-    ' Job 66
     <Test>
     Public Sub GeneralSettingsAreStoredAndAShortScreensaverDelayIsIgnored()
         MySettings.Default.str_speed_screensaver = "300"
@@ -205,7 +202,7 @@ Public Class AdministrationTests
         settings.Close()
     End Sub
 
-    ' Job 66 (update links, from the administration panel)
+    ' Update links, from the administration panel
     <Test>
     Public Sub UpdateLinksAreSavedOnlyWithSave()
         MySettings.Default.str_link_check = "file:///old/check.txt"
@@ -228,7 +225,6 @@ Public Class AdministrationTests
         Assert.That(MySettings.Default.str_link_check, [Is].EqualTo("http://127.0.0.1:8080/version.txt"))
         Assert.That(MySettings.Default.str_link_update, [Is].EqualTo("http://127.0.0.1:8080/setup.zip"))
     End Sub
-    ' Job 67
     <Test>
     Public Sub DatabaseSettingsAreTestedAgainstTheHRFileAndSaved()
         Dim hr = Path.Combine(Folder, "hr.db")
@@ -263,7 +259,6 @@ Public Class AdministrationTests
         Assert.That(MySettings.Default.db_user, [Is].EqualTo("GRH"))
     End Sub
 
-    ' Job 68
     <Test>
     Public Sub AUserGetsRightsThatApplyAtTheirNextLogin()
         WhenOpen(Of FrmUsers)(Sub(f)
@@ -291,7 +286,6 @@ Public Class AdministrationTests
         Assert.That(main.CmdSettings.Enabled, [Is].False, "not granted")
     End Sub
 
-    ' Job 68 (edit and delete)
     <Test>
     Public Sub UsersAreRenamedAndDeletedButNeverTheOneLoggedIn()
         Dim main = LogIn("admin", "admin")
@@ -320,7 +314,6 @@ Public Class AdministrationTests
         Assert.That(Query("select User_Login from TblUser order by IDUser").Cast(Of String), [Is].EqualTo({"admin"}))
     End Sub
 
-    ' Job 69
     <Test>
     Public Sub AUserChangesTheirPasswordOnlyWithTheOldOneAndAMatchingConfirmation()
         Dim main = LogIn("admin", "admin")
@@ -341,7 +334,6 @@ Public Class AdministrationTests
         Assert.That(Query("select pass from TblUser where User_Login=?", "admin")(0), [Is].EqualTo("neuf"))
     End Sub
 
-    ' Job 70
     <Test>
     Public Sub AWrongKeyIsRefusedByTheActivationWindow()
         WhenOpen(Of FrmActivation)(Sub(f)
@@ -356,7 +348,6 @@ Public Class AdministrationTests
         Assert.That(MySettings.Default.product_key, [Is].EqualTo("XXXX-XXXX-XXXX-XXXX"))
     End Sub
 
-    ' Job 71
     <Test>
     Public Sub PrinterMenusReportThatNoPrinterIsThere()
         Dim shown As New List(Of String)
@@ -380,7 +371,6 @@ Public Class AdministrationTests
         Assert.That(Messages, Has.Count.EqualTo(2).And.All.Not.Empty)
     End Sub
 
-    ' Job 72
     <Test>
     Public Sub LaunchersReportAMissingProgramAndCpuInformationListsTheMachine()
         Dim main = Forms.MainMenu
@@ -397,7 +387,6 @@ Public Class AdministrationTests
         main.CPUInformationToolStripMenuItem.PerformClick()
     End Sub
 
-    ' Job 72 (calculator)
     <Test>
     Public Sub TheCalculatorComputesConvertsAndKeepsItsSkin()
         MySettings.Default.skin = Nothing
@@ -434,7 +423,6 @@ Public Class AdministrationTests
         Assert.That(MySettings.Default.option_bin_oct_dec_hex, [Is].EqualTo("bin"))
     End Sub
 
-    ' Jobs 7 and 8
     <Test>
     Public Sub AboutShowsTheVersionAndTheUpdateCheckReadsTheVersionFile()
         Dim frm = Forms.LoginForm
@@ -465,7 +453,6 @@ Public Class AdministrationTests
         Assert.That(result, [Is].EqualTo("Le fichier de vérification ne contient aucun numéro de version|Une nouvelle version est disponible|99.1.0.0"))
     End Sub
 
-    ' Job 8 (download)
     <Test>
     Public Sub TheUpdateIsDownloadedIntoTheStartupFolder()
         Dim source = Path.Combine(Path.GetTempPath(), "sm-update-" & Guid.NewGuid().ToString("N") & ".zip")
@@ -490,7 +477,7 @@ Public Class AdministrationTests
         End Try
     End Sub
 
-    ' Job 72 (calculator: an operator on an emptied display; commas right after an operator)
+    ' Calculator: an operator on an emptied display; commas right after an operator
     <Test>
     Public Sub TheCalculatorTakesAnOperatorOnAnEmptyDisplayAndNoCommaBeforeADigit()
         Dim results As New List(Of String)

@@ -5,7 +5,7 @@ Imports Mono.Data.Sqlite
 Imports StaffManager.My
 
 ''' <summary>
-''' The Contrôle menu's attendance processing (jobs 11, 45-49): yearly calendar, presence updates,
+''' The Contrôle menu's attendance processing: yearly calendar, presence updates,
 ''' clock-in validation, feeding from an attendance database, manual clock-ins.
 ''' </summary>
 <TestFixture>

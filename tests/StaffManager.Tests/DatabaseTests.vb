@@ -1,7 +1,7 @@
 Imports System.IO
 Imports StaffManager.My
 
-''' <summary>The Enroll database as the program uses it: start-up work, and the Jet rules the jobs rest on.</summary>
+''' <summary>The Enroll database as the program uses it: start-up work, and the Jet rules the program rests on.</summary>
 <TestFixture>
 Public Class DatabaseTests
     Inherits TestBase

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports StaffManager.My
 
-''' <summary>Clock-in imports and exports, fingerprint transfer and the virtual terminal (issue 6).</summary>
+''' <summary>Clock-in imports and exports, fingerprint transfer and the virtual terminal.</summary>
 <TestFixture>
 Public Class ImportExportTests
     Inherits TestBase

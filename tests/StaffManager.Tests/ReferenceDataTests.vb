@@ -1,7 +1,7 @@
 Imports System.IO
 Imports StaffManager.My
 
-''' <summary>The reference data lists (jobs 17, 36-44, 55): each opened from its menu, then driven as a user would.</summary>
+''' <summary>The reference data lists: each opened from its menu, then driven as a user would.</summary>
 <TestFixture>
 Public Class ReferenceDataTests
     Inherits TestBase

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Microsoft.Reporting.WinForms
 Imports StaffManager.My
 
-''' <summary>Reports (jobs 56-63 and the list printouts) through the real query, filter and report forms.</summary>
+''' <summary>Reports and the list printouts through the real query, filter and report forms.</summary>
 <TestFixture>
 Public Class ReportTests
     Inherits TestBase

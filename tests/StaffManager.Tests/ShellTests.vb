@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports StaffManager.My
 
-''' <summary>The main window shell (jobs 10, 12-16, 18) through the real LoginForm and MainMenu.</summary>
+''' <summary>The main window shell through the real LoginForm and MainMenu.</summary>
 <TestFixture>
 Public Class ShellTests
     Inherits TestBase

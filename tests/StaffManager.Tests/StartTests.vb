@@ -4,7 +4,7 @@ Imports StaffManager.My
 
 <Assembly: Apartment(Threading.ApartmentState.STA)>
 
-''' <summary>Start, login and activation (jobs 1-9) through the real LoginForm.</summary>
+''' <summary>Start, login and activation through the real LoginForm.</summary>
 <TestFixture>
 Public Class StartTests
     Inherits TestBase

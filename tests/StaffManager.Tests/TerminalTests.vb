@@ -4,8 +4,8 @@ Imports System.Reflection
 Imports StaffManager.My
 
 ''' <summary>
-''' The fingerprint terminals of the device list (jobs 21-27, 30-34 and the start-up connections of
-''' job 10), through the row menu CMS of MainMenu and the file terminals of stubs/zkemkeeper.
+''' The fingerprint terminals of the device list and their start-up connections, through the row menu CMS of
+''' MainMenu and the file terminals of stubs/zkemkeeper.
 ''' Row n of TblDevices is slot n, at address 127.0.0.n (the ping check is switched off).
 ''' </summary>
 <TestFixture>
