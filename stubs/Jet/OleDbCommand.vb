@@ -101,7 +101,7 @@ Namespace Global.System.Data.OleDb
             Dim cmd As SqliteCommand = _connection.Inner.CreateCommand()
             cmd.CommandText = sql
             For i As Integer = 0 To count - 1
-                cmd.Parameters.Add(New SqliteParameter("@p" & i.ToString(), JetSql.ToStore(DirectCast(_parameters(i), OleDbParameter).Value)))
+                cmd.Parameters.Add(New SqliteParameter("@p" & i.ToString(), JetSql.ToStore(_parameters(i).Value)))
             Next
             Return cmd
         End Function
