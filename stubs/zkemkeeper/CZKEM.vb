@@ -472,8 +472,7 @@ Namespace Global.zkemkeeper
             End Try
             If fresh Is Nothing Then Return
             For Each r As ZkLog In fresh
-                Dim rec As ZkLog = r
-                If context IsNot Nothing Then context.Post(Sub(o) RaisePunch(rec), Nothing) Else RaisePunch(rec)
+                If context IsNot Nothing Then context.Post(Sub(o) RaisePunch(r), Nothing) Else RaisePunch(r)
             Next
         End Sub
 
