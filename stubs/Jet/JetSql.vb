@@ -203,7 +203,7 @@ Namespace Global.System.Data.OleDb
             While i < sql.Length AndAlso Char.IsWhiteSpace(sql(i))
                 i += 1
             End While
-            Return If(i < sql.Length, sql(i), ChrW(0))
+            Return If(i < sql.Length, sql(i), ControlChars.NullChar)
         End Function
 
         Private Shared Function MatchingParen(sql As String, open As Integer) As Integer
