@@ -29,7 +29,7 @@ Public Class ClassCon
     Public Declare Function AnimateWindow Lib "user32" (ByVal hwnd As Integer, ByVal dwTime As Integer, ByVal dwFlags As Integer) As Boolean
     Public Shared bl_pers As Boolean = False
     Public Shared str_company, str_cod_company As String
-    Public Shared a As Single
+    Public Shared GradientAngle As Single
     Public Shared StrSMTP, StrMail, StrPass As String
     Public Shared strSauveParam As String
     Public Shared myExportFile As String

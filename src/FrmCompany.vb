@@ -354,14 +354,14 @@ Public Class FrmCompany
         EtiPendu.Refresh()
         ' Each 35 ms tick repaints EtiPendu; the Paint handler turns the gradient by the new value
         ' of a.
-        a = a + 1
+        GradientAngle = GradientAngle + 1
     End Sub
 
     Private Sub Rafraichisement(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
 
         Dim R As New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
         Using Brush As New LinearGradientBrush(R, Color.White, Color.Red, LinearGradientMode.Vertical), Police As New Font("Calibri", 38, FontStyle.Bold)
-            Brush.RotateTransform(a)
+            Brush.RotateTransform(GradientAngle)
             e.Graphics.DrawString("Société", Police, Brush, 0, 0)
         End Using
 

@@ -337,14 +337,14 @@ Public Class FrmDepartement
         EtiPendu.Refresh()
         ' The paint handler passes a to RotateTransform, which takes degrees. At one tick per 35
         ' ms that is about 28 degrees per second, a full turn roughly every 12.6 seconds.
-        a += 1
+        GradientAngle += 1
 
     End Sub
     Private Sub Rafraichisement(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
 
         Dim rectA As New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
         Dim brushA As New System.Drawing.Drawing2D.LinearGradientBrush(rectA, Color.White, Color.Red, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
-        brushA.RotateTransform(a)
+        brushA.RotateTransform(GradientAngle)
 
         Dim fontA As New System.Drawing.Font("Calibri", 34, FontStyle.Bold)
         e.Graphics.DrawString("Départements", fontA, brushA, 0, 0)

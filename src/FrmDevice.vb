@@ -262,14 +262,14 @@ Public Class FrmDevice
 
     Private Sub AnimationPendu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerAffichage.Tick
         EtiPendu.Refresh()
-        ClassCon.a = ClassCon.a + 1
+        ClassCon.GradientAngle = ClassCon.GradientAngle + 1
     End Sub
 
     Private Sub Rafraichisement(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         Dim mygradientbrush As New LinearGradientBrush(New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height), System.Drawing.Color.White, System.Drawing.Color.Red, LinearGradientMode.Vertical)
         ' ClassCon.a grows by 1 on every 35 ms timer tick, about 28 per second. The gradient on
         ' the title therefore turns by that many degrees each second.
-        mygradientbrush.RotateTransform(ClassCon.a)
+        mygradientbrush.RotateTransform(ClassCon.GradientAngle)
         Using myfont As New Font("Calibri", 38, FontStyle.Bold)
             e.Graphics.DrawString("Machines", myfont, mygradientbrush, 0, 0)
         End Using

@@ -196,11 +196,11 @@ Public Class FrmFerie
     'Pendu
     Private Sub AnimationPendu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerAffichage.Tick
         EtiPendu.Refresh()
-        a = a + 1
+        GradientAngle = GradientAngle + 1
     End Sub
     Private Sub Rafraichisement(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         Using LePinceau As New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height), Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical), LaPolice As New Font("Calibri", 36, FontStyle.Bold)
-            LePinceau.RotateTransform(a)
+            LePinceau.RotateTransform(GradientAngle)
             e.Graphics.DrawString("Fériés", LaPolice, LePinceau, 0, 0)
         End Using
 

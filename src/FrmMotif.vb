@@ -214,12 +214,12 @@ Public Class FrmMotif
         ' Each tick (every 35 ms) repaints EtiPendu, so the gradient in Rafraichisement is drawn
         ' again at a new angle.
         EtiPendu.Refresh()
-        a = a + 1
+        GradientAngle = GradientAngle + 1
     End Sub
     Private Sub Rafraichisement(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         ' The gradient spans the whole picture box, from white at the top to red at the bottom.
         Using LePinceau As New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height), Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical), LaPolice As New Font("Calibri", 36, FontStyle.Bold)
-            LePinceau.RotateTransform(a)
+            LePinceau.RotateTransform(GradientAngle)
             e.Graphics.DrawString("Motifs", LaPolice, LePinceau, 0, 0)
         End Using
 

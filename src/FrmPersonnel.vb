@@ -425,14 +425,14 @@ Public Class FrmPersonnel
     Private Sub AnimationPendu(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerAffichage.Tick
         EtiPendu.Refresh()
         'Pour l'animation Rotation
-        a += 1
+        GradientAngle += 1
     End Sub
 
     Private Sub Rafraichisement(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         Dim rect As System.Drawing.Rectangle = New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
         Dim Pinceau As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(rect, Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical)
 
-        Pinceau.RotateTransform(a)
+        Pinceau.RotateTransform(GradientAngle)
         Using Police As New Font("Calibri", 38, FontStyle.Bold)
             e.Graphics.DrawString("Personnels", Police, Pinceau, 0, 0)
         End Using

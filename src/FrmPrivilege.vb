@@ -187,14 +187,14 @@ Public Class FrmPrivilege
 
     Private Sub AnimationPendu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerAffichage.Tick
         EtiPendu.Refresh() 'rafraichir l'étiquette
-        ClassCon.a += 1 'mesure d'angle à tourner : +1 degré toutes les 35ms
+        ClassCon.GradientAngle += 1 'mesure d'angle à tourner : +1 degré toutes les 35ms
     End Sub
 
     Private Sub Rafraichisement(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         'rectangle de dessin dans lequel agit GDI+
         Dim RectRotation As New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
         Using PinceauDage As New Drawing2D.LinearGradientBrush(RectRotation, Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical)
-            PinceauDage.RotateTransform(ClassCon.a) 'faire tourner le pinceau d'angle 'a' avant de dessiner
+            PinceauDage.RotateTransform(ClassCon.GradientAngle) 'faire tourner le pinceau d'angle 'GradientAngle' avant de dessiner
             'avec pour départ de dessin 0,0 c'est à dire le coin du
             'rectangle transformé.
             Using Police As New Font("Calibri", 36, FontStyle.Bold)

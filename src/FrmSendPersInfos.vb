@@ -189,13 +189,13 @@ Public Class FrmSendPersInfos
         ' The timer ticks every 35 ms, about 28 repaints a second. The Paint handler passes the
         ' counter incremented here to RotateTransform.
         EtiPendu.Refresh()
-        ClassCon.a += 1
+        ClassCon.GradientAngle += 1
     End Sub
 
     Private Sub Rafraichisement(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         Dim RectDeg As New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
         Using degrade As New LinearGradientBrush(RectDeg, Color.White, Color.Red, LinearGradientMode.Vertical)
-            degrade.RotateTransform(ClassCon.a)
+            degrade.RotateTransform(ClassCon.GradientAngle)
             Using PoliceTitre As New Font("Calibri", 38, FontStyle.Bold)
                 e.Graphics.DrawString("Personnels", PoliceTitre, degrade, 0, 0)
             End Using

@@ -322,7 +322,7 @@ Public Class FrmService
 
     Private Sub AnimationPendu(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerAffichage.Tick
         Me.EtiPendu.Refresh()
-        a += 1
+        GradientAngle += 1
     End Sub
 
     Private Sub Rafraichisement(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
@@ -333,7 +333,7 @@ Public Class FrmService
 
         ' RotateTransform takes degrees. The timer ticks every 35 ms and adds one per tick, so the
         ' gradient turns about 28.6 degrees per second.
-        Pinceau.RotateTransform(a)
+        Pinceau.RotateTransform(GradientAngle)
 
         Using police As New Font("Calibri", 38, System.Drawing.FontStyle.Bold)
             e.Graphics.DrawString("Services", police, Pinceau, 0, 0)

@@ -254,12 +254,12 @@ Public Class FrmShift
         ' The counter raised here is the gradient's rotation in degrees in Rafraichisement. At the
         ' 35 ms timer interval that is about 28.6 degrees per second, or one turn every 12.6
         ' seconds.
-        EtiPendu.Refresh() : ClassCon.a += 1
+        EtiPendu.Refresh() : ClassCon.GradientAngle += 1
     End Sub
     Private Sub Rafraichisement(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         Dim r As Rectangle = New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
         Using lgb As LinearGradientBrush = New LinearGradientBrush(r, Color.White, Color.Red, LinearGradientMode.Vertical), fnt As Font = New Font("Calibri", 34, FontStyle.Bold)
-            lgb.RotateTransform(ClassCon.a)
+            lgb.RotateTransform(ClassCon.GradientAngle)
             e.Graphics.DrawString("Shifts de Travail", fnt, lgb, 0.0, 0.0)
         End Using
         e.Graphics.RotateTransform(-90)
