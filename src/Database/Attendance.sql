@@ -1,5 +1,5 @@
 -- Attendance database read by the "import from .mdb" job (ClassCon.EstablishConnection_Mdb,
--- MainMenu.114.vb): an SQLite file opened through stubs/Jet, named by the str_mdb_att setting.
+-- MainMenu.MdbImportWorker.vb): an SQLite file opened through stubs/Jet, named by the str_mdb_att setting.
 -- CHECKTIME holds 'yyyy-MM-dd HH:mm:ss'; the trigger brings other date text to that form (JETDATE).
 CREATE TABLE USERINFO (
   USERID INTEGER PRIMARY KEY,
