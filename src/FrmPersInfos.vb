@@ -186,7 +186,7 @@ Public Class FrmPersInfos
         n = Microsoft.VisualBasic.Asc(e.KeyChar)
         ' Only digits and backspace get through. Every other key is swallowed, including the
         ' Ctrl+A handled above.
-        If InStr("0123456789" & Microsoft.VisualBasic.ChrW(8), Microsoft.VisualBasic.Chr(n)) = 0 Then
+        If InStr("0123456789" & vbBack, Microsoft.VisualBasic.Chr(n)) = 0 Then
             e.Handled = True
         End If
     End Sub
@@ -213,51 +213,50 @@ Public Class FrmPersInfos
     ''' left as they are.
     ''' </summary>
     Private Sub Ceck_Pers_Changing()
-        Dim IdDepartementEx As String = Nothing
-        Dim IdsrvPers As String = Nothing
+        Dim DepPers As String = Nothing
+        Dim CinPers As String = Nothing
         Dim MatPers As String = Nothing
         Dim SexPers As String = Nothing
-        Dim IdshiftEx As String = Nothing
-        Dim DayOffEx As String = Nothing
-        Dim IdDepartement As String = Nothing
+        Dim SrvPers As String = Nothing
+        Dim ShiftPers As String = Nothing
+        Dim DayOffPers As String = Nothing
         For Each lvpers As ListViewItem In Me.lvPersInfos.Items
             With mycommand
                 .Connection = sqlcon
                 .CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
             End With
-            SetCommandParameters(lvpers.SubItems(0).Text.ToString, lvpers.SubItems(2).Text.ToString)
+            SetCommandParameters(lvpers.SubItems(0).Text, lvpers.SubItems(2).Text)
             SQLread = mycommand.ExecuteReader
             MatPers = Nothing
             SexPers = Nothing
-            IdsrvPers = Nothing
-            IdDepartementEx = Nothing
-            IdshiftEx = Nothing
-            DayOffEx = Nothing
-            IdDepartement = Nothing
+            CinPers = Nothing
+            DepPers = Nothing
+            SrvPers = Nothing
+            ShiftPers = Nothing
+            DayOffPers = Nothing
             ' If several rows match, the last one read wins.
             While SQLread.Read = True
                 MatPers = SQLread.Item(0).ToString
                 SexPers = SQLread.Item(1).ToString
-                IdsrvPers = SQLread.Item(2).ToString
-                IdDepartementEx = SQLread.Item(3).ToString
-                IdshiftEx = SQLread.Item(4).ToString
-                DayOffEx = SQLread.Item(5).ToString
-                IdDepartement = SQLread.Item(6).ToString
+                CinPers = SQLread.Item(2).ToString
+                DepPers = SQLread.Item(3).ToString
+                SrvPers = SQLread.Item(4).ToString
+                ShiftPers = SQLread.Item(5).ToString
+                DayOffPers = SQLread.Item(6).ToString
             End While
             SQLread.Close()
             mycommand.Parameters.Clear()
 
             ' The selected fields land in columns in order: mat_pers to 1, sexe to 4, cin to 5,
-            ' cod_dep to 7, cod_srv to 8, COD_SHIFT to 9, DAYOFF to 10. The local variable names
-            ' do not follow that mapping. When no row matches, these columns are emptied, so the
-            ' row turns Salmon and a later save skips it.
+            ' cod_dep to 7, cod_srv to 8, COD_SHIFT to 9, DAYOFF to 10. When no row matches, these
+            ' columns are emptied, so the row turns Salmon and a later save skips it.
             lvpers.SubItems(1).Text = MatPers
             lvpers.SubItems(4).Text = SexPers
-            lvpers.SubItems(5).Text = IdsrvPers
-            lvpers.SubItems(7).Text = IdDepartementEx
-            lvpers.SubItems(8).Text = IdshiftEx
-            lvpers.SubItems(9).Text = DayOffEx
-            lvpers.SubItems(10).Text = IdDepartement
+            lvpers.SubItems(5).Text = CinPers
+            lvpers.SubItems(7).Text = DepPers
+            lvpers.SubItems(8).Text = SrvPers
+            lvpers.SubItems(9).Text = ShiftPers
+            lvpers.SubItems(10).Text = DayOffPers
         Next
         If Me.lvPersInfos.Items.Count <> 0 Then
             For Each lvpers As ListViewItem In Me.lvPersInfos.Items
@@ -491,13 +490,13 @@ Public Class FrmPersInfos
         Me.Cursor = Cursors.WaitCursor
         For Each lvpers As ListViewItem In Me.lvPersInfos.Items
             If lvpers.SubItems(3).Text = "" Then
-                lvpers.SubItems(3).Text = lvpers.SubItems(2).Text.ToString.PadLeft(My.Settings.matricule_length, "0")
+                lvpers.SubItems(3).Text = lvpers.SubItems(2).Text.PadLeft(My.Settings.matricule_length, "0")
             End If
             If lvpers.SubItems(0).Text = "" Then
                 lvpers.SubItems(0).Text = MainMenu.CheckDevice.ToString.PadLeft(2, "0")
             End If
             If lvpers.SubItems(1).Text = "" Then
-                lvpers.SubItems(1).Text = lvpers.SubItems(2).Text.ToString.PadLeft(My.Settings.matricule_length, "0")
+                lvpers.SubItems(1).Text = lvpers.SubItems(2).Text.PadLeft(My.Settings.matricule_length, "0")
             End If
             If lvpers.SubItems(4).Text = "" Then
                 lvpers.SubItems(4).Text = "Homme"

@@ -425,14 +425,14 @@ Public Class FrmPersonnel
     Private Sub AnimationPendu(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerAffichage.Tick
         EtiPendu.Refresh()
         'Pour l'animation Rotation
-        a += 1
+        GradientAngle += 1
     End Sub
 
     Private Sub Rafraichisement(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles EtiPendu.Paint
         Dim rect As System.Drawing.Rectangle = New Rectangle(0, 0, EtiPendu.Width, EtiPendu.Height)
         Dim Pinceau As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(rect, Color.White, Color.Red, Drawing2D.LinearGradientMode.Vertical)
 
-        Pinceau.RotateTransform(a)
+        Pinceau.RotateTransform(GradientAngle)
         Using Police As New Font("Calibri", 38, FontStyle.Bold)
             e.Graphics.DrawString("Personnels", Police, Pinceau, 0, 0)
         End Using
@@ -635,12 +635,12 @@ Public Class FrmPersonnel
     Private Sub LePremierCaractèreToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LePremierCaractèreToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         For i As Integer = 0 To Me.V_PERSDEPDataGridView.Rows.Count - 1
-            Dim STR_Object As String = CStr(Me.V_PERSDEPDataGridView.Rows(i).Cells(4).Value)
+            Dim nom_pers As String = CStr(Me.V_PERSDEPDataGridView.Rows(i).Cells(4).Value)
             With mycommand
                 .Connection = sqlcon
                 .CommandText = "Update TblPersonnel set nom_pers=? where mat_pers=? and cod_soc=?"
                 .Parameters.Clear()
-                .Parameters.AddWithValue("?", StrConv(STR_Object, VbStrConv.ProperCase))
+                .Parameters.AddWithValue("?", StrConv(nom_pers, VbStrConv.ProperCase))
                 .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(2).Value))
                 .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(0).Value))
                 .ExecuteNonQuery()
@@ -660,12 +660,12 @@ Public Class FrmPersonnel
     Private Sub TotalitéToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TotalitéToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         For i As Integer = 0 To Me.V_PERSDEPDataGridView.Rows.Count - 1
-            Dim STR_Object As String = CStr(Me.V_PERSDEPDataGridView.Rows(i).Cells(4).Value)
+            Dim nom_pers As String = CStr(Me.V_PERSDEPDataGridView.Rows(i).Cells(4).Value)
             With mycommand
                 .Connection = sqlcon
                 .CommandText = "Update TblPersonnel set nom_pers=? where mat_pers=? and cod_soc=?"
                 .Parameters.Clear()
-                .Parameters.AddWithValue("?", STR_Object.ToUpper)
+                .Parameters.AddWithValue("?", nom_pers.ToUpper)
                 .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(2).Value))
                 .Parameters.AddWithValue("?", Convert.ToString(V_PERSDEPDataGridView.Rows(i).Cells(0).Value))
                 .ExecuteNonQuery()

@@ -110,7 +110,7 @@ Public Class FrmSaveFerie
     End Sub
 
 
-    Private Sub TxtFerie_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtYear.KeyPress
+    Private Sub TxtYear_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtYear.KeyPress
         Dim keycode As Short
         If e.KeyChar = Convert.ToChar(1) Then
             CType(sender, TextBox).SelectAll()
@@ -119,7 +119,7 @@ Public Class FrmSaveFerie
         keycode = Asc(e.KeyChar)
         ' Only digits and Backspace (Chr(8)) get through. Together with MaxLength 4, the year is
         ' at most four digits.
-        If InStr("0123456789" & Chr(8), Chr(keycode)) = 0 Then
+        If InStr("0123456789" & vbBack, Chr(keycode)) = 0 Then
             e.Handled = True
         End If
     End Sub
