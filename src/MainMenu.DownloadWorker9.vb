@@ -50,11 +50,11 @@ Partial Public Class MainMenu
                 Dim strCodReg As String
 
                 If LvLogs.Items.Count <> 0 Then
-                    For Each Bracelet As ListViewItem In LvLogs.Items.Cast(Of ListViewItem).ToArray()
+                    For Each itm As ListViewItem In LvLogs.Items.Cast(Of ListViewItem).ToArray()
                         ' Rows read earlier from this same terminal (column 7 equals its number)
                         ' are dropped so a new read does not list them twice. Rows from other
                         ' terminals stay.
-                        If Bracelet.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then Bracelet.Remove()
+                        If itm.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then itm.Remove()
                     Next
                 End If
                 ' The terminal is disabled while its log is read. It is re-enabled at the end of
@@ -264,38 +264,38 @@ Partial Public Class MainMenu
                         End With
                     End While
                     If LvLogs.Items.Count <> 0 Then
-                        For Each Bracelet As ListViewItem In LvLogs.Items
-                            If Bracelet.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
-                                Bracelet.UseItemStyleForSubItems = False
+                        For Each itm As ListViewItem In LvLogs.Items
+                            If itm.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
+                                itm.UseItemStyleForSubItems = False
                                 ' Column 6 of the terminal row must hold at least nine digits,
                                 ' read as three-digit red, green and blue values. For example
                                 ' "255128000" gives 255, 128, 0. FromArgb rejects any part above
                                 ' 255.
-                                Bracelet.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items(8).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(6, 3))
+                                itm.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items(8).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(6, 3))
                             End If
                             ' In VB a string equals Nothing when it is empty, so only rows with a
                             ' resolved name get the bold font.
-                            If Not Bracelet.SubItems(3).Text = Nothing Then Bracelet.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
+                            If Not itm.SubItems(3).Text = Nothing Then itm.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                         Next
                     End If
                     ' The newest row is scrolled into view and its name highlighted. The highlight
                     ' is cleared from every other row.
                     If LvLogs.Items.Count <> 0 Then
                     LvLogs.Items(LvLogs.Items.Count - 1).EnsureVisible()
-                    For Each Bracelet As ListViewItem In LvLogs.Items
-                        Bracelet.SubItems(3).BackColor = Color.White
+                    For Each itm As ListViewItem In LvLogs.Items
+                        itm.SubItems(3).BackColor = Color.White
                     Next
                     LvLogs.Items(LvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                     End If
                     If LvLogs.Items.Count <> 0 Then
-                        For Each Bracelet As ListViewItem In LvLogs.Items
+                        For Each itm As ListViewItem In LvLogs.Items
                             ' Columns 0, 2, 4 and 6 are shaded on every row to give alternating
                             ' column bands.
-                            Bracelet.UseItemStyleForSubItems = False
-                            Bracelet.SubItems(0).BackColor = Color.Gainsboro
-                            Bracelet.SubItems(2).BackColor = Color.Gainsboro
-                            Bracelet.SubItems(4).BackColor = Color.Gainsboro
-                            Bracelet.SubItems(6).BackColor = Color.Gainsboro
+                            itm.UseItemStyleForSubItems = False
+                            itm.SubItems(0).BackColor = Color.Gainsboro
+                            itm.SubItems(2).BackColor = Color.Gainsboro
+                            itm.SubItems(4).BackColor = Color.Gainsboro
+                            itm.SubItems(6).BackColor = Color.Gainsboro
                         Next
                     End If
                     ' Status icons mark the read step as done and the write step as running.
@@ -306,8 +306,8 @@ Partial Public Class MainMenu
 
                     ' Only rows from this terminal are written. my_i counts write attempts, failed
                     ' ones included, against the number of records read.
-                    For Each Bracelet As ListViewItem In LvLogs.Items
-                        If Bracelet.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
+                    For Each itm As ListViewItem In LvLogs.Items
+                        If itm.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
                             my_i = my_i + 1
                             LblWriteCount.Text = my_i & "/" & iGLCount & " ligne(s)"
                             ' Each row is written in its own Try. A failed insert marks that row
@@ -318,7 +318,7 @@ Partial Public Class MainMenu
                                     ' The string-to-date conversion uses the current culture, so
                                     ' the dd/MM/yyyy text in column 5 must parse under it.
                                     ' Otherwise the row is marked as failed.
-                                    TheDate = Bracelet.SubItems(5).Text
+                                    TheDate = itm.SubItems(5).Text
                                     ' Year and zero-padded day of year are joined as text and then
                                     ' stored as an integer. For day 45 the value is the year
                                     ' followed by "045", which gives seven digits for a four-digit
@@ -331,11 +331,11 @@ Partial Public Class MainMenu
                                         ' must be added in the order of the column list. Their
                                         ' names are not used for matching.
                                         .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                                        .Parameters.AddWithValue("@cod_soc", Bracelet.SubItems(0).Text)
-                                        .Parameters.AddWithValue("@enroll_id", Bracelet.SubItems(2).Text)
-                                        .Parameters.AddWithValue("@jour", Bracelet.SubItems(5).Text)
-                                        .Parameters.AddWithValue("@heure", Bracelet.SubItems(6).Text)
-                                        .Parameters.AddWithValue("@num_point", Bracelet.SubItems(7).Text)
+                                        .Parameters.AddWithValue("@cod_soc", itm.SubItems(0).Text)
+                                        .Parameters.AddWithValue("@enroll_id", itm.SubItems(2).Text)
+                                        .Parameters.AddWithValue("@jour", itm.SubItems(5).Text)
+                                        .Parameters.AddWithValue("@heure", itm.SubItems(6).Text)
+                                        .Parameters.AddWithValue("@num_point", itm.SubItems(7).Text)
                                         .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
@@ -347,11 +347,11 @@ Partial Public Class MainMenu
                                         ' Date and time are sent as the list's text. REF and IND
                                         ' are always '0'.
                                         .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:p_cod_soc,:p_num_carte,:p_jour,:p_heure,:p_num_point,'0','0')"
-                                        .Parameters.AddWithValue("p_cod_soc", Bracelet.SubItems(0).Text)
-                                        .Parameters.AddWithValue("p_num_carte", Bracelet.SubItems(2).Text)
-                                        .Parameters.AddWithValue("p_jour", Bracelet.SubItems(5).Text)
-                                        .Parameters.AddWithValue("p_heure", Bracelet.SubItems(6).Text)
-                                        .Parameters.AddWithValue("p_num_point", Bracelet.SubItems(7).Text)
+                                        .Parameters.AddWithValue("p_cod_soc", itm.SubItems(0).Text)
+                                        .Parameters.AddWithValue("p_num_carte", itm.SubItems(2).Text)
+                                        .Parameters.AddWithValue("p_jour", itm.SubItems(5).Text)
+                                        .Parameters.AddWithValue("p_heure", itm.SubItems(6).Text)
+                                        .Parameters.AddWithValue("p_num_point", itm.SubItems(7).Text)
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
                                     End With
@@ -362,30 +362,30 @@ Partial Public Class MainMenu
                                         ' NAT_POINT and NUM_POINT are sent as empty strings,
                                         ' ETAT_IND as 'I' and TYP_VALID as 'M'.
                                         .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p_cod_soc,:p_mat_pers,:p_h_point,:p_min_point,:p_days,:p_months,:p_years,:p_n_carte,:p_num_pointeuse,'',:p_cod_reg,'I','','M')"
-                                        .Parameters.AddWithValue("p_cod_soc", Bracelet.SubItems(0).Text)
-                                        .Parameters.AddWithValue("p_mat_pers", Bracelet.SubItems(1).Text)
+                                        .Parameters.AddWithValue("p_cod_soc", itm.SubItems(0).Text)
+                                        .Parameters.AddWithValue("p_mat_pers", itm.SubItems(1).Text)
                                         ' The date column is dd/MM/yyyy and the time column HH:mm,
                                         ' so positions 0-1 hold the day or hour, 3-4 the month or
                                         ' minute, and 8-9 the last two digits of a four-digit
                                         ' year. For day 5 and month 3 the text starts "05/03/".
-                                        .Parameters.AddWithValue("p_h_point", Bracelet.SubItems(6).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_min_point", Bracelet.SubItems(6).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_days", Bracelet.SubItems(5).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_months", Bracelet.SubItems(5).Text.ToString.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_h_point", itm.SubItems(6).Text.ToString.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_min_point", itm.SubItems(6).Text.ToString.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_days", itm.SubItems(5).Text.ToString.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_months", itm.SubItems(5).Text.ToString.Substring(3, 2))
                                         ' Only two year digits are sent. A date text shorter than
                                         ' ten characters makes Substring throw; the Catch below
                                         ' then marks just that row as failed.
-                                        .Parameters.AddWithValue("p_years", Bracelet.SubItems(5).Text.ToString.Substring(8, 2))
-                                        .Parameters.AddWithValue("p_n_carte", Bracelet.SubItems(2).Text)
-                                        .Parameters.AddWithValue("p_num_pointeuse", Bracelet.SubItems(7).Text)
+                                        .Parameters.AddWithValue("p_years", itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                        .Parameters.AddWithValue("p_n_carte", itm.SubItems(2).Text)
+                                        .Parameters.AddWithValue("p_num_pointeuse", itm.SubItems(7).Text)
                                         ' Column 8 is the status column, built with the COD_REG
                                         ' read during lookup, so its text is what goes into COD_REG here.
-                                        .Parameters.AddWithValue("p_cod_reg", Bracelet.SubItems(8).Text)
+                                        .Parameters.AddWithValue("p_cod_reg", itm.SubItems(8).Text)
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
                                     End With
                                 End If
-                                Bracelet.SubItems(8).BackColor = Color.DarkSeaGreen
+                                itm.SubItems(8).BackColor = Color.DarkSeaGreen
                             Catch ex As Exception
                                 ' The error is logged only when back_report holds the text
                                 ' "back_report". The message is appended to a file named strPath
@@ -396,7 +396,7 @@ Partial Public Class MainMenu
                                     objWriter.WriteLine(Today.ToLongDateString & " " & TimeOfDay.ToShortTimeString & " " & ex.Message)
                                     objWriter.Close()
                                 End If
-                                Bracelet.SubItems(8).BackColor = Color.Salmon
+                                itm.SubItems(8).BackColor = Color.Salmon
                             End Try
                         End If
                     Next
@@ -450,8 +450,8 @@ Partial Public Class MainMenu
                 Dim strCodReg As String
 
                 If LvLogs.Items.Count <> 0 Then
-                    For Each Bracelet As ListViewItem In LvLogs.Items.Cast(Of ListViewItem).ToArray()
-                        If Bracelet.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then Bracelet.Remove()
+                    For Each itm As ListViewItem In LvLogs.Items.Cast(Of ListViewItem).ToArray()
+                        If itm.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then itm.Remove()
                     Next
                 End If
                 axCZKEM9.EnableDevice(Me.iMachineNumber9, False)
@@ -621,28 +621,28 @@ Partial Public Class MainMenu
                         End With
                     End While
                     If LvLogs.Items.Count <> 0 Then
-                        For Each Bracelet As ListViewItem In LvLogs.Items
-                            If Bracelet.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
-                                Bracelet.UseItemStyleForSubItems = False
-                                Bracelet.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items(8).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(6, 3))
+                        For Each itm As ListViewItem In LvLogs.Items
+                            If itm.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
+                                itm.UseItemStyleForSubItems = False
+                                itm.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items(8).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(6, 3))
                             End If
-                            If Not Bracelet.SubItems(3).Text = Nothing Then Bracelet.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
+                            If Not itm.SubItems(3).Text = Nothing Then itm.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                         Next
                     End If
                     If LvLogs.Items.Count <> 0 Then
                     LvLogs.Items(LvLogs.Items.Count - 1).EnsureVisible()
-                    For Each Bracelet As ListViewItem In LvLogs.Items
-                        Bracelet.SubItems(3).BackColor = Color.White
+                    For Each itm As ListViewItem In LvLogs.Items
+                        itm.SubItems(3).BackColor = Color.White
                     Next
                     LvLogs.Items(LvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                     End If
                     If LvLogs.Items.Count <> 0 Then
-                        For Each Bracelet As ListViewItem In LvLogs.Items
-                            Bracelet.UseItemStyleForSubItems = False
-                            Bracelet.SubItems(0).BackColor = Color.Gainsboro
-                            Bracelet.SubItems(2).BackColor = Color.Gainsboro
-                            Bracelet.SubItems(4).BackColor = Color.Gainsboro
-                            Bracelet.SubItems(6).BackColor = Color.Gainsboro
+                        For Each itm As ListViewItem In LvLogs.Items
+                            itm.UseItemStyleForSubItems = False
+                            itm.SubItems(0).BackColor = Color.Gainsboro
+                            itm.SubItems(2).BackColor = Color.Gainsboro
+                            itm.SubItems(4).BackColor = Color.Gainsboro
+                            itm.SubItems(6).BackColor = Color.Gainsboro
                         Next
                     End If
                     Pic1A.Image = My.Resources.ok24
@@ -650,23 +650,23 @@ Partial Public Class MainMenu
                     Pic2Loading.Image = My.Resources.arrowright24
                     Pic2B.Image = My.Resources.waitgif24
 
-                    For Each Bracelet As ListViewItem In LvLogs.Items
-                        If Bracelet.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
+                    For Each itm As ListViewItem In LvLogs.Items
+                        If itm.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
                             my_i = my_i + 1
                             LblWriteCount.Text = my_i & "/" & iGLCount & " ligne(s)"
                             Try
                                 If My.Settings.plat_form = 0 Then
-                                    TheDate = Bracelet.SubItems(5).Text
+                                    TheDate = itm.SubItems(5).Text
                                     CodeJour = TheDate.Year & TheDate.DayOfYear.ToString.PadLeft(3, "0")
                                     With mycommand
                                         .Connection = sqlcon
                                         .Parameters.Clear()
                                         .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                                        .Parameters.AddWithValue("@cod_soc", Bracelet.SubItems(0).Text)
-                                        .Parameters.AddWithValue("@enroll_id", Bracelet.SubItems(2).Text)
-                                        .Parameters.AddWithValue("@jour", Bracelet.SubItems(5).Text)
-                                        .Parameters.AddWithValue("@heure", Bracelet.SubItems(6).Text)
-                                        .Parameters.AddWithValue("@num_point", Bracelet.SubItems(7).Text)
+                                        .Parameters.AddWithValue("@cod_soc", itm.SubItems(0).Text)
+                                        .Parameters.AddWithValue("@enroll_id", itm.SubItems(2).Text)
+                                        .Parameters.AddWithValue("@jour", itm.SubItems(5).Text)
+                                        .Parameters.AddWithValue("@heure", itm.SubItems(6).Text)
+                                        .Parameters.AddWithValue("@num_point", itm.SubItems(7).Text)
                                         .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
@@ -676,11 +676,11 @@ Partial Public Class MainMenu
                                         .Connection = sqlORA
                                         .Parameters.Clear()
                                         .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:p_cod_soc,:p_num_carte,:p_jour,:p_heure,:p_num_point,'0','0')"
-                                        .Parameters.AddWithValue("p_cod_soc", Bracelet.SubItems(0).Text)
-                                        .Parameters.AddWithValue("p_num_carte", Bracelet.SubItems(2).Text)
-                                        .Parameters.AddWithValue("p_jour", Bracelet.SubItems(5).Text)
-                                        .Parameters.AddWithValue("p_heure", Bracelet.SubItems(6).Text)
-                                        .Parameters.AddWithValue("p_num_point", Bracelet.SubItems(7).Text)
+                                        .Parameters.AddWithValue("p_cod_soc", itm.SubItems(0).Text)
+                                        .Parameters.AddWithValue("p_num_carte", itm.SubItems(2).Text)
+                                        .Parameters.AddWithValue("p_jour", itm.SubItems(5).Text)
+                                        .Parameters.AddWithValue("p_heure", itm.SubItems(6).Text)
+                                        .Parameters.AddWithValue("p_num_point", itm.SubItems(7).Text)
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
                                     End With
@@ -689,21 +689,21 @@ Partial Public Class MainMenu
                                         .Connection = sqlORA
                                         .Parameters.Clear()
                                         .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p_cod_soc,:p_mat_pers,:p_h_point,:p_min_point,:p_days,:p_months,:p_years,:p_n_carte,:p_num_pointeuse,'',:p_cod_reg,'I','','M')"
-                                        .Parameters.AddWithValue("p_cod_soc", Bracelet.SubItems(0).Text)
-                                        .Parameters.AddWithValue("p_mat_pers", Bracelet.SubItems(1).Text)
-                                        .Parameters.AddWithValue("p_h_point", Bracelet.SubItems(6).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_min_point", Bracelet.SubItems(6).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_days", Bracelet.SubItems(5).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_months", Bracelet.SubItems(5).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_years", Bracelet.SubItems(5).Text.ToString.Substring(8, 2))
-                                        .Parameters.AddWithValue("p_n_carte", Bracelet.SubItems(2).Text)
-                                        .Parameters.AddWithValue("p_num_pointeuse", Bracelet.SubItems(7).Text)
-                                        .Parameters.AddWithValue("p_cod_reg", Bracelet.SubItems(8).Text)
+                                        .Parameters.AddWithValue("p_cod_soc", itm.SubItems(0).Text)
+                                        .Parameters.AddWithValue("p_mat_pers", itm.SubItems(1).Text)
+                                        .Parameters.AddWithValue("p_h_point", itm.SubItems(6).Text.ToString.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_min_point", itm.SubItems(6).Text.ToString.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_days", itm.SubItems(5).Text.ToString.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_months", itm.SubItems(5).Text.ToString.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_years", itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                        .Parameters.AddWithValue("p_n_carte", itm.SubItems(2).Text)
+                                        .Parameters.AddWithValue("p_num_pointeuse", itm.SubItems(7).Text)
+                                        .Parameters.AddWithValue("p_cod_reg", itm.SubItems(8).Text)
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
                                     End With
                                 End If
-                                Bracelet.SubItems(8).BackColor = Color.DarkSeaGreen
+                                itm.SubItems(8).BackColor = Color.DarkSeaGreen
                             Catch ex As Exception
                                 If My.Settings.back_report = "back_report" Then
                                     myExportFile = My.Settings.str_startup_path & "\" & strPath & ".log"
@@ -711,7 +711,7 @@ Partial Public Class MainMenu
                                     objWriter.WriteLine(Today.ToLongDateString & " " & TimeOfDay.ToShortTimeString & " " & ex.Message)
                                     objWriter.Close()
                                 End If
-                                Bracelet.SubItems(8).BackColor = Color.Salmon
+                                itm.SubItems(8).BackColor = Color.Salmon
                             End Try
                         End If
                     Next
