@@ -29,12 +29,12 @@ Partial Public Class MainMenu
             ' terminal then does not list its punches twice, while rows from other devices stay.
             If lvLogs.Items.Count <> 0 Then
 
-                Dim objtasklist1 As ListViewItem
-                For Each objtasklist1 In lvLogs.Items.Cast(Of ListViewItem).ToArray()
+                Dim item1 As ListViewItem
+                For Each item1 In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Device row 17 is the entry for this worker's terminal. Subitem 2 is its
                     ' number, as written into column 7 of each log row.
-                    If objtasklist1.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
-                        objtasklist1.Remove()
+                    If item1.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
+                        item1.Remove()
                     End If
                 Next
             End If
@@ -346,22 +346,22 @@ Partial Public Class MainMenu
                     End With
                 Loop
                 If lvLogs.Items.Count <> 0 Then
-                    Dim objtasklist3 As ListViewItem
-                    For Each objtasklist3 In lvLogs.Items
-                        If objtasklist3.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
+                    Dim item3 As ListViewItem
+                    For Each item3 In lvLogs.Items
+                        If item3.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
 
-                            objtasklist3.UseItemStyleForSubItems = False
+                            item3.UseItemStyleForSubItems = False
 
                             ' Subitem 6 of the device row must hold nine digits, three per
                             ' channel. For example "255128000" gives red 255, green 128 and blue
                             ' 0. Each part must be 0-255 or FromArgb throws.
-                            objtasklist3.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items(17).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(17).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(17).SubItems(6).Text.Substring(6, 3))
+                            item3.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items(17).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(17).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(17).SubItems(6).Text.Substring(6, 3))
                         End If
 
                         ' Name cells are bolded only when a name was found. Rows with no match
                         ' keep the normal font.
-                        If Not objtasklist3.SubItems(3).Text = Nothing Then
-                            objtasklist3.SubItems(3).Font = New Font("Tahoma", 8.0!, FontStyle.Bold)
+                        If Not item3.SubItems(3).Text = Nothing Then
+                            item3.SubItems(3).Font = New Font("Tahoma", 8.0!, FontStyle.Bold)
                         End If
                     Next
 
@@ -371,8 +371,8 @@ Partial Public Class MainMenu
                 If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-                For Each objtasklist3 In lvLogs.Items
-                    objtasklist3.SubItems(3).BackColor = Color.White
+                For Each item3 In lvLogs.Items
+                    item3.SubItems(3).BackColor = Color.White
                 Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
@@ -380,14 +380,14 @@ Partial Public Class MainMenu
                 ' Greys the even columns of every row, including rows from other devices. The
                 ' alternating shading makes the columns easier to tell apart.
                 If lvLogs.Items.Count <> 0 Then
-                    Dim objtasklist2 As ListViewItem
-                    For Each objtasklist2 In lvLogs.Items
+                    Dim item2 As ListViewItem
+                    For Each item2 In lvLogs.Items
 
-                        objtasklist2.UseItemStyleForSubItems = False
-                        objtasklist2.SubItems(0).BackColor = Color.Gainsboro
-                        objtasklist2.SubItems(2).BackColor = Color.Gainsboro
-                        objtasklist2.SubItems(4).BackColor = Color.Gainsboro
-                        objtasklist2.SubItems(6).BackColor = Color.Gainsboro
+                        item2.UseItemStyleForSubItems = False
+                        item2.SubItems(0).BackColor = Color.Gainsboro
+                        item2.SubItems(2).BackColor = Color.Gainsboro
+                        item2.SubItems(4).BackColor = Color.Gainsboro
+                        item2.SubItems(6).BackColor = Color.Gainsboro
 
                     Next
 
@@ -398,12 +398,12 @@ Partial Public Class MainMenu
                 Pic2Loading.Image = My.Resources.arrowright24
                 Pic2B.Image = My.Resources.waitgif24
 
-                Dim objtasklist As ListViewItem
+                Dim item As ListViewItem
                 ' Writes only the rows of this device. Rows other terminals read into the same
                 ' list are left for their own workers.
-                For Each objtasklist In lvLogs.Items
+                For Each item In lvLogs.Items
 
-                    If objtasklist.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
+                    If item.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
 
                         myCurrentCount = myCurrentCount + 1
                         LblWriteCount.Text = myCurrentCount & "/" & TotalCnt & " ligne(s)"
@@ -412,7 +412,7 @@ Partial Public Class MainMenu
                                 ' Column 5 holds the date as "dd/MM/yyyy". This conversion parses
                                 ' it with the current culture, so a culture that expects month
                                 ' first reads day and month swapped, or fails on days above 12.
-                                Dim myTransDateTime1 As DateTime = objtasklist.SubItems(5).Text()
+                                Dim myTransDateTime1 As DateTime = item.SubItems(5).Text()
                                 ' Builds a day code from the year and the zero-padded day of year.
                                 ' For 05/03/2024, day 65 gives "2024" & "065" = 2024065. The
                                 ' padding to three digits keeps every day of one year at seven
@@ -427,11 +427,11 @@ Partial Public Class MainMenu
                                     ' in as positional parameters in the same order as the "?"
                                     ' marks.
                                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,'" & CodeJour & "','A')"
-                                    .Parameters.AddWithValue("@cod_soc", (objtasklist.SubItems(0)).Text)
-                                    .Parameters.AddWithValue("@enroll_id", (objtasklist.SubItems(2)).Text)
-                                    .Parameters.AddWithValue("@jour", (objtasklist.SubItems(5)).Text)
-                                    .Parameters.AddWithValue("@heure", (objtasklist.SubItems(6)).Text)
-                                    .Parameters.AddWithValue("@num_point", (objtasklist.SubItems(7)).Text)
+                                    .Parameters.AddWithValue("@cod_soc", (item.SubItems(0)).Text)
+                                    .Parameters.AddWithValue("@enroll_id", (item.SubItems(2)).Text)
+                                    .Parameters.AddWithValue("@jour", (item.SubItems(5)).Text)
+                                    .Parameters.AddWithValue("@heure", (item.SubItems(6)).Text)
+                                    .Parameters.AddWithValue("@num_point", (item.SubItems(7)).Text)
 
                                     'you must enter here your command text
 
@@ -449,11 +449,11 @@ Partial Public Class MainMenu
                                     ' REF and IND are written as the literal 0. The other values
                                     ' are bound by name with the Oracle ":" prefix.
                                     .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:p_cod_soc,:p_num_carte,:p_jour,:p_heure,:p_num_point,'" & 0 & "','" & 0 & "')"
-                                    .Parameters.AddWithValue("p_cod_soc", (objtasklist.SubItems(0)).Text)
-                                    .Parameters.AddWithValue("p_num_carte", (objtasklist.SubItems(2)).Text)
-                                    .Parameters.AddWithValue("p_jour", (objtasklist.SubItems(5)).Text)
-                                    .Parameters.AddWithValue("p_heure", (objtasklist.SubItems(6)).Text)
-                                    .Parameters.AddWithValue("p_num_point", (objtasklist.SubItems(7)).Text)
+                                    .Parameters.AddWithValue("p_cod_soc", (item.SubItems(0)).Text)
+                                    .Parameters.AddWithValue("p_num_carte", (item.SubItems(2)).Text)
+                                    .Parameters.AddWithValue("p_jour", (item.SubItems(5)).Text)
+                                    .Parameters.AddWithValue("p_heure", (item.SubItems(6)).Text)
+                                    .Parameters.AddWithValue("p_num_point", (item.SubItems(7)).Text)
 
                                     'you must enter here your command text
 
@@ -472,20 +472,20 @@ Partial Public Class MainMenu
                                     ' and TYP_VALID as 'M'. Only the named parameters vary per
                                     ' row.
                                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p_cod_soc,:p_mat_pers,:p_h_point,:p_min_point,:p_days,:p_months,:p_years,:p_n_carte,:p_num_pointeuse,'" & "" & "',:p_cod_reg,'I','','M')"
-                                    .Parameters.AddWithValue("p_cod_soc", (objtasklist.SubItems(0)).Text)
-                                    .Parameters.AddWithValue("p_mat_pers", (objtasklist.SubItems(1)).Text)
+                                    .Parameters.AddWithValue("p_cod_soc", (item.SubItems(0)).Text)
+                                    .Parameters.AddWithValue("p_mat_pers", (item.SubItems(1)).Text)
                                     ' Columns 5 and 6 are cut by fixed positions. With time
                                     ' "08:30", hour is chars 0-1 "08" and minute is chars 3-4
                                     ' "30". With date "05/03/2024", day is "05", month is "03",
                                     ' and chars 8-9 give the two-digit year "24".
-                                    .Parameters.AddWithValue("p_h_point", (objtasklist.SubItems(6).Text.ToString.Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_min_point", (objtasklist.SubItems(6).Text.ToString.Substring(3, 2)))
-                                    .Parameters.AddWithValue("p_days", (objtasklist.SubItems(5).Text.ToString.Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_months", (objtasklist.SubItems(5).Text.ToString.Substring(3, 2)))
-                                    .Parameters.AddWithValue("p_years", (objtasklist.SubItems(5).Text.ToString.Substring(8, 2)))
-                                    .Parameters.AddWithValue("p_n_carte", (objtasklist.SubItems(2)).Text)
-                                    .Parameters.AddWithValue("p_num_pointeuse", (objtasklist.SubItems(7).Text))
-                                    .Parameters.AddWithValue("p_cod_reg", (objtasklist.SubItems(8).Text))
+                                    .Parameters.AddWithValue("p_h_point", (item.SubItems(6).Text.ToString.Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_min_point", (item.SubItems(6).Text.ToString.Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_days", (item.SubItems(5).Text.ToString.Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_months", (item.SubItems(5).Text.ToString.Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_years", (item.SubItems(5).Text.ToString.Substring(8, 2)))
+                                    .Parameters.AddWithValue("p_n_carte", (item.SubItems(2)).Text)
+                                    .Parameters.AddWithValue("p_num_pointeuse", (item.SubItems(7).Text))
+                                    .Parameters.AddWithValue("p_cod_reg", (item.SubItems(8).Text))
 
                                     'you must enter here your command text
 
@@ -496,7 +496,7 @@ Partial Public Class MainMenu
                             End If
                             ' Reached only when the insert did not throw, so green always means
                             ' the row was written.
-                            objtasklist.SubItems(8).BackColor = Color.DarkSeaGreen
+                            item.SubItems(8).BackColor = Color.DarkSeaGreen
                         Catch ex As Exception
                             ' Both shared commands are cleared, because the failure may leave
                             ' parameters on either one. The next row's insert must start from an
@@ -516,7 +516,7 @@ Partial Public Class MainMenu
                                 file.WriteLine(Today.ToLongDateString & " " & TimeOfDay.ToShortTimeString & " " & ex.Message)
                                 file.Close() 'Close The IO System File StreamWriter.
                             End If
-                            objtasklist.SubItems(8).BackColor = Color.Salmon
+                            item.SubItems(8).BackColor = Color.Salmon
                         End Try
 
 
@@ -555,12 +555,12 @@ Partial Public Class MainMenu
             Dim copyListView6 As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
 
-                Dim objtasklist1 As ListViewItem
-                For Each objtasklist1 In lvLogs.Items.Cast(Of ListViewItem).ToArray()
+                Dim item1 As ListViewItem
+                For Each item1 In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Same rule as above: earlier rows of this device are dropped before
                     ' re-reading.
-                    If objtasklist1.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
-                        objtasklist1.Remove()
+                    If item1.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
+                        item1.Remove()
                     End If
                 Next
             End If
@@ -854,19 +854,19 @@ Partial Public Class MainMenu
                 Loop
 
                 If lvLogs.Items.Count <> 0 Then
-                    Dim objtasklist3 As ListViewItem
-                    For Each objtasklist3 In lvLogs.Items
-                        If objtasklist3.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
+                    Dim item3 As ListViewItem
+                    For Each item3 In lvLogs.Items
+                        If item3.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
 
-                            objtasklist3.UseItemStyleForSubItems = False
+                            item3.UseItemStyleForSubItems = False
 
                             ' Same nine-digit colour layout as in the other branch: three digits
                             ' each for red, green and blue.
-                            objtasklist3.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items(17).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(17).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(17).SubItems(6).Text.Substring(6, 3))
+                            item3.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items(17).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(17).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(17).SubItems(6).Text.Substring(6, 3))
                         End If
 
-                        If Not objtasklist3.SubItems(3).Text = Nothing Then
-                            objtasklist3.SubItems(3).Font = New Font("Tahoma", 8.0!, FontStyle.Bold)
+                        If Not item3.SubItems(3).Text = Nothing Then
+                            item3.SubItems(3).Font = New Font("Tahoma", 8.0!, FontStyle.Bold)
                         End If
                     Next
 
@@ -875,22 +875,22 @@ Partial Public Class MainMenu
                 If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
 
-                For Each objtasklist3 In lvLogs.Items
-                    objtasklist3.SubItems(3).BackColor = Color.White
+                For Each item3 In lvLogs.Items
+                    item3.SubItems(3).BackColor = Color.White
                 Next
 
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
 
                 If lvLogs.Items.Count <> 0 Then
-                    Dim objtasklist2 As ListViewItem
-                    For Each objtasklist2 In lvLogs.Items
+                    Dim item2 As ListViewItem
+                    For Each item2 In lvLogs.Items
 
-                        objtasklist2.UseItemStyleForSubItems = False
-                        objtasklist2.SubItems(0).BackColor = Color.Gainsboro
-                        objtasklist2.SubItems(2).BackColor = Color.Gainsboro
-                        objtasklist2.SubItems(4).BackColor = Color.Gainsboro
-                        objtasklist2.SubItems(6).BackColor = Color.Gainsboro
+                        item2.UseItemStyleForSubItems = False
+                        item2.SubItems(0).BackColor = Color.Gainsboro
+                        item2.SubItems(2).BackColor = Color.Gainsboro
+                        item2.SubItems(4).BackColor = Color.Gainsboro
+                        item2.SubItems(6).BackColor = Color.Gainsboro
 
                     Next
 
@@ -901,18 +901,18 @@ Partial Public Class MainMenu
                 Pic2Loading.Image = My.Resources.arrowright24
                 Pic2B.Image = My.Resources.waitgif24
 
-                Dim objtasklist As ListViewItem
-                For Each objtasklist In lvLogs.Items
+                Dim item As ListViewItem
+                For Each item In lvLogs.Items
 
                     ' Only rows of this device are written. Column 7 holds the device number set
                     ' when the row was added.
-                    If objtasklist.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
+                    If item.SubItems(7).Text = ListDevicesConnection.Items(17).SubItems(2).Text Then
 
                         myCurrentCount = myCurrentCount + 1
                         LblWriteCount.Text = myCurrentCount & "/" & TotalCnt & " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
-                                Dim myTransDateTime1 As DateTime = objtasklist.SubItems(5).Text()
+                                Dim myTransDateTime1 As DateTime = item.SubItems(5).Text()
                                 ' For example, 31/12/2023 gives "2023" & "365" = 2023365.
                                 Dim CodeJour As Integer = myTransDateTime1.Year & myTransDateTime1.DayOfYear.ToString.PadLeft(3, "0")
 
@@ -923,11 +923,11 @@ Partial Public Class MainMenu
                                     ' The parameter order matches the "?" order: company, enroll
                                     ' ID, date, time, device.
                                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,'" & CodeJour & "','A')"
-                                    .Parameters.AddWithValue("@cod_soc", (objtasklist.SubItems(0)).Text)
-                                    .Parameters.AddWithValue("@enroll_id", (objtasklist.SubItems(2)).Text)
-                                    .Parameters.AddWithValue("@jour", (objtasklist.SubItems(5)).Text)
-                                    .Parameters.AddWithValue("@heure", (objtasklist.SubItems(6)).Text)
-                                    .Parameters.AddWithValue("@num_point", (objtasklist.SubItems(7)).Text)
+                                    .Parameters.AddWithValue("@cod_soc", (item.SubItems(0)).Text)
+                                    .Parameters.AddWithValue("@enroll_id", (item.SubItems(2)).Text)
+                                    .Parameters.AddWithValue("@jour", (item.SubItems(5)).Text)
+                                    .Parameters.AddWithValue("@heure", (item.SubItems(6)).Text)
+                                    .Parameters.AddWithValue("@num_point", (item.SubItems(7)).Text)
 
                                     'you must enter here your command text
 
@@ -943,11 +943,11 @@ Partial Public Class MainMenu
                                     .Parameters.Clear()
 
                                     .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:p_cod_soc,:p_num_carte,:p_jour,:p_heure,:p_num_point,'" & 0 & "','" & 0 & "')"
-                                    .Parameters.AddWithValue("p_cod_soc", (objtasklist.SubItems(0)).Text)
-                                    .Parameters.AddWithValue("p_num_carte", (objtasklist.SubItems(2)).Text)
-                                    .Parameters.AddWithValue("p_jour", (objtasklist.SubItems(5)).Text)
-                                    .Parameters.AddWithValue("p_heure", (objtasklist.SubItems(6)).Text)
-                                    .Parameters.AddWithValue("p_num_point", (objtasklist.SubItems(7)).Text)
+                                    .Parameters.AddWithValue("p_cod_soc", (item.SubItems(0)).Text)
+                                    .Parameters.AddWithValue("p_num_carte", (item.SubItems(2)).Text)
+                                    .Parameters.AddWithValue("p_jour", (item.SubItems(5)).Text)
+                                    .Parameters.AddWithValue("p_heure", (item.SubItems(6)).Text)
+                                    .Parameters.AddWithValue("p_num_point", (item.SubItems(7)).Text)
 
                                     'you must enter here your command text
 
@@ -963,19 +963,19 @@ Partial Public Class MainMenu
                                     .Parameters.Clear()
 
                                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p_cod_soc,:p_mat_pers,:p_h_point,:p_min_point,:p_days,:p_months,:p_years,:p_n_carte,:p_num_pointeuse,'" & "" & "',:p_cod_reg,'I','','M')"
-                                    .Parameters.AddWithValue("p_cod_soc", (objtasklist.SubItems(0)).Text)
-                                    .Parameters.AddWithValue("p_mat_pers", (objtasklist.SubItems(1)).Text)
+                                    .Parameters.AddWithValue("p_cod_soc", (item.SubItems(0)).Text)
+                                    .Parameters.AddWithValue("p_mat_pers", (item.SubItems(1)).Text)
                                     ' Same fixed positions as in the other branch. The format
                                     ' strings used when the row was built ("00" for day, month,
                                     ' hour and minute) keep these offsets valid.
-                                    .Parameters.AddWithValue("p_h_point", (objtasklist.SubItems(6).Text.ToString.Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_min_point", (objtasklist.SubItems(6).Text.ToString.Substring(3, 2)))
-                                    .Parameters.AddWithValue("p_days", (objtasklist.SubItems(5).Text.ToString.Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_months", (objtasklist.SubItems(5).Text.ToString.Substring(3, 2)))
-                                    .Parameters.AddWithValue("p_years", (objtasklist.SubItems(5).Text.ToString.Substring(8, 2)))
-                                    .Parameters.AddWithValue("p_n_carte", (objtasklist.SubItems(2)).Text)
-                                    .Parameters.AddWithValue("p_num_pointeuse", (objtasklist.SubItems(7).Text))
-                                    .Parameters.AddWithValue("p_cod_reg", (objtasklist.SubItems(8).Text))
+                                    .Parameters.AddWithValue("p_h_point", (item.SubItems(6).Text.ToString.Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_min_point", (item.SubItems(6).Text.ToString.Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_days", (item.SubItems(5).Text.ToString.Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_months", (item.SubItems(5).Text.ToString.Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_years", (item.SubItems(5).Text.ToString.Substring(8, 2)))
+                                    .Parameters.AddWithValue("p_n_carte", (item.SubItems(2)).Text)
+                                    .Parameters.AddWithValue("p_num_pointeuse", (item.SubItems(7).Text))
+                                    .Parameters.AddWithValue("p_cod_reg", (item.SubItems(8).Text))
 
                                     'you must enter here your command text
 
@@ -985,7 +985,7 @@ Partial Public Class MainMenu
                                 End With
                             End If
                             ' Set only after ExecuteNonQuery returned without error.
-                            objtasklist.SubItems(8).BackColor = Color.DarkSeaGreen
+                            item.SubItems(8).BackColor = Color.DarkSeaGreen
                         Catch ex As Exception
                             ' Both shared commands are cleared so the next row starts with no
                             ' leftover parameters.
@@ -1001,7 +1001,7 @@ Partial Public Class MainMenu
                                 file.WriteLine(Today.ToLongDateString & " " & TimeOfDay.ToShortTimeString & " " & ex.Message)
                                 file.Close() 'Close The IO System File StreamWriter.
                             End If
-                            objtasklist.SubItems(8).BackColor = Color.Salmon
+                            item.SubItems(8).BackColor = Color.Salmon
                         End Try
 
 
