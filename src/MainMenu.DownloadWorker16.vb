@@ -17,7 +17,7 @@ Partial Public Class MainMenu
 
         BackgroundProcessLogicMethod(BW3)
 
-        Dim iwritelast As Integer
+        Dim CountWrite As Integer
 
         Dim iErrNo16 As Integer
         Dim IReadcount As Integer = 0
@@ -58,8 +58,8 @@ Partial Public Class MainMenu
 
         If ctrlCode <> 0 Then
 
-            Dim sLastID As String = ""
-            Dim IN_Point16_Log As Integer
+            Dim sEnrollNumber As String = ""
+            Dim CodeJour As Integer
 
             '///////////////////////////////////////////
             Dim ObjReadItemClear As System.Windows.Forms.ListViewItem = New System.Windows.Forms.ListViewItem("Items", 0)
@@ -81,14 +81,14 @@ Partial Public Class MainMenu
             ' code) from an empty log (zero).
             If sReadLogData Then
                 ' Each call puts the next punch into the ByRef variables and returns False
-                ' after the last one. sLastID comes back as the badge string.
-                While Me.axCZKEM16.SSR_GetGeneralLogData(Me.iMachineNumber16, sLastID, iverifymode16_Log, istatus16_Log, iyear16_Log, imonth16_Log, iday16_Log, ihour16_Log, iminute16_Log, isecond16_Log, iworkcode16_Log)
+                ' after the last one. sEnrollNumber comes back as the badge string.
+                While Me.axCZKEM16.SSR_GetGeneralLogData(Me.iMachineNumber16, sEnrollNumber, iverifymode16_Log, istatus16_Log, iyear16_Log, imonth16_Log, iday16_Log, ihour16_Log, iminute16_Log, isecond16_Log, iworkcode16_Log)
 
                     Dim sNomPers As String = Nothing
                     Dim sSexPers As String = Nothing
                     Dim PersID As String = Nothing
                     Dim sLibSrv As String = Nothing
-                    Dim ComapnyControl As String = Nothing
+                    Dim sCode_soc As String = Nothing
                     Dim sCodReg As String = Nothing
 
                     ' plat_form picks the HR source: 0 is the OLE DB view V_PERS, and 1 and 2
@@ -108,10 +108,10 @@ Partial Public Class MainMenu
                                 ' added in this order; their names are ignored.
                                 .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                                 .Parameters.AddWithValue("@cod_soc", Me.ListDevicesConnection.Items(15).SubItems(7).Text)
-                                .Parameters.AddWithValue("@enroll_id", sLastID.ToString())
+                                .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
                             Else
                                 .CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                                .Parameters.AddWithValue("@enroll_id", sLastID.ToString())
+                                .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
                             End If
                         End With
                         ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
@@ -124,7 +124,7 @@ Partial Public Class MainMenu
                             sSexPers = ClassCon.SQLread.Item(1).ToString()
                             PersID = ClassCon.SQLread.Item(2).ToString()
                             sLibSrv = ClassCon.SQLread.Item(3).ToString()
-                            If My.Settings.multi_cmp_mode Then ComapnyControl = ClassCon.SQLread.Item(4).ToString()
+                            If My.Settings.multi_cmp_mode Then sCode_soc = ClassCon.SQLread.Item(4).ToString()
                         End While
                         ClassCon.SQLread.Close()
                         ClassCon.mycommand.Parameters.Clear()
@@ -140,7 +140,7 @@ Partial Public Class MainMenu
                                 .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
                                 .Parameters.Clear()
                                 .Parameters.AddWithValue("p_cod_soc", OracleValue16(Me.ListDevicesConnection.Items(15).SubItems(7).Text))
-                                .Parameters.AddWithValue("p_mat_pers", OracleValue16(sLastID.ToString().PadLeft(My.Settings.matricule_length, "0")))
+                                .Parameters.AddWithValue("p_mat_pers", OracleValue16(sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0")))
                             End With
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
 
@@ -163,11 +163,11 @@ Partial Public Class MainMenu
                                 Else
                                     .CommandText = "Select COD_SOC,MAT_PERS From point_personnel Where NUM_CARTE=:p_num_carte And rownum=1 and (select ACTIVE from PERSONNEL where PERSONNEL.COD_SOC=point_personnel.COD_SOC and PERSONNEL.MAT_PERS=point_personnel.MAT_PERS)='O'"
                                 End If
-                                .Parameters.AddWithValue("p_num_carte", OracleValue16(sLastID.ToString().PadLeft(My.Settings.matricule_length, "0")))
+                                .Parameters.AddWithValue("p_num_carte", OracleValue16(sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0")))
                             End With
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             While ClassCon.SQLReadORA.Read
-                                ComapnyControl = ClassCon.SQLReadORA.Item(0).ToString
+                                sCode_soc = ClassCon.SQLReadORA.Item(0).ToString
                                 PersID = ClassCon.SQLReadORA.Item(1).ToString
                             End While
                             ClassCon.SQLReadORA.Close()
@@ -179,7 +179,7 @@ Partial Public Class MainMenu
                                 .Parameters.Clear()
                                 ' If the card had no mapping, both values are Nothing and
                                 ' OracleValue16 sends NULL, which matches no PERSONNEL row.
-                                .Parameters.AddWithValue("p_cod_soc", OracleValue16(ComapnyControl))
+                                .Parameters.AddWithValue("p_cod_soc", OracleValue16(sCode_soc))
                                 .Parameters.AddWithValue("p_mat_pers", OracleValue16(PersID))
                             End With
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
@@ -202,11 +202,11 @@ Partial Public Class MainMenu
                             ' this method.
                             .CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=TO_NUMBER(:p_n_carte)"
                             .Parameters.Clear()
-                            .Parameters.AddWithValue("p_n_carte", OracleValue16(sLastID))
+                            .Parameters.AddWithValue("p_n_carte", OracleValue16(sEnrollNumber))
                         End With
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         While ClassCon.SQLReadORA.Read
-                            ComapnyControl = ClassCon.SQLReadORA.Item(0).ToString
+                            sCode_soc = ClassCon.SQLReadORA.Item(0).ToString
                             PersID = ClassCon.SQLReadORA.Item(1).ToString
                         End While
                         ClassCon.SQLReadORA.Close()
@@ -216,7 +216,7 @@ Partial Public Class MainMenu
                             .Connection = ClassCon.sqlORA
                             .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
                             .Parameters.Clear()
-                            .Parameters.AddWithValue("p_cod_soc", OracleValue16(ComapnyControl))
+                            .Parameters.AddWithValue("p_cod_soc", OracleValue16(sCode_soc))
                             .Parameters.AddWithValue("p_mat_pers", OracleValue16(PersID))
                         End With
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
@@ -239,10 +239,10 @@ Partial Public Class MainMenu
                             If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                                 .Items.Add(Me.ListDevicesConnection.Items(15).SubItems(7).Text)
                             Else
-                                .Items.Add(ComapnyControl)
+                                .Items.Add(sCode_soc)
                             End If
                         Else
-                            .Items.Add(ComapnyControl)
+                            .Items.Add(sCode_soc)
                         End If
                         ' For plat_form 0 to 2 the row is laid out as: 0 company, 1 matricule,
                         ' 2 badge, 3 name, 4 service, 5 date dd/MM/yyyy, 6 time HH:mm, 7 clock
@@ -253,7 +253,7 @@ Partial Public Class MainMenu
                                 .Add(PersID)
                             ElseIf My.Settings.plat_form = 1 Then
                                 If Not My.Settings.corresp_mat_pers Then
-                                    .Add(sLastID.ToString().PadLeft(My.Settings.matricule_length, "0"))
+                                    .Add(sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"))
                                 Else
                                     .Add(PersID)
                                 End If
@@ -264,7 +264,7 @@ Partial Public Class MainMenu
                             ' Column 2 keeps the badge as the clock returned it, unpadded. For
                             ' plat_form 1 without correspondence, the padded form sits in
                             ' column 1.
-                            .Add(sLastID.ToString)
+                            .Add(sEnrollNumber.ToString)
                             .Add(sNomPers)
                             ' The labels are updated on every punch read so they show
                             ' progress. The write count stays at 0 out of the running total
@@ -345,12 +345,12 @@ Partial Public Class MainMenu
                 Pic2B.Image = My.Resources.waitgif24
 
                 ' Every listed row of this clock is sent to the payroll table one at a time,
-                ' each in its own Try, so one failed insert does not stop the rest. iwritelast
+                ' each in its own Try, so one failed insert does not stop the rest. CountWrite
                 ' counts attempts, failed ones included.
-                For Each EcrtRowMachine As Windows.Forms.ListViewItem In lvLogs.Items
-                    If EcrtRowMachine.SubItems(7).Text = Me.ListDevicesConnection.Items(15).SubItems(2).Text Then
-                        iwritelast = iwritelast + 1
-                        LblWriteCount.Text = iwritelast & "/" & IReadcount & " ligne(s)"
+                For Each itm As Windows.Forms.ListViewItem In lvLogs.Items
+                    If itm.SubItems(7).Text = Me.ListDevicesConnection.Items(15).SubItems(2).Text Then
+                        CountWrite = CountWrite + 1
+                        LblWriteCount.Text = CountWrite & "/" & IReadcount & " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
 
@@ -358,12 +358,12 @@ Partial Public Class MainMenu
                                 ' Day and month come out right only where the culture puts the
                                 ' day first. Otherwise they swap, or the cast throws and the
                                 ' row is marked failed.
-                                Dim _DateLignePointage As Date = CDate(EcrtRowMachine.SubItems(5).Text)
+                                Dim _DateLignePointage As Date = CDate(itm.SubItems(5).Text)
                                 ' Builds a key from the four-digit year followed by the day of
                                 ' the year padded to three digits. Day 45 gives the year
                                 ' followed by "045", a seven-digit number held in an Integer
                                 ' and sent as text.
-                                IN_Point16_Log = _DateLignePointage.Year & (_DateLignePointage.DayOfYear).ToString().PadLeft(3, "0")
+                                CodeJour = _DateLignePointage.Year & (_DateLignePointage.DayOfYear).ToString().PadLeft(3, "0")
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
                                     ' The ? placeholders bind by position, so the six
@@ -371,12 +371,12 @@ Partial Public Class MainMenu
                                     ' insert.
                                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
                                     .Parameters.Clear()
-                                    .Parameters.AddWithValue("@cod_soc", EcrtRowMachine.SubItems(0).Text)
-                                    .Parameters.AddWithValue("@enroll_id", EcrtRowMachine.SubItems(2).Text)
-                                    .Parameters.AddWithValue("@jour", EcrtRowMachine.SubItems(5).Text)
-                                    .Parameters.AddWithValue("@heure", EcrtRowMachine.SubItems(6).Text)
-                                    .Parameters.AddWithValue("@num_point", EcrtRowMachine.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(IN_Point16_Log))
+                                    .Parameters.AddWithValue("@cod_soc", itm.SubItems(0).Text)
+                                    .Parameters.AddWithValue("@enroll_id", itm.SubItems(2).Text)
+                                    .Parameters.AddWithValue("@jour", itm.SubItems(5).Text)
+                                    .Parameters.AddWithValue("@heure", itm.SubItems(6).Text)
+                                    .Parameters.AddWithValue("@num_point", itm.SubItems(7).Text)
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     ' Parameters are cleared in Finally, so the shared command
                                     ' carries none into the next row even when the insert
                                     ' throws.
@@ -393,13 +393,13 @@ Partial Public Class MainMenu
 
                                     .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:p_cod_soc,:p_num_carte,:p_jour,:p_heure,:p_num_point,'0','0')"
                                     .Parameters.Clear()
-                                    .Parameters.AddWithValue("p_cod_soc", OracleValue16(EcrtRowMachine.SubItems(0).Text))
+                                    .Parameters.AddWithValue("p_cod_soc", OracleValue16(itm.SubItems(0).Text))
                                     ' NUM_CARTE gets column 2, the badge as read from the
                                     ' clock, not the padded matricule in column 1.
-                                    .Parameters.AddWithValue("p_num_carte", OracleValue16(EcrtRowMachine.SubItems(2).Text))
-                                    .Parameters.AddWithValue("p_jour", OracleValue16(EcrtRowMachine.SubItems(5).Text))
-                                    .Parameters.AddWithValue("p_heure", OracleValue16(EcrtRowMachine.SubItems(6).Text))
-                                    .Parameters.AddWithValue("p_num_point", OracleValue16(EcrtRowMachine.SubItems(7).Text))
+                                    .Parameters.AddWithValue("p_num_carte", OracleValue16(itm.SubItems(2).Text))
+                                    .Parameters.AddWithValue("p_jour", OracleValue16(itm.SubItems(5).Text))
+                                    .Parameters.AddWithValue("p_heure", OracleValue16(itm.SubItems(6).Text))
+                                    .Parameters.AddWithValue("p_num_point", OracleValue16(itm.SubItems(7).Text))
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -415,23 +415,23 @@ Partial Public Class MainMenu
                                     ' NUM_POINT as NULL.
                                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p_cod_soc,:p_mat_pers,:p_h_point,:p_min_point,:p_days,:p_months,:p_years,:p_n_carte,:p_num_pointeuse,'',:p_cod_reg,'I','','M')"
                                     .Parameters.Clear()
-                                    .Parameters.AddWithValue("p_cod_soc", OracleValue16(EcrtRowMachine.SubItems(0).Text))
-                                    .Parameters.AddWithValue("p_mat_pers", OracleValue16(EcrtRowMachine.SubItems(1).Text))
+                                    .Parameters.AddWithValue("p_cod_soc", OracleValue16(itm.SubItems(0).Text))
+                                    .Parameters.AddWithValue("p_mat_pers", OracleValue16(itm.SubItems(1).Text))
                                     ' The time column is HH:mm, so offset 0 gives the hour and
                                     ' offset 3 the minutes. For "07:05" that is "07" and "05".
-                                    .Parameters.AddWithValue("p_h_point", OracleValue16(EcrtRowMachine.SubItems(6).Text.ToString().Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_min_point", OracleValue16(EcrtRowMachine.SubItems(6).Text.ToString().Substring(3, 2)))
-                                    .Parameters.AddWithValue("p_days", OracleValue16(EcrtRowMachine.SubItems(5).Text.ToString().Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_months", OracleValue16(EcrtRowMachine.SubItems(5).Text.ToString().Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_h_point", OracleValue16(itm.SubItems(6).Text.ToString().Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_min_point", OracleValue16(itm.SubItems(6).Text.ToString().Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_days", OracleValue16(itm.SubItems(5).Text.ToString().Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_months", OracleValue16(itm.SubItems(5).Text.ToString().Substring(3, 2)))
                                     ' The date column is laid out as dd/MM/yyyy. Offsets 0 and
                                     ' 3 give the day and the month, and offset 8 gives only
                                     ' the last two digits of the year.
-                                    .Parameters.AddWithValue("p_years", OracleValue16(EcrtRowMachine.SubItems(5).Text.ToString().Substring(8, 2)))
-                                    .Parameters.AddWithValue("p_n_carte", OracleValue16(EcrtRowMachine.SubItems(2).Text))
-                                    .Parameters.AddWithValue("p_num_pointeuse", OracleValue16(EcrtRowMachine.SubItems(7).Text))
+                                    .Parameters.AddWithValue("p_years", OracleValue16(itm.SubItems(5).Text.ToString().Substring(8, 2)))
+                                    .Parameters.AddWithValue("p_n_carte", OracleValue16(itm.SubItems(2).Text))
+                                    .Parameters.AddWithValue("p_num_pointeuse", OracleValue16(itm.SubItems(7).Text))
                                     ' Column 8 holds the COD_REG read into sCodReg; an empty
                                     ' one is sent as NULL by OracleValue16.
-                                    .Parameters.AddWithValue("p_cod_reg", OracleValue16(EcrtRowMachine.SubItems(8).Text))
+                                    .Parameters.AddWithValue("p_cod_reg", OracleValue16(itm.SubItems(8).Text))
 
                                     Try
                                         .ExecuteNonQuery()
@@ -442,7 +442,7 @@ Partial Public Class MainMenu
 
                             End If
                             ' Reached only when the insert did not throw.
-                            EcrtRowMachine.SubItems(8).BackColor = Color.DarkSeaGreen
+                            itm.SubItems(8).BackColor = Color.DarkSeaGreen
 
                         Catch ex As Exception
                             ' The error is appended to the log file only when back_report
@@ -456,7 +456,7 @@ Partial Public Class MainMenu
                                 sw3.Close()
                             End If
 
-                            EcrtRowMachine.SubItems(8).BackColor = Color.Salmon
+                            itm.SubItems(8).BackColor = Color.Salmon
                         End Try
 
                     End If
@@ -488,7 +488,7 @@ Partial Public Class MainMenu
 
         Else
 
-            Dim IN_Point16_Log As Integer
+            Dim CodeJour As Integer
 
             '///////////////////////////////////////////
             Dim ObjReadItemClear As System.Windows.Forms.ListViewItem = New System.Windows.Forms.ListViewItem("Items", 0)
@@ -513,7 +513,7 @@ Partial Public Class MainMenu
                     Dim sSexPers As String = Nothing
                     Dim PersID As String = Nothing
                     Dim sLibSrv As String = Nothing
-                    Dim ComapnyControl As String = Nothing
+                    Dim sCode_soc As String = Nothing
                     Dim sCodReg As String = Nothing
 
                     If My.Settings.plat_form = 0 Then
@@ -539,7 +539,7 @@ Partial Public Class MainMenu
                             sSexPers = ClassCon.SQLread.Item(1).ToString()
                             PersID = ClassCon.SQLread.Item(2).ToString()
                             sLibSrv = ClassCon.SQLread.Item(3).ToString()
-                            If My.Settings.multi_cmp_mode Then ComapnyControl = ClassCon.SQLread.Item(4).ToString()
+                            If My.Settings.multi_cmp_mode Then sCode_soc = ClassCon.SQLread.Item(4).ToString()
                         End While
                         ClassCon.SQLread.Close()
                         ClassCon.mycommand.Parameters.Clear()
@@ -577,7 +577,7 @@ Partial Public Class MainMenu
                             End With
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             While ClassCon.SQLReadORA.Read
-                                ComapnyControl = ClassCon.SQLReadORA.Item(0).ToString
+                                sCode_soc = ClassCon.SQLReadORA.Item(0).ToString
                                 PersID = ClassCon.SQLReadORA.Item(1).ToString
                             End While
                             ClassCon.SQLReadORA.Close()
@@ -587,7 +587,7 @@ Partial Public Class MainMenu
                                 .Connection = ClassCon.sqlORA
                                 .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
                                 .Parameters.Clear()
-                                .Parameters.AddWithValue("p_cod_soc", OracleValue16(ComapnyControl))
+                                .Parameters.AddWithValue("p_cod_soc", OracleValue16(sCode_soc))
                                 .Parameters.AddWithValue("p_mat_pers", OracleValue16(PersID))
                             End With
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
@@ -613,7 +613,7 @@ Partial Public Class MainMenu
                         End With
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         While ClassCon.SQLReadORA.Read
-                            ComapnyControl = ClassCon.SQLReadORA.Item(0).ToString
+                            sCode_soc = ClassCon.SQLReadORA.Item(0).ToString
                             PersID = ClassCon.SQLReadORA.Item(1).ToString
                         End While
                         ClassCon.SQLReadORA.Close()
@@ -623,7 +623,7 @@ Partial Public Class MainMenu
                             .Connection = ClassCon.sqlORA
                             .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
                             .Parameters.Clear()
-                            .Parameters.AddWithValue("p_cod_soc", OracleValue16(ComapnyControl))
+                            .Parameters.AddWithValue("p_cod_soc", OracleValue16(sCode_soc))
                             .Parameters.AddWithValue("p_mat_pers", OracleValue16(PersID))
                         End With
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
@@ -643,10 +643,10 @@ Partial Public Class MainMenu
                             If Not My.Settings.corresp_mat_pers Or My.Settings.plat_form = 0 Then
                                 .Items.Add(Me.ListDevicesConnection.Items(15).SubItems(7).Text)
                             Else
-                                .Items.Add(ComapnyControl)
+                                .Items.Add(sCode_soc)
                             End If
                         Else
-                            .Items.Add(ComapnyControl)
+                            .Items.Add(sCode_soc)
                         End If
                         ' Same column layout as in the TFT branch; the colouring and inserts
                         ' depend on it.
@@ -728,29 +728,29 @@ Partial Public Class MainMenu
                 Pic2B.Image = My.Resources.waitgif24
 
                 ' Same per-row write loop as above: each insert has its own Try, and
-                ' iwritelast counts attempts.
-                For Each EcrtRowMachine As Windows.Forms.ListViewItem In lvLogs.Items
-                    If EcrtRowMachine.SubItems(7).Text = Me.ListDevicesConnection.Items(15).SubItems(2).Text Then
-                        iwritelast = iwritelast + 1
-                        LblWriteCount.Text = iwritelast & "/" & IReadcount & " ligne(s)"
+                ' CountWrite counts attempts.
+                For Each itm As Windows.Forms.ListViewItem In lvLogs.Items
+                    If itm.SubItems(7).Text = Me.ListDevicesConnection.Items(15).SubItems(2).Text Then
+                        CountWrite = CountWrite + 1
+                        LblWriteCount.Text = CountWrite & "/" & IReadcount & " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
 
                                 ' Same culture-dependent parse and year plus day-of-year key
                                 ' as in the TFT branch.
-                                Dim _DateLignePointage As Date = CDate(EcrtRowMachine.SubItems(5).Text)
-                                IN_Point16_Log = _DateLignePointage.Year & (_DateLignePointage.DayOfYear).ToString().PadLeft(3, "0")
+                                Dim _DateLignePointage As Date = CDate(itm.SubItems(5).Text)
+                                CodeJour = _DateLignePointage.Year & (_DateLignePointage.DayOfYear).ToString().PadLeft(3, "0")
 
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
                                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
                                     .Parameters.Clear()
-                                    .Parameters.AddWithValue("@cod_soc", EcrtRowMachine.SubItems(0).Text)
-                                    .Parameters.AddWithValue("@enroll_id", EcrtRowMachine.SubItems(2).Text)
-                                    .Parameters.AddWithValue("@jour", EcrtRowMachine.SubItems(5).Text)
-                                    .Parameters.AddWithValue("@heure", EcrtRowMachine.SubItems(6).Text)
-                                    .Parameters.AddWithValue("@num_point", EcrtRowMachine.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(IN_Point16_Log))
+                                    .Parameters.AddWithValue("@cod_soc", itm.SubItems(0).Text)
+                                    .Parameters.AddWithValue("@enroll_id", itm.SubItems(2).Text)
+                                    .Parameters.AddWithValue("@jour", itm.SubItems(5).Text)
+                                    .Parameters.AddWithValue("@heure", itm.SubItems(6).Text)
+                                    .Parameters.AddWithValue("@num_point", itm.SubItems(7).Text)
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -764,11 +764,11 @@ Partial Public Class MainMenu
 
                                     .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:p_cod_soc,:p_num_carte,:p_jour,:p_heure,:p_num_point,'0','0')"
                                     .Parameters.Clear()
-                                    .Parameters.AddWithValue("p_cod_soc", OracleValue16(EcrtRowMachine.SubItems(0).Text))
-                                    .Parameters.AddWithValue("p_num_carte", OracleValue16(EcrtRowMachine.SubItems(2).Text))
-                                    .Parameters.AddWithValue("p_jour", OracleValue16(EcrtRowMachine.SubItems(5).Text))
-                                    .Parameters.AddWithValue("p_heure", OracleValue16(EcrtRowMachine.SubItems(6).Text))
-                                    .Parameters.AddWithValue("p_num_point", OracleValue16(EcrtRowMachine.SubItems(7).Text))
+                                    .Parameters.AddWithValue("p_cod_soc", OracleValue16(itm.SubItems(0).Text))
+                                    .Parameters.AddWithValue("p_num_carte", OracleValue16(itm.SubItems(2).Text))
+                                    .Parameters.AddWithValue("p_jour", OracleValue16(itm.SubItems(5).Text))
+                                    .Parameters.AddWithValue("p_heure", OracleValue16(itm.SubItems(6).Text))
+                                    .Parameters.AddWithValue("p_num_point", OracleValue16(itm.SubItems(7).Text))
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -782,17 +782,17 @@ Partial Public Class MainMenu
 
                                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p_cod_soc,:p_mat_pers,:p_h_point,:p_min_point,:p_days,:p_months,:p_years,:p_n_carte,:p_num_pointeuse,'',:p_cod_reg,'I','','M')"
                                     .Parameters.Clear()
-                                    .Parameters.AddWithValue("p_cod_soc", OracleValue16(EcrtRowMachine.SubItems(0).Text))
-                                    .Parameters.AddWithValue("p_mat_pers", OracleValue16(EcrtRowMachine.SubItems(1).Text))
-                                    .Parameters.AddWithValue("p_h_point", OracleValue16(EcrtRowMachine.SubItems(6).Text.ToString().Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_min_point", OracleValue16(EcrtRowMachine.SubItems(6).Text.ToString().Substring(3, 2)))
-                                    .Parameters.AddWithValue("p_days", OracleValue16(EcrtRowMachine.SubItems(5).Text.ToString().Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_months", OracleValue16(EcrtRowMachine.SubItems(5).Text.ToString().Substring(3, 2)))
-                                    .Parameters.AddWithValue("p_years", OracleValue16(EcrtRowMachine.SubItems(5).Text.ToString().Substring(8, 2)))
-                                    .Parameters.AddWithValue("p_n_carte", OracleValue16(EcrtRowMachine.SubItems(2).Text))
-                                    .Parameters.AddWithValue("p_num_pointeuse", OracleValue16(EcrtRowMachine.SubItems(7).Text))
+                                    .Parameters.AddWithValue("p_cod_soc", OracleValue16(itm.SubItems(0).Text))
+                                    .Parameters.AddWithValue("p_mat_pers", OracleValue16(itm.SubItems(1).Text))
+                                    .Parameters.AddWithValue("p_h_point", OracleValue16(itm.SubItems(6).Text.ToString().Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_min_point", OracleValue16(itm.SubItems(6).Text.ToString().Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_days", OracleValue16(itm.SubItems(5).Text.ToString().Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_months", OracleValue16(itm.SubItems(5).Text.ToString().Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_years", OracleValue16(itm.SubItems(5).Text.ToString().Substring(8, 2)))
+                                    .Parameters.AddWithValue("p_n_carte", OracleValue16(itm.SubItems(2).Text))
+                                    .Parameters.AddWithValue("p_num_pointeuse", OracleValue16(itm.SubItems(7).Text))
                                     ' Column 8 holds the COD_REG here too.
-                                    .Parameters.AddWithValue("p_cod_reg", OracleValue16(EcrtRowMachine.SubItems(8).Text))
+                                    .Parameters.AddWithValue("p_cod_reg", OracleValue16(itm.SubItems(8).Text))
 
                                     Try
                                         .ExecuteNonQuery()
@@ -802,7 +802,7 @@ Partial Public Class MainMenu
                                 End With
 
                             End If
-                            EcrtRowMachine.SubItems(8).BackColor = Color.DarkSeaGreen
+                            itm.SubItems(8).BackColor = Color.DarkSeaGreen
 
                         Catch ex As Exception
                             If My.Settings.back_report = "back_report" Then
@@ -812,7 +812,7 @@ Partial Public Class MainMenu
                                 sw3.Close()
                             End If
 
-                            EcrtRowMachine.SubItems(8).BackColor = Color.Salmon
+                            itm.SubItems(8).BackColor = Color.Salmon
                         End Try
 
                     End If
