@@ -16,11 +16,11 @@ Partial Public Class MainMenu
         If ListDevicesConnection.Items(6).SubItems(3).Text = "TFT" OrElse ListDevicesConnection.Items(6).SubItems(3).Text = "IFace" Then
             Dim sdwEnrollNumber As String = ""
             Dim ivVerifyMode, ivInOutMode, ivYear, ivMonth, ivDay, ivHour, ivMinute, ivSecond As Integer
-            Dim LastAttendTime As New ListViewItem("Items", 0)
+            Dim itm As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
-                For Each LastAttendTime In lvLogs.Items.Cast(Of ListViewItem).ToArray()
-                    If LastAttendTime.SubItems(7).Text = ListDevicesConnection.Items(6).SubItems(2).Text Then
-                        LastAttendTime.Remove()
+                For Each itm In lvLogs.Items.Cast(Of ListViewItem).ToArray()
+                    If itm.SubItems(7).Text = ListDevicesConnection.Items(6).SubItems(2).Text Then
+                        itm.Remove()
                     End If
                 Next
             End If
@@ -188,28 +188,28 @@ Partial Public Class MainMenu
                     End With
                 End While
                 If lvLogs.Items.Count <> 0 Then
-                    For Each LastAttendTime In lvLogs.Items
-                        If LastAttendTime.SubItems(7).Text = ListDevicesConnection.Items(6).SubItems(2).Text Then
-                            LastAttendTime.UseItemStyleForSubItems = False
-                            LastAttendTime.SubItems(7).BackColor = Color.FromArgb(CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(0, 3)), CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(3, 3)), CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(6, 3)))
+                    For Each itm In lvLogs.Items
+                        If itm.SubItems(7).Text = ListDevicesConnection.Items(6).SubItems(2).Text Then
+                            itm.UseItemStyleForSubItems = False
+                            itm.SubItems(7).BackColor = Color.FromArgb(CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(0, 3)), CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(3, 3)), CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(6, 3)))
                         End If
-                        If LastAttendTime.SubItems(3).Text <> Nothing Then LastAttendTime.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
+                        If itm.SubItems(3).Text <> Nothing Then itm.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                     Next
                 End If
                 If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                For Each LastAttendTime In lvLogs.Items
-                    LastAttendTime.SubItems(3).BackColor = Color.White
+                For Each itm In lvLogs.Items
+                    itm.SubItems(3).BackColor = Color.White
                 Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
                 If lvLogs.Items.Count <> 0 Then
-                    For Each LastAttendTime In lvLogs.Items
-                        LastAttendTime.UseItemStyleForSubItems = False
-                        LastAttendTime.SubItems(0).BackColor = Color.Gainsboro
-                        LastAttendTime.SubItems(2).BackColor = Color.Gainsboro
-                        LastAttendTime.SubItems(4).BackColor = Color.Gainsboro
-                        LastAttendTime.SubItems(6).BackColor = Color.Gainsboro
+                    For Each itm In lvLogs.Items
+                        itm.UseItemStyleForSubItems = False
+                        itm.SubItems(0).BackColor = Color.Gainsboro
+                        itm.SubItems(2).BackColor = Color.Gainsboro
+                        itm.SubItems(4).BackColor = Color.Gainsboro
+                        itm.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
                 Pic1A.Image = My.Resources.ok24
@@ -223,7 +223,7 @@ Partial Public Class MainMenu
                         Try
                             If My.Settings.plat_form = 0 Then
                                 Dim myDate As Date = CDate(MyWriteValues.SubItems(5).Text)
-                                Dim OneDate As Integer = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
                                 With mycommand
                                     .Connection = sqlcon
                                     .CommandText = ("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A'" & ")")
@@ -233,7 +233,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("p_jour", MyWriteValues.SubItems(5).Text)
                                     .Parameters.AddWithValue("p_heure", MyWriteValues.SubItems(6).Text)
                                     .Parameters.AddWithValue("p_num_point", MyWriteValues.SubItems(7).Text)
-                                    .Parameters.AddWithValue("p_cod_jour", OneDate.ToString())
+                                    .Parameters.AddWithValue("p_cod_jour", CodeJour.ToString())
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With
@@ -302,11 +302,11 @@ Partial Public Class MainMenu
             End Try
         Else
             Dim idwTMachineNumber1, idwEnrollNumber1, idwEMachineNumber1, idwVerifyMod1, idwInOutMode1, idwYearl, idwMonthl, idwDayl, idwHourl, idwMinutel As Integer
-            Dim LastAttendTime As New ListViewItem("Items", 0)
+            Dim itm As New ListViewItem("Items", 0)
             If lvLogs.Items.Count <> 0 Then
-                For Each LastAttendTime In lvLogs.Items.Cast(Of ListViewItem).ToArray()
-                    If LastAttendTime.SubItems(7).Text = ListDevicesConnection.Items(6).SubItems(2).Text Then
-                        LastAttendTime.Remove()
+                For Each itm In lvLogs.Items.Cast(Of ListViewItem).ToArray()
+                    If itm.SubItems(7).Text = ListDevicesConnection.Items(6).SubItems(2).Text Then
+                        itm.Remove()
                     End If
                 Next
             End If
@@ -450,28 +450,28 @@ Partial Public Class MainMenu
                     End With
                 End While
                 If lvLogs.Items.Count <> 0 Then
-                    For Each LastAttendTime In lvLogs.Items
-                        If LastAttendTime.SubItems(7).Text = ListDevicesConnection.Items(6).SubItems(2).Text Then
-                            LastAttendTime.UseItemStyleForSubItems = False
-                            LastAttendTime.SubItems(7).BackColor = Color.FromArgb(CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(0, 3)), CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(3, 3)), CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(6, 3)))
+                    For Each itm In lvLogs.Items
+                        If itm.SubItems(7).Text = ListDevicesConnection.Items(6).SubItems(2).Text Then
+                            itm.UseItemStyleForSubItems = False
+                            itm.SubItems(7).BackColor = Color.FromArgb(CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(0, 3)), CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(3, 3)), CInt(ListDevicesConnection.Items(6).SubItems(6).Text.Substring(6, 3)))
                         End If
-                        If LastAttendTime.SubItems(3).Text <> Nothing Then LastAttendTime.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
+                        If itm.SubItems(3).Text <> Nothing Then itm.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                     Next
                 End If
                 If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                For Each LastAttendTime In lvLogs.Items
-                    LastAttendTime.SubItems(3).BackColor = Color.White
+                For Each itm In lvLogs.Items
+                    itm.SubItems(3).BackColor = Color.White
                 Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
                 If lvLogs.Items.Count <> 0 Then
-                    For Each LastAttendTime In lvLogs.Items
-                        LastAttendTime.UseItemStyleForSubItems = False
-                        LastAttendTime.SubItems(0).BackColor = Color.Gainsboro
-                        LastAttendTime.SubItems(2).BackColor = Color.Gainsboro
-                        LastAttendTime.SubItems(4).BackColor = Color.Gainsboro
-                        LastAttendTime.SubItems(6).BackColor = Color.Gainsboro
+                    For Each itm In lvLogs.Items
+                        itm.UseItemStyleForSubItems = False
+                        itm.SubItems(0).BackColor = Color.Gainsboro
+                        itm.SubItems(2).BackColor = Color.Gainsboro
+                        itm.SubItems(4).BackColor = Color.Gainsboro
+                        itm.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
                 Pic1A.Image = My.Resources.ok24
@@ -485,7 +485,7 @@ Partial Public Class MainMenu
                         Try
                             If My.Settings.plat_form = 0 Then
                                 Dim myDate As Date = CDate(MyWriteValues.SubItems(5).Text)
-                                Dim OneDate As Integer = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
                                 With mycommand
                                     .Connection = sqlcon
                                     .CommandText = ("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A'" & ")")
@@ -495,7 +495,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("p_jour", MyWriteValues.SubItems(5).Text)
                                     .Parameters.AddWithValue("p_heure", MyWriteValues.SubItems(6).Text)
                                     .Parameters.AddWithValue("p_num_point", MyWriteValues.SubItems(7).Text)
-                                    .Parameters.AddWithValue("p_cod_jour", OneDate.ToString())
+                                    .Parameters.AddWithValue("p_cod_jour", CodeJour.ToString())
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With
