@@ -19,8 +19,8 @@ Partial Public Class MainMenu
         BackgroundProcessLogicMethod(bw)
 
         Dim idwErrorCode As Integer
-        Dim FinalWrited As Integer
-        Dim LastAddRec As Integer = 0
+        Dim CountWrite As Integer
+        Dim CountRead As Integer = 0
 
         ' This handler only serves the fifth row of ListDevicesConnection. That row supplies its
         ' type (column 3), identifier (column 2), colour (column 6) and company code (column 7).
@@ -43,9 +43,9 @@ Partial Public Class MainMenu
                 ' Rows whose column 7 matches this device's identifier are the ones targeted for
                 ' removal before the device is read again.
                 If Not (lvLogs.Items.Count = 0) Then
-                    For Each lastItem As System.Windows.Forms.ListViewItem In Me.lvLogs.Items.Cast(Of ListViewItem).ToArray()
-                        If lastItem.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
-                            lastItem.Remove()
+                    For Each lvItem As System.Windows.Forms.ListViewItem In Me.lvLogs.Items.Cast(Of ListViewItem).ToArray()
+                        If lvItem.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
+                            lvItem.Remove()
                         End If
                     Next
                 End If
@@ -249,11 +249,11 @@ Partial Public Class MainMenu
                                 End If
                                 .Add(dwEnrollNumber1Temp.ToString)
                                 .Add(name)
-                                ' LastAddRec counts the records read in this run. It is also the
+                                ' CountRead counts the records read in this run. It is also the
                                 ' denominator of the write counter, which restarts at zero here.
-                                LastAddRec = LastAddRec + 1
-                                LblReadCount.Text = LastAddRec & " ligne(s)"
-                                LblWriteCount.Text = "0/" & LastAddRec & " ligne(s)"
+                                CountRead = CountRead + 1
+                                LblReadCount.Text = CountRead & " ligne(s)"
+                                LblWriteCount.Text = "0/" & CountRead & " ligne(s)"
                                 .Add(lib_srv)
                                 ' This is always fixed "dd/MM/yyyy" text; day 7 and month 9 give
                                 ' "07/09/" followed by the four-digit year. The plat_form 2 insert
@@ -341,8 +341,8 @@ Partial Public Class MainMenu
                         If i1.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
                             ' The count is taken before the insert is attempted, so the counter
                             ' includes rows that fail.
-                            FinalWrited = FinalWrited + 1
-                            LblWriteCount.Text = FinalWrited & "/" & LastAddRec & " ligne(s)"
+                            CountWrite = CountWrite + 1
+                            LblWriteCount.Text = CountWrite & "/" & CountRead & " ligne(s)"
                             Try
                                 If My.Settings.plat_form = 0 Then
                                     ' The implicit conversion parses the "dd/MM/yyyy" text under
@@ -354,7 +354,7 @@ Partial Public Class MainMenu
                                     ' The year and the zero-padded day of year are joined as text,
                                     ' then converted back to Integer. Day 45 of year 2000 gives
                                     ' "2000045", which becomes 2000045.
-                                    Dim JourTemp As Integer = VD.Year & VD.DayOfYear.ToString.PadLeft(3, "0")
+                                    Dim CodeJour As Integer = VD.Year & VD.DayOfYear.ToString.PadLeft(3, "0")
 
                                     With ClassCon.mycommand
                                         .Connection = ClassCon.sqlcon
@@ -367,7 +367,7 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("@jour", i1.SubItems(5).Text)
                                         .Parameters.AddWithValue("@heure", i1.SubItems(6).Text)
                                         .Parameters.AddWithValue("@num_point", i1.SubItems(7).Text)
-                                        .Parameters.AddWithValue("@cod_jour", CStr(JourTemp))
+                                        .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
                                     End With
@@ -470,9 +470,9 @@ Partial Public Class MainMenu
                 Dim dwMinute As Integer
 
                 If Not (lvLogs.Items.Count = 0) Then
-                    For Each lastItem As System.Windows.Forms.ListViewItem In Me.lvLogs.Items.Cast(Of ListViewItem).ToArray()
-                        If lastItem.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
-                            lastItem.Remove()
+                    For Each lvItem As System.Windows.Forms.ListViewItem In Me.lvLogs.Items.Cast(Of ListViewItem).ToArray()
+                        If lvItem.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
+                            lvItem.Remove()
                         End If
                     Next
                 End If
@@ -632,9 +632,9 @@ Partial Public Class MainMenu
                                 End If
                                 .Add(dwEnrollNumber1.ToString)
                                 .Add(name)
-                                LastAddRec = LastAddRec + 1
-                                LblReadCount.Text = LastAddRec & " ligne(s)"
-                                LblWriteCount.Text = "0/" & LastAddRec & " ligne(s)"
+                                CountRead = CountRead + 1
+                                LblReadCount.Text = CountRead & " ligne(s)"
+                                LblWriteCount.Text = "0/" & CountRead & " ligne(s)"
                                 .Add(lib_srv)
                                 .Add(dwDay.ToString("00") & "/" & dwMonth.ToString("00") & "/" & dwYear.ToString)
                                 .Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
@@ -696,15 +696,15 @@ Partial Public Class MainMenu
                     Dim i1 As System.Windows.Forms.ListViewItem
                     For Each i1 In Me.lvLogs.Items
                         If i1.SubItems(7).Text = ListDevicesConnection.Items(4).SubItems(2).Text Then
-                            FinalWrited = FinalWrited + 1
-                            LblWriteCount.Text = FinalWrited & "/" & LastAddRec & " ligne(s)"
+                            CountWrite = CountWrite + 1
+                            LblWriteCount.Text = CountWrite & "/" & CountRead & " ligne(s)"
                             Try
                                 If My.Settings.plat_form = 0 Then
                                     ' This uses the same culture-dependent parse as the TFT/IFace
                                     ' branch; a failure marks the row salmon.
                                     Dim VD As Date = i1.SubItems(5).Text
 
-                                    Dim JourTemp As Integer = VD.Year & VD.DayOfYear.ToString.PadLeft(3, "0")
+                                    Dim CodeJour As Integer = VD.Year & VD.DayOfYear.ToString.PadLeft(3, "0")
 
                                     With ClassCon.mycommand
                                         .Connection = ClassCon.sqlcon
@@ -715,7 +715,7 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("@jour", i1.SubItems(5).Text)
                                         .Parameters.AddWithValue("@heure", i1.SubItems(6).Text)
                                         .Parameters.AddWithValue("@num_point", i1.SubItems(7).Text)
-                                        .Parameters.AddWithValue("@cod_jour", CStr(JourTemp))
+                                        .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                         .ExecuteNonQuery()
                                         .Parameters.Clear()
                                     End With
