@@ -93,7 +93,7 @@ Partial Public Class MainMenu
                 While axCZKEM11.SSR_GetGeneralLogData(iMachineNumber11, sdwEnrollNumber, VerifyMode, InOutMode, year, month, day, hour, minute, second, WorkCode)
                     Dim nom_pers As String = Nothing
                     Dim sexe As String = Nothing
-                    Dim enroll_id As String = Nothing
+                    Dim mat_pers As String = Nothing
                     Dim lib_srv As String = Nothing
                     Dim enroll_cod_soc As String = Nothing
                     Dim cod_reg As String = Nothing
@@ -135,7 +135,7 @@ Partial Public Class MainMenu
                         While ClassCon.SQLread.Read
                             nom_pers = ClassCon.SQLread.Item(0).ToString
                             sexe = ClassCon.SQLread.Item(1).ToString
-                            enroll_id = ClassCon.SQLread.Item(2).ToString
+                            mat_pers = ClassCon.SQLread.Item(2).ToString
                             lib_srv = ClassCon.SQLread.Item(3).ToString
                             If My.Settings.multi_cmp_mode = True Then enroll_cod_soc = ClassCon.SQLread.Item(4).ToString
                         End While
@@ -179,7 +179,7 @@ Partial Public Class MainMenu
                                 .Parameters.Clear()
                                 ' With disabled_pers on, only cards whose person has ACTIVE = 'O'
                                 ' are mapped. An inactive or unknown card leaves enroll_cod_soc
-                                ' and enroll_id Nothing. The name query that follows then finds
+                                ' and mat_pers Nothing. The name query that follows then finds
                                 ' nothing, and the row is listed without a name.
                                 If My.Settings.disabled_pers = False Then
                                     .CommandText = "Select COD_SOC,MAT_PERS From point_personnel " & _
@@ -204,7 +204,7 @@ Partial Public Class MainMenu
                             ' matricule. rownum=1 keeps at most one mapping per card.
                             While ClassCon.SQLReadORA.Read
                                 enroll_cod_soc = ClassCon.SQLReadORA.Item(0).ToString
-                                enroll_id = ClassCon.SQLReadORA.Item(1).ToString
+                                mat_pers = ClassCon.SQLReadORA.Item(1).ToString
                             End While
 
                             ClassCon.SQLReadORA.Close()
@@ -215,7 +215,7 @@ Partial Public Class MainMenu
                                 .Parameters.Clear()
                                 .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=" & _
                                     OraParam("p1", enroll_cod_soc) & " and MAT_PERS =" & _
-                                    OraParam("p2", enroll_id)
+                                    OraParam("p2", mat_pers)
 
                             End With
 
@@ -251,7 +251,7 @@ Partial Public Class MainMenu
 
                         While ClassCon.SQLReadORA.Read
                             enroll_cod_soc = ClassCon.SQLReadORA.Item(0).ToString
-                            enroll_id = ClassCon.SQLReadORA.Item(1).ToString
+                            mat_pers = ClassCon.SQLReadORA.Item(1).ToString
                         End While
 
                         ClassCon.SQLReadORA.Close()
@@ -262,7 +262,7 @@ Partial Public Class MainMenu
                             .Parameters.Clear()
                             .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=" & _
                                 OraParam("p1", enroll_cod_soc) & " and MAT_PERS =" & _
-                                OraParam("p2", enroll_id)
+                                OraParam("p2", mat_pers)
 
                         End With
 
@@ -303,15 +303,15 @@ Partial Public Class MainMenu
                         With .Items.Item(.Items.Count - 1).SubItems
 
                             If My.Settings.plat_form = 0 Then
-                                .Add(enroll_id)
+                                .Add(mat_pers)
                             ElseIf My.Settings.plat_form = 1 Then
                                 If My.Settings.corresp_mat_pers = False Then
                                     .Add(sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                                 Else
-                                    .Add(enroll_id)
+                                    .Add(mat_pers)
                                 End If
                             ElseIf My.Settings.plat_form = 2 Then
-                                .Add(enroll_id)
+                                .Add(mat_pers)
                             End If
 
                             ' Column 2 keeps the enroll number exactly as read, unpadded.
@@ -556,7 +556,7 @@ Partial Public Class MainMenu
                 While axCZKEM11.GetGeneralLogData(iMachineNumber11, adwRMachineNumber, adwEnrollNumber, adwEMachineNumber, adwVerifyMode, adwInOutMode, adwYear, adwMonth, adwDay, adwHour, adwMinute)
                     Dim nom_pers As String = Nothing
                     Dim sexe As String = Nothing
-                    Dim enroll_id As String = Nothing
+                    Dim mat_pers As String = Nothing
                     Dim srv As String = Nothing
                     Dim enroll_cod_soc As String = Nothing
                     Dim cod_reg As String = Nothing
@@ -580,7 +580,7 @@ Partial Public Class MainMenu
                         While ClassCon.SQLread.Read
                             nom_pers = ClassCon.SQLread.Item(0).ToString
                             sexe = ClassCon.SQLread.Item(1).ToString
-                            enroll_id = ClassCon.SQLread.Item(2).ToString
+                            mat_pers = ClassCon.SQLread.Item(2).ToString
                             srv = ClassCon.SQLread.Item(3).ToString
                             If My.Settings.multi_cmp_mode = True Then enroll_cod_soc = ClassCon.SQLread.Item(4).ToString
                         End While
@@ -634,7 +634,7 @@ Partial Public Class MainMenu
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                             While ClassCon.SQLReadORA.Read
                                 enroll_cod_soc = ClassCon.SQLReadORA.Item(0).ToString
-                                enroll_id = ClassCon.SQLReadORA.Item(1).ToString
+                                mat_pers = ClassCon.SQLReadORA.Item(1).ToString
                             End While
                             ClassCon.SQLReadORA.Close()
 
@@ -644,7 +644,7 @@ Partial Public Class MainMenu
                                 .Connection = ClassCon.sqlORA
                                 .Parameters.Clear()
                                 .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=" & _
-                                                                OraParam("p1", enroll_cod_soc) & " and MAT_PERS =" & OraParam("p2", enroll_id)
+                                                                OraParam("p1", enroll_cod_soc) & " and MAT_PERS =" & OraParam("p2", mat_pers)
 
                             End With
 
@@ -678,7 +678,7 @@ Partial Public Class MainMenu
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                         While ClassCon.SQLReadORA.Read
                             enroll_cod_soc = ClassCon.SQLReadORA.Item(0).ToString
-                            enroll_id = ClassCon.SQLReadORA.Item(1).ToString
+                            mat_pers = ClassCon.SQLReadORA.Item(1).ToString
                         End While
                         ClassCon.SQLReadORA.Close()
 
@@ -691,7 +691,7 @@ Partial Public Class MainMenu
                             "PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from " & _
                             "PERSONNEL where COD_SOC=" & _
                                                             OraParam("p1", enroll_cod_soc) & " and MAT_PERS =" & _
-                                                            OraParam("p2", enroll_id)
+                                                            OraParam("p2", mat_pers)
 
                         End With
 
@@ -724,15 +724,15 @@ Partial Public Class MainMenu
                         With .Items.Item(.Items.Count - 1).SubItems
 
                             If My.Settings.plat_form = 0 Then
-                                .Add(enroll_id)
+                                .Add(mat_pers)
                             ElseIf My.Settings.plat_form = 1 Then
                                 If My.Settings.corresp_mat_pers = False Then
                                     .Add(adwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                                 Else
-                                    .Add(enroll_id)
+                                    .Add(mat_pers)
                                 End If
                             ElseIf My.Settings.plat_form = 2 Then
-                                .Add(enroll_id)
+                                .Add(mat_pers)
                             End If
 
                             .Add(adwEnrollNumber.ToString)
