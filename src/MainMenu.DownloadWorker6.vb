@@ -51,7 +51,7 @@ Partial Public Class MainMenu
                     Do While (axCZKEM6.SSR_GetGeneralLogData(iMachineNumber6, sEnrollNumber, idwVerifyMode, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode))
                         Dim sdwName As String = Nothing
                         Dim Sexe As String = Nothing
-                        Dim userid As String = Nothing
+                        Dim sMatricule As String = Nothing
                         Dim sLibSrv As String = Nothing
                         Dim sCode_soc As String = Nothing
                         Dim sCod_reg As String = Nothing
@@ -79,7 +79,7 @@ Partial Public Class MainMenu
                             While ClassCon.SQLread.Read
                                 sdwName = ClassCon.SQLread(0).ToString 'Nom et prenom
                                 Sexe = ClassCon.SQLread(1).ToString ' sexe
-                                userid = ClassCon.SQLread(2).ToString 'matricule
+                                sMatricule = ClassCon.SQLread(2).ToString 'matricule
                                 sLibSrv = ClassCon.SQLread(3).ToString 'Service
                                 If My.Settings.multi_cmp_mode Then
                                     sCode_soc = ClassCon.SQLread(4).ToString 'Code soc
@@ -123,7 +123,7 @@ Partial Public Class MainMenu
                                     ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                                     While ClassCon.SQLReadORA.Read
                                         sCode_soc = ClassCon.SQLReadORA(0).ToString
-                                        userid = ClassCon.SQLReadORA(1).ToString
+                                        sMatricule = ClassCon.SQLReadORA(1).ToString
                                     End While
                                     ClassCon.SQLReadORA.Close()
 
@@ -131,7 +131,7 @@ Partial Public Class MainMenu
                                     ' card lookup, not the device's company.
                                     With ClassCon.ORAcommand
                                         .Connection = ClassCon.sqlORA
-                                        .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC='" & Replace(sCode_soc, "'", "''") & "' and MAT_PERS ='" & Replace(userid, "'", "''") & "'"
+                                        .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC='" & Replace(sCode_soc, "'", "''") & "' and MAT_PERS ='" & Replace(sMatricule, "'", "''") & "'"
                                     End With
                                     ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                                     While ClassCon.SQLReadORA.Read
@@ -157,7 +157,7 @@ Partial Public Class MainMenu
                                     ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                                     While ClassCon.SQLReadORA.Read
                                         sCode_soc = ClassCon.SQLReadORA(0).ToString
-                                        userid = ClassCon.SQLReadORA(1).ToString
+                                        sMatricule = ClassCon.SQLReadORA(1).ToString
                                     End While
                                     ClassCon.SQLReadORA.Close()
 
@@ -166,7 +166,7 @@ Partial Public Class MainMenu
                                         .Connection = ClassCon.sqlORA
                                         ' This source uses PREN_PERS, SEXE, COD_SERV and LIB_SERV,
                                         ' and also returns COD_REG.
-                                        .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC='" & Replace(sCode_soc, "'", "''") & "' and MAT_PERS ='" & Replace(userid, "'", "''") & "'"
+                                        .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC='" & Replace(sCode_soc, "'", "''") & "' and MAT_PERS ='" & Replace(sMatricule, "'", "''") & "'"
 
                                     End With
                                     ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
@@ -196,17 +196,17 @@ Partial Public Class MainMenu
                             End If
                             With .Items(.Items.Count - 1).SubItems
                                 If My.Settings.plat_form = 0 Then
-                                    .Add(userid) 'matricule
+                                    .Add(sMatricule) 'matricule
                                 Else
                                     If My.Settings.plat_form = 1 Then
                                         If My.Settings.corresp_mat_pers = False Then
                                             .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0")) 'matricule
                                         Else
-                                            .Add(userid)
+                                            .Add(sMatricule)
                                         End If
                                     Else
                                         If My.Settings.plat_form = 2 Then
-                                            .Add(userid)
+                                            .Add(sMatricule)
                                         End If
                                     End If
                                 End If
@@ -299,13 +299,13 @@ Partial Public Class MainMenu
                                     ' year padded to three digits. For example, 5 March in a
                                     ' non-leap year is day 64, giving the year followed by 064, a
                                     ' seven-digit value that fits in Integer.
-                                    Dim maj As Integer = (dte.Year & dte.DayOfYear.ToString.PadLeft(3, "0"))
+                                    Dim CodeJour As Integer = (dte.Year & dte.DayOfYear.ToString.PadLeft(3, "0"))
                                     With ClassCon.mycommand
                                         .Connection = ClassCon.sqlcon
                                         ' Date and time go in as the displayed text, cod_jour
                                         ' holds the value computed above, and mouchard holds the
                                         ' fixed 'A'.
-                                        .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & Replace(item0.SubItems(0).Text, "'", "''") & "','" & Replace(item0.SubItems(2).Text, "'", "''") & "','" & item0.SubItems(5).Text & "','" & item0.SubItems(6).Text & "','" & Replace(item0.SubItems(7).Text, "'", "''") & "','" & maj & "','" & "A" & "')"
+                                        .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & Replace(item0.SubItems(0).Text, "'", "''") & "','" & Replace(item0.SubItems(2).Text, "'", "''") & "','" & item0.SubItems(5).Text & "','" & item0.SubItems(6).Text & "','" & Replace(item0.SubItems(7).Text, "'", "''") & "','" & CodeJour & "','" & "A" & "')"
                                         .ExecuteNonQuery()
                                     End With
                                 Else
@@ -399,7 +399,7 @@ Partial Public Class MainMenu
                     Do While (axCZKEM6.GetGeneralLogData(iMachineNumber6, idwTMachineNumber, idwEnrollNumber, idwEMachineNumber, idwVerifyMode, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute))
                         Dim sdwName As String = Nothing
                         Dim Sexe As String = Nothing
-                        Dim userid As String = Nothing
+                        Dim sMatricule As String = Nothing
                         Dim sLibSrv As String = Nothing
                         Dim sCode_soc As String = Nothing
                         Dim sCod_reg As String = Nothing
@@ -421,7 +421,7 @@ Partial Public Class MainMenu
                             While ClassCon.SQLread.Read
                                 sdwName = ClassCon.SQLread(0).ToString 'Nom et prenom
                                 Sexe = ClassCon.SQLread(1).ToString ' sexe
-                                userid = ClassCon.SQLread(2).ToString 'matricule
+                                sMatricule = ClassCon.SQLread(2).ToString 'matricule
                                 sLibSrv = ClassCon.SQLread(3).ToString 'Service
                                 If My.Settings.multi_cmp_mode Then
                                     sCode_soc = ClassCon.SQLread(4).ToString 'Code soc
@@ -456,14 +456,14 @@ Partial Public Class MainMenu
                                     ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                                     While ClassCon.SQLReadORA.Read
                                         sCode_soc = ClassCon.SQLReadORA(0).ToString
-                                        userid = ClassCon.SQLReadORA(1).ToString
+                                        sMatricule = ClassCon.SQLReadORA(1).ToString
                                     End While
                                     ClassCon.SQLReadORA.Close()
 
 
                                     With ClassCon.ORAcommand
                                         .Connection = ClassCon.sqlORA
-                                        .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC='" & Replace(sCode_soc, "'", "''") & "' and MAT_PERS ='" & Replace(userid, "'", "''") & "'"
+                                        .CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC='" & Replace(sCode_soc, "'", "''") & "' and MAT_PERS ='" & Replace(sMatricule, "'", "''") & "'"
                                     End With
                                     ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                                     While ClassCon.SQLReadORA.Read
@@ -487,14 +487,14 @@ Partial Public Class MainMenu
                                     ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                                     While ClassCon.SQLReadORA.Read
                                         sCode_soc = ClassCon.SQLReadORA(0).ToString
-                                        userid = ClassCon.SQLReadORA(1).ToString
+                                        sMatricule = ClassCon.SQLReadORA(1).ToString
                                     End While
                                     ClassCon.SQLReadORA.Close()
 
                                     With ClassCon.ORAcommand
 
                                         .Connection = ClassCon.sqlORA
-                                        .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC='" & Replace(sCode_soc, "'", "''") & "' and MAT_PERS ='" & Replace(userid, "'", "''") & "'"
+                                        .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC='" & Replace(sCode_soc, "'", "''") & "' and MAT_PERS ='" & Replace(sMatricule, "'", "''") & "'"
 
                                     End With
                                     ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
@@ -516,17 +516,17 @@ Partial Public Class MainMenu
                             End If
                             With .Items(.Items.Count - 1).SubItems
                                 If My.Settings.plat_form = 0 Then
-                                    .Add(userid) 'matricule
+                                    .Add(sMatricule) 'matricule
                                 Else
                                     If My.Settings.plat_form = 1 Then
                                         If My.Settings.corresp_mat_pers = False Then
                                             .Add(idwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0")) 'matricule
                                         Else
-                                            .Add(userid)
+                                            .Add(sMatricule)
                                         End If
                                     Else
                                         If My.Settings.plat_form = 2 Then
-                                            .Add(userid)
+                                            .Add(sMatricule)
                                         End If
                                     End If
                                 End If
@@ -593,10 +593,10 @@ Partial Public Class MainMenu
                             Try
                                 If My.Settings.plat_form = 0 Then
                                     Dim dte As Date = item0.SubItems(5).Text
-                                    Dim maj As Integer = (dte.Year & dte.DayOfYear.ToString.PadLeft(3, "0"))
+                                    Dim CodeJour As Integer = (dte.Year & dte.DayOfYear.ToString.PadLeft(3, "0"))
                                     With ClassCon.mycommand
                                         .Connection = ClassCon.sqlcon
-                                        .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & Replace(item0.SubItems(0).Text, "'", "''") & "','" & Replace(item0.SubItems(2).Text, "'", "''") & "','" & item0.SubItems(5).Text & "','" & item0.SubItems(6).Text & "','" & Replace(item0.SubItems(7).Text, "'", "''") & "','" & maj & "','" & "A" & "')"
+                                        .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & Replace(item0.SubItems(0).Text, "'", "''") & "','" & Replace(item0.SubItems(2).Text, "'", "''") & "','" & item0.SubItems(5).Text & "','" & item0.SubItems(6).Text & "','" & Replace(item0.SubItems(7).Text, "'", "''") & "','" & CodeJour & "','" & "A" & "')"
                                         .ExecuteNonQuery()
                                     End With
                                 Else
