@@ -51,7 +51,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                     While axCZKEM12.SSR_GetGeneralLogData(iMachineNumber12, EnrollNum, dwVerifyMode, dwInOutMode, sAnnée, sMois, sJour, sheure, sMinute, sSeconde, dwWorkCode)
                         ' Reset for every record, so a badge with no HR match is listed with empty
                         ' values rather than the previous employee's.
-                        Dim Sn As String = Nothing
+                        Dim sNomPers As String = Nothing
                         Dim TYPESEXE As String = Nothing
                         Dim sMAT_PERS As String = Nothing
                         Dim lib_srv As String = Nothing
@@ -82,7 +82,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                             ' When several rows match, the last one read wins. When none match,
                             ' the fields stay Nothing.
                             Do While SQLread.Read
-                                Sn = SQLread.Item(0).ToString()
+                                sNomPers = SQLread.Item(0).ToString()
                                 TYPESEXE = SQLread.Item(1).ToString()
                                 sMAT_PERS = SQLread.Item(2).ToString()
                                 lib_srv = SQLread.Item(3).ToString()
@@ -107,7 +107,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                 End With
                                 SQLReadORA = ORAcommand.ExecuteReader
                                 Do While SQLReadORA.Read
-                                    Sn = SQLReadORA.Item(0).ToString()
+                                    sNomPers = SQLReadORA.Item(0).ToString()
                                     TYPESEXE = SQLReadORA.Item(1).ToString()
                                     lib_srv = SQLReadORA.Item(2).ToString()
                                 Loop
@@ -147,7 +147,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                 End With
                                 SQLReadORA = ORAcommand.ExecuteReader
                                 Do While SQLReadORA.Read
-                                    Sn = SQLReadORA.Item(0).ToString()
+                                    sNomPers = SQLReadORA.Item(0).ToString()
                                     TYPESEXE = SQLReadORA.Item(1).ToString()
                                     lib_srv = SQLReadORA.Item(2).ToString()
                                 Loop
@@ -182,7 +182,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                             End With
                             SQLReadORA = ORAcommand.ExecuteReader
                             Do While SQLReadORA.Read
-                                Sn = SQLReadORA.Item(0).ToString()
+                                sNomPers = SQLReadORA.Item(0).ToString()
                                 COD_REG = SQLReadORA.Item(1).ToString()
                                 TYPESEXE = SQLReadORA.Item(2).ToString()
                                 lib_srv = SQLReadORA.Item(3).ToString()
@@ -224,7 +224,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                     .Add(sMAT_PERS)
                                 End If
                                 .Add(EnrollNum.ToString)
-                                .Add(Sn)
+                                .Add(sNomPers)
                                 ' cpt counts records read in this run. The write counter shows 0
                                 ' of cpt until the insert loop starts.
                                 cpt = cpt + 1
@@ -424,7 +424,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                 If sReadLogData = True Then
                     ' The badge number arrives as an integer in dwEnrollNumber.
                     While axCZKEM12.GetGeneralLogData(iMachineNumber12, dwTMachineNumber, dwEnrollNumber, dwEMachineNumber, dwVerifyMode, dwInOutMode, sAnnée, sMois, sJour, sheure, sMinute)
-                        Dim Sn As String = Nothing
+                        Dim sNomPers As String = Nothing
                         Dim TYPESEXE As String = Nothing
                         Dim sMAT_PERS As String = Nothing
                         Dim lib_srv As String = Nothing
@@ -448,7 +448,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                             End With
                             SQLread = mycommand.ExecuteReader
                             Do While SQLread.Read
-                                Sn = SQLread.Item(0).ToString()
+                                sNomPers = SQLread.Item(0).ToString()
                                 TYPESEXE = SQLread.Item(1).ToString()
                                 sMAT_PERS = SQLread.Item(2).ToString()
                                 lib_srv = SQLread.Item(3).ToString()
@@ -470,7 +470,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                 End With
                                 SQLReadORA = ORAcommand.ExecuteReader
                                 Do While SQLReadORA.Read
-                                    Sn = SQLReadORA.Item(0).ToString()
+                                    sNomPers = SQLReadORA.Item(0).ToString()
                                     TYPESEXE = SQLReadORA.Item(1).ToString()
                                     lib_srv = SQLReadORA.Item(2).ToString()
                                 Loop
@@ -504,7 +504,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                 End With
                                 SQLReadORA = ORAcommand.ExecuteReader
                                 Do While SQLReadORA.Read
-                                    Sn = SQLReadORA.Item(0).ToString()
+                                    sNomPers = SQLReadORA.Item(0).ToString()
                                     TYPESEXE = SQLReadORA.Item(1).ToString()
                                     lib_srv = SQLReadORA.Item(2).ToString()
                                 Loop
@@ -538,7 +538,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                             End With
                             SQLReadORA = ORAcommand.ExecuteReader
                             Do While SQLReadORA.Read
-                                Sn = SQLReadORA.Item(0).ToString()
+                                sNomPers = SQLReadORA.Item(0).ToString()
                                 COD_REG = SQLReadORA.Item(1).ToString()
                                 TYPESEXE = SQLReadORA.Item(2).ToString()
                                 lib_srv = SQLReadORA.Item(3).ToString()
@@ -572,7 +572,7 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                     .Add(sMAT_PERS)
                                 End If
                                 .Add(dwEnrollNumber.ToString)
-                                .Add(Sn)
+                                .Add(sNomPers)
                                 cpt = cpt + 1
                                 Me.LblReadCount.Text = cpt & " ligne(s)"
                                 Me.LblWriteCount.Text = "0" & "/" & cpt & " ligne(s)"
