@@ -388,8 +388,8 @@ Partial Public Class MainMenu
                                 ' is day 65, which gives "2024065" and then 2024065. CDate reads
                                 ' the dd/MM/yyyy text with the current culture, so this value is
                                 ' right only under a day-first culture.
-                                Dim dtStr As String = dtPointageDate.Year & dtPointageDate.DayOfYear.ToString.PadLeft(3, "0")
-                                Dim dtJour As Integer = CInt(dtStr)
+                                Dim sCodeJour As String = dtPointageDate.Year & dtPointageDate.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = CInt(sCodeJour)
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
                                     .Parameters.Clear()
@@ -404,7 +404,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("@jour", Itm.SubItems(5).Text)
                                     .Parameters.AddWithValue("@heure", Itm.SubItems(6).Text)
                                     .Parameters.AddWithValue("@num_point", Itm.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(dtJour))
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With
@@ -809,8 +809,8 @@ Partial Public Class MainMenu
                                 Dim dtPointageDate As Date = CDate(Itm10.SubItems(5).Text)
                                 ' cod_jour is built the same way as in the other branch. For
                                 ' example, 31/12/2023 is day 365 and gives 2023365.
-                                Dim dtStr As String = dtPointageDate.Year & dtPointageDate.DayOfYear.ToString.PadLeft(3, "0")
-                                Dim dtJour As Integer = CInt(dtStr)
+                                Dim sCodeJour As String = dtPointageDate.Year & dtPointageDate.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = CInt(sCodeJour)
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
                                     .Parameters.Clear()
@@ -822,7 +822,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("@jour", Itm10.SubItems(5).Text)
                                     .Parameters.AddWithValue("@heure", Itm10.SubItems(6).Text)
                                     .Parameters.AddWithValue("@num_point", Itm10.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(dtJour))
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With
