@@ -31,7 +31,7 @@ Partial Public Class MainMenu
         If ListDevicesConnection.Items(1).SubItems(3).Text = "TFT" OrElse ListDevicesConnection.Items(1).SubItems(3).Text = "IFace" Then
 
             Dim vEnrollNumber As String = ""
-            Dim vTanggal As DateTime
+            Dim myDate As DateTime
 
             Dim newlvitem2 As New ListViewItem("Items", 0)
 
@@ -60,7 +60,7 @@ Partial Public Class MainMenu
 
                 Dim vNomPERS As String : Dim vSEX As String : Dim vMATPERS As String
                 Dim vLnSrv As String
-                Dim vOrgaEntity As String : Dim vCodSoc As String
+                Dim CodReg As String : Dim vCodSoc As String
 
                 ' Each call yields one record and returns False once the log is exhausted.
                 While axCZKEM2.SSR_GetGeneralLogData(iMachineNumber2, vEnrollNumber, VerifyMode, InOutMode, vYear, vMonth, vDay, vHour, vMin, vSec, VWorkCode)
@@ -72,7 +72,7 @@ Partial Public Class MainMenu
                     vMATPERS = Nothing
                     vLnSrv = Nothing
                     vCodSoc = Nothing
-                    vOrgaEntity = Nothing
+                    CodReg = Nothing
 
                     ' plat_form 0 queries through mycommand on sqlcon; 1 and 2 query through
                     ' ORAcommand on sqlORA.
@@ -189,7 +189,7 @@ Partial Public Class MainMenu
                         SQLReadORA = ORAcommand.ExecuteReader
                         While SQLReadORA.Read
                             vNomPERS = SQLReadORA(0).ToString
-                            vOrgaEntity = SQLReadORA(1).ToString
+                            CodReg = SQLReadORA(1).ToString
                             vSEX = SQLReadORA(2).ToString
                             vLnSrv = SQLReadORA(3).ToString
                         End While
@@ -247,7 +247,7 @@ Partial Public Class MainMenu
                             ' Column 8 starts empty. Its background becomes the write status:
                             ' green when the insert succeeds, salmon when it fails.
                             .Add("")
-                            .Item(.Count - 1).Tag = vOrgaEntity
+                            .Item(.Count - 1).Tag = CodReg
                         End With
 
                         ' Image 0 is used for Homme or M, 1 for Femme or F, and 2 for anything
@@ -340,12 +340,12 @@ Partial Public Class MainMenu
 
                                 ' CDate parses with the current culture, so the dd/MM/yyyy text
                                 ' reads correctly only where the day comes first.
-                                vTanggal = CDate(newlvitem.SubItems(5).Text)
-                                Dim jour As Integer
-                                ' jour is the year followed by the day of the year padded to three
+                                myDate = CDate(newlvitem.SubItems(5).Text)
+                                Dim CodeJour As Integer
+                                ' CodeJour is the year followed by the day of the year padded to three
                                 ' digits; day-of-year 45 ends in "045", giving a seven-digit
                                 ' number.
-                                jour = vTanggal.Year & vTanggal.DayOfYear.ToString.PadLeft(3, "0")
+                                CodeJour = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
 
                                 With mycommand
                                     .Connection = sqlcon
@@ -355,7 +355,7 @@ Partial Public Class MainMenu
                                                     SqlText(newlvitem.SubItems(5).Text) & "','" & _
                                                     SqlText(newlvitem.SubItems(6).Text) & "','" & _
                                                     SqlText(newlvitem.SubItems(7).Text) & "','" & _
-                                                    jour & "','A')"
+                                                    CodeJour & "','A')"
                                     .ExecuteNonQuery()
                                 End With
 
@@ -478,11 +478,11 @@ Partial Public Class MainMenu
 
                 Dim dwTMachineNumber As Integer : Dim dwEnrollNumber As Integer : Dim dwEMachineNumber As Integer : Dim dwYear As Integer : Dim dwMonth As Integer : Dim dwDay As Integer
                 Dim dwHour As Integer : Dim dwMinute As Integer : Dim dwVerifyMode As Integer : Dim dwInOutMode As Integer
-                Dim vTanggal As DateTime
+                Dim myDate As DateTime
 
                 Dim vNomPERS As String : Dim vSEX As String : Dim vMATPERS As String
                 Dim vLnSrv As String
-                Dim vOrgaEntity As String : Dim vCodSoc As String
+                Dim CodReg As String : Dim vCodSoc As String
 
                 ' This call returns no seconds and gives the enroll number as an Integer.
                 While axCZKEM2.GetGeneralLogData(iMachineNumber2, dwTMachineNumber, dwEnrollNumber, dwEMachineNumber, dwVerifyMode, dwInOutMode, dwYear, dwMonth, dwDay, dwHour, dwMinute)
@@ -492,7 +492,7 @@ Partial Public Class MainMenu
                     vMATPERS = Nothing
                     vLnSrv = Nothing
                     vCodSoc = Nothing
-                    vOrgaEntity = Nothing
+                    CodReg = Nothing
 
                     If My.Settings.plat_form = 0 Then
 
@@ -593,7 +593,7 @@ Partial Public Class MainMenu
                         SQLReadORA = ORAcommand.ExecuteReader
                         While SQLReadORA.Read
                             vNomPERS = SQLReadORA(0).ToString
-                            vOrgaEntity = SQLReadORA(1).ToString
+                            CodReg = SQLReadORA(1).ToString
                             vSEX = SQLReadORA(2).ToString
                             vLnSrv = SQLReadORA(3).ToString
                         End While
@@ -636,7 +636,7 @@ Partial Public Class MainMenu
                             .Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
                             .Add(ListDevicesConnection.Items(1).SubItems(2).Text)
                             .Add("")
-                            .Item(.Count - 1).Tag = vOrgaEntity
+                            .Item(.Count - 1).Tag = CodReg
                         End With
 
                         If vSEX = "Homme" Or vSEX = "M" Then
@@ -709,9 +709,9 @@ Partial Public Class MainMenu
 
                             If My.Settings.plat_form = 0 Then
 
-                                vTanggal = CDate(newlvitem.SubItems(5).Text)
-                                Dim jour As Integer
-                                jour = vTanggal.Year & vTanggal.DayOfYear.ToString.PadLeft(3, "0")
+                                myDate = CDate(newlvitem.SubItems(5).Text)
+                                Dim CodeJour As Integer
+                                CodeJour = myDate.Year & myDate.DayOfYear.ToString.PadLeft(3, "0")
 
                                 With mycommand
                                     .Connection = sqlcon
@@ -721,7 +721,7 @@ Partial Public Class MainMenu
                                                     SqlText(newlvitem.SubItems(5).Text) & "','" & _
                                                     SqlText(newlvitem.SubItems(6).Text) & "','" & _
                                                     SqlText(newlvitem.SubItems(7).Text) & "','" & _
-                                                    jour & "','A')"
+                                                    CodeJour & "','A')"
                                     .ExecuteNonQuery()
                                 End With
 
