@@ -42,7 +42,7 @@ Partial Public Class MainMenu
         Dim strReg As String = Nothing
 
         Dim dateconvert As DateTime
-        Dim DatePointage As Integer
+        Dim CodeJour As Integer
         Dim myexport As StreamWriter
 
         ' Column 3 of the first device row chooses the download call. "TFT" and "IFace" use
@@ -322,7 +322,7 @@ Partial Public Class MainMenu
                                 ' digits for any four-digit year. CDate parses the dd/MM/yyyy text
                                 ' with the current culture. If it throws, the row is marked as
                                 ' failed.
-                                dateconvert = CDate(itm.SubItems(5).Text) : DatePointage = dateconvert.Year & (dateconvert.DayOfYear).ToString.PadLeft(3, "0")
+                                dateconvert = CDate(itm.SubItems(5).Text) : CodeJour = dateconvert.Year & (dateconvert.DayOfYear).ToString.PadLeft(3, "0")
                                 With ClassCon.mycommand
                                     .Connection() = ClassCon.sqlcon
                                     ' Every row is inserted with mouchard 'A'.
@@ -333,7 +333,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("@jour", itm.SubItems(5).Text)
                                     .Parameters.AddWithValue("@heure", itm.SubItems(6).Text)
                                     .Parameters.AddWithValue("@num_point", itm.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(DatePointage))
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With
@@ -641,7 +641,7 @@ Partial Public Class MainMenu
                         okWrite = okWrite + 1 : LblWriteCount.Text = okWrite & "/" & LineIn & " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
-                                dateconvert = CDate(itm.SubItems(5).Text) : DatePointage = dateconvert.Year & (dateconvert.DayOfYear).ToString.PadLeft(3, "0")
+                                dateconvert = CDate(itm.SubItems(5).Text) : CodeJour = dateconvert.Year & (dateconvert.DayOfYear).ToString.PadLeft(3, "0")
                                 With ClassCon.mycommand
                                     .Connection() = ClassCon.sqlcon
                                     .CommandText() = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & "values(?,?,?,?,?,?,'A')"
@@ -651,7 +651,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("@jour", itm.SubItems(5).Text)
                                     .Parameters.AddWithValue("@heure", itm.SubItems(6).Text)
                                     .Parameters.AddWithValue("@num_point", itm.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(DatePointage))
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With

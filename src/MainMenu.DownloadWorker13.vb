@@ -220,12 +220,12 @@ Partial Public Class MainMenu
                                 ' CDate parses with the current culture, so that culture must read
                                 ' day first for the dd/MM/yyyy text built earlier.
                                 curdate = CDate(itmGTP.SubItems(5).Text)
-                                Dim jour As Integer
+                                Dim CodeJour As Integer
                                 ' Builds a numeric day code as the year followed by the
                                 ' zero-padded day of year, so day 45 becomes the year followed by
                                 ' "045" and day 300 the year followed by "300". The year part
                                 ' keeps the codes ordered across year ends.
-                                jour = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
+                                CodeJour = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
                                 myCommand.Connection = sqlCon
                                 SetCommandQuery("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & _
                                             "values(?,?,?,?,?,?,'A')", _
@@ -234,7 +234,7 @@ Partial Public Class MainMenu
                                             itmGTP.SubItems(5).Text, _
                                             itmGTP.SubItems(6).Text, _
                                             itmGTP.SubItems(7).Text, _
-                                            jour.ToString)
+                                            CodeJour.ToString)
                                 myCommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 1 Then
                                 ORAcommand.Connection = sqlORA
@@ -467,10 +467,10 @@ Partial Public Class MainMenu
                                 ' Needs a current culture that reads day first to parse the
                                 ' dd/MM/yyyy text.
                                 curdate = CDate(itmGTP.SubItems(5).Text)
-                                Dim jour As Integer
+                                Dim CodeJour As Integer
                                 ' The year followed by the three-digit day of year, so day 7
                                 ' becomes the year followed by "007".
-                                jour = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
+                                CodeJour = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
                                 myCommand.Connection = sqlCon
                                 SetCommandQuery("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & _
                                             "values(?,?,?,?,?,?,'A')", _
@@ -479,7 +479,7 @@ Partial Public Class MainMenu
                                             itmGTP.SubItems(5).Text, _
                                             itmGTP.SubItems(6).Text, _
                                             itmGTP.SubItems(7).Text, _
-                                            jour.ToString)
+                                            CodeJour.ToString)
                                 myCommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 1 Then
                                 ORAcommand.Connection = sqlORA

@@ -320,17 +320,17 @@ Partial Public Class MainMenu
                         Try
                             If My.Settings.plat_form = 0 Then
                                 ' The dd/MM/yyyy text is converted with the current culture, which
-                                ' must read day first. jour is the year followed by the day of
+                                ' must read day first. CodeJour is the year followed by the day of
                                 ' year padded to three digits; day 45 gives the year digits
                                 ' followed by 045.
                                 Dim dateselect As Date = Lvi.SubItems(5).Text
-                                Dim jour As Integer = CInt(dateselect.Year & dateselect.DayOfYear.ToString.PadLeft(3, "0"))
+                                Dim CodeJour As Integer = CInt(dateselect.Year & dateselect.DayOfYear.ToString.PadLeft(3, "0"))
 
                                 With mycommand
                                     .Connection = sqlcon
                                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & _
                                                    "values('" & Replace(Lvi.SubItems(0).Text, "'", "''") & "','" & Replace(Lvi.SubItems(2).Text, "'", "''") & "','" & Lvi.SubItems(5).Text & "','" & _
-                                                    Lvi.SubItems(6).Text & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','" & jour & "','" & "A" & "')"
+                                                    Lvi.SubItems(6).Text & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','" & CodeJour & "','" & "A" & "')"
                                     .ExecuteNonQuery()
                                 End With
                             ElseIf My.Settings.plat_form = 1 Then
@@ -625,15 +625,15 @@ Partial Public Class MainMenu
                         Try
                             If My.Settings.plat_form = 0 Then
                                 Dim dateselect As Date = Lvi.SubItems(5).Text
-                                ' The date text must read day first in the current culture. jour
+                                ' The date text must read day first in the current culture. CodeJour
                                 ' is the year followed by the three-digit day of year.
-                                Dim jour As Integer = CInt(dateselect.Year & dateselect.DayOfYear.ToString.PadLeft(3, "0"))
+                                Dim CodeJour As Integer = CInt(dateselect.Year & dateselect.DayOfYear.ToString.PadLeft(3, "0"))
 
                                 With mycommand
                                     .Connection = sqlcon
                                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & _
                                                    "values('" & Replace(Lvi.SubItems(0).Text, "'", "''") & "','" & Replace(Lvi.SubItems(2).Text, "'", "''") & "','" & Lvi.SubItems(5).Text & "','" & _
-                                                    Lvi.SubItems(6).Text & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','" & jour & "','" & "A" & "')"
+                                                    Lvi.SubItems(6).Text & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','" & CodeJour & "','" & "A" & "')"
                                     .ExecuteNonQuery()
                                 End With
                             ElseIf My.Settings.plat_form = 1 Then

@@ -219,9 +219,9 @@ Partial Public Class MainMenu
                         Try
                             If My.Settings.plat_form = 0 Then
                                 Dim dts As Date = lit.SubItems.Item(5).Text
-                                Dim jr As Integer = dts.Year & dts.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = dts.Year & dts.DayOfYear.ToString.PadLeft(3, "0")
                                 mycommand.Connection = sqlcon
-                                mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & Replace(lit.SubItems.Item(0).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(2).Text, "'", "''") & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & Replace(lit.SubItems.Item(7).Text, "'", "''") & "','" & jr & "','A')"
+                                mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & Replace(lit.SubItems.Item(0).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(2).Text, "'", "''") & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & Replace(lit.SubItems.Item(7).Text, "'", "''") & "','" & CodeJour & "','A')"
                                 mycommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 1 Then
                                 ORAcommand.Connection = sqlORA
@@ -450,9 +450,9 @@ Partial Public Class MainMenu
                         Try
                             If My.Settings.plat_form = 0 Then
                                 Dim dts As Date = lit.SubItems.Item(5).Text
-                                Dim jr As Integer = dts.Year & dts.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = dts.Year & dts.DayOfYear.ToString.PadLeft(3, "0")
                                 mycommand.Connection = sqlcon
-                                mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & Replace(lit.SubItems.Item(0).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(2).Text, "'", "''") & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & Replace(lit.SubItems.Item(7).Text, "'", "''") & "','" & jr & "','A')"
+                                mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values('" & Replace(lit.SubItems.Item(0).Text, "'", "''") & "','" & Replace(lit.SubItems.Item(2).Text, "'", "''") & "','" & lit.SubItems.Item(5).Text & "','" & lit.SubItems.Item(6).Text & "','" & Replace(lit.SubItems.Item(7).Text, "'", "''") & "','" & CodeJour & "','A')"
                                 mycommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 1 Then
                                 ORAcommand.Connection = sqlORA

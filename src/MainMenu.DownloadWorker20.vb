@@ -296,11 +296,11 @@ Partial Public Class MainMenu
                                 ' CDate parses with the current culture, so the dd/MM/yyyy text is
                                 ' read day-first only under a day-first culture.
                                 sDate = CDate(NewItem.SubItems(5).Text)
-                                Dim IjourDate As Integer
+                                Dim CodeJour As Integer
                                 ' The 4-digit year is followed by the day of year padded to 3
                                 ' digits, so day 45 gives yyyy045. The concatenated string is then
                                 ' converted to Integer.
-                                IjourDate = sDate.Year & sDate.DayOfYear.ToString.PadLeft(3, "0")
+                                CodeJour = sDate.Year & sDate.DayOfYear.ToString.PadLeft(3, "0")
 
                                 mycommand.Connection = sqlcon
                                 mycommand.Parameters.Clear()
@@ -312,7 +312,7 @@ Partial Public Class MainMenu
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(5).Text)
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(6).Text)
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(7).Text)
-                                mycommand.Parameters.AddWithValue("?", CStr(IjourDate))
+                                mycommand.Parameters.AddWithValue("?", CStr(CodeJour))
                                 mycommand.ExecuteNonQuery()
                                 mycommand.Parameters.Clear()
 
@@ -624,10 +624,10 @@ Partial Public Class MainMenu
                             If My.Settings.plat_form = 0 Then
                                 ' CDate reads the dd/MM/yyyy text using the current culture.
                                 sDate = CDate(NewItem.SubItems(5).Text)
-                                Dim IjourDate As Integer
+                                Dim CodeJour As Integer
                                 ' The year is followed by the day of year padded to 3 digits, so
                                 ' day 45 gives yyyy045.
-                                IjourDate = sDate.Year & sDate.DayOfYear.ToString.PadLeft(3, "0")
+                                CodeJour = sDate.Year & sDate.DayOfYear.ToString.PadLeft(3, "0")
                                 mycommand.Connection = sqlcon
                                 mycommand.Parameters.Clear()
                                 mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & _
@@ -637,7 +637,7 @@ Partial Public Class MainMenu
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(5).Text)
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(6).Text)
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(7).Text)
-                                mycommand.Parameters.AddWithValue("?", CStr(IjourDate))
+                                mycommand.Parameters.AddWithValue("?", CStr(CodeJour))
                                 mycommand.ExecuteNonQuery()
                                 mycommand.Parameters.Clear()
 
