@@ -58,14 +58,14 @@ Partial Public Class MainMenu
                     Do While axCZKEM8.SSR_GetGeneralLogData(iMachineNumber8, sdwEnrollNumber, idwVerifyMode, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode)
                         ' Every lookup result is reset for each punch, so an enroll number with no
                         ' match shows blank fields instead of the previous employee's data.
-                        Dim sdwcode As String
+                        Dim CodReg As String
                         Dim Cod_soc, Nom_Pers, Sexe, MatPers, Service_Pers As String
                         Nom_Pers = Nothing
                         Sexe = Nothing
                         MatPers = Nothing
                         Service_Pers = Nothing
                         Cod_soc = Nothing
-                        sdwcode = Nothing
+                        CodReg = Nothing
 
                         If My.Settings.plat_form = 0 Then
                             '“ return records read
@@ -201,7 +201,7 @@ Partial Public Class MainMenu
 
                             While ClassCon.SQLReadORA.Read
                                 Nom_Pers = ClassCon.SQLReadORA.Item(0).ToString
-                                sdwcode = ClassCon.SQLReadORA.Item(1).ToString
+                                CodReg = ClassCon.SQLReadORA.Item(1).ToString
                                 Sexe = ClassCon.SQLReadORA.Item(2).ToString
                                 Service_Pers = ClassCon.SQLReadORA.Item(3).ToString
                             End While
@@ -263,7 +263,7 @@ Partial Public Class MainMenu
                                 .Add(ListDevicesConnection.Items(7).SubItems(2).Text)
                                 .Add("")
                             End With
-                            .Items(.Items.Count - 1).Tag = sdwcode
+                            .Items(.Items.Count - 1).Tag = CodReg
                             ' Image 0 for male, 1 for female, and 2 for anything else, including
                             ' punches that matched no employee.
                             If Sexe = "Homme" Or Sexe = "M" Then
@@ -333,7 +333,7 @@ Partial Public Class MainMenu
                             ' the loop moves on to the next. Rows written earlier are not undone.
                             Try
                                 If My.Settings.plat_form = 0 Then
-                                    Dim Annee As String, pointage As Integer
+                                    Dim Annee As String, CodeJour As Integer
                                     Dim dtLog As Date
                                     ' Column 5 holds text built as dd/MM/yyyy, so this conversion
                                     ' reads it correctly only under a culture that puts the day
@@ -344,7 +344,7 @@ Partial Public Class MainMenu
                                     ' padded to three digits. For day 32 of a year written YYYY it
                                     ' is YYYY032, so numeric order matches calendar order within
                                     ' and across years.
-                                    pointage = CInt(Annee & dtLog.DayOfYear.ToString.PadLeft(3, "0"))
+                                    CodeJour = CInt(Annee & dtLog.DayOfYear.ToString.PadLeft(3, "0"))
 
                                     With ClassCon.mycommand
                                         '“ insert the records to the MS access table
@@ -359,7 +359,7 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("@jour", ls.SubItems(5).Text)
                                         .Parameters.AddWithValue("@heure", ls.SubItems(6).Text)
                                         .Parameters.AddWithValue("@num_point", ls.SubItems(7).Text)
-                                        .Parameters.AddWithValue("@cod_jour", CStr(pointage))
+                                        .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     End With
                                     ClassCon.mycommand.ExecuteNonQuery()
                                     ClassCon.mycommand.Parameters.Clear()
@@ -479,14 +479,14 @@ Partial Public Class MainMenu
                         NUidwVerifyMode, NUidwInOutMode, NUidwYear, NUidwMonth, NUidwDay, NUidwHour, NUidwMinute)
                         ' Reset for each record so an unmatched enroll number never inherits the
                         ' previous punch's employee fields.
-                        Dim NUsdwcode As String
+                        Dim NUCodReg As String
                         Dim Cod_soc, Nom_Pers, Sexe, MatPers, Service_Pers As String
                         Nom_Pers = Nothing
                         Sexe = Nothing
                         MatPers = Nothing
                         Service_Pers = Nothing
                         Cod_soc = Nothing
-                        NUsdwcode = Nothing
+                        NUCodReg = Nothing
 
                         If My.Settings.plat_form = 0 Then
                             '“ return records read
@@ -605,7 +605,7 @@ Partial Public Class MainMenu
 
                             While ClassCon.SQLReadORA.Read
                                 Nom_Pers = ClassCon.SQLReadORA.Item(0).ToString
-                                NUsdwcode = ClassCon.SQLReadORA.Item(1).ToString
+                                NUCodReg = ClassCon.SQLReadORA.Item(1).ToString
                                 Sexe = ClassCon.SQLReadORA.Item(2).ToString
                                 Service_Pers = ClassCon.SQLReadORA.Item(3).ToString
                             End While
@@ -657,7 +657,7 @@ Partial Public Class MainMenu
                                 .Add(ListDevicesConnection.Items(7).SubItems(2).Text)
                                 .Add("")
                             End With
-                            .Items(.Items.Count - 1).Tag = NUsdwcode
+                            .Items(.Items.Count - 1).Tag = NUCodReg
                             If Sexe = "Homme" Or Sexe = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
                             ElseIf Sexe = "Femme" Or Sexe = "F" Then
@@ -713,7 +713,7 @@ Partial Public Class MainMenu
                             ' still attempted.
                             Try
                                 If My.Settings.plat_form = 0 Then
-                                    Dim NUAnnee As String, NUpointage As Integer
+                                    Dim NUAnnee As String, NUCodeJour As Integer
                                     Dim NUdtLog As Date
                                     ' Column 5 holds dd/MM/yyyy text, so this conversion reads day
                                     ' and month correctly only under a day-first culture.
@@ -721,7 +721,7 @@ Partial Public Class MainMenu
                                     NUAnnee = NUdtLog.Year
                                     ' The day code is the year followed by the zero-padded day of
                                     ' the year. Day 5 of year YYYY gives YYYY005.
-                                    NUpointage = CInt(NUAnnee & NUdtLog.DayOfYear.ToString.PadLeft(3, "0"))
+                                    NUCodeJour = CInt(NUAnnee & NUdtLog.DayOfYear.ToString.PadLeft(3, "0"))
 
                                     With ClassCon.mycommand
                                         '“ insert the records to the MS access table
@@ -735,7 +735,7 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("@jour", NUls.SubItems(5).Text)
                                         .Parameters.AddWithValue("@heure", NUls.SubItems(6).Text)
                                         .Parameters.AddWithValue("@num_point", NUls.SubItems(7).Text)
-                                        .Parameters.AddWithValue("@cod_jour", CStr(NUpointage))
+                                        .Parameters.AddWithValue("@cod_jour", CStr(NUCodeJour))
                                     End With
                                     ClassCon.mycommand.ExecuteNonQuery()
                                     ClassCon.mycommand.Parameters.Clear()
