@@ -59,7 +59,7 @@ Partial Public Class MainMenu
                     Dim listviewItemCod_Soc As String = Nothing
 
 
-                    Dim REG_MATRICULE As String = Nothing
+                    Dim CodReg As String = Nothing
 
 
                     Dim listviewItemMat_Pers As String = Nothing
@@ -248,7 +248,7 @@ Partial Public Class MainMenu
                         While ClassCon.SQLReadORA.Read
 
                             listviewItemLastname = ClassCon.SQLReadORA(0).ToString
-                            REG_MATRICULE = ClassCon.SQLReadORA(1).ToString
+                            CodReg = ClassCon.SQLReadORA(1).ToString
                             listviewItemSEXE = ClassCon.SQLReadORA(2).ToString
                             listviewServiceName = ClassCon.SQLReadORA(3).ToString
 
@@ -331,7 +331,7 @@ Partial Public Class MainMenu
                         addList1.Add(ListDevicesConnection.Items(17).SubItems(2).Text)
                         ' Column 8 holds the COD_REG. Its background later shows the write result:
                         ' DarkSeaGreen on success, Salmon on failure.
-                        addList1.Add(If(REG_MATRICULE, ""))
+                        addList1.Add(If(CodReg, ""))
 
 
                         ' Accepts both the long and the one-letter gender codes used by the
@@ -585,7 +585,7 @@ Partial Public Class MainMenu
                     Dim listviewItemCod_Soc As String = Nothing
 
 
-                    Dim REG_MATRICULE As String = Nothing
+                    Dim CodReg As String = Nothing
 
 
                     Dim listviewItemMat_Pers As String = Nothing
@@ -761,7 +761,7 @@ Partial Public Class MainMenu
                         While ClassCon.SQLReadORA.Read
 
                             listviewItemLastname = ClassCon.SQLReadORA(0).ToString
-                            REG_MATRICULE = ClassCon.SQLReadORA(1).ToString
+                            CodReg = ClassCon.SQLReadORA(1).ToString
                             listviewItemSEXE = ClassCon.SQLReadORA(2).ToString
                             listviewServiceName = ClassCon.SQLReadORA(3).ToString
 
@@ -838,7 +838,7 @@ Partial Public Class MainMenu
                         addList1.Add(dwDay18.ToString("00") & "/" & dwMonth18.ToString("00") & "/" & dwYear18.ToString)
                         addList1.Add(dwHour18.ToString("00") & ":" & dwMinute18.ToString("00"))
                         addList1.Add(ListDevicesConnection.Items(17).SubItems(2).Text)
-                        addList1.Add(If(REG_MATRICULE, ""))
+                        addList1.Add(If(CodReg, ""))
 
 
                         ' Image 0 is male, 1 is female, and 2 is for any other value or no match.
