@@ -21,9 +21,9 @@ Partial Public Class MainMenu
 
         Dim idwErrorCode As Integer
         Dim dwWorkCode As Integer = 0
-        Dim Nbr As Integer
+        Dim CountWrite As Integer
 
-        Dim index As Integer = 0
+        Dim CountRead As Integer = 0
 
         If ListDevicesConnection.Items(18).SubItems(3).Text = "TFT" Or ListDevicesConnection.Items(18).SubItems(3).Text = "IFace" Then
 
@@ -161,9 +161,9 @@ Partial Public Class MainMenu
                             End If
                             .Add(sEnrollNumber.ToString)
                             .Add(P_NOM)
-                            index += 1
-                            LblReadCount.Text = index & " ligne(s)"
-                            LblWriteCount.Text = "0/" & index & " ligne(s)"
+                            CountRead += 1
+                            LblReadCount.Text = CountRead & " ligne(s)"
+                            LblWriteCount.Text = "0/" & CountRead & " ligne(s)"
                             .Add(TITRE)
                             .Add(dwDay.ToString("00") & "/" & dwMonth.ToString("00") & "/" & dwYear.ToString)
                             .Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
@@ -214,8 +214,8 @@ Partial Public Class MainMenu
                 Pic2B.Image = My.Resources.waitgif24
                 For Each lit As ListViewItem In lvLogs.Items
                     If lit.SubItems.Item(7).Text = ListDevicesConnection.Items(18).SubItems(2).Text Then
-                        Nbr += 1
-                        LblWriteCount.Text = Nbr & "/" & index & " ligne(s)"
+                        CountWrite += 1
+                        LblWriteCount.Text = CountWrite & "/" & CountRead & " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
                                 Dim dts As Date = lit.SubItems.Item(5).Text
@@ -392,9 +392,9 @@ Partial Public Class MainMenu
                             End If
                             .Add(dwEnrollNumber.ToString)
                             .Add(P_NOM)
-                            index += 1
-                            LblReadCount.Text = index & " ligne(s)"
-                            LblWriteCount.Text = "0/" & index & " ligne(s)"
+                            CountRead += 1
+                            LblReadCount.Text = CountRead & " ligne(s)"
+                            LblWriteCount.Text = "0/" & CountRead & " ligne(s)"
                             .Add(TITRE)
                             .Add(dwDay.ToString("00") & "/" & dwMonth.ToString("00") & "/" & dwYear.ToString)
                             .Add(dwHour.ToString("00") & ":" & dwMinute.ToString("00"))
@@ -445,8 +445,8 @@ Partial Public Class MainMenu
                 Pic2B.Image = My.Resources.waitgif24
                 For Each lit As ListViewItem In lvLogs.Items
                     If lit.SubItems.Item(7).Text = ListDevicesConnection.Items(18).SubItems(2).Text Then
-                        Nbr += 1
-                        LblWriteCount.Text = Nbr & "/" & index & " ligne(s)"
+                        CountWrite += 1
+                        LblWriteCount.Text = CountWrite & "/" & CountRead & " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
                                 Dim dts As Date = lit.SubItems.Item(5).Text

@@ -23,7 +23,7 @@ Partial Public Class MainMenu
         Call BackgroundProcessLogicMethod(bgWorker)
         Dim ReadCount As Integer = 0
         Dim idwErrorCode As Integer
-        Dim com As Integer
+        Dim CountWrite As Integer
 
         ' TFT and IFace terminals are read with SSR_GetGeneralLogData, which returns the enroll
         ' number as a string; every other model goes through the else branch with
@@ -329,8 +329,8 @@ Partial Public Class MainMenu
                 For Each newlvitem As ListViewItem In lvLogs.Items
                     If newlvitem.SubItems(7).Text = ListDevicesConnection.Items(1).SubItems(2).Text Then
 
-                        com += 1
-                        Me.LblWriteCount.Text = com & "/" & ReadCount & " ligne(s)"
+                        CountWrite += 1
+                        Me.LblWriteCount.Text = CountWrite & "/" & ReadCount & " ligne(s)"
 
                         ' Each row is inserted separately; a failure marks that row and moves on,
                         ' and rows already inserted stay in the table.
@@ -701,8 +701,8 @@ Partial Public Class MainMenu
                     If newlvitem.SubItems(7).Text = ListDevicesConnection.Items(1).SubItems(2).Text Then
 
 
-                        com += 1
-                        Me.LblWriteCount.Text = com & "/" & ReadCount & " ligne(s)"
+                        CountWrite += 1
+                        Me.LblWriteCount.Text = CountWrite & "/" & ReadCount & " ligne(s)"
 
 
                         Try

@@ -22,7 +22,7 @@ Partial Public Class MainMenu
 
         Dim iGLCount As Integer = 0
         Dim idwErrorCode As Int32
-        Dim my_i As Integer
+        Dim CountWrite As Integer
 
         ' Column 3 holds the terminal type. TFT and IFace terminals return the enrollment number
         ' as a string plus seconds through SSR_GetGeneralLogData. All other types use
@@ -304,12 +304,12 @@ Partial Public Class MainMenu
                     Pic2Loading.Image = My.Resources.arrowright24
                     Pic2B.Image = My.Resources.waitgif24
 
-                    ' Only rows from this terminal are written. my_i counts write attempts, failed
+                    ' Only rows from this terminal are written. CountWrite counts write attempts, failed
                     ' ones included, against the number of records read.
                     For Each itm As ListViewItem In LvLogs.Items
                         If itm.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
-                            my_i = my_i + 1
-                            LblWriteCount.Text = my_i & "/" & iGLCount & " ligne(s)"
+                            CountWrite = CountWrite + 1
+                            LblWriteCount.Text = CountWrite & "/" & iGLCount & " ligne(s)"
                             ' Each row is written in its own Try. A failed insert marks that row
                             ' salmon and the loop continues with the next one. Successful rows
                             ' turn green.
@@ -652,8 +652,8 @@ Partial Public Class MainMenu
 
                     For Each itm As ListViewItem In LvLogs.Items
                         If itm.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
-                            my_i = my_i + 1
-                            LblWriteCount.Text = my_i & "/" & iGLCount & " ligne(s)"
+                            CountWrite = CountWrite + 1
+                            LblWriteCount.Text = CountWrite & "/" & iGLCount & " ligne(s)"
                             Try
                                 If My.Settings.plat_form = 0 Then
                                     TheDate = itm.SubItems(5).Text
