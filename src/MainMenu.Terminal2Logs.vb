@@ -139,28 +139,23 @@ Partial Public Class MainMenu
                     var_cmp = Nothing
 
                     If My.MySettings.Default.plat_form = 0 Then
-                        Dim cmd = ClassCon.mycommand
-                        cmd.Connection = ClassCon.sqlcon
-                        cmd.Parameters.Clear()
+                        ClassCon.mycommand.Connection = ClassCon.sqlcon
+                        ClassCon.mycommand.Parameters.Clear()
 
                         ' In single-company mode, the lookup is limited to the company code of the
                         ' device entry. Otherwise, it matches on enroll id alone and takes COD_SOC
                         ' from the row.
                         If My.MySettings.Default.multi_cmp_mode = False Then
-                            cmd.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
-                            cmd.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(1).SubItems(7).Text)
+                            ClassCon.mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
+                            ClassCon.mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(1).SubItems(7).Text)
                             ' OLE DB uses positional ? markers, so the parameter names are ignored
                             ' and the order of these Add calls must match the order of the
                             ' placeholders.
-                            cmd.Parameters.AddWithValue("@enroll_id", var_enroll_id.ToString)
+                            ClassCon.mycommand.Parameters.AddWithValue("@enroll_id", var_enroll_id.ToString)
                         Else
-                            cmd.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                            cmd.Parameters.AddWithValue("@enroll_id", var_enroll_id.ToString)
+                            ClassCon.mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
+                            ClassCon.mycommand.Parameters.AddWithValue("@enroll_id", var_enroll_id.ToString)
                         End If
-
-                        ' Only the local reference is dropped, and ClassCon.mycommand keeps the
-                        ' text and parameters set above and is the command executed next.
-                        cmd = Nothing
 
                         ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
 
@@ -185,15 +180,13 @@ Partial Public Class MainMenu
                         ' matricule. With card matching, the card is mapped to company and
                         ' matricule first.
                         If My.MySettings.Default.corresp_mat_pers = False Then
-                            Dim cmd = ClassCon.ORAcommand
-                            cmd.Connection = ClassCon.sqlORA
-                            cmd.Parameters.Clear()
-                            cmd.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
-                            cmd.Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(1).SubItems(7).Text)
+                            ClassCon.ORAcommand.Connection = ClassCon.sqlORA
+                            ClassCon.ORAcommand.Parameters.Clear()
+                            ClassCon.ORAcommand.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
+                            ClassCon.ORAcommand.Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(1).SubItems(7).Text)
                             ' The enroll id is left-padded with zeros to matricule_length. With
                             ' length 6, "42" becomes "000042", and longer ids are not changed.
-                            cmd.Parameters.AddWithValue("mat_pers", var_enroll_id.ToString.PadLeft(My.MySettings.Default.matricule_length, "0"))
-                            cmd = Nothing
+                            ClassCon.ORAcommand.Parameters.AddWithValue("mat_pers", var_enroll_id.ToString.PadLeft(My.MySettings.Default.matricule_length, "0"))
 
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
 
@@ -205,19 +198,16 @@ Partial Public Class MainMenu
                             ClassCon.SQLReadORA.Close()
                             ClassCon.ORAcommand.Parameters.Clear()
                         Else
-                            Dim cmd = ClassCon.ORAcommand
-                            cmd.Connection = ClassCon.sqlORA
-                            cmd.Parameters.Clear()
+                            ClassCon.ORAcommand.Connection = ClassCon.sqlORA
+                            ClassCon.ORAcommand.Parameters.Clear()
                             If My.MySettings.Default.disabled_pers = False Then
                                 ' rownum=1 keeps only the first card match. The variant on the
                                 ' next branch also skips staff whose ACTIVE flag is not 'O'.
-                                cmd.CommandText = "Select COD_SOC,MAT_PERS From point_personnel Where NUM_CARTE=:num_carte And rownum=1"
+                                ClassCon.ORAcommand.CommandText = "Select COD_SOC,MAT_PERS From point_personnel Where NUM_CARTE=:num_carte And rownum=1"
                             Else
-                                cmd.CommandText = "Select COD_SOC,MAT_PERS From point_personnel Where NUM_CARTE=:num_carte And rownum=1 and (select ACTIVE from PERSONNEL where PERSONNEL.COD_SOC=point_personnel.COD_SOC and PERSONNEL.MAT_PERS=point_personnel.MAT_PERS)='O'"
+                                ClassCon.ORAcommand.CommandText = "Select COD_SOC,MAT_PERS From point_personnel Where NUM_CARTE=:num_carte And rownum=1 and (select ACTIVE from PERSONNEL where PERSONNEL.COD_SOC=point_personnel.COD_SOC and PERSONNEL.MAT_PERS=point_personnel.MAT_PERS)='O'"
                             End If
-                            cmd.Parameters.AddWithValue("num_carte", var_enroll_id.ToString.PadLeft(My.MySettings.Default.matricule_length, "0"))
-
-                            cmd = Nothing
+                            ClassCon.ORAcommand.Parameters.AddWithValue("num_carte", var_enroll_id.ToString.PadLeft(My.MySettings.Default.matricule_length, "0"))
 
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
 
@@ -230,15 +220,13 @@ Partial Public Class MainMenu
                             ' parameters must be cleared here before new ones are bound.
                             ClassCon.ORAcommand.Parameters.Clear()
 
-                            Dim cmd2 = ClassCon.ORAcommand
-                            cmd2.Connection = ClassCon.sqlORA
-                            cmd2.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
+                            ClassCon.ORAcommand.Connection = ClassCon.sqlORA
+                            ClassCon.ORAcommand.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
                             ' When the card lookup found nothing, company and matricule are still
                             ' Nothing and are bound as DBNull, so this query returns no row and
                             ' the name stays empty.
-                            cmd2.Parameters.AddWithValue("cod_soc", If(var_cmp, CObj(DBNull.Value)))
-                            cmd2.Parameters.AddWithValue("mat_pers", If(CodeMatricule, CObj(DBNull.Value)))
-                            cmd2 = Nothing
+                            ClassCon.ORAcommand.Parameters.AddWithValue("cod_soc", If(var_cmp, CObj(DBNull.Value)))
+                            ClassCon.ORAcommand.Parameters.AddWithValue("mat_pers", If(CodeMatricule, CObj(DBNull.Value)))
 
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
 
@@ -369,42 +357,38 @@ Partial Public Class MainMenu
                             ' Builds the four-digit year followed by the day of the year padded to
                             ' three digits. For example, day 45 of 2023 gives 2023045.
                             Dim vcod_jour As Integer = CInt(idate.Year & idate.DayOfYear.ToString.PadLeft(3, "0"))
-                            Dim cmd = ClassCon.mycommand
-                            cmd.Connection = ClassCon.sqlcon
-                            cmd.Parameters.Clear()
+                            ClassCon.mycommand.Connection = ClassCon.sqlcon
+                            ClassCon.mycommand.Parameters.Clear()
                             ' mouchard is always stored as 'A' for these inserts.
-                            cmd.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                            cmd.Parameters.AddWithValue("@cod_soc", lvDevLog.SubItems(0).Text)
-                            cmd.Parameters.AddWithValue("@enroll_id", lvDevLog.SubItems(2).Text)
-                            cmd.Parameters.AddWithValue("@jour", lvDevLog.SubItems(5).Text)
-                            cmd.Parameters.AddWithValue("@heure", lvDevLog.SubItems(6).Text)
-                            cmd.Parameters.AddWithValue("@num_point", lvDevLog.SubItems(7).Text)
-                            cmd.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
+                            ClassCon.mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
+                            ClassCon.mycommand.Parameters.AddWithValue("@cod_soc", lvDevLog.SubItems(0).Text)
+                            ClassCon.mycommand.Parameters.AddWithValue("@enroll_id", lvDevLog.SubItems(2).Text)
+                            ClassCon.mycommand.Parameters.AddWithValue("@jour", lvDevLog.SubItems(5).Text)
+                            ClassCon.mycommand.Parameters.AddWithValue("@heure", lvDevLog.SubItems(6).Text)
+                            ClassCon.mycommand.Parameters.AddWithValue("@num_point", lvDevLog.SubItems(7).Text)
+                            ClassCon.mycommand.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                             Try
-                                cmd.ExecuteNonQuery()
+                                ClassCon.mycommand.ExecuteNonQuery()
                             Finally
                                 ' Parameters are cleared even when the insert throws, so the
                                 ' shared command starts empty for the next row.
-                                cmd.Parameters.Clear()
+                                ClassCon.mycommand.Parameters.Clear()
                             End Try
-                            cmd = Nothing
                         ElseIf My.MySettings.Default.plat_form = 1 Then
-                            Dim cmd = ClassCon.ORAcommand
-                            cmd.Connection = ClassCon.sqlORA
-                            cmd.Parameters.Clear()
+                            ClassCon.ORAcommand.Connection = ClassCon.sqlORA
+                            ClassCon.ORAcommand.Parameters.Clear()
                             ' REF and IND are always stored as '0'.
-                            cmd.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
-                            cmd.Parameters.AddWithValue("cod_soc", lvDevLog.SubItems(0).Text)
-                            cmd.Parameters.AddWithValue("num_carte", lvDevLog.SubItems(2).Text)
-                            cmd.Parameters.AddWithValue("jour", lvDevLog.SubItems(5).Text)
-                            cmd.Parameters.AddWithValue("heure", lvDevLog.SubItems(6).Text)
-                            cmd.Parameters.AddWithValue("num_point", lvDevLog.SubItems(7).Text)
+                            ClassCon.ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
+                            ClassCon.ORAcommand.Parameters.AddWithValue("cod_soc", lvDevLog.SubItems(0).Text)
+                            ClassCon.ORAcommand.Parameters.AddWithValue("num_carte", lvDevLog.SubItems(2).Text)
+                            ClassCon.ORAcommand.Parameters.AddWithValue("jour", lvDevLog.SubItems(5).Text)
+                            ClassCon.ORAcommand.Parameters.AddWithValue("heure", lvDevLog.SubItems(6).Text)
+                            ClassCon.ORAcommand.Parameters.AddWithValue("num_point", lvDevLog.SubItems(7).Text)
                             Try
-                                cmd.ExecuteNonQuery()
+                                ClassCon.ORAcommand.ExecuteNonQuery()
                             Finally
-                                cmd.Parameters.Clear()
+                                ClassCon.ORAcommand.Parameters.Clear()
                             End Try
-                            cmd = Nothing
                         ElseIf My.MySettings.Default.plat_form = 2 Then
 
                         End If
