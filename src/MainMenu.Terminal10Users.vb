@@ -64,30 +64,24 @@ Partial Public Class MainMenu
             ' A user whose card number cannot be read is not listed at all.
             If axCZKEM10.GetStrCardNumber(CardNum) Then
 
-                Dim cmd As OleDbCommand = mycommand
-
-                cmd.Connection = sqlcon
-                cmd.Parameters.Clear()
+                mycommand.Connection = sqlcon
+                mycommand.Parameters.Clear()
 
                 If My.Settings.multi_cmp_mode = False Then
 
                     ' OLE DB binds "?" markers by position, not by name, so parameters must be
                     ' added in the same order as the markers.
-                    cmd.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF " &
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF " &
                                       "from V_PERS where COD_SOC=? and enroll_id =?"
                     ' In single-company mode the company code comes from the tenth row, eighth
                     ' column of the device list. The same cell labels each listed row.
-                    cmd.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(9).SubItems(7).Text)
-                    cmd.Parameters.AddWithValue("@enroll_id", dwEnrollNumber.ToString())
+                    mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(9).SubItems(7).Text)
+                    mycommand.Parameters.AddWithValue("@enroll_id", dwEnrollNumber.ToString())
                 Else
-                    cmd.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC " &
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC " &
                                      "from V_PERS where enroll_id =?"
-                    cmd.Parameters.AddWithValue("@enroll_id", dwEnrollNumber.ToString())
+                    mycommand.Parameters.AddWithValue("@enroll_id", dwEnrollNumber.ToString())
                 End If
-
-                ' This clears only the local alias; mycommand still refers to the same
-                ' command, with the text and parameters set above, and that is what runs next.
-                cmd = Nothing
 
 
                 SQLread = mycommand.ExecuteReader()

@@ -48,25 +48,20 @@ Partial Public Class MainMenu
             'get the card number from the memory
             If (axCZKEM12.GetStrCardNumber(strCardNumber)) Then   'get the card number from the memory
                 'enrollnumber is one of the return values from GetAllUserInfo
-                Dim MyComm As OleDbCommand = mycommand
-                MyComm.Connection = sqlcon
-                MyComm.Parameters.Clear()
+                mycommand.Connection = sqlcon
+                mycommand.Parameters.Clear()
                 If (My.Settings.multi_cmp_mode = False) Then
                     ' OLE DB binds "?" placeholders by position, not by name, so COD_SOC must be
                     ' added before enroll_id.
-                    MyComm.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
                     ' In single-company mode the company code comes from item 11, sub-item 7 of
                     ' the device list, not from V_PERS.
-                    MyComm.Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items(11).SubItems(7).Text)
-                    MyComm.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
+                    mycommand.Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items(11).SubItems(7).Text)
+                    mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                 Else
-                    MyComm.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
-                    MyComm.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
+                    mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                 End If
-                ' MyComm refers to the same object as mycommand, so this clears only the local
-                ' name; the command text and parameters set above stay on mycommand and are used
-                ' by ExecuteReader.
-                MyComm = Nothing
                 SQLread = mycommand.ExecuteReader
                 ' Reset before each lookup so a user with no V_PERS row gets empty columns instead
                 ' of the previous user's values. If several rows match, the last one read wins.

@@ -65,23 +65,19 @@ Partial Public Class MainMenu
             ' Returns the card of the user just read, so it must follow SSR_GetAllUserInfo
             ' directly. A user for whom it returns False is left out of the list.
             If axCZKEM14.GetStrCardNumber(strCardNo) = True Then
-                Dim com As OleDbCommand = mycommand
-                com.Connection = sqlcon
-                com.Parameters.Clear()
+                mycommand.Connection = sqlcon
+                mycommand.Parameters.Clear()
 
                 If My.Settings.multi_cmp_mode = False Then
-                    com.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
                     ' In single-company mode the company code is taken from subitem 7 of row 13 in
                     ' the device list.
-                    com.Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items(13).SubItems(7).Text)
-                    com.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
+                    mycommand.Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items(13).SubItems(7).Text)
+                    mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                 Else
-                    com.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
-                    com.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
+                    mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                 End If
-                ' com points at the same object as mycommand, so clearing com only drops the
-                ' alias. mycommand still runs the query and parameters set above.
-                com = Nothing
                 SQLread = mycommand.ExecuteReader
                 ' Reset for each user, so an enroll_id with no V_PERS row shows empty fields
                 ' instead of the previous user's values.

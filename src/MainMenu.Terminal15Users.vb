@@ -55,28 +55,21 @@ Partial Public Class MainMenu
             If axCZKEM15.GetStrCardNumber(iCardNumber) = True Then    'get the card number from the memory
 
 
-                ' OleDbCommand is a reference type, so this local and ClassCon.mycommand are the
-                ' same object; clearing the local later does not affect the command that is
-                ' executed.
-                Dim mysqlcommand As OleDbCommand = (ClassCon.mycommand)
-
-                mysqlcommand.Connection = ClassCon.sqlcon
-                mysqlcommand.Parameters.Clear()
+                ClassCon.mycommand.Connection = ClassCon.sqlcon
+                ClassCon.mycommand.Parameters.Clear()
                 If My.Settings.multi_cmp_mode = False Then
                     ' OleDb binds "?" parameters by position, so COD_SOC must be added before
                     ' enroll_id.
-                    mysqlcommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
+                    ClassCon.mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
                     ' The company code is read from the 15th row, 8th column of the device list,
                     ' so that list must hold at least 15 rows.
-                    mysqlcommand.Parameters.AddWithValue("?", Me.ListDevicesConnection.Items(14).SubItems(7).Text)
-                    mysqlcommand.Parameters.AddWithValue("?", sEnrollNumber.ToString)
+                    ClassCon.mycommand.Parameters.AddWithValue("?", Me.ListDevicesConnection.Items(14).SubItems(7).Text)
+                    ClassCon.mycommand.Parameters.AddWithValue("?", sEnrollNumber.ToString)
 
                 Else
-                    mysqlcommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
-                    mysqlcommand.Parameters.AddWithValue("?", sEnrollNumber.ToString)
+                    ClassCon.mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
+                    ClassCon.mycommand.Parameters.AddWithValue("?", sEnrollNumber.ToString)
                 End If
-
-                mysqlcommand = Nothing
 
 
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader()

@@ -56,25 +56,20 @@ Partial Public Class MainMenu
             ' Only users whose card number is read successfully are listed; the others are
             ' skipped.
             If axCZKEM18.GetStrCardNumber(Cardnumber) = True Then
-                Dim mydata As OleDbCommand
-                mydata = mycommand
-                mydata.Connection = sqlcon
-                mydata.Parameters.Clear()
+                mycommand.Connection = sqlcon
+                mycommand.Parameters.Clear()
                 If My.Settings.multi_cmp_mode = False Then
                     ' OLE DB binds ? placeholders by position, not by name, so the
                     ' AddWithValue calls must stay in the same order as the placeholders.
-                    mydata.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
                     ' In single-company mode COD_SOC comes from the row at index 17 of
                     ' ListDevicesConnection, so that list must have at least 18 rows.
-                    mydata.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(17).SubItems(7).Text)
-                    mydata.Parameters.AddWithValue("@enroll_id", enroll_id.ToString)
+                    mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(17).SubItems(7).Text)
+                    mycommand.Parameters.AddWithValue("@enroll_id", enroll_id.ToString)
                 Else
-                    mydata.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
-                    mydata.Parameters.AddWithValue("@enroll_id", enroll_id.ToString)
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
+                    mycommand.Parameters.AddWithValue("@enroll_id", enroll_id.ToString)
                 End If
-                ' Only the local reference is dropped; mydata and mycommand are the same
-                ' command object, so the text and parameters set above are what runs next.
-                mydata = Nothing
                 SQLread = mycommand.ExecuteReader()
                 ' Reset for each user so that a user with no matching V_PERS row does not show
                 ' the previous user's fields. If several rows match, the last one read wins.

@@ -56,21 +56,18 @@ Partial Public Class MainMenu
         Try
         While axCZKEM20.SSR_GetAllUserInfo(iMachineNumber20, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled)
             If axCZKEM20.GetStrCardNumber(sCardnumber) Then
-                Dim cmd_cs = ClassCon.mycommand
-                cmd_cs.Connection = ClassCon.sqlcon
-                cmd_cs.Parameters.Clear()
+                ClassCon.mycommand.Connection = ClassCon.sqlcon
+                ClassCon.mycommand.Parameters.Clear()
                 If My.Settings.multi_cmp_mode = False Then
                     ' OLE DB parameters are positional, so the company code must be added before
                     ' the enroll number to match the order of the "?" placeholders.
-                    cmd_cs.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
-                    cmd_cs.Parameters.AddWithValue("?", ListDevicesConnection.Items.Item(19).SubItems.Item(7).Text)
-                    cmd_cs.Parameters.AddWithValue("?", sdwEnrollNumber.ToString)
+                    ClassCon.mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
+                    ClassCon.mycommand.Parameters.AddWithValue("?", ListDevicesConnection.Items.Item(19).SubItems.Item(7).Text)
+                    ClassCon.mycommand.Parameters.AddWithValue("?", sdwEnrollNumber.ToString)
                 Else
-                    cmd_cs.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
-                    cmd_cs.Parameters.AddWithValue("?", sdwEnrollNumber.ToString)
+                    ClassCon.mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
+                    ClassCon.mycommand.Parameters.AddWithValue("?", sdwEnrollNumber.ToString)
                 End If
-
-                cmd_cs = Nothing
 
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader()
                 ' These are reset for each user, so an enroll number with no V_PERS row gets blank

@@ -19,7 +19,6 @@ Partial Public Class MainMenu
         Dim bEnabled As Boolean = False
         Dim itmX As ListViewItem ' used to add informations to listview 
         Dim card As String = ""
-        Dim sqlwr As OleDbCommand
 
         Dim SOC As String = Nothing
         Dim SEX As String = Nothing
@@ -50,25 +49,20 @@ Partial Public Class MainMenu
         While axCZKEM5.SSR_GetAllUserInfo(iMachineNumber5, idwEnrollNumber, sName, idwPassword, iPrivilege, bEnabled)
             'if read success
             If axCZKEM5.GetStrCardNumber(card) = True Then
-                ' sqlwr is only a second reference to the shared mycommand, so the text and
-                ' parameters set here go onto mycommand. Setting sqlwr to Nothing below drops the
-                ' alias, not the command, and ExecuteReader on mycommand runs this query.
-                sqlwr = mycommand
-                sqlwr.Connection = sqlcon
-                sqlwr.Parameters.Clear()
+                mycommand.Connection = sqlcon
+                mycommand.Parameters.Clear()
                 If My.Settings.multi_cmp_mode = False Then
                     ' OLE DB matches ? placeholders by position and ignores the parameter names,
                     ' so the AddWithValue calls must follow the order of the ? marks.
-                    sqlwr.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
                     ' The company code comes from item index 4, sub-item index 7 of
                     ' ListDevicesConnection.
-                    sqlwr.Parameters.AddWithValue("@soc", ListDevicesConnection.Items(4).SubItems(7).Text)
-                    sqlwr.Parameters.AddWithValue("@enroll", idwEnrollNumber.ToString)
+                    mycommand.Parameters.AddWithValue("@soc", ListDevicesConnection.Items(4).SubItems(7).Text)
+                    mycommand.Parameters.AddWithValue("@enroll", idwEnrollNumber.ToString)
                 Else
-                    sqlwr.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
-                    sqlwr.Parameters.AddWithValue("@enroll", idwEnrollNumber.ToString)
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
+                    mycommand.Parameters.AddWithValue("@enroll", idwEnrollNumber.ToString)
                 End If
-                sqlwr = Nothing
                 SQLread = mycommand.ExecuteReader
 
                 ' Reset for each user so that a terminal user with no V_PERS row shows empty
