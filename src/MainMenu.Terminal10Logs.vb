@@ -160,15 +160,14 @@ Partial Public Class MainMenu
                     ' Row columns: 0 company, 1 matricule (empty on platform 2), 2 enroll id,
                     ' 3 name, 4 service, 5 date dd/MM/yyyy, 6 time HH:mm, 7 device name, 8
                     ' save status. The inserts below read these indexes.
-                    Dim y As ListView = lvLogs
                     If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
-                        y.Items.Add(ListDevicesConnection.Items(9).SubItems(7).Text)
+                        lvLogs.Items.Add(ListDevicesConnection.Items(9).SubItems(7).Text)
                     Else
-                        y.Items.Add(u_cmp)
+                        lvLogs.Items.Add(u_cmp)
                     End If
                     ' Subitem 0 already holds the company text passed to Items.Add, so the
                     ' Adds below fill columns 1 onward.
-                    With y.Items(y.Items.Count - 1).SubItems
+                    With lvLogs.Items(lvLogs.Items.Count - 1).SubItems
                         If My.Settings.plat_form = 0 Then
                             .Add(u_mat)
                         ElseIf My.Settings.plat_form = 1 Then
@@ -193,7 +192,6 @@ Partial Public Class MainMenu
                             lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2
                         End If
                     End With
-                    y = Nothing
                 Loop
 
                 If lvLogs.Items.Count <> 0 Then

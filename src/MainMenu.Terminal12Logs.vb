@@ -242,40 +242,36 @@ Partial Public Class MainMenu
                             ' The shared command object is reused for every row, and Finally
                             ' clears its parameters even after a failed insert so the next row
                             ' does not add to old ones.
-                            Dim command As OleDbCommand = mycommand
-                            command.Connection = sqlcon
-                            command.Parameters.Clear()
-                            command.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                            command.Parameters.AddWithValue("@cod_soc", item1.SubItems(0).Text)
-                            command.Parameters.AddWithValue("@enroll_id", item1.SubItems(2).Text)
+                            mycommand.Connection = sqlcon
+                            mycommand.Parameters.Clear()
+                            mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
+                            mycommand.Parameters.AddWithValue("@cod_soc", item1.SubItems(0).Text)
+                            mycommand.Parameters.AddWithValue("@enroll_id", item1.SubItems(2).Text)
                             ' Date and time are sent as the text shown in the list, dd/MM/yyyy and
                             ' HH:mm.
-                            command.Parameters.AddWithValue("@jour", item1.SubItems(5).Text)
-                            command.Parameters.AddWithValue("@heure", item1.SubItems(6).Text)
-                            command.Parameters.AddWithValue("@num_point", item1.SubItems(7).Text)
-                            command.Parameters.AddWithValue("@cod_jour", CStr(jour))
+                            mycommand.Parameters.AddWithValue("@jour", item1.SubItems(5).Text)
+                            mycommand.Parameters.AddWithValue("@heure", item1.SubItems(6).Text)
+                            mycommand.Parameters.AddWithValue("@num_point", item1.SubItems(7).Text)
+                            mycommand.Parameters.AddWithValue("@cod_jour", CStr(jour))
                             Try
-                                command.ExecuteNonQuery()
+                                mycommand.ExecuteNonQuery()
                             Finally
-                                command.Parameters.Clear()
+                                mycommand.Parameters.Clear()
                             End Try
-                            command = Nothing
                         ElseIf My.Settings.plat_form = 1 Then
-                            Dim command As OracleCommand = ORAcommand
-                            command.Connection = sqlORA
-                            command.Parameters.Clear()
-                            command.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
-                            command.Parameters.AddWithValue("cod_soc", item1.SubItems(0).Text)
-                            command.Parameters.AddWithValue("num_carte", item1.SubItems(2).Text)
-                            command.Parameters.AddWithValue("jour", item1.SubItems(5).Text)
-                            command.Parameters.AddWithValue("heure", item1.SubItems(6).Text)
-                            command.Parameters.AddWithValue("num_point", item1.SubItems(7).Text)
+                            ORAcommand.Connection = sqlORA
+                            ORAcommand.Parameters.Clear()
+                            ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
+                            ORAcommand.Parameters.AddWithValue("cod_soc", item1.SubItems(0).Text)
+                            ORAcommand.Parameters.AddWithValue("num_carte", item1.SubItems(2).Text)
+                            ORAcommand.Parameters.AddWithValue("jour", item1.SubItems(5).Text)
+                            ORAcommand.Parameters.AddWithValue("heure", item1.SubItems(6).Text)
+                            ORAcommand.Parameters.AddWithValue("num_point", item1.SubItems(7).Text)
                             Try
-                                command.ExecuteNonQuery()
+                                ORAcommand.ExecuteNonQuery()
                             Finally
-                                command.Parameters.Clear()
+                                ORAcommand.Parameters.Clear()
                             End Try
-                            command = Nothing
                         ElseIf My.Settings.plat_form = 2 Then
 
                         End If

@@ -107,23 +107,19 @@ Partial Public Class MainMenu
                     ' plat_form 0 uses OLE DB, 1 uses Oracle and 2 does no lookup, so name,
                     ' service and company stay Nothing.
                     If My.Settings.plat_form = 0 Then
-                        Dim cmd As OleDbCommand
-                        ' cmd only aliases the shared mycommand, so setting cmd to Nothing does
-                        ' not stop mycommand from running. OLE DB "?" parameters are positional,
-                        ' so the AddWithValue order must match the placeholders.
-                        cmd = mycommand
-                        cmd.Connection = sqlcon
-                        cmd.Parameters.Clear()
+                        ' OLE DB "?" parameters are positional, so the AddWithValue order must
+                        ' match the placeholders.
+                        mycommand.Connection = sqlcon
+                        mycommand.Parameters.Clear()
                         If My.Settings.multi_cmp_mode = False Then
-                            cmd.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where " & _
+                            mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where " & _
                                         "COD_SOC=? and enroll_id =?"
-                            cmd.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(13).SubItems(7).Text)
-                            cmd.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
+                            mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(13).SubItems(7).Text)
+                            mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                         Else
-                            cmd.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                            cmd.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
+                            mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
+                            mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                         End If
-                        cmd = Nothing
                         SQLread = mycommand.ExecuteReader
                         ' With several matching rows the last one wins. With none, every field
                         ' stays Nothing.
@@ -142,21 +138,17 @@ Partial Public Class MainMenu
                         mycommand.Parameters.Clear()
 
                     ElseIf My.Settings.plat_form = 1 Then
-                        Dim orcmd As OracleCommand
-
-                        orcmd = ORAcommand
-                        orcmd.Connection = sqlORA
-                        orcmd.Parameters.Clear()
+                        ORAcommand.Connection = sqlORA
+                        ORAcommand.Parameters.Clear()
                         ' This query returns no matricule, so the Oracle row shows the padded
                         ' enroll number instead.
-                        orcmd.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and " & _
+                        ORAcommand.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and " & _
                                             "PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc " & _
                                             "and MAT_PERS =:mat_pers"
-                        orcmd.Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(13).SubItems(7).Text)
+                        ORAcommand.Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(13).SubItems(7).Text)
                         ' The enroll number is left-padded with zeros to matricule_length. For
                         ' example, 42 with length 6 becomes 000042. Longer values are not cut.
-                        orcmd.Parameters.AddWithValue("mat_pers", sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
-                        orcmd = Nothing
+                        ORAcommand.Parameters.AddWithValue("mat_pers", sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
 
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read()
@@ -261,40 +253,33 @@ Partial Public Class MainMenu
                             ' digits. For example, the 32nd day gives the year's digits then 032.
                             j_day = CInt(YearLog.Year & YearLog.DayOfYear.ToString.PadLeft(3, "0"c))
 
-                            Dim cmd As OleDbCommand
-                            cmd = mycommand
-                            cmd.Connection = sqlcon
-                            cmd.Parameters.Clear()
+                            mycommand.Connection = sqlcon
+                            mycommand.Parameters.Clear()
                             ' Each row is inserted on its own. A failing row turns salmon, and the
                             ' loop goes on with the next one.
-                            cmd.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                            cmd.Parameters.AddWithValue("@cod_soc", ItemLines.SubItems(0).Text)
-                            cmd.Parameters.AddWithValue("@enroll_id", ItemLines.SubItems(2).Text)
-                            cmd.Parameters.AddWithValue("@jour", ItemLines.SubItems(5).Text)
-                            cmd.Parameters.AddWithValue("@heure", ItemLines.SubItems(6).Text)
-                            cmd.Parameters.AddWithValue("@num_point", ItemLines.SubItems(7).Text)
-                            cmd.Parameters.AddWithValue("@cod_jour", CStr(j_day))
-                            cmd.ExecuteNonQuery()
-                            cmd.Parameters.Clear()
-                            cmd = Nothing
+                            mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
+                            mycommand.Parameters.AddWithValue("@cod_soc", ItemLines.SubItems(0).Text)
+                            mycommand.Parameters.AddWithValue("@enroll_id", ItemLines.SubItems(2).Text)
+                            mycommand.Parameters.AddWithValue("@jour", ItemLines.SubItems(5).Text)
+                            mycommand.Parameters.AddWithValue("@heure", ItemLines.SubItems(6).Text)
+                            mycommand.Parameters.AddWithValue("@num_point", ItemLines.SubItems(7).Text)
+                            mycommand.Parameters.AddWithValue("@cod_jour", CStr(j_day))
+                            mycommand.ExecuteNonQuery()
+                            mycommand.Parameters.Clear()
 
                         ElseIf My.Settings.plat_form = 1 Then
-                            Dim orcmd As OracleCommand
-
-                            orcmd = ORAcommand
-                            orcmd.Connection = sqlORA
-                            orcmd.Parameters.Clear()
-                            orcmd.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
-                            orcmd.Parameters.AddWithValue("cod_soc", ItemLines.SubItems(0).Text)
+                            ORAcommand.Connection = sqlORA
+                            ORAcommand.Parameters.Clear()
+                            ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
+                            ORAcommand.Parameters.AddWithValue("cod_soc", ItemLines.SubItems(0).Text)
                             ' The raw enroll number is stored here, while the Oracle lookup above
                             ' used the padded one.
-                            orcmd.Parameters.AddWithValue("num_carte", ItemLines.SubItems(2).Text)
-                            orcmd.Parameters.AddWithValue("jour", ItemLines.SubItems(5).Text)
-                            orcmd.Parameters.AddWithValue("heure", ItemLines.SubItems(6).Text)
-                            orcmd.Parameters.AddWithValue("num_point", ItemLines.SubItems(7).Text)
-                            orcmd.ExecuteNonQuery()
-                            orcmd.Parameters.Clear()
-                            orcmd = Nothing
+                            ORAcommand.Parameters.AddWithValue("num_carte", ItemLines.SubItems(2).Text)
+                            ORAcommand.Parameters.AddWithValue("jour", ItemLines.SubItems(5).Text)
+                            ORAcommand.Parameters.AddWithValue("heure", ItemLines.SubItems(6).Text)
+                            ORAcommand.Parameters.AddWithValue("num_point", ItemLines.SubItems(7).Text)
+                            ORAcommand.ExecuteNonQuery()
+                            ORAcommand.Parameters.Clear()
 
                         ElseIf My.Settings.plat_form = 2 Then
                             ''Here you can add the connection declaration and the SQL command for INSERT in case of your 

@@ -155,14 +155,13 @@ Partial Public Class MainMenu
                 ' Column layout: 0 company code, 1 matricule, 2 enroll ID, 3 name, 4 service, 5
                 ' date dd/MM/yyyy, 6 HH:mm, 7 clock label, 8 save status. With plat_form 2 column 1
                 ' is empty.
-                Dim lv As ListView = lvLogs
                 If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
-                    lv.Items.Add(ListDevicesConnection.Items(18).SubItems(7).Text)
+                    lvLogs.Items.Add(ListDevicesConnection.Items(18).SubItems(7).Text)
                 Else
-                    lv.Items.Add(Device_IP)
+                    lvLogs.Items.Add(Device_IP)
                 End If
 
-                With lv.Items(lv.Items.Count - 1).SubItems
+                With lvLogs.Items(lvLogs.Items.Count - 1).SubItems
                     If My.Settings.plat_form = 0 Then
                         .Add(MachineNumber)
                     ElseIf My.Settings.plat_form = 1 Then
