@@ -10,20 +10,20 @@ Partial Public Class MainMenu
             MsgBox("S'il vous plaît connecter d'abord la machine", MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Exit Sub
         End If
-        Dim idwTmpData = ""
-        Dim idwTmpData2 = ""
-        Dim idwTmpData5 = ""
+        Dim sdwEnrollNumber = ""
+        Dim sName = ""
+        Dim sPassword = ""
         Dim iPrivilege As Integer
         Dim bEnabled As Boolean = False
         Dim sCardnumber = ""
-        Dim szTmp_PersInfos1 As String = Nothing
-        Dim szTmp_PersInfos4 As String = Nothing
-        Dim szTmp_PersInfos5 As String = Nothing
-        Dim szTmp_PersInfos6 As String = Nothing
-        Dim szTmp_PersInfos7 As String = Nothing
-        Dim szTmp_PersInfos8 As String = Nothing
-        Dim szTmp_PersInfos9 As String = Nothing
-        Dim szTmp_PersInfos10 As String = Nothing
+        Dim cod_soc As String = Nothing
+        Dim mat_pers As String = Nothing
+        Dim sexe As String = Nothing
+        Dim cin As String = Nothing
+        Dim cod_dep As String = Nothing
+        Dim cod_srv As String = Nothing
+        Dim cod_shift As String = Nothing
+        Dim dayoff As String = Nothing
         ' The list is cleared first so a second download replaces the rows instead of adding to
         ' them. BeginUpdate here is paired with EndUpdate after the loop.
         FrmPersInfos.lvPersInfos.Items.Clear()
@@ -46,7 +46,7 @@ Partial Public Class MainMenu
         Try
         ' Each call returns the next user's enroll number, name, password, privilege and enabled
         ' flag. The loop stops when it returns False.
-        While (axCZKEM8.SSR_GetAllUserInfo(iMachineNumber8, idwTmpData, idwTmpData2, idwTmpData5, iPrivilege, bEnabled))
+        While (axCZKEM8.SSR_GetAllUserInfo(iMachineNumber8, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled))
             ' This reads the card of the user just returned. A user for whom it returns False is
             ' left out of the list.
             If axCZKEM8.GetStrCardNumber(sCardnumber) Then
@@ -61,35 +61,35 @@ Partial Public Class MainMenu
                         ' OLE DB binds "?" placeholders by position, not by name, so parameters
                         ' must be added in the same order as the placeholders.
                         .Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items(7).SubItems(7).Text)
-                        .Parameters.AddWithValue("@enroll_id", idwTmpData.ToString)
+                        .Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                     Else
                         .CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
-                        .Parameters.AddWithValue("@enroll_id", idwTmpData.ToString)
+                        .Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                     End If
                 End With
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
                 ClassCon.mycommand.Parameters.Clear()
                 ' These are reset for each user so that a user with no matching record does not
                 ' show the previous user's data.
-                szTmp_PersInfos1 = Nothing
-                szTmp_PersInfos4 = Nothing
-                szTmp_PersInfos5 = Nothing
-                szTmp_PersInfos6 = Nothing
-                szTmp_PersInfos7 = Nothing
-                szTmp_PersInfos8 = Nothing
-                szTmp_PersInfos9 = Nothing
-                szTmp_PersInfos10 = Nothing
+                cod_soc = Nothing
+                mat_pers = Nothing
+                sexe = Nothing
+                cin = Nothing
+                cod_dep = Nothing
+                cod_srv = Nothing
+                cod_shift = Nothing
+                dayoff = Nothing
                 ' If several records share the enroll_id, the last one read wins.
                 While ClassCon.SQLread.Read
-                    szTmp_PersInfos4 = ClassCon.SQLread(0).ToString
-                    szTmp_PersInfos5 = ClassCon.SQLread(1).ToString
-                    szTmp_PersInfos6 = ClassCon.SQLread(2).ToString
-                    szTmp_PersInfos7 = ClassCon.SQLread(3).ToString
-                    szTmp_PersInfos8 = ClassCon.SQLread(4).ToString
-                    szTmp_PersInfos9 = ClassCon.SQLread(5).ToString
-                    szTmp_PersInfos10 = ClassCon.SQLread(6).ToString
+                    mat_pers = ClassCon.SQLread(0).ToString
+                    sexe = ClassCon.SQLread(1).ToString
+                    cin = ClassCon.SQLread(2).ToString
+                    cod_dep = ClassCon.SQLread(3).ToString
+                    cod_srv = ClassCon.SQLread(4).ToString
+                    cod_shift = ClassCon.SQLread(5).ToString
+                    dayoff = ClassCon.SQLread(6).ToString
                     If My.Settings.multi_cmp_mode = True Then
-                        szTmp_PersInfos1 = ClassCon.SQLread(7).ToString
+                        cod_soc = ClassCon.SQLread(7).ToString
                     End If
                 End While
                 ' The shared command and connection are reused for the next user, so the reader is
@@ -99,23 +99,23 @@ Partial Public Class MainMenu
                 If My.Settings.multi_cmp_mode = False Then
                     lvItem_PersInfos.Text = ListDevicesConnection.Items(7).SubItems(7).Text.ToString
                 Else
-                    lvItem_PersInfos.Text = szTmp_PersInfos1
+                    lvItem_PersInfos.Text = cod_soc
                 End If
                 ' The order of these sub-items must match the column layout of lvPersInfos:
                 ' company, matricule, enroll id, name, sex, CIN, card, department, service, shift,
                 ' day off, privilege, password, enabled, then one empty column.
-                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos4)
-                lvItem_PersInfos.SubItems.Add(idwTmpData.ToString)
-                lvItem_PersInfos.SubItems.Add(idwTmpData2)
-                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos5)
-                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos6)
+                lvItem_PersInfos.SubItems.Add(mat_pers)
+                lvItem_PersInfos.SubItems.Add(sdwEnrollNumber.ToString)
+                lvItem_PersInfos.SubItems.Add(sName)
+                lvItem_PersInfos.SubItems.Add(sexe)
+                lvItem_PersInfos.SubItems.Add(cin)
                 lvItem_PersInfos.SubItems.Add(sCardnumber)
-                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos7)
-                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos8)
-                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos9)
-                lvItem_PersInfos.SubItems.Add(szTmp_PersInfos10)
+                lvItem_PersInfos.SubItems.Add(cod_dep)
+                lvItem_PersInfos.SubItems.Add(cod_srv)
+                lvItem_PersInfos.SubItems.Add(cod_shift)
+                lvItem_PersInfos.SubItems.Add(dayoff)
                 lvItem_PersInfos.SubItems.Add(iPrivilege.ToString)
-                lvItem_PersInfos.SubItems.Add(idwTmpData5)
+                lvItem_PersInfos.SubItems.Add(sPassword)
                 If bEnabled = True Then
                     lvItem_PersInfos.SubItems.Add("Oui")
                 Else
