@@ -86,26 +86,26 @@ Partial Public Class MainMenu
         Me.Cursor = Cursors.WaitCursor
 
 
-        For mer = 0 To FrmSendPersInfos.V_PERSDEPDataGridView.Rows.Count - 1
+        For i = 0 To FrmSendPersInfos.V_PERSDEPDataGridView.Rows.Count - 1
             ' Rows with an empty enroll number (cell 3) or department (cell 7) jump straight to
             ' Next. An empty string equals Nothing here, and the terminal is not disabled for
             ' these rows.
-            If FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(3).Value.ToString() = Nothing Or FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(7).Value.ToString() = Nothing Then GoTo line
+            If FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(3).Value.ToString() = Nothing Or FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(7).Value.ToString() = Nothing Then GoTo line
 
             ' Cells 3 and 7 are converted implicitly to Integer, so they must hold whole numbers
             ' or the conversion throws.
-            dwEnrollNumber = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(3).Value.ToString()
+            dwEnrollNumber = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(3).Value.ToString()
 
 
-            sName = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(4).Value.ToString()
-            sCard_No = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(6).Value.ToString()
+            sName = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(4).Value.ToString()
+            sCard_No = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(6).Value.ToString()
 
-            iPrivilege = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(7).Value.ToString()
-            sPassword = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(9).Value.ToString()
+            iPrivilege = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(7).Value.ToString()
+            sPassword = FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(9).Value.ToString()
 
             ' Only the exact text "Oui" enables the user. Any other value uploads the user as
             ' disabled.
-            If FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(10).Value.ToString() = "Oui" Then
+            If FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(10).Value.ToString() = "Oui" Then
                 bEnabled = True
             Else
                 bEnabled = False
@@ -124,17 +124,17 @@ Partial Public Class MainMenu
 
 
                 ' Cell 11 holds the upload result for this row.
-                FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(11).Value = True
+                FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(11).Value = True
             Else
                 axCZKEM13.GetLastError(idwErrorCode)
-                FrmSendPersInfos.V_PERSDEPDataGridView.Rows(mer).Cells(11).Value = False
+                FrmSendPersInfos.V_PERSDEPDataGridView.Rows(i).Cells(11).Value = False
 
             End If
 
 
             ' For example, the third of 8 rows gives (3 / 8) * 100 = 37.5, which is stored as 38.
             ' The last row always gives 100.
-            FrmSendPersInfos.SendPersInfosProgressBar.Value = (((mer + 1) / FrmSendPersInfos.V_PERSDEPDataGridView.Rows.Count) * 100)
+            FrmSendPersInfos.SendPersInfosProgressBar.Value = (((i + 1) / FrmSendPersInfos.V_PERSDEPDataGridView.Rows.Count) * 100)
 
             axCZKEM13.RefreshData(iMachineNumber13)
             axCZKEM13.EnableDevice(iMachineNumber13, True)
