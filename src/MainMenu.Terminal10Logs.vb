@@ -195,25 +195,25 @@ Partial Public Class MainMenu
                 Loop
 
                 If lvLogs.Items.Count <> 0 Then
-                    For Each xit As ListViewItem In lvLogs.Items
-                        If xit.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then
-                            xit.UseItemStyleForSubItems = False
+                    For Each it As ListViewItem In lvLogs.Items
+                        If it.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then
+                            it.UseItemStyleForSubItems = False
                             ' The device colour text must be at least nine characters: three
                             ' 3-digit parts for red, green and blue, each 0 to 255. For
                             ' example, "255128000" gives 255, 128 and 0. Shorter text makes
                             ' Substring throw.
-                            xit.SubItems(7).BackColor = System.Drawing.Color.FromArgb(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(9).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(9).SubItems(6).Text.Substring(6, 3))
+                            it.SubItems(7).BackColor = System.Drawing.Color.FromArgb(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(9).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(9).SubItems(6).Text.Substring(6, 3))
                         End If
                         ' Bolds the name only when the lookup found one.
-                        If xit.SubItems(3).Text <> Nothing Then xit.SubItems(3).Font = New System.Drawing.Font("Tahoma", 8, FontStyle.Bold)
+                        If it.SubItems(3).Text <> Nothing Then it.SubItems(3).Font = New System.Drawing.Font("Tahoma", 8, FontStyle.Bold)
                     Next
                 End If
                 ' Scrolls to the newest punch and marks it sky blue. The other rows are
                 ' reset to white so only the latest one stays highlighted.
                 If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                For Each xit As ListViewItem In lvLogs.Items
-                    xit.SubItems.Item(3).BackColor = Color.White
+                For Each it As ListViewItem In lvLogs.Items
+                    it.SubItems.Item(3).BackColor = Color.White
                 Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems.Item(3).BackColor = Color.SkyBlue
                 End If
@@ -221,12 +221,12 @@ Partial Public Class MainMenu
                 ' Greys columns 0, 2, 4 and 6 of every row. UseItemStyleForSubItems must be
                 ' False for sub-item colours to show.
                 If lvLogs.Items.Count <> 0 Then
-                    For Each vrit As ListViewItem In lvLogs.Items
-                        vrit.UseItemStyleForSubItems = False
-                        vrit.SubItems(0).BackColor = Color.Gainsboro
-                        vrit.SubItems(2).BackColor = Color.Gainsboro
-                        vrit.SubItems(4).BackColor = Color.Gainsboro
-                        vrit.SubItems(6).BackColor = Color.Gainsboro
+                    For Each it As ListViewItem In lvLogs.Items
+                        it.UseItemStyleForSubItems = False
+                        it.SubItems(0).BackColor = Color.Gainsboro
+                        it.SubItems(2).BackColor = Color.Gainsboro
+                        it.SubItems(4).BackColor = Color.Gainsboro
+                        it.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
                 ' Only this device's rows in the list are written. A failed insert colours

@@ -242,11 +242,11 @@ Partial Public Class MainMenu
                 Dim vcod_jour As Integer
                 ' Every row of this terminal in the list is written; rows left from other
                 ' terminals are skipped.
-                For Each acrow11 As ListViewItem In lvLogs.Items
-                    If acrow11.SubItems(7).Text <> ListDevicesConnection.Items(10).SubItems(2).Text Then Continue For
+                For Each item1 As ListViewItem In lvLogs.Items
+                    If item1.SubItems(7).Text <> ListDevicesConnection.Items(10).SubItems(2).Text Then Continue For
                     Try
                         If My.Settings.plat_form = 0 Then
-                            Dim sDate As DateTime = CDate(acrow11.SubItems(5).Text)
+                            Dim sDate As DateTime = CDate(item1.SubItems(5).Text)
                             ' The day code is the year followed by the day of the year padded to
                             ' three digits, so day 7 appends "007". CDate reads the dd/MM/yyyy
                             ' text with the current culture.
@@ -255,11 +255,11 @@ Partial Public Class MainMenu
                                 .Connection = sqlcon
                                 .Parameters.Clear()
                                 .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                                .Parameters.AddWithValue("@cod_soc", acrow11.SubItems(0).Text)
-                                .Parameters.AddWithValue("@enroll_id", acrow11.SubItems(2).Text)
-                                .Parameters.AddWithValue("@jour", acrow11.SubItems(5).Text)
-                                .Parameters.AddWithValue("@heure", acrow11.SubItems(6).Text)
-                                .Parameters.AddWithValue("@num_point", acrow11.SubItems(7).Text)
+                                .Parameters.AddWithValue("@cod_soc", item1.SubItems(0).Text)
+                                .Parameters.AddWithValue("@enroll_id", item1.SubItems(2).Text)
+                                .Parameters.AddWithValue("@jour", item1.SubItems(5).Text)
+                                .Parameters.AddWithValue("@heure", item1.SubItems(6).Text)
+                                .Parameters.AddWithValue("@num_point", item1.SubItems(7).Text)
                                 .Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                                 .ExecuteNonQuery()
                                 .Parameters.Clear()
@@ -269,11 +269,11 @@ Partial Public Class MainMenu
                                 .Connection = sqlORA
                                 .Parameters.Clear()
                                 .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
-                                .Parameters.AddWithValue("cod_soc", acrow11.SubItems(0).Text)
-                                .Parameters.AddWithValue("num_carte", acrow11.SubItems(2).Text)
-                                .Parameters.AddWithValue("jour", acrow11.SubItems(5).Text)
-                                .Parameters.AddWithValue("heure", acrow11.SubItems(6).Text)
-                                .Parameters.AddWithValue("num_point", acrow11.SubItems(7).Text)
+                                .Parameters.AddWithValue("cod_soc", item1.SubItems(0).Text)
+                                .Parameters.AddWithValue("num_carte", item1.SubItems(2).Text)
+                                .Parameters.AddWithValue("jour", item1.SubItems(5).Text)
+                                .Parameters.AddWithValue("heure", item1.SubItems(6).Text)
+                                .Parameters.AddWithValue("num_point", item1.SubItems(7).Text)
                                 .ExecuteNonQuery()
                                 .Parameters.Clear()
                             End With
@@ -281,9 +281,9 @@ Partial Public Class MainMenu
                         End If
                         ' Column 8 turns green for a saved row and salmon for a failed one. A
                         ' failed insert does not stop the rows after it.
-                        acrow11.SubItems(8).BackColor = Color.DarkSeaGreen
+                        item1.SubItems(8).BackColor = Color.DarkSeaGreen
                     Catch ex As Exception
-                        acrow11.SubItems(8).BackColor = Color.Salmon
+                        item1.SubItems(8).BackColor = Color.Salmon
                     End Try
                 Next
 

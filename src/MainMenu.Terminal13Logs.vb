@@ -98,7 +98,7 @@ Partial Public Class MainMenu
             Dim SERVICE As String
             Dim MULTICMP_MCH_NAME As String
             Dim JOUR_CODE As Integer
-            Dim loggs As ListViewItem
+            Dim itm As ListViewItem
             Me.Cursor = Cursors.WaitCursor
 
             ' Rows already listed for this terminal are removed before re-reading so they are not
@@ -248,8 +248,8 @@ Partial Public Class MainMenu
                     Next
                 End If
 
-                For Each loggs In lvLogs.Items
-                    If loggs.SubItems.Item(7).Text <> ListDevicesConnection.Items.Item(12).SubItems.Item(2).Text Then Continue For
+                For Each itm In lvLogs.Items
+                    If itm.SubItems.Item(7).Text <> ListDevicesConnection.Items.Item(12).SubItems.Item(2).Text Then Continue For
                     ' Each row is saved in its own Try, so one failed insert does not stop the
                     ' rest. Column 8 turns green when the row is saved and salmon when it fails.
                     Try
@@ -258,7 +258,7 @@ Partial Public Class MainMenu
                             ' The dd/MM/yyyy text from column 5 is converted back to a Date using
                             ' the current culture, so this only parses correctly where that
                             ' culture reads day before month.
-                            TEMP_YEAR_DAY4 = loggs.SubItems.Item(5).Text
+                            TEMP_YEAR_DAY4 = itm.SubItems.Item(5).Text
                             ' The day code is the four-digit year followed by the day of the year
                             ' padded to three digits. For example, day 5 of 2023 gives "2023" &
                             ' "005" = 2023005, which fits in an Integer.
@@ -267,11 +267,11 @@ Partial Public Class MainMenu
                                 .Connection = ClassCon.sqlcon
                                 .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
                                 .Parameters.Clear()
-                                .Parameters.AddWithValue("@cod_soc", loggs.SubItems.Item(0).Text)
-                                .Parameters.AddWithValue("@enroll_id", loggs.SubItems.Item(2).Text)
-                                .Parameters.AddWithValue("@jour", loggs.SubItems.Item(5).Text)
-                                .Parameters.AddWithValue("@heure", loggs.SubItems.Item(6).Text)
-                                .Parameters.AddWithValue("@num_point", loggs.SubItems.Item(7).Text)
+                                .Parameters.AddWithValue("@cod_soc", itm.SubItems.Item(0).Text)
+                                .Parameters.AddWithValue("@enroll_id", itm.SubItems.Item(2).Text)
+                                .Parameters.AddWithValue("@jour", itm.SubItems.Item(5).Text)
+                                .Parameters.AddWithValue("@heure", itm.SubItems.Item(6).Text)
+                                .Parameters.AddWithValue("@num_point", itm.SubItems.Item(7).Text)
                                 .Parameters.AddWithValue("@cod_jour", CStr(JOUR_CODE))
                                 .ExecuteNonQuery()
                             End With
@@ -280,19 +280,19 @@ Partial Public Class MainMenu
                                 .Connection = ClassCon.sqlORA
                                 .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:COD_SOC,:NUM_CARTE,:JOUR,:HEURE,:NUM_POINT,'0','0')"
                                 .Parameters.Clear()
-                                .Parameters.AddWithValue("COD_SOC", loggs.SubItems.Item(0).Text)
-                                .Parameters.AddWithValue("NUM_CARTE", loggs.SubItems.Item(2).Text)
-                                .Parameters.AddWithValue("JOUR", loggs.SubItems.Item(5).Text)
-                                .Parameters.AddWithValue("HEURE", loggs.SubItems.Item(6).Text)
-                                .Parameters.AddWithValue("NUM_POINT", loggs.SubItems.Item(7).Text)
+                                .Parameters.AddWithValue("COD_SOC", itm.SubItems.Item(0).Text)
+                                .Parameters.AddWithValue("NUM_CARTE", itm.SubItems.Item(2).Text)
+                                .Parameters.AddWithValue("JOUR", itm.SubItems.Item(5).Text)
+                                .Parameters.AddWithValue("HEURE", itm.SubItems.Item(6).Text)
+                                .Parameters.AddWithValue("NUM_POINT", itm.SubItems.Item(7).Text)
                                 .ExecuteNonQuery()
                             End With
                         ElseIf My.Settings.plat_form = 2 Then
 
                         End If
-                        loggs.SubItems.Item(8).BackColor = Color.DarkSeaGreen
+                        itm.SubItems.Item(8).BackColor = Color.DarkSeaGreen
                     Catch ex As Exception
-                        loggs.SubItems.Item(8).BackColor = Color.Salmon
+                        itm.SubItems.Item(8).BackColor = Color.Salmon
                     End Try
                 Next
                 If My.Settings.plat_form = 0 Then

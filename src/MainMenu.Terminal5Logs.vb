@@ -247,24 +247,24 @@ Partial Public Class MainMenu
                 End If
 
                 If lvLogs.Items.Count <> 0 Then
-                    For Each x7 As ListViewItem In lvLogs.Items
-                        x7.UseItemStyleForSubItems = False
-                        x7.SubItems(0).BackColor = Color.Gainsboro
-                        x7.SubItems(2).BackColor = Color.Gainsboro
-                        x7.SubItems(4).BackColor = Color.Gainsboro
-                        x7.SubItems(6).BackColor = Color.Gainsboro
+                    For Each x As ListViewItem In lvLogs.Items
+                        x.UseItemStyleForSubItems = False
+                        x.SubItems(0).BackColor = Color.Gainsboro
+                        x.SubItems(2).BackColor = Color.Gainsboro
+                        x.SubItems(4).BackColor = Color.Gainsboro
+                        x.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
 
                 ' Every row of this device in the list is inserted; rows kept from other devices
                 ' are skipped. A failing insert marks only its own row, and the loop continues.
-                For Each x8 As ListViewItem In lvLogs.Items
-                    If x8.SubItems(7).Text <> ListDevicesConnection.Items(4).SubItems(2).Text Then Continue For
+                For Each x As ListViewItem In lvLogs.Items
+                    If x.SubItems(7).Text <> ListDevicesConnection.Items(4).SubItems(2).Text Then Continue For
                     Try
                         If My.Settings.plat_form = 0 Then
                             ' The text is in dd/MM/yyyy form and is converted using the current
                             ' culture's date rules.
-                            Dim mydate As Date = x8.SubItems(5).Text
+                            Dim mydate As Date = x.SubItems(5).Text
                             ' Builds the year followed by the zero-padded day of the year, so the
                             ' 75th day of the year gives the year digits then "075" as one
                             ' integer.
@@ -274,11 +274,11 @@ Partial Public Class MainMenu
                                 .Connection = ClassCon.sqlcon
                                 .Parameters.Clear()
                                 .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                                .Parameters.AddWithValue("?", x8.SubItems(0).Text)
-                                .Parameters.AddWithValue("?", x8.SubItems(2).Text)
-                                .Parameters.AddWithValue("?", x8.SubItems(5).Text)
-                                .Parameters.AddWithValue("?", x8.SubItems(6).Text)
-                                .Parameters.AddWithValue("?", x8.SubItems(7).Text)
+                                .Parameters.AddWithValue("?", x.SubItems(0).Text)
+                                .Parameters.AddWithValue("?", x.SubItems(2).Text)
+                                .Parameters.AddWithValue("?", x.SubItems(5).Text)
+                                .Parameters.AddWithValue("?", x.SubItems(6).Text)
+                                .Parameters.AddWithValue("?", x.SubItems(7).Text)
                                 .Parameters.AddWithValue("?", vcod_jour.ToString)
                                 .ExecuteNonQuery()
                                 .Parameters.Clear()
@@ -288,11 +288,11 @@ Partial Public Class MainMenu
                                 .Connection = ClassCon.sqlORA
                                 .Parameters.Clear()
                                 .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
-                                .Parameters.AddWithValue("cod_soc", x8.SubItems(0).Text)
-                                .Parameters.AddWithValue("num_carte", x8.SubItems(2).Text)
-                                .Parameters.AddWithValue("jour", x8.SubItems(5).Text)
-                                .Parameters.AddWithValue("heure", x8.SubItems(6).Text)
-                                .Parameters.AddWithValue("num_point", x8.SubItems(7).Text)
+                                .Parameters.AddWithValue("cod_soc", x.SubItems(0).Text)
+                                .Parameters.AddWithValue("num_carte", x.SubItems(2).Text)
+                                .Parameters.AddWithValue("jour", x.SubItems(5).Text)
+                                .Parameters.AddWithValue("heure", x.SubItems(6).Text)
+                                .Parameters.AddWithValue("num_point", x.SubItems(7).Text)
                                 .ExecuteNonQuery()
                                 .Parameters.Clear()
                             End With
@@ -302,9 +302,9 @@ Partial Public Class MainMenu
 
                         ' The status column shows green when the insert ran and salmon on any
                         ' exception.
-                        x8.SubItems(8).BackColor = Color.DarkSeaGreen
+                        x.SubItems(8).BackColor = Color.DarkSeaGreen
                     Catch ex As Exception
-                        x8.SubItems(8).BackColor = Color.Salmon
+                        x.SubItems(8).BackColor = Color.Salmon
                     End Try
                 Next
 

@@ -82,11 +82,11 @@ Partial Public Class MainMenu
             ' Rows already listed for this terminal are removed first, so a new read does not show
             ' its punches twice.
             If lvLogs.Items.Count Then
-                For Each itmz As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
+                For Each itm As ListViewItem In lvLogs.Items.Cast(Of ListViewItem).ToArray()
                     ' Item 8 of ListDevicesConnection supplies this terminal's values: sub-item 2
                     ' is its label, 6 its colour and 7 its company code.
-                    If itmz.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
-                        itmz.Remove()
+                    If itm.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
+                        itm.Remove()
                     End If
                 Next
             End If
@@ -189,35 +189,35 @@ Partial Public Class MainMenu
                     End With
                 Loop
                 If lvLogs.Items.Count Then
-                    For Each itmy As ListViewItem In lvLogs.Items
-                        If itmy.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
-                            itmy.UseItemStyleForSubItems = False
+                    For Each itm As ListViewItem In lvLogs.Items
+                        If itm.SubItems(7).Text = ListDevicesConnection.Items(8).SubItems(2).Text Then
+                            itm.UseItemStyleForSubItems = False
                             ' The colour text is read as three 3-digit fields for red, green and
                             ' blue. "255000128" gives 255, 0, 128. The text must have at least
                             ' nine characters and each field must be 0 to 255, or this throws.
-                            itmy.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items(8).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(6, 3))
+                            itm.SubItems(7).BackColor = Color.FromArgb(ListDevicesConnection.Items(8).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(8).SubItems(6).Text.Substring(6, 3))
                         End If
                         ' Only rows whose name was found are shown in bold.
-                        If itmy.SubItems(3).Text <> Nothing Then
-                            itmy.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
+                        If itm.SubItems(3).Text <> Nothing Then
+                            itm.SubItems(3).Font = New Font("Tahoma", 8, FontStyle.Bold)
                         End If
                     Next
                 End If
                 If lvLogs.Items.Count Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
                 ' The newest name is marked sky blue and the others go back to white.
-                For Each itmw As ListViewItem In lvLogs.Items
-                    itmw.SubItems(3).BackColor = Color.White
+                For Each itm As ListViewItem In lvLogs.Items
+                    itm.SubItems(3).BackColor = Color.White
                 Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems(3).BackColor = Color.SkyBlue
                 End If
                 If lvLogs.Items.Count Then
-                    For Each itme As ListViewItem In lvLogs.Items
-                        itme.UseItemStyleForSubItems = False
-                        itme.SubItems(0).BackColor = Color.Gainsboro
-                        itme.SubItems(2).BackColor = Color.Gainsboro
-                        itme.SubItems(4).BackColor = Color.Gainsboro
-                        itme.SubItems(6).BackColor = Color.Gainsboro
+                    For Each itm As ListViewItem In lvLogs.Items
+                        itm.UseItemStyleForSubItems = False
+                        itm.SubItems(0).BackColor = Color.Gainsboro
+                        itm.SubItems(2).BackColor = Color.Gainsboro
+                        itm.SubItems(4).BackColor = Color.Gainsboro
+                        itm.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
                 For Each itm As ListViewItem In lvLogs.Items
