@@ -70,7 +70,7 @@ Partial Public Class MainMenu
             Product_Activation() 'Vérifier l'activation de produit
             If ClassCon.BlCheck = True Then Exit Sub
 
-            Dim Data As String = ""
+            Dim sdwEnrollNumber As String = ""
             Dim Item As New ListViewItem("Items", 0)
 
             Dim idwErrorCode, verify_mode, in_out_mode As Integer
@@ -96,15 +96,14 @@ Partial Public Class MainMenu
             ' sReadLogData holds the Boolean result of ReadGeneralLogData or ReadTimeGLogData;
             ' False leads to the error or no-data message.
             If (sReadLogData) Then
-                ' Each call returns the next buffered record, with the enroll number in Data, and
-                ' returns False after the last one.
-                Do While axCZKEM12.SSR_GetGeneralLogData(iMachineNumber12, Data, verify_mode, in_out_mode, year, month, day, hour, minute, second, work_code)
+                ' Each call returns the next buffered record, and returns False after the last one.
+                Do While axCZKEM12.SSR_GetGeneralLogData(iMachineNumber12, sdwEnrollNumber, verify_mode, in_out_mode, year, month, day, hour, minute, second, work_code)
                     ' These are reset for each record, so a punch with no staff match shows empty
                     ' fields instead of the previous person's.
                     Dim staff_name As String = Nothing
                     Dim sexe As String = Nothing
                     Dim staff_id As String = Nothing
-                    Dim mat As String = Nothing
+                    Dim lib_srv As String = Nothing
                     Dim device_name As String = Nothing
 
                     ' plat_form 0 looks staff up through OLE DB and 1 through Oracle; 2 does no
@@ -118,10 +117,10 @@ Partial Public Class MainMenu
                         If My.Settings.multi_cmp_mode = False Then
                             mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                             mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(11).SubItems(7).Text)
-                            mycommand.Parameters.AddWithValue("@enroll_id", Data.ToString)
+                            mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                         Else
                             mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                            mycommand.Parameters.AddWithValue("@enroll_id", Data.ToString)
+                            mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                         End If
                         SQLread = mycommand.ExecuteReader
                         ' If several rows match, the values of the last row are kept.
@@ -129,7 +128,7 @@ Partial Public Class MainMenu
                             staff_name = SQLread(0).ToString
                             sexe = SQLread(1).ToString
                             staff_id = SQLread(2).ToString
-                            mat = SQLread(3).ToString
+                            lib_srv = SQLread(3).ToString
                             If My.Settings.multi_cmp_mode = True Then device_name = SQLread(4).ToString
                         Loop
                         SQLread.Close()
@@ -142,12 +141,12 @@ Partial Public Class MainMenu
                         ' The Oracle matricule is the enroll number left-padded with zeros, e.g.
                         ' "42" with matricule_length 5 gives "00042"; PadLeft never shortens a
                         ' longer number.
-                        ORAcommand.Parameters.AddWithValue("mat_pers", Data.ToString.PadLeft(My.Settings.matricule_length, "0"c))
+                        ORAcommand.Parameters.AddWithValue("mat_pers", sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read = True
                             staff_name = SQLReadORA(0).ToString
                             sexe = SQLReadORA(1).ToString
-                            mat = SQLReadORA(2).ToString
+                            lib_srv = SQLReadORA(2).ToString
                         Loop
                         SQLReadORA.Close()
                         ORAcommand.Parameters.Clear()
@@ -155,7 +154,7 @@ Partial Public Class MainMenu
 
                     End If
                     ' Columns: 0 company, 1 staff ID, 2 enroll number, 3 name, 4 service label
-                    ' (held in mat), 5 date dd/MM/yyyy, 6 time HH:mm, 7 terminal name, 8 save
+                    ' (held in lib_srv), 5 date dd/MM/yyyy, 6 time HH:mm, 7 terminal name, 8 save
                     ' status. The insert and colouring code below reads these positions.
                     With lvLogs
                         If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
@@ -168,13 +167,13 @@ Partial Public Class MainMenu
                             If My.Settings.plat_form = 0 Then
                                 .Add(staff_id)
                             ElseIf My.Settings.plat_form = 1 Then
-                                .Add(Data.ToString.PadLeft(My.Settings.matricule_length, "0"c))
+                                .Add(sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
                             ElseIf My.Settings.plat_form = 2 Then
                                 .Add("")
                             End If
-                            .Add(Data.ToString)
+                            .Add(sdwEnrollNumber.ToString)
                             .Add(staff_name)
-                            .Add(mat)
+                            .Add(lib_srv)
                             .Add(day.ToString("00") & "/" & month.ToString("00") & "/" & year.ToString)
                             .Add(hour.ToString("00") & ":" & minute.ToString("00"))
                             .Add(ListDevicesConnection.Items(11).SubItems(2).Text)

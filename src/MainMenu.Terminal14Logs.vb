@@ -99,8 +99,8 @@ Partial Public Class MainMenu
                 ' Each call fetches the next record from the buffer filled by the read above,
                 ' until it returns False.
                 Do While axCZKEM14.SSR_GetGeneralLogData(iMachineNumber14, sdwEnrollNumber, sdwVerifyMode, sdwInOutMode, Year, Month, Day, Hour, Minute, Second, Workcode)
-                    Dim ID_pers As String = Nothing
-                    Dim nom As String = Nothing
+                    Dim nom_pers As String = Nothing
+                    Dim sexe As String = Nothing
                     Dim mat As String = Nothing
                     Dim srv As String = Nothing
                     Dim soc As String = Nothing
@@ -124,8 +124,8 @@ Partial Public Class MainMenu
                         ' With several matching rows the last one wins. With none, every field
                         ' stays Nothing.
                         Do While SQLread.Read()
-                            ID_pers = SQLread(0).ToString
-                            nom = SQLread(1).ToString
+                            nom_pers = SQLread(0).ToString
+                            sexe = SQLread(1).ToString
                             mat = SQLread(2).ToString
                             srv = SQLread(3).ToString
                             ' COD_SOC is selected only in multi-company mode, so column 4 exists
@@ -152,8 +152,8 @@ Partial Public Class MainMenu
 
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read()
-                            ID_pers = SQLReadORA(0).ToString
-                            nom = SQLReadORA(1).ToString
+                            nom_pers = SQLReadORA(0).ToString
+                            sexe = SQLReadORA(1).ToString
                             srv = SQLReadORA(2).ToString
                         Loop
                         SQLReadORA.Close()
@@ -187,7 +187,7 @@ Partial Public Class MainMenu
                             End If
 
                             .Add(sdwEnrollNumber.ToString)
-                            .Add(ID_pers)
+                            .Add(nom_pers)
                             .Add(srv)
                             ' The date is written day first (dd/MM/yyyy). CDate reads it back
                             ' below with the current culture.
@@ -197,11 +197,10 @@ Partial Public Class MainMenu
                             .Add("")
 
 
-                            ' nom holds the query's second column (sexe / SEX_PERS). Any other
-                            ' value, or no match, gets image 2.
-                            If nom = "Homme" Or nom = "M" Then
+                            ' Any other sexe value, or no match, gets image 2.
+                            If sexe = "Homme" Or sexe = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
-                            ElseIf nom = "Femme" Or nom = "F" Then
+                            ElseIf sexe = "Femme" Or sexe = "F" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1
                             Else
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2

@@ -98,7 +98,7 @@ Partial Public Class MainMenu
 
                     ' These are reset for each record, so a punch with no matching employee shows
                     ' blank fields instead of the previous employee's.
-                    Dim dateCol As String = Nothing
+                    Dim nom_pers As String = Nothing
                     Dim gender As String = Nothing
                     Dim sCode As String = Nothing
                     Dim sService As String = Nothing
@@ -122,7 +122,7 @@ Partial Public Class MainMenu
                         mycommand.Parameters.Clear()
                         ' If several rows match, the last one read wins.
                         Do While SQLread.Read
-                            dateCol = SQLread.Item(0).ToString
+                            nom_pers = SQLread.Item(0).ToString
                             gender = SQLread.Item(1).ToString
                             sCode = SQLread.Item(2).ToString
                             sService = SQLread.Item(3).ToString
@@ -140,7 +140,7 @@ Partial Public Class MainMenu
                         SQLReadORA = ORAcommand.ExecuteReader
                         ORAcommand.Parameters.Clear()
                         Do While SQLReadORA.Read
-                            dateCol = SQLReadORA.Item(0).ToString
+                            nom_pers = SQLReadORA.Item(0).ToString
                             gender = SQLReadORA.Item(1).ToString
                             sService = SQLReadORA.Item(2).ToString
                         Loop
@@ -167,7 +167,7 @@ Partial Public Class MainMenu
                             End If
 
                             .Add(sdwEnrollNumber.ToString)
-                            .Add(dateCol)
+                            .Add(nom_pers)
                             .Add(sService)
                             .Add(dwDay.ToString("00") & "/" & dwMonth.ToString("00") & "/" & dwYear.ToString)
                             ' Seconds are dropped, so punches in the same minute show the same

@@ -70,7 +70,7 @@ Partial Public Class MainMenu
         ClassCon.Product_Activation()
         If ClassCon.BlCheck Then Exit Sub
 
-        Dim Digit1, MachineNumber, Mch, Date_logs, MachineID, Device_IP As String
+        Dim sdwEnrollNumber, mat_pers, nom_pers, sexe, lib_srv, cod_soc As String
         Dim Hour1, Minute1, Second, Verified, Away_Mode, WorkCode, ErrorCode As Integer
         Dim Month1, Day, Year As Integer
         Dim itemX As ListViewItem = New ListViewItem("Items", 0)
@@ -89,14 +89,14 @@ Partial Public Class MainMenu
         ' sReadLogData holds the result of the read call. When it is false, GetLastError tells a
         ' failure (nonzero code) apart from an empty clock (code 0).
         If sReadLogData Then
-            While axCZKEM19.SSR_GetGeneralLogData(iMachineNumber19, Digit1, Verified, Away_Mode, Year, Month1, Day, Hour1, Minute1, Second, WorkCode)
+            While axCZKEM19.SSR_GetGeneralLogData(iMachineNumber19, sdwEnrollNumber, Verified, Away_Mode, Year, Month1, Day, Hour1, Minute1, Second, WorkCode)
                 ' Reset for each record, so an enroll ID with no HR match gets empty fields
                 ' instead of the previous employee's.
-                Mch = Nothing
-                Date_logs = Nothing
-                MachineNumber = Nothing
-                MachineID = Nothing
-                Device_IP = Nothing
+                nom_pers = Nothing
+                sexe = Nothing
+                mat_pers = Nothing
+                lib_srv = Nothing
+                cod_soc = Nothing
                 If My.Settings.plat_form = 0 Then
 
                     ' OLE DB binds "?" markers by position, not by name, so company code must be
@@ -106,24 +106,24 @@ Partial Public Class MainMenu
                         .Parameters.Clear()
                         ' In single-company mode the lookup is limited to this clock's company
                         ' code (row 18, SubItems(7)). In multi-company mode COD_SOC comes back
-                        ' from V_PERS into Device_IP and becomes column 0.
+                        ' from V_PERS into cod_soc and becomes column 0.
                         If My.Settings.multi_cmp_mode = False Then
                             .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                             .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(18).SubItems(7).Text)
                         Else
                             .CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
                         End If
-                        .Parameters.AddWithValue("@enroll_id", Digit1.ToString)
+                        .Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                     End With
 
                     ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
                     ' If several rows match, the last one read wins.
                     While ClassCon.SQLread.Read
-                        Mch = ClassCon.SQLread(0).ToString
-                        Date_logs = ClassCon.SQLread(1).ToString
-                        MachineNumber = ClassCon.SQLread(2).ToString
-                        MachineID = ClassCon.SQLread(3).ToString
-                        If My.Settings.multi_cmp_mode Then Device_IP = ClassCon.SQLread(4).ToString
+                        nom_pers = ClassCon.SQLread(0).ToString
+                        sexe = ClassCon.SQLread(1).ToString
+                        mat_pers = ClassCon.SQLread(2).ToString
+                        lib_srv = ClassCon.SQLread(3).ToString
+                        If My.Settings.multi_cmp_mode Then cod_soc = ClassCon.SQLread(4).ToString
                     End While
                     ClassCon.SQLread.Close()
                     ClassCon.mycommand.Parameters.Clear()
@@ -136,14 +136,14 @@ Partial Public Class MainMenu
                         .Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(18).SubItems(7).Text)
                         ' The enroll ID is zero-padded to matricule_length, e.g. 42 with length 5
                         ' becomes "00042".
-                        .Parameters.AddWithValue("mat_pers", Digit1.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                        .Parameters.AddWithValue("mat_pers", sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                     End With
 
                     ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
                     While ClassCon.SQLReadORA.Read
-                        Mch = ClassCon.SQLReadORA(0).ToString
-                        Date_logs = ClassCon.SQLReadORA(1).ToString
-                        MachineID = ClassCon.SQLReadORA(2).ToString
+                        nom_pers = ClassCon.SQLReadORA(0).ToString
+                        sexe = ClassCon.SQLReadORA(1).ToString
+                        lib_srv = ClassCon.SQLReadORA(2).ToString
                     End While
                     ClassCon.SQLReadORA.Close()
                     ClassCon.ORAcommand.Parameters.Clear()
@@ -158,29 +158,29 @@ Partial Public Class MainMenu
                 If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                     lvLogs.Items.Add(ListDevicesConnection.Items(18).SubItems(7).Text)
                 Else
-                    lvLogs.Items.Add(Device_IP)
+                    lvLogs.Items.Add(cod_soc)
                 End If
 
                 With lvLogs.Items(lvLogs.Items.Count - 1).SubItems
                     If My.Settings.plat_form = 0 Then
-                        .Add(MachineNumber)
+                        .Add(mat_pers)
                     ElseIf My.Settings.plat_form = 1 Then
-                        .Add(Digit1.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                        .Add(sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                     ElseIf My.Settings.plat_form = 2 Then
                         .Add("")
                     End If
-                    .Add(Digit1.ToString)
-                    .Add(Mch)
-                    .Add(MachineID)
+                    .Add(sdwEnrollNumber.ToString)
+                    .Add(nom_pers)
+                    .Add(lib_srv)
                     .Add(Day.ToString("00") & "/" & Month1.ToString("00") & "/" & Year.ToString)
                     .Add(Hour1.ToString("00") & ":" & Minute1.ToString("00"))
                     .Add(ListDevicesConnection.Items(18).SubItems(2).Text)
                     .Add("No")
                     ' The sex value picks the icon: "Homme"/"M" gives 0, "Femme"/"F" gives 1,
                     ' anything else (including no match) gives 2.
-                    If Date_logs = "Homme" Or Date_logs = "M" Then
+                    If sexe = "Homme" Or sexe = "M" Then
                         lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
-                    ElseIf Date_logs = "Femme" Or Date_logs = "F" Then
+                    ElseIf sexe = "Femme" Or sexe = "F" Then
                         lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1
                     Else
                         lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2

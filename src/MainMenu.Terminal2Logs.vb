@@ -127,12 +127,12 @@ Partial Public Class MainMenu
 
                 Do While axCZKEM2.SSR_GetGeneralLogData(iMachineNumber2, var_enroll_id, bVerifyMode, bInOutMode, iYear, iMonth, iDay, iHour, iMinute, iSecond, idwWorkCode)
 
-                    Dim CodeService, CodeSexe, CodeMatricule, var_service, var_cmp As String
+                    Dim nom_pers, CodeSexe, CodeMatricule, var_service, var_cmp As String
 
                     ' A Dim inside a loop keeps its value from the previous pass, so these resets
                     ' stop one punch's name, service and company from carrying over to the next
                     ' punch when its lookup finds no row.
-                    CodeService = Nothing
+                    nom_pers = Nothing
                     CodeSexe = Nothing
                     CodeMatricule = Nothing
                     var_service = Nothing
@@ -162,7 +162,7 @@ Partial Public Class MainMenu
                         ' If several rows match, the last one read wins. If none match, the fields
                         ' stay Nothing and the row is listed with blank name and service.
                         While ClassCon.SQLread.Read
-                            CodeService = ClassCon.SQLread.Item(0).ToString
+                            nom_pers = ClassCon.SQLread.Item(0).ToString
                             CodeSexe = ClassCon.SQLread.Item(1).ToString
                             CodeMatricule = ClassCon.SQLread.Item(2).ToString
                             var_service = ClassCon.SQLread.Item(3).ToString
@@ -191,7 +191,7 @@ Partial Public Class MainMenu
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
 
                             While ClassCon.SQLReadORA.Read
-                                CodeService = ClassCon.SQLReadORA.Item(0).ToString
+                                nom_pers = ClassCon.SQLReadORA.Item(0).ToString
                                 CodeSexe = ClassCon.SQLReadORA.Item(1).ToString
                                 var_service = ClassCon.SQLReadORA.Item(2).ToString
                             End While
@@ -231,7 +231,7 @@ Partial Public Class MainMenu
                             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
 
                             While ClassCon.SQLReadORA.Read
-                                CodeService = ClassCon.SQLReadORA.Item(0).ToString
+                                nom_pers = ClassCon.SQLReadORA.Item(0).ToString
                                 CodeSexe = ClassCon.SQLReadORA.Item(1).ToString
                                 var_service = ClassCon.SQLReadORA.Item(2).ToString
                             End While
@@ -272,10 +272,8 @@ Partial Public Class MainMenu
                             ElseIf My.MySettings.Default.plat_form = 2 Then
                                 .Add("")
                             End If
-                            ' CodeService holds the first column of the lookup, which is the
-                            ' person's name.
                             .Add(var_enroll_id.ToString)
-                            .Add(CodeService)
+                            .Add(nom_pers)
                             .Add(var_service)
                             ' The date is dd/MM/ followed by the unpadded year, so day 5 and month
                             ' 3 give "05/03/".

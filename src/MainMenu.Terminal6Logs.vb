@@ -92,7 +92,7 @@ Partial Public Class MainMenu
 
                     ' Reset for every punch so a badge with no match shows blanks, not the
                     ' previous employee's details.
-                    Dim sPass As String = Nothing
+                    Dim sMatPers As String = Nothing
                     Dim sNomPers As String = Nothing
                     Dim sSexe As String = Nothing
                     Dim sSerPers As String = Nothing
@@ -122,7 +122,7 @@ Partial Public Class MainMenu
                         While SQLread.Read
                             sNomPers = SQLread(0).ToString
                             sSexe = SQLread(1).ToString
-                            sPass = SQLread(2).ToString
+                            sMatPers = SQLread(2).ToString
                             sSerPers = SQLread(3).ToString
                             ' Column 4 exists only in the multi-company query.
                             If My.Settings.multi_cmp_mode = True Then sCodSoc = SQLread(4).ToString
@@ -167,18 +167,18 @@ Partial Public Class MainMenu
                             SQLReadORA = ORAcommand.ExecuteReader
                             While SQLReadORA.Read
                                 sCodSoc = SQLReadORA(0).ToString
-                                sPass = SQLReadORA(1).ToString
+                                sMatPers = SQLReadORA(1).ToString
                             End While
                             SQLReadORA.Close()
                             ORAcommand.Parameters.Clear()
 
                             ORAcommand.Connection = sqlORA
-                            ' Depends on sCodSoc and sPass from the card lookup just above.
+                            ' Depends on sCodSoc and sMatPers from the card lookup just above.
                             ORAcommand.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL " & _
                                                     "where COD_SOC=:COD_SOC and MAT_PERS =:MAT_PERS"
                             ORAcommand.Parameters.Clear()
                             ORAcommand.Parameters.Add("COD_SOC", OracleType.Char).Value = sCodSoc
-                            ORAcommand.Parameters.Add("MAT_PERS", OracleType.Char).Value = sPass
+                            ORAcommand.Parameters.Add("MAT_PERS", OracleType.Char).Value = sMatPers
 
                             SQLReadORA = ORAcommand.ExecuteReader
                             While SQLReadORA.Read
@@ -202,12 +202,12 @@ Partial Public Class MainMenu
                     ' 2, column 1 is empty.
                     With lvLogs.Items(lvLogs.Items.Count - 1).SubItems
                         If My.Settings.plat_form = 0 Then
-                            .Add(sPass)
+                            .Add(sMatPers)
                         ElseIf My.Settings.plat_form = 1 Then
                             If My.Settings.corresp_mat_pers = False Then
                                 .Add(sPIN2.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             Else
-                                .Add(sPass)
+                                .Add(sMatPers)
                             End If
                         ElseIf My.Settings.plat_form = 2 Then
                             .Add("")
