@@ -66,7 +66,7 @@ Partial Public Class MainMenu
             If ClassCon.BlCheck = True Then Exit Sub
 
 
-            Dim sTP As String = ""
+            Dim sdwEnrollNumber As String = ""
             Dim Tp As New ListViewItem("Items", 0)
 
             Me.Cursor = Cursors.WaitCursor
@@ -96,9 +96,8 @@ Partial Public Class MainMenu
             ' Holds the Boolean result of the read call above. False sends control to the
             ' error branch, where an error code of 0 means the device simply holds no punches.
             If sReadLogData Then
-                ' Pulls buffered records one at a time until the SDK returns False. sTP
-                ' receives the enroll number as text.
-                Do While axCZKEM10.SSR_GetGeneralLogData(iMachineNumber10, sTP, idwTryFlag, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode) = True
+                ' Pulls buffered records one at a time until the SDK returns False.
+                Do While axCZKEM10.SSR_GetGeneralLogData(iMachineNumber10, sdwEnrollNumber, idwTryFlag, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode) = True
 
                     Dim u_name As String = Nothing
                     Dim u_sexe As String = Nothing
@@ -123,7 +122,7 @@ Partial Public Class MainMenu
                         Else
                             mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
                         End If
-                        mycommand.Parameters.AddWithValue("@enroll_id", sTP.ToString)
+                        mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
 
                         SQLread = mycommand.ExecuteReader
                         ' If several rows match, the last one wins. If none match, the fields
@@ -145,7 +144,7 @@ Partial Public Class MainMenu
                         ' Oracle matricules are left-padded with zeros to matricule_length.
                         ' For example, "42" with length 6 becomes "000042". Ids already that
                         ' long or longer stay unchanged.
-                        ORAcommand.Parameters.AddWithValue("mat_pers", sTP.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                        ORAcommand.Parameters.AddWithValue("mat_pers", sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read = True
                             u_name = SQLReadORA(0).ToString
@@ -171,11 +170,11 @@ Partial Public Class MainMenu
                         If My.Settings.plat_form = 0 Then
                             .Add(u_mat)
                         ElseIf My.Settings.plat_form = 1 Then
-                            .Add(sTP.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                            .Add(sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                         ElseIf My.Settings.plat_form = 2 Then
                             .Add("")
                         End If
-                        .Add(sTP.ToString)
+                        .Add(sdwEnrollNumber.ToString)
                         .Add(u_name)
                         .Add(u_sector)
                         .Add(idwDay.ToString("00") & "/" & idwMonth.ToString("00") & "/" & idwYear.ToString)

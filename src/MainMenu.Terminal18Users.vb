@@ -20,7 +20,7 @@ Partial Public Class MainMenu
             Exit Sub
         End If
         Dim sName, sPassword, Cardnumber As String ' usr id and name
-        Dim idwTMPfunction As Integer
+        Dim iPrivilege As Integer
         Dim bEnabled As Boolean
         Dim enroll_id, cod_srv, cod_dep, cin, mat_pers, sexe, cod_soc, cod_shift, dayoff As String
         enroll_id = ""
@@ -52,7 +52,7 @@ Partial Public Class MainMenu
             Return
         End If
         Try
-        While axCZKEM18.SSR_GetAllUserInfo(iMachineNumber18, enroll_id, sName, sPassword, idwTMPfunction, bEnabled)
+        While axCZKEM18.SSR_GetAllUserInfo(iMachineNumber18, enroll_id, sName, sPassword, iPrivilege, bEnabled)
             ' Only users whose card number is read successfully are listed; the others are
             ' skipped.
             If axCZKEM18.GetStrCardNumber(Cardnumber) = True Then
@@ -115,7 +115,7 @@ Partial Public Class MainMenu
                 item_UserInfo.SubItems.Add(cod_srv) 'cod_srv
                 item_UserInfo.SubItems.Add(cod_shift) 'cod_shift
                 item_UserInfo.SubItems.Add(dayoff) 'dayoff
-                item_UserInfo.SubItems.Add(idwTMPfunction.ToString) 'Function
+                item_UserInfo.SubItems.Add(iPrivilege.ToString) 'Function
                 item_UserInfo.SubItems.Add(sPassword) ' password
                 If bEnabled = True Then ' enabled / disabled
                     item_UserInfo.SubItems.Add("Oui")

@@ -71,7 +71,7 @@ Partial Public Class MainMenu
                 Exit Sub
             End If
 
-            Dim Head As String = ""
+            Dim sdwEnrollNumber As String = ""
             Dim item3 As New ListViewItem("Items", 0)
 
 
@@ -113,7 +113,7 @@ Partial Public Class MainMenu
 
                 ' Each call fills the ByRef variables with the next record and returns False when
                 ' no record is left.
-                Do While axCZKEM5.SSR_GetGeneralLogData(iMachineNumber5, Head, dwVerifyMode, idwWorkCode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, dwEnrollNumber)
+                Do While axCZKEM5.SSR_GetGeneralLogData(iMachineNumber5, sdwEnrollNumber, dwVerifyMode, idwWorkCode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, dwEnrollNumber)
 
                     Dim nom As String = Nothing
                     Dim sexe As String = Nothing
@@ -130,10 +130,10 @@ Partial Public Class MainMenu
                                 ' in the same order as they appear in the text.
                                 .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                                 .Parameters.AddWithValue("?", ListDevicesConnection.Items(4).SubItems(7).Text)
-                                .Parameters.AddWithValue("?", Head.ToString)
+                                .Parameters.AddWithValue("?", sdwEnrollNumber.ToString)
                             Else
                                 .CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                                .Parameters.AddWithValue("?", Head.ToString)
+                                .Parameters.AddWithValue("?", sdwEnrollNumber.ToString)
                             End If
                         End With
                         ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
@@ -159,7 +159,7 @@ Partial Public Class MainMenu
                             .Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(4).SubItems(7).Text)
                             ' The enroll id is left-padded with zeros to matricule_length. With a
                             ' length of 6, "42" becomes "000042", matching MAT_PERS in PERSONNEL.
-                            .Parameters.AddWithValue("mat_pers", Head.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                            .Parameters.AddWithValue("mat_pers", sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                         End With
                         ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
 
@@ -189,12 +189,12 @@ Partial Public Class MainMenu
                             If My.Settings.plat_form = 0 Then
                                 .Add(mat)
                             ElseIf My.Settings.plat_form = 1 Then
-                                .Add(Head.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                                .Add(sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                             ElseIf My.Settings.plat_form = 2 Then
                                 .Add("")
                             End If
 
-                            .Add(Head.ToString)
+                            .Add(sdwEnrollNumber.ToString)
                             .Add(nom)
                             .Add(srv)
                             .Add(idwDay.ToString("00") & "/" & idwMonth.ToString("00") & "/" & idwYear.ToString)
