@@ -120,8 +120,8 @@ Public Class FrmFilterReportCollectPntShift
         DbEnd = CInt(DateFin.Year & DateFin.DayOfYear.ToString.PadLeft(3, "0"c)) '------FIN
 
         Dim DateJour As Date
-        Dim strDateDebStart, strDateFinStart, strDecalage, strDecalage_2 As TimeSpan
-        Dim strEntr1, strSorti1, strEntr2, strSorti2, Day_Shift As TimeSpan
+        Dim tAEnt1, tAHrst1, tAHtrst2, tASrt1 As TimeSpan
+        Dim t_In_1, t_Out_1, tAEnt2, tASrt2, Day_Shift As TimeSpan
         Dim newent2, newsrt2, newsrt1 As TimeSpan
         Dim oldtime, newtime, Subtotal As TimeSpan
         Dim strDebStart, strFinStart, strTotal, newRetard As TimeSpan
@@ -312,50 +312,50 @@ Public Class FrmFilterReportCollectPntShift
                         ' counts before the scheduled entry ENT01 (column 25): with ENT01 at 08:00
                         ' and a punch at 07:50, time is counted from 08:00.
                         If RDBCalcStatic.Checked = True Then
-                            strDateDebStart = TimeSpan.Parse(item.SubItems(5).Text)
+                            tAEnt1 = TimeSpan.Parse(item.SubItems(5).Text)
 
                         ElseIf item.SubItems(5).Text >= item.SubItems(25).Text Then
-                            strDateDebStart = TimeSpan.Parse(item.SubItems(5).Text)
+                            tAEnt1 = TimeSpan.Parse(item.SubItems(5).Text)
 
                         Else
-                            strDateDebStart = TimeSpan.Parse(item.SubItems(25).Text)
+                            tAEnt1 = TimeSpan.Parse(item.SubItems(25).Text)
 
                         End If
 
-                        strDateFinStart = TimeSpan.Parse(item.SubItems(6).Text)
-                        strDecalage = TimeSpan.Parse(item.SubItems(7).Text)
+                        tAHrst1 = TimeSpan.Parse(item.SubItems(6).Text)
+                        tAHtrst2 = TimeSpan.Parse(item.SubItems(7).Text)
 
                         ' Likewise, dynamic mode never counts past the scheduled exit SRT02
                         ' (column 28): an exit at 17:40 against 17:00 counts up to 17:00.
                         If RDBCalcStatic.Checked = True Then
-                            strDecalage_2 = TimeSpan.Parse(item.SubItems(8).Text)
+                            tASrt1 = TimeSpan.Parse(item.SubItems(8).Text)
                         ElseIf item.SubItems(8).Text <= item.SubItems(28).Text Then
-                            strDecalage_2 = TimeSpan.Parse(item.SubItems(8).Text)
+                            tASrt1 = TimeSpan.Parse(item.SubItems(8).Text)
                         Else
-                            strDecalage_2 = TimeSpan.Parse(item.SubItems(28).Text)
+                            tASrt1 = TimeSpan.Parse(item.SubItems(28).Text)
                         End If
 
-                        strEntr1 = strDateFinStart - strDateDebStart
-                        strSorti1 = strDecalage_2 - strDecalage
+                        t_In_1 = tAHrst1 - tAEnt1
+                        t_Out_1 = tASrt1 - tAHtrst2
 
                         ' Adding a day handles spans that cross midnight: 22:00 to 06:00 gives
                         ' -16:00, and adding 24h gives 08:00. A span under one hour also has Hours
                         ' = 0 and gets the day added, so 00:45 becomes 1.00:45; the next lines
                         ' keep only hours and minutes, so it is back to 00:45. A slightly negative
                         ' span such as -00:30 becomes 23:30.
-                        If strEntr1.Hours <= 0 Then
-                            strEntr1 += New TimeSpan(0, 24, 0, 0, 0)
+                        If t_In_1.Hours <= 0 Then
+                            t_In_1 += New TimeSpan(0, 24, 0, 0, 0)
                         End If
 
-                        If strSorti1.Hours <= 0 Then
-                            strSorti1 += New TimeSpan(0, 24, 0, 0, 0)
+                        If t_Out_1.Hours <= 0 Then
+                            t_Out_1 += New TimeSpan(0, 24, 0, 0, 0)
                         End If
 
                         ' Rebuilding from Hours and Minutes drops whole days and seconds, which
                         ' undoes the extra day added above for short spans.
-                        strEntr2 = TimeSpan.Parse(strEntr1.Hours.ToString("00") & ":" & strEntr1.Minutes.ToString("00"))
-                        strSorti2 = TimeSpan.Parse(strSorti1.Hours.ToString("00") & ":" & strSorti1.Minutes.ToString("00"))
-                        Day_Shift = strEntr2 + strSorti2
+                        tAEnt2 = TimeSpan.Parse(t_In_1.Hours.ToString("00") & ":" & t_In_1.Minutes.ToString("00"))
+                        tASrt2 = TimeSpan.Parse(t_Out_1.Hours.ToString("00") & ":" & t_Out_1.Minutes.ToString("00"))
+                        Day_Shift = tAEnt2 + tASrt2
 
                         Try
                             '--------------------HEURES TRAVAILLEES----------------
@@ -374,13 +374,13 @@ Public Class FrmFilterReportCollectPntShift
                         ' tolerance, give 15 + 5 = 00:20. Every branch needs strict comparisons,
                         ' so a punch exactly on its scheduled time matches none of them and column
                         ' 22 stays blank.
-                        If strDateDebStart > TimeSpan.Parse(item.SubItems(25).Text) AndAlso strDecalage > TimeSpan.Parse(item.SubItems(27).Text) Then
+                        If tAEnt1 > TimeSpan.Parse(item.SubItems(25).Text) AndAlso tAHtrst2 > TimeSpan.Parse(item.SubItems(27).Text) Then
                             '--------------------RETARD-----------------------------------
                             '============================================
                             '============------TOLERENCE--------------------
                             '-----------------------------------------------------------
-                            newent2 = strDateDebStart - TimeSpan.Parse(item.SubItems(25).Text)
-                            newsrt2 = strDecalage - TimeSpan.Parse(item.SubItems(27).Text)
+                            newent2 = tAEnt1 - TimeSpan.Parse(item.SubItems(25).Text)
+                            newsrt2 = tAHtrst2 - TimeSpan.Parse(item.SubItems(27).Text)
 
                             If newent2 < TimeSpan.FromMinutes(item.SubItems(24).Text) Then newent2 = TimeSpan.FromMinutes(item.SubItems(24).Text)
                             If newsrt2 < TimeSpan.FromMinutes(item.SubItems(24).Text) Then newsrt2 = TimeSpan.FromMinutes(item.SubItems(24).Text)
@@ -395,8 +395,8 @@ Public Class FrmFilterReportCollectPntShift
                                 item.SubItems(22).Text = FormatDateTime(CDate(newsrt1.ToString), DateFormat.ShortTime)
                             End If
                             '------------------------------------------------------------------------------------------------------------------
-                        ElseIf strDateDebStart > TimeSpan.Parse(item.SubItems(25).Text) AndAlso strDecalage <= TimeSpan.Parse(item.SubItems(27).Text) Then
-                            newent2 = strDateDebStart - TimeSpan.Parse(item.SubItems(25).Text)
+                        ElseIf tAEnt1 > TimeSpan.Parse(item.SubItems(25).Text) AndAlso tAHtrst2 <= TimeSpan.Parse(item.SubItems(27).Text) Then
+                            newent2 = tAEnt1 - TimeSpan.Parse(item.SubItems(25).Text)
                             newent2 = newent2.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text))
                             If newent2.ToString.Contains("-") Or newent2.ToString = "00:00:00" Then
                                 item.SubItems(22).Text = ""
@@ -405,8 +405,8 @@ Public Class FrmFilterReportCollectPntShift
                             End If
                             '-----------------------------------------------------
 
-                        ElseIf strDateDebStart <= TimeSpan.Parse(item.SubItems(25).Text) AndAlso strDecalage > TimeSpan.Parse(item.SubItems(27).Text) Then
-                            newsrt2 = strDecalage - TimeSpan.Parse(item.SubItems(27).Text)
+                        ElseIf tAEnt1 <= TimeSpan.Parse(item.SubItems(25).Text) AndAlso tAHtrst2 > TimeSpan.Parse(item.SubItems(27).Text) Then
+                            newsrt2 = tAHtrst2 - TimeSpan.Parse(item.SubItems(27).Text)
                             newsrt2 = newsrt2.Subtract(TimeSpan.FromMinutes(item.SubItems(24).Text))
 
                             If newsrt2.ToString.Contains("-") Or newsrt2.ToString = "00:00:00" Then
@@ -556,8 +556,8 @@ Public Class FrmFilterReportCollectPntShift
         Dim strChampsNuit As String = ",DEB_ENT,FIN_ENT,DEB_SRT,FIN_SRT,DEB_ENT2,FIN_ENT2,DEB_SRT2,FIN_SRT2,DBL_SEANCE,NIGHT_SHIFT"
 
         Dim pt_time, DateShift As Date
-        Dim strDateDebStart, strDateFinStart, strDecalage, strDecalage_2 As TimeSpan
-        Dim strEntr1, strSorti1, strEntr2, strSorti2, Day_Shift As TimeSpan
+        Dim tAEnt1, tAHrst1, tAHtrst2, tASrt1 As TimeSpan
+        Dim t_In_1, t_Out_1, tAEnt2, tASrt2, Day_Shift As TimeSpan
         Dim newent2, newsrt2, newsrt1 As TimeSpan
         Dim oldtime, newtime, Subtotal As TimeSpan
         Dim strDebStart, strFinStart, strTotal, newRetard As TimeSpan
@@ -814,52 +814,52 @@ Public Class FrmFilterReportCollectPntShift
                 If item.SubItems(5).Text <> "" AndAlso item.SubItems(8).Text <> "" Then
 
                     If RDBCalcStatic.Checked = True Then
-                        strDateDebStart = TimeSpan.Parse(item.SubItems(5).Text)
+                        tAEnt1 = TimeSpan.Parse(item.SubItems(5).Text)
 
                     ElseIf item.SubItems(5).Text >= item.SubItems(11).Text Then
-                        strDateDebStart = TimeSpan.Parse(item.SubItems(5).Text)
+                        tAEnt1 = TimeSpan.Parse(item.SubItems(5).Text)
 
                     Else
-                        strDateDebStart = TimeSpan.Parse(item.SubItems(11).Text)
+                        tAEnt1 = TimeSpan.Parse(item.SubItems(11).Text)
 
                     End If
 
-                    strDateFinStart = TimeSpan.Parse(item.SubItems(6).Text)
-                    strDecalage = TimeSpan.Parse(item.SubItems(7).Text)
+                    tAHrst1 = TimeSpan.Parse(item.SubItems(6).Text)
+                    tAHtrst2 = TimeSpan.Parse(item.SubItems(7).Text)
 
                     If RDBCalcStatic.Checked = True Then
-                        strDecalage_2 = TimeSpan.Parse(item.SubItems(8).Text)
+                        tASrt1 = TimeSpan.Parse(item.SubItems(8).Text)
                     ElseIf item.SubItems(8).Text <= item.SubItems(14).Text Then
-                        strDecalage_2 = TimeSpan.Parse(item.SubItems(8).Text)
+                        tASrt1 = TimeSpan.Parse(item.SubItems(8).Text)
                     Else
-                        strDecalage_2 = TimeSpan.Parse(item.SubItems(14).Text)
+                        tASrt1 = TimeSpan.Parse(item.SubItems(14).Text)
                     End If
 
-                    strEntr1 = strDateFinStart - strDateDebStart
-                    strSorti1 = strDecalage_2 - strDecalage
+                    t_In_1 = tAHrst1 - tAEnt1
+                    t_Out_1 = tASrt1 - tAHtrst2
 
-                    If strEntr1.Hours <= 0 Then
-                        strEntr1 += New TimeSpan(0, 24, 0, 0, 0)
+                    If t_In_1.Hours <= 0 Then
+                        t_In_1 += New TimeSpan(0, 24, 0, 0, 0)
                     End If
 
-                    If strSorti1.Hours <= 0 Then
-                        strSorti1 += New TimeSpan(0, 24, 0, 0, 0)
+                    If t_Out_1.Hours <= 0 Then
+                        t_Out_1 += New TimeSpan(0, 24, 0, 0, 0)
                     End If
 
-                    strEntr2 = TimeSpan.Parse(strEntr1.Hours.ToString("00") & ":" & strEntr1.Minutes.ToString("00"))
-                    strSorti2 = TimeSpan.Parse(strSorti1.Hours.ToString("00") & ":" & strSorti1.Minutes.ToString("00"))
-                    Day_Shift = strEntr2 + strSorti2
+                    tAEnt2 = TimeSpan.Parse(t_In_1.Hours.ToString("00") & ":" & t_In_1.Minutes.ToString("00"))
+                    tASrt2 = TimeSpan.Parse(t_Out_1.Hours.ToString("00") & ":" & t_Out_1.Minutes.ToString("00"))
+                    Day_Shift = tAEnt2 + tASrt2
 
                     '--------------------HEURES TRAVAILLEES----------------
                     item.SubItems(9).Text = FormatDateTime(CDate(Day_Shift.ToString), DateFormat.ShortTime)
 
-                    If strDateDebStart > TimeSpan.Parse(item.SubItems(11).Text) AndAlso strDecalage > TimeSpan.Parse(item.SubItems(13).Text) Then
+                    If tAEnt1 > TimeSpan.Parse(item.SubItems(11).Text) AndAlso tAHtrst2 > TimeSpan.Parse(item.SubItems(13).Text) Then
                         '--------------------RETARD-----------------------------------
                         '============================================
                         '============------TOLERENCE--------------------
                         '-----------------------------------------------------------
-                        newent2 = strDateDebStart - TimeSpan.Parse(item.SubItems(11).Text)
-                        newsrt2 = strDecalage - TimeSpan.Parse(item.SubItems(13).Text)
+                        newent2 = tAEnt1 - TimeSpan.Parse(item.SubItems(11).Text)
+                        newsrt2 = tAHtrst2 - TimeSpan.Parse(item.SubItems(13).Text)
 
                         If newent2 < TimeSpan.FromMinutes(item.SubItems(15).Text) Then newent2 = TimeSpan.FromMinutes(item.SubItems(15).Text)
                         If newsrt2 < TimeSpan.FromMinutes(item.SubItems(15).Text) Then newsrt2 = TimeSpan.FromMinutes(item.SubItems(15).Text)
@@ -871,8 +871,8 @@ Public Class FrmFilterReportCollectPntShift
                             item.SubItems(10).Text = FormatDateTime(CDate(newsrt1.ToString), DateFormat.ShortTime)
                         End If
                         '------------------------------------------------------------------------------------------------------------------
-                    ElseIf strDateDebStart > TimeSpan.Parse(item.SubItems(11).Text) AndAlso strDecalage < TimeSpan.Parse(item.SubItems(13).Text) Then
-                        newent2 = strDateDebStart - TimeSpan.Parse(item.SubItems(11).Text)
+                    ElseIf tAEnt1 > TimeSpan.Parse(item.SubItems(11).Text) AndAlso tAHtrst2 < TimeSpan.Parse(item.SubItems(13).Text) Then
+                        newent2 = tAEnt1 - TimeSpan.Parse(item.SubItems(11).Text)
                         newent2 = newent2.Subtract(TimeSpan.FromMinutes(item.SubItems(15).Text))
                         If newent2.ToString.Contains("-") Or newent2.ToString = "00:00:00" Then
                             item.SubItems(10).Text = ""
@@ -881,8 +881,8 @@ Public Class FrmFilterReportCollectPntShift
                         End If
                         '-----------------------------------------------------
 
-                    ElseIf strDateDebStart < TimeSpan.Parse(item.SubItems(11).Text) AndAlso strDecalage > TimeSpan.Parse(item.SubItems(13).Text) Then
-                        newsrt2 = strDecalage - TimeSpan.Parse(item.SubItems(13).Text)
+                    ElseIf tAEnt1 < TimeSpan.Parse(item.SubItems(11).Text) AndAlso tAHtrst2 > TimeSpan.Parse(item.SubItems(13).Text) Then
+                        newsrt2 = tAHtrst2 - TimeSpan.Parse(item.SubItems(13).Text)
                         newsrt2 = newsrt2.Subtract(TimeSpan.FromMinutes(item.SubItems(15).Text))
 
                         If newsrt2.ToString.Contains("-") Or newsrt2.ToString = "00:00:00" Then
