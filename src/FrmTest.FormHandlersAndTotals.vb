@@ -547,18 +547,18 @@ Partial Public Class FrmTest
     Private Sub test()
 
         Dim lvi As New ListViewItem
-        Dim min As TimeSpan
-        Dim max As TimeSpan
+        Dim Heure1 As TimeSpan
+        Dim Heure2 As TimeSpan
         Dim AP_min As TimeSpan
         Dim AP_max As TimeSpan
-        Dim mn As TimeSpan
-        Dim mx As TimeSpan
+        Dim HeureSP1 As TimeSpan
+        Dim HeureSP2 As TimeSpan
         Dim tot_travail As TimeSpan
         Dim tot_retard As TimeSpan
         Dim MinRetard As TimeSpan
         Dim MaxRetard As TimeSpan
-        Dim HSM As TimeSpan
-        Dim HSS As TimeSpan
+        Dim HeureSortieSP As TimeSpan
+        Dim HeureSortie As TimeSpan
         Dim Diff As TimeSpan
         Dim DiffMns As TimeSpan
         Dim DiffMax As TimeSpan
@@ -578,7 +578,7 @@ Partial Public Class FrmTest
 
                 If RDBCalcStatic.Checked Then
 
-                    min = TimeSpan.Parse(lvi.SubItems(5).Text)
+                    Heure1 = TimeSpan.Parse(lvi.SubItems(5).Text)
 
                 Else
 
@@ -587,21 +587,21 @@ Partial Public Class FrmTest
                     ' and subitem 25, so an early arrival adds no time.
                     If lvi.SubItems(5).Text >= lvi.SubItems(25).Text Then
 
-                        min = TimeSpan.Parse(lvi.SubItems(5).Text)
+                        Heure1 = TimeSpan.Parse(lvi.SubItems(5).Text)
 
                     Else
 
-                        min = TimeSpan.Parse(lvi.SubItems(25).Text)
+                        Heure1 = TimeSpan.Parse(lvi.SubItems(25).Text)
 
                     End If
 
                 End If
 
-                mn = TimeSpan.Parse(lvi.SubItems(6).Text)
-                mx = TimeSpan.Parse(lvi.SubItems(7).Text)
+                HeureSP1 = TimeSpan.Parse(lvi.SubItems(6).Text)
+                HeureSP2 = TimeSpan.Parse(lvi.SubItems(7).Text)
                 If RDBCalcStatic.Checked Then
 
-                    max = TimeSpan.Parse(lvi.SubItems(8).Text)
+                    Heure2 = TimeSpan.Parse(lvi.SubItems(8).Text)
 
                 Else
 
@@ -609,17 +609,17 @@ Partial Public Class FrmTest
                     ' total never includes time past the scheduled end.
                     If lvi.SubItems(8).Text <= lvi.SubItems(28).Text Then
 
-                        max = TimeSpan.Parse(lvi.SubItems(8).Text)
+                        Heure2 = TimeSpan.Parse(lvi.SubItems(8).Text)
 
                     Else
 
-                        max = TimeSpan.Parse(lvi.SubItems(28).Text)
+                        Heure2 = TimeSpan.Parse(lvi.SubItems(28).Text)
 
                     End If
 
                 End If
-                Diff = mn - min
-                DiffMax = max - mx
+                Diff = HeureSP1 - Heure1
+                DiffMax = Heure2 - HeureSP2
                 ' A span of one hour or less, negative or zero, gets 24 hours added, which handles
                 ' a pair that crosses midnight: 22:00 to 02:00 gives -20:00, then 04:00.
                 If Diff.Hours <= 0 Then Diff += New TimeSpan(0, 24, 0, 0)
@@ -634,12 +634,12 @@ Partial Public Class FrmTest
                 lvi.SubItems(21).Text = FormatDateTime(tot_travail.ToString, DateFormat.ShortTime)
                 ' Both lateness parts count only when the arrival is after subitem 25 and the
                 ' return from break is after subitem 27.
-                Calculated = If(min > TimeSpan.Parse(lvi.SubItems(25).Text) AndAlso mx > TimeSpan.Parse(lvi.SubItems(27).Text), 1, 0)
+                Calculated = If(Heure1 > TimeSpan.Parse(lvi.SubItems(25).Text) AndAlso HeureSP2 > TimeSpan.Parse(lvi.SubItems(27).Text), 1, 0)
 
                 If Calculated Then
 
-                    Diff = min - TimeSpan.Parse(lvi.SubItems(25).Text)
-                    DiffMns = mx - TimeSpan.Parse(lvi.SubItems(27).Text)
+                    Diff = Heure1 - TimeSpan.Parse(lvi.SubItems(25).Text)
+                    DiffMns = HeureSP2 - TimeSpan.Parse(lvi.SubItems(27).Text)
                     ' The tolerance in subitem 24 is taken off each part separately. With a
                     ' tolerance of 10, arriving 20 minutes late and returning 15 minutes late
                     ' gives 10 + 5 = 15 minutes.
@@ -665,12 +665,12 @@ Partial Public Class FrmTest
 
                     'ou il est venu en retard ou bien il est sortit en avance
 
-                    Calculated = If(min > TimeSpan.Parse(lvi.SubItems(25).Text) AndAlso mx < TimeSpan.Parse(lvi.SubItems(27).Text), 1, 0)
+                    Calculated = If(Heure1 > TimeSpan.Parse(lvi.SubItems(25).Text) AndAlso HeureSP2 < TimeSpan.Parse(lvi.SubItems(27).Text), 1, 0)
 
                     ' Late arrival but early return from break: only the arrival part counts.
                     If Calculated Then
 
-                        Diff = min - TimeSpan.Parse(lvi.SubItems(25).Text)
+                        Diff = Heure1 - TimeSpan.Parse(lvi.SubItems(25).Text)
                         Diff = Diff.Subtract(TimeSpan.FromMinutes(CDbl(lvi.SubItems(24).Text)))
 
                         If Diff.ToString.Contains("-") Or Diff.ToString = "00:00:00" Then
@@ -685,12 +685,12 @@ Partial Public Class FrmTest
 
                     Else
 
-                        Calculated = If(min < TimeSpan.Parse(lvi.SubItems(25).Text) AndAlso mx > TimeSpan.Parse(lvi.SubItems(27).Text), 1, 0)
+                        Calculated = If(Heure1 < TimeSpan.Parse(lvi.SubItems(25).Text) AndAlso HeureSP2 > TimeSpan.Parse(lvi.SubItems(27).Text), 1, 0)
 
                         ' On-time arrival but late return from break: only the return part counts.
                         If Calculated Then
 
-                            DiffMns = mx - TimeSpan.Parse(lvi.SubItems(27).Text)
+                            DiffMns = HeureSP2 - TimeSpan.Parse(lvi.SubItems(27).Text)
                             DiffMns = DiffMns.Subtract(TimeSpan.FromMinutes(CDbl(lvi.SubItems(24).Text)))
 
                             If DiffMns.ToString.Contains("-") Or DiffMns.ToString = "00:00:00" Then
@@ -720,11 +720,11 @@ Partial Public Class FrmTest
 
                         ' Overtime is the last punch minus the scheduled end, with no tolerance.
                         ' An end of 17:00 and a punch at 18:30 give 01:30.
-                        HSM = TimeSpan.Parse(lvi.SubItems(28).Text) : HSS = TimeSpan.Parse(lvi.SubItems(8).Text)
+                        HeureSortieSP = TimeSpan.Parse(lvi.SubItems(28).Text) : HeureSortie = TimeSpan.Parse(lvi.SubItems(8).Text)
 
                         With lvi
 
-                            Dim dt As TimeSpan = HSS - HSM
+                            Dim dt As TimeSpan = HeureSortie - HeureSortieSP
 
                             .SubItems(23).Text = FormatDateTime(dt.ToString, DateFormat.ShortTime)
 
@@ -746,29 +746,29 @@ Partial Public Class FrmTest
 
                 If RDBCalcStatic.Checked Then
 
-                    min = TimeSpan.Parse(lvi.SubItems(5).Text)
-                    max = TimeSpan.Parse(lvi.SubItems(8).Text)
+                    Heure1 = TimeSpan.Parse(lvi.SubItems(5).Text)
+                    Heure2 = TimeSpan.Parse(lvi.SubItems(8).Text)
 
                 Else
 
                     If lvi.SubItems(5).Text >= lvi.SubItems(25).Text Then
 
-                        min = TimeSpan.Parse(lvi.SubItems(5).Text)
+                        Heure1 = TimeSpan.Parse(lvi.SubItems(5).Text)
 
 
                     Else
 
-                        min = TimeSpan.Parse(lvi.SubItems(25).Text)
+                        Heure1 = TimeSpan.Parse(lvi.SubItems(25).Text)
 
                     End If
 
                     If lvi.SubItems(8).Text <= lvi.SubItems(28).Text Then
 
-                        max = TimeSpan.Parse(lvi.SubItems(8).Text)
+                        Heure2 = TimeSpan.Parse(lvi.SubItems(8).Text)
 
                     Else
 
-                        max = TimeSpan.Parse(lvi.SubItems(28).Text)
+                        Heure2 = TimeSpan.Parse(lvi.SubItems(28).Text)
 
                     End If
 
@@ -776,7 +776,7 @@ Partial Public Class FrmTest
 
                 'tot travail :
 
-                Diff = max - min
+                Diff = Heure2 - Heure1
                 ' A night shift from 22:00 to 06:00 gives -16:00, then 08:00. A shift from 08:00
                 ' to 16:30 gives 08:30.
                 If Diff.Hours <= 0 Then Diff += New TimeSpan(0, 24, 0, 0)
@@ -788,11 +788,11 @@ Partial Public Class FrmTest
 
                 'retard et depart en avance:
 
-                If min > TimeSpan.Parse(lvi.SubItems(25).Text) Then
+                If Heure1 > TimeSpan.Parse(lvi.SubItems(25).Text) Then
 
                     'retard
 
-                    Diff = min - TimeSpan.Parse(lvi.SubItems(25).Text)
+                    Diff = Heure1 - TimeSpan.Parse(lvi.SubItems(25).Text)
                     Diff = Diff.Subtract(TimeSpan.FromMinutes(CDbl(lvi.SubItems(24).Text)))
 
                     If Diff.ToString.Contains("-") Or Diff.ToString = "00:00:00" Then
@@ -816,11 +816,11 @@ Partial Public Class FrmTest
 
                     If Calculated Then
 
-                        HSM = TimeSpan.Parse(lvi.SubItems(28).Text) : HSS = TimeSpan.Parse(lvi.SubItems(8).Text)
+                        HeureSortieSP = TimeSpan.Parse(lvi.SubItems(28).Text) : HeureSortie = TimeSpan.Parse(lvi.SubItems(8).Text)
 
                         With lvi
 
-                            Dim dt As TimeSpan = HSS - HSM
+                            Dim dt As TimeSpan = HeureSortie - HeureSortieSP
 
                             .SubItems(23).Text = FormatDateTime(dt.ToString, DateFormat.ShortTime)
 
