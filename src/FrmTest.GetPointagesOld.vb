@@ -229,7 +229,7 @@ Partial Public Class FrmTest
 
         SQLread = mycommand.ExecuteReader
 
-        Dim strdeb, dteh As Date
+        Dim pt_time, pt_date As Date
 
         While SQLread.Read
 
@@ -241,7 +241,7 @@ Partial Public Class FrmTest
                 ' times clocks.
                 For Each itm As ListViewItem In ListViewPointages.Items
 
-                    strdeb = SQLread(5)
+                    pt_time = SQLread(5)
 
                     strDebEnt1 = SQLread(6).ToString
                     strFinEnt1 = SQLread(7).ToString
@@ -263,14 +263,14 @@ Partial Public Class FrmTest
                             ' clocks arrive in order by heure ascending, so a later clock in the
                             ' same window overwrites an earlier one, and each slot keeps the last
                             ' time in its window.
-                            If strdeb.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                itm.SubItems(5).Text = strdeb.ToShortTimeString
-                            ElseIf strdeb.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
-                                itm.SubItems(6).Text = strdeb.ToShortTimeString
-                            ElseIf strdeb.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
-                                itm.SubItems(7).Text = strdeb.ToShortTimeString
-                            ElseIf strdeb.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                itm.SubItems(8).Text = strdeb.ToShortTimeString
+                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                                itm.SubItems(5).Text = pt_time.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                                itm.SubItems(6).Text = pt_time.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                                itm.SubItems(7).Text = pt_time.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                                itm.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
 
 
@@ -278,11 +278,11 @@ Partial Public Class FrmTest
 
                             ' On a single-session day only two windows are checked. The arrival
                             ' goes to ent1 (column 5) and the departure goes to srt2 (column 8).
-                            If strdeb.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                itm.SubItems(5).Text = strdeb.ToShortTimeString
+                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                                itm.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf strdeb.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                itm.SubItems(8).Text = strdeb.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                                itm.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
 
                         End If
@@ -291,7 +291,7 @@ Partial Public Class FrmTest
                         ' previous night, so srt2 is blanked here. The second pass writes it to
                         ' the previous day's row.
                         If SQLread(15).ToString = "True" Then
-                            If strdeb.ToShortTimeString >= "00:00" AndAlso strdeb.ToShortTimeString <= "07:00" Then
+                            If pt_time.ToShortTimeString >= "00:00" AndAlso pt_time.ToShortTimeString <= "07:00" Then
                                 itm.SubItems(8).Text = ""
                             End If
                         End If
@@ -361,7 +361,7 @@ Partial Public Class FrmTest
             Else
                 For Each itm As ListViewItem In ListViewPointages.Items
 
-                    strdeb = SQLread(5)
+                    pt_time = SQLread(5)
 
                     strDebEnt1 = SQLread(6).ToString
                     strFinEnt1 = SQLread(7).ToString
@@ -373,33 +373,33 @@ Partial Public Class FrmTest
                     strFinSrt2 = SQLread(13).ToString
 
 
-                    dteh = SQLread(4)
+                    pt_date = SQLread(4)
 
                     ' The clock is matched to the row for the previous day. For example, a 02:00
                     ' clock on the 6th fills the row of the 5th. The day column of the row is
                     ' compared as text.
-                    If itm.SubItems(0).Text = SQLread(0) AndAlso itm.SubItems(4).Text = dteh.AddDays(-1) Then
+                    If itm.SubItems(0).Text = SQLread(0) AndAlso itm.SubItems(4).Text = pt_date.AddDays(-1) Then
 
                         If SQLread(14).ToString = "True" Then
 
-                            If strdeb.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                itm.SubItems(5).Text = strdeb.ToShortTimeString
-                            ElseIf strdeb.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
-                                itm.SubItems(6).Text = strdeb.ToShortTimeString
-                            ElseIf strdeb.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
-                                itm.SubItems(7).Text = strdeb.ToShortTimeString
-                            ElseIf strdeb.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                itm.SubItems(8).Text = strdeb.ToShortTimeString
+                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                                itm.SubItems(5).Text = pt_time.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                                itm.SubItems(6).Text = pt_time.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                                itm.SubItems(7).Text = pt_time.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                                itm.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
 
 
                         Else
 
-                            If strdeb.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
-                                itm.SubItems(5).Text = strdeb.ToShortTimeString
+                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                                itm.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf strdeb.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso strdeb.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
-                                itm.SubItems(8).Text = strdeb.ToShortTimeString
+                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                                itm.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
 
                         End If
