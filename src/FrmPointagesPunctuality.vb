@@ -228,7 +228,7 @@ Public Class FrmPointagesPunctuality
 
                 Dim d As String()
                 Dim strHRa As String
-                Dim S1 As String = ""
+                Dim PunchesLength As String = ""
                 If LVI.SubItems(5).Text <> "" Then
                     ' Drops the leading space that was added when the punches were appended.
                     strHRa = LVI.SubItems(5).Text.Substring(1, LVI.SubItems(5).Text.Length - 1)
@@ -237,93 +237,93 @@ Public Class FrmPointagesPunctuality
                 End If
                 d = Nothing
                 Dim chaine As String = strHRa
-                S1 = ""
+                PunchesLength = ""
                 d = chaine.Split(" ")
                 If chaine <> "" Then
-                    ' S1 is the length of the punch list with its spaces removed. Each punch is a
-                    ' five-character HH:mm time, so S1 is five times the punch count: "08:00 12:00
+                    ' PunchesLength is the length of the punch list with its spaces removed. Each punch is a
+                    ' five-character HH:mm time, so PunchesLength is five times the punch count: "08:00 12:00
                     ' 13:00 17:00" gives 20, which is four punches.
-                    S1 = chaine.Replace(" ", "").Length
-                    ' Punches are taken in pairs as in and out. An even count (S1 = 10, 20, ...)
+                    PunchesLength = chaine.Replace(" ", "").Length
+                    ' Punches are taken in pairs as in and out. An even count (PunchesLength = 10, 20, ...)
                     ' adds each pair to time_On and each gap between pairs to time_Off. An odd
                     ' count (15, 25, ...) also adds the stretch from the end of the last pair to
                     ' the trailing punch to time_Off. Only lists of 2 to 21 punches match a
                     ' branch.
-                    If S1 = "10" Or S1 = "15" Then
+                    If PunchesLength = "10" Or PunchesLength = "15" Then
                         time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0))
-                        If S1 = "15" Then
+                        If PunchesLength = "15" Then
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1))
                         Else
                             time_Off = TimeSpan.Parse("0")
                         End If
-                    ElseIf S1 = "20" Or S1 = "25" Then
+                    ElseIf PunchesLength = "20" Or PunchesLength = "25" Then
                         ' For 08:00 12:00 13:00 17:00, on time is 4h + 4h = 8h and off time is
-                        ' 13:00 - 12:00 = 1h. A fifth punch at 18:00 (S1 = 25) adds another hour
+                        ' 13:00 - 12:00 = 1h. A fifth punch at 18:00 (PunchesLength = 25) adds another hour
                         ' off, for 2h in all.
                         time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2)))
-                        If S1 = "25" Then
+                        If PunchesLength = "25" Then
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3)))
                         Else
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1))
 
                         End If
-                    ElseIf S1 = "30" Or S1 = "35" Then
+                    ElseIf PunchesLength = "30" Or PunchesLength = "35" Then
                         time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4)))
-                        If S1 = "35" Then
+                        If PunchesLength = "35" Then
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5)))
                         Else
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3)))
                         End If
-                    ElseIf S1 = "40" Or S1 = "45" Then
+                    ElseIf PunchesLength = "40" Or PunchesLength = "45" Then
                         time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6)))
-                        If S1 = "45" Then
+                        If PunchesLength = "45" Then
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7)))
                         Else
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5)))
                         End If
-                    ElseIf S1 = "50" Or S1 = "55" Then
+                    ElseIf PunchesLength = "50" Or PunchesLength = "55" Then
                         time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8)))
-                        If S1 = "55" Then
+                        If PunchesLength = "55" Then
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9)))
                         Else
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7)))
                         End If
 
-                    ElseIf S1 = "60" Or S1 = "65" Then
+                    ElseIf PunchesLength = "60" Or PunchesLength = "65" Then
                         time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8))) + (TimeSpan.Parse(d(11)) - TimeSpan.Parse(d(10)))
-                        If S1 = "65" Then
+                        If PunchesLength = "65" Then
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11)))
                         Else
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9)))
                         End If
 
-                    ElseIf S1 = "70" Or S1 = "75" Then
+                    ElseIf PunchesLength = "70" Or PunchesLength = "75" Then
                         time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8))) + (TimeSpan.Parse(d(11)) - TimeSpan.Parse(d(10))) + (TimeSpan.Parse(d(13)) - TimeSpan.Parse(d(12)))
-                        If S1 = "75" Then
+                        If PunchesLength = "75" Then
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13)))
                         Else
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11)))
                         End If
 
-                    ElseIf S1 = "80" Or S1 = "85" Then
+                    ElseIf PunchesLength = "80" Or PunchesLength = "85" Then
                         time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8))) + (TimeSpan.Parse(d(11)) - TimeSpan.Parse(d(10))) + (TimeSpan.Parse(d(13)) - TimeSpan.Parse(d(12))) + (TimeSpan.Parse(d(15)) - TimeSpan.Parse(d(14)))
-                        If S1 = "85" Then
+                        If PunchesLength = "85" Then
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13))) + (TimeSpan.Parse(d(16)) - TimeSpan.Parse(d(15)))
                         Else
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13)))
                         End If
 
-                    ElseIf S1 = "90" Or S1 = "95" Then
+                    ElseIf PunchesLength = "90" Or PunchesLength = "95" Then
                         time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8))) + (TimeSpan.Parse(d(11)) - TimeSpan.Parse(d(10))) + (TimeSpan.Parse(d(13)) - TimeSpan.Parse(d(12))) + (TimeSpan.Parse(d(15)) - TimeSpan.Parse(d(14))) + (TimeSpan.Parse(d(17)) - TimeSpan.Parse(d(16)))
-                        If S1 = "95" Then
+                        If PunchesLength = "95" Then
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13))) + (TimeSpan.Parse(d(16)) - TimeSpan.Parse(d(15))) + (TimeSpan.Parse(d(18)) - TimeSpan.Parse(d(17)))
                         Else
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13))) + (TimeSpan.Parse(d(16)) - TimeSpan.Parse(d(15)))
                         End If
 
-                    ElseIf S1 = "100" Or S1 = "105" Then
+                    ElseIf PunchesLength = "100" Or PunchesLength = "105" Then
                         time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8))) + (TimeSpan.Parse(d(11)) - TimeSpan.Parse(d(10))) + (TimeSpan.Parse(d(13)) - TimeSpan.Parse(d(12))) + (TimeSpan.Parse(d(15)) - TimeSpan.Parse(d(14))) + (TimeSpan.Parse(d(17)) - TimeSpan.Parse(d(16))) + (TimeSpan.Parse(d(19)) - TimeSpan.Parse(d(18)))
-                        If S1 = "105" Then
+                        If PunchesLength = "105" Then
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13))) + (TimeSpan.Parse(d(16)) - TimeSpan.Parse(d(15))) + (TimeSpan.Parse(d(18)) - TimeSpan.Parse(d(17))) + (TimeSpan.Parse(d(20)) - TimeSpan.Parse(d(19)))
                         Else
                             time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13))) + (TimeSpan.Parse(d(16)) - TimeSpan.Parse(d(15))) + (TimeSpan.Parse(d(18)) - TimeSpan.Parse(d(17)))
@@ -356,14 +356,14 @@ Public Class FrmPointagesPunctuality
                         hrOff = FormatDateTime(CDate(time_OffHM.ToString), DateFormat.ShortTime)
                     End If
 
-                    ' A single punch (S1 = 5) matches no branch above, so whatever time_On and
-                    ' time_Off hold is not used and both are blanked. A single pair (S1 = 10) has
+                    ' A single punch (PunchesLength = 5) matches no branch above, so whatever time_On and
+                    ' time_Off hold is not used and both are blanked. A single pair (PunchesLength = 10) has
                     ' no gap, so its off time is blanked as well.
-                    If S1 < 10 Then
+                    If PunchesLength < 10 Then
                         hrOn = ""
                         hrOff = ""
 
-                    ElseIf S1 < 15 Then
+                    ElseIf PunchesLength < 15 Then
                         hrOff = ""
 
                     End If
@@ -786,87 +786,87 @@ Public Class FrmPointagesPunctuality
 
             Dim d As String()
             Dim strHRa As String = V_PointBrutDataGridView.SelectedCells(5).Value
-            Dim S1 As String = ""
+            Dim PunchesLength As String = ""
             Dim time_On As TimeSpan
             Dim time_Off As TimeSpan
             d = Nothing
             Dim chaine As String = strHRa
-            S1 = ""
+            PunchesLength = ""
             d = chaine.Split(" ")
             If chaine <> "" Then
-                S1 = chaine.Replace(" ", "").Length
-                If S1 = "10" Or S1 = "15" Then
+                PunchesLength = chaine.Replace(" ", "").Length
+                If PunchesLength = "10" Or PunchesLength = "15" Then
                     time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0))
-                    If S1 = "15" Then
+                    If PunchesLength = "15" Then
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1))
                     Else
                         time_Off = TimeSpan.Parse("0")
                     End If
-                ElseIf S1 = "20" Or S1 = "25" Then
+                ElseIf PunchesLength = "20" Or PunchesLength = "25" Then
                     time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2)))
-                    If S1 = "25" Then
+                    If PunchesLength = "25" Then
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3)))
                     Else
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1))
 
                     End If
-                ElseIf S1 = "30" Or S1 = "35" Then
+                ElseIf PunchesLength = "30" Or PunchesLength = "35" Then
                     time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4)))
-                    If S1 = "35" Then
+                    If PunchesLength = "35" Then
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5)))
                     Else
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3)))
                     End If
-                ElseIf S1 = "40" Or S1 = "45" Then
+                ElseIf PunchesLength = "40" Or PunchesLength = "45" Then
                     time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6)))
-                    If S1 = "45" Then
+                    If PunchesLength = "45" Then
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7)))
                     Else
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5)))
                     End If
-                ElseIf S1 = "50" Or S1 = "55" Then
+                ElseIf PunchesLength = "50" Or PunchesLength = "55" Then
                     time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8)))
-                    If S1 = "55" Then
+                    If PunchesLength = "55" Then
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9)))
                     Else
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7)))
                     End If
 
-                ElseIf S1 = "60" Or S1 = "65" Then
+                ElseIf PunchesLength = "60" Or PunchesLength = "65" Then
                     time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8))) + (TimeSpan.Parse(d(11)) - TimeSpan.Parse(d(10)))
-                    If S1 = "65" Then
+                    If PunchesLength = "65" Then
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11)))
                     Else
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9)))
                     End If
 
-                ElseIf S1 = "70" Or S1 = "75" Then
+                ElseIf PunchesLength = "70" Or PunchesLength = "75" Then
                     time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8))) + (TimeSpan.Parse(d(11)) - TimeSpan.Parse(d(10))) + (TimeSpan.Parse(d(13)) - TimeSpan.Parse(d(12)))
-                    If S1 = "75" Then
+                    If PunchesLength = "75" Then
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13)))
                     Else
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11)))
                     End If
 
-                ElseIf S1 = "80" Or S1 = "85" Then
+                ElseIf PunchesLength = "80" Or PunchesLength = "85" Then
                     time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8))) + (TimeSpan.Parse(d(11)) - TimeSpan.Parse(d(10))) + (TimeSpan.Parse(d(13)) - TimeSpan.Parse(d(12))) + (TimeSpan.Parse(d(15)) - TimeSpan.Parse(d(14)))
-                    If S1 = "85" Then
+                    If PunchesLength = "85" Then
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13))) + (TimeSpan.Parse(d(16)) - TimeSpan.Parse(d(15)))
                     Else
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13)))
                     End If
 
-                ElseIf S1 = "90" Or S1 = "95" Then
+                ElseIf PunchesLength = "90" Or PunchesLength = "95" Then
                     time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8))) + (TimeSpan.Parse(d(11)) - TimeSpan.Parse(d(10))) + (TimeSpan.Parse(d(13)) - TimeSpan.Parse(d(12))) + (TimeSpan.Parse(d(15)) - TimeSpan.Parse(d(14))) + (TimeSpan.Parse(d(17)) - TimeSpan.Parse(d(16)))
-                    If S1 = "95" Then
+                    If PunchesLength = "95" Then
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13))) + (TimeSpan.Parse(d(16)) - TimeSpan.Parse(d(15))) + (TimeSpan.Parse(d(18)) - TimeSpan.Parse(d(17)))
                     Else
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13))) + (TimeSpan.Parse(d(16)) - TimeSpan.Parse(d(15)))
                     End If
 
-                ElseIf S1 = "100" Or S1 = "105" Then
+                ElseIf PunchesLength = "100" Or PunchesLength = "105" Then
                     time_On = TimeSpan.Parse(d(1)) - TimeSpan.Parse(d(0)) + (TimeSpan.Parse(d(3)) - TimeSpan.Parse(d(2))) + (TimeSpan.Parse(d(5)) - TimeSpan.Parse(d(4))) + (TimeSpan.Parse(d(7)) - TimeSpan.Parse(d(6))) + (TimeSpan.Parse(d(9)) - TimeSpan.Parse(d(8))) + (TimeSpan.Parse(d(11)) - TimeSpan.Parse(d(10))) + (TimeSpan.Parse(d(13)) - TimeSpan.Parse(d(12))) + (TimeSpan.Parse(d(15)) - TimeSpan.Parse(d(14))) + (TimeSpan.Parse(d(17)) - TimeSpan.Parse(d(16))) + (TimeSpan.Parse(d(19)) - TimeSpan.Parse(d(18)))
-                    If S1 = "105" Then
+                    If PunchesLength = "105" Then
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13))) + (TimeSpan.Parse(d(16)) - TimeSpan.Parse(d(15))) + (TimeSpan.Parse(d(18)) - TimeSpan.Parse(d(17))) + (TimeSpan.Parse(d(20)) - TimeSpan.Parse(d(19)))
                     Else
                         time_Off = TimeSpan.Parse(d(2)) - TimeSpan.Parse(d(1)) + (TimeSpan.Parse(d(4)) - TimeSpan.Parse(d(3))) + (TimeSpan.Parse(d(6)) - TimeSpan.Parse(d(5))) + (TimeSpan.Parse(d(8)) - TimeSpan.Parse(d(7))) + (TimeSpan.Parse(d(10)) - TimeSpan.Parse(d(9))) + (TimeSpan.Parse(d(12)) - TimeSpan.Parse(d(11))) + (TimeSpan.Parse(d(14)) - TimeSpan.Parse(d(13))) + (TimeSpan.Parse(d(16)) - TimeSpan.Parse(d(15))) + (TimeSpan.Parse(d(18)) - TimeSpan.Parse(d(17)))
