@@ -4,7 +4,7 @@ Imports System.Text.RegularExpressions
 
 Public Class FrmPersonnel
 
-    Private strCheck As Boolean = False
+    Private blSelected As Boolean = False
 
 #Region "Form_Closing"
 
@@ -339,13 +339,13 @@ Public Class FrmPersonnel
 
 #Region "CmdDelete_Click"
     Private Sub CmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdDelete.Click
-        strCheck = False
+        blSelected = False
         Try
             If MsgBox("Êtes-vous sûr que vous voulez supprimer le personnel ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Personnels") = MsgBoxResult.Yes Then
                 Dim row As DataGridViewRow
                 For Each row In V_PERSDEPDataGridView.Rows
                     If row.Cells("select_").Value = True Then
-                        strCheck = True
+                        blSelected = True
                         Try
                             With mycommand
                                 .Connection = sqlcon
@@ -361,7 +361,7 @@ Public Class FrmPersonnel
                         End Try
                     End If
                 Next
-                If strCheck = True Then
+                If blSelected = True Then
                     System.Threading.Thread.Sleep(1000)
                     Load_Data()
                     Exit Sub
