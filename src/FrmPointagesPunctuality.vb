@@ -198,12 +198,12 @@ Public Class FrmPointagesPunctuality
                 For Each LV As ListViewItem In ListViewPointages.Items
                     If LV.SubItems(0).Text = SQLread(0) AndAlso LV.SubItems(4).Text = SQLread(4) Then
 
-                        Dim strHrOn As Date = SQLread(5)
+                        Dim pt_time As Date = SQLread(5)
 
                         ' Punches arrive sorted by heure, so each one is appended in time order
                         ' with a leading space, e.g. " 08:00 12:00". The pairing below depends on
                         ' this order.
-                        LV.SubItems(5).Text = LV.SubItems(5).Text & " " & strHrOn.ToShortTimeString
+                        LV.SubItems(5).Text = LV.SubItems(5).Text & " " & pt_time.ToShortTimeString
 
                     End If
                 Next
