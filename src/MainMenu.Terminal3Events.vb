@@ -56,16 +56,13 @@ Partial Public Class MainMenu
                     ' warning stays pending for the next punch.
                     If axCZKEM3.PlayVoiceByIndex(iIndex) Then
 
-                        Dim sql_warning As OleDbCommand
-                        sql_warning = mycommand
-                        sql_warning.Connection = sqlcon
-                        sql_warning.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
-                        sql_warning.Parameters.Clear()
-                        sql_warning.Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items.Item(2).SubItems(7).Text)
-                        sql_warning.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
-                        sql_warning.ExecuteNonQuery()
-                        sql_warning.Parameters.Clear()
-                        sql_warning = Nothing
+                        mycommand.Connection = sqlcon
+                        mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
+                        mycommand.Parameters.Clear()
+                        mycommand.Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items.Item(2).SubItems(7).Text)
+                        mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
+                        mycommand.ExecuteNonQuery()
+                        mycommand.Parameters.Clear()
 
                     Else
                         axCZKEM3.GetLastError(idwErrorCode)
@@ -136,15 +133,12 @@ Partial Public Class MainMenu
             SQLReadORA.Close()
             ORAcommand.Parameters.Clear()
         ElseIf My.Settings.plat_form = 2 Then
-            Dim sql_ora As OracleCommand
-            sql_ora = ORAcommand
-            sql_ora.Connection = sqlORA
+            ORAcommand.Connection = sqlORA
             ' This lookup maps the card number to a company and matricule. The second query
             ' depends on it: with no card row, both values become "" and no person is found.
-            sql_ora.CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=TO_NUMBER(:p_n_carte)"
-            sql_ora.Parameters.Clear()
-            sql_ora.Parameters.AddWithValue("p_n_carte", If(sEnrollNumber, ""))
-            sql_ora = Nothing
+            ORAcommand.CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=TO_NUMBER(:p_n_carte)"
+            ORAcommand.Parameters.Clear()
+            ORAcommand.Parameters.AddWithValue("p_n_carte", If(sEnrollNumber, ""))
             SQLReadORA = ORAcommand.ExecuteReader
             Do While SQLReadORA.Read()
                 CodeSoc = SQLReadORA.Item(0).ToString
@@ -152,14 +146,11 @@ Partial Public Class MainMenu
             Loop
             SQLReadORA.Close()
             ORAcommand.Parameters.Clear()
-            Dim sql_ora1 As OracleCommand
-            sql_ora1 = ORAcommand
-            sql_ora1.Connection = sqlORA
-            sql_ora1.CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
-            sql_ora1.Parameters.Clear()
-            sql_ora1.Parameters.AddWithValue("p_cod_soc", If(CodeSoc, ""))
-            sql_ora1.Parameters.AddWithValue("p_mat_pers", If(MatOrigine, ""))
-            sql_ora1 = Nothing
+            ORAcommand.Connection = sqlORA
+            ORAcommand.CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:p_cod_soc and MAT_PERS =:p_mat_pers"
+            ORAcommand.Parameters.Clear()
+            ORAcommand.Parameters.AddWithValue("p_cod_soc", If(CodeSoc, ""))
+            ORAcommand.Parameters.AddWithValue("p_mat_pers", If(MatOrigine, ""))
             SQLReadORA = ORAcommand.ExecuteReader
             Do While SQLReadORA.Read()
                 name = SQLReadORA.Item(0).ToString
@@ -285,43 +276,37 @@ Partial Public Class MainMenu
                 mycommand.Parameters.Clear()
             ElseIf My.Settings.plat_form = 1 Then '0=Lorlato Logic 1=Lorlato Client/Server
                 '1) Insert in point_brut
-                Dim sql_ora As OracleCommand
-                sql_ora = ORAcommand
-                sql_ora.Connection = sqlORA
+                ORAcommand.Connection = sqlORA
                 ' As above, NUM_POINT receives the device serial from column 7. JOUR and HEURE are
                 ' the dd/MM/yyyy and HH:mm texts from the row.
-                sql_ora.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:p_cod_soc,:p_num_carte,:p_jour,:p_heure,:p_num_point,'0','0')"
-                sql_ora.Parameters.Clear()
-                sql_ora.Parameters.AddWithValue("p_cod_soc", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(0).Text)
-                sql_ora.Parameters.AddWithValue("p_num_carte", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(2).Text)
-                sql_ora.Parameters.AddWithValue("p_jour", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(5).Text)
-                sql_ora.Parameters.AddWithValue("p_heure", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(6).Text)
-                sql_ora.Parameters.AddWithValue("p_num_point", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(7).Text)
-                sql_ora.ExecuteNonQuery()
-                sql_ora.Parameters.Clear()
-                sql_ora = Nothing
+                ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:p_cod_soc,:p_num_carte,:p_jour,:p_heure,:p_num_point,'0','0')"
+                ORAcommand.Parameters.Clear()
+                ORAcommand.Parameters.AddWithValue("p_cod_soc", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(0).Text)
+                ORAcommand.Parameters.AddWithValue("p_num_carte", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(2).Text)
+                ORAcommand.Parameters.AddWithValue("p_jour", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(5).Text)
+                ORAcommand.Parameters.AddWithValue("p_heure", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(6).Text)
+                ORAcommand.Parameters.AddWithValue("p_num_point", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(7).Text)
+                ORAcommand.ExecuteNonQuery()
+                ORAcommand.Parameters.Clear()
             ElseIf My.Settings.plat_form = 2 Then
                 '1) Insert in POINTER_IND
-                Dim sql_ora As OracleCommand
-                sql_ora = ORAcommand
-                sql_ora.Connection = sqlORA
-                sql_ora.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p_cod_soc,:p_mat_pers,:p_h_point,:p_min_point,:p_days,:p_months,:p_years,:p_n_carte,:p_num_pointeuse,'',:p_cod_reg,'I','','M')"
-                sql_ora.Parameters.Clear()
-                sql_ora.Parameters.AddWithValue("p_cod_soc", If(CodeSoc, ""))
-                sql_ora.Parameters.AddWithValue("p_mat_pers", If(MatOrigine, ""))
-                sql_ora.Parameters.AddWithValue("p_h_point", iHour.ToString("00"))
-                sql_ora.Parameters.AddWithValue("p_min_point", iMinute.ToString("00"))
-                sql_ora.Parameters.AddWithValue("p_days", iDay.ToString("00"))
-                sql_ora.Parameters.AddWithValue("p_months", iMonth.ToString("00"))
+                ORAcommand.Connection = sqlORA
+                ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p_cod_soc,:p_mat_pers,:p_h_point,:p_min_point,:p_days,:p_months,:p_years,:p_n_carte,:p_num_pointeuse,'',:p_cod_reg,'I','','M')"
+                ORAcommand.Parameters.Clear()
+                ORAcommand.Parameters.AddWithValue("p_cod_soc", If(CodeSoc, ""))
+                ORAcommand.Parameters.AddWithValue("p_mat_pers", If(MatOrigine, ""))
+                ORAcommand.Parameters.AddWithValue("p_h_point", iHour.ToString("00"))
+                ORAcommand.Parameters.AddWithValue("p_min_point", iMinute.ToString("00"))
+                ORAcommand.Parameters.AddWithValue("p_days", iDay.ToString("00"))
+                ORAcommand.Parameters.AddWithValue("p_months", iMonth.ToString("00"))
                 ' Keeps the last two digits of a four-digit year. For example, 2024 becomes "24".
-                sql_ora.Parameters.AddWithValue("p_years", iYear.ToString().Substring(2, 2))
-                sql_ora.Parameters.AddWithValue("p_n_carte", If(sEnrollNumber, ""))
+                ORAcommand.Parameters.AddWithValue("p_years", iYear.ToString().Substring(2, 2))
+                ORAcommand.Parameters.AddWithValue("p_n_carte", If(sEnrollNumber, ""))
                 ' Column 7 holds the device serial, as laid out above.
-                sql_ora.Parameters.AddWithValue("p_num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                sql_ora.Parameters.AddWithValue("p_cod_reg", If(cod_reg, ""))
-                sql_ora.ExecuteNonQuery()
-                sql_ora.Parameters.Clear()
-                sql_ora = Nothing
+                ORAcommand.Parameters.AddWithValue("p_num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
+                ORAcommand.Parameters.AddWithValue("p_cod_reg", If(cod_reg, ""))
+                ORAcommand.ExecuteNonQuery()
+                ORAcommand.Parameters.Clear()
             End If
             ' Reached only when the insert, if any, raised no exception. Any exception colours the
             ' status cell Salmon instead.
