@@ -28,19 +28,15 @@ Partial Public Class MainMenu
                 Dim VoiceIndex As Integer
                 Dim swarning As String
                 swarning = Nothing
-                Dim coms As OleDbCommand = mycommand
-                coms.Connection = sqlcon
-                coms.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
-                coms.Parameters.Clear()
+                mycommand.Connection = sqlcon
+                mycommand.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
+                mycommand.Parameters.Clear()
                 ' Row 16 of the device list supplies the company code (column 7). The same row
                 ' gives the device label (column 2) and the highlight colour (column 6), so it
                 ' must exist whenever a punch arrives.
-                coms.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(16).SubItems(7).Text)
-                coms.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
-                coms = Nothing
+                mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(16).SubItems(7).Text)
+                mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
 
-                ' Setting coms to Nothing only drops a second reference. mycommand is the same
-                ' object, so it still runs with the text and parameters set on coms.
                 SQLread = mycommand.ExecuteReader
                 While SQLread.Read
                     swarning = SQLread(0).ToString
@@ -54,17 +50,15 @@ Partial Public Class MainMenu
 
                     VoiceIndex = System.Convert.ToInt32("13")
                     If Me.axCZKEM17.PlayVoiceByIndex(VoiceIndex) Then
-                        Dim coma As OleDbCommand = mycommand
-                        coma.Connection = sqlcon
+                        mycommand.Connection = sqlcon
                         ' This update matches the clock's company and enroll_id, as the lookup
                         ' above does.
-                        coma.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
-                        coma.Parameters.Clear()
-                        coma.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(16).SubItems(7).Text)
-                        coma.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
-                        coma.ExecuteNonQuery()
-                        coma.Parameters.Clear()
-                        coma = Nothing
+                        mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
+                        mycommand.Parameters.Clear()
+                        mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(16).SubItems(7).Text)
+                        mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
+                        mycommand.ExecuteNonQuery()
+                        mycommand.Parameters.Clear()
 
                     Else
                         axCZKEM17.GetLastError(idwErrorCode)
@@ -97,20 +91,18 @@ Partial Public Class MainMenu
             Dim cod_reg As String = Nothing
 
             If My.Settings.plat_form = 0 Then
-                Dim comse As OleDbCommand = mycommand
-                comse.Connection = sqlcon
-                comse.Parameters.Clear()
+                mycommand.Connection = sqlcon
+                mycommand.Parameters.Clear()
                 If Not My.Settings.multi_cmp_mode Then
-                    comse.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
-                    comse.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(16).SubItems(7).Text)
-                    comse.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
+                    mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
+                    mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(16).SubItems(7).Text)
+                    mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
                 Else
                     ' In multi-company mode the company filter is dropped and COD_SOC is read
                     ' back, so the company shown in column 0 comes from the employee record.
-                    comse.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                    comse.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
+                    mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
+                    mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString())
                 End If
-                comse = Nothing
 
                 SQLread = mycommand.ExecuteReader
                 ' If several rows match, the last one read wins. If none match, the fields stay
@@ -129,15 +121,13 @@ Partial Public Class MainMenu
                 mycommand.Parameters.Clear()
             ElseIf My.Settings.plat_form = 1 Then
 
-                Dim commandorac As OracleCommand = ORAcommand
-                commandorac.Connection = sqlORA
-                commandorac.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
-                commandorac.Parameters.Clear()
-                commandorac.Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(16).SubItems(7).Text)
+                ORAcommand.Connection = sqlORA
+                ORAcommand.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
+                ORAcommand.Parameters.Clear()
+                ORAcommand.Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(16).SubItems(7).Text)
                 ' Pads the enroll number with leading zeros up to matricule_length. For example,
                 ' "42" with length 6 becomes "000042". A longer number is left as it is.
-                commandorac.Parameters.AddWithValue("mat_pers", sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"c))
-                commandorac = Nothing
+                ORAcommand.Parameters.AddWithValue("mat_pers", sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"c))
 
                 SQLReadORA = ORAcommand.ExecuteReader
                 While SQLReadORA.Read
@@ -149,13 +139,10 @@ Partial Public Class MainMenu
                 ORAcommand.Parameters.Clear()
             ElseIf My.Settings.plat_form = 2 Then
 
-                Dim commandorac As OracleCommand
-                commandorac = ORAcommand
-                commandorac.Connection = sqlORA
-                commandorac.CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=:n_carte"
-                commandorac.Parameters.Clear()
-                commandorac.Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
-                commandorac = Nothing
+                ORAcommand.Connection = sqlORA
+                ORAcommand.CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=:n_carte"
+                ORAcommand.Parameters.Clear()
+                ORAcommand.Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
                 ' The card lookup must run first because its company and matricule key the
                 ' PERSONNEL query below. An unknown card leaves both empty, which matches no
                 ' employee.
@@ -167,13 +154,11 @@ Partial Public Class MainMenu
                 SQLReadORA.Close()
                 ORAcommand.Parameters.Clear()
 
-                Dim commandorac1 As OracleCommand = ORAcommand
-                commandorac1.Connection = sqlORA
-                commandorac1.CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
-                commandorac1.Parameters.Clear()
-                commandorac1.Parameters.AddWithValue("cod_soc", If(cod_emp, ""))
-                commandorac1.Parameters.AddWithValue("mat_pers", If(mat_pers, ""))
-                commandorac1 = Nothing
+                ORAcommand.Connection = sqlORA
+                ORAcommand.CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
+                ORAcommand.Parameters.Clear()
+                ORAcommand.Parameters.AddWithValue("cod_soc", If(cod_emp, ""))
+                ORAcommand.Parameters.AddWithValue("mat_pers", If(mat_pers, ""))
 
                 SQLReadORA = ORAcommand.ExecuteReader
                 While SQLReadORA.Read
@@ -298,55 +283,48 @@ Partial Public Class MainMenu
                     ' 2024036 for 5 Feb 2024, that is "2024" & "036". The string is converted to
                     ' Integer on assignment.
                     vcod_jour = FullDate.Year & FullDate.DayOfYear.ToString.PadLeft(3, "0"c)
-                    Dim coma = mycommand
-                    coma.Connection = sqlcon
-                    coma.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                    coma.Parameters.Clear()
-                    coma.Parameters.AddWithValue("@cod_soc", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text)
-                    coma.Parameters.AddWithValue("@enroll_id", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text)
-                    coma.Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
-                    coma.Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
-                    coma.Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    coma.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
-                    coma.ExecuteNonQuery()
-                    coma.Parameters.Clear()
-                    coma = Nothing
+                    mycommand.Connection = sqlcon
+                    mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
+                    mycommand.Parameters.Clear()
+                    mycommand.Parameters.AddWithValue("@cod_soc", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text)
+                    mycommand.Parameters.AddWithValue("@enroll_id", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text)
+                    mycommand.Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
+                    mycommand.Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
+                    mycommand.Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
+                    mycommand.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
+                    mycommand.ExecuteNonQuery()
+                    mycommand.Parameters.Clear()
                 ElseIf My.Settings.plat_form = 1 Then
-                    Dim coma As OracleCommand = ORAcommand
-                    coma.Connection = sqlORA
-                    coma.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
-                    coma.Parameters.Clear()
-                    coma.Parameters.AddWithValue("cod_soc", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text)
-                    coma.Parameters.AddWithValue("num_carte", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text)
-                    coma.Parameters.AddWithValue("jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
-                    coma.Parameters.AddWithValue("heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
-                    coma.Parameters.AddWithValue("num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
+                    ORAcommand.Connection = sqlORA
+                    ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
+                    ORAcommand.Parameters.Clear()
+                    ORAcommand.Parameters.AddWithValue("cod_soc", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text)
+                    ORAcommand.Parameters.AddWithValue("num_carte", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text)
+                    ORAcommand.Parameters.AddWithValue("jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
+                    ORAcommand.Parameters.AddWithValue("heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
+                    ORAcommand.Parameters.AddWithValue("num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
 
-                    coma.ExecuteNonQuery()
-                    coma.Parameters.Clear()
-                    coma = Nothing
+                    ORAcommand.ExecuteNonQuery()
+                    ORAcommand.Parameters.Clear()
                 ElseIf My.Settings.plat_form = 2 Then
-                    Dim coma As OracleCommand
-                    coma = ORAcommand
-                    coma.Connection = sqlORA
+                    ORAcommand.Connection = sqlORA
                     ' Date and time are stored as separate two-digit fields taken straight from
                     ' the event values rather than from the log row.
-                    coma.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:cod_soc,:mat_pers,:h_point,:min_point,:days,:months,:years,:n_carte,:num_pointeuse,'',:cod_reg,'I','','M')"
-                    coma.Parameters.Clear()
-                    coma.Parameters.AddWithValue("cod_soc", If(cod_emp, ""))
-                    coma.Parameters.AddWithValue("mat_pers", If(mat_pers, ""))
-                    coma.Parameters.AddWithValue("h_point", iHour.ToString("00"))
-                    coma.Parameters.AddWithValue("min_point", iMinute.ToString("00"))
-                    coma.Parameters.AddWithValue("days", iDay.ToString("00"))
-                    coma.Parameters.AddWithValue("months", iMonth.ToString("00"))
+                    ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:cod_soc,:mat_pers,:h_point,:min_point,:days,:months,:years,:n_carte,:num_pointeuse,'',:cod_reg,'I','','M')"
+                    ORAcommand.Parameters.Clear()
+                    ORAcommand.Parameters.AddWithValue("cod_soc", If(cod_emp, ""))
+                    ORAcommand.Parameters.AddWithValue("mat_pers", If(mat_pers, ""))
+                    ORAcommand.Parameters.AddWithValue("h_point", iHour.ToString("00"))
+                    ORAcommand.Parameters.AddWithValue("min_point", iMinute.ToString("00"))
+                    ORAcommand.Parameters.AddWithValue("days", iDay.ToString("00"))
+                    ORAcommand.Parameters.AddWithValue("months", iMonth.ToString("00"))
                     ' Keeps the last two digits of a four-digit year, so 2024 becomes "24".
-                    coma.Parameters.AddWithValue("years", iYear.ToString().Substring(2, 2))
-                    coma.Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
-                    coma.Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    coma.Parameters.AddWithValue("cod_reg", If(cod_reg, ""))
-                    coma.ExecuteNonQuery()
-                    coma.Parameters.Clear()
-                    coma = Nothing
+                    ORAcommand.Parameters.AddWithValue("years", iYear.ToString().Substring(2, 2))
+                    ORAcommand.Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
+                    ORAcommand.Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
+                    ORAcommand.Parameters.AddWithValue("cod_reg", If(cod_reg, ""))
+                    ORAcommand.ExecuteNonQuery()
+                    ORAcommand.Parameters.Clear()
 
                 End If
 
