@@ -38,23 +38,17 @@ Partial Public Class MainMenu
         ' Any error in the warning step is swallowed, so the punch is still shown and saved.
         Try
             If My.Settings.plat_form = 0 Then
-                Dim cmd As OleDbCommand
                 Dim str_swarn As String = Nothing
                 Dim vRet As Integer
                 Dim idwErrorCode As Integer
-                cmd = ClassCon.mycommand
-                cmd.Connection = ClassCon.sqlcon
-                cmd.Parameters.Clear()
+                ClassCon.mycommand.Connection = ClassCon.sqlcon
+                ClassCon.mycommand.Parameters.Clear()
                 ' OleDb fills "?" placeholders by position and ignores the parameter names, so the
                 ' AddWithValue calls must stay in placeholder order: company code first, then
                 ' enroll id.
-                cmd.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
-                cmd.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(4).SubItems(7).Text)
-                cmd.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
-                ' cmd only points at the shared ClassCon.mycommand, so setting it to Nothing keeps
-                ' the text and parameters set above, and ExecuteReader runs that same shared
-                ' command.
-                cmd = Nothing
+                ClassCon.mycommand.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
+                ClassCon.mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(4).SubItems(7).Text)
+                ClassCon.mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                 ' The reader sits in the shared ClassCon.SQLread and is closed before the shared
                 ' command runs anything else on the same connection.
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
@@ -71,15 +65,13 @@ Partial Public Class MainMenu
                     ' playback fails the flag stays "Yes", and the warning is tried again at the
                     ' next punch.
                     If axCZKEM5.PlayVoiceByIndex(vRet) = True Then
-                        cmd = ClassCon.mycommand
-                        cmd.Connection = ClassCon.sqlcon
-                        cmd.Parameters.Clear()
-                        cmd.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
-                        cmd.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(4).SubItems(7).Text)
-                        cmd.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
-                        cmd.ExecuteNonQuery()
-                        cmd.Parameters.Clear()
-                        cmd = Nothing
+                        ClassCon.mycommand.Connection = ClassCon.sqlcon
+                        ClassCon.mycommand.Parameters.Clear()
+                        ClassCon.mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
+                        ClassCon.mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(4).SubItems(7).Text)
+                        ClassCon.mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
+                        ClassCon.mycommand.ExecuteNonQuery()
+                        ClassCon.mycommand.Parameters.Clear()
                     Else
                         axCZKEM5.GetLastError(idwErrorCode)
                     End If
@@ -112,22 +104,19 @@ Partial Public Class MainMenu
         Dim Str_Cod_Reg As String = Nothing
 
         If My.Settings.plat_form = 0 Then
-            Dim cmd As OleDbCommand
-            cmd = ClassCon.mycommand
-            cmd.Connection = ClassCon.sqlcon
-            cmd.Parameters.Clear()
+            ClassCon.mycommand.Connection = ClassCon.sqlcon
+            ClassCon.mycommand.Parameters.Clear()
             ' In single-company mode the lookup is limited to the terminal's company. In
             ' multi-company mode any company matches, and COD_SOC is taken from the row. If
             ' several rows match, the last one read wins.
             If My.Settings.multi_cmp_mode = False Then
-                cmd.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
-                cmd.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(4).SubItems(7).Text)
-                cmd.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
+                ClassCon.mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
+                ClassCon.mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(4).SubItems(7).Text)
+                ClassCon.mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
             Else
-                cmd.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                cmd.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
+                ClassCon.mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
+                ClassCon.mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
             End If
-            cmd = Nothing
             ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
             Do While ClassCon.SQLread.Read
                 Str_names = ClassCon.SQLread.Item(0).ToString
@@ -141,16 +130,13 @@ Partial Public Class MainMenu
             ClassCon.SQLread.Close()
             ClassCon.mycommand.Parameters.Clear()
         ElseIf My.Settings.plat_form = 1 Then
-            Dim ORAcmd As OracleCommand
-            ORAcmd = ClassCon.ORAcommand
-            ORAcmd.Connection = ClassCon.sqlORA
-            ORAcmd.Parameters.Clear()
-            ORAcmd.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
-            ORAcmd.Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(4).SubItems(7).Text)
+            ClassCon.ORAcommand.Connection = ClassCon.sqlORA
+            ClassCon.ORAcommand.Parameters.Clear()
+            ClassCon.ORAcommand.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
+            ClassCon.ORAcommand.Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(4).SubItems(7).Text)
             ' The enroll number is padded to matricule_length. With a length of 6, "42" becomes
             ' "000042".
-            ORAcmd.Parameters.AddWithValue("mat_pers", sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
-            ORAcmd = Nothing
+            ClassCon.ORAcommand.Parameters.AddWithValue("mat_pers", sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
             Do While ClassCon.SQLReadORA.Read
                 Str_names = ClassCon.SQLReadORA.Item(0).ToString
@@ -162,14 +148,11 @@ Partial Public Class MainMenu
 
 
         ElseIf My.Settings.plat_form = 2 Then
-            Dim ORAcmd As OracleCommand
-            ORAcmd = ClassCon.ORAcommand
-            ORAcmd.Connection = ClassCon.sqlORA
-            ORAcmd.Parameters.Clear()
-            ORAcmd.CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=:n_carte"
+            ClassCon.ORAcommand.Connection = ClassCon.sqlORA
+            ClassCon.ORAcommand.Parameters.Clear()
+            ClassCon.ORAcommand.CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=:n_carte"
             ' The card number is bound as a Decimal, not as text.
-            ORAcmd.Parameters.AddWithValue("n_carte", CDec(sEnrollNumber))
-            ORAcmd = Nothing
+            ClassCon.ORAcommand.Parameters.AddWithValue("n_carte", CDec(sEnrollNumber))
             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
             Do While ClassCon.SQLReadORA.Read
                 str_cod_soc = ClassCon.SQLReadORA.Item(0).ToString
@@ -178,16 +161,14 @@ Partial Public Class MainMenu
             ClassCon.SQLReadORA.Close()
             ClassCon.ORAcommand.Parameters.Clear()
 
-            ORAcmd = ClassCon.ORAcommand
-            ORAcmd.Connection = ClassCon.sqlORA
-            ORAcmd.Parameters.Clear()
-            ORAcmd.CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
+            ClassCon.ORAcommand.Connection = ClassCon.sqlORA
+            ClassCon.ORAcommand.Parameters.Clear()
+            ClassCon.ORAcommand.CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
             ' If the card lookup found no row, both values are still Nothing. Empty strings are
             ' bound instead, and Oracle treats them as NULL, so this query runs and matches no
             ' person.
-            ORAcmd.Parameters.AddWithValue("cod_soc", If(str_cod_soc, ""))
-            ORAcmd.Parameters.AddWithValue("mat_pers", If(num_p_pers, ""))
-            ORAcmd = Nothing
+            ClassCon.ORAcommand.Parameters.AddWithValue("cod_soc", If(str_cod_soc, ""))
+            ClassCon.ORAcommand.Parameters.AddWithValue("mat_pers", If(num_p_pers, ""))
             ClassCon.SQLReadORA = ClassCon.ORAcommand.ExecuteReader
             Do While ClassCon.SQLReadORA.Read
                 Str_names = ClassCon.SQLReadORA.Item(0).ToString
@@ -310,60 +291,51 @@ Partial Public Class MainMenu
                 d2 = d1.DayOfYear
                 cm = nyear + d2.ToString.PadLeft(3, "0"c)
                 vcod_jour = cm
-                Dim cmd0 As OleDbCommand
-                cmd0 = ClassCon.mycommand
-                cmd0.Connection = ClassCon.sqlcon
-                cmd0.Parameters.Clear()
-                cmd0.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                cmd0.Parameters.AddWithValue("@cod_soc", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text)
-                cmd0.Parameters.AddWithValue("@enroll_id", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text)
+                ClassCon.mycommand.Connection = ClassCon.sqlcon
+                ClassCon.mycommand.Parameters.Clear()
+                ClassCon.mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
+                ClassCon.mycommand.Parameters.AddWithValue("@cod_soc", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text)
+                ClassCon.mycommand.Parameters.AddWithValue("@enroll_id", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text)
                 ' jour and heure are saved as the dd/MM/yyyy and HH:mm text shown in the log row.
-                cmd0.Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
-                cmd0.Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
-                cmd0.Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                cmd0.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
-                cmd0.ExecuteNonQuery()
-                cmd0.Parameters.Clear()
-                cmd0 = Nothing
+                ClassCon.mycommand.Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
+                ClassCon.mycommand.Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
+                ClassCon.mycommand.Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
+                ClassCon.mycommand.Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
+                ClassCon.mycommand.ExecuteNonQuery()
+                ClassCon.mycommand.Parameters.Clear()
 
             ElseIf My.Settings.plat_form = 1 Then
 
-                Dim ORAcmd As OracleCommand
-                ORAcmd = ClassCon.ORAcommand
-                ORAcmd.Connection = ClassCon.sqlORA
-                ORAcmd.Parameters.Clear()
-                ORAcmd.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
-                ORAcmd.Parameters.AddWithValue("cod_soc", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text)
-                ORAcmd.Parameters.AddWithValue("num_carte", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text)
-                ORAcmd.Parameters.AddWithValue("jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
-                ORAcmd.Parameters.AddWithValue("heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
-                ORAcmd.Parameters.AddWithValue("num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                ORAcmd.ExecuteNonQuery()
-                ORAcmd.Parameters.Clear()
-                ORAcmd = Nothing
+                ClassCon.ORAcommand.Connection = ClassCon.sqlORA
+                ClassCon.ORAcommand.Parameters.Clear()
+                ClassCon.ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
+                ClassCon.ORAcommand.Parameters.AddWithValue("cod_soc", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text)
+                ClassCon.ORAcommand.Parameters.AddWithValue("num_carte", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text)
+                ClassCon.ORAcommand.Parameters.AddWithValue("jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
+                ClassCon.ORAcommand.Parameters.AddWithValue("heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
+                ClassCon.ORAcommand.Parameters.AddWithValue("num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
+                ClassCon.ORAcommand.ExecuteNonQuery()
+                ClassCon.ORAcommand.Parameters.Clear()
 
 
             ElseIf My.Settings.plat_form = 2 Then
 
-                Dim ORAcmd As OracleCommand
-                ORAcmd = ClassCon.ORAcommand
-                ORAcmd.Connection = ClassCon.sqlORA
-                ORAcmd.Parameters.Clear()
-                ORAcmd.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:cod_soc,:mat_pers,:h_point,:min_point,:days,:months,:years,:n_carte,:num_pointeuse,'',:cod_reg,'I','','M')"
-                ORAcmd.Parameters.AddWithValue("cod_soc", If(str_cod_soc, ""))
-                ORAcmd.Parameters.AddWithValue("mat_pers", If(num_p_pers, ""))
-                ORAcmd.Parameters.AddWithValue("h_point", iHour.ToString("00"))
-                ORAcmd.Parameters.AddWithValue("min_point", iMinute.ToString("00"))
-                ORAcmd.Parameters.AddWithValue("days", iDay.ToString("00"))
-                ORAcmd.Parameters.AddWithValue("months", iMonth.ToString("00"))
+                ClassCon.ORAcommand.Connection = ClassCon.sqlORA
+                ClassCon.ORAcommand.Parameters.Clear()
+                ClassCon.ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:cod_soc,:mat_pers,:h_point,:min_point,:days,:months,:years,:n_carte,:num_pointeuse,'',:cod_reg,'I','','M')"
+                ClassCon.ORAcommand.Parameters.AddWithValue("cod_soc", If(str_cod_soc, ""))
+                ClassCon.ORAcommand.Parameters.AddWithValue("mat_pers", If(num_p_pers, ""))
+                ClassCon.ORAcommand.Parameters.AddWithValue("h_point", iHour.ToString("00"))
+                ClassCon.ORAcommand.Parameters.AddWithValue("min_point", iMinute.ToString("00"))
+                ClassCon.ORAcommand.Parameters.AddWithValue("days", iDay.ToString("00"))
+                ClassCon.ORAcommand.Parameters.AddWithValue("months", iMonth.ToString("00"))
                 ' Only the last two digits of a four-digit year are stored.
-                ORAcmd.Parameters.AddWithValue("years", iYear.ToString.Substring(2, 2))
-                ORAcmd.Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
-                ORAcmd.Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                ORAcmd.Parameters.AddWithValue("cod_reg", If(Str_Cod_Reg, ""))
-                ORAcmd.ExecuteNonQuery()
-                ORAcmd.Parameters.Clear()
-                ORAcmd = Nothing
+                ClassCon.ORAcommand.Parameters.AddWithValue("years", iYear.ToString.Substring(2, 2))
+                ClassCon.ORAcommand.Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
+                ClassCon.ORAcommand.Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
+                ClassCon.ORAcommand.Parameters.AddWithValue("cod_reg", If(Str_Cod_Reg, ""))
+                ClassCon.ORAcommand.ExecuteNonQuery()
+                ClassCon.ORAcommand.Parameters.Clear()
             End If
 
             lvLogs.Items(lvLogs.Items.Count - 1).SubItems(8).BackColor = Color.DarkSeaGreen
