@@ -35,14 +35,11 @@ Partial Public Class MainMenu
             If My.Settings.plat_form = 0 Then
                 Dim SwarningSty As String = Nothing
                 ' mycommand is one shared command object reused for every query in this handler.
-                ' cmd is only another reference to it, so clearing cmd leaves mycommand intact.
-                Dim cmd As OleDb.OleDbCommand = mycommand
-                cmd.Connection = sqlcon
-                cmd.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
+                mycommand.Connection = sqlcon
+                mycommand.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
                 ' Row 10 of ListDevicesConnection must exist. Its sub-item 7 supplies the COD_SOC
                 ' filter.
-                SetCommandParameters(cmd, ListDevicesConnection.Items(10).SubItems(7).Text, sEnrollNumber.ToString)
-                cmd = Nothing
+                SetCommandParameters(mycommand, ListDevicesConnection.Items(10).SubItems(7).Text, sEnrollNumber.ToString)
                 SQLread = mycommand.ExecuteReader
                 ' If several rows match, the last one wins. If none match, SwarningSty stays
                 ' Nothing and no voice plays.
@@ -59,14 +56,11 @@ Partial Public Class MainMenu
                     ' The flag is cleared only after the voice played. If playback fails, the flag
                     ' stays set and the warning repeats on the next scan.
                     If axCZKEM11.PlayVoiceByIndex(VoiceIndex) Then
-                        Dim cmdpoint As OleDb.OleDbCommand
-                        cmdpoint = mycommand
-                        cmdpoint.Connection = sqlcon
-                        cmdpoint.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
-                        SetCommandParameters(cmdpoint, ListDevicesConnection.Items(10).SubItems(7).Text, sEnrollNumber.ToString)
-                        cmdpoint.ExecuteNonQuery()
-                        cmdpoint.Parameters.Clear()
-                        cmdpoint = Nothing
+                        mycommand.Connection = sqlcon
+                        mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
+                        SetCommandParameters(mycommand, ListDevicesConnection.Items(10).SubItems(7).Text, sEnrollNumber.ToString)
+                        mycommand.ExecuteNonQuery()
+                        mycommand.Parameters.Clear()
                     Else
                         axCZKEM11.GetLastError(idwErrorCode)
                     End If
@@ -99,20 +93,18 @@ Partial Public Class MainMenu
 
             Dim RegCodMult As String = Nothing
             If My.Settings.plat_form = 0 Then
-                Dim cmd As OleDb.OleDbCommand = mycommand
-                cmd.Connection = sqlcon
+                mycommand.Connection = sqlcon
                 ' In multi-company mode the company comes from the matching row (COD_SOC into
                 ' PersCodSoc) instead of from the device row.
                 If My.Settings.multi_cmp_mode = False Then
-                    cmd.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
-                    SetCommandParameters(cmd, ListDevicesConnection.Items(10).SubItems(7).Text, sEnrollNumber.ToString)
+                    mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
+                    SetCommandParameters(mycommand, ListDevicesConnection.Items(10).SubItems(7).Text, sEnrollNumber.ToString)
                 Else
-                    cmd.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                    SetCommandParameters(cmd, sEnrollNumber.ToString)
+                    mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
+                    SetCommandParameters(mycommand, sEnrollNumber.ToString)
 
                 End If
 
-                cmd = Nothing
                 SQLread = mycommand.ExecuteReader
                 ' If no employee matches, every field stays Nothing, and the display falls through
                 ' to "Personnel inconnu".
@@ -133,14 +125,12 @@ Partial Public Class MainMenu
 
             ElseIf My.Settings.plat_form = 1 Then
 
-                Dim cmd As OracleClient.OracleCommand = ORAcommand
-                cmd.Connection = sqlORA
-                cmd.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:p0 and MAT_PERS =:p1"
+                ORAcommand.Connection = sqlORA
+                ORAcommand.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:p0 and MAT_PERS =:p1"
                 ' The enroll number is left-padded with zeros to matricule_length. For example,
                 ' "123" with length 6 becomes "000123". Longer values are left unchanged.
-                SetCommandParameters(cmd, ListDevicesConnection.Items(10).SubItems(7).Text, sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"))
+                SetCommandParameters(ORAcommand, ListDevicesConnection.Items(10).SubItems(7).Text, sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"))
 
-                cmd = Nothing
                 SQLReadORA = ORAcommand.ExecuteReader
                 While (SQLReadORA.Read)
 
@@ -154,13 +144,11 @@ Partial Public Class MainMenu
                 ORAcommand.Parameters.Clear()
 
             ElseIf My.Settings.plat_form = 2 Then
-                Dim cmd As OracleClient.OracleCommand = ORAcommand
-                cmd.Connection = sqlORA
+                ORAcommand.Connection = sqlORA
                 ' Here the enroll number is treated as a card number. The first query yields the
                 ' company and matricule, and the second query needs both.
-                cmd.CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=:p0"
-                SetCommandParameters(cmd, sEnrollNumber)
-                cmd = Nothing
+                ORAcommand.CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=:p0"
+                SetCommandParameters(ORAcommand, sEnrollNumber)
                 SQLReadORA = ORAcommand.ExecuteReader
                 While (SQLReadORA.Read)
                     PersCodSoc = SQLReadORA.Item(0).ToString()
@@ -171,14 +159,12 @@ Partial Public Class MainMenu
                 SQLReadORA.Close()
                 ORAcommand.Parameters.Clear()
 
-                cmd = ORAcommand
-                cmd.Connection = sqlORA
-                cmd.CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:p0 and MAT_PERS =:p1"
+                ORAcommand.Connection = sqlORA
+                ORAcommand.CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:p0 and MAT_PERS =:p1"
                 ' If the card was not found, both values are Nothing and are sent as empty
                 ' strings.
-                SetCommandParameters(cmd, PersCodSoc, PersMat)
+                SetCommandParameters(ORAcommand, PersCodSoc, PersMat)
 
-                cmd = Nothing
                 SQLReadORA = ORAcommand.ExecuteReader
                 While (SQLReadORA.Read)
 
@@ -195,20 +181,19 @@ Partial Public Class MainMenu
             End If
 
 
-            Dim lvItem As ListView = lvLogs
             If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 ' Column 0 holds the company code, which the inserts read back as their first
                 ' value.
-                lvItem.Items.Add(ListDevicesConnection.Items(10).SubItems(7).Text)
+                lvLogs.Items.Add(ListDevicesConnection.Items(10).SubItems(7).Text)
 
             Else
-                lvItem.Items.Add(PersCodSoc)
+                lvLogs.Items.Add(PersCodSoc)
             End If
 
             ' The row layout is: 0 company, 1 matricule, 2 enroll number, 3
             ' name, 4 service, 5 date, 6 time, 7 device, 8 save status. The inserts and colouring
             ' below read these indexes.
-            With lvItem.Items(lvItem.Items.Count - 1).SubItems
+            With lvLogs.Items(lvLogs.Items.Count - 1).SubItems
 
 
                 If My.Settings.plat_form = 0 Then
@@ -233,7 +218,6 @@ Partial Public Class MainMenu
                 .Add(ListDevicesConnection.Items(10).SubItems(2).Text)
                 .Add("")
             End With
-            lvItem = Nothing
             If lvLogs.Items.Count <> 0 Then
                 If lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text = ListDevicesConnection.Items(10).SubItems(2).Text Then
                     lvLogs.Items(lvLogs.Items.Count - 1).UseItemStyleForSubItems = False
@@ -293,36 +277,27 @@ Partial Public Class MainMenu
                     Dim day_to_save As Integer = CInt(TBL_Daty.Year & TBL_Daty.DayOfYear.ToString().PadLeft(3, "0"c))
 
 
-                    Dim cmdpoint As OleDb.OleDbCommand
-                    cmdpoint = mycommand
-                    cmdpoint.Connection = sqlcon
-                    cmdpoint.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
+                    mycommand.Connection = sqlcon
+                    mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
                     ' Values are bound in the order of the "?" marks: company, enroll number,
                     ' date, time, device, day code.
-                    SetCommandParameters(cmdpoint, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text, CStr(day_to_save))
-                    cmdpoint.ExecuteNonQuery()
-                    cmdpoint.Parameters.Clear()
-                    cmdpoint = Nothing
+                    SetCommandParameters(mycommand, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text, CStr(day_to_save))
+                    mycommand.ExecuteNonQuery()
+                    mycommand.Parameters.Clear()
                 ElseIf My.Settings.plat_form = 1 Then
-                    Dim cmdpoint As OracleClient.OracleCommand
-                    cmdpoint = ORAcommand
-                    cmdpoint.Connection = sqlORA
-                    cmdpoint.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:p0,:p1,:p2,:p3,:p4,'0','0')"
-                    SetCommandParameters(cmdpoint, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    cmdpoint.ExecuteNonQuery()
-                    cmdpoint.Parameters.Clear()
-                    cmdpoint = Nothing
+                    ORAcommand.Connection = sqlORA
+                    ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:p0,:p1,:p2,:p3,:p4,'0','0')"
+                    SetCommandParameters(ORAcommand, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
+                    ORAcommand.ExecuteNonQuery()
+                    ORAcommand.Parameters.Clear()
 
                 ElseIf My.Settings.plat_form = 2 Then
-                    Dim cmdpoint As OracleClient.OracleCommand
-                    cmdpoint = ORAcommand
-                    cmdpoint.Connection = sqlORA
-                    cmdpoint.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,'',:p9,'I','','M')"
+                    ORAcommand.Connection = sqlORA
+                    ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,'',:p9,'I','','M')"
                     ' iYear must have four digits. Substring(2, 2) keeps its last two.
-                    SetCommandParameters(cmdpoint, PersCodSoc, PersMat, iHour.ToString("00"), iMinute.ToString("00"), iDay.ToString("00"), iMonth.ToString("00"), iYear.ToString().Substring(2, 2), sEnrollNumber, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text, RegCodMult)
-                    cmdpoint.ExecuteNonQuery()
-                    cmdpoint.Parameters.Clear()
-                    cmdpoint = Nothing
+                    SetCommandParameters(ORAcommand, PersCodSoc, PersMat, iHour.ToString("00"), iMinute.ToString("00"), iDay.ToString("00"), iMonth.ToString("00"), iYear.ToString().Substring(2, 2), sEnrollNumber, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text, RegCodMult)
+                    ORAcommand.ExecuteNonQuery()
+                    ORAcommand.Parameters.Clear()
 
                 End If
 
