@@ -74,7 +74,7 @@ Partial Public Class MainMenu
                     End If
                 End If
             ElseIf My.Settings.plat_form = 1 Then '(Oracle 9i)
-            ElseIf My.Settings.plat_form = 2 Then '(SQL Server 2000/2005)
+            ElseIf My.Settings.plat_form = 2 Then '(Oracle)
             End If
         Catch ex As Exception
             If SQLread IsNot Nothing AndAlso Not SQLread.IsClosed Then SQLread.Close()
@@ -171,7 +171,7 @@ Partial Public Class MainMenu
                 SQLReadORA.Close()
                 ORAcommand.Parameters.Clear()
             End If
-        ElseIf My.Settings.plat_form = 2 Then '(SQL Server 2000/2005)
+        ElseIf My.Settings.plat_form = 2 Then '(Oracle)
             With ORAcommand
                 .Connection = sqlORA
                 .Parameters.Clear()
@@ -227,7 +227,7 @@ Partial Public Class MainMenu
                     Else
                         .Add(prsmat)
                     End If
-                ElseIf My.Settings.plat_form = 2 Then '(SQL Server 2000/2005)
+                ElseIf My.Settings.plat_form = 2 Then '(Oracle)
                     .Add(prsmat)
                 End If
                 .Add(sEnrollNumber.ToString)
@@ -325,7 +325,7 @@ Partial Public Class MainMenu
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
-            ElseIf My.Settings.plat_form = 2 Then '(SQL Server 2000/2005)
+            ElseIf My.Settings.plat_form = 2 Then '(Oracle)
                 With ORAcommand
                     .Connection = sqlORA
                     .Parameters.Clear()
