@@ -41,8 +41,8 @@ Partial Public Class MainMenu
                 ' leaves it set and the warning is retried on the next punch.
                 If swarning = "Yes" Then
 
-                    Dim INT_NUMBER = Convert.ToInt32("13")
-                    If (axCZKEM20.PlayVoiceByIndex(INT_NUMBER)) Then
+                    Dim VoiceIndex = Convert.ToInt32("13")
+                    If (axCZKEM20.PlayVoiceByIndex(VoiceIndex)) Then
                         With mycommand
                             .Connection = sqlcon
                             .Parameters.Clear()
@@ -72,9 +72,9 @@ Partial Public Class MainMenu
             Exit Sub
         End If
 
-        Dim prenom, mat_pers, service, sexe, cod_reg As String
+        Dim nom_pers, mat_pers, service, sexe, cod_reg As String
 
-        prenom = Nothing : sexe = Nothing : mat_pers = Nothing : service = Nothing
+        nom_pers = Nothing : sexe = Nothing : mat_pers = Nothing : service = Nothing
         Dim cod_soc As String = Nothing
         cod_reg = Nothing
 
@@ -98,7 +98,7 @@ Partial Public Class MainMenu
 
             SQLread = mycommand.ExecuteReader()
             While SQLread.Read
-                prenom = SQLread(0).ToString
+                nom_pers = SQLread(0).ToString
                 sexe = SQLread(1).ToString
                 mat_pers = SQLread(2).ToString
                 service = SQLread(3).ToString
@@ -121,7 +121,7 @@ Partial Public Class MainMenu
 
             SQLReadORA = ORAcommand.ExecuteReader()
             While SQLReadORA.Read
-                prenom = SQLReadORA(0).ToString
+                nom_pers = SQLReadORA(0).ToString
                 sexe = SQLReadORA(1).ToString
                 service = SQLReadORA(2).ToString
             End While
@@ -156,7 +156,7 @@ Partial Public Class MainMenu
 
             SQLReadORA = ORAcommand.ExecuteReader()
             While SQLReadORA.Read
-                prenom = SQLReadORA(0).ToString
+                nom_pers = SQLReadORA(0).ToString
                 cod_reg = SQLReadORA(1).ToString
                 sexe = SQLReadORA(2).ToString
                 service = SQLReadORA(3).ToString
@@ -186,7 +186,7 @@ Partial Public Class MainMenu
                     .Add(mat_pers)
                 End If
                 .Add(sEnrollNumber.ToString)
-                .Add(prenom)
+                .Add(nom_pers)
                 .Add(service)
                 .Add(iDay.ToString("00") + "/" + iMonth.ToString("00") + "/" + iYear.ToString())
                 .Add(iHour.ToString("00") + ":" + iMinute.ToString("00"))
@@ -234,13 +234,13 @@ Partial Public Class MainMenu
         If sexe = "Homme" Or sexe = "M" Then
             PicPers.Image = My.Resources.male96
             TxtLbl.ForeColor = Color.Blue
-            TxtLbl.Text = prenom
+            TxtLbl.Text = nom_pers
             lvLogs.Items(Me.lvLogs.Items.Count - 1).ImageIndex = 0
 
         ElseIf sexe = "Femme" Or sexe = "F" Then
             PicPers.Image = My.Resources.femelle96
             TxtLbl.ForeColor = Color.Red
-            TxtLbl.Text = prenom
+            TxtLbl.Text = nom_pers
             lvLogs.Items(Me.lvLogs.Items.Count - 1).ImageIndex = 1
 
         Else
