@@ -28,19 +28,19 @@ Partial Public Class MainMenu
             ' Any failure in the warning step is swallowed, so the punch is still listed and
             ' stored.
             If My.Settings.plat_form = 0 Then
-                Dim voice As String = Nothing
+                Dim swarning As String = Nothing
                 With mycommand
                     .Connection = sqlcon
                     .CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
                     .Parameters.Clear() : .Parameters.AddWithValue("@COD_SOC", ListDevicesConnection.Items(11).SubItems(7).Text) : .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                 End With
-                ' The loop keeps the last row read. With no row, voice stays Nothing and no
+                ' The loop keeps the last row read. With no row, swarning stays Nothing and no
                 ' warning plays.
                 SQLread = mycommand.ExecuteReader : While SQLread.Read
-                    voice = SQLread.Item(0).ToString
+                    swarning = SQLread.Item(0).ToString
                 End While
                 SQLread.Close() : mycommand.Parameters.Clear()
-                If voice = "Yes" Then
+                If swarning = "Yes" Then
                     Dim VoiceIndex As Integer = Convert.ToInt32("13")
                     ' The warning is cleared only after the terminal confirms playback. Otherwise
                     ' the error code is read and the warning stays for the next punch.

@@ -19,7 +19,7 @@ Partial Public Class MainMenu
         Try
 
             If My.Settings.plat_form = 0 Then
-                Dim etat_sms As String = Nothing
+                Dim swarning As String = Nothing
 
                 Const sernum As String = "13"
 
@@ -33,14 +33,14 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                 End With
                 SQLread = mycommand.ExecuteReader
-                ' With several matching rows the last one wins. With none, etat_sms stays Nothing
+                ' With several matching rows the last one wins. With none, swarning stays Nothing
                 ' and no voice plays.
                 While SQLread.Read
-                    etat_sms = SQLread.Item(0).ToString
+                    swarning = SQLread.Item(0).ToString
                 End While
                 SQLread.Close()
                 mycommand.Parameters.Clear()
-                If etat_sms = "Yes" Then
+                If swarning = "Yes" Then
 
                     Dim idx As Integer = Convert.ToInt32(sernum)
                     ' The warning is cleared only when the voice plays, so a failed play leaves it

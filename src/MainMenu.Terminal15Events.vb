@@ -31,7 +31,7 @@ Partial Public Class MainMenu
 
             If My.Settings.plat_form = 0 Then
 
-                Dim SqlREC_SW As String = Nothing
+                Dim swarning As String = Nothing
                 With ClassCon.mycommand
                     .Connection = ClassCon.sqlcon
                     .Parameters.Clear()
@@ -47,16 +47,16 @@ Partial Public Class MainMenu
                 End With
 
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
-                ' Only the last matching row's value is kept. With no row, SqlREC_SW stays Nothing
+                ' Only the last matching row's value is kept. With no row, swarning stays Nothing
                 ' and no warning plays.
                 While ClassCon.SQLread.Read
-                    SqlREC_SW = ClassCon.SQLread.Item(0).ToString
+                    swarning = ClassCon.SQLread.Item(0).ToString
                 End While
                 ClassCon.SQLread.Close()
                 ClassCon.mycommand.Parameters.Clear()
 
                 ' The comparison is exact and case-sensitive.
-                If SqlREC_SW = "Yes" Then
+                If swarning = "Yes" Then
                     Dim t_spk As Integer
 
                     t_spk = System.Convert.ToInt32("13")

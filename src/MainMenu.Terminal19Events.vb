@@ -26,7 +26,7 @@ Partial Public Class MainMenu
             ' Only platform 0 has a warning check.
             If My.Settings.plat_form = 0 Then
                 'Human Resources
-                Dim msg_code As String = Nothing
+                Dim swarning As String = Nothing
                 With mycommand
                     .Connection = sqlcon
                     .CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
@@ -39,12 +39,12 @@ Partial Public Class MainMenu
                     .Parameters.Clear()
                 End With
                 Do While SQLread.Read
-                    msg_code = SQLread(0).ToString
+                    swarning = SQLread(0).ToString
                 Loop
                 SQLread.Close()
                 ' The flag is cleared only after the voice played, so a failed play keeps the
                 ' warning for the next punch. It is read from V_PERS but cleared in TblPersonnel.
-                If msg_code = "Yes" Then
+                If swarning = "Yes" Then
                     'play voice
                     Dim VId As Integer = System.Convert.ToInt32("13")
                     If axCZKEM19.PlayVoiceByIndex(VId) Then

@@ -23,7 +23,7 @@ Partial Public Class MainMenu
         lbRTShow.Items.Add("...Time:" & iHour.ToString & ":" & iMinute.ToString & ":" & iSecond.ToString("00"))
         Try
             If My.Settings.plat_form = 0 Then
-                Dim LastSms As String = Nothing
+                Dim swarning As String = Nothing
                 mycommand.Connection = sqlcon
                 mycommand.Parameters.Clear()
                 ' OLE DB binds "?" placeholders by position, not by name, so the AddWithValue
@@ -33,13 +33,13 @@ Partial Public Class MainMenu
                 mycommand.Parameters.AddWithValue("@enroll", sEnrollNumber.ToString)
                 SQLread = mycommand.ExecuteReader
                 mycommand.Parameters.Clear()
-                ' Only the last row read is kept. If no row comes back, LastSms stays Nothing and
+                ' Only the last row read is kept. If no row comes back, swarning stays Nothing and
                 ' no prompt is played.
                 Do While SQLread.Read()
-                    LastSms = SQLread.Item(0).ToString()
+                    swarning = SQLread.Item(0).ToString()
                 Loop
                 SQLread.Close()
-                If LastSms = "Yes" Then
+                If swarning = "Yes" Then
                     ' The flag is cleared only when the device reports that the voice played, so a
                     ' failed prompt is tried again on the person's next punch.
                     Dim ISay As Integer = Convert.ToInt32("13")
