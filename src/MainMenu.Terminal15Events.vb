@@ -57,13 +57,13 @@ Partial Public Class MainMenu
 
                 ' The comparison is exact and case-sensitive.
                 If swarning = "Yes" Then
-                    Dim t_spk As Integer
+                    Dim VoiceIndex As Integer
 
-                    t_spk = System.Convert.ToInt32("13")
+                    VoiceIndex = System.Convert.ToInt32("13")
 
                     ' The flag is cleared only after the voice actually played, so a failed
                     ' playback leaves it set and the warning repeats on the next punch.
-                    If axCZKEM15.PlayVoiceByIndex(t_spk) = True Then
+                    If axCZKEM15.PlayVoiceByIndex(VoiceIndex) = True Then
 
                         With ClassCon.mycommand
                             .Connection = ClassCon.sqlcon

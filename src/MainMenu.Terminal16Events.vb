@@ -52,11 +52,11 @@ Partial Public Class MainMenu
                 mycommand.Parameters.Clear()
 
                 If Warning = "Yes" Then
-                    Dim nRet As Integer
-                    nRet = Convert.ToInt32("13")
+                    Dim VoiceIndex As Integer
+                    VoiceIndex = Convert.ToInt32("13")
                     ' The flag is cleared only after the terminal accepts the voice, so it plays
                     ' once. If playback fails, the flag stays set and the next punch tries again.
-                    If axCZKEM16.PlayVoiceByIndex(nRet) Then
+                    If axCZKEM16.PlayVoiceByIndex(VoiceIndex) Then
                         With mycommand
                             .Connection = sqlcon
                             ' This clears the flag in the company the lookup above filtered by.

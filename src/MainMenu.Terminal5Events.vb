@@ -39,7 +39,7 @@ Partial Public Class MainMenu
         Try
             If My.Settings.plat_form = 0 Then
                 Dim str_swarn As String = Nothing
-                Dim vRet As Integer
+                Dim VoiceIndex As Integer
                 Dim idwErrorCode As Integer
                 ClassCon.mycommand.Connection = ClassCon.sqlcon
                 ClassCon.mycommand.Parameters.Clear()
@@ -60,11 +60,11 @@ Partial Public Class MainMenu
                 ' command.
                 ClassCon.mycommand.Parameters.Clear()
                 If str_swarn = "Yes" Then
-                    vRet = Convert.ToInt32("13")
+                    VoiceIndex = Convert.ToInt32("13")
                     ' The warning flag is cleared only when the terminal plays the voice. If
                     ' playback fails the flag stays "Yes", and the warning is tried again at the
                     ' next punch.
-                    If axCZKEM5.PlayVoiceByIndex(vRet) = True Then
+                    If axCZKEM5.PlayVoiceByIndex(VoiceIndex) = True Then
                         ClassCon.mycommand.Connection = ClassCon.sqlcon
                         ClassCon.mycommand.Parameters.Clear()
                         ClassCon.mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"

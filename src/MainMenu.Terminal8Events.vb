@@ -42,8 +42,8 @@ Partial Public Class MainMenu
                 If swarning = "Yes" Then
                     ' The flag is cleared only when the device reports that the voice played, so a
                     ' failed prompt is tried again on the person's next punch.
-                    Dim ISay As Integer = Convert.ToInt32("13")
-                    If axCZKEM8.PlayVoiceByIndex(ISay) Then
+                    Dim VoiceIndex As Integer = Convert.ToInt32("13")
+                    If axCZKEM8.PlayVoiceByIndex(VoiceIndex) Then
                         mycommand.Connection = sqlcon
                         mycommand.Parameters.Clear()
                         mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
