@@ -79,12 +79,12 @@ Partial Public Class MainMenu
             Exit Sub
         End If
 
-        Dim pers, sexe, matricule, servicename, companyname, cod_reg As String
+        Dim pers, sexe, matricule, servicename, cod_soc, cod_reg As String
         pers = Nothing
         sexe = Nothing
         matricule = Nothing
         servicename = Nothing
-        companyname = Nothing
+        cod_soc = Nothing
         cod_reg = Nothing
 
         If My.Settings.plat_form = 0 Then
@@ -115,7 +115,7 @@ Partial Public Class MainMenu
                 servicename = SQLread.Item(3).ToString
 
                 If My.Settings.multi_cmp_mode = True Then
-                    companyname = SQLread.Item(4).ToString
+                    cod_soc = SQLread.Item(4).ToString
                 End If
             End While
             SQLread.Close()
@@ -152,7 +152,7 @@ Partial Public Class MainMenu
             SQLReadORA = ORAcommand.ExecuteReader
             While SQLReadORA.Read
 
-                companyname = SQLReadORA.Item(0).ToString
+                cod_soc = SQLReadORA.Item(0).ToString
                 matricule = SQLReadORA.Item(1).ToString
             End While
             SQLReadORA.Close()
@@ -162,7 +162,7 @@ Partial Public Class MainMenu
                 .Connection = sqlORA
                 .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
                 .Parameters.Clear()
-                .Parameters.AddWithValue("cod_soc", If(companyname, ""))
+                .Parameters.AddWithValue("cod_soc", If(cod_soc, ""))
                 .Parameters.AddWithValue("mat_pers", If(matricule, ""))
             End With
             SQLReadORA = ORAcommand.ExecuteReader
@@ -183,7 +183,7 @@ Partial Public Class MainMenu
             If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 .Items.Add(ListDevicesConnection.Items(12).SubItems(7).Text)
             Else
-                .Items.Add(companyname)
+                .Items.Add(cod_soc)
             End If
             ' The fixed column indexes used below (2 enroll id, 3 name, 5 date, 6 time, 7 device,
             ' 8 status) hold because each platform branch adds a column here.
@@ -314,7 +314,7 @@ Partial Public Class MainMenu
                     .Connection = sqlORA
                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:cod_soc,:mat_pers,:h_point,:min_point,:days,:months,:years,:n_carte,:num_pointeuse,'',:cod_reg,'I','','M')"
                     .Parameters.Clear()
-                    .Parameters.AddWithValue("cod_soc", If(companyname, ""))
+                    .Parameters.AddWithValue("cod_soc", If(cod_soc, ""))
                     .Parameters.AddWithValue("mat_pers", If(matricule, ""))
                     .Parameters.AddWithValue("h_point", iHour.ToString("00"))
                     .Parameters.AddWithValue("min_point", iMinute.ToString("00"))

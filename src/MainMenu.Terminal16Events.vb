@@ -88,7 +88,7 @@ Partial Public Class MainMenu
         Dim sexe As String = Nothing
         Dim matpers As String = Nothing
         Dim depname As String = Nothing
-        Dim compname As String = Nothing
+        Dim cod_soc As String = Nothing
         Dim cod_reg As String = Nothing
 
         ' These lookups are outside any Try. A database error leaves the handler before the row is
@@ -115,7 +115,7 @@ Partial Public Class MainMenu
                 sexe = SQLread.Item(1).ToString
                 matpers = SQLread.Item(2).ToString
                 depname = SQLread.Item(3).ToString
-                If My.Settings.multi_cmp_mode Then compname = SQLread.Item(4).ToString
+                If My.Settings.multi_cmp_mode Then cod_soc = SQLread.Item(4).ToString
             Loop
             SQLread.Close()
             mycommand.Parameters.Clear()
@@ -149,7 +149,7 @@ Partial Public Class MainMenu
             SQLReadORA = ORAcommand.ExecuteReader()
             Do While SQLReadORA.Read
 
-                compname = SQLReadORA.Item(0).ToString
+                cod_soc = SQLReadORA.Item(0).ToString
                 matpers = SQLReadORA.Item(1).ToString
 
             Loop
@@ -161,7 +161,7 @@ Partial Public Class MainMenu
                 .Parameters.Clear()
                 ' Nothing is replaced by an empty string, so the parameter always carries a
                 ' string.
-                .Parameters.AddWithValue("cod_soc", If(compname, ""))
+                .Parameters.AddWithValue("cod_soc", If(cod_soc, ""))
                 .Parameters.AddWithValue("mat_pers", If(matpers, ""))
             End With
             SQLReadORA = ORAcommand.ExecuteReader()
@@ -180,7 +180,7 @@ Partial Public Class MainMenu
                 ' In multi-company mode the company comes from the employee query rather than the
                 ' device list.
                 .Items.Add(ListDevicesConnection.Items(15).SubItems(7).Text)
-            Else : .Items.Add(compname)
+            Else : .Items.Add(cod_soc)
             End If
             ' The row columns are 0 company, 1 matricule, 2 enroll number, 3 name, 4 department,
             ' 5 date, 6 time, 7 device, 8 save status. The insert below reads these columns by
@@ -298,7 +298,7 @@ Partial Public Class MainMenu
                     .Connection = sqlORA
                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:cod_soc,:mat_pers,:h_point,:min_point,:days,:months,:years,:n_carte,:num_pointeuse,'',:cod_reg,'I','','M')"
                     .Parameters.Clear()
-                    .Parameters.AddWithValue("cod_soc", If(compname, ""))
+                    .Parameters.AddWithValue("cod_soc", If(cod_soc, ""))
                     .Parameters.AddWithValue("mat_pers", If(matpers, ""))
                     .Parameters.AddWithValue("h_point", iHour.ToString("00"))
                     .Parameters.AddWithValue("min_point", iMinute.ToString("00"))

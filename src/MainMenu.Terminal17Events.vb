@@ -87,7 +87,7 @@ Partial Public Class MainMenu
             Dim sexe As String = Nothing
             Dim mat_pers As String = Nothing
             Dim srv As String = Nothing
-            Dim cod_emp As String = Nothing
+            Dim cod_soc As String = Nothing
             Dim cod_reg As String = Nothing
 
             If My.Settings.plat_form = 0 Then
@@ -113,7 +113,7 @@ Partial Public Class MainMenu
                     mat_pers = SQLread(2).ToString
                     srv = SQLread(3).ToString
                     If My.Settings.multi_cmp_mode Then
-                        cod_emp = SQLread(4).ToString
+                        cod_soc = SQLread(4).ToString
                     End If
 
                 End While
@@ -148,7 +148,7 @@ Partial Public Class MainMenu
                 ' employee.
                 SQLReadORA = ORAcommand.ExecuteReader
                 While SQLReadORA.Read
-                    cod_emp = SQLReadORA(0).ToString
+                    cod_soc = SQLReadORA(0).ToString
                     mat_pers = SQLReadORA(1).ToString
                 End While
                 SQLReadORA.Close()
@@ -157,7 +157,7 @@ Partial Public Class MainMenu
                 ORAcommand.Connection = sqlORA
                 ORAcommand.CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
                 ORAcommand.Parameters.Clear()
-                ORAcommand.Parameters.AddWithValue("cod_soc", If(cod_emp, ""))
+                ORAcommand.Parameters.AddWithValue("cod_soc", If(cod_soc, ""))
                 ORAcommand.Parameters.AddWithValue("mat_pers", If(mat_pers, ""))
 
                 SQLReadORA = ORAcommand.ExecuteReader
@@ -179,7 +179,7 @@ Partial Public Class MainMenu
                 If Not My.Settings.multi_cmp_mode Then
                     .Items.Add(ListDevicesConnection.Items(16).SubItems(7).Text)
                 Else
-                    .Items.Add(cod_emp)
+                    .Items.Add(cod_soc)
 
                 End If
 
@@ -312,7 +312,7 @@ Partial Public Class MainMenu
                     ' the event values rather than from the log row.
                     ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:cod_soc,:mat_pers,:h_point,:min_point,:days,:months,:years,:n_carte,:num_pointeuse,'',:cod_reg,'I','','M')"
                     ORAcommand.Parameters.Clear()
-                    ORAcommand.Parameters.AddWithValue("cod_soc", If(cod_emp, ""))
+                    ORAcommand.Parameters.AddWithValue("cod_soc", If(cod_soc, ""))
                     ORAcommand.Parameters.AddWithValue("mat_pers", If(mat_pers, ""))
                     ORAcommand.Parameters.AddWithValue("h_point", iHour.ToString("00"))
                     ORAcommand.Parameters.AddWithValue("min_point", iMinute.ToString("00"))
