@@ -69,7 +69,7 @@ Partial Public Class MainMenu
         If ClassCon.BlCheck = True Then Exit Sub
         ' These start as Nothing, so an employee who is not found falls through to the anonymous
         ' picture and "Personnel inconnu".
-        Dim Name As String = Nothing : Dim Sex As String = Nothing : Dim Matricule As String = Nothing : Dim Code_Ser As String = Nothing : Dim cod_regrp As String = Nothing : Dim cod_sos As String = Nothing
+        Dim Name As String = Nothing : Dim Sex As String = Nothing : Dim Matricule As String = Nothing : Dim lib_srv As String = Nothing : Dim cod_regrp As String = Nothing : Dim cod_soc As String = Nothing
         If My.Settings.plat_form = 0 Then
             With mycommand
                 ' In single-company mode the lookup is limited to the company code of the device
@@ -81,8 +81,8 @@ Partial Public Class MainMenu
 
             End With
             SQLread = mycommand.ExecuteReader : While SQLread.Read
-                Name = SQLread.Item(0).ToString : Sex = SQLread.Item(1).ToString : Matricule = SQLread.Item(2).ToString : Code_Ser = SQLread.Item(3).ToString
-                If My.Settings.multi_cmp_mode = True Then : cod_sos = SQLread.Item(4).ToString : End If
+                Name = SQLread.Item(0).ToString : Sex = SQLread.Item(1).ToString : Matricule = SQLread.Item(2).ToString : lib_srv = SQLread.Item(3).ToString
+                If My.Settings.multi_cmp_mode = True Then : cod_soc = SQLread.Item(4).ToString : End If
             End While : SQLread.Close() : mycommand.Parameters.Clear()
         ElseIf My.Settings.plat_form = 1 Then
             With ORAcommand
@@ -90,20 +90,20 @@ Partial Public Class MainMenu
                 ' Pads the enroll number to the configured matricule length. With a length of 6,
                 ' "42" becomes "000042". A longer number stays as it is.
                 .Parameters.Clear() : .Parameters.AddWithValue("COD_SOC", ListDevicesConnection.Items(11).SubItems(7).Text) : .Parameters.AddWithValue("MAT_PERS", sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
-                SQLReadORA = ORAcommand.ExecuteReader : While SQLReadORA.Read : Name = SQLReadORA.Item(0).ToString : Sex = SQLReadORA.Item(1).ToString : Code_Ser = SQLReadORA.Item(2).ToString : End While : SQLReadORA.Close() : .Parameters.Clear()
+                SQLReadORA = ORAcommand.ExecuteReader : While SQLReadORA.Read : Name = SQLReadORA.Item(0).ToString : Sex = SQLReadORA.Item(1).ToString : lib_srv = SQLReadORA.Item(2).ToString : End While : SQLReadORA.Close() : .Parameters.Clear()
             End With
         ElseIf My.Settings.plat_form = 2 Then
             With ORAcommand
                 ' Here the enroll number is a card number. The company and matricule are resolved
                 ' from the card before the person lookup. An unknown card leaves both Nothing.
-                .Connection = sqlORA : .CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=:N_CARTE" : .Parameters.Clear() : .Parameters.AddWithValue("N_CARTE", sEnrollNumber) : SQLReadORA = ORAcommand.ExecuteReader : While SQLReadORA.Read : cod_sos = SQLReadORA.Item(0).ToString : Matricule = SQLReadORA.Item(1).ToString : End While : SQLReadORA.Close() : .Parameters.Clear()
+                .Connection = sqlORA : .CommandText = "Select COD_SOC,MAT_PERS From PERS_CARTE Where N_CARTE=:N_CARTE" : .Parameters.Clear() : .Parameters.AddWithValue("N_CARTE", sEnrollNumber) : SQLReadORA = ORAcommand.ExecuteReader : While SQLReadORA.Read : cod_soc = SQLReadORA.Item(0).ToString : Matricule = SQLReadORA.Item(1).ToString : End While : SQLReadORA.Close() : .Parameters.Clear()
             End With
             With ORAcommand
                 .Connection = sqlORA : .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:COD_SOC and MAT_PERS =:MAT_PERS"
                 ' If(x, "") sends an empty string instead of Nothing when the card lookup found no
                 ' row.
-                .Parameters.Clear() : .Parameters.AddWithValue("COD_SOC", If(cod_sos, "")) : .Parameters.AddWithValue("MAT_PERS", If(Matricule, ""))
-                SQLReadORA = ORAcommand.ExecuteReader : While SQLReadORA.Read : Name = SQLReadORA.Item(0).ToString : cod_regrp = SQLReadORA.Item(1).ToString() : Sex = SQLReadORA.Item(2).ToString : Code_Ser = SQLReadORA.Item(3).ToString : End While : SQLReadORA.Close() : .Parameters.Clear()
+                .Parameters.Clear() : .Parameters.AddWithValue("COD_SOC", If(cod_soc, "")) : .Parameters.AddWithValue("MAT_PERS", If(Matricule, ""))
+                SQLReadORA = ORAcommand.ExecuteReader : While SQLReadORA.Read : Name = SQLReadORA.Item(0).ToString : cod_regrp = SQLReadORA.Item(1).ToString() : Sex = SQLReadORA.Item(2).ToString : lib_srv = SQLReadORA.Item(3).ToString : End While : SQLReadORA.Close() : .Parameters.Clear()
             End With
         End If
         '--------------------------------------------Insert New Entries------------------------------------------------
@@ -111,7 +111,7 @@ Partial Public Class MainMenu
             ' Column 0 is always the company code, taken either from the device row or from the
             ' lookup.
             If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then : .Items.Add(ListDevicesConnection.Items(11).SubItems(7).Text)
-            Else : .Items.Add(cod_sos)
+            Else : .Items.Add(cod_soc)
             End If
             With .Items.Item(.Items.Count - 1).SubItems
                 ' Each platform adds a matricule column.
@@ -119,7 +119,7 @@ Partial Public Class MainMenu
                 ElseIf My.Settings.plat_form = 1 Then : .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                 ElseIf My.Settings.plat_form = 2 Then : .Add(Matricule)
                 End If
-                .Add(sEnrollNumber.ToString) : .Add(Name) : .Add(Code_Ser)
+                .Add(sEnrollNumber.ToString) : .Add(Name) : .Add(lib_srv)
                 .Add(iDay.ToString("00") & "/" & iMonth.ToString("00") & "/" & iYear.ToString) : .Add(iHour.ToString("00") & ":" & iMinute.ToString("00")) : .Add(ListDevicesConnection.Items(11).SubItems(2).Text)
                 ' This empty last column is coloured later to show whether the database insert
                 ' succeeded.
@@ -179,7 +179,7 @@ Partial Public Class MainMenu
                     .Connection = sqlORA : .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:COD_SOC,:MAT_PERS,:H_POINT,:MIN_POINT,:DAYS,:MONTHS,:YEARS,:N_CARTE,:NUM_POINTEUSE,'',:COD_REG,'I','','M')"
                     ' YEARS keeps only the last two digits, so 2024 gives "24". Substring(2, 2)
                     ' needs a year of at least four digits.
-                    .Parameters.Clear() : .Parameters.AddWithValue("COD_SOC", If(cod_sos, "")) : .Parameters.AddWithValue("MAT_PERS", If(Matricule, "")) : .Parameters.AddWithValue("H_POINT", iHour.ToString("00")) : .Parameters.AddWithValue("MIN_POINT", iMinute.ToString("00")) : .Parameters.AddWithValue("DAYS", iDay.ToString("00")) : .Parameters.AddWithValue("MONTHS", iMonth.ToString("00")) : .Parameters.AddWithValue("YEARS", iYear.ToString.Substring(2, 2)) : .Parameters.AddWithValue("N_CARTE", If(sEnrollNumber, "")) : .Parameters.AddWithValue("NUM_POINTEUSE", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text) : .Parameters.AddWithValue("COD_REG", If(cod_regrp, ""))
+                    .Parameters.Clear() : .Parameters.AddWithValue("COD_SOC", If(cod_soc, "")) : .Parameters.AddWithValue("MAT_PERS", If(Matricule, "")) : .Parameters.AddWithValue("H_POINT", iHour.ToString("00")) : .Parameters.AddWithValue("MIN_POINT", iMinute.ToString("00")) : .Parameters.AddWithValue("DAYS", iDay.ToString("00")) : .Parameters.AddWithValue("MONTHS", iMonth.ToString("00")) : .Parameters.AddWithValue("YEARS", iYear.ToString.Substring(2, 2)) : .Parameters.AddWithValue("N_CARTE", If(sEnrollNumber, "")) : .Parameters.AddWithValue("NUM_POINTEUSE", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text) : .Parameters.AddWithValue("COD_REG", If(cod_regrp, ""))
                     .ExecuteNonQuery() : .Parameters.Clear()
                 End With
             End If

@@ -87,7 +87,7 @@ Partial Public Class MainMenu
         Dim persname As String = Nothing
         Dim sexe As String = Nothing
         Dim matpers As String = Nothing
-        Dim depname As String = Nothing
+        Dim lib_srv As String = Nothing
         Dim cod_soc As String = Nothing
         Dim cod_reg As String = Nothing
 
@@ -114,7 +114,7 @@ Partial Public Class MainMenu
                 persname = SQLread.Item(0).ToString
                 sexe = SQLread.Item(1).ToString
                 matpers = SQLread.Item(2).ToString
-                depname = SQLread.Item(3).ToString
+                lib_srv = SQLread.Item(3).ToString
                 If My.Settings.multi_cmp_mode Then cod_soc = SQLread.Item(4).ToString
             Loop
             SQLread.Close()
@@ -133,7 +133,7 @@ Partial Public Class MainMenu
             Do While SQLReadORA.Read
                 persname = SQLReadORA.Item(0).ToString
                 sexe = SQLReadORA.Item(1).ToString
-                depname = SQLReadORA.Item(2).ToString
+                lib_srv = SQLReadORA.Item(2).ToString
             Loop
             SQLReadORA.Close()
             ORAcommand.Parameters.Clear()
@@ -169,7 +169,7 @@ Partial Public Class MainMenu
                 persname = SQLReadORA.Item(0).ToString
                 cod_reg = SQLReadORA.Item(1).ToString
                 sexe = SQLReadORA.Item(2).ToString
-                depname = SQLReadORA.Item(3).ToString
+                lib_srv = SQLReadORA.Item(3).ToString
             Loop
             SQLReadORA.Close()
             ORAcommand.Parameters.Clear()
@@ -196,7 +196,7 @@ Partial Public Class MainMenu
 
                 .Add(sEnrollNumber.ToString())
                 .Add(persname)
-                .Add(depname)
+                .Add(lib_srv)
                 .Add(iDay.ToString("00") & "/" & iMonth.ToString("00") & "/" & iYear.ToString())
                 .Add(iHour.ToString("00") & ":" & iMinute.ToString("00"))
                 .Add(ListDevicesConnection.Items(15).SubItems(2).Text)

@@ -83,7 +83,7 @@ Partial Public Class MainMenu
         Else
             Dim vcod_jour As Integer
             Dim FullDate As Date
-            Dim nom_s As String = Nothing
+            Dim nom_pers As String = Nothing
             Dim sexe As String = Nothing
             Dim mat_pers As String = Nothing
             Dim srv As String = Nothing
@@ -108,7 +108,7 @@ Partial Public Class MainMenu
                 ' If several rows match, the last one read wins. If none match, the fields stay
                 ' Nothing and the person is shown as unknown.
                 While SQLread.Read
-                    nom_s = SQLread(0).ToString
+                    nom_pers = SQLread(0).ToString
                     sexe = SQLread(1).ToString
                     mat_pers = SQLread(2).ToString
                     srv = SQLread(3).ToString
@@ -131,7 +131,7 @@ Partial Public Class MainMenu
 
                 SQLReadORA = ORAcommand.ExecuteReader
                 While SQLReadORA.Read
-                    nom_s = SQLReadORA(0).ToString
+                    nom_pers = SQLReadORA(0).ToString
                     sexe = SQLReadORA(1).ToString
                     srv = SQLReadORA(2).ToString
                 End While
@@ -162,7 +162,7 @@ Partial Public Class MainMenu
 
                 SQLReadORA = ORAcommand.ExecuteReader
                 While SQLReadORA.Read
-                    nom_s = SQLReadORA(0).ToString
+                    nom_pers = SQLReadORA(0).ToString
                     ' The columns come back as name, COD_REG, SEXE and service, so COD_REG goes to
                     ' cod_reg and the sex goes to sexe.
                     cod_reg = SQLReadORA(1).ToString
@@ -203,7 +203,7 @@ Partial Public Class MainMenu
 
                     .Add(sEnrollNumber.ToString())
 
-                    .Add(nom_s)
+                    .Add(nom_pers)
                     .Add(srv)
                     .Add(iDay.ToString("00") + "/" + iMonth.ToString("00") + "/" + iYear.ToString)
                     .Add(iHour.ToString("00") + ":" + iMinute.ToString("00"))
@@ -257,12 +257,12 @@ Partial Public Class MainMenu
             If sexe = "Homme" Or sexe = "M" Then
                 PicPers.Image = My.Resources.male96
                 TxtLbl.ForeColor = Color.Blue
-                TxtLbl.Text = nom_s
+                TxtLbl.Text = nom_pers
                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
             ElseIf sexe = "Femme" Or sexe = "F" Then
                 PicPers.Image = My.Resources.femelle96
                 TxtLbl.ForeColor = Color.Red
-                TxtLbl.Text = nom_s
+                TxtLbl.Text = nom_pers
                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1
             Else
                 PicPers.Image = My.Resources.anonymous96
