@@ -91,7 +91,7 @@ Partial Public Class MainMenu
 
 
 
-            Dim RegCodMult As String = Nothing
+            Dim cod_reg As String = Nothing
             If My.Settings.plat_form = 0 Then
                 mycommand.Connection = sqlcon
                 ' In multi-company mode the company comes from the matching row (COD_SOC into
@@ -169,7 +169,7 @@ Partial Public Class MainMenu
                 While (SQLReadORA.Read)
 
                     PersName = SQLReadORA.Item(0).ToString()
-                    RegCodMult = SQLReadORA.Item(1).ToString()
+                    cod_reg = SQLReadORA.Item(1).ToString()
                     PersSex = SQLReadORA.Item(2).ToString()
 
                     PersSer = SQLReadORA.Item(3).ToString()
@@ -295,7 +295,7 @@ Partial Public Class MainMenu
                     ORAcommand.Connection = sqlORA
                     ORAcommand.CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,'',:p9,'I','','M')"
                     ' iYear must have four digits. Substring(2, 2) keeps its last two.
-                    SetCommandParameters(ORAcommand, PersCodSoc, PersMat, iHour.ToString("00"), iMinute.ToString("00"), iDay.ToString("00"), iMonth.ToString("00"), iYear.ToString().Substring(2, 2), sEnrollNumber, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text, RegCodMult)
+                    SetCommandParameters(ORAcommand, PersCodSoc, PersMat, iHour.ToString("00"), iMinute.ToString("00"), iDay.ToString("00"), iMonth.ToString("00"), iYear.ToString().Substring(2, 2), sEnrollNumber, lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text, cod_reg)
                     ORAcommand.ExecuteNonQuery()
                     ORAcommand.Parameters.Clear()
 

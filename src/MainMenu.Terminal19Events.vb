@@ -80,7 +80,7 @@ Partial Public Class MainMenu
         'variable
         Dim PersName As String = Nothing
         Dim PersSex As String = Nothing
-        Dim PersIndice As String = Nothing
+        Dim cod_reg As String = Nothing
         Dim PersMatricule As String = Nothing
         Dim PersService As String = Nothing
         Dim PersCodSoc As String = Nothing
@@ -161,7 +161,7 @@ Partial Public Class MainMenu
             End With
             Do While SQLReadORA.Read
                 PersName = SQLReadORA(0).ToString
-                PersIndice = SQLReadORA(1).ToString
+                cod_reg = SQLReadORA(1).ToString
                 PersSex = SQLReadORA(2).ToString
                 PersService = SQLReadORA(3).ToString
             Loop
@@ -311,7 +311,7 @@ Partial Public Class MainMenu
                         .Parameters.AddWithValue("years", iYear.ToString().Substring(2, 2))
                         .Parameters.AddWithValue("n_carte", sEnrollNumber)
                         .Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                        .Parameters.AddWithValue("cod_reg", If(PersIndice, ""))
+                        .Parameters.AddWithValue("cod_reg", If(cod_reg, ""))
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With

@@ -106,7 +106,7 @@ Partial Public Class MainMenu
             Dim lib_srv As String = Nothing
 
             Dim cod_soc As String = Nothing
-            Dim codreg_srv As String = Nothing
+            Dim cod_reg As String = Nothing
 
             If My.Settings.plat_form = 0 Then
                 With mycommand
@@ -239,7 +239,7 @@ Partial Public Class MainMenu
 
                 While SQLReadORA.Read
                     nom_pers = SQLReadORA.Item(0).ToString
-                    codreg_srv = SQLReadORA.Item(1).ToString
+                    cod_reg = SQLReadORA.Item(1).ToString
                     sexe_pers = SQLReadORA.Item(2).ToString
                     lib_srv = SQLReadORA.Item(3).ToString
 
@@ -413,7 +413,7 @@ Partial Public Class MainMenu
                             .Parameters.AddWithValue("years", iYear.ToString.Substring(2, 2))
                             .Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
                             .Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                            .Parameters.AddWithValue("cod_reg", If(codreg_srv, ""))
+                            .Parameters.AddWithValue("cod_reg", If(cod_reg, ""))
                             Try
                                 .ExecuteNonQuery()
                             Finally
