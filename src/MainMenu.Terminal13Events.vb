@@ -93,7 +93,7 @@ Partial Public Class MainMenu
                 .Parameters.Clear()
 
                 ' In multi-company mode the lookup ignores the device's company and takes COD_SOC
-                ' from the matched row. That value becomes the first log column at 179.
+                ' from the matched row. That value becomes the first log column.
                 If My.Settings.multi_cmp_mode = False Then
                     .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                     .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(12).SubItems(7).Text)
@@ -191,7 +191,7 @@ Partial Public Class MainMenu
                 If My.Settings.plat_form = 0 Then
                     .Add(matricule)
                 ElseIf My.Settings.plat_form = 1 Then
-                    ' This holds the same padded value used in the lookup at 126.
+                    ' This holds the same padded value used in the lookup above.
                     .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                 ElseIf My.Settings.plat_form = 2 Then
                     .Add(matricule)
@@ -282,7 +282,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("@cod_soc", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text)
                     .Parameters.AddWithValue("@enroll_id", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text)
                     ' The stored date and time are the displayed column texts, so changing the
-                    ' formats at 193 and 194 changes what is written to the database.
+                    ' formats above changes what is written to the database.
                     .Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                     .Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                     .Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
