@@ -271,10 +271,10 @@ Partial Public Class MainMenu
             End If
             Try
                 If My.Settings.plat_form = 0 Then
-                    Dim TBL_Daty As Date = CDate(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
+                    Dim FullDate As Date = CDate(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                     ' The day code is the year followed by the three-digit day of year. Day 5
                     ' gives the year followed by "005", a seven-digit number that sorts by date.
-                    Dim day_to_save As Integer = CInt(TBL_Daty.Year & TBL_Daty.DayOfYear.ToString().PadLeft(3, "0"c))
+                    Dim day_to_save As Integer = CInt(FullDate.Year & FullDate.DayOfYear.ToString().PadLeft(3, "0"c))
 
 
                     mycommand.Connection = sqlcon

@@ -274,7 +274,7 @@ Partial Public Class MainMenu
                 Dim days = dated.DayOfYear
                 ' The day code joins the year with the zero-padded day of year, so 5 February 2024
                 ' (day 36) becomes "2024" & "036" = 2024036, and 31 December 2024 gives 2024366.
-                Dim jourjet As Integer = CInt(yar & days.ToString.PadLeft(3, "0"))
+                Dim vcod_jour As Integer = CInt(yar & days.ToString.PadLeft(3, "0"))
                 With mycommand
                     .Connection = sqlcon
                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
@@ -286,7 +286,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                     .Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                     .Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("@cod_jour", CStr(jourjet))
+                    .Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With

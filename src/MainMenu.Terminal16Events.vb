@@ -266,7 +266,7 @@ Partial Public Class MainMenu
                 Dim dtp As Date = lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(5).Text
                 ' Year and zero-padded day-of-year are joined as text, then stored as an Integer.
                 ' For example, year 2019 and day 45 give "2019" & "045" = 2019045.
-                Dim Jour As Integer = dtp.Year & dtp.DayOfYear.ToString.PadLeft(3, "0"c)
+                Dim vcod_jour As Integer = dtp.Year & dtp.DayOfYear.ToString.PadLeft(3, "0"c)
                 With mycommand
                     .Connection = sqlcon
                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
@@ -276,7 +276,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("@jour", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(5).Text)
                     .Parameters.AddWithValue("@heure", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(6).Text)
                     .Parameters.AddWithValue("@num_point", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("@cod_jour", CStr(Jour))
+                    .Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With

@@ -240,7 +240,7 @@ Partial Public Class MainMenu
                 ' The day code is the year followed by the day of the year padded to three digits.
                 ' For example, 1 February 2024 gives "2024" & "032" = 2024032. The cell text is
                 ' parsed with the current culture, so that culture must read it day first.
-                Dim iDat As Integer = CType(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, DateTime).Year & CType(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, DateTime).DayOfYear.ToString.PadLeft(3, "0")
+                Dim vcod_jour As Integer = CType(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, DateTime).Year & CType(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, DateTime).DayOfYear.ToString.PadLeft(3, "0")
                 mycommand.Connection = sqlcon
                 mycommand.Parameters.Clear()
                 mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
@@ -251,7 +251,7 @@ Partial Public Class MainMenu
                 mycommand.Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                 ' The point number comes from the device's column 2, copied into sub-item 7.
                 mycommand.Parameters.AddWithValue("@point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                mycommand.Parameters.AddWithValue("@codjour", iDat.ToString)
+                mycommand.Parameters.AddWithValue("@codjour", vcod_jour.ToString)
                 Try
                     mycommand.ExecuteNonQuery()
                 Finally
