@@ -64,7 +64,7 @@ Partial Public Class MainMenu
         ' When the activation check sets BlCheck, the handler stops here. The event lines and any
         ' warning above have already run, but nothing is looked up, shown or recorded.
         If ClassCon.BlCheck Then Exit Sub
-        Dim nmInt, LibInt, sxInt, mtInt As String : nmInt = Nothing : sxInt = Nothing : mtInt = Nothing : LibInt = Nothing
+        Dim nom_pers, lib_srv, sexe, mat_pers As String : nom_pers = Nothing : sexe = Nothing : mat_pers = Nothing : lib_srv = Nothing
         Dim cod_reg, codsocclt As String : codsocclt = Nothing : cod_reg = Nothing
 
         If My.Settings.plat_form = 0 Then
@@ -84,10 +84,10 @@ Partial Public Class MainMenu
                 ' If several rows match, the last one wins. If none match, the fields stay Nothing
                 ' and the punch is shown as unknown staff, but it is still inserted.
                 While Global.StaffManager.ClassCon.SQLread.Read = True
-                    nmInt = Global.StaffManager.ClassCon.SQLread.Item(0).ToString()
-                    sxInt = Global.StaffManager.ClassCon.SQLread.Item(1).ToString()
-                    mtInt = Global.StaffManager.ClassCon.SQLread.Item(2).ToString()
-                    LibInt = Global.StaffManager.ClassCon.SQLread.Item(3).ToString()
+                    nom_pers = Global.StaffManager.ClassCon.SQLread.Item(0).ToString()
+                    sexe = Global.StaffManager.ClassCon.SQLread.Item(1).ToString()
+                    mat_pers = Global.StaffManager.ClassCon.SQLread.Item(2).ToString()
+                    lib_srv = Global.StaffManager.ClassCon.SQLread.Item(3).ToString()
                     If My.Settings.multi_cmp_mode = True Then codsocclt = Global.StaffManager.ClassCon.SQLread.Item(4).ToString()
                 End While
                 Global.StaffManager.ClassCon.SQLread.Close()
@@ -104,9 +104,9 @@ Partial Public Class MainMenu
                 .Parameters.AddWithValue("mat_pers", sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"c))
                 Global.StaffManager.ClassCon.SQLReadORA = Global.StaffManager.ClassCon.ORAcommand.ExecuteReader()
                 While Global.StaffManager.ClassCon.SQLReadORA.Read = True
-                    nmInt = Global.StaffManager.ClassCon.SQLReadORA.Item(0).ToString()
-                    sxInt = Global.StaffManager.ClassCon.SQLReadORA.Item(1).ToString()
-                    LibInt = Global.StaffManager.ClassCon.SQLReadORA.Item(2).ToString()
+                    nom_pers = Global.StaffManager.ClassCon.SQLReadORA.Item(0).ToString()
+                    sexe = Global.StaffManager.ClassCon.SQLReadORA.Item(1).ToString()
+                    lib_srv = Global.StaffManager.ClassCon.SQLReadORA.Item(2).ToString()
                 End While
                 Global.StaffManager.ClassCon.SQLReadORA.Close()
                 .Parameters.Clear()
@@ -122,7 +122,7 @@ Partial Public Class MainMenu
                 Global.StaffManager.ClassCon.SQLReadORA = Global.StaffManager.ClassCon.ORAcommand.ExecuteReader()
                 While Global.StaffManager.ClassCon.SQLReadORA.Read = True
                     codsocclt = Global.StaffManager.ClassCon.SQLReadORA.Item(0).ToString()
-                    mtInt = Global.StaffManager.ClassCon.SQLReadORA.Item(1).ToString()
+                    mat_pers = Global.StaffManager.ClassCon.SQLReadORA.Item(1).ToString()
                 End While
                 Global.StaffManager.ClassCon.SQLReadORA.Close()
                 .Parameters.Clear()
@@ -133,13 +133,13 @@ Partial Public Class MainMenu
                     .Connection = Global.StaffManager.ClassCon.sqlORA
                     .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
                     .Parameters.AddWithValue("cod_soc", If(codsocclt, String.Empty))
-                    .Parameters.AddWithValue("mat_pers", If(mtInt, String.Empty))
+                    .Parameters.AddWithValue("mat_pers", If(mat_pers, String.Empty))
                     Global.StaffManager.ClassCon.SQLReadORA = Global.StaffManager.ClassCon.ORAcommand.ExecuteReader()
                     While Global.StaffManager.ClassCon.SQLReadORA.Read = True
-                        nmInt = Global.StaffManager.ClassCon.SQLReadORA.Item(0).ToString()
+                        nom_pers = Global.StaffManager.ClassCon.SQLReadORA.Item(0).ToString()
                         cod_reg = Global.StaffManager.ClassCon.SQLReadORA.Item(1).ToString()
-                        sxInt = Global.StaffManager.ClassCon.SQLReadORA.Item(2).ToString()
-                        LibInt = Global.StaffManager.ClassCon.SQLReadORA.Item(3).ToString()
+                        sexe = Global.StaffManager.ClassCon.SQLReadORA.Item(2).ToString()
+                        lib_srv = Global.StaffManager.ClassCon.SQLReadORA.Item(3).ToString()
                     End While
                     Global.StaffManager.ClassCon.SQLReadORA.Close()
                     .Parameters.Clear()
@@ -166,16 +166,16 @@ Partial Public Class MainMenu
                     ' Platform 0 and platform 2 show the matricule read from the database.
                     ' Platform 1 shows the padded enroll number instead, because its query returns
                     ' no matricule.
-                    .Add(mtInt)
+                    .Add(mat_pers)
                 ElseIf My.Settings.plat_form = 1 Then
                     .Add(sEnrollNumber.ToString().PadLeft(My.Settings.matricule_length, "0"c))
                 ElseIf My.Settings.plat_form = 2 Then
-                    .Add(mtInt)
+                    .Add(mat_pers)
                 End If
 
                 .Add(sEnrollNumber.ToString)
-                .Add(nmInt)
-                .Add(LibInt)
+                .Add(nom_pers)
+                .Add(lib_srv)
 
                 .Add(iDay.ToString("00") + "/" + iMonth.ToString("00") + "/" + iYear.ToString)
                 .Add(iHour.ToString("00") + ":" + iMinute.ToString("00"))
@@ -218,15 +218,15 @@ Partial Public Class MainMenu
         ' Two schemas are supported, so both the word and the letter forms of the sex are
         ' accepted. Image index 0 is male, 1 female and 2 unknown. Any other value, including
         ' Nothing, shows "Personnel inconnu".
-        If sxInt = "Homme" Or sxInt = "M" Then
+        If sexe = "Homme" Or sexe = "M" Then
             PicPers.Image = My.Resources.male96
             TxtLbl.ForeColor = Color.Blue
-            TxtLbl.Text = nmInt
+            TxtLbl.Text = nom_pers
             lvLogs.Items.Item(lvLogs.Items.Count - 1).ImageIndex = 0
-        ElseIf sxInt = "Femme" Or sxInt = "F" Then
+        ElseIf sexe = "Femme" Or sexe = "F" Then
             PicPers.Image = My.Resources.femelle96
             TxtLbl.ForeColor = Color.Red
-            TxtLbl.Text = nmInt
+            TxtLbl.Text = nom_pers
             lvLogs.Items.Item(lvLogs.Items.Count - 1).ImageIndex = 1
         Else
             PicPers.Image = My.Resources.anonymous96
@@ -278,7 +278,7 @@ Partial Public Class MainMenu
                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:cod_soc,:mat_pers,:h_point,:min_point,:days,:months,:years,:n_carte,:num_pointeuse,'',:cod_reg,'I','','M')"
                     .Parameters.Clear()
                     .Parameters.AddWithValue("cod_soc", If(codsocclt, String.Empty))
-                    .Parameters.AddWithValue("mat_pers", If(mtInt, String.Empty))
+                    .Parameters.AddWithValue("mat_pers", If(mat_pers, String.Empty))
                     .Parameters.AddWithValue("h_point", iHour.ToString("00"))
                     .Parameters.AddWithValue("min_point", iMinute.ToString("00"))
                     .Parameters.AddWithValue("days", iDay.ToString("00"))
