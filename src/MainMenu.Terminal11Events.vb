@@ -33,7 +33,7 @@ Partial Public Class MainMenu
         ' Any failure in the warning step is swallowed here, so the clock-in below still runs.
         Try
             If My.Settings.plat_form = 0 Then
-                Dim SwarningSty As String = Nothing
+                Dim swarning As String = Nothing
                 ' mycommand is one shared command object reused for every query in this handler.
                 mycommand.Connection = sqlcon
                 mycommand.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
@@ -41,17 +41,17 @@ Partial Public Class MainMenu
                 ' filter.
                 SetCommandParameters(mycommand, ListDevicesConnection.Items(10).SubItems(7).Text, sEnrollNumber.ToString)
                 SQLread = mycommand.ExecuteReader
-                ' If several rows match, the last one wins. If none match, SwarningSty stays
+                ' If several rows match, the last one wins. If none match, swarning stays
                 ' Nothing and no voice plays.
                 While (SQLread.Read)
-                    SwarningSty = SQLread.Item(0).ToString()
+                    swarning = SQLread.Item(0).ToString()
                 End While
                 ' The reader is closed before the shared command runs again on the same
                 ' connection.
                 SQLread.Close()
                 mycommand.Parameters.Clear()
                 ' Only the exact text "Yes" triggers the warning.
-                If SwarningSty = "Yes" Then
+                If swarning = "Yes" Then
                     Dim VoiceIndex As Integer = Convert.ToInt32("13")
                     ' The flag is cleared only after the voice played. If playback fails, the flag
                     ' stays set and the warning repeats on the next scan.

@@ -31,7 +31,7 @@ Partial Public Class MainMenu
             ' Any failure in this warning step is swallowed, so the punch is still listed and
             ' recorded.
             If My.Settings.plat_form = 0 Then
-                Dim val As String = Nothing
+                Dim swarning As String = Nothing
                 ClassCon.mycommand.Connection = ClassCon.sqlcon
                 ClassCon.mycommand.CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
                 ClassCon.mycommand.Parameters.Clear()
@@ -40,14 +40,14 @@ Partial Public Class MainMenu
                 ClassCon.mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(13).SubItems(7).Text)
                 ClassCon.mycommand.Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader()
-                ' If several rows match, the last one wins. If none match, val stays Nothing and
+                ' If several rows match, the last one wins. If none match, swarning stays Nothing and
                 ' no warning plays.
                 Do While ClassCon.SQLread.Read()
-                    val = ClassCon.SQLread.Item(0).ToString
+                    swarning = ClassCon.SQLread.Item(0).ToString
                 Loop
                 ClassCon.SQLread.Close()
                 ClassCon.mycommand.Parameters.Clear()
-                If val = "Yes" Then
+                If swarning = "Yes" Then
                     Dim VoiceIndex As Integer = Convert.ToInt32("13")
                     ' The flag is cleared only when the voice actually plays, so a failed play
                     ' leaves it set for the next punch. The clear matches the company and enroll_id.

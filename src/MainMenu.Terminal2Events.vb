@@ -23,7 +23,7 @@ Partial Public Class MainMenu
         Try
             If My.Settings.plat_form = 0 Then 'SQL server
 
-                Dim Rep_W As String = Nothing
+                Dim swarning As String = Nothing
                 With ClassCon.mycommand
                     .Connection = ClassCon.sqlcon
                     ' OLE DB binds ? placeholders by position, not by name, so the parameters must
@@ -37,13 +37,13 @@ Partial Public Class MainMenu
                 End With
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
                 Do While ClassCon.SQLread.Read
-                    Rep_W = ClassCon.SQLread.Item(0).ToString
+                    swarning = ClassCon.SQLread.Item(0).ToString
                 Loop : ClassCon.SQLread.Close()
                 ClassCon.mycommand.Parameters.Clear()
 
                 ' The swarning flag is cleared only after the voice prompt plays, so a failed
                 ' prompt keeps the warning pending for the next clock-in.
-                If Rep_W = "Yes" Then
+                If swarning = "Yes" Then
                     Dim i As Integer = Convert.ToInt32("13")
                     If axCZKEM2.PlayVoiceByIndex(i) Then
                         With ClassCon.mycommand
