@@ -21,7 +21,7 @@ Partial Public Class MainMenu
         lbRTShow.Items.Add("...Date:" + iDay.ToString("00") + "/" + iMonth.ToString("00") + "/" + iYear.ToString())
         lbRTShow.Items.Add("...Time:" + iHour.ToString() + ":" + iMinute.ToString() + ":" + iSecond.ToString("00"))
         Try
-            If My.Settings.plat_form = 0 Then 'SQL server
+            If My.Settings.plat_form = 0 Then 'Access
 
                 Dim swarning As String = Nothing
                 With ClassCon.mycommand
@@ -77,7 +77,7 @@ Partial Public Class MainMenu
         ' Each field stays Nothing if no employee row matches, and that case falls through to the
         ' unknown-personnel display below.
         Dim nom_pers As String = Nothing, sexe As String = Nothing, Rep_cmp_pers As String = Nothing, mat_pers As String = Nothing, Rep_srv As String = Nothing, cod_reg As String = Nothing
-        If My.Settings.plat_form = 0 Then 'SQL server
+        If My.Settings.plat_form = 0 Then 'Access
 
             With ClassCon.mycommand
                 .Connection = ClassCon.sqlcon
