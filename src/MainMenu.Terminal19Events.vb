@@ -225,14 +225,14 @@ Partial Public Class MainMenu
 
             If lvLogs.Items.Count = 0 = False Then
                 ' Every row is restyled on each punch, so this loop grows with the log.
-                For Each LstLview As ListViewItem In lvLogs.Items
+                For Each lvi As ListViewItem In lvLogs.Items
                     ' Sub-item BackColor only shows when UseItemStyleForSubItems is False.
-                    LstLview.UseItemStyleForSubItems = False
+                    lvi.UseItemStyleForSubItems = False
 
-                    LstLview.SubItems(0).BackColor = Color.Gainsboro
-                    LstLview.SubItems(2).BackColor = Color.Gainsboro
-                    LstLview.SubItems(4).BackColor = Color.Gainsboro
-                    LstLview.SubItems(6).BackColor = Color.Gainsboro
+                    lvi.SubItems(0).BackColor = Color.Gainsboro
+                    lvi.SubItems(2).BackColor = Color.Gainsboro
+                    lvi.SubItems(4).BackColor = Color.Gainsboro
+                    lvi.SubItems(6).BackColor = Color.Gainsboro
                 Next
             End If
 

@@ -311,12 +311,12 @@ Partial Public Class MainMenu
             If lvLogs.Items.Count <> 0 Then
                 ' Every row is restyled on each punch, so the work grows with the length of the
                 ' list.
-                For Each SL As ListViewItem In lvLogs.Items
-                    SL.UseItemStyleForSubItems = False
-                    SL.SubItems(0).BackColor = Color.Gainsboro
-                    SL.SubItems(2).BackColor = Color.Gainsboro
-                    SL.SubItems(4).BackColor = Color.Gainsboro
-                    SL.SubItems(6).BackColor = Color.Gainsboro
+                For Each lvi As ListViewItem In lvLogs.Items
+                    lvi.UseItemStyleForSubItems = False
+                    lvi.SubItems(0).BackColor = Color.Gainsboro
+                    lvi.SubItems(2).BackColor = Color.Gainsboro
+                    lvi.SubItems(4).BackColor = Color.Gainsboro
+                    lvi.SubItems(6).BackColor = Color.Gainsboro
                 Next
             End If
 

@@ -241,13 +241,13 @@ Partial Public Class MainMenu
         ' Per-cell colours show only when UseItemStyleForSubItems is False. The grey columns are
         ' reapplied to every row on each punch, so the work grows with the size of the log.
         If lvLogs.Items.Count <> 0 Then
-            For Each rst As ListViewItem In lvLogs.Items
-                rst.UseItemStyleForSubItems = False
-                rst.SubItems(0).BackColor = Color.Gainsboro
-                rst.SubItems(2).BackColor = Color.Gainsboro
-                rst.SubItems(4).BackColor = Color.Gainsboro
-                rst.SubItems(6).BackColor = Color.Gainsboro
-            Next rst
+            For Each lvi As ListViewItem In lvLogs.Items
+                lvi.UseItemStyleForSubItems = False
+                lvi.SubItems(0).BackColor = Color.Gainsboro
+                lvi.SubItems(2).BackColor = Color.Gainsboro
+                lvi.SubItems(4).BackColor = Color.Gainsboro
+                lvi.SubItems(6).BackColor = Color.Gainsboro
+            Next lvi
         End If
         PnlRealTime.BackgroundImage = Nothing
         Me.TxtLbl.Show()

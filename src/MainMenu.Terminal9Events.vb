@@ -204,13 +204,13 @@ Partial Public Class MainMenu
             If lvLogs.Items.Count <> 0 Then
                 ' Every row is restyled on each punch, so this loop grows with the number of rows
                 ' in the list.
-                For Each ItmitemTp As ListViewItem In lvLogs.Items
-                    ItmitemTp.UseItemStyleForSubItems = False
-                    ItmitemTp.SubItems(0).BackColor = Color.Gainsboro
-                    ItmitemTp.SubItems(2).BackColor = Color.Gainsboro
-                    ItmitemTp.SubItems(4).BackColor = Color.Gainsboro
-                    ItmitemTp.SubItems(6).BackColor = Color.Gainsboro
-                Next ItmitemTp
+                For Each lvi As ListViewItem In lvLogs.Items
+                    lvi.UseItemStyleForSubItems = False
+                    lvi.SubItems(0).BackColor = Color.Gainsboro
+                    lvi.SubItems(2).BackColor = Color.Gainsboro
+                    lvi.SubItems(4).BackColor = Color.Gainsboro
+                    lvi.SubItems(6).BackColor = Color.Gainsboro
+                Next lvi
             End If
         End With
         PnlRealTime.BackgroundImage = Nothing
