@@ -138,10 +138,10 @@ Partial Public Class MainMenu
         '--------------------------------------
         'Initializes Colors in the List View
         '--------------------------------------
-        If lvLogs.Items.Count <> 0 Then : For Each LstV As ListViewItem In lvLogs.Items : LstV.UseItemStyleForSubItems = False
+        If lvLogs.Items.Count <> 0 Then : For Each lvi As ListViewItem In lvLogs.Items : lvi.UseItemStyleForSubItems = False
                 ' Every row is restriped on each punch, so this loop grows with the length of the
                 ' list.
-                LstV.SubItems(0).BackColor = Color.Gainsboro : LstV.SubItems(2).BackColor = Color.Gainsboro : LstV.SubItems(4).BackColor = Color.Gainsboro : LstV.SubItems(6).BackColor = Color.Gainsboro : Next : End If
+                lvi.SubItems(0).BackColor = Color.Gainsboro : lvi.SubItems(2).BackColor = Color.Gainsboro : lvi.SubItems(4).BackColor = Color.Gainsboro : lvi.SubItems(6).BackColor = Color.Gainsboro : Next : End If
         '------------------------------------------------------------------------------------------------------------
         PnlRealTime.BackgroundImage = Nothing : TxtLbl.Show()
         ' Both the word labels and the single letters are accepted. Image indexes 0, 1 and 2 must
