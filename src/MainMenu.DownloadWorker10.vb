@@ -441,11 +441,11 @@ Partial Public Class MainMenu
                                     ' only. For example, "05/03/2024" gives "05", "03" and "24".
                                     ' Any change to the display format at the read step breaks
                                     ' these offsets.
-                                    .Parameters.AddWithValue("p_h_point", Itm.SubItems(6).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_min_point", Itm.SubItems(6).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_days", Itm.SubItems(5).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_months", Itm.SubItems(5).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_years", Itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("p_h_point", Itm.SubItems(6).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_min_point", Itm.SubItems(6).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_days", Itm.SubItems(5).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_months", Itm.SubItems(5).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_years", Itm.SubItems(5).Text.Substring(8, 2))
                                     .Parameters.AddWithValue("p_n_carte", Itm.SubItems(2).Text)
                                     .Parameters.AddWithValue("p_num_pointeuse", Itm.SubItems(7).Text)
                                     .Parameters.AddWithValue("p_cod_reg", If(CStr(Itm.Tag), ""))
@@ -851,11 +851,11 @@ Partial Public Class MainMenu
                                     ' These fixed offsets depend on the "HH:mm" and "dd/MM/yyyy"
                                     ' text built when the row was added. For example, "08:07"
                                     ' gives "08" and "07".
-                                    .Parameters.AddWithValue("p_h_point", Itm10.SubItems(6).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_min_point", Itm10.SubItems(6).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_days", Itm10.SubItems(5).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_months", Itm10.SubItems(5).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_years", Itm10.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("p_h_point", Itm10.SubItems(6).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_min_point", Itm10.SubItems(6).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_days", Itm10.SubItems(5).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_months", Itm10.SubItems(5).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_years", Itm10.SubItems(5).Text.Substring(8, 2))
                                     .Parameters.AddWithValue("p_n_carte", Itm10.SubItems(2).Text)
                                     .Parameters.AddWithValue("p_num_pointeuse", Itm10.SubItems(7).Text)
                                     .Parameters.AddWithValue("p_cod_reg", If(CStr(Itm10.Tag), ""))

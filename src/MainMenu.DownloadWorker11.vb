@@ -481,11 +481,11 @@ Partial Public Class MainMenu
                                     "values(" & _
                              OraParam("p1", fItem.SubItems(0).Text) & "," & _
                              OraParam("p2", fItem.SubItems(1).Text) & "," & _
-                             OraParam("p3", fItem.SubItems(6).Text.ToString.Substring(0, 2)) & "," & _
-                             OraParam("p4", fItem.SubItems(6).Text.ToString.Substring(3, 2)) & "," & _
-                             OraParam("p5", fItem.SubItems(5).Text.ToString.Substring(0, 2)) & "," & _
-                             OraParam("p6", fItem.SubItems(5).Text.ToString.Substring(3, 2)) & "," & _
-                             OraParam("p7", fItem.SubItems(5).Text.ToString.Substring(8, 2)) & "," & _
+                             OraParam("p3", fItem.SubItems(6).Text.Substring(0, 2)) & "," & _
+                             OraParam("p4", fItem.SubItems(6).Text.Substring(3, 2)) & "," & _
+                             OraParam("p5", fItem.SubItems(5).Text.Substring(0, 2)) & "," & _
+                             OraParam("p6", fItem.SubItems(5).Text.Substring(3, 2)) & "," & _
+                             OraParam("p7", fItem.SubItems(5).Text.Substring(8, 2)) & "," & _
                              OraParam("p8", fItem.SubItems(2).Text) & "," & _
                              OraParam("p9", fItem.SubItems(7).Text) & ",''," & _
                              OraParam("p10", fItem.Tag) & "," & _
@@ -870,11 +870,11 @@ Partial Public Class MainMenu
                                     "values(" & _
                              OraParam("p1", fItem.SubItems(0).Text) & "," & _
                              OraParam("p2", fItem.SubItems(1).Text) & "," & _
-                             OraParam("p3", fItem.SubItems(6).Text.ToString.Substring(0, 2)) & "," & _
-                             OraParam("p4", fItem.SubItems(6).Text.ToString.Substring(3, 2)) & "," & _
-                             OraParam("p5", fItem.SubItems(5).Text.ToString.Substring(0, 2)) & "," & _
-                             OraParam("p6", fItem.SubItems(5).Text.ToString.Substring(3, 2)) & "," & _
-                             OraParam("p7", fItem.SubItems(5).Text.ToString.Substring(8, 2)) & "," & _
+                             OraParam("p3", fItem.SubItems(6).Text.Substring(0, 2)) & "," & _
+                             OraParam("p4", fItem.SubItems(6).Text.Substring(3, 2)) & "," & _
+                             OraParam("p5", fItem.SubItems(5).Text.Substring(0, 2)) & "," & _
+                             OraParam("p6", fItem.SubItems(5).Text.Substring(3, 2)) & "," & _
+                             OraParam("p7", fItem.SubItems(5).Text.Substring(8, 2)) & "," & _
                              OraParam("p8", fItem.SubItems(2).Text) & "," & _
                              OraParam("p9", fItem.SubItems(7).Text) & ",''," & _
                              OraParam("p10", fItem.Tag) & "," & _

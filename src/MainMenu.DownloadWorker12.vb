@@ -353,11 +353,11 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                         ' of the date are the last two digits of the four-digit
                                         ' year. If either display format changes, these substrings
                                         ' break.
-                                        .Parameters.AddWithValue("h_point", item.SubItems(6).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("min_point", item.SubItems(6).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("days", item.SubItems(5).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("months", item.SubItems(5).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("years", item.SubItems(5).Text.ToString.Substring(8, 2))
+                                        .Parameters.AddWithValue("h_point", item.SubItems(6).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("min_point", item.SubItems(6).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("days", item.SubItems(5).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("months", item.SubItems(5).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("years", item.SubItems(5).Text.Substring(8, 2))
                                         .Parameters.AddWithValue("n_carte", item.SubItems(2).Text)
                                         .Parameters.AddWithValue("num_pointeuse", item.SubItems(7).Text)
                                         ' The cod_reg value is read from the status cell of the
@@ -667,11 +667,11 @@ Private Sub BackgroundWorker12_DoWork(ByVal sender As System.Object, _
                                         .Parameters.Clear()
                                         .Parameters.AddWithValue("cod_soc", item.SubItems(0).Text)
                                         .Parameters.AddWithValue("mat_pers", item.SubItems(1).Text)
-                                        .Parameters.AddWithValue("h_point", item.SubItems(6).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("min_point", item.SubItems(6).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("days", item.SubItems(5).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("months", item.SubItems(5).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("years", item.SubItems(5).Text.ToString.Substring(8, 2))
+                                        .Parameters.AddWithValue("h_point", item.SubItems(6).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("min_point", item.SubItems(6).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("days", item.SubItems(5).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("months", item.SubItems(5).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("years", item.SubItems(5).Text.Substring(8, 2))
                                         .Parameters.AddWithValue("n_carte", item.SubItems(2).Text)
                                         .Parameters.AddWithValue("num_pointeuse", item.SubItems(7).Text)
                                         .Parameters.AddWithValue("cod_reg", item.SubItems(8).Text)

@@ -258,11 +258,11 @@ Partial Public Class MainMenu
                                             "values(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,'',:p9,'I','','M')", _
                                             itmGTP.SubItems(0).Text, _
                                             itmGTP.SubItems(1).Text, _
-                                            itmGTP.SubItems(6).Text.ToString.Substring(0, 2), _
-                                            itmGTP.SubItems(6).Text.ToString.Substring(3, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(0, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(3, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(8, 2), _
+                                            itmGTP.SubItems(6).Text.Substring(0, 2), _
+                                            itmGTP.SubItems(6).Text.Substring(3, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(0, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(3, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(8, 2), _
                                             itmGTP.SubItems(2).Text, _
                                             itmGTP.SubItems(7).Text, _
                                             itmGTP.SubItems(9).Text)
@@ -499,11 +499,11 @@ Partial Public Class MainMenu
                                             "values(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,'',:p9,'I','','M')", _
                                             itmGTP.SubItems(0).Text, _
                                             itmGTP.SubItems(1).Text, _
-                                            itmGTP.SubItems(6).Text.ToString.Substring(0, 2), _
-                                            itmGTP.SubItems(6).Text.ToString.Substring(3, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(0, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(3, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(8, 2), _
+                                            itmGTP.SubItems(6).Text.Substring(0, 2), _
+                                            itmGTP.SubItems(6).Text.Substring(3, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(0, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(3, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(8, 2), _
                                             itmGTP.SubItems(2).Text, _
                                             itmGTP.SubItems(7).Text, _
                                             itmGTP.SubItems(9).Text)

@@ -351,9 +351,9 @@ Partial Public Class MainMenu
                                     ' "dd/MM/yyyy" at 0, 3 and 8. MAT_PERS is taken from column 1
                                     ' and N_CARTE from column 2.
                                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)" & _
-                                                   "values('" & Replace(Lvi.SubItems(0).Text, "'", "''") & "','" & Replace(Lvi.SubItems(1).Text, "'", "''") & "','" & Lvi.SubItems(6).Text.ToString.Substring(0, 2) & "','" & _
-                                                    Lvi.SubItems(6).Text.ToString.Substring(3, 2) & "','" & Lvi.SubItems(5).Text.ToString.Substring(0, 2) & "','" & Lvi.SubItems(5).Text.ToString.Substring(3, 2) & "','" & _
-                                                    Lvi.SubItems(5).Text.ToString.Substring(8, 2) & "','" & Replace(Lvi.SubItems(2).Text, "'", "''") & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','','" & Replace(CStr(Lvi.Tag), "'", "''") & "','I','','M')"
+                                                   "values('" & Replace(Lvi.SubItems(0).Text, "'", "''") & "','" & Replace(Lvi.SubItems(1).Text, "'", "''") & "','" & Lvi.SubItems(6).Text.Substring(0, 2) & "','" & _
+                                                    Lvi.SubItems(6).Text.Substring(3, 2) & "','" & Lvi.SubItems(5).Text.Substring(0, 2) & "','" & Lvi.SubItems(5).Text.Substring(3, 2) & "','" & _
+                                                    Lvi.SubItems(5).Text.Substring(8, 2) & "','" & Replace(Lvi.SubItems(2).Text, "'", "''") & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','','" & Replace(CStr(Lvi.Tag), "'", "''") & "','I','','M')"
                                     .ExecuteNonQuery()
                                 End With
                             End If
@@ -650,9 +650,9 @@ Partial Public Class MainMenu
                                     ' Fields are sliced by position from the date and time
                                     ' columns, the same way as in the SSR branch.
                                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)" & _
-                                                   "values('" & Replace(Lvi.SubItems(0).Text, "'", "''") & "','" & Replace(Lvi.SubItems(1).Text, "'", "''") & "','" & Lvi.SubItems(6).Text.ToString.Substring(0, 2) & "','" & _
-                                                    Lvi.SubItems(6).Text.ToString.Substring(3, 2) & "','" & Lvi.SubItems(5).Text.ToString.Substring(0, 2) & "','" & Lvi.SubItems(5).Text.ToString.Substring(3, 2) & "','" & _
-                                                    Lvi.SubItems(5).Text.ToString.Substring(8, 2) & "','" & Replace(Lvi.SubItems(2).Text, "'", "''") & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','','" & Replace(CStr(Lvi.Tag), "'", "''") & "','I','','M')"
+                                                   "values('" & Replace(Lvi.SubItems(0).Text, "'", "''") & "','" & Replace(Lvi.SubItems(1).Text, "'", "''") & "','" & Lvi.SubItems(6).Text.Substring(0, 2) & "','" & _
+                                                    Lvi.SubItems(6).Text.Substring(3, 2) & "','" & Lvi.SubItems(5).Text.Substring(0, 2) & "','" & Lvi.SubItems(5).Text.Substring(3, 2) & "','" & _
+                                                    Lvi.SubItems(5).Text.Substring(8, 2) & "','" & Replace(Lvi.SubItems(2).Text, "'", "''") & "','" & Replace(Lvi.SubItems(7).Text, "'", "''") & "','','" & Replace(CStr(Lvi.Tag), "'", "''") & "','I','','M')"
                                     .ExecuteNonQuery()
                                 End With
                             End If

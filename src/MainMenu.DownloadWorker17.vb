@@ -362,7 +362,7 @@ Partial Public Class MainMenu
                                     ' the day at 0, the month at 3, and only the last two year
                                     ' digits at 8. These offsets hold only while columns 5 and 6
                                     ' keep exactly those formats.
-                                    BindValues(ClassCon.ORAcommand, itmX.SubItems(0).Text, itmX.SubItems(1).Text, itmX.SubItems(6).Text.ToString.Substring(0, 2), itmX.SubItems(6).Text.ToString.Substring(3, 2), itmX.SubItems(5).Text.ToString.Substring(0, 2), itmX.SubItems(5).Text.ToString.Substring(3, 2), itmX.SubItems(5).Text.ToString.Substring(8, 2), itmX.SubItems(2).Text, itmX.SubItems(7).Text, itmX.SubItems(8).Text)
+                                    BindValues(ClassCon.ORAcommand, itmX.SubItems(0).Text, itmX.SubItems(1).Text, itmX.SubItems(6).Text.Substring(0, 2), itmX.SubItems(6).Text.Substring(3, 2), itmX.SubItems(5).Text.Substring(0, 2), itmX.SubItems(5).Text.Substring(3, 2), itmX.SubItems(5).Text.Substring(8, 2), itmX.SubItems(2).Text, itmX.SubItems(7).Text, itmX.SubItems(8).Text)
                                     Try
                                         .ExecuteNonQuery()
                                     Finally
@@ -656,7 +656,7 @@ Partial Public Class MainMenu
                                 With ClassCon.ORAcommand
                                     .Connection = ClassCon.sqlORA
                                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,'',:p9,'I','','M')"
-                                    BindValues(ClassCon.ORAcommand, itmB.SubItems(0).Text, itmB.SubItems(1).Text, itmB.SubItems(6).Text.ToString.Substring(0, 2), itmB.SubItems(6).Text.ToString.Substring(3, 2), itmB.SubItems(5).Text.ToString.Substring(0, 2), itmB.SubItems(5).Text.ToString.Substring(3, 2), itmB.SubItems(5).Text.ToString.Substring(8, 2), itmB.SubItems(2).Text, itmB.SubItems(7).Text, itmB.SubItems(8).Text)
+                                    BindValues(ClassCon.ORAcommand, itmB.SubItems(0).Text, itmB.SubItems(1).Text, itmB.SubItems(6).Text.Substring(0, 2), itmB.SubItems(6).Text.Substring(3, 2), itmB.SubItems(5).Text.Substring(0, 2), itmB.SubItems(5).Text.Substring(3, 2), itmB.SubItems(5).Text.Substring(8, 2), itmB.SubItems(2).Text, itmB.SubItems(7).Text, itmB.SubItems(8).Text)
                                     Try
                                         .ExecuteNonQuery()
                                     Finally

@@ -478,11 +478,11 @@ Partial Public Class MainMenu
                                     ' "08:30", hour is chars 0-1 "08" and minute is chars 3-4
                                     ' "30". With date "05/03/2024", day is "05", month is "03",
                                     ' and chars 8-9 give the two-digit year "24".
-                                    .Parameters.AddWithValue("p_h_point", (item.SubItems(6).Text.ToString.Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_min_point", (item.SubItems(6).Text.ToString.Substring(3, 2)))
-                                    .Parameters.AddWithValue("p_days", (item.SubItems(5).Text.ToString.Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_months", (item.SubItems(5).Text.ToString.Substring(3, 2)))
-                                    .Parameters.AddWithValue("p_years", (item.SubItems(5).Text.ToString.Substring(8, 2)))
+                                    .Parameters.AddWithValue("p_h_point", (item.SubItems(6).Text.Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_min_point", (item.SubItems(6).Text.Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_days", (item.SubItems(5).Text.Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_months", (item.SubItems(5).Text.Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_years", (item.SubItems(5).Text.Substring(8, 2)))
                                     .Parameters.AddWithValue("p_n_carte", (item.SubItems(2)).Text)
                                     .Parameters.AddWithValue("p_num_pointeuse", (item.SubItems(7).Text))
                                     .Parameters.AddWithValue("p_cod_reg", (item.SubItems(8).Text))
@@ -968,11 +968,11 @@ Partial Public Class MainMenu
                                     ' Same fixed positions as in the other branch. The format
                                     ' strings used when the row was built ("00" for day, month,
                                     ' hour and minute) keep these offsets valid.
-                                    .Parameters.AddWithValue("p_h_point", (item.SubItems(6).Text.ToString.Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_min_point", (item.SubItems(6).Text.ToString.Substring(3, 2)))
-                                    .Parameters.AddWithValue("p_days", (item.SubItems(5).Text.ToString.Substring(0, 2)))
-                                    .Parameters.AddWithValue("p_months", (item.SubItems(5).Text.ToString.Substring(3, 2)))
-                                    .Parameters.AddWithValue("p_years", (item.SubItems(5).Text.ToString.Substring(8, 2)))
+                                    .Parameters.AddWithValue("p_h_point", (item.SubItems(6).Text.Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_min_point", (item.SubItems(6).Text.Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_days", (item.SubItems(5).Text.Substring(0, 2)))
+                                    .Parameters.AddWithValue("p_months", (item.SubItems(5).Text.Substring(3, 2)))
+                                    .Parameters.AddWithValue("p_years", (item.SubItems(5).Text.Substring(8, 2)))
                                     .Parameters.AddWithValue("p_n_carte", (item.SubItems(2)).Text)
                                     .Parameters.AddWithValue("p_num_pointeuse", (item.SubItems(7).Text))
                                     .Parameters.AddWithValue("p_cod_reg", (item.SubItems(8).Text))

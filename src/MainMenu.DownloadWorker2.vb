@@ -392,11 +392,11 @@ Partial Public Class MainMenu
                                     ")values('" & _
                                     SqlText(newlvitem.SubItems(0).Text) & "','" & _
                                     SqlText(newlvitem.SubItems(1).Text) & "','" & _
-                                    SqlText(newlvitem.SubItems(6).Text.ToString.Substring(0, 2)) & "','" & _
-                                    SqlText(newlvitem.SubItems(6).Text.ToString.Substring(3, 2)) & "','" & _
-                                    SqlText(newlvitem.SubItems(5).Text.ToString.Substring(0, 2)) & "','" & _
-                                    SqlText(newlvitem.SubItems(5).Text.ToString.Substring(3, 2)) & "','" & _
-                                    SqlText(newlvitem.SubItems(5).Text.ToString.Substring(8, 2)) & "','" & _
+                                    SqlText(newlvitem.SubItems(6).Text.Substring(0, 2)) & "','" & _
+                                    SqlText(newlvitem.SubItems(6).Text.Substring(3, 2)) & "','" & _
+                                    SqlText(newlvitem.SubItems(5).Text.Substring(0, 2)) & "','" & _
+                                    SqlText(newlvitem.SubItems(5).Text.Substring(3, 2)) & "','" & _
+                                    SqlText(newlvitem.SubItems(5).Text.Substring(8, 2)) & "','" & _
                                     SqlText(newlvitem.SubItems(2).Text) & "','" & _
                                     SqlText(newlvitem.SubItems(7).Text) & "','" & _
                                     "" & "','" & _
@@ -753,11 +753,11 @@ Partial Public Class MainMenu
                                     ")values('" & _
                                     SqlText(newlvitem.SubItems(0).Text) & "','" & _
                                     SqlText(newlvitem.SubItems(1).Text) & "','" & _
-                                    SqlText(newlvitem.SubItems(6).Text.ToString.Substring(0, 2)) & "','" & _
-                                    SqlText(newlvitem.SubItems(6).Text.ToString.Substring(3, 2)) & "','" & _
-                                    SqlText(newlvitem.SubItems(5).Text.ToString.Substring(0, 2)) & "','" & _
-                                    SqlText(newlvitem.SubItems(5).Text.ToString.Substring(3, 2)) & "','" & _
-                                    SqlText(newlvitem.SubItems(5).Text.ToString.Substring(8, 2)) & "','" & _
+                                    SqlText(newlvitem.SubItems(6).Text.Substring(0, 2)) & "','" & _
+                                    SqlText(newlvitem.SubItems(6).Text.Substring(3, 2)) & "','" & _
+                                    SqlText(newlvitem.SubItems(5).Text.Substring(0, 2)) & "','" & _
+                                    SqlText(newlvitem.SubItems(5).Text.Substring(3, 2)) & "','" & _
+                                    SqlText(newlvitem.SubItems(5).Text.Substring(8, 2)) & "','" & _
                                     SqlText(newlvitem.SubItems(2).Text) & "','" & _
                                     SqlText(newlvitem.SubItems(7).Text) & "','" & _
                                     "" & "','" & _

@@ -342,11 +342,11 @@ Partial Public Class MainMenu
                                 ' The substrings depend on the fixed HH:mm and dd/MM/yyyy formats.
                                 ' Hour is taken from 0–2, minute from 3–5, day from 0–2, month
                                 ' from 3–5, and the last two year digits from 8–10.
-                                ORAcommand.Parameters.AddWithValue("pHPoint", NewItem.SubItems(6).Text.ToString.Substring(0, 2))
-                                ORAcommand.Parameters.AddWithValue("pMinPoint", NewItem.SubItems(6).Text.ToString.Substring(3, 2))
-                                ORAcommand.Parameters.AddWithValue("pDays", NewItem.SubItems(5).Text.ToString.Substring(0, 2))
-                                ORAcommand.Parameters.AddWithValue("pMonths", NewItem.SubItems(5).Text.ToString.Substring(3, 2))
-                                ORAcommand.Parameters.AddWithValue("pYears", NewItem.SubItems(5).Text.ToString.Substring(8, 2))
+                                ORAcommand.Parameters.AddWithValue("pHPoint", NewItem.SubItems(6).Text.Substring(0, 2))
+                                ORAcommand.Parameters.AddWithValue("pMinPoint", NewItem.SubItems(6).Text.Substring(3, 2))
+                                ORAcommand.Parameters.AddWithValue("pDays", NewItem.SubItems(5).Text.Substring(0, 2))
+                                ORAcommand.Parameters.AddWithValue("pMonths", NewItem.SubItems(5).Text.Substring(3, 2))
+                                ORAcommand.Parameters.AddWithValue("pYears", NewItem.SubItems(5).Text.Substring(8, 2))
                                 ORAcommand.Parameters.AddWithValue("pNCarte", NewItem.SubItems(2).Text)
                                 ORAcommand.Parameters.AddWithValue("pNumPointeuse", NewItem.SubItems(7).Text)
                                 ' pCodReg is bound to the text of column 8, the COD_REG.
@@ -664,11 +664,11 @@ Partial Public Class MainMenu
                                 ORAcommand.Parameters.AddWithValue("pMatPers", NewItem.SubItems(1).Text)
                                 ' The fixed substring positions rely on the HH:mm and dd/MM/yyyy
                                 ' formats. Only the last two year digits are sent.
-                                ORAcommand.Parameters.AddWithValue("pHPoint", NewItem.SubItems(6).Text.ToString.Substring(0, 2))
-                                ORAcommand.Parameters.AddWithValue("pMinPoint", NewItem.SubItems(6).Text.ToString.Substring(3, 2))
-                                ORAcommand.Parameters.AddWithValue("pDays", NewItem.SubItems(5).Text.ToString.Substring(0, 2))
-                                ORAcommand.Parameters.AddWithValue("pMonths", NewItem.SubItems(5).Text.ToString.Substring(3, 2))
-                                ORAcommand.Parameters.AddWithValue("pYears", NewItem.SubItems(5).Text.ToString.Substring(8, 2))
+                                ORAcommand.Parameters.AddWithValue("pHPoint", NewItem.SubItems(6).Text.Substring(0, 2))
+                                ORAcommand.Parameters.AddWithValue("pMinPoint", NewItem.SubItems(6).Text.Substring(3, 2))
+                                ORAcommand.Parameters.AddWithValue("pDays", NewItem.SubItems(5).Text.Substring(0, 2))
+                                ORAcommand.Parameters.AddWithValue("pMonths", NewItem.SubItems(5).Text.Substring(3, 2))
+                                ORAcommand.Parameters.AddWithValue("pYears", NewItem.SubItems(5).Text.Substring(8, 2))
                                 ORAcommand.Parameters.AddWithValue("pNCarte", NewItem.SubItems(2).Text)
                                 ORAcommand.Parameters.AddWithValue("pNumPointeuse", NewItem.SubItems(7).Text)
                                 ORAcommand.Parameters.AddWithValue("pCodReg", NewItem.SubItems(8).Text)

@@ -353,11 +353,11 @@ Partial Public Class MainMenu
                   ' Slices the texts built above by fixed position. From "HH:mm", 0-2 is the hour
                   ' and 3-2 the minute. From "dd/MM/yyyy", 0-2 is the day, 3-2 the month and 8-2
                   ' the last two digits of the year. Changing either format breaks these offsets.
-                  .Parameters.AddWithValue("h_point", item2.SubItems(6).Text.ToString.Substring(0, 2))
-                  .Parameters.AddWithValue("min_point", item2.SubItems(6).Text.ToString.Substring(3, 2))
-                  .Parameters.AddWithValue("jours", item2.SubItems(5).Text.ToString.Substring(0, 2))
-                  .Parameters.AddWithValue("mois", item2.SubItems(5).Text.ToString.Substring(3, 2))
-                  .Parameters.AddWithValue("annee", item2.SubItems(5).Text.ToString.Substring(8, 2))
+                  .Parameters.AddWithValue("h_point", item2.SubItems(6).Text.Substring(0, 2))
+                  .Parameters.AddWithValue("min_point", item2.SubItems(6).Text.Substring(3, 2))
+                  .Parameters.AddWithValue("jours", item2.SubItems(5).Text.Substring(0, 2))
+                  .Parameters.AddWithValue("mois", item2.SubItems(5).Text.Substring(3, 2))
+                  .Parameters.AddWithValue("annee", item2.SubItems(5).Text.Substring(8, 2))
                   .Parameters.AddWithValue("n_carte", item2.SubItems(2).Text)
                   .Parameters.AddWithValue("num_pointeuse", item2.SubItems(7).Text)
                   ' The regime code read from PERSONNEL is kept in the row's Tag when the row was
@@ -689,11 +689,11 @@ Partial Public Class MainMenu
                   .Parameters.AddWithValue("mat_pers", item2.SubItems(1).Text)
                   ' Fixed-position slices of "HH:mm" and "dd/MM/yyyy". The year keeps only its
                   ' last two digits.
-                  .Parameters.AddWithValue("h_point", item2.SubItems(6).Text.ToString.Substring(0, 2))
-                  .Parameters.AddWithValue("min_point", item2.SubItems(6).Text.ToString.Substring(3, 2))
-                  .Parameters.AddWithValue("jours", item2.SubItems(5).Text.ToString.Substring(0, 2))
-                  .Parameters.AddWithValue("mois", item2.SubItems(5).Text.ToString.Substring(3, 2))
-                  .Parameters.AddWithValue("annee", item2.SubItems(5).Text.ToString.Substring(8, 2))
+                  .Parameters.AddWithValue("h_point", item2.SubItems(6).Text.Substring(0, 2))
+                  .Parameters.AddWithValue("min_point", item2.SubItems(6).Text.Substring(3, 2))
+                  .Parameters.AddWithValue("jours", item2.SubItems(5).Text.Substring(0, 2))
+                  .Parameters.AddWithValue("mois", item2.SubItems(5).Text.Substring(3, 2))
+                  .Parameters.AddWithValue("annee", item2.SubItems(5).Text.Substring(8, 2))
                   .Parameters.AddWithValue("n_carte", item2.SubItems(2).Text)
                   .Parameters.AddWithValue("num_pointeuse", item2.SubItems(7).Text)
                   .Parameters.AddWithValue("cod_reg", CStr(item2.Tag) & "")

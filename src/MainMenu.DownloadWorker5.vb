@@ -398,11 +398,11 @@ Partial Public Class MainMenu
                                         ' "08:05" gives hour "08" and minute "05". Date
                                         ' "07/09/yyyy" gives day "07", month "09", and only the
                                         ' last two digits of the year, starting at position 8.
-                                        .Parameters.AddWithValue("p_h_point", i1.SubItems(6).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_min_point", i1.SubItems(6).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_days", i1.SubItems(5).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_months", i1.SubItems(5).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_years", i1.SubItems(5).Text.ToString.Substring(8, 2))
+                                        .Parameters.AddWithValue("p_h_point", i1.SubItems(6).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_min_point", i1.SubItems(6).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_days", i1.SubItems(5).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_months", i1.SubItems(5).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_years", i1.SubItems(5).Text.Substring(8, 2))
                                         .Parameters.AddWithValue("p_n_carte", i1.SubItems(2).Text)
                                         .Parameters.AddWithValue("p_num_pointeuse", i1.SubItems(7).Text)
                                         .Parameters.AddWithValue("p_cod_reg", If(CStr(i1.Tag), ""))
@@ -741,11 +741,11 @@ Partial Public Class MainMenu
                                         .Parameters.AddWithValue("p_mat_pers", i1.SubItems(1).Text)
                                         ' These slices depend on the fixed "HH:mm" and
                                         ' "dd/MM/yyyy" texts built when the row was listed.
-                                        .Parameters.AddWithValue("p_h_point", i1.SubItems(6).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_min_point", i1.SubItems(6).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_days", i1.SubItems(5).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_months", i1.SubItems(5).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_years", i1.SubItems(5).Text.ToString.Substring(8, 2))
+                                        .Parameters.AddWithValue("p_h_point", i1.SubItems(6).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_min_point", i1.SubItems(6).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_days", i1.SubItems(5).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_months", i1.SubItems(5).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_years", i1.SubItems(5).Text.Substring(8, 2))
                                         .Parameters.AddWithValue("p_n_carte", i1.SubItems(2).Text)
                                         .Parameters.AddWithValue("p_num_pointeuse", i1.SubItems(7).Text)
                                         .Parameters.AddWithValue("p_cod_reg", If(CStr(i1.Tag), ""))

@@ -393,11 +393,11 @@ Partial Public Class MainMenu
                                         ' 3–4, and "dd/MM/yyyy" gives the day at 0–1, the month at
                                         ' 3–4 and the last two year digits at 8–9. Any change to
                                         ' those formats moves the fields.
-                                        .Parameters.AddWithValue("p_h_point", ls.SubItems(6).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_min_point", ls.SubItems(6).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_days", ls.SubItems(5).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_months", ls.SubItems(5).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_years", ls.SubItems(5).Text.ToString.Substring(8, 2))
+                                        .Parameters.AddWithValue("p_h_point", ls.SubItems(6).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_min_point", ls.SubItems(6).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_days", ls.SubItems(5).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_months", ls.SubItems(5).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_years", ls.SubItems(5).Text.Substring(8, 2))
                                         .Parameters.AddWithValue("p_n_carte", ls.SubItems(2).Text)
                                         .Parameters.AddWithValue("p_num_pointeuse", ls.SubItems(7).Text)
                                         .Parameters.AddWithValue("p_cod_reg", If(CStr(ls.Tag), ""))
@@ -763,11 +763,11 @@ Partial Public Class MainMenu
                                         ' The offsets follow the "HH:mm" and "dd/MM/yyyy" texts
                                         ' written during reading. Index 8 takes only the last two
                                         ' digits of a four-digit year.
-                                        .Parameters.AddWithValue("p_h_point", NUls.SubItems(6).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_min_point", NUls.SubItems(6).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_days", NUls.SubItems(5).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_months", NUls.SubItems(5).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_years", NUls.SubItems(5).Text.ToString.Substring(8, 2))
+                                        .Parameters.AddWithValue("p_h_point", NUls.SubItems(6).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_min_point", NUls.SubItems(6).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_days", NUls.SubItems(5).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_months", NUls.SubItems(5).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_years", NUls.SubItems(5).Text.Substring(8, 2))
                                         .Parameters.AddWithValue("p_n_carte", NUls.SubItems(2).Text)
                                         .Parameters.AddWithValue("p_num_pointeuse", NUls.SubItems(7).Text)
                                         .Parameters.AddWithValue("p_cod_reg", If(CStr(NUls.Tag), ""))

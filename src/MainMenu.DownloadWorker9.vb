@@ -368,14 +368,14 @@ Partial Public Class MainMenu
                                         ' so positions 0-1 hold the day or hour, 3-4 the month or
                                         ' minute, and 8-9 the last two digits of a four-digit
                                         ' year. For day 5 and month 3 the text starts "05/03/".
-                                        .Parameters.AddWithValue("p_h_point", itm.SubItems(6).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_min_point", itm.SubItems(6).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_days", itm.SubItems(5).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_months", itm.SubItems(5).Text.ToString.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_h_point", itm.SubItems(6).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_min_point", itm.SubItems(6).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_days", itm.SubItems(5).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_months", itm.SubItems(5).Text.Substring(3, 2))
                                         ' Only two year digits are sent. A date text shorter than
                                         ' ten characters makes Substring throw; the Catch below
                                         ' then marks just that row as failed.
-                                        .Parameters.AddWithValue("p_years", itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                        .Parameters.AddWithValue("p_years", itm.SubItems(5).Text.Substring(8, 2))
                                         .Parameters.AddWithValue("p_n_carte", itm.SubItems(2).Text)
                                         .Parameters.AddWithValue("p_num_pointeuse", itm.SubItems(7).Text)
                                         ' Column 8 is the status column, built with the COD_REG
@@ -691,11 +691,11 @@ Partial Public Class MainMenu
                                         .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:p_cod_soc,:p_mat_pers,:p_h_point,:p_min_point,:p_days,:p_months,:p_years,:p_n_carte,:p_num_pointeuse,'',:p_cod_reg,'I','','M')"
                                         .Parameters.AddWithValue("p_cod_soc", itm.SubItems(0).Text)
                                         .Parameters.AddWithValue("p_mat_pers", itm.SubItems(1).Text)
-                                        .Parameters.AddWithValue("p_h_point", itm.SubItems(6).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_min_point", itm.SubItems(6).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_days", itm.SubItems(5).Text.ToString.Substring(0, 2))
-                                        .Parameters.AddWithValue("p_months", itm.SubItems(5).Text.ToString.Substring(3, 2))
-                                        .Parameters.AddWithValue("p_years", itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                        .Parameters.AddWithValue("p_h_point", itm.SubItems(6).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_min_point", itm.SubItems(6).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_days", itm.SubItems(5).Text.Substring(0, 2))
+                                        .Parameters.AddWithValue("p_months", itm.SubItems(5).Text.Substring(3, 2))
+                                        .Parameters.AddWithValue("p_years", itm.SubItems(5).Text.Substring(8, 2))
                                         .Parameters.AddWithValue("p_n_carte", itm.SubItems(2).Text)
                                         .Parameters.AddWithValue("p_num_pointeuse", itm.SubItems(7).Text)
                                         .Parameters.AddWithValue("p_cod_reg", itm.SubItems(8).Text)

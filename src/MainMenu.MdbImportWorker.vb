@@ -102,7 +102,7 @@ Partial Public Class MainMenu
                         Else
                             .CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =@enroll_id"
                         End If
-                        .Parameters.AddWithValue("@enroll_id", item.SubItems(0).Text.ToString)
+                        .Parameters.AddWithValue("@enroll_id", item.SubItems(0).Text)
                     End With
                     SQLread = mycommand.ExecuteReader
                     ' If several rows match, the last one read wins.
@@ -127,7 +127,7 @@ Partial Public Class MainMenu
                             ' The badge is left-padded with zeros to matricule_length. With a
                             ' length of 5, "42" becomes "00042". Longer badges are left as they
                             ' are.
-                            .Parameters.AddWithValue("mat_pers", item.SubItems(0).Text.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                            .Parameters.AddWithValue("mat_pers", item.SubItems(0).Text.PadLeft(My.Settings.matricule_length, "0"))
                         End With
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read
@@ -148,7 +148,7 @@ Partial Public Class MainMenu
                             Else
                                 .CommandText = "Select COD_SOC,MAT_PERS From point_personnel Where NUM_CARTE=:num_carte And rownum=1 and (select ACTIVE from PERSONNEL where PERSONNEL.COD_SOC=point_personnel.COD_SOC and PERSONNEL.MAT_PERS=point_personnel.MAT_PERS)='O'"
                             End If
-                            .Parameters.AddWithValue("num_carte", item.SubItems(0).Text.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                            .Parameters.AddWithValue("num_carte", item.SubItems(0).Text.PadLeft(My.Settings.matricule_length, "0"))
                         End With
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read
@@ -183,7 +183,7 @@ Partial Public Class MainMenu
                             ' There is no company filter here, so COD_SOC comes from the staff
                             ' row. COD_REG is kept for column 8 and the POINTER_IND insert.
                             .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV,COD_SOC from PERSONNEL where MAT_PERS =:mat_pers"
-                            .Parameters.AddWithValue("mat_pers", item.SubItems(0).Text.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                            .Parameters.AddWithValue("mat_pers", item.SubItems(0).Text.PadLeft(My.Settings.matricule_length, "0"))
                         End With
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read
@@ -252,19 +252,19 @@ Partial Public Class MainMenu
                         ElseIf My.Settings.plat_form = 1 Then
                             'ORACLE
                             If FrmImportFromMdb.CorrespondenceCheckBox.Checked = False Then
-                                .Add(item.SubItems(0).Text.ToString.PadLeft(My.Settings.matricule_length, "0")) 'PERSONNEL
+                                .Add(item.SubItems(0).Text.PadLeft(My.Settings.matricule_length, "0")) 'PERSONNEL
                             Else
                                 .Add(nouveauMatricule) 'CORRESPONDENCE
                             End If
                         ElseIf My.Settings.plat_form = 2 Then
                             'ORACLE2006
                             If FrmImportFromMdb.CorrespondenceCheckBox.Checked = False Then
-                                .Add(item.SubItems(0).Text.ToString.PadLeft(My.Settings.matricule_length, "0")) 'PERSONNEL
+                                .Add(item.SubItems(0).Text.PadLeft(My.Settings.matricule_length, "0")) 'PERSONNEL
                             Else
                                 .Add(nouveauMatricule) 'CORRESPONDENCE
                             End If
                         End If
-                        .Add(item.SubItems(0).Text.ToString) 'SAGEM2
+                        .Add(item.SubItems(0).Text) 'SAGEM2
                         .Add(nouveauNom)
 
                         ' iRow counts the rows listed by this import. It is the denominator of the
@@ -403,11 +403,11 @@ Partial Public Class MainMenu
                             ' For the date, characters 0–1 are the day, 3–4 the month, and 8–9 the
                             ' last two digits of the year. A shorter pattern throws here, and the
                             ' Catch marks the row Salmon.
-                            .Parameters.AddWithValue("h_point", item0.SubItems(6).Text.ToString.Substring(0, 2))
-                            .Parameters.AddWithValue("min_point", item0.SubItems(6).Text.ToString.Substring(3, 2))
-                            .Parameters.AddWithValue("days", item0.SubItems(5).Text.ToString.Substring(0, 2))
-                            .Parameters.AddWithValue("months", item0.SubItems(5).Text.ToString.Substring(3, 2))
-                            .Parameters.AddWithValue("years", item0.SubItems(5).Text.ToString.Substring(8, 2))
+                            .Parameters.AddWithValue("h_point", item0.SubItems(6).Text.Substring(0, 2))
+                            .Parameters.AddWithValue("min_point", item0.SubItems(6).Text.Substring(3, 2))
+                            .Parameters.AddWithValue("days", item0.SubItems(5).Text.Substring(0, 2))
+                            .Parameters.AddWithValue("months", item0.SubItems(5).Text.Substring(3, 2))
+                            .Parameters.AddWithValue("years", item0.SubItems(5).Text.Substring(8, 2))
                             .Parameters.AddWithValue("n_carte", item0.SubItems(2).Text)
                             .Parameters.AddWithValue("num_pointeuse", item0.SubItems(7).Text)
                             .Parameters.AddWithValue("cod_reg", item0.SubItems(8).Text)

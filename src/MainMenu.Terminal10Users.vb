@@ -116,7 +116,7 @@ Partial Public Class MainMenu
                 If My.Settings.multi_cmp_mode = True Then
                     Listitems.Text = societe
                 Else
-                    Listitems.Text = ListDevicesConnection.Items(9).SubItems(7).Text.ToString
+                    Listitems.Text = ListDevicesConnection.Items(9).SubItems(7).Text
                 End If
                 ' The sub-items must follow the column order of lvPersInfos.
                 Listitems.SubItems.Add(matricule_pers)

@@ -112,7 +112,7 @@ Partial Public Class MainMenu
                 ' The sub-items are added in a fixed order that lvPersInfos reads by position.
                 Dim lvitem As New ListViewItem
                 If Not My.Settings.multi_cmp_mode Then
-                    lvitem.Text = ListDevicesConnection.Items(10).SubItems(7).Text.ToString
+                    lvitem.Text = ListDevicesConnection.Items(10).SubItems(7).Text
                 Else
                     lvitem.Text = CODESOC
                 End If

@@ -238,7 +238,7 @@ line:
 
                 Dim lviitemToDisplay As New ListViewItem
                 If My.Settings.multi_cmp_mode = False Then
-                    lviitemToDisplay.Text = ListDevicesConnection.Items(12).SubItems(7).Text.ToString
+                    lviitemToDisplay.Text = ListDevicesConnection.Items(12).SubItems(7).Text
                 Else
                     lviitemToDisplay.Text = mcmp
                 End If

@@ -111,7 +111,7 @@ Partial Public Class MainMenu
                 Dim lvSendPersInfos As New ListViewItem
 
                 If My.Settings.multi_cmp_mode = False Then
-                    lvSendPersInfos.Text = ListDevicesConnection.Items(13).SubItems(7).Text.ToString
+                    lvSendPersInfos.Text = ListDevicesConnection.Items(13).SubItems(7).Text
                 Else
                     lvSendPersInfos.Text = mycompanycode
                 End If

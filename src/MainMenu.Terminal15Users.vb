@@ -112,7 +112,7 @@ Partial Public Class MainMenu
                 Dim lvItem As ListViewItem = New ListViewItem()
                 ' Add Text To First Column
                 If My.Settings.multi_cmp_mode = False Then
-                    lvItem.Text = Me.ListDevicesConnection.Items(14).SubItems(7).Text.ToString
+                    lvItem.Text = Me.ListDevicesConnection.Items(14).SubItems(7).Text
                 Else
                     lvItem.Text = cod_soc
                 End If

@@ -110,7 +110,7 @@ Partial Public Class MainMenu
                     ' subitem fills the last column.
                     Dim lvitem As New ListViewItem
                     If My.Settings.multi_cmp_mode = False Then
-                        lvitem.Text = ListDevicesConnection.Items(15).SubItems(7).Text.ToString
+                        lvitem.Text = ListDevicesConnection.Items(15).SubItems(7).Text
                     Else
                         lvitem.Text = cod_soc
                     End If

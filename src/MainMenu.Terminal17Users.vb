@@ -122,7 +122,7 @@ Partial Public Class MainMenu
                 itmX = New ListViewItem
 
                 If My.Settings.multi_cmp_mode = False Then
-                    itmX.Text = ListDevicesConnection.Items(16).SubItems(7).Text.ToString
+                    itmX.Text = ListDevicesConnection.Items(16).SubItems(7).Text
                 Else
                     itmX.Text = soc
                 End If

@@ -101,7 +101,7 @@ Partial Public Class MainMenu
                 ' subitem fills the last column.
                 Dim item_UserInfo As New ListViewItem
                 If My.Settings.multi_cmp_mode = False Then
-                    item_UserInfo.Text = ListDevicesConnection.Items(17).SubItems(7).Text.ToString
+                    item_UserInfo.Text = ListDevicesConnection.Items(17).SubItems(7).Text
                 Else
                     item_UserInfo.Text = cod_soc
                 End If

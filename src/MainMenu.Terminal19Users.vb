@@ -104,7 +104,7 @@ Partial Public Class MainMenu
                 ' item.Text is Nothing when no V_PERS row matched.
                 Dim item As New ListViewItem
                 If Not My.Settings.multi_cmp_mode Then
-                    item.Text = Me.ListDevicesConnection.Items(18).SubItems(7).Text.ToString
+                    item.Text = Me.ListDevicesConnection.Items(18).SubItems(7).Text
                 Else
                     item.Text = code_soc
                 End If

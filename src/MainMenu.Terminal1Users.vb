@@ -117,7 +117,7 @@ Partial Public Class MainMenu
                 ' Column 0 holds the company code, either from the device row or from the matching
                 ' employee.
                 If My.Settings.multi_cmp_mode = False Then
-                    lvPersInfos.Text = ListDevicesConnection.Items(0).SubItems(7).Text.ToString
+                    lvPersInfos.Text = ListDevicesConnection.Items(0).SubItems(7).Text
                 Else
                     lvPersInfos.Text = cod_soc2
                 End If

@@ -98,7 +98,7 @@ Partial Public Class MainMenu
                 Dim itmX As New ListViewItem
 
                 If My.Settings.multi_cmp_mode = False Then
-                    itmX.Text = ListDevicesConnection.Items.Item(19).SubItems.Item(7).Text.ToString
+                    itmX.Text = ListDevicesConnection.Items.Item(19).SubItems.Item(7).Text
                 Else
                     itmX.Text = strCodCmp
                 End If

@@ -208,7 +208,7 @@ Partial Public Class MainMenu
                 Dim itm As ListViewItem
                 itm = New ListViewItem
                 If Not My.Settings.multi_cmp_mode Then
-                    itm.Text = ListDevicesConnection.Items(1).SubItems(7).Text.ToString
+                    itm.Text = ListDevicesConnection.Items(1).SubItems(7).Text
                 Else
                     ' In multi-company mode an enroll id with no staff row leaves the company cell
                     ' as Nothing.

@@ -133,7 +133,7 @@ Partial Public Class MainMenu
                 LvItem = New ListViewItem
 
                 If My.Settings.multi_cmp_mode = False Then
-                    LvItem.Text = ListDevicesConnection.Items(2).SubItems(7).Text.ToString
+                    LvItem.Text = ListDevicesConnection.Items(2).SubItems(7).Text
                 Else
                     LvItem.Text = cod_soc
                 End If

@@ -77,7 +77,7 @@ Partial Public Class MainMenu
                 Dim item As New ListViewItem
                 ' In single-company mode the company code comes from the device list, otherwise
                 ' from the eighth column of V_PERS.
-                If My.Settings.multi_cmp_mode = False Then item.Text = ListDevicesConnection.Items(3).SubItems(7).Text.ToString Else item.Text = sCOD_CMP
+                If My.Settings.multi_cmp_mode = False Then item.Text = ListDevicesConnection.Items(3).SubItems(7).Text Else item.Text = sCOD_CMP
                 item.SubItems.Add(sMatricule)
                 item.SubItems.Add(sdwEnrollNumber.ToString) 'update the list
                 item.SubItems.Add(sName)

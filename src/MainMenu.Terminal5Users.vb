@@ -101,7 +101,7 @@ Partial Public Class MainMenu
                 itmX = New ListViewItem 'show in listview
 
                 If My.Settings.multi_cmp_mode = False Then
-                    itmX.Text = ListDevicesConnection.Items(4).SubItems(7).Text.ToString
+                    itmX.Text = ListDevicesConnection.Items(4).SubItems(7).Text
                 Else
                     itmX.Text = SOC
                 End If

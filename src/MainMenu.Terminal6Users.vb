@@ -150,7 +150,7 @@ Partial Public Class MainMenu
                 ClassCon.mycommand.Parameters.Clear()
                 Dim Item As New ListViewItem
                 If My.Settings.multi_cmp_mode = False Then
-                    Item.Text = ListDevicesConnection.Items(5).SubItems(7).Text.ToString
+                    Item.Text = ListDevicesConnection.Items(5).SubItems(7).Text
                 Else
                     Item.Text = vsoc
                 End If

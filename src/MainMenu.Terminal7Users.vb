@@ -146,7 +146,7 @@ Partial Public Class MainMenu
                 ' cells, with an empty last one.
                 Dim lvi = New ListViewItem()
                 If Not My.Settings.multi_cmp_mode Then
-                    lvi.Text = ListDevicesConnection.Items(6).SubItems(7).Text.ToString
+                    lvi.Text = ListDevicesConnection.Items(6).SubItems(7).Text
                 Else
                     lvi.Text = cod_soc
                 End If

@@ -97,7 +97,7 @@ Partial Public Class MainMenu
                 ClassCon.SQLread.Close()
                 Dim lvItem_PersInfos = New ListViewItem
                 If My.Settings.multi_cmp_mode = False Then
-                    lvItem_PersInfos.Text = ListDevicesConnection.Items(7).SubItems(7).Text.ToString
+                    lvItem_PersInfos.Text = ListDevicesConnection.Items(7).SubItems(7).Text
                 Else
                     lvItem_PersInfos.Text = cod_soc
                 End If

@@ -108,7 +108,7 @@ Partial Public Class MainMenu
                 Dim LstVueItem As New ListViewItem
 
                 If My.Settings.multi_cmp_mode = False Then
-                    LstVueItem.Text = ListDevicesConnection.Items(8).SubItems(7).Text.ToString
+                    LstVueItem.Text = ListDevicesConnection.Items(8).SubItems(7).Text
                 Else
                     LstVueItem.Text = icod_soc
                 End If

@@ -352,13 +352,13 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("p_mat_pers", ligneItem.SubItems(1).Text)
                                     ' The time text must be HH:mm with a leading zero, so that the
                                     ' hour is at 0-1 and the minutes at 3-4.
-                                    .Parameters.AddWithValue("p_h_point", ligneItem.SubItems(6).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_min_point", ligneItem.SubItems(6).Text.ToString.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_h_point", ligneItem.SubItems(6).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_min_point", ligneItem.SubItems(6).Text.Substring(3, 2))
                                     ' These positions assume a dd/MM/yyyy short date. Only the
                                     ' last two digits of the year are sent.
-                                    .Parameters.AddWithValue("p_days", ligneItem.SubItems(5).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_months", ligneItem.SubItems(5).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_years", ligneItem.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("p_days", ligneItem.SubItems(5).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_months", ligneItem.SubItems(5).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_years", ligneItem.SubItems(5).Text.Substring(8, 2))
                                     .Parameters.AddWithValue("p_n_carte", ligneItem.SubItems(2).Text)
                                     .Parameters.AddWithValue("p_num_pointeuse", ligneItem.SubItems(7).Text)
                                     .Parameters.AddWithValue("p_cod_reg", ligneItem.SubItems(8).Text)

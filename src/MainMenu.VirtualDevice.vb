@@ -215,7 +215,7 @@ Partial Public Class MainMenu
                 .Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(0).SubItems(7).Text)
                 ' The badge is left-padded with zeros to matricule_length, so length 6 turns "42"
                 ' into "000042". The same padded value is used for the lookup and for NUM_CARTE.
-                .Parameters.AddWithValue("mat_pers", TxtID.Text.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                .Parameters.AddWithValue("mat_pers", TxtID.Text.PadLeft(My.Settings.matricule_length, "0"))
             End With
 
             SQLReadORA = ORAcommand.ExecuteReader
@@ -229,9 +229,9 @@ Partial Public Class MainMenu
             With lvLogs
                 .Items.Add(ListDevicesConnection.Items(0).SubItems(7).Text)
                 With .Items(.Items.Count - 1).SubItems
-                    .Add(TxtID.Text.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                    .Add(TxtID.Text.PadLeft(My.Settings.matricule_length, "0"))
                     ' Column 2 keeps the badge as typed, without padding.
-                    .Add(TxtID.Text.ToString)
+                    .Add(TxtID.Text)
                     .Add(NOM_Pers)
 
                     .Add(Serv_Pers)
@@ -298,7 +298,7 @@ Partial Public Class MainMenu
                     .Parameters.Clear()
                     .CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
                     .Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(0).SubItems(7).Text)
-                    .Parameters.AddWithValue("num_carte", TxtID.Text.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                    .Parameters.AddWithValue("num_carte", TxtID.Text.PadLeft(My.Settings.matricule_length, "0"))
                     ' This branch sends the date and time as text and computes no day code.
                     .Parameters.AddWithValue("jour", Today.Day.ToString("00") & "/" & Today.Month.ToString("00") & "/" & Today.Year.ToString)
                     .Parameters.AddWithValue("heure", TimeOfDay.Hour.ToString("00") & ":" & TimeOfDay.Minute.ToString("00"))
