@@ -42,7 +42,7 @@ Partial Public Class MainMenu
         Dim strReg As String = Nothing
 
         Dim dateconvert As DateTime
-        Dim DatePointage As Integer
+        Dim CodeJour As Integer
         Dim myexport As StreamWriter
 
         ' Column 3 of the first device row chooses the download call. "TFT" and "IFace" use
@@ -322,7 +322,7 @@ Partial Public Class MainMenu
                                 ' digits for any four-digit year. CDate parses the dd/MM/yyyy text
                                 ' with the current culture. If it throws, the row is marked as
                                 ' failed.
-                                dateconvert = CDate(itm.SubItems(5).Text) : DatePointage = dateconvert.Year & (dateconvert.DayOfYear).ToString.PadLeft(3, "0")
+                                dateconvert = CDate(itm.SubItems(5).Text) : CodeJour = dateconvert.Year & (dateconvert.DayOfYear).ToString.PadLeft(3, "0")
                                 With ClassCon.mycommand
                                     .Connection() = ClassCon.sqlcon
                                     ' Every row is inserted with mouchard 'A'.
@@ -333,7 +333,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("@jour", itm.SubItems(5).Text)
                                     .Parameters.AddWithValue("@heure", itm.SubItems(6).Text)
                                     .Parameters.AddWithValue("@num_point", itm.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(DatePointage))
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With
@@ -361,14 +361,14 @@ Partial Public Class MainMenu
                                     .Parameters.Clear()
                                     .Parameters.AddWithValue("p_cod_soc", itm.SubItems(0).Text)
                                     .Parameters.AddWithValue("p_mat_pers", itm.SubItems(1).Text)
-                                    .Parameters.AddWithValue("p_h_point", itm.SubItems(6).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_min_point", itm.SubItems(6).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_days", itm.SubItems(5).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_months", itm.SubItems(5).Text.ToString.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_h_point", itm.SubItems(6).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_min_point", itm.SubItems(6).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_days", itm.SubItems(5).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_months", itm.SubItems(5).Text.Substring(3, 2))
                                     ' Characters 8 and 9 of dd/MM/yyyy are the last two digits of
                                     ' the year, so YEARS gets two digits. The time works the same
                                     ' way: "08:05" gives H_POINT "08" and MIN_POINT "05".
-                                    .Parameters.AddWithValue("p_years", itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("p_years", itm.SubItems(5).Text.Substring(8, 2))
                                     .Parameters.AddWithValue("p_n_carte", itm.SubItems(2).Text)
                                     .Parameters.AddWithValue("p_num_pointeuse", itm.SubItems(7).Text)
                                     ' COD_REG comes from column 8. That column is blanked only
@@ -641,7 +641,7 @@ Partial Public Class MainMenu
                         okWrite = okWrite + 1 : LblWriteCount.Text = okWrite & "/" & LineIn & " ligne(s)"
                         Try
                             If My.Settings.plat_form = 0 Then
-                                dateconvert = CDate(itm.SubItems(5).Text) : DatePointage = dateconvert.Year & (dateconvert.DayOfYear).ToString.PadLeft(3, "0")
+                                dateconvert = CDate(itm.SubItems(5).Text) : CodeJour = dateconvert.Year & (dateconvert.DayOfYear).ToString.PadLeft(3, "0")
                                 With ClassCon.mycommand
                                     .Connection() = ClassCon.sqlcon
                                     .CommandText() = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & "values(?,?,?,?,?,?,'A')"
@@ -651,7 +651,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("@jour", itm.SubItems(5).Text)
                                     .Parameters.AddWithValue("@heure", itm.SubItems(6).Text)
                                     .Parameters.AddWithValue("@num_point", itm.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(DatePointage))
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With
@@ -676,11 +676,11 @@ Partial Public Class MainMenu
                                     .Parameters.Clear()
                                     .Parameters.AddWithValue("p_cod_soc", itm.SubItems(0).Text)
                                     .Parameters.AddWithValue("p_mat_pers", itm.SubItems(1).Text)
-                                    .Parameters.AddWithValue("p_h_point", itm.SubItems(6).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_min_point", itm.SubItems(6).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_days", itm.SubItems(5).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_months", itm.SubItems(5).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_years", itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("p_h_point", itm.SubItems(6).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_min_point", itm.SubItems(6).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_days", itm.SubItems(5).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_months", itm.SubItems(5).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_years", itm.SubItems(5).Text.Substring(8, 2))
                                     .Parameters.AddWithValue("p_n_carte", itm.SubItems(2).Text)
                                     .Parameters.AddWithValue("p_num_pointeuse", itm.SubItems(7).Text)
                                     .Parameters.AddWithValue("p_cod_reg", itm.SubItems(8).Text)

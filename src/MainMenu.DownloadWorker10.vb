@@ -388,8 +388,8 @@ Partial Public Class MainMenu
                                 ' is day 65, which gives "2024065" and then 2024065. CDate reads
                                 ' the dd/MM/yyyy text with the current culture, so this value is
                                 ' right only under a day-first culture.
-                                Dim dtStr As String = dtPointageDate.Year & dtPointageDate.DayOfYear.ToString.PadLeft(3, "0")
-                                Dim dtJour As Integer = CInt(dtStr)
+                                Dim sCodeJour As String = dtPointageDate.Year & dtPointageDate.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = CInt(sCodeJour)
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
                                     .Parameters.Clear()
@@ -404,7 +404,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("@jour", Itm.SubItems(5).Text)
                                     .Parameters.AddWithValue("@heure", Itm.SubItems(6).Text)
                                     .Parameters.AddWithValue("@num_point", Itm.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(dtJour))
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With
@@ -441,11 +441,11 @@ Partial Public Class MainMenu
                                     ' only. For example, "05/03/2024" gives "05", "03" and "24".
                                     ' Any change to the display format at the read step breaks
                                     ' these offsets.
-                                    .Parameters.AddWithValue("p_h_point", Itm.SubItems(6).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_min_point", Itm.SubItems(6).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_days", Itm.SubItems(5).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_months", Itm.SubItems(5).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_years", Itm.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("p_h_point", Itm.SubItems(6).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_min_point", Itm.SubItems(6).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_days", Itm.SubItems(5).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_months", Itm.SubItems(5).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_years", Itm.SubItems(5).Text.Substring(8, 2))
                                     .Parameters.AddWithValue("p_n_carte", Itm.SubItems(2).Text)
                                     .Parameters.AddWithValue("p_num_pointeuse", Itm.SubItems(7).Text)
                                     .Parameters.AddWithValue("p_cod_reg", If(CStr(Itm.Tag), ""))
@@ -809,8 +809,8 @@ Partial Public Class MainMenu
                                 Dim dtPointageDate As Date = CDate(Itm10.SubItems(5).Text)
                                 ' cod_jour is built the same way as in the other branch. For
                                 ' example, 31/12/2023 is day 365 and gives 2023365.
-                                Dim dtStr As String = dtPointageDate.Year & dtPointageDate.DayOfYear.ToString.PadLeft(3, "0")
-                                Dim dtJour As Integer = CInt(dtStr)
+                                Dim sCodeJour As String = dtPointageDate.Year & dtPointageDate.DayOfYear.ToString.PadLeft(3, "0")
+                                Dim CodeJour As Integer = CInt(sCodeJour)
                                 With ClassCon.mycommand
                                     .Connection = ClassCon.sqlcon
                                     .Parameters.Clear()
@@ -822,7 +822,7 @@ Partial Public Class MainMenu
                                     .Parameters.AddWithValue("@jour", Itm10.SubItems(5).Text)
                                     .Parameters.AddWithValue("@heure", Itm10.SubItems(6).Text)
                                     .Parameters.AddWithValue("@num_point", Itm10.SubItems(7).Text)
-                                    .Parameters.AddWithValue("@cod_jour", CStr(dtJour))
+                                    .Parameters.AddWithValue("@cod_jour", CStr(CodeJour))
                                     .ExecuteNonQuery()
                                     .Parameters.Clear()
                                 End With
@@ -851,11 +851,11 @@ Partial Public Class MainMenu
                                     ' These fixed offsets depend on the "HH:mm" and "dd/MM/yyyy"
                                     ' text built when the row was added. For example, "08:07"
                                     ' gives "08" and "07".
-                                    .Parameters.AddWithValue("p_h_point", Itm10.SubItems(6).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_min_point", Itm10.SubItems(6).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_days", Itm10.SubItems(5).Text.ToString.Substring(0, 2))
-                                    .Parameters.AddWithValue("p_months", Itm10.SubItems(5).Text.ToString.Substring(3, 2))
-                                    .Parameters.AddWithValue("p_years", Itm10.SubItems(5).Text.ToString.Substring(8, 2))
+                                    .Parameters.AddWithValue("p_h_point", Itm10.SubItems(6).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_min_point", Itm10.SubItems(6).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_days", Itm10.SubItems(5).Text.Substring(0, 2))
+                                    .Parameters.AddWithValue("p_months", Itm10.SubItems(5).Text.Substring(3, 2))
+                                    .Parameters.AddWithValue("p_years", Itm10.SubItems(5).Text.Substring(8, 2))
                                     .Parameters.AddWithValue("p_n_carte", Itm10.SubItems(2).Text)
                                     .Parameters.AddWithValue("p_num_pointeuse", Itm10.SubItems(7).Text)
                                     .Parameters.AddWithValue("p_cod_reg", If(CStr(Itm10.Tag), ""))

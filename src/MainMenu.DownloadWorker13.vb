@@ -220,12 +220,12 @@ Partial Public Class MainMenu
                                 ' CDate parses with the current culture, so that culture must read
                                 ' day first for the dd/MM/yyyy text built earlier.
                                 curdate = CDate(itmGTP.SubItems(5).Text)
-                                Dim jour As Integer
+                                Dim CodeJour As Integer
                                 ' Builds a numeric day code as the year followed by the
                                 ' zero-padded day of year, so day 45 becomes the year followed by
                                 ' "045" and day 300 the year followed by "300". The year part
                                 ' keeps the codes ordered across year ends.
-                                jour = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
+                                CodeJour = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
                                 myCommand.Connection = sqlCon
                                 SetCommandQuery("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & _
                                             "values(?,?,?,?,?,?,'A')", _
@@ -234,7 +234,7 @@ Partial Public Class MainMenu
                                             itmGTP.SubItems(5).Text, _
                                             itmGTP.SubItems(6).Text, _
                                             itmGTP.SubItems(7).Text, _
-                                            jour.ToString)
+                                            CodeJour.ToString)
                                 myCommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 1 Then
                                 ORAcommand.Connection = sqlORA
@@ -258,11 +258,11 @@ Partial Public Class MainMenu
                                             "values(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,'',:p9,'I','','M')", _
                                             itmGTP.SubItems(0).Text, _
                                             itmGTP.SubItems(1).Text, _
-                                            itmGTP.SubItems(6).Text.ToString.Substring(0, 2), _
-                                            itmGTP.SubItems(6).Text.ToString.Substring(3, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(0, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(3, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(8, 2), _
+                                            itmGTP.SubItems(6).Text.Substring(0, 2), _
+                                            itmGTP.SubItems(6).Text.Substring(3, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(0, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(3, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(8, 2), _
                                             itmGTP.SubItems(2).Text, _
                                             itmGTP.SubItems(7).Text, _
                                             itmGTP.SubItems(9).Text)
@@ -467,10 +467,10 @@ Partial Public Class MainMenu
                                 ' Needs a current culture that reads day first to parse the
                                 ' dd/MM/yyyy text.
                                 curdate = CDate(itmGTP.SubItems(5).Text)
-                                Dim jour As Integer
+                                Dim CodeJour As Integer
                                 ' The year followed by the three-digit day of year, so day 7
                                 ' becomes the year followed by "007".
-                                jour = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
+                                CodeJour = CInt(curdate.Year & curdate.DayOfYear.ToString.PadLeft(3, "0"))
                                 myCommand.Connection = sqlCon
                                 SetCommandQuery("Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & _
                                             "values(?,?,?,?,?,?,'A')", _
@@ -479,7 +479,7 @@ Partial Public Class MainMenu
                                             itmGTP.SubItems(5).Text, _
                                             itmGTP.SubItems(6).Text, _
                                             itmGTP.SubItems(7).Text, _
-                                            jour.ToString)
+                                            CodeJour.ToString)
                                 myCommand.ExecuteNonQuery()
                             ElseIf My.Settings.plat_form = 1 Then
                                 ORAcommand.Connection = sqlORA
@@ -499,11 +499,11 @@ Partial Public Class MainMenu
                                             "values(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,'',:p9,'I','','M')", _
                                             itmGTP.SubItems(0).Text, _
                                             itmGTP.SubItems(1).Text, _
-                                            itmGTP.SubItems(6).Text.ToString.Substring(0, 2), _
-                                            itmGTP.SubItems(6).Text.ToString.Substring(3, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(0, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(3, 2), _
-                                            itmGTP.SubItems(5).Text.ToString.Substring(8, 2), _
+                                            itmGTP.SubItems(6).Text.Substring(0, 2), _
+                                            itmGTP.SubItems(6).Text.Substring(3, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(0, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(3, 2), _
+                                            itmGTP.SubItems(5).Text.Substring(8, 2), _
                                             itmGTP.SubItems(2).Text, _
                                             itmGTP.SubItems(7).Text, _
                                             itmGTP.SubItems(9).Text)

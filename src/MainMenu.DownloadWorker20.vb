@@ -296,11 +296,11 @@ Partial Public Class MainMenu
                                 ' CDate parses with the current culture, so the dd/MM/yyyy text is
                                 ' read day-first only under a day-first culture.
                                 sDate = CDate(NewItem.SubItems(5).Text)
-                                Dim IjourDate As Integer
+                                Dim CodeJour As Integer
                                 ' The 4-digit year is followed by the day of year padded to 3
                                 ' digits, so day 45 gives yyyy045. The concatenated string is then
                                 ' converted to Integer.
-                                IjourDate = sDate.Year & sDate.DayOfYear.ToString.PadLeft(3, "0")
+                                CodeJour = sDate.Year & sDate.DayOfYear.ToString.PadLeft(3, "0")
 
                                 mycommand.Connection = sqlcon
                                 mycommand.Parameters.Clear()
@@ -312,7 +312,7 @@ Partial Public Class MainMenu
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(5).Text)
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(6).Text)
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(7).Text)
-                                mycommand.Parameters.AddWithValue("?", CStr(IjourDate))
+                                mycommand.Parameters.AddWithValue("?", CStr(CodeJour))
                                 mycommand.ExecuteNonQuery()
                                 mycommand.Parameters.Clear()
 
@@ -342,11 +342,11 @@ Partial Public Class MainMenu
                                 ' The substrings depend on the fixed HH:mm and dd/MM/yyyy formats.
                                 ' Hour is taken from 0–2, minute from 3–5, day from 0–2, month
                                 ' from 3–5, and the last two year digits from 8–10.
-                                ORAcommand.Parameters.AddWithValue("pHPoint", NewItem.SubItems(6).Text.ToString.Substring(0, 2))
-                                ORAcommand.Parameters.AddWithValue("pMinPoint", NewItem.SubItems(6).Text.ToString.Substring(3, 2))
-                                ORAcommand.Parameters.AddWithValue("pDays", NewItem.SubItems(5).Text.ToString.Substring(0, 2))
-                                ORAcommand.Parameters.AddWithValue("pMonths", NewItem.SubItems(5).Text.ToString.Substring(3, 2))
-                                ORAcommand.Parameters.AddWithValue("pYears", NewItem.SubItems(5).Text.ToString.Substring(8, 2))
+                                ORAcommand.Parameters.AddWithValue("pHPoint", NewItem.SubItems(6).Text.Substring(0, 2))
+                                ORAcommand.Parameters.AddWithValue("pMinPoint", NewItem.SubItems(6).Text.Substring(3, 2))
+                                ORAcommand.Parameters.AddWithValue("pDays", NewItem.SubItems(5).Text.Substring(0, 2))
+                                ORAcommand.Parameters.AddWithValue("pMonths", NewItem.SubItems(5).Text.Substring(3, 2))
+                                ORAcommand.Parameters.AddWithValue("pYears", NewItem.SubItems(5).Text.Substring(8, 2))
                                 ORAcommand.Parameters.AddWithValue("pNCarte", NewItem.SubItems(2).Text)
                                 ORAcommand.Parameters.AddWithValue("pNumPointeuse", NewItem.SubItems(7).Text)
                                 ' pCodReg is bound to the text of column 8, the COD_REG.
@@ -624,10 +624,10 @@ Partial Public Class MainMenu
                             If My.Settings.plat_form = 0 Then
                                 ' CDate reads the dd/MM/yyyy text using the current culture.
                                 sDate = CDate(NewItem.SubItems(5).Text)
-                                Dim IjourDate As Integer
+                                Dim CodeJour As Integer
                                 ' The year is followed by the day of year padded to 3 digits, so
                                 ' day 45 gives yyyy045.
-                                IjourDate = sDate.Year & sDate.DayOfYear.ToString.PadLeft(3, "0")
+                                CodeJour = sDate.Year & sDate.DayOfYear.ToString.PadLeft(3, "0")
                                 mycommand.Connection = sqlcon
                                 mycommand.Parameters.Clear()
                                 mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)" & _
@@ -637,7 +637,7 @@ Partial Public Class MainMenu
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(5).Text)
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(6).Text)
                                 mycommand.Parameters.AddWithValue("?", NewItem.SubItems(7).Text)
-                                mycommand.Parameters.AddWithValue("?", CStr(IjourDate))
+                                mycommand.Parameters.AddWithValue("?", CStr(CodeJour))
                                 mycommand.ExecuteNonQuery()
                                 mycommand.Parameters.Clear()
 
@@ -664,11 +664,11 @@ Partial Public Class MainMenu
                                 ORAcommand.Parameters.AddWithValue("pMatPers", NewItem.SubItems(1).Text)
                                 ' The fixed substring positions rely on the HH:mm and dd/MM/yyyy
                                 ' formats. Only the last two year digits are sent.
-                                ORAcommand.Parameters.AddWithValue("pHPoint", NewItem.SubItems(6).Text.ToString.Substring(0, 2))
-                                ORAcommand.Parameters.AddWithValue("pMinPoint", NewItem.SubItems(6).Text.ToString.Substring(3, 2))
-                                ORAcommand.Parameters.AddWithValue("pDays", NewItem.SubItems(5).Text.ToString.Substring(0, 2))
-                                ORAcommand.Parameters.AddWithValue("pMonths", NewItem.SubItems(5).Text.ToString.Substring(3, 2))
-                                ORAcommand.Parameters.AddWithValue("pYears", NewItem.SubItems(5).Text.ToString.Substring(8, 2))
+                                ORAcommand.Parameters.AddWithValue("pHPoint", NewItem.SubItems(6).Text.Substring(0, 2))
+                                ORAcommand.Parameters.AddWithValue("pMinPoint", NewItem.SubItems(6).Text.Substring(3, 2))
+                                ORAcommand.Parameters.AddWithValue("pDays", NewItem.SubItems(5).Text.Substring(0, 2))
+                                ORAcommand.Parameters.AddWithValue("pMonths", NewItem.SubItems(5).Text.Substring(3, 2))
+                                ORAcommand.Parameters.AddWithValue("pYears", NewItem.SubItems(5).Text.Substring(8, 2))
                                 ORAcommand.Parameters.AddWithValue("pNCarte", NewItem.SubItems(2).Text)
                                 ORAcommand.Parameters.AddWithValue("pNumPointeuse", NewItem.SubItems(7).Text)
                                 ORAcommand.Parameters.AddWithValue("pCodReg", NewItem.SubItems(8).Text)

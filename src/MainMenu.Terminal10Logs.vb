@@ -66,7 +66,7 @@ Partial Public Class MainMenu
             If ClassCon.BlCheck = True Then Exit Sub
 
 
-            Dim sTP As String = ""
+            Dim sdwEnrollNumber As String = ""
             Dim Tp As New ListViewItem("Items", 0)
 
             Me.Cursor = Cursors.WaitCursor
@@ -96,9 +96,8 @@ Partial Public Class MainMenu
             ' Holds the Boolean result of the read call above. False sends control to the
             ' error branch, where an error code of 0 means the device simply holds no punches.
             If sReadLogData Then
-                ' Pulls buffered records one at a time until the SDK returns False. sTP
-                ' receives the enroll number as text.
-                Do While axCZKEM10.SSR_GetGeneralLogData(iMachineNumber10, sTP, idwTryFlag, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode) = True
+                ' Pulls buffered records one at a time until the SDK returns False.
+                Do While axCZKEM10.SSR_GetGeneralLogData(iMachineNumber10, sdwEnrollNumber, idwTryFlag, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode) = True
 
                     Dim u_name As String = Nothing
                     Dim u_sexe As String = Nothing
@@ -123,7 +122,7 @@ Partial Public Class MainMenu
                         Else
                             mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
                         End If
-                        mycommand.Parameters.AddWithValue("@enroll_id", sTP.ToString)
+                        mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
 
                         SQLread = mycommand.ExecuteReader
                         ' If several rows match, the last one wins. If none match, the fields
@@ -145,7 +144,7 @@ Partial Public Class MainMenu
                         ' Oracle matricules are left-padded with zeros to matricule_length.
                         ' For example, "42" with length 6 becomes "000042". Ids already that
                         ' long or longer stay unchanged.
-                        ORAcommand.Parameters.AddWithValue("mat_pers", sTP.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                        ORAcommand.Parameters.AddWithValue("mat_pers", sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read = True
                             u_name = SQLReadORA(0).ToString
@@ -160,23 +159,22 @@ Partial Public Class MainMenu
                     ' Row columns: 0 company, 1 matricule (empty on platform 2), 2 enroll id,
                     ' 3 name, 4 service, 5 date dd/MM/yyyy, 6 time HH:mm, 7 device name, 8
                     ' save status. The inserts below read these indexes.
-                    Dim y As ListView = lvLogs
                     If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
-                        y.Items.Add(ListDevicesConnection.Items(9).SubItems(7).Text)
+                        lvLogs.Items.Add(ListDevicesConnection.Items(9).SubItems(7).Text)
                     Else
-                        y.Items.Add(u_cmp)
+                        lvLogs.Items.Add(u_cmp)
                     End If
                     ' Subitem 0 already holds the company text passed to Items.Add, so the
                     ' Adds below fill columns 1 onward.
-                    With y.Items(y.Items.Count - 1).SubItems
+                    With lvLogs.Items(lvLogs.Items.Count - 1).SubItems
                         If My.Settings.plat_form = 0 Then
                             .Add(u_mat)
                         ElseIf My.Settings.plat_form = 1 Then
-                            .Add(sTP.ToString.PadLeft(My.Settings.matricule_length, "0"))
+                            .Add(sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                         ElseIf My.Settings.plat_form = 2 Then
                             .Add("")
                         End If
-                        .Add(sTP.ToString)
+                        .Add(sdwEnrollNumber.ToString)
                         .Add(u_name)
                         .Add(u_sector)
                         .Add(idwDay.ToString("00") & "/" & idwMonth.ToString("00") & "/" & idwYear.ToString)
@@ -193,29 +191,28 @@ Partial Public Class MainMenu
                             lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2
                         End If
                     End With
-                    y = Nothing
                 Loop
 
                 If lvLogs.Items.Count <> 0 Then
-                    For Each xit As ListViewItem In lvLogs.Items
-                        If xit.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then
-                            xit.UseItemStyleForSubItems = False
+                    For Each it As ListViewItem In lvLogs.Items
+                        If it.SubItems(7).Text = ListDevicesConnection.Items(9).SubItems(2).Text Then
+                            it.UseItemStyleForSubItems = False
                             ' The device colour text must be at least nine characters: three
                             ' 3-digit parts for red, green and blue, each 0 to 255. For
                             ' example, "255128000" gives 255, 128 and 0. Shorter text makes
                             ' Substring throw.
-                            xit.SubItems(7).BackColor = System.Drawing.Color.FromArgb(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(9).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(9).SubItems(6).Text.Substring(6, 3))
+                            it.SubItems(7).BackColor = System.Drawing.Color.FromArgb(ListDevicesConnection.Items(9).SubItems(6).Text.Substring(0, 3), ListDevicesConnection.Items(9).SubItems(6).Text.Substring(3, 3), ListDevicesConnection.Items(9).SubItems(6).Text.Substring(6, 3))
                         End If
                         ' Bolds the name only when the lookup found one.
-                        If xit.SubItems(3).Text <> Nothing Then xit.SubItems(3).Font = New System.Drawing.Font("Tahoma", 8, FontStyle.Bold)
+                        If it.SubItems(3).Text <> Nothing Then it.SubItems(3).Font = New System.Drawing.Font("Tahoma", 8, FontStyle.Bold)
                     Next
                 End If
                 ' Scrolls to the newest punch and marks it sky blue. The other rows are
                 ' reset to white so only the latest one stays highlighted.
                 If lvLogs.Items.Count <> 0 Then
                 lvLogs.Items(lvLogs.Items.Count - 1).EnsureVisible()
-                For Each xit As ListViewItem In lvLogs.Items
-                    xit.SubItems.Item(3).BackColor = Color.White
+                For Each it As ListViewItem In lvLogs.Items
+                    it.SubItems.Item(3).BackColor = Color.White
                 Next
                 lvLogs.Items(lvLogs.Items.Count - 1).SubItems.Item(3).BackColor = Color.SkyBlue
                 End If
@@ -223,12 +220,12 @@ Partial Public Class MainMenu
                 ' Greys columns 0, 2, 4 and 6 of every row. UseItemStyleForSubItems must be
                 ' False for sub-item colours to show.
                 If lvLogs.Items.Count <> 0 Then
-                    For Each vrit As ListViewItem In lvLogs.Items
-                        vrit.UseItemStyleForSubItems = False
-                        vrit.SubItems(0).BackColor = Color.Gainsboro
-                        vrit.SubItems(2).BackColor = Color.Gainsboro
-                        vrit.SubItems(4).BackColor = Color.Gainsboro
-                        vrit.SubItems(6).BackColor = Color.Gainsboro
+                    For Each it As ListViewItem In lvLogs.Items
+                        it.UseItemStyleForSubItems = False
+                        it.SubItems(0).BackColor = Color.Gainsboro
+                        it.SubItems(2).BackColor = Color.Gainsboro
+                        it.SubItems(4).BackColor = Color.Gainsboro
+                        it.SubItems(6).BackColor = Color.Gainsboro
                     Next
                 End If
                 ' Only this device's rows in the list are written. A failed insert colours

@@ -19,7 +19,7 @@ Partial Public Class MainMenu
         Try
 
             If My.Settings.plat_form = 0 Then
-                Dim etat_sms As String = Nothing
+                Dim swarning As String = Nothing
 
                 Const sernum As String = "13"
 
@@ -33,14 +33,14 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("@enroll_id", sEnrollNumber.ToString)
                 End With
                 SQLread = mycommand.ExecuteReader
-                ' With several matching rows the last one wins. With none, etat_sms stays Nothing
+                ' With several matching rows the last one wins. With none, swarning stays Nothing
                 ' and no voice plays.
                 While SQLread.Read
-                    etat_sms = SQLread.Item(0).ToString
+                    swarning = SQLread.Item(0).ToString
                 End While
                 SQLread.Close()
                 mycommand.Parameters.Clear()
-                If etat_sms = "Yes" Then
+                If swarning = "Yes" Then
 
                     Dim idx As Integer = Convert.ToInt32(sernum)
                     ' The warning is cleared only when the voice plays, so a failed play leaves it
@@ -79,12 +79,12 @@ Partial Public Class MainMenu
             Exit Sub
         End If
 
-        Dim pers, sexe, matricule, servicename, companyname, cod_reg As String
+        Dim pers, sexe, matricule, servicename, cod_soc, cod_reg As String
         pers = Nothing
         sexe = Nothing
         matricule = Nothing
         servicename = Nothing
-        companyname = Nothing
+        cod_soc = Nothing
         cod_reg = Nothing
 
         If My.Settings.plat_form = 0 Then
@@ -93,7 +93,7 @@ Partial Public Class MainMenu
                 .Parameters.Clear()
 
                 ' In multi-company mode the lookup ignores the device's company and takes COD_SOC
-                ' from the matched row. That value becomes the first log column at 179.
+                ' from the matched row. That value becomes the first log column.
                 If My.Settings.multi_cmp_mode = False Then
                     .CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where COD_SOC=? and enroll_id =?"
                     .Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(12).SubItems(7).Text)
@@ -115,7 +115,7 @@ Partial Public Class MainMenu
                 servicename = SQLread.Item(3).ToString
 
                 If My.Settings.multi_cmp_mode = True Then
-                    companyname = SQLread.Item(4).ToString
+                    cod_soc = SQLread.Item(4).ToString
                 End If
             End While
             SQLread.Close()
@@ -152,7 +152,7 @@ Partial Public Class MainMenu
             SQLReadORA = ORAcommand.ExecuteReader
             While SQLReadORA.Read
 
-                companyname = SQLReadORA.Item(0).ToString
+                cod_soc = SQLReadORA.Item(0).ToString
                 matricule = SQLReadORA.Item(1).ToString
             End While
             SQLReadORA.Close()
@@ -162,7 +162,7 @@ Partial Public Class MainMenu
                 .Connection = sqlORA
                 .CommandText = "select NOM_PERS||' '||PREN_PERS NOM_PERS,COD_REG,SEXE,(select LIB_SERV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and PERSONNEL.COD_SERV=SERVICE.COD_SERV) as SRV from PERSONNEL where COD_SOC=:cod_soc and MAT_PERS =:mat_pers"
                 .Parameters.Clear()
-                .Parameters.AddWithValue("cod_soc", If(companyname, ""))
+                .Parameters.AddWithValue("cod_soc", If(cod_soc, ""))
                 .Parameters.AddWithValue("mat_pers", If(matricule, ""))
             End With
             SQLReadORA = ORAcommand.ExecuteReader
@@ -183,7 +183,7 @@ Partial Public Class MainMenu
             If My.Settings.multi_cmp_mode = False Or My.Settings.plat_form = 1 Then
                 .Items.Add(ListDevicesConnection.Items(12).SubItems(7).Text)
             Else
-                .Items.Add(companyname)
+                .Items.Add(cod_soc)
             End If
             ' The fixed column indexes used below (2 enroll id, 3 name, 5 date, 6 time, 7 device,
             ' 8 status) hold because each platform branch adds a column here.
@@ -191,7 +191,7 @@ Partial Public Class MainMenu
                 If My.Settings.plat_form = 0 Then
                     .Add(matricule)
                 ElseIf My.Settings.plat_form = 1 Then
-                    ' This holds the same padded value used in the lookup at 126.
+                    ' This holds the same padded value used in the lookup above.
                     .Add(sEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"))
                 ElseIf My.Settings.plat_form = 2 Then
                     .Add(matricule)
@@ -274,7 +274,7 @@ Partial Public Class MainMenu
                 Dim days = dated.DayOfYear
                 ' The day code joins the year with the zero-padded day of year, so 5 February 2024
                 ' (day 36) becomes "2024" & "036" = 2024036, and 31 December 2024 gives 2024366.
-                Dim jourjet As Integer = CInt(yar & days.ToString.PadLeft(3, "0"))
+                Dim vcod_jour As Integer = CInt(yar & days.ToString.PadLeft(3, "0"))
                 With mycommand
                     .Connection = sqlcon
                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
@@ -282,11 +282,11 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("@cod_soc", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(0).Text)
                     .Parameters.AddWithValue("@enroll_id", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(2).Text)
                     ' The stored date and time are the displayed column texts, so changing the
-                    ' formats at 193 and 194 changes what is written to the database.
+                    ' formats above changes what is written to the database.
                     .Parameters.AddWithValue("@jour", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text)
                     .Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                     .Parameters.AddWithValue("@num_point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("@cod_jour", CStr(jourjet))
+                    .Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
@@ -314,7 +314,7 @@ Partial Public Class MainMenu
                     .Connection = sqlORA
                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:cod_soc,:mat_pers,:h_point,:min_point,:days,:months,:years,:n_carte,:num_pointeuse,'',:cod_reg,'I','','M')"
                     .Parameters.Clear()
-                    .Parameters.AddWithValue("cod_soc", If(companyname, ""))
+                    .Parameters.AddWithValue("cod_soc", If(cod_soc, ""))
                     .Parameters.AddWithValue("mat_pers", If(matricule, ""))
                     .Parameters.AddWithValue("h_point", iHour.ToString("00"))
                     .Parameters.AddWithValue("min_point", iMinute.ToString("00"))

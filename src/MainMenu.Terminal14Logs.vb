@@ -99,37 +99,33 @@ Partial Public Class MainMenu
                 ' Each call fetches the next record from the buffer filled by the read above,
                 ' until it returns False.
                 Do While axCZKEM14.SSR_GetGeneralLogData(iMachineNumber14, sdwEnrollNumber, sdwVerifyMode, sdwInOutMode, Year, Month, Day, Hour, Minute, Second, Workcode)
-                    Dim ID_pers As String = Nothing
-                    Dim nom As String = Nothing
+                    Dim nom_pers As String = Nothing
+                    Dim sexe As String = Nothing
                     Dim mat As String = Nothing
                     Dim srv As String = Nothing
                     Dim soc As String = Nothing
                     ' plat_form 0 uses OLE DB, 1 uses Oracle and 2 does no lookup, so name,
                     ' service and company stay Nothing.
                     If My.Settings.plat_form = 0 Then
-                        Dim cmd As OleDbCommand
-                        ' cmd only aliases the shared mycommand, so setting cmd to Nothing does
-                        ' not stop mycommand from running. OLE DB "?" parameters are positional,
-                        ' so the AddWithValue order must match the placeholders.
-                        cmd = mycommand
-                        cmd.Connection = sqlcon
-                        cmd.Parameters.Clear()
+                        ' OLE DB "?" parameters are positional, so the AddWithValue order must
+                        ' match the placeholders.
+                        mycommand.Connection = sqlcon
+                        mycommand.Parameters.Clear()
                         If My.Settings.multi_cmp_mode = False Then
-                            cmd.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where " & _
+                            mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv from V_PERS where " & _
                                         "COD_SOC=? and enroll_id =?"
-                            cmd.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(13).SubItems(7).Text)
-                            cmd.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
+                            mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(13).SubItems(7).Text)
+                            mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                         Else
-                            cmd.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
-                            cmd.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
+                            mycommand.CommandText = "select nom_pers,sexe,mat_pers,lib_srv,COD_SOC from V_PERS where enroll_id =?"
+                            mycommand.Parameters.AddWithValue("@enroll_id", sdwEnrollNumber.ToString)
                         End If
-                        cmd = Nothing
                         SQLread = mycommand.ExecuteReader
                         ' With several matching rows the last one wins. With none, every field
                         ' stays Nothing.
                         Do While SQLread.Read()
-                            ID_pers = SQLread(0).ToString
-                            nom = SQLread(1).ToString
+                            nom_pers = SQLread(0).ToString
+                            sexe = SQLread(1).ToString
                             mat = SQLread(2).ToString
                             srv = SQLread(3).ToString
                             ' COD_SOC is selected only in multi-company mode, so column 4 exists
@@ -142,26 +138,22 @@ Partial Public Class MainMenu
                         mycommand.Parameters.Clear()
 
                     ElseIf My.Settings.plat_form = 1 Then
-                        Dim orcmd As OracleCommand
-
-                        orcmd = ORAcommand
-                        orcmd.Connection = sqlORA
-                        orcmd.Parameters.Clear()
+                        ORAcommand.Connection = sqlORA
+                        ORAcommand.Parameters.Clear()
                         ' This query returns no matricule, so the Oracle row shows the padded
                         ' enroll number instead.
-                        orcmd.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and " & _
+                        ORAcommand.CommandText = "select NOM_PERS||' '||PRN_PERS NOM_PERS,SEX_PERS,(select LIB_SRV from SERVICE where PERSONNEL.COD_SOC=SERVICE.COD_SOC and " & _
                                             "PERSONNEL.COD_SRV=SERVICE.COD_SRV) as SRV from PERSONNEL where COD_SOC=:cod_soc " & _
                                             "and MAT_PERS =:mat_pers"
-                        orcmd.Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(13).SubItems(7).Text)
+                        ORAcommand.Parameters.AddWithValue("cod_soc", ListDevicesConnection.Items(13).SubItems(7).Text)
                         ' The enroll number is left-padded with zeros to matricule_length. For
                         ' example, 42 with length 6 becomes 000042. Longer values are not cut.
-                        orcmd.Parameters.AddWithValue("mat_pers", sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
-                        orcmd = Nothing
+                        ORAcommand.Parameters.AddWithValue("mat_pers", sdwEnrollNumber.ToString.PadLeft(My.Settings.matricule_length, "0"c))
 
                         SQLReadORA = ORAcommand.ExecuteReader
                         Do While SQLReadORA.Read()
-                            ID_pers = SQLReadORA(0).ToString
-                            nom = SQLReadORA(1).ToString
+                            nom_pers = SQLReadORA(0).ToString
+                            sexe = SQLReadORA(1).ToString
                             srv = SQLReadORA(2).ToString
                         Loop
                         SQLReadORA.Close()
@@ -195,7 +187,7 @@ Partial Public Class MainMenu
                             End If
 
                             .Add(sdwEnrollNumber.ToString)
-                            .Add(ID_pers)
+                            .Add(nom_pers)
                             .Add(srv)
                             ' The date is written day first (dd/MM/yyyy). CDate reads it back
                             ' below with the current culture.
@@ -205,11 +197,10 @@ Partial Public Class MainMenu
                             .Add("")
 
 
-                            ' nom holds the query's second column (sexe / SEX_PERS). Any other
-                            ' value, or no match, gets image 2.
-                            If nom = "Homme" Or nom = "M" Then
+                            ' Any other sexe value, or no match, gets image 2.
+                            If sexe = "Homme" Or sexe = "M" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 0
-                            ElseIf nom = "Femme" Or nom = "F" Then
+                            ElseIf sexe = "Femme" Or sexe = "F" Then
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 1
                             Else
                                 lvLogs.Items(lvLogs.Items.Count - 1).ImageIndex = 2
@@ -261,40 +252,33 @@ Partial Public Class MainMenu
                             ' digits. For example, the 32nd day gives the year's digits then 032.
                             j_day = CInt(YearLog.Year & YearLog.DayOfYear.ToString.PadLeft(3, "0"c))
 
-                            Dim cmd As OleDbCommand
-                            cmd = mycommand
-                            cmd.Connection = sqlcon
-                            cmd.Parameters.Clear()
+                            mycommand.Connection = sqlcon
+                            mycommand.Parameters.Clear()
                             ' Each row is inserted on its own. A failing row turns salmon, and the
                             ' loop goes on with the next one.
-                            cmd.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
-                            cmd.Parameters.AddWithValue("@cod_soc", ItemLines.SubItems(0).Text)
-                            cmd.Parameters.AddWithValue("@enroll_id", ItemLines.SubItems(2).Text)
-                            cmd.Parameters.AddWithValue("@jour", ItemLines.SubItems(5).Text)
-                            cmd.Parameters.AddWithValue("@heure", ItemLines.SubItems(6).Text)
-                            cmd.Parameters.AddWithValue("@num_point", ItemLines.SubItems(7).Text)
-                            cmd.Parameters.AddWithValue("@cod_jour", CStr(j_day))
-                            cmd.ExecuteNonQuery()
-                            cmd.Parameters.Clear()
-                            cmd = Nothing
+                            mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
+                            mycommand.Parameters.AddWithValue("@cod_soc", ItemLines.SubItems(0).Text)
+                            mycommand.Parameters.AddWithValue("@enroll_id", ItemLines.SubItems(2).Text)
+                            mycommand.Parameters.AddWithValue("@jour", ItemLines.SubItems(5).Text)
+                            mycommand.Parameters.AddWithValue("@heure", ItemLines.SubItems(6).Text)
+                            mycommand.Parameters.AddWithValue("@num_point", ItemLines.SubItems(7).Text)
+                            mycommand.Parameters.AddWithValue("@cod_jour", CStr(j_day))
+                            mycommand.ExecuteNonQuery()
+                            mycommand.Parameters.Clear()
 
                         ElseIf My.Settings.plat_form = 1 Then
-                            Dim orcmd As OracleCommand
-
-                            orcmd = ORAcommand
-                            orcmd.Connection = sqlORA
-                            orcmd.Parameters.Clear()
-                            orcmd.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
-                            orcmd.Parameters.AddWithValue("cod_soc", ItemLines.SubItems(0).Text)
+                            ORAcommand.Connection = sqlORA
+                            ORAcommand.Parameters.Clear()
+                            ORAcommand.CommandText = "Insert into POINT_BRUT(COD_SOC,NUM_CARTE,JOUR,HEURE,NUM_POINT,REF,IND)values(:cod_soc,:num_carte,:jour,:heure,:num_point,'0','0')"
+                            ORAcommand.Parameters.AddWithValue("cod_soc", ItemLines.SubItems(0).Text)
                             ' The raw enroll number is stored here, while the Oracle lookup above
                             ' used the padded one.
-                            orcmd.Parameters.AddWithValue("num_carte", ItemLines.SubItems(2).Text)
-                            orcmd.Parameters.AddWithValue("jour", ItemLines.SubItems(5).Text)
-                            orcmd.Parameters.AddWithValue("heure", ItemLines.SubItems(6).Text)
-                            orcmd.Parameters.AddWithValue("num_point", ItemLines.SubItems(7).Text)
-                            orcmd.ExecuteNonQuery()
-                            orcmd.Parameters.Clear()
-                            orcmd = Nothing
+                            ORAcommand.Parameters.AddWithValue("num_carte", ItemLines.SubItems(2).Text)
+                            ORAcommand.Parameters.AddWithValue("jour", ItemLines.SubItems(5).Text)
+                            ORAcommand.Parameters.AddWithValue("heure", ItemLines.SubItems(6).Text)
+                            ORAcommand.Parameters.AddWithValue("num_point", ItemLines.SubItems(7).Text)
+                            ORAcommand.ExecuteNonQuery()
+                            ORAcommand.Parameters.Clear()
 
                         ElseIf My.Settings.plat_form = 2 Then
                             ''Here you can add the connection declaration and the SQL command for INSERT in case of your 

@@ -52,11 +52,11 @@ Partial Public Class MainMenu
                 mycommand.Parameters.Clear()
 
                 If Warning = "Yes" Then
-                    Dim nRet As Integer
-                    nRet = Convert.ToInt32("13")
+                    Dim VoiceIndex As Integer
+                    VoiceIndex = Convert.ToInt32("13")
                     ' The flag is cleared only after the terminal accepts the voice, so it plays
                     ' once. If playback fails, the flag stays set and the next punch tries again.
-                    If axCZKEM16.PlayVoiceByIndex(nRet) Then
+                    If axCZKEM16.PlayVoiceByIndex(VoiceIndex) Then
                         With mycommand
                             .Connection = sqlcon
                             ' This clears the flag in the company the lookup above filtered by.
@@ -87,8 +87,8 @@ Partial Public Class MainMenu
         Dim persname As String = Nothing
         Dim sexe As String = Nothing
         Dim matpers As String = Nothing
-        Dim depname As String = Nothing
-        Dim compname As String = Nothing
+        Dim lib_srv As String = Nothing
+        Dim cod_soc As String = Nothing
         Dim cod_reg As String = Nothing
 
         ' These lookups are outside any Try. A database error leaves the handler before the row is
@@ -114,8 +114,8 @@ Partial Public Class MainMenu
                 persname = SQLread.Item(0).ToString
                 sexe = SQLread.Item(1).ToString
                 matpers = SQLread.Item(2).ToString
-                depname = SQLread.Item(3).ToString
-                If My.Settings.multi_cmp_mode Then compname = SQLread.Item(4).ToString
+                lib_srv = SQLread.Item(3).ToString
+                If My.Settings.multi_cmp_mode Then cod_soc = SQLread.Item(4).ToString
             Loop
             SQLread.Close()
             mycommand.Parameters.Clear()
@@ -133,7 +133,7 @@ Partial Public Class MainMenu
             Do While SQLReadORA.Read
                 persname = SQLReadORA.Item(0).ToString
                 sexe = SQLReadORA.Item(1).ToString
-                depname = SQLReadORA.Item(2).ToString
+                lib_srv = SQLReadORA.Item(2).ToString
             Loop
             SQLReadORA.Close()
             ORAcommand.Parameters.Clear()
@@ -149,7 +149,7 @@ Partial Public Class MainMenu
             SQLReadORA = ORAcommand.ExecuteReader()
             Do While SQLReadORA.Read
 
-                compname = SQLReadORA.Item(0).ToString
+                cod_soc = SQLReadORA.Item(0).ToString
                 matpers = SQLReadORA.Item(1).ToString
 
             Loop
@@ -161,7 +161,7 @@ Partial Public Class MainMenu
                 .Parameters.Clear()
                 ' Nothing is replaced by an empty string, so the parameter always carries a
                 ' string.
-                .Parameters.AddWithValue("cod_soc", If(compname, ""))
+                .Parameters.AddWithValue("cod_soc", If(cod_soc, ""))
                 .Parameters.AddWithValue("mat_pers", If(matpers, ""))
             End With
             SQLReadORA = ORAcommand.ExecuteReader()
@@ -169,7 +169,7 @@ Partial Public Class MainMenu
                 persname = SQLReadORA.Item(0).ToString
                 cod_reg = SQLReadORA.Item(1).ToString
                 sexe = SQLReadORA.Item(2).ToString
-                depname = SQLReadORA.Item(3).ToString
+                lib_srv = SQLReadORA.Item(3).ToString
             Loop
             SQLReadORA.Close()
             ORAcommand.Parameters.Clear()
@@ -180,7 +180,7 @@ Partial Public Class MainMenu
                 ' In multi-company mode the company comes from the employee query rather than the
                 ' device list.
                 .Items.Add(ListDevicesConnection.Items(15).SubItems(7).Text)
-            Else : .Items.Add(compname)
+            Else : .Items.Add(cod_soc)
             End If
             ' The row columns are 0 company, 1 matricule, 2 enroll number, 3 name, 4 department,
             ' 5 date, 6 time, 7 device, 8 save status. The insert below reads these columns by
@@ -196,7 +196,7 @@ Partial Public Class MainMenu
 
                 .Add(sEnrollNumber.ToString())
                 .Add(persname)
-                .Add(depname)
+                .Add(lib_srv)
                 .Add(iDay.ToString("00") & "/" & iMonth.ToString("00") & "/" & iYear.ToString())
                 .Add(iHour.ToString("00") & ":" & iMinute.ToString("00"))
                 .Add(ListDevicesConnection.Items(15).SubItems(2).Text)
@@ -266,7 +266,7 @@ Partial Public Class MainMenu
                 Dim dtp As Date = lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(5).Text
                 ' Year and zero-padded day-of-year are joined as text, then stored as an Integer.
                 ' For example, year 2019 and day 45 give "2019" & "045" = 2019045.
-                Dim Jour As Integer = dtp.Year & dtp.DayOfYear.ToString.PadLeft(3, "0"c)
+                Dim vcod_jour As Integer = dtp.Year & dtp.DayOfYear.ToString.PadLeft(3, "0"c)
                 With mycommand
                     .Connection = sqlcon
                     .CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
@@ -276,7 +276,7 @@ Partial Public Class MainMenu
                     .Parameters.AddWithValue("@jour", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(5).Text)
                     .Parameters.AddWithValue("@heure", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(6).Text)
                     .Parameters.AddWithValue("@num_point", lvLogs.Items.Item(lvLogs.Items.Count - 1).SubItems(7).Text)
-                    .Parameters.AddWithValue("@cod_jour", CStr(Jour))
+                    .Parameters.AddWithValue("@cod_jour", CStr(vcod_jour))
                     .ExecuteNonQuery()
                     .Parameters.Clear()
                 End With
@@ -298,7 +298,7 @@ Partial Public Class MainMenu
                     .Connection = sqlORA
                     .CommandText = "Insert into POINTER_IND(COD_SOC,MAT_PERS,H_POINT,MIN_POINT,DAYS,MONTHS,YEARS,N_CARTE,NUM_POINTEUSE,NAT_POINT,COD_REG,ETAT_IND,NUM_POINT,TYP_VALID)values(:cod_soc,:mat_pers,:h_point,:min_point,:days,:months,:years,:n_carte,:num_pointeuse,'',:cod_reg,'I','','M')"
                     .Parameters.Clear()
-                    .Parameters.AddWithValue("cod_soc", If(compname, ""))
+                    .Parameters.AddWithValue("cod_soc", If(cod_soc, ""))
                     .Parameters.AddWithValue("mat_pers", If(matpers, ""))
                     .Parameters.AddWithValue("h_point", iHour.ToString("00"))
                     .Parameters.AddWithValue("min_point", iMinute.ToString("00"))

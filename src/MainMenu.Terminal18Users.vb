@@ -20,7 +20,7 @@ Partial Public Class MainMenu
             Exit Sub
         End If
         Dim sName, sPassword, Cardnumber As String ' usr id and name
-        Dim idwTMPfunction As Integer
+        Dim iPrivilege As Integer
         Dim bEnabled As Boolean
         Dim enroll_id, cod_srv, cod_dep, cin, mat_pers, sexe, cod_soc, cod_shift, dayoff As String
         enroll_id = ""
@@ -52,29 +52,24 @@ Partial Public Class MainMenu
             Return
         End If
         Try
-        While axCZKEM18.SSR_GetAllUserInfo(iMachineNumber18, enroll_id, sName, sPassword, idwTMPfunction, bEnabled)
+        While axCZKEM18.SSR_GetAllUserInfo(iMachineNumber18, enroll_id, sName, sPassword, iPrivilege, bEnabled)
             ' Only users whose card number is read successfully are listed; the others are
             ' skipped.
             If axCZKEM18.GetStrCardNumber(Cardnumber) = True Then
-                Dim mydata As OleDbCommand
-                mydata = mycommand
-                mydata.Connection = sqlcon
-                mydata.Parameters.Clear()
+                mycommand.Connection = sqlcon
+                mycommand.Parameters.Clear()
                 If My.Settings.multi_cmp_mode = False Then
                     ' OLE DB binds ? placeholders by position, not by name, so the
                     ' AddWithValue calls must stay in the same order as the placeholders.
-                    mydata.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF from V_PERS where COD_SOC=? and enroll_id =?"
                     ' In single-company mode COD_SOC comes from the row at index 17 of
                     ' ListDevicesConnection, so that list must have at least 18 rows.
-                    mydata.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(17).SubItems(7).Text)
-                    mydata.Parameters.AddWithValue("@enroll_id", enroll_id.ToString)
+                    mycommand.Parameters.AddWithValue("@cod_soc", ListDevicesConnection.Items(17).SubItems(7).Text)
+                    mycommand.Parameters.AddWithValue("@enroll_id", enroll_id.ToString)
                 Else
-                    mydata.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
-                    mydata.Parameters.AddWithValue("@enroll_id", enroll_id.ToString)
+                    mycommand.CommandText = "select mat_pers,sexe,cin,cod_dep,cod_srv,COD_SHIFT,DAYOFF,COD_SOC from V_PERS where enroll_id =?"
+                    mycommand.Parameters.AddWithValue("@enroll_id", enroll_id.ToString)
                 End If
-                ' Only the local reference is dropped; mydata and mycommand are the same
-                ' command object, so the text and parameters set above are what runs next.
-                mydata = Nothing
                 SQLread = mycommand.ExecuteReader()
                 ' Reset for each user so that a user with no matching V_PERS row does not show
                 ' the previous user's fields. If several rows match, the last one read wins.
@@ -106,7 +101,7 @@ Partial Public Class MainMenu
                 ' subitem fills the last column.
                 Dim item_UserInfo As New ListViewItem
                 If My.Settings.multi_cmp_mode = False Then
-                    item_UserInfo.Text = ListDevicesConnection.Items(17).SubItems(7).Text.ToString
+                    item_UserInfo.Text = ListDevicesConnection.Items(17).SubItems(7).Text
                 Else
                     item_UserInfo.Text = cod_soc
                 End If
@@ -120,7 +115,7 @@ Partial Public Class MainMenu
                 item_UserInfo.SubItems.Add(cod_srv) 'cod_srv
                 item_UserInfo.SubItems.Add(cod_shift) 'cod_shift
                 item_UserInfo.SubItems.Add(dayoff) 'dayoff
-                item_UserInfo.SubItems.Add(idwTMPfunction.ToString) 'Function
+                item_UserInfo.SubItems.Add(iPrivilege.ToString) 'Function
                 item_UserInfo.SubItems.Add(sPassword) ' password
                 If bEnabled = True Then ' enabled / disabled
                     item_UserInfo.SubItems.Add("Oui")

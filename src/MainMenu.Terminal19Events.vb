@@ -26,7 +26,7 @@ Partial Public Class MainMenu
             ' Only platform 0 has a warning check.
             If My.Settings.plat_form = 0 Then
                 'Human Resources
-                Dim msg_code As String = Nothing
+                Dim swarning As String = Nothing
                 With mycommand
                     .Connection = sqlcon
                     .CommandText = "select swarning from V_PERS where COD_SOC=? and enroll_id =?"
@@ -39,12 +39,12 @@ Partial Public Class MainMenu
                     .Parameters.Clear()
                 End With
                 Do While SQLread.Read
-                    msg_code = SQLread(0).ToString
+                    swarning = SQLread(0).ToString
                 Loop
                 SQLread.Close()
                 ' The flag is cleared only after the voice played, so a failed play keeps the
                 ' warning for the next punch. It is read from V_PERS but cleared in TblPersonnel.
-                If msg_code = "Yes" Then
+                If swarning = "Yes" Then
                     'play voice
                     Dim VId As Integer = System.Convert.ToInt32("13")
                     If axCZKEM19.PlayVoiceByIndex(VId) Then
@@ -80,7 +80,7 @@ Partial Public Class MainMenu
         'variable
         Dim PersName As String = Nothing
         Dim PersSex As String = Nothing
-        Dim PersIndice As String = Nothing
+        Dim cod_reg As String = Nothing
         Dim PersMatricule As String = Nothing
         Dim PersService As String = Nothing
         Dim PersCodSoc As String = Nothing
@@ -161,7 +161,7 @@ Partial Public Class MainMenu
             End With
             Do While SQLReadORA.Read
                 PersName = SQLReadORA(0).ToString
-                PersIndice = SQLReadORA(1).ToString
+                cod_reg = SQLReadORA(1).ToString
                 PersSex = SQLReadORA(2).ToString
                 PersService = SQLReadORA(3).ToString
             Loop
@@ -225,14 +225,14 @@ Partial Public Class MainMenu
 
             If lvLogs.Items.Count = 0 = False Then
                 ' Every row is restyled on each punch, so this loop grows with the log.
-                For Each LstLview As ListViewItem In lvLogs.Items
+                For Each lvi As ListViewItem In lvLogs.Items
                     ' Sub-item BackColor only shows when UseItemStyleForSubItems is False.
-                    LstLview.UseItemStyleForSubItems = False
+                    lvi.UseItemStyleForSubItems = False
 
-                    LstLview.SubItems(0).BackColor = Color.Gainsboro
-                    LstLview.SubItems(2).BackColor = Color.Gainsboro
-                    LstLview.SubItems(4).BackColor = Color.Gainsboro
-                    LstLview.SubItems(6).BackColor = Color.Gainsboro
+                    lvi.SubItems(0).BackColor = Color.Gainsboro
+                    lvi.SubItems(2).BackColor = Color.Gainsboro
+                    lvi.SubItems(4).BackColor = Color.Gainsboro
+                    lvi.SubItems(6).BackColor = Color.Gainsboro
                 Next
             End If
 
@@ -311,7 +311,7 @@ Partial Public Class MainMenu
                         .Parameters.AddWithValue("years", iYear.ToString().Substring(2, 2))
                         .Parameters.AddWithValue("n_carte", sEnrollNumber)
                         .Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                        .Parameters.AddWithValue("cod_reg", If(PersIndice, ""))
+                        .Parameters.AddWithValue("cod_reg", If(cod_reg, ""))
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With

@@ -106,7 +106,7 @@ Partial Public Class MainMenu
             Dim lib_srv As String = Nothing
 
             Dim cod_soc As String = Nothing
-            Dim codreg_srv As String = Nothing
+            Dim cod_reg As String = Nothing
 
             If My.Settings.plat_form = 0 Then
                 With mycommand
@@ -239,7 +239,7 @@ Partial Public Class MainMenu
 
                 While SQLReadORA.Read
                     nom_pers = SQLReadORA.Item(0).ToString
-                    codreg_srv = SQLReadORA.Item(1).ToString
+                    cod_reg = SQLReadORA.Item(1).ToString
                     sexe_pers = SQLReadORA.Item(2).ToString
                     lib_srv = SQLReadORA.Item(3).ToString
 
@@ -311,12 +311,12 @@ Partial Public Class MainMenu
             If lvLogs.Items.Count <> 0 Then
                 ' Every row is restyled on each punch, so the work grows with the length of the
                 ' list.
-                For Each SL As ListViewItem In lvLogs.Items
-                    SL.UseItemStyleForSubItems = False
-                    SL.SubItems(0).BackColor = Color.Gainsboro
-                    SL.SubItems(2).BackColor = Color.Gainsboro
-                    SL.SubItems(4).BackColor = Color.Gainsboro
-                    SL.SubItems(6).BackColor = Color.Gainsboro
+                For Each lvi As ListViewItem In lvLogs.Items
+                    lvi.UseItemStyleForSubItems = False
+                    lvi.SubItems(0).BackColor = Color.Gainsboro
+                    lvi.SubItems(2).BackColor = Color.Gainsboro
+                    lvi.SubItems(4).BackColor = Color.Gainsboro
+                    lvi.SubItems(6).BackColor = Color.Gainsboro
                 Next
             End If
 
@@ -413,7 +413,7 @@ Partial Public Class MainMenu
                             .Parameters.AddWithValue("years", iYear.ToString.Substring(2, 2))
                             .Parameters.AddWithValue("n_carte", If(sEnrollNumber, ""))
                             .Parameters.AddWithValue("num_pointeuse", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                            .Parameters.AddWithValue("cod_reg", If(codreg_srv, ""))
+                            .Parameters.AddWithValue("cod_reg", If(cod_reg, ""))
                             Try
                                 .ExecuteNonQuery()
                             Finally

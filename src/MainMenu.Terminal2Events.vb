@@ -21,9 +21,9 @@ Partial Public Class MainMenu
         lbRTShow.Items.Add("...Date:" + iDay.ToString("00") + "/" + iMonth.ToString("00") + "/" + iYear.ToString())
         lbRTShow.Items.Add("...Time:" + iHour.ToString() + ":" + iMinute.ToString() + ":" + iSecond.ToString("00"))
         Try
-            If My.Settings.plat_form = 0 Then 'SQL server
+            If My.Settings.plat_form = 0 Then 'Access
 
-                Dim Rep_W As String = Nothing
+                Dim swarning As String = Nothing
                 With ClassCon.mycommand
                     .Connection = ClassCon.sqlcon
                     ' OLE DB binds ? placeholders by position, not by name, so the parameters must
@@ -37,13 +37,13 @@ Partial Public Class MainMenu
                 End With
                 ClassCon.SQLread = ClassCon.mycommand.ExecuteReader
                 Do While ClassCon.SQLread.Read
-                    Rep_W = ClassCon.SQLread.Item(0).ToString
+                    swarning = ClassCon.SQLread.Item(0).ToString
                 Loop : ClassCon.SQLread.Close()
                 ClassCon.mycommand.Parameters.Clear()
 
                 ' The swarning flag is cleared only after the voice prompt plays, so a failed
                 ' prompt keeps the warning pending for the next clock-in.
-                If Rep_W = "Yes" Then
+                If swarning = "Yes" Then
                     Dim i As Integer = Convert.ToInt32("13")
                     If axCZKEM2.PlayVoiceByIndex(i) Then
                         With ClassCon.mycommand
@@ -77,7 +77,7 @@ Partial Public Class MainMenu
         ' Each field stays Nothing if no employee row matches, and that case falls through to the
         ' unknown-personnel display below.
         Dim nom_pers As String = Nothing, sexe As String = Nothing, Rep_cmp_pers As String = Nothing, mat_pers As String = Nothing, Rep_srv As String = Nothing, cod_reg As String = Nothing
-        If My.Settings.plat_form = 0 Then 'SQL server
+        If My.Settings.plat_form = 0 Then 'Access
 
             With ClassCon.mycommand
                 .Connection = ClassCon.sqlcon

@@ -23,7 +23,7 @@ Partial Public Class MainMenu
         lbRTShow.Items.Add("...Time:" & iHour.ToString & ":" & iMinute.ToString & ":" & iSecond.ToString("00"))
         Try
             If My.Settings.plat_form = 0 Then
-                Dim LastSms As String = Nothing
+                Dim swarning As String = Nothing
                 mycommand.Connection = sqlcon
                 mycommand.Parameters.Clear()
                 ' OLE DB binds "?" placeholders by position, not by name, so the AddWithValue
@@ -33,17 +33,17 @@ Partial Public Class MainMenu
                 mycommand.Parameters.AddWithValue("@enroll", sEnrollNumber.ToString)
                 SQLread = mycommand.ExecuteReader
                 mycommand.Parameters.Clear()
-                ' Only the last row read is kept. If no row comes back, LastSms stays Nothing and
+                ' Only the last row read is kept. If no row comes back, swarning stays Nothing and
                 ' no prompt is played.
                 Do While SQLread.Read()
-                    LastSms = SQLread.Item(0).ToString()
+                    swarning = SQLread.Item(0).ToString()
                 Loop
                 SQLread.Close()
-                If LastSms = "Yes" Then
+                If swarning = "Yes" Then
                     ' The flag is cleared only when the device reports that the voice played, so a
                     ' failed prompt is tried again on the person's next punch.
-                    Dim ISay As Integer = Convert.ToInt32("13")
-                    If axCZKEM8.PlayVoiceByIndex(ISay) Then
+                    Dim VoiceIndex As Integer = Convert.ToInt32("13")
+                    If axCZKEM8.PlayVoiceByIndex(VoiceIndex) Then
                         mycommand.Connection = sqlcon
                         mycommand.Parameters.Clear()
                         mycommand.CommandText = "Update TblPersonnel set swarning='' where cod_soc=? and enroll_id=?"
@@ -240,7 +240,7 @@ Partial Public Class MainMenu
                 ' The day code is the year followed by the day of the year padded to three digits.
                 ' For example, 1 February 2024 gives "2024" & "032" = 2024032. The cell text is
                 ' parsed with the current culture, so that culture must read it day first.
-                Dim iDat As Integer = CType(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, DateTime).Year & CType(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, DateTime).DayOfYear.ToString.PadLeft(3, "0")
+                Dim vcod_jour As Integer = CType(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, DateTime).Year & CType(lvLogs.Items(lvLogs.Items.Count - 1).SubItems(5).Text, DateTime).DayOfYear.ToString.PadLeft(3, "0")
                 mycommand.Connection = sqlcon
                 mycommand.Parameters.Clear()
                 mycommand.CommandText = "Insert into TblPointages(cod_soc,enroll_id,jour,heure,num_point,cod_jour,mouchard)values(?,?,?,?,?,?,'A')"
@@ -251,7 +251,7 @@ Partial Public Class MainMenu
                 mycommand.Parameters.AddWithValue("@heure", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(6).Text)
                 ' The point number comes from the device's column 2, copied into sub-item 7.
                 mycommand.Parameters.AddWithValue("@point", lvLogs.Items(lvLogs.Items.Count - 1).SubItems(7).Text)
-                mycommand.Parameters.AddWithValue("@codjour", iDat.ToString)
+                mycommand.Parameters.AddWithValue("@codjour", vcod_jour.ToString)
                 Try
                     mycommand.ExecuteNonQuery()
                 Finally
