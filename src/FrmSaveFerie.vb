@@ -117,7 +117,7 @@ Public Class FrmSaveFerie
             e.Handled = True
         End If
         keycode = Asc(e.KeyChar)
-        ' Only digits and Backspace (Chr(8)) get through. Together with MaxLength 4, the year is
+        ' Only digits and Backspace get through. Together with MaxLength 4, the year is
         ' at most four digits.
         If InStr("0123456789" & vbBack, Chr(keycode)) = 0 Then
             e.Handled = True

@@ -283,7 +283,7 @@ Public Class FrmSaveShift
         End If
 
         ' This runs even after Ctrl+A. Character 1 is not in the allowed list, so Handled stays
-        ' True. Only digits and backspace (Chr(8)) reach the box.
+        ' True. Only digits and backspace reach the box.
         keyASC = Asc(e.KeyChar)
         If InStr("0123456789" & vbBack, Chr(keyASC)) = 0 Then e.Handled = True
     End Sub
