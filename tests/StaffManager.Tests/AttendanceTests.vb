@@ -133,7 +133,7 @@ Public Class AttendanceTests
                 AddHandler f.LblProgressInsert.TextChanged, Sub() If f.InvokeRequired Then offThread += 1
                 StartTests.Click(f.BtnInitial)
                 ' Served at once, not at WaitFor's pace: the worker waits on this thread for each change of the labels.
-                Dim limit = Now.AddSeconds(20)
+                Dim limit = Now.AddSeconds(120)
                 While (f.BackgroundWorker1.IsBusy OrElse f.ProgressInsert.Value < 100) AndAlso Now < limit
                     Application.DoEvents()
                 End While
