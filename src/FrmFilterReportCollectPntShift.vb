@@ -9,7 +9,7 @@ Public Class FrmFilterReportCollectPntShift
     Public Shared strRetard As String = ""
     Public Shared strSupp As String = ""
     Public Shared strDepSrv As String = ""
-    Dim strDebEnt1, strFinEnt1, strDebSrt1, strFinSrt1, strDebEnt2, strFinEnt2, strDebSrt2, strFinSrt2, strShiftDate As Date
+    Dim DebEnt1, FinEnt1, DebSrt1, FinSrt1, DebEnt2, FinEnt2, DebSrt2, FinSrt2, ShiftDate As Date
     ''' <summary>
     ''' Never placed on the form. It serves only as an in-memory row store between the query and the
     ''' insert loop.
@@ -671,14 +671,14 @@ Public Class FrmFilterReportCollectPntShift
                 For Each item As ListViewItem In ListViewPointages.Items
                     '    ^^^^^^^^^^^ --POINTAGES--^^^^^^^^^^^^^^
                     pt_time = CDate(SQLread(5))
-                    strDebEnt1 = CDate(SQLread(6).ToString)
-                    strFinEnt1 = CDate(SQLread(7).ToString)
-                    strDebSrt1 = CDate(SQLread(8).ToString)
-                    strFinSrt1 = CDate(SQLread(9).ToString)
-                    strDebEnt2 = CDate(SQLread(10).ToString)
-                    strFinEnt2 = CDate(SQLread(11).ToString)
-                    strDebSrt2 = CDate(SQLread(12).ToString)
-                    strFinSrt2 = CDate(SQLread(13).ToString)
+                    DebEnt1 = CDate(SQLread(6).ToString)
+                    FinEnt1 = CDate(SQLread(7).ToString)
+                    DebSrt1 = CDate(SQLread(8).ToString)
+                    FinSrt1 = CDate(SQLread(9).ToString)
+                    DebEnt2 = CDate(SQLread(10).ToString)
+                    FinEnt2 = CDate(SQLread(11).ToString)
+                    DebSrt2 = CDate(SQLread(12).ToString)
+                    FinSrt2 = CDate(SQLread(13).ToString)
                     ' Every punch row is compared with every list row. A match needs the same
                     ' employee and the same day text in column 4 as the query returns.
                     If item.SubItems(0).Text = SQLread(0) AndAlso item.SubItems(4).Text = SQLread(4) Then
@@ -692,25 +692,25 @@ Public Class FrmFilterReportCollectPntShift
                         ' shifts use only the entry window and the final exit window.
                         If SQLread(14).ToString = "True" Then
 
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 item.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt1.ToShortTimeString Then
                                 item.SubItems(6).Text = pt_time.ToShortTimeString
 
-                            ElseIf pt_time.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt2.ToShortTimeString Then
                                 item.SubItems(7).Text = pt_time.ToShortTimeString
 
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 item.SubItems(8).Text = pt_time.ToShortTimeString
 
                             End If
                         Else
 
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 item.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 item.SubItems(8).Text = pt_time.ToShortTimeString
 
                             End If
@@ -757,14 +757,14 @@ Public Class FrmFilterReportCollectPntShift
                 For Each item As ListViewItem In ListViewPointages.Items
                     '    ^^^^^^^^^^^ --POINTAGES--^^^^^^^^^^^^^^
                     pt_time = CDate(SQLread(5))
-                    strDebEnt1 = CDate(SQLread(6).ToString)
-                    strFinEnt1 = CDate(SQLread(7).ToString)
-                    strDebSrt1 = CDate(SQLread(8).ToString)
-                    strFinSrt1 = CDate(SQLread(9).ToString)
-                    strDebEnt2 = CDate(SQLread(10).ToString)
-                    strFinEnt2 = CDate(SQLread(11).ToString)
-                    strDebSrt2 = CDate(SQLread(12).ToString)
-                    strFinSrt2 = CDate(SQLread(13).ToString)
+                    DebEnt1 = CDate(SQLread(6).ToString)
+                    FinEnt1 = CDate(SQLread(7).ToString)
+                    DebSrt1 = CDate(SQLread(8).ToString)
+                    FinSrt1 = CDate(SQLread(9).ToString)
+                    DebEnt2 = CDate(SQLread(10).ToString)
+                    FinEnt2 = CDate(SQLread(11).ToString)
+                    DebSrt2 = CDate(SQLread(12).ToString)
+                    FinSrt2 = CDate(SQLread(13).ToString)
                     DateShift = CDate(SQLread(4))
                     ' The punch is matched with the row of the previous day, the day the night
                     ' shift began.
@@ -772,26 +772,26 @@ Public Class FrmFilterReportCollectPntShift
 
                         If SQLread(14).ToString = "True" Then
 
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 item.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt1.ToShortTimeString Then
                                 item.SubItems(6).Text = pt_time.ToShortTimeString
 
-                            ElseIf pt_time.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt2.ToShortTimeString Then
                                 item.SubItems(7).Text = pt_time.ToShortTimeString
 
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 item.SubItems(8).Text = pt_time.ToShortTimeString
 
                             End If
 
                         Else
 
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 item.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 item.SubItems(8).Text = pt_time.ToShortTimeString
 
                             End If
