@@ -16,15 +16,15 @@ Public Class FrmFilterReportIndivPntShift
     Public Shared strRetard As String = ""
     Public Shared strSupp As String = ""
     Public Shared strDepSrv As String = ""
-    Dim strDebEnt1 As Date
-    Dim strFinEnt1 As Date
-    Dim strDebSrt1 As Date
-    Dim strFinSrt1 As Date
-    Dim strDebEnt2 As Date
-    Dim strFinEnt2 As Date
-    Dim strDebSrt2 As Date
-    Dim strFinSrt2 As Date
-    Dim strShiftDate As Date
+    Dim DebEnt1 As Date
+    Dim FinEnt1 As Date
+    Dim DebSrt1 As Date
+    Dim FinSrt1 As Date
+    Dim DebEnt2 As Date
+    Dim FinEnt2 As Date
+    Dim DebSrt2 As Date
+    Dim FinSrt2 As Date
+    Dim ShiftDate As Date
     ''' <summary>
     ''' This list is never shown on screen; it serves as the per-day row store for Get_Pointages,
     ''' read by column number.
@@ -711,14 +711,14 @@ Public Class FrmFilterReportIndivPntShift
             Else
                 For Each item As ListViewItem In ListViewPointages.Items
                     Dim pt_time As Date = ClassCon.SQLread.Item(5)
-                    strDebEnt1 = ClassCon.SQLread.Item(6).ToString
-                    strFinEnt1 = ClassCon.SQLread.Item(7).ToString
-                    strDebSrt1 = ClassCon.SQLread.Item(8).ToString
-                    strFinSrt1 = ClassCon.SQLread.Item(9).ToString
-                    strDebEnt2 = ClassCon.SQLread.Item(10).ToString
-                    strFinEnt2 = ClassCon.SQLread.Item(11).ToString
-                    strDebSrt2 = ClassCon.SQLread.Item(12).ToString
-                    strFinSrt2 = ClassCon.SQLread.Item(13).ToString
+                    DebEnt1 = ClassCon.SQLread.Item(6).ToString
+                    FinEnt1 = ClassCon.SQLread.Item(7).ToString
+                    DebSrt1 = ClassCon.SQLread.Item(8).ToString
+                    FinSrt1 = ClassCon.SQLread.Item(9).ToString
+                    DebEnt2 = ClassCon.SQLread.Item(10).ToString
+                    FinEnt2 = ClassCon.SQLread.Item(11).ToString
+                    DebSrt2 = ClassCon.SQLread.Item(12).ToString
+                    FinSrt2 = ClassCon.SQLread.Item(13).ToString
                     If item.SubItems(0).Text = ClassCon.SQLread.Item(0) AndAlso item.SubItems(4).Text = ClassCon.SQLread.Item(4) Then
                         item.SubItems(11).Text = ClassCon.SQLread.Item(16).ToString
                         item.SubItems(12).Text = ClassCon.SQLread.Item(17).ToString
@@ -726,19 +726,19 @@ Public Class FrmFilterReportIndivPntShift
                         item.SubItems(14).Text = ClassCon.SQLread.Item(19).ToString
                         item.SubItems(15).Text = ClassCon.SQLread.Item(20).ToString
                         If ClassCon.SQLread.Item(14).ToString = "True" Then
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 item.SubItems(5).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt1.ToShortTimeString Then
                                 item.SubItems(6).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt2.ToShortTimeString Then
                                 item.SubItems(7).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 item.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
                         Else
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 item.SubItems(5).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 item.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
                         End If
@@ -773,30 +773,30 @@ Public Class FrmFilterReportIndivPntShift
             Else
                 For Each item As ListViewItem In ListViewPointages.Items
                     Dim pt_time As Date = ClassCon.SQLread.Item(5)
-                    strDebEnt1 = ClassCon.SQLread.Item(6).ToString
-                    strFinEnt1 = ClassCon.SQLread.Item(7).ToString
-                    strDebSrt1 = ClassCon.SQLread.Item(8).ToString
-                    strFinSrt1 = ClassCon.SQLread.Item(9).ToString
-                    strDebEnt2 = ClassCon.SQLread.Item(10).ToString
-                    strFinEnt2 = ClassCon.SQLread.Item(11).ToString
-                    strDebSrt2 = ClassCon.SQLread.Item(12).ToString
-                    strFinSrt2 = ClassCon.SQLread.Item(13).ToString
+                    DebEnt1 = ClassCon.SQLread.Item(6).ToString
+                    FinEnt1 = ClassCon.SQLread.Item(7).ToString
+                    DebSrt1 = ClassCon.SQLread.Item(8).ToString
+                    FinSrt1 = ClassCon.SQLread.Item(9).ToString
+                    DebEnt2 = ClassCon.SQLread.Item(10).ToString
+                    FinEnt2 = ClassCon.SQLread.Item(11).ToString
+                    DebSrt2 = ClassCon.SQLread.Item(12).ToString
+                    FinSrt2 = ClassCon.SQLread.Item(13).ToString
                     Dim pt_date As Date = ClassCon.SQLread.Item(4)
                     If item.SubItems(0).Text = ClassCon.SQLread.Item(0) AndAlso item.SubItems(4).Text = pt_date.AddDays(-1) Then
                         If ClassCon.SQLread.Item(14).ToString = "True" Then
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 item.SubItems(5).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt1.ToShortTimeString Then
                                 item.SubItems(6).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt2.ToShortTimeString Then
                                 item.SubItems(7).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 item.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
                         Else
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 item.SubItems(5).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 item.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
                         End If
