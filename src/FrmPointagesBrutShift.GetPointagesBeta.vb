@@ -141,14 +141,14 @@ Partial Public Class FrmPointagesBrutShift
                 ' slot keeps the last one.
                 For Each it In Me.ListViewPointages.Items
                     d = SQLread(5)
-                    strDebEnt1 = CDate(SQLread(6).ToString)
-                    strFinEnt1 = CDate(SQLread(7).ToString)
-                    strDebSrt1 = CDate(SQLread(8).ToString)
-                    strFinSrt1 = CDate(SQLread(9).ToString)
-                    strDebEnt2 = CDate(SQLread(10).ToString)
-                    strFinEnt2 = CDate(SQLread(11).ToString)
-                    strDebSrt2 = CDate(SQLread(12).ToString)
-                    strFinSrt2 = CDate(SQLread(13).ToString)
+                    DebEnt1 = CDate(SQLread(6).ToString)
+                    FinEnt1 = CDate(SQLread(7).ToString)
+                    DebSrt1 = CDate(SQLread(8).ToString)
+                    FinSrt1 = CDate(SQLread(9).ToString)
+                    DebEnt2 = CDate(SQLread(10).ToString)
+                    FinEnt2 = CDate(SQLread(11).ToString)
+                    DebSrt2 = CDate(SQLread(12).ToString)
+                    FinSrt2 = CDate(SQLread(13).ToString)
                     If it.SubItems(0).Text = SQLread(0) AndAlso it.SubItems(4).Text = SQLread(4) Then
                         ' With DBL_SEANCE the shift has four windows. The first window that
                         ' contains the punch gets it, so overlapping windows favour the earlier
@@ -157,19 +157,19 @@ Partial Public Class FrmPointagesBrutShift
                             ' Times are compared as strings. This only follows clock order when
                             ' the short time format is zero-padded 24-hour, so "07:05" sorts
                             ' before "12:30".
-                            If d.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso d.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If d.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso d.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 it.SubItems(5).Text = d.ToShortTimeString
-                            ElseIf d.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso d.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                            ElseIf d.ToShortTimeString >= DebSrt1.ToShortTimeString AndAlso d.ToShortTimeString <= FinSrt1.ToShortTimeString Then
                                 it.SubItems(6).Text = d.ToShortTimeString
-                            ElseIf d.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso d.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                            ElseIf d.ToShortTimeString >= DebEnt2.ToShortTimeString AndAlso d.ToShortTimeString <= FinEnt2.ToShortTimeString Then
                                 it.SubItems(7).Text = d.ToShortTimeString
-                            ElseIf d.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso d.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf d.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso d.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 it.SubItems(8).Text = d.ToShortTimeString
                             End If
                         Else
-                            If d.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso d.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If d.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso d.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 it.SubItems(5).Text = d.ToShortTimeString
-                            ElseIf d.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso d.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf d.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso d.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 it.SubItems(8).Text = d.ToShortTimeString
                             End If
                         End If
@@ -221,32 +221,32 @@ Partial Public Class FrmPointagesBrutShift
             Else
                 For Each itLATE In Me.ListViewPointages.Items
                     d = SQLread(5)
-                    strDebEnt1 = CDate(SQLread(6).ToString)
-                    strFinEnt1 = CDate(SQLread(7).ToString)
-                    strDebSrt1 = CDate(SQLread(8).ToString)
-                    strFinSrt1 = CDate(SQLread(9).ToString)
-                    strDebEnt2 = CDate(SQLread(10).ToString)
-                    strFinEnt2 = CDate(SQLread(11).ToString)
-                    strDebSrt2 = CDate(SQLread(12).ToString)
-                    strFinSrt2 = CDate(SQLread(13).ToString)
+                    DebEnt1 = CDate(SQLread(6).ToString)
+                    FinEnt1 = CDate(SQLread(7).ToString)
+                    DebSrt1 = CDate(SQLread(8).ToString)
+                    FinSrt1 = CDate(SQLread(9).ToString)
+                    DebEnt2 = CDate(SQLread(10).ToString)
+                    FinEnt2 = CDate(SQLread(11).ToString)
+                    DebSrt2 = CDate(SQLread(12).ToString)
+                    FinSrt2 = CDate(SQLread(13).ToString)
                     jr = CDate(SQLread(4))
                     ' A night-shift punch made after midnight belongs to the previous day's row.
                     ' For example, a punch on 06/03 at 05:40 fills the row dated 05/03.
                     If itLATE.SubItems(0).Text = SQLread(0) AndAlso CDate(itLATE.SubItems(4).Text) = jr.AddDays(-1) Then
                         If SQLread(14).ToString = "True" Then
-                            If d.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso d.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If d.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso d.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 itLATE.SubItems(5).Text = d.ToShortTimeString
-                            ElseIf d.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso d.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                            ElseIf d.ToShortTimeString >= DebSrt1.ToShortTimeString AndAlso d.ToShortTimeString <= FinSrt1.ToShortTimeString Then
                                 itLATE.SubItems(6).Text = d.ToShortTimeString
-                            ElseIf d.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso d.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                            ElseIf d.ToShortTimeString >= DebEnt2.ToShortTimeString AndAlso d.ToShortTimeString <= FinEnt2.ToShortTimeString Then
                                 itLATE.SubItems(7).Text = d.ToShortTimeString
-                            ElseIf d.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso d.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf d.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso d.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 itLATE.SubItems(8).Text = d.ToShortTimeString
                             End If
                         Else
-                            If d.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso d.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If d.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso d.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 itLATE.SubItems(5).Text = d.ToShortTimeString
-                            ElseIf d.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso d.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf d.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso d.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 itLATE.SubItems(8).Text = d.ToShortTimeString
                             End If
                         End If

@@ -237,14 +237,14 @@ Partial Public Class FrmPointagesBrutShift
             Else
                 For Each itm As ListViewItem In ListViewPointages.Items
                     Dim j1 As Date = CDate(SQLread.Item(5))
-                    strDebEnt1 = CDate(SQLread.Item(6).ToString)
-                    strFinEnt1 = CDate(SQLread.Item(7).ToString)
-                    strDebSrt1 = CDate(SQLread.Item(8).ToString)
-                    strFinSrt1 = CDate(SQLread.Item(9).ToString)
-                    strDebEnt2 = CDate(SQLread.Item(10).ToString)
-                    strFinEnt2 = CDate(SQLread.Item(11).ToString)
-                    strDebSrt2 = CDate(SQLread.Item(12).ToString)
-                    strFinSrt2 = CDate(SQLread.Item(13).ToString)
+                    DebEnt1 = CDate(SQLread.Item(6).ToString)
+                    FinEnt1 = CDate(SQLread.Item(7).ToString)
+                    DebSrt1 = CDate(SQLread.Item(8).ToString)
+                    FinSrt1 = CDate(SQLread.Item(9).ToString)
+                    DebEnt2 = CDate(SQLread.Item(10).ToString)
+                    FinEnt2 = CDate(SQLread.Item(11).ToString)
+                    DebSrt2 = CDate(SQLread.Item(12).ToString)
+                    FinSrt2 = CDate(SQLread.Item(13).ToString)
                     ' The day is matched by text, so the jour text stored in the row must be in
                     ' the same form as the view's jour value.
                     If itm.SubItems(0).Text = SQLread.Item(0) AndAlso itm.SubItems(4).Text = SQLread.Item(4) Then
@@ -256,19 +256,19 @@ Partial Public Class FrmPointagesBrutShift
                             ' only while the text is fixed-width 24-hour. For example, "07:45"
                             ' falls between "07:30" and "08:15" and goes to ent1. Both bounds are
                             ' included.
-                            If Not (j1.ToShortTimeString < strDebEnt1.ToShortTimeString OrElse j1.ToShortTimeString > strFinEnt1.ToShortTimeString) Then
+                            If Not (j1.ToShortTimeString < DebEnt1.ToShortTimeString OrElse j1.ToShortTimeString > FinEnt1.ToShortTimeString) Then
                                 itm.SubItems(5).Text = j1.ToShortTimeString
-                            ElseIf Not (j1.ToShortTimeString < strDebSrt1.ToShortTimeString OrElse j1.ToShortTimeString > strFinSrt1.ToShortTimeString) Then
+                            ElseIf Not (j1.ToShortTimeString < DebSrt1.ToShortTimeString OrElse j1.ToShortTimeString > FinSrt1.ToShortTimeString) Then
                                 itm.SubItems(6).Text = j1.ToShortTimeString
-                            ElseIf Not (j1.ToShortTimeString < strDebEnt2.ToShortTimeString OrElse j1.ToShortTimeString > strFinEnt2.ToShortTimeString) Then
+                            ElseIf Not (j1.ToShortTimeString < DebEnt2.ToShortTimeString OrElse j1.ToShortTimeString > FinEnt2.ToShortTimeString) Then
                                 itm.SubItems(7).Text = j1.ToShortTimeString
-                            ElseIf Not (j1.ToShortTimeString < strDebSrt2.ToShortTimeString OrElse j1.ToShortTimeString > strFinSrt2.ToShortTimeString) Then
+                            ElseIf Not (j1.ToShortTimeString < DebSrt2.ToShortTimeString OrElse j1.ToShortTimeString > FinSrt2.ToShortTimeString) Then
                                 itm.SubItems(8).Text = j1.ToShortTimeString
                             End If
                         Else
-                            If Not (j1.ToShortTimeString < strDebEnt1.ToShortTimeString OrElse j1.ToShortTimeString > strFinEnt1.ToShortTimeString) Then
+                            If Not (j1.ToShortTimeString < DebEnt1.ToShortTimeString OrElse j1.ToShortTimeString > FinEnt1.ToShortTimeString) Then
                                 itm.SubItems(5).Text = j1.ToShortTimeString
-                            ElseIf Not (j1.ToShortTimeString < strDebSrt2.ToShortTimeString OrElse j1.ToShortTimeString > strFinSrt2.ToShortTimeString) Then
+                            ElseIf Not (j1.ToShortTimeString < DebSrt2.ToShortTimeString OrElse j1.ToShortTimeString > FinSrt2.ToShortTimeString) Then
                                 itm.SubItems(8).Text = j1.ToShortTimeString
                             End If
                         End If
@@ -348,14 +348,14 @@ Partial Public Class FrmPointagesBrutShift
             Else
                 For Each itm As ListViewItem In ListViewPointages.Items
                     Dim j1 As Date = CDate(SQLread.Item(5))
-                    strDebEnt1 = CDate(SQLread.Item(6).ToString)
-                    strFinEnt1 = CDate(SQLread.Item(7).ToString)
-                    strDebSrt1 = CDate(SQLread.Item(8).ToString)
-                    strFinSrt1 = CDate(SQLread.Item(9).ToString)
-                    strDebEnt2 = CDate(SQLread.Item(10).ToString)
-                    strFinEnt2 = CDate(SQLread.Item(11).ToString)
-                    strDebSrt2 = CDate(SQLread.Item(12).ToString)
-                    strFinSrt2 = CDate(SQLread.Item(13).ToString)
+                    DebEnt1 = CDate(SQLread.Item(6).ToString)
+                    FinEnt1 = CDate(SQLread.Item(7).ToString)
+                    DebSrt1 = CDate(SQLread.Item(8).ToString)
+                    FinSrt1 = CDate(SQLread.Item(9).ToString)
+                    DebEnt2 = CDate(SQLread.Item(10).ToString)
+                    FinEnt2 = CDate(SQLread.Item(11).ToString)
+                    DebSrt2 = CDate(SQLread.Item(12).ToString)
+                    FinSrt2 = CDate(SQLread.Item(13).ToString)
                     Dim jr As Date = CDate(SQLread.Item(4))
                     ' The early-morning punch is matched to the row for the day before. A 05:30
                     ' punch on the 11th fills the row of the 10th, where that night shift began.
@@ -364,28 +364,28 @@ Partial Public Class FrmPointagesBrutShift
                             ' Continue For moves on to the next row, not the next punch. The
                             ' window order is the same as in the first pass, so the first window
                             ' that holds the punch takes it.
-                            If j1.ToShortTimeString < strDebEnt1.ToShortTimeString OrElse j1.ToShortTimeString > strFinEnt1.ToShortTimeString Then
+                            If j1.ToShortTimeString < DebEnt1.ToShortTimeString OrElse j1.ToShortTimeString > FinEnt1.ToShortTimeString Then
                             Else
                                 itm.SubItems(5).Text = j1.ToShortTimeString : Continue For
                             End If
-                            If j1.ToShortTimeString < strDebSrt1.ToShortTimeString OrElse j1.ToShortTimeString > strFinSrt1.ToShortTimeString Then
+                            If j1.ToShortTimeString < DebSrt1.ToShortTimeString OrElse j1.ToShortTimeString > FinSrt1.ToShortTimeString Then
                             Else
                                 itm.SubItems(6).Text = j1.ToShortTimeString : Continue For
                             End If
-                            If j1.ToShortTimeString < strDebEnt2.ToShortTimeString OrElse j1.ToShortTimeString > strFinEnt2.ToShortTimeString Then
+                            If j1.ToShortTimeString < DebEnt2.ToShortTimeString OrElse j1.ToShortTimeString > FinEnt2.ToShortTimeString Then
                             Else
                                 itm.SubItems(7).Text = j1.ToShortTimeString : Continue For
                             End If
-                            If j1.ToShortTimeString < strDebSrt2.ToShortTimeString OrElse j1.ToShortTimeString > strFinSrt2.ToShortTimeString Then
+                            If j1.ToShortTimeString < DebSrt2.ToShortTimeString OrElse j1.ToShortTimeString > FinSrt2.ToShortTimeString Then
                             Else
                                 itm.SubItems(8).Text = j1.ToShortTimeString : Continue For
                             End If
                         Else
-                            If j1.ToShortTimeString < strDebEnt1.ToShortTimeString OrElse j1.ToShortTimeString > strFinEnt1.ToShortTimeString Then
+                            If j1.ToShortTimeString < DebEnt1.ToShortTimeString OrElse j1.ToShortTimeString > FinEnt1.ToShortTimeString Then
                             Else
                                 itm.SubItems(5).Text = j1.ToShortTimeString : Continue For
                             End If
-                            If j1.ToShortTimeString < strDebSrt2.ToShortTimeString OrElse j1.ToShortTimeString > strFinSrt2.ToShortTimeString Then
+                            If j1.ToShortTimeString < DebSrt2.ToShortTimeString OrElse j1.ToShortTimeString > FinSrt2.ToShortTimeString Then
                             Else
                                 itm.SubItems(8).Text = j1.ToShortTimeString : Continue For
                             End If

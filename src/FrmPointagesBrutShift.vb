@@ -68,12 +68,12 @@ Partial Public Class FrmPointagesBrutShift
     ''' </summary>
     Private ListViewPointages As New ListView
 
-    Dim strShiftDate As DateTime
+    Dim ShiftDate As DateTime
     ''' <summary>
     ''' In VB.NET the As clause applies to every name in the list, so all eight are DateTime.
     ''' Class-level Dim makes them Private, and each holds DateTime.MinValue until assigned.
     ''' </summary>
-    Dim strDebEnt1, strFinEnt1, strDebSrt1, strFinSrt1, strDebEnt2, strFinEnt2, strDebSrt2, strFinSrt2 As DateTime
+    Dim DebEnt1, FinEnt1, DebSrt1, FinSrt1, DebEnt2, FinEnt2, DebSrt2, FinSrt2 As DateTime
 #End Region
 
     ''' <summary>
