@@ -243,14 +243,14 @@ Partial Public Class FrmTest
 
                     pt_time = SQLread(5)
 
-                    strDebEnt1 = SQLread(6).ToString
-                    strFinEnt1 = SQLread(7).ToString
-                    strDebSrt1 = SQLread(8).ToString
-                    strFinSrt1 = SQLread(9).ToString
-                    strDebEnt2 = SQLread(10).ToString
-                    strFinEnt2 = SQLread(11).ToString
-                    strDebSrt2 = SQLread(12).ToString
-                    strFinSrt2 = SQLread(13).ToString
+                    DebEnt1 = SQLread(6).ToString
+                    FinEnt1 = SQLread(7).ToString
+                    DebSrt1 = SQLread(8).ToString
+                    FinSrt1 = SQLread(9).ToString
+                    DebEnt2 = SQLread(10).ToString
+                    FinEnt2 = SQLread(11).ToString
+                    DebSrt2 = SQLread(12).ToString
+                    FinSrt2 = SQLread(13).ToString
 
                     ' A row matches on employee number and day text. In presence mode, column 4
                     ' holds the loop date, so its text has to match the jour text from the view.
@@ -263,13 +263,13 @@ Partial Public Class FrmTest
                             ' clocks arrive in order by heure ascending, so a later clock in the
                             ' same window overwrites an earlier one, and each slot keeps the last
                             ' time in its window.
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 itm.SubItems(5).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt1.ToShortTimeString Then
                                 itm.SubItems(6).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt2.ToShortTimeString Then
                                 itm.SubItems(7).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 itm.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
 
@@ -278,10 +278,10 @@ Partial Public Class FrmTest
 
                             ' On a single-session day only two windows are checked. The arrival
                             ' goes to ent1 (column 5) and the departure goes to srt2 (column 8).
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 itm.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 itm.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
 
@@ -363,14 +363,14 @@ Partial Public Class FrmTest
 
                     pt_time = SQLread(5)
 
-                    strDebEnt1 = SQLread(6).ToString
-                    strFinEnt1 = SQLread(7).ToString
-                    strDebSrt1 = SQLread(8).ToString
-                    strFinSrt1 = SQLread(9).ToString
-                    strDebEnt2 = SQLread(10).ToString
-                    strFinEnt2 = SQLread(11).ToString
-                    strDebSrt2 = SQLread(12).ToString
-                    strFinSrt2 = SQLread(13).ToString
+                    DebEnt1 = SQLread(6).ToString
+                    FinEnt1 = SQLread(7).ToString
+                    DebSrt1 = SQLread(8).ToString
+                    FinSrt1 = SQLread(9).ToString
+                    DebEnt2 = SQLread(10).ToString
+                    FinEnt2 = SQLread(11).ToString
+                    DebSrt2 = SQLread(12).ToString
+                    FinSrt2 = SQLread(13).ToString
 
 
                     pt_date = SQLread(4)
@@ -382,23 +382,23 @@ Partial Public Class FrmTest
 
                         If SQLread(14).ToString = "True" Then
 
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 itm.SubItems(5).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt1.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt1.ToShortTimeString Then
                                 itm.SubItems(6).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebEnt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt2.ToShortTimeString Then
                                 itm.SubItems(7).Text = pt_time.ToShortTimeString
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 itm.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
 
 
                         Else
 
-                            If pt_time.ToShortTimeString >= strDebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinEnt1.ToShortTimeString Then
+                            If pt_time.ToShortTimeString >= DebEnt1.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinEnt1.ToShortTimeString Then
                                 itm.SubItems(5).Text = pt_time.ToShortTimeString
 
-                            ElseIf pt_time.ToShortTimeString >= strDebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= strFinSrt2.ToShortTimeString Then
+                            ElseIf pt_time.ToShortTimeString >= DebSrt2.ToShortTimeString AndAlso pt_time.ToShortTimeString <= FinSrt2.ToShortTimeString Then
                                 itm.SubItems(8).Text = pt_time.ToShortTimeString
                             End If
 

@@ -38,16 +38,16 @@ Partial Public Class FrmTest
     ''' A class-level Dim is Private to FrmTest. These fields keep their values between calls, so
     ''' each run sees what the previous run left unless it assigns them first.
     ''' </summary>
-    Dim strShiftDate As Date
+    Dim ShiftDate As Date
     ''' <summary>
     ''' A single As clause applies to every name in the list, so all four variables are Date,
     ''' whatever their prefix. Until assigned they hold Date.MinValue rather than Nothing, so a
     ''' never-set value cannot be told apart from a real one.
     ''' </summary>
-    Dim strDebEnt1, strFinEnt1, strDebSrt1, strFinSrt1 As Date
+    Dim DebEnt1, FinEnt1, DebSrt1, FinSrt1 As Date
     ''' <summary>
     ''' This line follows the same rule: all four are Date and start at Date.MinValue.
     ''' </summary>
-    Dim strDebEnt2, strFinEnt2, strDebSrt2, strFinSrt2 As Date
+    Dim DebEnt2, FinEnt2, DebSrt2, FinSrt2 As Date
 
 End Class
