@@ -163,6 +163,7 @@ Public Class FrmTransferFingerPrint
         While axCZKEM1.SSR_GetAllUserInfo(iMachineNumber, sdwEnrollNumber, sName, sPassword, iPrivilege, bEnabled) '    gets all the users' information from the memory
             '________________________________________________________________________________ 
             For idwFingerIndex = 0 To 9    ' fingerprint index from 0 to 9
+                sTmpData = "" : iFlag = 0    ' a finger without a template keeps none of the last template read
                 If axCZKEM1.GetUserTmpExStr(iMachineNumber, sdwEnrollNumber, idwFingerIndex, iFlag, sTmpData, iTmpLength) Then   ' get the corresponding templates string and length from the memory
                     '_________________________________________________________
                     Item = lvDownload.Items.Add(sdwEnrollNumber.ToString)     ' iduser
@@ -178,17 +179,20 @@ Public Class FrmTransferFingerPrint
                     End If
                     Item.SubItems.Add(iFlag.ToString)                          ' l'index du fichier d'empreintes
 
-                    ' Upload and export both read column 8 of every row, so each row added here is
-                    ' expected to end up with all nine columns in the order of the lvDownload
-                    ' headers.
+                    ' Upload and export both read column 8 of every row, so each row added here
+                    ' gets all nine columns in the order of the lvDownload headers, with an empty
+                    ' card number when none is returned.
                     If axCZKEM1.GetStrCardNumber(sCardnumber) Then             ' numcarte
                         Item.SubItems.Add(sCardnumber)
+                    Else
+                        Item.SubItems.Add("")
                     End If
 
                 Else
                     ' With the second option chosen, a user gets a row here only at finger index 0
                     ' and only when a card number is returned. Card- or password-only users then
-                    ' appear once, even if they also have templates at other fingers.
+                    ' appear once, with an empty template and flag 0, even if they also have
+                    ' templates at other fingers.
                     If CmbUsersInfos.SelectedIndex = 1 Then
                         If axCZKEM1.GetStrCardNumber(sCardnumber) AndAlso idwFingerIndex = 0 Then
                             Item = lvDownload.Items.Add(sdwEnrollNumber.ToString)     ' idpers 
@@ -276,18 +280,25 @@ Public Class FrmTransferFingerPrint
                 ' This counts checked rows attempted, which is the total reported in the success
                 ' message.
                 TotalFP += 1
-                ' The ID goes through Convert.ToInt32 before being stored in a String, so leading
-                ' zeros are dropped ("007" is sent as "7"), and a non-numeric ID throws here with
-                ' the device still disabled.
-                vdwEnrollNumber = Convert.ToInt32(Item.SubItems(0).Text.Trim)
-                vName = Item.SubItems(1).Text.Trim
-                vFingerIndex = Convert.ToInt32(Item.SubItems(2).Text.Trim)
-                vTmpData = Item.SubItems(3).Text.Trim
-                vPrivilege = Convert.ToInt32(Item.SubItems(4).Text.Trim)
-                vPassword = Item.SubItems(5).Text.Trim
-                vActivation = Item.SubItems(6).Text.Trim
-                vFlag = Convert.ToInt32(Item.SubItems(7).Text.Trim)
-                sCardnumber = Item.SubItems(8).Text.Trim
+                ' The ID is sent as its text, as SSR_SetUserInfo takes it, so "007" stays "007".
+                ' A finger index, privilege or flag that is not a number stops the loop at that
+                ' row like a failed write below: the error is shown and the device re-enabled.
+                Try
+                    vdwEnrollNumber = Item.SubItems(0).Text.Trim
+                    vName = Item.SubItems(1).Text.Trim
+                    vFingerIndex = Convert.ToInt32(Item.SubItems(2).Text.Trim)
+                    vTmpData = Item.SubItems(3).Text.Trim
+                    vPrivilege = Convert.ToInt32(Item.SubItems(4).Text.Trim)
+                    vPassword = Item.SubItems(5).Text.Trim
+                    vActivation = Item.SubItems(6).Text.Trim
+                    vFlag = Convert.ToInt32(Item.SubItems(7).Text.Trim)
+                    sCardnumber = Item.SubItems(8).Text.Trim
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+                    axCZKEM1.EnableDevice(iMachineNumber, True)
+                    Me.Cursor = System.Windows.Forms.Cursors.Default
+                    Return
+                End Try
 
                 ' Only the exact text "Oui" enables the user. Any other value, including "oui"
                 ' from an edited log, is uploaded as disabled.

@@ -454,4 +454,54 @@ Public Class ImportExportTests
         StartTests.Click(f.BtnExport)
         Assert.That(Messages, [Is].EqualTo({"Adresse IP et le port ne peut pas être nulle", "S'il vous plaît connecter d'abord la machine", "Pas de connexion avec la machine,Code d'erreur = -2", "Pas de données"}))
     End Sub
+
+    ''' <summary>Opens the transfer window connected to the terminal file 127.0.0.1 with these lines; 127.0.0.2 is an empty terminal.</summary>
+    Private Function TransferWindow(ParamArray terminalLines() As String) As FrmTransferFingerPrint
+        Dim terminals = Path.Combine(Folder, "terminals")
+        Directory.CreateDirectory(terminals)
+        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", terminals)
+        File.WriteAllLines(Path.Combine(terminals, "127.0.0.1.txt"), terminalLines)
+        File.WriteAllLines(Path.Combine(terminals, "127.0.0.2.txt"), {"SerialNumber=B"})
+        Dim main = MainWithTerminal()
+        Dim f = Forms.FrmTransferFingerPrint
+        f.Show()
+        f.TxtIP.Text = "127.0.0.1"
+        f.TxtPort.Text = "4370"
+        StartTests.Click(f.SplitBtnConnect)
+        Assert.That(f.SplitBtnConnect.Text, [Is].EqualTo("Connectée"), String.Join("|", Messages))
+        Return f
+    End Function
+
+    Private Shared Sub ConnectTo(f As FrmTransferFingerPrint, address As String)
+        StartTests.Click(f.SplitBtnConnect)
+        f.TxtIP.Text = address
+        StartTests.Click(f.SplitBtnConnect)
+        Assert.That(f.SplitBtnConnect.Text, [Is].EqualTo("Connectée"), String.Join("|", Messages))
+    End Sub
+
+    <Test>
+    Public Sub FingerprintUploadSendsTheEnrollNumberAsItIs()
+        Dim f = TransferWindow("USER|007|ALI|123|0|1|555", "TEMPLATE|007|0|1|TPL7A")
+        StartTests.Click(f.BtnDownload)
+        ConnectTo(f, "127.0.0.2")
+        StartTests.Click(f.BtnUpload)
+        Assert.That(Messages.Last(), [Is].EqualTo("Empreintes envoyées avec succès, Total : 1"))
+        Assert.That(File.ReadAllLines(Path.Combine(Folder, "terminals", "127.0.0.2.txt")), [Is].EqualTo({"SerialNumber=B", "USER|007|ALI|123|0|1|555", "TEMPLATE|007|0|1|TPL7A"}))
+    End Sub
+
+    <Test>
+    Public Sub FingerprintUploadStopsAtARowWithAFieldThatIsNotANumberAndReenablesTheTerminal()
+        Dim f = TransferWindow()
+        ConnectTo(f, "127.0.0.2")
+        Dim fp = Path.Combine(Folder, "FP-edited.log")
+        File.WriteAllLines(fp, {"8#SAMI#0#TPL8A#0#456#Oui#1#888", "9#MONA#x#TPL9A#0#789#Oui#1#999"})
+        ChooseFile(fp)
+        StartTests.Click(f.BtnImport)
+        Assert.That(f.lvDownload.Items.Count, [Is].EqualTo(2), String.Join("|", Messages))
+        StartTests.Click(f.BtnUpload)
+        Assert.That(Messages, Has.Count.EqualTo(1).And.None.StartWith("Empreintes envoyées"), "the bad row is reported, not the success")
+        Assert.That(GetType(zkemkeeper.CZKEM).GetField("deviceEnabled", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f.axCZKEM1), [Is].True, "terminal enabled again")
+        Assert.That(f.Cursor, [Is].EqualTo(Cursors.Default))
+        Assert.That(File.ReadAllLines(Path.Combine(Folder, "terminals", "127.0.0.2.txt")), [Is].EqualTo({"SerialNumber=B", "USER|8|SAMI|456|0|1|888", "TEMPLATE|8|0|1|TPL8A"}), "rows before the bad one stay written")
+    End Sub
 End Class
