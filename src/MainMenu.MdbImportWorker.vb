@@ -12,6 +12,8 @@ Partial Public Class MainMenu
 #Region "Handles"
     Private Sub BackgroundWorkerImportMdb_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorkerImportMdb.DoWork
         Dim myLvwAdd As New ListView
+        ' Default form instances are per thread: the dialog's choice is read on the UI thread.
+        Dim blCorrespondence As Boolean = Invoke(New Func(Of Boolean)(Function() FrmImportFromMdb.CorrespondenceCheckBox.Checked))
         Try
             'Check the DB Connection ==> OK
             If sqlconMdb.State <> ConnectionState.Closed Then sqlconMdb.Close()
@@ -118,7 +120,7 @@ Partial Public Class MainMenu
                     ' Closed before the next badge reuses mycommand on the same connection.
                     SQLread.Close()
                 ElseIf My.Settings.plat_form = 1 Then
-                    If FrmImportFromMdb.CorrespondenceCheckBox.Checked = False Then
+                    If blCorrespondence = False Then
                         With ORAcommand
                             .Connection = sqlORA
                             .Parameters.Clear()
@@ -176,7 +178,7 @@ Partial Public Class MainMenu
                         SQLReadORA.Close()
                     End If
                 ElseIf My.Settings.plat_form = 2 Then
-                    If FrmImportFromMdb.CorrespondenceCheckBox.Checked = False Then
+                    If blCorrespondence = False Then
                         With ORAcommand
                             .Connection = sqlORA
                             .Parameters.Clear()

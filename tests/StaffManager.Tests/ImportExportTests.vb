@@ -218,6 +218,48 @@ Public Class ImportExportTests
     End Sub
 
     <Test>
+    Public Sub TheMatriculeCorrespondenceOfTheMdbImportWindowIsUsed()
+        Dim mdb = Path.Combine(Folder, "att2000.mdb")
+        MakeAttendanceMdb(mdb, Enumerable.Range(0, 200).Select(Function(i) New Date(2024, 2, 5 + i \ 100, 8, 0, 0).AddMinutes(i Mod 100)).ToArray())
+        ' HR platform 1 (the replacement's SQLite file): badge 7 is card 000007 of matricule 000012.
+        Dim dir = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not File.Exists(Path.Combine(dir.FullName, "stubs", "OracleClient", "platform1.sql"))
+            dir = dir.Parent
+        End While
+        Dim hr = Path.Combine(Folder, "hr.db")
+        Using connection As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & hr)
+            connection.Open()
+            Using command = connection.CreateCommand()
+                command.CommandText = File.ReadAllText(Path.Combine(dir.FullName, "stubs", "OracleClient", "platform1.sql")) &
+                    "INSERT INTO SOCIETE(COD_SOC,LIB_SOC) VALUES('S1','Société Un');" &
+                    "INSERT INTO SERVICE(COD_SOC,COD_SRV,LIB_SRV,COD_DEP,PRD_SRV) VALUES('S1','SV1','Montage','D1','O');" &
+                    "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PRN_PERS,SEX_PERS,COD_NAT,ACTIVE,COD_AFF,RETR_TYPE,COD_SF,CHEF_FAM,COD_PAY,COD_DEP,COD_SRV,COD_FONC,COD_QUAL,TAUX_CONGE,COD_STATUT,COD_GRILLE,COD_GRAD,COD_ECH,REGIME)" &
+                    " VALUES('S1','000012','BEN ALI','Sami','M','N','O','A','R','C','N','TN','D1','SV1','F','Q',1,'S','G','G',1,'M');" &
+                    "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S1','000012','000007');"
+                command.ExecuteNonQuery()
+            End Using
+        End Using
+        Dim main = MainWithTerminal()
+        MySettings.Default.db_server = hr
+        MySettings.Default.plat_form = "1"
+        MySettings.Default.disabled_pers = False
+        MySettings.Default.matricule_length = 6
+        ClassCon.EstablishORAConnection()
+        WhenShown(Of FrmImportFromMdb)(Sub(f)
+                                           f.DTP1.Value = New Date(2024, 2, 5)
+                                           f.DTP2.Value = New Date(2024, 2, 6)
+                                           f.CorrespondenceCheckBox.Checked = True
+                                           StartTests.Click(f.BtnValider)
+                                       End Sub)
+        main.CMSGeneralLogDataFromMdb.PerformClick()
+        Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.BackgroundWorkerImportMdb.IsBusy, 20), "import done")
+        Assert.That(Messages, [Is].Empty)
+        Assert.That(main.lvLogs.Items.Count, [Is].EqualTo(200))
+        Assert.That(main.lvLogs.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(1).Text & " " & r.SubItems(3).Text).Distinct(), [Is].EqualTo({"000012 BEN ALI Sami"}), "the card is looked up as the window says")
+        Assert.That(main.lvLogs.Items.Cast(Of ListViewItem).Count(Function(r) r.SubItems(8).BackColor = Color.DarkSeaGreen), [Is].EqualTo(200))
+    End Sub
+
+    <Test>
     Public Sub APntLogFileIsImportedFromTheImportWindow()
         WritePntLog(Enumerable.Range(0, 50).Select(Function(i) If(i = 0, "S1#0007#7#", "S1##99#") & "05/02/2024#" & TimeSpan.FromMinutes(480 + i).ToString("hh\:mm") & "#1"))
         Dim main = MainWithTerminal()
