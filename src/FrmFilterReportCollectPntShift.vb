@@ -1085,9 +1085,9 @@ Public Class FrmFilterReportCollectPntShift
     End Function
 
     ''' <summary>
-    ''' Raised on the UI thread. An exception from Get_Pointages arrives here as e.Error, which is
-    ''' not examined, so the panels are re-enabled and the report opens either way. Resetting the
-    ''' style lets the form close again.
+    ''' Raised on the UI thread. The panels are re-enabled either way, and resetting the style lets
+    ''' the form close again. An exception from Get_Pointages arrives here as e.Error: its message
+    ''' is shown and the report is not opened.
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Me.Pnl1.Enabled = True
@@ -1095,7 +1095,11 @@ Public Class FrmFilterReportCollectPntShift
         Me.ProgressBar1.Style = ProgressBarStyle.Blocks
         '===============start pointage
 
-        FrmReportCollectPntShift.ShowDialog()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, My.Application.Info.Title)
+        Else
+            FrmReportCollectPntShift.ShowDialog()
+        End If
         '===============end pointage
 
 
