@@ -1138,12 +1138,16 @@ Public Class FrmFilterReportIndivPntShift
     End Function
     ''' <summary>
     ''' This runs back on the UI thread, and resetting the progress style lets the form close again.
-    ''' e.Error is not read, so the report opens even when Get_Pointages threw.
+    ''' When Get_Pointages threw, e.Error's message is shown and the report is not opened.
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Pnl1.Enabled = True
         Pnl2.Enabled = True
         ProgressBar1.Style = ProgressBarStyle.Blocks
-        FrmReportIndivPntShift.ShowDialog()
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, My.Application.Info.Title)
+        Else
+            FrmReportIndivPntShift.ShowDialog()
+        End If
     End Sub
 End Class

@@ -358,6 +358,28 @@ Public Class ReportTests
     End Sub
 
     <Test>
+    Public Sub IndividualShiftSheetShowsAFailedCalculationAndOpensNoReport()
+        ' Shift M's afternoon entry is written "13h00", which no time reads.
+        ArrangeAttendance()
+        Execute("Update TblShift set ENT02=? where COD_SHIFT=?", "13h00", "M")
+        Dim f = Forms.FrmFilterReportIndivPntShift
+        f.Show()
+        f.CmbPersonnel.SelectedValue = "001"
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        f.CalcCheckBox.Checked = True
+        Dim opened = False
+        WhenShown(Of FrmReportIndivPntShift)(Sub(r)
+                                                  opened = True
+                                                  r.Close()
+                                              End Sub)
+        StartTests.Click(f.BtnValider)
+        Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks AndAlso Messages.Count > 0 OrElse opened), "run ends")
+        Assert.That(opened, [Is].False, "no report on a failed run")
+        Assert.That(Messages, [Is].EqualTo({Assert.Throws(Of FormatException)(Sub() TimeSpan.Parse("13h00")).Message}), "the error is shown")
+    End Sub
+
+    <Test>
     Public Sub IndividualShiftSheetTakesTheToleranceOffEachLatePartDownToZero()
         ' DAN, on shift M (10 minutes' tolerance), comes 5 minutes late and returns from the break 30
         ' minutes late on the 5th, and the other way round on the 6th: 20 minutes late each day.
