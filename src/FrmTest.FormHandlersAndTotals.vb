@@ -49,8 +49,9 @@ Partial Public Class FrmTest
 
         EstablishConnection()
 
-        ' Get_Pointages runs on the worker thread. With this check off, touching controls from
-        ' that thread raises no cross-thread exception.
+        ' Get_Pointages runs on the worker thread and reads the search inputs there; with this check
+        ' off those reads raise no cross-thread exception. Its one control change, the title, is
+        ' handed to the UI thread.
         CheckForIllegalCrossThreadCalls = False
 
         TblSocieteTableAdapter.Fill(EnrollPntDataSet.TblSociete)

@@ -77,8 +77,9 @@ Partial Public Class FrmTest
                 ' times.
                 .Items.Add(SQLread.Item(0).ToString)
                 With .Items(.Items.Count - 1).SubItems
-                    ' The form title shows the row being read, as a progress display.
-                    Me.Text = SQLread.Item(1).ToString & "   " & SQLread.Item(4).ToString
+                    ' The form title shows the row being read, as a progress display; it is set on
+                    ' the UI thread, while this worker waits.
+                    Invoke(New Action(Sub() Me.Text = SQLread.Item(1).ToString & "   " & SQLread.Item(4).ToString))
                     .Add(SQLread.Item(1).ToString)
                     .Add(SQLread.Item(2).ToString)
                     .Add(SQLread.Item(3).ToString)
