@@ -505,10 +505,16 @@ Partial Public Class FrmTest
         V_PointBrutBindingSource.Sort = SortColumn.Replace(",", " " & SortWay & ",") & " " & SortWay
 
         ' Setting the filter replaces the empty-result filter, so only the selected company's rows
-        ' appear once the Fill completes.
+        ' appear once the Fill completes. When Get_Pointages threw, its message is shown and the
+        ' grid is left empty instead.
         V_PointBrutBindingSource.Filter = "cod_soc='" & CmbCompany.SelectedValue & "'" ' pour ne pas charger tout !
 
-        V_PointBrutTableAdapter.Fill(EnrollPntDataSet.V_PointBrut)
+        If e.Error IsNot Nothing Then
+            EnrollPntDataSet.V_PointBrut.Clear()
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, My.Application.Info.Title)
+        Else
+            V_PointBrutTableAdapter.Fill(EnrollPntDataSet.V_PointBrut)
+        End If
 
         ' RowCount is read after filtering, so print is enabled only when the selected company has
         ' visible rows.
@@ -545,9 +551,8 @@ Partial Public Class FrmTest
     ''' Works on one ListViewItem whose subitems hold punches (5 to 8), schedule bounds (25, 27, 28)
     ''' and tolerance minutes (24). It writes work total to 21, lateness to 22 and overtime to 23.
     ''' </summary>
-    Private Sub test()
+    Private Sub test(ByVal lvi As ListViewItem)
 
-        Dim lvi As New ListViewItem
         Dim Heure1 As TimeSpan
         Dim Heure2 As TimeSpan
         Dim AP_min As TimeSpan
