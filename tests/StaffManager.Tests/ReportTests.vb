@@ -358,6 +358,28 @@ Public Class ReportTests
     End Sub
 
     <Test>
+    Public Sub IndividualShiftSheetShowsAFailedCalculationAndOpensNoReport()
+        ' Shift M's afternoon entry is written "13h00", which no time reads.
+        ArrangeAttendance()
+        Execute("Update TblShift set ENT02=? where COD_SHIFT=?", "13h00", "M")
+        Dim f = Forms.FrmFilterReportIndivPntShift
+        f.Show()
+        f.CmbPersonnel.SelectedValue = "001"
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        f.CalcCheckBox.Checked = True
+        Dim opened = False
+        WhenShown(Of FrmReportIndivPntShift)(Sub(r)
+                                                  opened = True
+                                                  r.Close()
+                                              End Sub)
+        StartTests.Click(f.BtnValider)
+        Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks AndAlso Messages.Count > 0 OrElse opened), "run ends")
+        Assert.That(opened, [Is].False, "no report on a failed run")
+        Assert.That(Messages, [Is].EqualTo({Assert.Throws(Of FormatException)(Sub() TimeSpan.Parse("13h00")).Message}), "the error is shown")
+    End Sub
+
+    <Test>
     Public Sub IndividualShiftSheetTakesTheToleranceOffEachLatePartDownToZero()
         ' DAN, on shift M (10 minutes' tolerance), comes 5 minutes late and returns from the break 30
         ' minutes late on the 5th, and the other way round on the 6th: 20 minutes late each day.
@@ -392,6 +414,27 @@ Public Class ReportTests
         Assert.That(PrintedPointBrut(Of FrmReportCollectPntShift)(f.BtnValider, "mat_pers", "jour", "ent1", "srt1", "ent2", "srt2", "hour_total", "retard", "hour_supp", "COD_MOTIF"),
                     [Is].EqualTo({"001|05/02|08:00|12:00|13:00|17:00|08:00|||PR", "002|05/02|08:00|12:00|13:00|17:30|08:00||00:30|PR", "003|05/02|08:00|12:00||||||PR",
                                   "001|06/02|08:25|12:00|13:00|17:00|07:35|00:15||PR", "002|06/02||||||||AB", "003|06/02||||||||AB"}))
+    End Sub
+
+    <Test>
+    Public Sub CollectiveSheetShowsAFailedCalculationAndOpensNoReport()
+        ' Shift M's afternoon entry is written "13h00", which no time reads.
+        ArrangeAttendance()
+        Execute("Update TblShift set ENT02=? where COD_SHIFT=?", "13h00", "M")
+        Dim f = Forms.FrmFilterReportCollectPntShift
+        f.Show()
+        f.DTP1.Value = New Date(2024, 2, 5)
+        f.DTP2.Value = New Date(2024, 2, 6)
+        f.CalcCheckBox.Checked = True
+        Dim opened = False
+        WhenShown(Of FrmReportCollectPntShift)(Sub(r)
+                                                    opened = True
+                                                    r.Close()
+                                                End Sub)
+        StartTests.Click(f.BtnValider)
+        Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks AndAlso Messages.Count > 0 OrElse opened), "run ends")
+        Assert.That(opened, [Is].False, "no report on a failed run")
+        Assert.That(Messages, [Is].EqualTo({Assert.Throws(Of FormatException)(Sub() TimeSpan.Parse("13h00")).Message}), "the error is shown")
     End Sub
 
     <Test>
