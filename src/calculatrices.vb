@@ -22,7 +22,7 @@ Public Class calculatrices
     ''' number.
     ''' </summary>
     Private POINT As Boolean
-    Private currentRESULT As Single
+    Private currentRESULT As Double
     Private currentOperation As Byte
     ''' <summary>
     ''' True means the next operation loads the display as the result instead of applying
@@ -51,16 +51,16 @@ Public Class calculatrices
     ''' then 5 * 4 into 20 at "=".
     ''' </summary>
     Private Sub faireOperation(ByVal newOP As Byte)
-        Dim varTMP As Single
+        Dim varTMP As Double
         ' Each record is mode-display-operation followed by "/". Str puts a leading space before
         ' non-negative numbers.
         If txtDISPLAY.Text = "" Then txtDISPLAY.Text = "0"
         If historyop Then history = history & Str(mmode) & "-" & txtDISPLAY.Text & "-" & Str(newOP) & "/"
         If mmode <> 2 Then
-            varTMP = CType(doConvert(mmode, 2, txtDISPLAY.Text), Single)
+            varTMP = CType(doConvert(mmode, 2, txtDISPLAY.Text), Double)
         Else
-            ' CSng throws on non-numeric display text. An empty display was set to "0" above.
-            varTMP = CSng(txtDISPLAY.Text)
+            ' CDbl throws on non-numeric display text. An empty display was set to "0" above.
+            varTMP = CDbl(txtDISPLAY.Text)
         End If
         If START Then
             currentRESULT = varTMP
@@ -76,7 +76,7 @@ Public Class calculatrices
                     currentRESULT *= varTMP
                 Case cDIV
                     Try
-                        ' Single division by zero yields Infinity rather than throwing, so the
+                        ' Double division by zero yields Infinity rather than throwing, so the
                         ' explicit throw is what reaches the catch. The catch resets the state
                         ' through effacer and empties history.
                         If varTMP = 0 Then Throw New DivideByZeroException("Division par Zéro interdit")
@@ -95,11 +95,13 @@ Public Class calculatrices
             If mmode <> 2 Then
                 ' Str gives a "." decimal and a leading space, which doConvert trims and cuts at
                 ' the ".", so results in other bases are whole numbers. Example: 7 / 2 in binary
-                ' shows "11".
+                ' shows "11". The result is a Double, so whole numbers up to fifteen digits keep
+                ' every digit.
                 txtDISPLAY.Text = doConvert(2, mmode, Str(currentRESULT))
                 If newOP = cEGAL And historyop Then allresult.Add(txtDISPLAY.Text)
             Else
-                txtDISPLAY.Text = CType(currentRESULT, String)
+                ' Decimal results are shown to seven significant digits, as 10 / 3 gives "3,333333".
+                txtDISPLAY.Text = CType(CSng(currentRESULT), String)
                 If newOP = cEGAL And historyop Then allresult.Add(txtDISPLAY.Text)
             End If
             currentOperation = newOP

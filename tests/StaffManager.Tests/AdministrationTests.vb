@@ -424,6 +424,32 @@ Public Class AdministrationTests
     End Sub
 
     <Test>
+    Public Sub TheCalculatorKeepsEveryDigitOfAHexResultAboveSixteenMillion()
+        MySettings.Default.option_bin_oct_dec_hex = Nothing
+        Dim results As New List(Of String)
+        WhenOpen(Of calculatrices)(Sub(c)
+                                       For Each b In {c.cmd1, c.cmd0, c.cmdDIV, c.cmd3, c.cmdEGAL}
+                                           Click(b)
+                                       Next
+                                       results.Add(c.txtDISPLAY.Text)
+                                       c.HexToolStripMenuItem.PerformClick()
+                                       Click(c.cmdCLEAR)
+                                       For Each b In {c.cmdf, c.cmdf, c.cmdf, c.cmdf, c.cmdf, c.cmdf, c.cmdPLUS, c.cmd2, c.cmdEGAL}
+                                           Click(b)
+                                       Next
+                                       results.Add(c.txtDISPLAY.Text)
+                                       For Each b In {c.cmdCLEAR, c.cmd1, c.cmd0, c.cmd0, c.cmd0, c.cmdMUL, c.cmd1, c.cmd0, c.cmd0, c.cmd1, c.cmdEGAL}
+                                           Click(b)
+                                       Next
+                                       results.Add(c.txtDISPLAY.Text)
+                                       Click(c.BtnExit)
+                                   End Sub)
+        Forms.MainMenu.ToolStripMenuItem19.PerformClick()
+        ' Decimal results still show seven significant digits; FFFFFF + 2 and 1000 * 1001 exceed 2^24.
+        Assert.That(results, [Is].EqualTo({"3,333333", "1000001", "1001000"}))
+    End Sub
+
+    <Test>
     Public Sub AboutShowsTheVersionAndTheUpdateCheckReadsTheVersionFile()
         Dim frm = Forms.LoginForm
         frm.Show()
