@@ -110,7 +110,7 @@ Public Class FrmInitialCalendar
         Dim bworker As New BackgroundWorker
         BackgroundProcessLogicMethod(bworker)
         ' The whole initialisation runs on the worker thread. RunWorkerCompleted then switches the
-        ' animation to the done image.
+        ' animation to the done image, or shows the error that ended the run.
         Init_Calendar()
     End Sub
 
@@ -120,6 +120,11 @@ Public Class FrmInitialCalendar
     End Function
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            PicLoading.Image = Nothing
+            MsgBox(e.Error.GetBaseException.Message, MsgBoxStyle.Critical, My.Application.Info.Title)
+            Exit Sub
+        End If
         PicLoading.Image = My.Resources.ok_img
     End Sub
 
@@ -327,6 +332,9 @@ Public Class FrmInitialCalendar
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         ' insertion des données 
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+        ' Rows that fail and are not in the table are counted; the run then ends on an error giving their number.
+        Dim cntFailed As Integer = 0
+        Dim strFailed As String = Nothing
         For Each Item As ListViewItem In LVTemp.Items
 
             Dim dd As Date = CDate(Item.SubItems(2).Text)
@@ -360,6 +368,16 @@ Public Class FrmInitialCalendar
                 End If
 
             Catch ex As Exception
+                ' A day the employee already has (Vérifier lists anyone without a 1 January row, so an
+                ' earlier run that stopped early leaves such days) is kept as it is and not counted.
+                With mycommand
+                    .CommandText = "select count(mat_pers) from TblCalendar where cod_soc=? and mat_pers=? and JOUR=?"
+                    .Parameters.Clear()
+                    .Parameters.AddWithValue("?", Item.SubItems(0).Text)
+                    .Parameters.AddWithValue("?", Item.SubItems(1).Text)
+                    .Parameters.AddWithValue("?", dd)
+                    If CInt(.ExecuteScalar()) = 0 Then cntFailed += 1 : strFailed = ex.Message
+                End With
                 cntCount2 += 1
                 Invoke(New Action(Sub()
                 LblProgressInsert.Text = cntCount2 & "/" & LVTemp.Items.Count & " Ligne(s)"
@@ -375,6 +393,8 @@ Public Class FrmInitialCalendar
         Next
 
         mycommand.Parameters.Clear()
+
+        If cntFailed > 0 Then Throw New Exception("Calendrier incomplet : " & cntFailed & "/" & LVTemp.Items.Count & " ligne(s) non enregistrée(s)." & vbCrLf & strFailed)
 
     End Sub
 

@@ -160,6 +160,42 @@ Public Class AttendanceTests
     End Sub
 
     <Test>
+    Public Sub ACalendarRowThatCannotBeWrittenIsReportedAndADayAlreadyThereIsKept()
+        ArrangeStaff()
+        ' ALI already has 2 December 2024 but no 1 January, as after a run that stopped early.
+        ArrangeCalendar({"001", "02/12/2024", "AB", "2024337"})
+        Dim initialise = Sub(year As Integer)
+                             AnswerMessage("Êtes-vous sûr que vous voulez initialiser", DialogResult.Yes)
+                             WhenShownRun(Of FrmInitialCalendar)(
+                                 Sub(f)
+                                     f.TxtYear.Value = year
+                                     f.CmbMonth.SelectedIndex = 11
+                                     StartTests.Click(f.BtnCheck)
+                                     StartTests.Click(f.BtnInitial)
+                                     Dim limit = Now.AddSeconds(120)
+                                     While (f.BackgroundWorker1.IsBusy OrElse f.ProgressInsert.Value < 100) AndAlso Now < limit
+                                         Application.DoEvents()
+                                     End While
+                                     Assert.That(Not f.BackgroundWorker1.IsBusy AndAlso f.ProgressInsert.Value = 100, "initialisation ends")
+                                 End Sub)
+                         End Sub
+        initialise(2024)
+        Dim mm = OpenMainMenu()
+        mm.ToolStripMenuItem2.PerformClick()
+        ThrowScriptFailure()
+        Assert.That(Messages, Has.None.StartsWith("Calendrier incomplet"), "the day ALI has is no failure")
+        Assert.That(Motif("001", 2024337), [Is].EqualTo("AB"), "and is kept")
+        Assert.That(Query("select count(*) from TblCalendar where cod_jour<2025000")(0), [Is].EqualTo(2 * 32), "December and 1 January")
+        ' Matricules padded to 11 characters do not fit the table's 10: no row of 2025 can be written.
+        MySettings.Default.matricule_length = 11
+        initialise(2025)
+        mm.ToolStripMenuItem2.PerformClick()
+        ThrowScriptFailure()
+        Assert.That(Messages, Has.Some.StartsWith("Calendrier incomplet : 64/64 ligne(s) non enregistrée(s)."))
+        Assert.That(Query("select count(*) from TblCalendar where cod_jour>2025000")(0), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
     Public Sub AtStartAYearWithoutCalendarIsOfferedForInitialisationAndAYearWithOneIsNot()
         ArrangeStaff()
         Dim year = 0D
