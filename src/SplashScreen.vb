@@ -106,10 +106,14 @@ Partial Public Class SplashScreen
         Dim i As Integer
         For i = 0 To processes.Length - 1
             ' Only an earlier-started copy counts, so the later of two launches is the one that
-            ' exits.
-            If processes(i).StartTime < currentProcess.StartTime Then
-                Return True
-            End If
+            ' exits. A process whose start time cannot be read (another user's, or elevated) is not
+            ' shown to be earlier, so it does not count.
+            Try
+                If processes(i).StartTime < currentProcess.StartTime Then
+                    Return True
+                End If
+            Catch ex As System.ComponentModel.Win32Exception
+            End Try
         Next
         Return False
     End Function
