@@ -28,33 +28,6 @@ Public Class HrPlatformTests
         "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PREN_PERS,SEXE,COD_DEPT,COD_SERV,COD_REG,ACTIVE) VALUES('C2','000034','HAMDI','Lina','F','D1','SV1','R1','A');" &
         "INSERT INTO PERS_CARTE(COD_SOC,MAT_PERS,N_CARTE) VALUES('C2','000034',34);"
 
-    ''' <summary>Makes the HR file from the platform's schema and rows, and opens it as the program does at login.</summary>
-    Private Sub OpenHrDatabase(platform As Integer, rows As String)
-        Dim hr = Path.Combine(Folder, "hr.db")
-        Using connection As New SqliteConnection("Data Source=" & hr)
-            connection.Open()
-            Using command = connection.CreateCommand()
-                command.CommandText = If(platform = 0, "", File.ReadAllText(Schema(platform))) & rows
-                If command.CommandText <> "" Then command.ExecuteNonQuery()
-            End Using
-        End Using
-        MySettings.Default.db_server = hr
-        MySettings.Default.plat_form = CStr(platform)
-        ' Saved settings outlive a test: those the HR lookups read start from their defaults.
-        MySettings.Default.corresp_mat_pers = False
-        MySettings.Default.disabled_pers = False
-        MySettings.Default.matricule_length = 6
-        ClassCon.EstablishORAConnection()
-    End Sub
-
-    Private Shared Function Schema(platform As Integer) As String
-        Dim dir = Path.GetDirectoryName(GetType(HrPlatformTests).Assembly.Location)
-        While dir IsNot Nothing AndAlso Not File.Exists(Path.Combine(dir, "stubs", "OracleClient", "platform1.sql"))
-            dir = Path.GetDirectoryName(dir)
-        End While
-        Return Path.Combine(dir, "stubs", "OracleClient", "platform" & platform & ".sql")
-    End Function
-
     Private Shared Function HrQuery(sql As String) As List(Of Object)
         Dim result As New List(Of Object)
         Using command As New System.Data.OracleClient.OracleCommand()

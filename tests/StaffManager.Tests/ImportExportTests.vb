@@ -221,30 +221,13 @@ Public Class ImportExportTests
     Public Sub TheMatriculeCorrespondenceOfTheMdbImportWindowIsUsed()
         Dim mdb = Path.Combine(Folder, "att2000.mdb")
         MakeAttendanceMdb(mdb, Enumerable.Range(0, 200).Select(Function(i) New Date(2024, 2, 5 + i \ 100, 8, 0, 0).AddMinutes(i Mod 100)).ToArray())
-        ' HR platform 1 (the replacement's SQLite file): badge 7 is card 000007 of matricule 000012.
-        Dim dir = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        While Not File.Exists(Path.Combine(dir.FullName, "stubs", "OracleClient", "platform1.sql"))
-            dir = dir.Parent
-        End While
-        Dim hr = Path.Combine(Folder, "hr.db")
-        Using connection As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & hr)
-            connection.Open()
-            Using command = connection.CreateCommand()
-                command.CommandText = File.ReadAllText(Path.Combine(dir.FullName, "stubs", "OracleClient", "platform1.sql")) &
-                    "INSERT INTO SOCIETE(COD_SOC,LIB_SOC) VALUES('S1','Société Un');" &
-                    "INSERT INTO SERVICE(COD_SOC,COD_SRV,LIB_SRV,COD_DEP,PRD_SRV) VALUES('S1','SV1','Montage','D1','O');" &
-                    "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PRN_PERS,SEX_PERS,COD_NAT,ACTIVE,COD_AFF,RETR_TYPE,COD_SF,CHEF_FAM,COD_PAY,COD_DEP,COD_SRV,COD_FONC,COD_QUAL,TAUX_CONGE,COD_STATUT,COD_GRILLE,COD_GRAD,COD_ECH,REGIME)" &
-                    " VALUES('S1','000012','BEN ALI','Sami','M','N','O','A','R','C','N','TN','D1','SV1','F','Q',1,'S','G','G',1,'M');" &
-                    "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S1','000012','000007');"
-                command.ExecuteNonQuery()
-            End Using
-        End Using
         Dim main = MainWithTerminal()
-        MySettings.Default.db_server = hr
-        MySettings.Default.plat_form = "1"
-        MySettings.Default.disabled_pers = False
-        MySettings.Default.matricule_length = 6
-        ClassCon.EstablishORAConnection()
+        ' HR platform 1 (the replacement's SQLite file): badge 7 is card 000007 of matricule 000012.
+        OpenHrDatabase(1, "INSERT INTO SOCIETE(COD_SOC,LIB_SOC) VALUES('S1','Société Un');" &
+            "INSERT INTO SERVICE(COD_SOC,COD_SRV,LIB_SRV,COD_DEP,PRD_SRV) VALUES('S1','SV1','Montage','D1','O');" &
+            "INSERT INTO PERSONNEL(COD_SOC,MAT_PERS,NOM_PERS,PRN_PERS,SEX_PERS,COD_NAT,ACTIVE,COD_AFF,RETR_TYPE,COD_SF,CHEF_FAM,COD_PAY,COD_DEP,COD_SRV,COD_FONC,COD_QUAL,TAUX_CONGE,COD_STATUT,COD_GRILLE,COD_GRAD,COD_ECH,REGIME)" &
+            " VALUES('S1','000012','BEN ALI','Sami','M','N','O','A','R','C','N','TN','D1','SV1','F','Q',1,'S','G','G',1,'M');" &
+            "INSERT INTO point_personnel(COD_SOC,MAT_PERS,NUM_CARTE) VALUES('S1','000012','000007');")
         WhenShown(Of FrmImportFromMdb)(Sub(f)
                                            f.DTP1.Value = New Date(2024, 2, 5)
                                            f.DTP2.Value = New Date(2024, 2, 6)
@@ -447,27 +430,14 @@ Public Class ImportExportTests
 
     <Test>
     Public Sub FingerprintsAreCopiedFromOneTerminalToAnotherAndThroughAFile()
-        Dim terminals = Path.Combine(Folder, "terminals")
-        Directory.CreateDirectory(terminals)
-        Environment.SetEnvironmentVariable("STAFFMANAGER_TERMINALS", terminals)
-        File.WriteAllLines(Path.Combine(terminals, "127.0.0.1.txt"), {"USER|7|ALI|123|0|1|555", "TEMPLATE|7|0|1|TPL7A"})
-        File.WriteAllLines(Path.Combine(terminals, "127.0.0.2.txt"), {"SerialNumber=B"})
-        Dim main = MainWithTerminal()
-        Dim f = Forms.FrmTransferFingerPrint
-        f.Show()
-        f.TxtIP.Text = "127.0.0.1"
-        f.TxtPort.Text = "4370"
-        StartTests.Click(f.SplitBtnConnect)
-        Assert.That(f.SplitBtnConnect.Text, [Is].EqualTo("Connectée"), String.Join("|", Messages))
+        Dim f = TransferWindow("USER|7|ALI|123|0|1|555", "TEMPLATE|7|0|1|TPL7A")
         StartTests.Click(f.BtnDownload)
         Assert.That(f.lvDownload.Items.Count, [Is].EqualTo(1))
         Assert.That(f.lvDownload.Items(0).SubItems(3).Text, [Is].EqualTo("TPL7A"))
-        StartTests.Click(f.SplitBtnConnect)
-        f.TxtIP.Text = "127.0.0.2"
-        StartTests.Click(f.SplitBtnConnect)
+        ConnectTo(f, "127.0.0.2")
         StartTests.Click(f.BtnUpload)
         Assert.That(Messages.Last(), [Is].EqualTo("Empreintes envoyées avec succès, Total : 1"))
-        Dim target = File.ReadAllText(Path.Combine(terminals, "127.0.0.2.txt"))
+        Dim target = File.ReadAllText(Path.Combine(Folder, "terminals", "127.0.0.2.txt"))
         Assert.That(target, Does.Contain("USER|7|ALI|123|0|1|555").And.Contain("TEMPLATE|7|0|1|TPL7A"))
         ChooseFolder(Folder)
         StartTests.Click(f.BtnExport)

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports Mono.Data.Sqlite
 Imports System.Reflection
 Imports StaffManager.My
 
@@ -199,6 +200,33 @@ Public MustInherit Class TestBase
     End Sub
 
     ''' <summary>The program's own default instance of each form.</summary>
+    ''' <summary>Makes the HR file from the platform's schema and rows, and opens it as the program does at login.</summary>
+    Protected Sub OpenHrDatabase(platform As Integer, rows As String)
+        Dim hr = Path.Combine(Folder, "hr.db")
+        Using connection As New SqliteConnection("Data Source=" & hr)
+            connection.Open()
+            Using command = connection.CreateCommand()
+                command.CommandText = If(platform = 0, "", File.ReadAllText(Schema(platform))) & rows
+                If command.CommandText <> "" Then command.ExecuteNonQuery()
+            End Using
+        End Using
+        MySettings.Default.db_server = hr
+        MySettings.Default.plat_form = CStr(platform)
+        ' Saved settings outlive a test: those the HR lookups read start from their defaults.
+        MySettings.Default.corresp_mat_pers = False
+        MySettings.Default.disabled_pers = False
+        MySettings.Default.matricule_length = 6
+        ClassCon.EstablishORAConnection()
+    End Sub
+
+    Private Shared Function Schema(platform As Integer) As String
+        Dim dir = Path.GetDirectoryName(GetType(TestBase).Assembly.Location)
+        While dir IsNot Nothing AndAlso Not File.Exists(Path.Combine(dir, "stubs", "OracleClient", "platform1.sql"))
+            dir = Path.GetDirectoryName(dir)
+        End While
+        Return Path.Combine(dir, "stubs", "OracleClient", "platform" & platform & ".sql")
+    End Function
+
     Friend Shared ReadOnly Property Forms As MyProject.MyForms
         Get
             Return MyProject.Forms
