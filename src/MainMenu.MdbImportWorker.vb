@@ -50,6 +50,8 @@ Partial Public Class MainMenu
             Loop
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, My.Application.Info.Title)
+            ' The days after the failed one were not read: RunWorkerCompleted deletes nothing.
+            e.Cancel = True
         End Try
         ' With nothing read, the earlier rows in lvLogs stay and nothing is written.
         If myLvwAdd.Items.Count = 0 Then
@@ -467,8 +469,9 @@ Partial Public Class MainMenu
 
         Try
             ' The delete uses the same day-by-day range and the same Format/LIKE filter as the
-            ' read. It covers the whole range whatever the write results were.
-            If FrmImportFromMdb.DeletePntCheckBox.Checked = True Then
+            ' read. It covers the whole range whatever the write results were, but only when every
+            ' day was read (a failed read sets Cancelled).
+            If FrmImportFromMdb.DeletePntCheckBox.Checked = True AndAlso Not e.Cancelled Then
 
                 Dim sDater1 As Date = FrmImportFromMdb.sDate1
                 Dim sDater2 As Date = FrmImportFromMdb.sDate2

@@ -182,6 +182,28 @@ Public Class ImportExportTests
     End Sub
 
     <Test>
+    Public Sub AnMdbImportWhoseReadFailsDeletesNothingThere()
+        Dim mdb = Path.Combine(Folder, "att2000.mdb")
+        MakeAttendanceMdb(mdb, New Date(2024, 2, 5, 8, 0, 0), New Date(2024, 2, 5, 17, 0, 0))
+        ClassCon.EstablishConnection_Mdb() ' a file without the badge table: the day's read fails
+        ClassCon.mycommandMdb.Connection = ClassCon.sqlconMdb
+        ClassCon.mycommandMdb.CommandText = "drop table USERINFO"
+        ClassCon.mycommandMdb.ExecuteNonQuery()
+        ClassCon.sqlconMdb.Close()
+        Dim main = MainWithTerminal()
+        WhenShown(Of FrmImportFromMdb)(Sub(f)
+                                           f.DTP1.Value = New Date(2024, 2, 5)
+                                           f.DTP2.Value = New Date(2024, 2, 5)
+                                           f.DeletePntCheckBox.Checked = True
+                                           StartTests.Click(f.BtnValider)
+                                       End Sub)
+        main.CMSGeneralLogDataFromMdb.PerformClick()
+        Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.BackgroundWorkerImportMdb.IsBusy), "import done")
+        Assert.That(Messages.Count, [Is].EqualTo(1), "the failure is shown")
+        Assert.That(CountCheckInOut(), [Is].EqualTo(2), "punches that were not read stay in the attendance database")
+    End Sub
+
+    <Test>
     Public Sub ASecondMdbChosenInTheSameSessionIsRead()
         Dim first = Path.Combine(Folder, "first.mdb"), second = Path.Combine(Folder, "second.mdb")
         MakeAttendanceMdb(first, New Date(2024, 2, 5, 8, 0, 0))
