@@ -12,6 +12,14 @@ Public Class AdministrationTests
         StartTests.Click(control)
     End Sub
 
+    ''' <summary>Clicks the calculator's keys in turn and returns its display.</summary>
+    Private Shared Function Keys(c As calculatrices, ParamArray buttons() As Button) As String
+        For Each b In buttons
+            Click(b)
+        Next
+        Return c.txtDISPLAY.Text
+    End Function
+
     Private Shared Sub ClickLink(link As LinkLabel)
         GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic) _
             .Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
@@ -393,10 +401,7 @@ Public Class AdministrationTests
         MySettings.Default.option_bin_oct_dec_hex = Nothing
         Dim results As New List(Of String)
         WhenOpen(Of calculatrices)(Sub(c)
-                                       For Each b In {c.cmd1, c.cmd2, c.cmdPLUS, c.cmd3, c.cmdMUL, c.cmd2, c.cmdEGAL}
-                                           Click(b)
-                                       Next
-                                       results.Add(c.txtDISPLAY.Text)
+                                       results.Add(Keys(c, c.cmd1, c.cmd2, c.cmdPLUS, c.cmd3, c.cmdMUL, c.cmd2, c.cmdEGAL))
                                        Click(c.cmdcarre)
                                        results.Add(c.txtDISPLAY.Text)
                                        Click(c.cmdCLEAR) : Click(c.cmd2) : Click(c.cmdcube)
@@ -428,20 +433,11 @@ Public Class AdministrationTests
         MySettings.Default.option_bin_oct_dec_hex = Nothing
         Dim results As New List(Of String)
         WhenOpen(Of calculatrices)(Sub(c)
-                                       For Each b In {c.cmd1, c.cmd0, c.cmdDIV, c.cmd3, c.cmdEGAL}
-                                           Click(b)
-                                       Next
-                                       results.Add(c.txtDISPLAY.Text)
+                                       results.Add(Keys(c, c.cmd1, c.cmd0, c.cmdDIV, c.cmd3, c.cmdEGAL))
                                        c.HexToolStripMenuItem.PerformClick()
                                        Click(c.cmdCLEAR)
-                                       For Each b In {c.cmdf, c.cmdf, c.cmdf, c.cmdf, c.cmdf, c.cmdf, c.cmdPLUS, c.cmd2, c.cmdEGAL}
-                                           Click(b)
-                                       Next
-                                       results.Add(c.txtDISPLAY.Text)
-                                       For Each b In {c.cmdCLEAR, c.cmd1, c.cmd0, c.cmd0, c.cmd0, c.cmdMUL, c.cmd1, c.cmd0, c.cmd0, c.cmd1, c.cmdEGAL}
-                                           Click(b)
-                                       Next
-                                       results.Add(c.txtDISPLAY.Text)
+                                       results.Add(Keys(c, c.cmdf, c.cmdf, c.cmdf, c.cmdf, c.cmdf, c.cmdf, c.cmdPLUS, c.cmd2, c.cmdEGAL))
+                                       results.Add(Keys(c, c.cmdCLEAR, c.cmd1, c.cmd0, c.cmd0, c.cmd0, c.cmdMUL, c.cmd1, c.cmd0, c.cmd0, c.cmd1, c.cmdEGAL))
                                        Click(c.BtnExit)
                                    End Sub)
         Forms.MainMenu.ToolStripMenuItem19.PerformClick()
@@ -508,14 +504,8 @@ Public Class AdministrationTests
     Public Sub TheCalculatorTakesAnOperatorOnAnEmptyDisplayAndNoCommaBeforeADigit()
         Dim results As New List(Of String)
         WhenOpen(Of calculatrices)(Sub(c)
-                                       For Each b In {c.cmd5, c.BtnBack, c.cmdPLUS, c.cmd2, c.cmdEGAL}
-                                           Click(b)
-                                       Next
-                                       results.Add(c.txtDISPLAY.Text)
-                                       For Each b In {c.cmdPLUS, c.cmdPOINT, c.cmdPOINT, c.cmd5, c.cmdEGAL}
-                                           Click(b)
-                                       Next
-                                       results.Add(c.txtDISPLAY.Text)
+                                       results.Add(Keys(c, c.cmd5, c.BtnBack, c.cmdPLUS, c.cmd2, c.cmdEGAL))
+                                       results.Add(Keys(c, c.cmdPLUS, c.cmdPOINT, c.cmdPOINT, c.cmd5, c.cmdEGAL))
                                        Click(c.BtnExit)
                                    End Sub)
         Forms.MainMenu.ToolStripMenuItem19.PerformClick()

@@ -57,6 +57,18 @@ Public Class ImportExportTests
         Return n
     End Function
 
+    ''' <summary>Imports the days firstDay to lastDay from the attendance .mdb with "delete" ticked, and waits for the end.</summary>
+    Private Shared Sub ImportMdbDaysAndDelete(main As MainMenu, firstDay As Date, lastDay As Date)
+        WhenShown(Of FrmImportFromMdb)(Sub(f)
+                                           f.DTP1.Value = firstDay
+                                           f.DTP2.Value = lastDay
+                                           f.DeletePntCheckBox.Checked = True
+                                           StartTests.Click(f.BtnValider)
+                                       End Sub)
+        main.CMSGeneralLogDataFromMdb.PerformClick()
+        Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.BackgroundWorkerImportMdb.IsBusy), "import done")
+    End Sub
+
     Private Function WritePntLog(lines As IEnumerable(Of String)) As String
         MySettings.Default.str_path_import = Path.Combine(Folder, "import")
         Directory.CreateDirectory(MySettings.Default.str_path_import)
@@ -145,14 +157,7 @@ Public Class ImportExportTests
         MakeAttendanceMdb(mdb, Enumerable.Range(0, 50).Select(Function(i) New Date(2024, 2, 5 + i \ 25, 8, i Mod 25, 0)).Append(New Date(2024, 2, 8, 8, 0, 0)).ToArray())
         Dim main = MainWithTerminal()
         ListPunches(main) ' an earlier import of this terminal, dropped from the list first
-        WhenShown(Of FrmImportFromMdb)(Sub(f)
-                                           f.DTP1.Value = New Date(2024, 2, 5)
-                                           f.DTP2.Value = New Date(2024, 2, 6)
-                                           f.DeletePntCheckBox.Checked = True
-                                           StartTests.Click(f.BtnValider)
-                                       End Sub)
-        main.CMSGeneralLogDataFromMdb.PerformClick()
-        Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.BackgroundWorkerImportMdb.IsBusy), "import done")
+        ImportMdbDaysAndDelete(main, New Date(2024, 2, 5), New Date(2024, 2, 6))
         Assert.That(Messages, [Is].Empty)
         Assert.That(main.lvLogs.Items.Count, [Is].EqualTo(50))
         Assert.That(main.lvLogs.Items(0).SubItems(3).Text, [Is].EqualTo("ALI BEN SALAH"))
@@ -168,14 +173,7 @@ Public Class ImportExportTests
         MakeAttendanceMdb(mdb, New Date(2024, 2, 5, 8, 0, 0), New Date(2024, 2, 5, 17, 0, 0))
         Dim main = MainWithTerminal()
         MySettings.Default.plat_form = "1" ' the HR server is not reached: the first badge's lookup fails
-        WhenShown(Of FrmImportFromMdb)(Sub(f)
-                                           f.DTP1.Value = New Date(2024, 2, 5)
-                                           f.DTP2.Value = New Date(2024, 2, 5)
-                                           f.DeletePntCheckBox.Checked = True
-                                           StartTests.Click(f.BtnValider)
-                                       End Sub)
-        main.CMSGeneralLogDataFromMdb.PerformClick()
-        Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.BackgroundWorkerImportMdb.IsBusy), "import done")
+        ImportMdbDaysAndDelete(main, New Date(2024, 2, 5), New Date(2024, 2, 5))
         Assert.That(Query("select count(*) from TblPointages")(0), [Is].EqualTo(0))
         Assert.That(CountCheckInOut(), [Is].EqualTo(2), "punches that were not imported stay in the attendance database")
         Assert.That(Messages.Count, [Is].EqualTo(1), "the failure is shown")
@@ -191,14 +189,7 @@ Public Class ImportExportTests
         ClassCon.mycommandMdb.ExecuteNonQuery()
         ClassCon.sqlconMdb.Close()
         Dim main = MainWithTerminal()
-        WhenShown(Of FrmImportFromMdb)(Sub(f)
-                                           f.DTP1.Value = New Date(2024, 2, 5)
-                                           f.DTP2.Value = New Date(2024, 2, 5)
-                                           f.DeletePntCheckBox.Checked = True
-                                           StartTests.Click(f.BtnValider)
-                                       End Sub)
-        main.CMSGeneralLogDataFromMdb.PerformClick()
-        Assert.That(WaitFor(Function() main.ToolStrip2.Enabled AndAlso Not main.BackgroundWorkerImportMdb.IsBusy), "import done")
+        ImportMdbDaysAndDelete(main, New Date(2024, 2, 5), New Date(2024, 2, 5))
         Assert.That(Messages.Count, [Is].EqualTo(1), "the failure is shown")
         Assert.That(CountCheckInOut(), [Is].EqualTo(2), "punches that were not read stay in the attendance database")
     End Sub

@@ -306,6 +306,19 @@ Public Class ReportTests
     End Sub
 
     ' The rows of the V_PointBrut report the button opens (after a background search when there is one).
+    ''' <summary>Clicks Validate on a shift sheet's filter whose calculation fails on "13h00": the error is shown and no report T opens.</summary>
+    Private Shared Sub AssertAFailedCalculationOpensNoReport(Of T As Form)(validate As Button, progress As ProgressBar)
+        Dim opened = False
+        WhenShown(Of T)(Sub(r)
+                            opened = True
+                            r.Close()
+                        End Sub)
+        StartTests.Click(validate)
+        Assert.That(WaitFor(Function() progress.Style = ProgressBarStyle.Blocks AndAlso Messages.Count > 0 OrElse opened), "run ends")
+        Assert.That(opened, [Is].False, "no report on a failed run")
+        Assert.That(Messages, [Is].EqualTo({Assert.Throws(Of FormatException)(Sub() TimeSpan.Parse("13h00")).Message}), "the error is shown")
+    End Sub
+
     Private Function PrintedPointBrut(Of T As Form)(button As Control, ParamArray columns() As String) As List(Of String)
         Dim rows As List(Of String) = Nothing
         WhenShown(Of T)(Sub(r)
@@ -368,15 +381,7 @@ Public Class ReportTests
         f.DTP1.Value = New Date(2024, 2, 5)
         f.DTP2.Value = New Date(2024, 2, 6)
         f.CalcCheckBox.Checked = True
-        Dim opened = False
-        WhenShown(Of FrmReportIndivPntShift)(Sub(r)
-                                                  opened = True
-                                                  r.Close()
-                                              End Sub)
-        StartTests.Click(f.BtnValider)
-        Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks AndAlso Messages.Count > 0 OrElse opened), "run ends")
-        Assert.That(opened, [Is].False, "no report on a failed run")
-        Assert.That(Messages, [Is].EqualTo({Assert.Throws(Of FormatException)(Sub() TimeSpan.Parse("13h00")).Message}), "the error is shown")
+        AssertAFailedCalculationOpensNoReport(Of FrmReportIndivPntShift)(f.BtnValider, f.ProgressBar1)
     End Sub
 
     <Test>
@@ -426,15 +431,7 @@ Public Class ReportTests
         f.DTP1.Value = New Date(2024, 2, 5)
         f.DTP2.Value = New Date(2024, 2, 6)
         f.CalcCheckBox.Checked = True
-        Dim opened = False
-        WhenShown(Of FrmReportCollectPntShift)(Sub(r)
-                                                    opened = True
-                                                    r.Close()
-                                                End Sub)
-        StartTests.Click(f.BtnValider)
-        Assert.That(WaitFor(Function() f.ProgressBar1.Style = ProgressBarStyle.Blocks AndAlso Messages.Count > 0 OrElse opened), "run ends")
-        Assert.That(opened, [Is].False, "no report on a failed run")
-        Assert.That(Messages, [Is].EqualTo({Assert.Throws(Of FormatException)(Sub() TimeSpan.Parse("13h00")).Message}), "the error is shown")
+        AssertAFailedCalculationOpensNoReport(Of FrmReportCollectPntShift)(f.BtnValider, f.ProgressBar1)
     End Sub
 
     <Test>
