@@ -15,6 +15,8 @@ Public MustInherit Class TestBase
     Protected Shared Messages As New List(Of String)
     Private Shared Answers As New List(Of Func(Of Form, Boolean))
     Private Shared WithEvents Watcher As Timer
+    ' The box last answered, and when: an answer that waits for the box to be drawn gets five seconds before a later tick closes it.
+    Private Shared Answered As Form, AnsweredAt As DateTime
 
     <SetUp>
     Public Sub StartFromNewDatabase()
@@ -127,11 +129,12 @@ Public MustInherit Class TestBase
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible OrElse Not f.Modal Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
+                If f Is Answered AndAlso DateTime.Now < AnsweredAt.AddSeconds(5) Then Continue For
                 Dim field = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                 Messages.Add(If(field IsNot Nothing, CStr(field.GetValue(f)), f.Text))
                 Dim handled = False
                 For Each answer In Answers.ToList()
-                    If answer(f) Then Answers.Remove(answer) : handled = True : Exit For
+                    If answer(f) Then Answers.Remove(answer) : handled = True : Answered = f : AnsweredAt = DateTime.Now : Exit For
                 Next
                 If Not handled Then f.Close()
                 Continue For
